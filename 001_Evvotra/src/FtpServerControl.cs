@@ -1,0 +1,1037 @@
+using System;
+using System.IO;
+using System.Text; //ASCII
+using System.Net;
+using System.Net.Sockets;
+using System.Xml;
+using System.Threading;
+using System.Diagnostics;
+using System.Reflection;
+
+namespace Evvotra
+{
+	/// <summary>
+	/// FtpServerControl.cs - Primary FTP Command processesing
+	/// 
+	/// This class should take in the port num and the authentication layer
+	/// from the supervising frame (dll)
+	/// </summary>
+
+	internal enum FtpType
+	{
+		Ascii, Binary, Image
+	};
+
+	internal class FtpServerControl
+	{
+		private TcpClient m_client;
+		private string m_clientIP;
+		private int m_clientPort;
+		FtpType m_type;
+		TcpListener m_passiveSocket;
+		bool m_passive = false;
+		private static int m_passivePort = 3500;
+		private static int BUFFER_SIZE = 1024;
+		Evvotra.Authentication m_clientAuthenticationToken;
+		EventLog m_evtLog;
+		private string m_currentDirectory = "";
+		private string m_routerConfigFile = "";
+		private DefaultLogOutput m_logOutput;
+		private string m_configFile = "";
+
+		public FtpServerControl(TcpClient client, DefaultLogOutput loggingAssembly, string config, string rtconfig)
+		{
+			m_client = client;
+			m_logOutput = loggingAssembly;
+			m_evtLog = new EventLog("Application",".","NorsaTec Server");
+			m_routerConfigFile = rtconfig;
+			m_configFile = config;
+		}
+
+		/// <summary>
+		/// UserLoginandAuthentication 
+		/// </summary>
+		/// <returns>bool (true or false) whether the login was successful</returns>
+		public bool UserLoginAndAuthentication() 
+		{
+			// obtain input + authenticate the client.
+			string m_clientUser; // Return username from server and check for password afterwards
+			string m_clientPassword;
+
+			// Username	
+			string m_login = ReadControl();
+			if(m_login.ToUpper().IndexOf("USER") < 0)
+			{
+				WriteControl("530","No Username, Login incorrect");
+				return false;
+			}
+
+			// get username :
+			m_clientUser = m_login.Substring(m_login.IndexOf(" ") + 1,m_login.Length - m_login.IndexOf(" ") - 1);
+			WriteControl("331","User " + m_clientUser + " okay, need password.");
+
+			// Now for password
+			m_login = ReadControl();
+			if(m_login.ToUpper().IndexOf("PASS") < 0)
+			{
+				WriteControl("530","No Password, Login incorrect");
+				return false;
+			}
+
+			// Authenticate with supplied username and password
+			m_clientPassword = m_login.Substring(m_login.IndexOf(" ") + 1,m_login.Length - m_login.IndexOf(" ") - 1);
+
+			// Check login 
+			m_clientAuthenticationToken = Authentication.Authenticate(m_clientUser,m_clientPassword,m_configFile);
+
+			if(m_clientAuthenticationToken == null)
+			{
+				// Login and Password Incorrect
+				WriteControl("530","Login incorrect");
+				return false;
+			}
+
+			// here we would like to assign a home directory to the user
+			if(!ChangeDirectory(m_clientAuthenticationToken.HomeDirectory))
+			{
+				WriteControl("530","Unable to change to specified home directory");
+				return false;
+			}
+			WriteControl("230","Logged in.");
+			return true;
+		}
+
+		public void StartProcessing()
+		{
+			// First lets start by writing our GREETING
+			string greeting = "";
+			string input = "";
+
+			// Greet the user: read a localhost here.
+			greeting = Dns.GetHostByName(Dns.GetHostName()).AddressList[0].ToString()+" NorsaTec Server ready.";
+			WriteControl("220",greeting);
+
+			// Obtain login and Authentication
+			int maxlogins = 3;
+			for(;maxlogins > 0 && !UserLoginAndAuthentication();maxlogins--)
+			{
+			}
+
+			if(maxlogins <= 0)
+			{
+				QuitAndKillThread(false);
+				return;
+			}
+
+			input = ReadControl();
+			while(input.ToUpper().IndexOf("QUIT") < 0 && input.Length != 0)
+			{
+				string strCommand;
+				string strData;
+				if(input.IndexOf(" ")>0)
+				{
+					strCommand = input.Substring(0,input.IndexOf(" ")).ToUpper();
+					strData = input.Substring(input.IndexOf(" ")+1,input.Length - input.IndexOf(" ")-1);
+				}
+				else
+				{
+					strCommand = input.ToUpper();
+					strData = null;
+				}
+
+				string printout1 = strCommand.ToUpper();
+
+				switch (printout1)
+				{
+					case "SYST":
+						WriteControl("215", "Windows_NT");
+						break;
+					case "PWD":
+						WriteControl("257", "\""+m_currentDirectory+"\" is cwd.");
+						break;
+					case "NOOP":
+						WriteControl("200","NOOP okay.");
+						break;
+					case "PORT":
+						string[] temp = input.Split(',');
+						if (temp.Length < 6)
+						{
+							WriteControl("550","Invalid arguments.");
+							break;
+						}
+						string data = input.Substring(input.IndexOf(" ") + 1,input.Length - input.IndexOf(" ") - 1);
+						data = data.Replace(',','.');
+						m_clientIP = PortParseIP(data);
+						m_clientPort = PortParsePort(data);
+						WriteControl("200","Port command okay. "+m_clientIP.ToString() + ":" + m_passivePort.ToString());
+						break;
+					case "TYPE":
+						if(input.IndexOf("A")>0)
+						{
+							m_type = FtpType.Ascii;
+						}
+						else if(input.IndexOf("B")>0)
+						{
+							m_type = FtpType.Binary;
+						}
+						else if(input.IndexOf("I")>0)
+						{
+							m_type = FtpType.Image;
+						}
+						else
+						{
+							m_type = FtpType.Binary;
+						}
+						WriteControl("200","Type set to " + GetDataType());
+						break;
+					case "LIST":
+						ListDirectory(m_clientIP, m_clientPort, m_currentDirectory.Replace('/', '\\'));
+						WriteControl("226","Listing completed.");
+						break;
+					case "NLST":
+						ListDirectory(m_clientIP, m_clientPort, m_currentDirectory.Replace('/', '\\'));
+						WriteControl("226","Name list completed.");
+						break;
+					case "PASV":
+						bool goodPort = false;
+						while(!goodPort)
+						{
+							try
+							{
+								Interlocked.Increment(ref m_passivePort);
+								this.m_passiveSocket = new TcpListener(Dns.GetHostByName(Dns.GetHostName()).AddressList[0],m_passivePort);
+								m_passive = true;
+								this.m_passiveSocket.Start();
+								goodPort = true;
+							}
+							catch (Exception e)
+							{
+								m_logOutput.WriteDebugOutput("Could not attach passive socket to port \""+m_passivePort+"\n"+e);
+								m_logOutput.WriteErrorOutput(m_clientAuthenticationToken.Username,"Could not attach passive socket to port \""+m_passivePort);
+								goodPort = false;
+								Interlocked.Increment(ref m_passivePort);
+							}
+						}
+						WriteControl("227", "Entering Passive Mode (" + GetPasvConnectionString(Dns.GetHostByName(Dns.GetHostName()).AddressList[0].ToString(),m_passivePort) + ")");
+						break;
+					case "CWD":
+						if(strData != null && ChangeDirectoryCwd(strData))
+						{							
+							WriteControl("250","\""+ m_currentDirectory + "\" is new cwd.");
+						}
+						else
+						{
+							WriteControl("550","No such directory");
+						}
+						break;
+					case "CDUP":
+						if(ChangeDirectory(m_currentDirectory.Substring(0,m_currentDirectory.LastIndexOf("/"))))
+						{
+							WriteControl("250","\""+ m_currentDirectory + "\" is new cwd.");
+						}
+						else
+						{
+							WriteControl("550","No such directory");
+						}
+						break;
+					case "RETR":
+						if(RetrieveFile(strData, m_type))
+						{
+							WriteControl("226","Transfer completed.");
+						}
+						else
+						{
+							WriteControl("550","No such file or directory");
+						}
+						break;
+					case "STOR":
+						if(strData != null && UploadFile(strData, m_type))
+						{
+							WriteControl("226","Transfer completed.");
+						}
+						else
+						{
+							WriteControl("550","No such directory");
+						}
+						break;
+					case "DELE":
+						if(strData != null && DeleteFile(strData))
+						{
+							WriteControl("250","Deleted.");
+						}
+						else
+						{
+							WriteControl("550","No such file or directory");
+						}
+						break;
+					case "RMD":
+						if(strData != null && DeleteDirectory(strData))
+						{
+							WriteControl("250","Deleted.");
+						}
+						else
+						{
+							WriteControl("550","No such file or directory");
+						}
+						break;
+					case "MKD":
+						
+						if(strData != null && CreateDirectory(strData))
+						{
+							WriteControl("257","\"" + strData + "\" directory created.");
+						}
+						else
+						{
+							WriteControl("521", "A file by that pathname already exists");
+						}
+						break;
+					default:
+						WriteControl("502",""+strCommand+" not implemented.");
+						break;
+				}
+				// Process next command
+				input = ReadControl();
+				if(input == null)
+					input = "";
+			}
+			// Goodbye
+			QuitAndKillThread(true);
+		} // end StartProcessing
+
+		/// <summary>
+		/// QuitAndKillThread
+		/// 
+		/// Attempts to Close the Client Connection (if this is still valid)
+		//		and Stop the Listener Connection. There is no harm calling this method
+		//		as long as the threads were not being used. 
+		//		note: this kills the thread.
+		/// </summary>
+		/// <param name="writeGoodbye">bool whether or not to write Goodbye</param>
+		private void QuitAndKillThread(bool writeGoodbye)
+		{
+			if(m_client != null)
+			{
+				if(writeGoodbye)
+				{
+					// We will try to Get the Client Socket
+					FieldInfo cliSoc = m_client.GetType().GetField("m_ClientSocket",BindingFlags.NonPublic|BindingFlags.Instance); 
+					Socket sock = (Socket)cliSoc.GetValue(m_client);
+					if(sock.Connected)  // if our Connection is still Alive
+					{
+						WriteControl("221","It's Been a Blast!");
+						m_client.Close();// close our connection.
+					}
+				} 
+			}
+
+			if(m_client != null && !writeGoodbye)
+			{
+				// We will try to Get the Client Socket
+				FieldInfo cliSoc = m_client.GetType().GetField("m_ClientSocket",BindingFlags.NonPublic|BindingFlags.Instance); 
+				Socket sock = (Socket)cliSoc.GetValue(m_client);
+				if(sock.Connected)  // if our Connection is still Alive
+				{
+					m_client.Close();// close our connection.
+				}
+			} 
+					
+			try
+			{
+				//This may generen a NullReferenceException if there is no data connection
+				if (m_passiveSocket != null) 
+				{
+					m_passiveSocket.Stop();
+				}
+				
+				if(m_clientAuthenticationToken != null)
+				{
+					m_logOutput.WriteLogOutput(m_clientAuthenticationToken.Username,"Connection closed.");
+				}
+				
+			}
+			catch(System.Exception e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				m_logOutput.WriteErrorOutput(m_clientAuthenticationToken.Username,"An exception occurred killing thread. Client Details=  Username: "+m_clientAuthenticationToken.Username+" Current Directory: "+m_currentDirectory);
+			}
+				
+		}
+
+
+		/*
+		 * FTP Command functions - support for File management, etc
+		 * -DirectoryHandler
+		 * -FileHandler
+		 */
+		
+
+		// file and dir commands
+		private bool CreateDirectory(string directory)
+		{
+			//first check for square one access
+			if ((directory.IndexOf("/") >= 0) || (directory.IndexOf("..") >= 0))
+			{
+				// Check if we are trying to step outside of our bounds
+				if(!AllowAccessToDirectory(directory))
+				{
+					return false; // restricted access + attempt to maneuvoer through directories.
+				}
+			}
+
+			try
+			{
+				string dir;
+				if (directory.IndexOf("/") >= 0)
+				{
+					if (!IsWithinHome(directory)) return false;
+					Directory.CreateDirectory(directory.Replace("/","\\"));
+					return true;
+				}
+				else
+				{
+					dir = m_currentDirectory + "/" + directory;
+					if (!IsWithinHome(dir)) return false;
+					Directory.CreateDirectory(dir.Replace("/","\\"));
+					return true;
+				}
+				
+			}
+			catch (Exception e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				m_logOutput.WriteErrorOutput(m_clientAuthenticationToken.Username,"CreateDirectory failed on directory \"" + directory);
+				return false;
+			}
+		}
+
+		private bool DeleteDirectory(string directory)
+		{
+			//first check for square one access
+			if ((directory.IndexOf("/") >= 0) || (directory.IndexOf("..") >= 0))
+			{
+				// Check if we are trying to step outside of our bounds
+				if(!AllowAccessToDirectory(directory))
+				{
+					return false; // restricted access + attempt to maneuvoer through directories.
+				}
+			}
+
+			try
+			{
+				string dir;
+				if (directory.IndexOf("/") >= 0)
+				{
+					if (!IsWithinHome(directory)) return false;
+					Directory.Delete(directory.Replace("/","\\"), true);
+					return true;
+				}
+				else
+				{
+					dir = m_currentDirectory + "/" + directory;
+					if (!IsWithinHome(dir)) return false;
+					Directory.Delete(dir.Replace("/","\\"));
+					return true;
+				}
+				
+			}
+			catch (Exception e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				return false;
+			}	
+		}
+
+		private bool DeleteFile(string file)
+		{
+			//first check for square one access
+			if ((file.IndexOf("/") >= 0) || (file.IndexOf("..") >= 0))
+			{
+				// Check if we are trying to step outside of our bounds
+				if(!AllowAccessToDirectory(file.Substring(0,file.LastIndexOf("/"))))
+				{
+					return false; // restricted access + attempt to maneuvoer through directories.
+				}
+			}
+
+			try
+			{
+				string fileAndPath;
+				if (file.IndexOf("/") >= 0)
+				{
+					if (!IsWithinHome(file)) return false;
+					File.Delete(file.Replace("/","\\"));
+					return true;
+				}
+				else
+				{
+					// Since we are deleting the file, it must be in the Current Driectory.
+					fileAndPath = m_currentDirectory + "/" + file;
+					fileAndPath = fileAndPath.Replace("/","\\");
+					if (!IsWithinHome(fileAndPath)) return false;
+					File.Delete(fileAndPath);
+					return true;
+				}	
+			}
+			catch (Exception e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				return false;
+			}
+		}
+
+		private bool UploadFile(string file,FtpType fileType)
+		{
+			Socket socket;
+			XmlDocument xdoc = new XmlDocument();
+			XmlNode startNode;
+			if (file == "") return false;
+
+			xdoc.XmlResolver = null;
+			xdoc.Load(m_routerConfigFile);
+			startNode = xdoc.DocumentElement;
+
+			string uploadPath;
+			//if not then work out the subdir
+			if (file.IndexOf("/") < 0)
+			{
+				uploadPath = m_currentDirectory + "/";
+				file = uploadPath + file;
+			}
+			else
+			{
+				uploadPath = file.Substring(0,file.LastIndexOf("/"))+ "/";
+			}
+
+			if (!AllowAccessToDirectory(uploadPath)) return false;
+
+			file = file.Replace("/","\\");
+			if (!IsWithinHome(file)) return false;
+
+			try
+			{
+				socket = GetClientConnection();
+
+				if (fileType == FtpType.Binary || fileType == FtpType.Image)
+				{
+					BinaryWriter bw = new BinaryWriter((new StreamWriter(file,false)).BaseStream);
+					byte[] bData = new byte[BUFFER_SIZE];
+					int i;
+					while ((i = socket.Receive(bData)) > 0)
+					{
+						bw.Write(bData,0, i);
+					}
+					bw.Close();
+					socket.Shutdown(SocketShutdown.Both);
+					socket.Close();
+					return true;
+				}
+				else
+				{
+					StreamWriter sw = new StreamWriter(file, false);
+					byte[] bData = new byte[BUFFER_SIZE];
+					int i;
+					while ((i = socket.Receive(bData)) > 0)
+					{
+						sw.Write(Encoding.ASCII.GetChars(bData, 0,i));
+					}
+					sw.Close();
+					socket.Shutdown(SocketShutdown.Both);
+					socket.Close();
+					return true;
+				}
+			}
+			catch (Exception e)
+			{
+				m_logOutput.WriteDebugOutput("UploadFile failed on file \""+file+"\n"+e.Message);
+				m_logOutput.WriteErrorOutput(m_clientAuthenticationToken.Username,"UploadFile failed on file \"" + file + "\"");
+				return false;
+			}
+		}
+
+		private bool RetrieveFile(string file, FtpType fileType)
+		{
+			Socket socket = GetClientConnection();
+			try
+			{	
+				string fileAndPath;
+				if (file.IndexOf("/") >= 0)
+				{
+					if(!AllowAccessToDirectory(file.Substring(0,file.LastIndexOf("/"))))
+					{
+						return false; // not allowed access
+					}
+
+					fileAndPath = file.Replace('/','\\');
+				}
+				else
+				{
+					if (m_currentDirectory[m_currentDirectory.Length - 1] == '/')
+						fileAndPath = m_currentDirectory.Replace('/','\\') + file;
+					else
+						fileAndPath = m_currentDirectory.Replace('/','\\') + '\\' + file;
+				}
+
+				if (IsWithinHome(fileAndPath) && File.Exists(fileAndPath))
+				{
+					if (fileType == FtpType.Binary || fileType == FtpType.Image)
+					{
+						BinaryReader br = new BinaryReader((new StreamReader(fileAndPath)).BaseStream);
+						byte[] bData = new byte[1024 * 32];
+						int i;
+						while ((i = br.Read(bData, 0, 1024 * 16)) > 0)
+						{
+							socket.Send(bData, i, SocketFlags.None);
+						}
+						br.Close();
+					}
+					else
+					{
+						StreamReader sr = new StreamReader(fileAndPath);
+						char[] cData = new char[1024 * 32];
+						int i;
+						while ((i = sr.Read(cData, 0, 1024 * 16)) > 0)
+						{
+							socket.Send(Encoding.ASCII.GetBytes(cData), i, SocketFlags.None);
+						}
+						sr.Close();
+					}
+
+					socket.Shutdown(SocketShutdown.Both);
+					socket.Close();
+					return true;
+				}
+				else
+				{
+					socket.Close();
+					return false;
+				}
+			}
+			catch(Exception e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				return false;
+			}
+		}
+
+		private bool AllowAccessToDirectory(string directory)
+		{
+			if(directory.LastIndexOf("..") >= 1)
+			{
+				return false; // requested directory is outside of Base_BBS, don't allow!
+			}
+
+			string requestedDir = directory;
+
+			// Allow access to base dir and subdir
+
+			if(m_clientAuthenticationToken.RestrictHomeDirectory)
+			{ 
+				if(requestedDir.Length < m_clientAuthenticationToken.HomeDirectory.Length) // if going to a folder of greater length, eg base_bbs = 3 , input.length > 3 must be true 
+				{
+					return false; // out of bounds
+				}
+
+				// strip off length from input
+				// compare base_bbs+length with base_bbs
+				string folder = requestedDir.Substring(0,m_clientAuthenticationToken.HomeDirectory.Length);
+
+				if(folder != m_clientAuthenticationToken.HomeDirectory)
+				{
+					return false; // directory outside of c:\\Home
+				}
+			}
+
+			return IsWithinHome(directory);
+		}
+
+		private bool IsWithinHome(string path)
+		{
+			if(!m_clientAuthenticationToken.RestrictHomeDirectory || m_clientAuthenticationToken.HomeDirectory.Length == 0)
+				return true;
+			try
+			{
+				string home = Path.GetFullPath(m_clientAuthenticationToken.HomeDirectory.Replace("/","\\")).TrimEnd('\\');
+				string full = Path.GetFullPath(path.Replace("/","\\")).TrimEnd('\\');
+				return string.Compare(full, home, true) == 0 || full.StartsWith(home + "\\", StringComparison.OrdinalIgnoreCase);
+			}
+			catch(Exception e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				return false;
+			}
+		}
+
+		private bool ChangeDirectory(string absoluteDirectory)
+		{
+			// This is really a bad idea; if they are asking for c: or /bninary, 
+			//kick em off, they should not have asked for such a request from the getgo
+
+			if (absoluteDirectory.Length == 0)absoluteDirectory = "/"; // start off at root for non-existance d$
+
+			if(m_clientAuthenticationToken.RestrictHomeDirectory)
+			{
+				if(absoluteDirectory.Length < m_clientAuthenticationToken.HomeDirectory.Length) // if going to a folder of greater length, eg base_bbs = 3 , input.length > 3 must be true 
+				{
+					return false; // out of bounds
+				}
+				// strip off length from input
+				// compare base_bbs+length with base_bbs
+				string folder = absoluteDirectory.Substring(0,m_clientAuthenticationToken.HomeDirectory.Length);
+
+				if(folder != m_clientAuthenticationToken.HomeDirectory)
+				{
+					// not a desired directory?
+					return false; // directory outside of c:\\Home
+				}
+
+				if(!IsWithinHome(absoluteDirectory))
+				{
+					return false;
+				}
+			}
+
+			try
+			{
+				DirectoryInfo di = new DirectoryInfo(absoluteDirectory.Replace("/","\\"));
+				if (di.Exists)
+				{
+					m_currentDirectory = absoluteDirectory;
+					return true;
+				}
+				return false;
+			}
+			catch(Exception e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				return false;
+			}
+		}
+
+		private bool ChangeDirectoryCwd(string directory)
+		{
+			if(directory.LastIndexOf("..") >= 1)
+			{
+				return false; // requested directory is outside of Base_BBS, don't allow!
+			}
+
+			string requestedDir;
+
+			// Allow access to base dir and subdir
+			// is it a traverse
+			if (directory.Length == 1 && directory[0] == '/')
+			{
+				if(m_clientAuthenticationToken.RestrictHomeDirectory)
+					requestedDir = m_clientAuthenticationToken.HomeDirectory;
+				else
+					requestedDir = "/"; // root
+			}
+			else if (directory.IndexOf("/") >= 0)
+			{
+				// if have c:/windows or /windows/system32, strip off last '/' and create absolute dir
+				// if have c:/ or / or C:, they are requesting the base-bbs dir
+				if (directory[directory.Length - 1] == '/' && directory.Length > 1)
+				{
+					directory = directory.Substring(0,directory.Length - 1);
+				}
+
+				requestedDir = directory;
+			}
+			else if (directory.Length >= 2 && directory[0] == '.' && directory[1] == '.' && m_currentDirectory.Length > 1)
+			{
+				// traverse current output
+				requestedDir = m_currentDirectory.Substring(0,m_currentDirectory.LastIndexOf("/"));
+			}
+			else
+			{
+				// they just gave us a folder / subfolder
+				requestedDir = m_currentDirectory;
+				requestedDir += "/";
+				requestedDir += directory;
+			}
+
+			if (requestedDir.Length == 0) requestedDir = "/";
+
+			if (requestedDir.IndexOf(".") >= 0)
+			{
+				// directory names containing a dot are refused
+				return false;
+			}
+
+			if(m_clientAuthenticationToken.RestrictHomeDirectory)
+			{ 
+				if(requestedDir.Length < m_clientAuthenticationToken.HomeDirectory.Length) // if going to a folder of greater length, eg base_bbs = 3 , input.length > 3 must be true 
+				{
+					return false; // Check our Base Size
+				}
+
+				// strip off length from input
+				// compare base_bbs+length with base_bbs
+				string folder = requestedDir.Substring(0,m_clientAuthenticationToken.HomeDirectory.Length);
+
+				// if the folder found isnt what we requested
+				if(folder != m_clientAuthenticationToken.HomeDirectory)
+				{
+					return false; // directory outside of c:\\Home
+				}
+			}
+
+			try
+			{
+				if (requestedDir.IndexOf("//")>=0)
+					requestedDir = requestedDir.Replace("//","/");
+				if (!IsWithinHome(requestedDir))
+					return false;
+				DirectoryInfo di = new DirectoryInfo(requestedDir.Replace("/","\\"));
+				if (di.Exists)
+				{
+					m_currentDirectory = requestedDir;
+					return true;
+				}
+				return false;
+			}
+			catch(Exception e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				return false;
+			}
+		}
+
+		private void ListDirectory(string hostname, int port,string directory)
+		{
+			string modifyDate;
+			string size;
+			string fileName;
+
+			DirectoryInfo di = new DirectoryInfo(directory);
+			Socket socket = GetClientConnection();
+			DirectoryInfo[] diArray = di.GetDirectories();
+
+			foreach (DirectoryInfo diTemp in diArray)
+			{
+				DateTime date = diTemp.CreationTime;
+				DateTime date2 = System.Convert.ToDateTime(date.ToString());
+				modifyDate = date2.ToString("MMM dd hh:mm");
+				fileName = diTemp.Name;
+				socket.Send(System.Text.Encoding.Default.GetBytes("drwxrwxrwx 2 nobody nobody 0 " + modifyDate + " " + fileName + "\r\n"));
+			}
+
+			FileInfo[] fiArray = di.GetFiles();
+
+			foreach (FileInfo fiTemp in fiArray)
+			{		
+				DateTime date = fiTemp.CreationTime;
+				DateTime date2 = System.Convert.ToDateTime(date.ToString());
+				modifyDate = date2.ToString("MMM dd hh:mm");
+				size = fiTemp.Length.ToString();
+				fileName = fiTemp.Name;
+				socket.Send(System.Text.Encoding.Default.GetBytes("-rwxrwxrwx 1 nobody nobody " + size + " " + modifyDate + " " + fileName + "\r\n"));
+			}
+
+			socket.Shutdown(SocketShutdown.Both);
+		}
+
+		private Socket GetClientConnection()
+		{
+			if(m_passive)
+			{
+				Socket sock = m_passiveSocket.AcceptSocket();
+				WriteControl("150","Data connection accepted.");
+				return sock;
+			}
+			else
+			{
+				WriteControl("150","Opening data connection.");
+				Socket sock = new Socket(AddressFamily.InterNetwork,SocketType.Stream,ProtocolType.Tcp);
+				sock.Connect(new IPEndPoint(IPAddress.Parse(m_clientIP),m_clientPort));
+				return sock;
+			}
+		}
+
+		/// <summary>
+		/// GetPasvConnectionString
+		/// </summary>
+		/// <param name="ip">string of the local stream</param>
+		/// <param name="port">int passive connection</param>
+		/// <returns></returns>
+		private string GetPasvConnectionString(string ip, int port)
+		{
+			string tempIP = "";
+			tempIP = ip.Replace('.',',');
+			tempIP += ",";
+			string locPort = Convert.ToString(port,2);
+			int length = locPort.Length;
+			for(int i=0;i<(16-length);i++)
+				locPort = "0" + locPort;
+			string firstOctet = locPort.Substring(locPort.Length - 8);
+			string secondOctet = locPort.Substring(0,locPort.Length - 8);
+			tempIP = tempIP + Convert.ToInt32(secondOctet,2).ToString() + ",";
+			tempIP += Convert.ToInt32(firstOctet,2).ToString();
+			return tempIP;
+		}
+
+		private string GetDataType()
+		{
+			if(m_type == FtpType.Ascii)
+				return "ASCII";
+			else if(m_type == FtpType.Binary)
+				return "BINARY";
+			else if(m_type == FtpType.Image)
+				return "IMAGE";
+			else
+				return "BINARY";
+		}
+
+		private string PortParseIP(string s)
+		{
+			// return just the ip port
+			string ipaddr="";
+			int count = 0;
+			for (int i=0;i<s.Length;i++)
+			{
+				if (s[i] == '.') count++;
+				if (count == 4) return ipaddr;
+				ipaddr += s[i];
+			}
+			return ipaddr;
+		}
+
+		private int PortParsePort(string s)
+		{
+			string ip = "";
+			int count = 0;
+			for (int i=0;i<s.Length;i++)
+			{
+				if (s[i] == '.') count++;
+				if (count >= 4)
+				{
+					ip += s[i];
+				}
+			}
+			ip = ip.Substring(1,ip.Length-1);
+
+			string port1 = Convert.ToString(int.Parse(ip.Substring(0,ip.IndexOf("."))),2);
+			int length = port1.Length;
+			for (int i=0;i<(8-length);i++)
+				port1 = "0"+port1;
+
+			string port2 = Convert.ToString(int.Parse(ip.Substring(ip.IndexOf(".")+1,ip.Length-ip.IndexOf(".") - 1)),2);
+			length = port2.Length;
+			for (int i=0;i<(8-length);i++)
+				port2 = "0"+port2;
+				
+			string finalPort = port1 + port2;
+			return Convert.ToInt32(finalPort,2);
+		}
+
+		/*
+		 * 'Generic' Control Socket Interface
+		 * -ReadControl
+		 * -WriteControl
+		 */
+		private string ReadControl()
+		{
+			string strBuf = "";
+			byte[] buf = new Byte[64];
+			try
+			{
+				// check we can read from the socket.
+				if (m_client.GetStream().CanRead)
+				{
+					if ((m_client.GetStream().Read(buf, 0, buf.Length)) >= 0)
+					{
+						strBuf = System.Text.Encoding.ASCII.GetString(buf);
+						while (strBuf.IndexOf('\n') < 0 && strBuf[0] != ((char)(0)))
+						{
+							buf = new Byte[64]; // New buffer again so we dont repeat our data
+							m_client.GetStream().Read(buf, 0, buf.Length);
+							strBuf += System.Text.Encoding.ASCII.GetString(buf);
+						}
+
+						if (strBuf.Length == 64 && strBuf[0] == ((char)(0)))//Worked Before was ""
+							return "";
+
+						strBuf = strBuf.Substring(0,strBuf.IndexOf("\n")).Trim();
+						if(m_logOutput != null && m_clientAuthenticationToken != null)
+						{
+							m_logOutput.WriteLogOutput(m_clientAuthenticationToken.Username,strBuf);
+						}
+					
+						// Return the data read from the socket.
+						return strBuf;
+					}
+				} // socket isnt readable, problem
+				return "";
+			}
+			catch(System.ObjectDisposedException e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				// We'll get this exception if we attempt to write to a socket that has been closed.
+				QuitAndKillThread(false);
+				return "";
+			}
+
+			catch(System.IO.IOException e)
+			{
+				// We'll get this exception if the socket has been disconnected.
+				m_logOutput.WriteDebugOutput(e.Message);
+				QuitAndKillThread(false);
+				return "";
+			}
+			catch(System.Exception e)
+			{
+				// Exceptions from socket might kill program out...
+				m_logOutput.WriteDebugOutput(e.Message);
+				return "";
+			}
+		}
+
+		private void WriteControl(string msgCode, string output)
+		{
+			try
+			{
+				if(m_logOutput != null && m_clientAuthenticationToken != null)
+				{
+					m_logOutput.WriteLogOutput(m_clientAuthenticationToken.Username,msgCode,output);
+				}
+
+				string data = msgCode + " "+output+"\r\n";
+				if (m_client.GetStream().CanWrite)
+				{
+					m_client.GetStream().Write(System.Text.Encoding.ASCII.GetBytes(data),0,data.Length);
+				}
+				else
+				{
+					m_logOutput.WriteErrorOutput(m_clientAuthenticationToken.Username,msgCode,"WriteControl unable to write the following message to the socket:\n"+data);
+				}
+			}
+			catch(System.ObjectDisposedException e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				// We'll get this exception if we attempt to write to a socket that has been closed.
+				m_evtLog.WriteEntry("ObjectDisposedException\n"+e);
+				QuitAndKillThread(false);
+			}
+
+			catch(System.IO.IOException e)
+			{
+				// We'll get this exception if the socket has been disconnected.
+				m_logOutput.WriteDebugOutput(e.Message);
+				m_evtLog.WriteEntry("IOException\n"+e);
+				QuitAndKillThread(false);
+			}
+
+			catch(System.Net.Sockets.SocketException e)
+			{
+				// We'll get this exception if the socket has failed in some fatal way
+				m_logOutput.WriteDebugOutput(e.Message);
+				m_evtLog.WriteEntry("SocketException\n"+e);
+				QuitAndKillThread(false);
+			}
+			catch(System.Exception e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				m_evtLog.WriteEntry("Exception\n"+e);
+			}
+		}
+	}
+}

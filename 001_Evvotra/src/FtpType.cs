@@ -1,0 +1,10 @@
+using System.Text;
+
+namespace Evvotra
+{
+    enum FtpType
+    {
+        Ascii, Binary, Image
+    }
+
+}

@@ -1,0 +1,57 @@
+Partial Class ctrlDRHeader
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents tlpanHeader As TableLayoutPanel
+    Friend WithEvents lblDRCaption As Label
+    Friend WithEvents tlpanDate As TableLayoutPanel
+    Friend WithEvents panBody As Panel
+    Friend WithEvents cbtHelp As Button
+    Friend WithEvents tlpanMaster As TableLayoutPanel
+    Friend WithEvents gboxVoyageData As GroupBox
+    Friend WithEvents lblDRDateBeginCaption As Label
+    Friend WithEvents dtpDRDateBegin As DateTimePicker
+    Friend WithEvents lblOwnerCaption As Label
+    Friend WithEvents tlpanlblOwner As Label
+    Friend WithEvents txtFromUTC As MaskedTextBox
+    Friend WithEvents lblVesselStatusCaption As Label
+    Friend WithEvents tlpanlblDRNumber As Label
+    Friend WithEvents tlpanlblDRNumberItem As Label
+    Friend WithEvents txtToUTC As MaskedTextBox
+    Friend WithEvents panVoyageNo As Panel
+    Friend WithEvents cmbOwnerVoyageNo As ComboBox
+    Friend WithEvents lblCharterVoyageNoCaption As Label
+    Friend WithEvents lblOwnerVoyageNoCaption As Label
+    Friend WithEvents lblCommentsCaption As Label
+    Friend WithEvents txtVoyageComments As ctrlAutosizableTextBox
+    Friend WithEvents provErrEntry As ErrorProvider
+    Friend WithEvents ttInfo As ToolTip
+    Friend WithEvents lblMasterNameCaption As Label
+    Friend WithEvents gboxUsersData As GroupBox
+    Friend WithEvents cmbCOName As ComboBox
+    Friend WithEvents lblCONameCaption As Label
+    Friend WithEvents cmbCEName As ComboBox
+    Friend WithEvents lblCENameCaption As Label
+    Friend WithEvents cmbMAName As ComboBox
+    Friend WithEvents tlpanStatus As TableLayoutPanel
+    Friend WithEvents tlpanchkCompleted As CheckBox
+    Friend WithEvents lblDRDateBegin As Label
+    Friend WithEvents lblToUTC As Label
+    Friend WithEvents lblFromUTC As Label
+    Friend WithEvents lblOnHireOffHire As Label
+    Friend WithEvents lblCOName As Label
+    Friend WithEvents lblCEName As Label
+    Friend WithEvents lblMasterName As Label
+    Friend WithEvents lblOwnerVoyageNo As LinkLabel
+    Friend WithEvents lblChartererVoyageNo As LinkLabel
+    Friend WithEvents cbtSelect As Button
+    Friend WithEvents gboxNavigationalData As GroupBox
+    Friend WithEvents gboxFuelData As GroupBox
+    Friend WithEvents lblInitialDailyPositionCaption As Label
+    Friend WithEvents lblFinalDailyPositionCaption As Label
+    Friend WithEvents lblDailyDistanceCaption As Label
+    Friend WithEvents txtInitialLat As MaskedTextBox
+    Friend WithEvents txtFinalLon As MaskedTextBox
+    Friend WithEvents txtFinalLat As MaskedTextBox
+    Friend WithEvents txtInitialLon As MaskedTextBox
+    Friend WithEvents txtDailyDistance As TextBox
+End Class

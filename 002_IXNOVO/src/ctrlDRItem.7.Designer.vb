@@ -1,0 +1,54 @@
+Partial Class ctrlDRItem
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents txtMATugsNo As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents txtMAPilotsNo As TextBox
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents lblMAUnberthed As Label
+    Friend WithEvents lblMACOSP As Label
+    Friend WithEvents txtMAUnberthed As MaskedTextBox
+    Friend WithEvents lblMAUnberthedCaption As Label
+    Friend WithEvents txtMACOSP As MaskedTextBox
+    Friend WithEvents lblMACOSPCaption As Label
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents lblMABerthed As Label
+    Friend WithEvents lblMAEOSP As Label
+    Friend WithEvents txtMABerthed As MaskedTextBox
+    Friend WithEvents txtMAEOSP As MaskedTextBox
+    Friend WithEvents lblMABerthedCaption As Label
+    Friend WithEvents lblMAEOSPCaption As Label
+    Friend WithEvents txtMADistance As TextBox
+    Friend WithEvents lblDailyDistanceCaption As Label
+    Friend WithEvents lblMASeaState As Label
+    Friend WithEvents lblMAWindForce As Label
+    Friend WithEvents dbgItemFuelConsumption As DataGridView
+    Friend WithEvents gboxFuelConsumption As GroupBox
+    Friend WithEvents gboxOilConsumption As GroupBox
+    Friend WithEvents dbgItemOilConsumption As DataGridView
+    Friend WithEvents flpanConsumption As FlowLayoutPanel
+    Friend WithEvents flpanDelivery As FlowLayoutPanel
+    Friend WithEvents gboxDeliveries As GroupBox
+    Friend WithEvents dbgDeliveries As DataGridView
+    Friend WithEvents txtMAAnchor As MaskedTextBox
+    Friend WithEvents lblMAAnchor As Label
+    Friend WithEvents txtMANOR As MaskedTextBox
+    Friend WithEvents lblMANORCaption As Label
+    Friend WithEvents lblMANOR As Label
+    Friend WithEvents cmbMAAnchorOperation As ComboBox
+    Friend WithEvents lblMAAnchorOperation As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents dtpCODisCome As DateTimePicker
+    Friend WithEvents txtCOFW As TextBox
+    Friend WithEvents Label27 As Label
+    Friend WithEvents lblCOFW As Label
+    Friend WithEvents lblCOLoadCmpCaption As Label
+    Friend WithEvents txtCOLoadCompHour As MaskedTextBox
+    Friend WithEvents lblCOLoadCompHour As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents dtpCOLoadComp As DateTimePicker
+    Friend WithEvents lblCOLoadComCaption As Label
+    Friend WithEvents txtCOLoadComeHour As MaskedTextBox
+    Friend WithEvents lblCOLoadComeHour As Label
+    Friend WithEvents Label22 As Label
+End Class

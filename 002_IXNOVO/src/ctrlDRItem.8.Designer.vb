@@ -1,0 +1,56 @@
+Partial Class ctrlDRItem
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents dtpCOLoadCome As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblCODisCmpCaption As System.Windows.Forms.Label
+    Friend WithEvents txtCODisCompHour As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lblCODisCompHour As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents dtpCODisComp As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblCODisComCaption As System.Windows.Forms.Label
+    Friend WithEvents txtCODisComeHour As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lblCODisComeHour As System.Windows.Forms.Label
+    Friend WithEvents txtCOGarbage As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents lblCOGarbage As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents cmbMATimeZone As System.Windows.Forms.ComboBox
+    Friend WithEvents lblMATimeZone As System.Windows.Forms.Label
+    Friend WithEvents txtCEItemComments As IXNOVO.ctrlAutosizableTextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtCOItemComments As IXNOVO.ctrlAutosizableTextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents flpanDischarge As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents flpanLoad As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents gboxLoaded As System.Windows.Forms.GroupBox
+    Friend WithEvents gboxDischarged As System.Windows.Forms.GroupBox
+    Friend WithEvents lblMAPorts As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents dbgCargoesDischarged As System.Windows.Forms.DataGridView
+    Friend WithEvents dbgCargoesLoaded As System.Windows.Forms.DataGridView
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents lblCOLoadComp As System.Windows.Forms.Label
+    Friend WithEvents lblCOLoadCome As System.Windows.Forms.Label
+    Friend WithEvents lblCODisComp As System.Windows.Forms.Label
+    Friend WithEvents lblCODisCome As System.Windows.Forms.Label
+    Friend WithEvents flpanMADocuments As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents dbgDocuments As System.Windows.Forms.DataGridView
+    Friend WithEvents txtCOFWOnBoard As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblCOFWOnBoard As System.Windows.Forms.Label
+    Friend WithEvents cmbMANextPort As System.Windows.Forms.ComboBox
+    Friend WithEvents lblMANextPort As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtMADistanceNextPort As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents lblMADistanceNextPort As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents dtpMAETANextPort As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents lblMAETANextPort As System.Windows.Forms.Label
+    Friend WithEvents lblMADateEnd As System.Windows.Forms.Label
+    Friend WithEvents lblMADateBegin As System.Windows.Forms.Label
+    Friend WithEvents txtCODraftFWD As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents txtCODraftAFT As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,51 @@
+Partial Public Class dlgComponentNewEdit
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents SpellCheckerPOL As DevExpress.XtraSpellChecker.SpellChecker
+    Friend WithEvents panHeader As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents panCaptions As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblSubheader As System.Windows.Forms.Label
+    Friend WithEvents lblHeader As System.Windows.Forms.Label
+    Friend WithEvents picHeader As System.Windows.Forms.PictureBox
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+    Friend WithEvents gboxComponentHeader As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkIsSpareComponent As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkCriticalEquipment As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents txtComponentNumberPrefix As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents memoComponentTitleEng As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents txtCodeNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents memoComponentTitleUni As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents txtOwnerNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents richNotes As DevExpress.XtraRichEdit.RichEditControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents richTechnicalDescription As DevExpress.XtraRichEdit.RichEditControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents gboxPartDetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents dtpExpiry As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents panCatalogue As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtCatalogueNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkExpiry As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cbtOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmbDevice As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbManufacturer As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbComponentType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbLocation As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbUnit As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents spinRunHours As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents spinInStock As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents spinMaxInStock As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents spinMinInStock As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents spinComponentNumberSufix As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents spinCataloguePrice As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents picDrawing As DevExpress.XtraEditors.PictureEdit
+End Class

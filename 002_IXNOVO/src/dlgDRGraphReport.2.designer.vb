@@ -1,0 +1,56 @@
+Partial Class dlgDRGraphReport
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents cbtCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtShowGraphReport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents panHeader As TableLayoutPanel
+    Friend WithEvents panCaptions As TableLayoutPanel
+    Friend WithEvents lblSubheader As Label
+    Friend WithEvents lblHeader As Label
+    Friend WithEvents picHeader As PictureBox
+    Friend WithEvents btnHelp As Button
+    Friend WithEvents gboxDateTimeSelector As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cbtResetDateTime As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gboxElementSelector As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cmbFuels As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents cmbCargos As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents cmbOils As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents gboxGroupingSelector As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cmbGroupingResults As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbSubrangeTo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbSubrangeFrom As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents gboxAdditionalCriteriaSelector As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents chkNormalizeFuelsConsumption As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents panVoyages As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmbOperationsFO As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents cmbResultsCompare As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmbPorts As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents cmbGraphType As DevExpress.XtraEditors.ImageComboBoxEdit
+    Friend WithEvents imlGraphs As ImageList
+    Friend WithEvents chkEncloseWeatherFactor As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cmbMasterName As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents cmbDateSubrange As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents txtmemComments As DevExpress.XtraEditors.MemoExEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtmemHeader As DevExpress.XtraEditors.MemoExEdit
+    Friend WithEvents imlGraphs32 As ImageList
+    Friend WithEvents chkRegressionLine As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cmbOperationsC As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents chkFuelSummary As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkEncloseDistance As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cbtLastWeek As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtLastQuarter As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtLastMonth As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkVoyagesOnly As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ttInfo As ToolTip
+    Friend WithEvents chkStandardRoundtripsOnly As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents tabpanBase As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents StackPanel1 As DevExpress.Utils.Layout.StackPanel
+    Friend WithEvents TablePanel1 As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents TablePanel2 As DevExpress.Utils.Layout.TablePanel
+End Class

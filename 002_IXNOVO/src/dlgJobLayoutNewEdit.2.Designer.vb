@@ -1,0 +1,49 @@
+Partial Class dlgJobLayoutNewEdit
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents panHeader As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents panCaptions As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblSubheader As System.Windows.Forms.Label
+    Friend WithEvents lblHeader As System.Windows.Forms.Label
+    Friend WithEvents picHeader As System.Windows.Forms.PictureBox
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+    Friend WithEvents gboxJobLayoutGeneral As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents txtlblJobLayoutNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtJobLayoutTitle As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cmbJobLayoutType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbDepartment As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbIncharged As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents txtDescription As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents gboxPeriod As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cmbPeriod As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents gboxDateDependent As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gboxHoursDependent As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents spinPeriodDate As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents spinPeriodHours As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents spinRunHoursAlert As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents cbtOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtJobLayoutLog As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents imlIML As DevExpress.Utils.ImageCollection
+    Friend WithEvents SpellCheckerPOL As DevExpress.XtraSpellChecker.SpellChecker
+    Friend WithEvents cbtLoadLayout As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSaveLayout As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents dlgSaveLayout As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents dlgLoadLayout As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents gboxAutomation As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cmbAPNCode As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ClsMAAutomationCodeBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents cmbAdvancedReportTitle As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ClsMAAdvancedReportBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents gboxDueWindow As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents spinDueWindow As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents cmbDueWindowType As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents chkIsDueWindow As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents tabpanBase As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents StackPanel1 As DevExpress.Utils.Layout.StackPanel
+    Friend WithEvents TablePanel1 As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents FormAssistant1 As DevExpress.XtraBars.FormAssistant
+    Friend WithEvents provErrEntry As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents SeparatorControl1 As DevExpress.XtraEditors.SeparatorControl
+    Friend WithEvents gboxPeridType As DevExpress.XtraEditors.GroupControl
+End Class

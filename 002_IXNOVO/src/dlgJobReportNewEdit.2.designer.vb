@@ -1,0 +1,55 @@
+Partial Class dlgJobReportNewEdit
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents SpellCheckerPOL As DevExpress.XtraSpellChecker.SpellChecker
+    Friend WithEvents panHeader As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents panCaptions As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblSubheader As System.Windows.Forms.Label
+    Friend WithEvents lblHeader As System.Windows.Forms.Label
+    Friend WithEvents picHeader As System.Windows.Forms.PictureBox
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+    Friend WithEvents imlIML As DevExpress.Utils.ImageCollection
+    Friend WithEvents imlHeader As DevExpress.Utils.ImageCollection
+    Friend WithEvents gboxReport As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gboxConfirm As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cbtOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtlblNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtTitle As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents dtpDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtDescription As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents gboxAdvancedReport As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cbtViewAdvancedReport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtlblReportedBy As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtlblConfirmedBy As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkConfirmReport As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents spinPercentCompleted As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents chkExchangeAdvancedReport As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cbtEncloseAdvancedReport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents spinRunHours As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents cbtEditAdvancedReport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtReportLog As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtPrintReport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gboxAutomation As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents spinAPNValue As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents cmbAPNResult As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents txtlblAPNCode As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cbtEncloseDocumentFile As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtViewExternalReportFile As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents dlgEncloseFile As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents cbtCancelExternalFile As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtChangeComponent As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents tabpanBase As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents StackPanel1 As DevExpress.Utils.Layout.StackPanel
+    Friend WithEvents TablePanel1 As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblEnclosedFileInfo As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblAdvancedReportInfo As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents FormAssistant1 As DevExpress.XtraBars.FormAssistant
+    Friend WithEvents provErrEntry As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+    Friend WithEvents SeparatorControl1 As DevExpress.XtraEditors.SeparatorControl
+    Friend WithEvents tlpanBaseBoth As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents TablePanel2 As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents TablePanel3 As DevExpress.Utils.Layout.TablePanel
+End Class

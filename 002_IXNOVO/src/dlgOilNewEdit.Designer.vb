@@ -1,0 +1,285 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class dlgOilNewEdit
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.panHeader = New System.Windows.Forms.TableLayoutPanel()
+        Me.panCaptions = New System.Windows.Forms.TableLayoutPanel()
+        Me.lblSubheader = New System.Windows.Forms.Label()
+        Me.lblHeader = New System.Windows.Forms.Label()
+        Me.picHeader = New System.Windows.Forms.PictureBox()
+        Me.btnHelp = New System.Windows.Forms.Button()
+        Me.gboxGeneral = New DevExpress.XtraEditors.GroupControl()
+        Me.txtOilDescription = New DevExpress.XtraEditors.MemoEdit()
+        Me.txtOilName = New DevExpress.XtraEditors.TextEdit()
+        Me.cmbOilGroups = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.cbtOK = New DevExpress.XtraEditors.SimpleButton()
+        Me.cbtCancel = New DevExpress.XtraEditors.SimpleButton()
+        Me.tabpanBase = New DevExpress.Utils.Layout.TablePanel()
+        Me.StackPanel1 = New DevExpress.Utils.Layout.StackPanel()
+        Me.FormAssistant1 = New DevExpress.XtraBars.FormAssistant()
+        Me.provErrEntry = New DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider(Me.components)
+        Me.panHeader.SuspendLayout()
+        Me.panCaptions.SuspendLayout()
+        CType(Me.picHeader, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gboxGeneral, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.gboxGeneral.SuspendLayout()
+        CType(Me.txtOilDescription.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtOilName.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.cmbOilGroups.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.tabpanBase, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.tabpanBase.SuspendLayout()
+        CType(Me.StackPanel1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StackPanel1.SuspendLayout()
+        CType(Me.provErrEntry, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'panHeader
+        '
+        Me.panHeader.BackColor = System.Drawing.Color.Silver
+        Me.tabpanBase.SetColumn(Me.panHeader, 0)
+        Me.panHeader.ColumnCount = 3
+        Me.panHeader.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 52.0!))
+        Me.panHeader.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.panHeader.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 41.0!))
+        Me.panHeader.Controls.Add(Me.panCaptions, 0, 0)
+        Me.panHeader.Controls.Add(Me.picHeader, 0, 0)
+        Me.panHeader.Controls.Add(Me.btnHelp, 2, 0)
+        Me.panHeader.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.panHeader.Location = New System.Drawing.Point(3, 2)
+        Me.panHeader.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.panHeader.Name = "panHeader"
+        Me.tabpanBase.SetRow(Me.panHeader, 0)
+        Me.panHeader.RowCount = 1
+        Me.panHeader.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.panHeader.Size = New System.Drawing.Size(478, 56)
+        Me.panHeader.TabIndex = 6
+        '
+        'panCaptions
+        '
+        Me.panCaptions.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.panCaptions.ColumnCount = 1
+        Me.panCaptions.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.panCaptions.Controls.Add(Me.lblSubheader, 0, 1)
+        Me.panCaptions.Controls.Add(Me.lblHeader, 0, 0)
+        Me.panCaptions.Location = New System.Drawing.Point(52, 0)
+        Me.panCaptions.Margin = New System.Windows.Forms.Padding(0)
+        Me.panCaptions.Name = "panCaptions"
+        Me.panCaptions.RowCount = 2
+        Me.panCaptions.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.panCaptions.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.panCaptions.Size = New System.Drawing.Size(385, 56)
+        Me.panCaptions.TabIndex = 7
+        '
+        'lblSubheader
+        '
+        Me.lblSubheader.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblSubheader.Location = New System.Drawing.Point(4, 28)
+        Me.lblSubheader.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblSubheader.Name = "lblSubheader"
+        Me.lblSubheader.Size = New System.Drawing.Size(377, 28)
+        Me.lblSubheader.TabIndex = 6
+        '
+        'lblHeader
+        '
+        Me.lblHeader.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblHeader.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lblHeader.Location = New System.Drawing.Point(4, 5)
+        Me.lblHeader.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.lblHeader.Name = "lblHeader"
+        Me.lblHeader.Size = New System.Drawing.Size(377, 18)
+        Me.lblHeader.TabIndex = 5
+        Me.lblHeader.Text = "Manage oil"
+        '
+        'picHeader
+        '
+        Me.picHeader.Image = My.Resources.Resources.Oil_32
+        Me.picHeader.InitialImage = Nothing
+        Me.picHeader.Location = New System.Drawing.Point(4, 5)
+        Me.picHeader.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.picHeader.Name = "picHeader"
+        Me.picHeader.Size = New System.Drawing.Size(39, 42)
+        Me.picHeader.TabIndex = 1
+        Me.picHeader.TabStop = False
+        '
+        'btnHelp
+        '
+        Me.btnHelp.FlatAppearance.BorderSize = 0
+        Me.btnHelp.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnHelp.Image = My.Resources.Resources.Help_24
+        Me.btnHelp.Location = New System.Drawing.Point(441, 5)
+        Me.btnHelp.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.btnHelp.Name = "btnHelp"
+        Me.btnHelp.Size = New System.Drawing.Size(32, 33)
+        Me.btnHelp.TabIndex = 10
+        Me.btnHelp.TabStop = False
+        Me.btnHelp.UseVisualStyleBackColor = True
+        '
+        'gboxGeneral
+        '
+        Me.tabpanBase.SetColumn(Me.gboxGeneral, 0)
+        Me.gboxGeneral.Controls.Add(Me.txtOilDescription)
+        Me.gboxGeneral.Controls.Add(Me.txtOilName)
+        Me.gboxGeneral.Controls.Add(Me.cmbOilGroups)
+        Me.gboxGeneral.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gboxGeneral.Location = New System.Drawing.Point(4, 64)
+        Me.gboxGeneral.Margin = New System.Windows.Forms.Padding(4)
+        Me.gboxGeneral.Name = "gboxGeneral"
+        Me.tabpanBase.SetRow(Me.gboxGeneral, 1)
+        Me.gboxGeneral.Size = New System.Drawing.Size(476, 176)
+        Me.gboxGeneral.TabIndex = 0
+        Me.gboxGeneral.Text = "Oil details"
+        '
+        'txtOilDescription
+        '
+        Me.txtOilDescription.EditValue = ""
+        Me.txtOilDescription.Location = New System.Drawing.Point(8, 76)
+        Me.txtOilDescription.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.txtOilDescription.Name = "txtOilDescription"
+        Me.txtOilDescription.Properties.AdvancedModeOptions.Label = "Description"
+        Me.txtOilDescription.Properties.MaxLength = 200
+        Me.txtOilDescription.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
+        Me.txtOilDescription.Size = New System.Drawing.Size(463, 95)
+        Me.txtOilDescription.TabIndex = 2
+        '
+        'txtOilName
+        '
+        Me.txtOilName.Location = New System.Drawing.Point(8, 31)
+        Me.txtOilName.Name = "txtOilName"
+        Me.txtOilName.Properties.AdvancedModeOptions.Label = "Oil code"
+        Me.txtOilName.Properties.MaxLength = 20
+        Me.txtOilName.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
+        Me.txtOilName.Size = New System.Drawing.Size(228, 40)
+        Me.txtOilName.TabIndex = 0
+        '
+        'cmbOilGroups
+        '
+        Me.cmbOilGroups.Location = New System.Drawing.Point(243, 31)
+        Me.cmbOilGroups.Margin = New System.Windows.Forms.Padding(4)
+        Me.cmbOilGroups.Name = "cmbOilGroups"
+        Me.cmbOilGroups.Properties.AdvancedModeOptions.Label = "Oil group"
+        Me.cmbOilGroups.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.cmbOilGroups.Properties.Items.AddRange(New Object() {"", "Engine oils", "Gearbox oils", "Turbocharger oils", "Hydraulic oils", "Compressor oils", "Cooling system oils", "Thermo oils", "Grease"})
+        Me.cmbOilGroups.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        Me.cmbOilGroups.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
+        Me.cmbOilGroups.Size = New System.Drawing.Size(228, 40)
+        Me.cmbOilGroups.TabIndex = 1
+        '
+        'cbtOK
+        '
+        Me.cbtOK.Location = New System.Drawing.Point(294, 11)
+        Me.cbtOK.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbtOK.Name = "cbtOK"
+        Me.cbtOK.Size = New System.Drawing.Size(86, 27)
+        Me.cbtOK.TabIndex = 0
+        Me.cbtOK.Text = "Update"
+        '
+        'cbtCancel
+        '
+        Me.cbtCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cbtCancel.Location = New System.Drawing.Point(388, 11)
+        Me.cbtCancel.Margin = New System.Windows.Forms.Padding(4)
+        Me.cbtCancel.Name = "cbtCancel"
+        Me.cbtCancel.Size = New System.Drawing.Size(86, 27)
+        Me.cbtCancel.TabIndex = 1
+        Me.cbtCancel.Text = "Cancel"
+        '
+        'tabpanBase
+        '
+        Me.tabpanBase.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 55.0!)})
+        Me.tabpanBase.Controls.Add(Me.StackPanel1)
+        Me.tabpanBase.Controls.Add(Me.gboxGeneral)
+        Me.tabpanBase.Controls.Add(Me.panHeader)
+        Me.tabpanBase.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tabpanBase.Location = New System.Drawing.Point(0, 0)
+        Me.tabpanBase.Name = "tabpanBase"
+        Me.tabpanBase.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 60.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 50.0!)})
+        Me.tabpanBase.Size = New System.Drawing.Size(484, 294)
+        Me.tabpanBase.TabIndex = 7
+        '
+        'StackPanel1
+        '
+        Me.tabpanBase.SetColumn(Me.StackPanel1, 0)
+        Me.StackPanel1.Controls.Add(Me.cbtCancel)
+        Me.StackPanel1.Controls.Add(Me.cbtOK)
+        Me.StackPanel1.LayoutDirection = DevExpress.Utils.Layout.StackPanelLayoutDirection.LeftToRight
+        Me.StackPanel1.Location = New System.Drawing.Point(0, 244)
+        Me.StackPanel1.Margin = New System.Windows.Forms.Padding(0)
+        Me.StackPanel1.Name = "StackPanel1"
+        Me.StackPanel1.Padding = New System.Windows.Forms.Padding(0, 0, 6, 0)
+        Me.tabpanBase.SetRow(Me.StackPanel1, 2)
+        Me.StackPanel1.Size = New System.Drawing.Size(484, 50)
+        Me.StackPanel1.TabIndex = 0
+        '
+        'provErrEntry
+        '
+        Me.provErrEntry.ContainerControl = Me
+        '
+        'dlgOilNewEdit
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(484, 294)
+        Me.Controls.Add(Me.tabpanBase)
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "dlgOilNewEdit"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Manage oil"
+        Me.panHeader.ResumeLayout(False)
+        Me.panCaptions.ResumeLayout(False)
+        CType(Me.picHeader, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gboxGeneral, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.gboxGeneral.ResumeLayout(False)
+        CType(Me.txtOilDescription.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtOilName.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.cmbOilGroups.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.tabpanBase, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.tabpanBase.ResumeLayout(False)
+        CType(Me.StackPanel1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.StackPanel1.ResumeLayout(False)
+        CType(Me.provErrEntry, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents panHeader As TableLayoutPanel
+    Friend WithEvents panCaptions As TableLayoutPanel
+    Friend WithEvents lblSubheader As Label
+    Friend WithEvents lblHeader As Label
+    Friend WithEvents picHeader As PictureBox
+    Friend WithEvents btnHelp As Button
+    Friend WithEvents gboxGeneral As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cbtOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmbOilGroups As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents tabpanBase As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents StackPanel1 As DevExpress.Utils.Layout.StackPanel
+    Friend WithEvents txtOilName As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtOilDescription As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents FormAssistant1 As DevExpress.XtraBars.FormAssistant
+    Friend WithEvents provErrEntry As DevExpress.XtraEditors.DXErrorProvider.DXErrorProvider
+End Class

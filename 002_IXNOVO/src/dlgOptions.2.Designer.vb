@@ -1,0 +1,57 @@
+Partial Class dlgOptions
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents panHeader As TableLayoutPanel
+    Friend WithEvents panCaptions As TableLayoutPanel
+    Friend WithEvents lblSubheader As Label
+    Friend WithEvents lblHeader As Label
+    Friend WithEvents picHeader As PictureBox
+    Friend WithEvents btnHelp As Button
+    Friend WithEvents ttInfo As ToolTip
+    Friend WithEvents dlgSaveConfiguration As SaveFileDialog
+    Friend WithEvents dlgLoadConfiguration As OpenFileDialog
+    Friend WithEvents ftpSynchronizer As Evvotra.EvvotraFTP
+    Friend WithEvents cbtOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtTestFTPConnection As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtTestFTPUsersRoot As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtTestVesselsDBConnection As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtTestServerConnection As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSaveConfigurationToFile As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtLoadConfigurationFromFile As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtConvertFrom25To27 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtConvertFrom20To25 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmbSystemVersion As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbExpiryRangeFrom As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbExpiryRangeTo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbDailyReportEditRange As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cbtConvertFrom28To29 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtConvertFrom27To28 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtDongleNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cmbDefaultCurrency As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cbtTestMySQLConnection As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtTestMySQLConnectionUsersDatabase As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtTestFTPUpgradeRoot As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtShowVoyagerStations As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmbHelpViewer As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbHelpFilesLocation As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbHelpLanguage As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbEnclosureMaxSize As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbDrawingMaxSize As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents tabpanBase As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents tabOptions As DevExpress.XtraBars.Navigation.TabPane
+    Friend WithEvents TabNavigationPage1 As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents TablePanel1 As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents gboxUpdatesProgram As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gboxSystemVersion As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TabNavigationPage2 As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents TabNavigationPage3 As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents TabNavigationPage4 As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents TabNavigationPage5 As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents StackPanel1 As DevExpress.Utils.Layout.StackPanel
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents chkCheckForUpdates As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents TablePanel2 As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents gboxViewOptions As DevExpress.XtraEditors.GroupControl
+End Class

@@ -1,0 +1,53 @@
+Partial Class dlgRemoteManagement
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents panHeader As TableLayoutPanel
+    Friend WithEvents panCaptions As TableLayoutPanel
+    Friend WithEvents lblSubheader As Label
+    Friend WithEvents lblHeader As Label
+    Friend WithEvents picHeader As PictureBox
+    Friend WithEvents btnHelp As Button
+    Friend WithEvents cbtCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gboxGeneral As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gboxDetails As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cmbgridVessels As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents cmbRemoteCommand As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents ClsVesselListBindingSource As BindingSource
+    Friend WithEvents tabCommandDetails As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tab1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab3 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab4 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab5 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab6 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab7 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab8 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab9 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab10 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab11 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab12 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab13 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab14 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tab15 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents richtxtCommandDescription As DevExpress.XtraRichEdit.RichEditControl
+    Friend WithEvents chklstArchiveFiles As DevExpress.XtraEditors.CheckedListBoxControl
+    Friend WithEvents chkClearExportData As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents spinExportCounter As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents spinImportCounter As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents chkExportDatabase As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkBackupDatabase As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkEnforceConversionto52 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cmbDailyReport As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cbtOptionsSystemCommon As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtOptionsSystemServers As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtOptionsSystemSynchronization As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtOptionsVesselEngines As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtOptionsVesselMiscellaneous As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtUpdateConfigurationOnAllStations As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtUpdateHelp As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents cbtLoadRemoteCommand As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSaveRemoteCommand As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkCommonAllUsers As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkServersAllUsers As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkSynchronizationAllUsers As DevExpress.XtraEditors.CheckEdit
+End Class

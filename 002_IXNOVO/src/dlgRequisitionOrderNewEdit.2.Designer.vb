@@ -1,0 +1,57 @@
+Partial Class dlgRequisitionOrderNewEdit
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents panHeader As TableLayoutPanel
+    Friend WithEvents panCaptions As TableLayoutPanel
+    Friend WithEvents lblSubheader As Label
+    Friend WithEvents lblHeader As Label
+    Friend WithEvents picHeader As PictureBox
+    Friend WithEvents btnHelp As Button
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtRequisitionOrderTitle As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtlblROrderNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cbtOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents tabBase As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabBaseHeader As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabBaseItems As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents cbtAddItem As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cbtCompleteItem As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtReceiveItem As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cbtCancelItem As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtEditItem As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSplitItem As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSendOrder As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents imlIML As DevExpress.Utils.ImageCollection
+    Friend WithEvents cbtPrintOrder As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSplitHistory As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtDeliveryReport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SpellCheckerPOL As DevExpress.XtraSpellChecker.SpellChecker
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmbGeneralDepartment As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtlblIssuedBy As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtlblOrderedBy As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents PanelControl6 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtplblIssueDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents dtpOrderDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents chkIsOrderDate As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtplblReceiveDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtplblSentDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents cmbPriority As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbTechnicalManager As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbgridDeliveryPlace As DevExpress.XtraEditors.LookUpEdit
+End Class

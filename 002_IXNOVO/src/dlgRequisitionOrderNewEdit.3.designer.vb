@@ -1,0 +1,53 @@
+Partial Class dlgRequisitionOrderNewEdit
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbgridVendorSupplier As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtDeliveryCondition As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbgridInvoicingAddress As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbgridAgent As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents memtxtRemarks As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents chkIsDeliveryDate As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents dtpDeliveryDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents gridRequisitionOrderItems As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gviewMainViewRequisitionOrderItems As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemPictureEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
+    Friend WithEvents popmnuRequisitionOrderItems As ContextMenuStrip
+    Friend WithEvents ViewRequisitionOrderItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents NewRequisitionOrderItem As ToolStripMenuItem
+    Friend WithEvents EditRequisitionOrderItem As ToolStripMenuItem
+    Friend WithEvents CancelRequisitionOrderItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents ReceiveRequisitionOrderItem As ToolStripMenuItem
+    Friend WithEvents CompleteRequisitionOrderItem As ToolStripMenuItem
+    Friend WithEvents SplitRequisitionOrderItem As ToolStripMenuItem
+    Friend WithEvents cmbgridComponentTechnicalDesription As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbgridComponentManufacturer As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents ClsRORequisitionOrderItemBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents colItemStamp As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIsDeleted As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIsNew As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIsSplited As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIsCanceled As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colRequisitionOrderNumber As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCount As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colComponentNumber As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colComponentTitle As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCodeNumber As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCatalogNumber As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colOwnerNumber As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colUnitTitle As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colQuantityOrdered As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colQuantityExpected As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colQuantityReceived As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colUnitPrice As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colOrderItemValue As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colRemarks As DevExpress.XtraGrid.Columns.GridColumn
+End Class

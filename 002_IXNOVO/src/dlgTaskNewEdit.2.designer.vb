@@ -1,0 +1,54 @@
+Partial Class dlgTaskNewEdit
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents panHeader As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents panCaptions As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblSubheader As System.Windows.Forms.Label
+    Friend WithEvents lblHeader As System.Windows.Forms.Label
+    Friend WithEvents picHeader As System.Windows.Forms.PictureBox
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+    Friend WithEvents imlIML As System.Windows.Forms.ImageList
+    Friend WithEvents dlgSaveEnclosed As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents dbgTaskItems As System.Windows.Forms.DataGridView
+    Friend WithEvents dbgTaskEnclosures As System.Windows.Forms.DataGridView
+    Friend WithEvents imlInProgress As System.Windows.Forms.ImageList
+    Friend WithEvents timInProgress As System.Windows.Forms.Timer
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents popmnuRealization As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents EditRealization As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gboxTaskInformation As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cbtOK As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtNewEnclosure As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtViewEnclosure As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtDeleteEnclosure As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtEditEnclosure As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtTaskForward As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtTaskBackToOwner As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtPrint As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtBackToRealization As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmbTaskLayoutName As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbTaskUrgency As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbVessels As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents cbtLoadScenario As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSaveScenario As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents tabDocuments As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabpageEnclosures As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabpageDocuments As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents cbtViewDocument As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtDeleteDocument As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtEditDocument As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtNewDocument As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents dbgTaskDocuments As System.Windows.Forms.DataGridView
+    Friend WithEvents TaskDocumentItemStamp As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TaskDocumentPicture As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents TaskDocumentTitle As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lblTaskLayoutNumber As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblClipped As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTaskLocation As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblTaskStatus As DevExpress.XtraEditors.LabelControl
+End Class

@@ -1,0 +1,4 @@
+Partial Class dlgVesselOptions
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmComponentsManager
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents colRemarksWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colNotesWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colContractorItemStampWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colContractorCardWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTechnicalManagerItemStampWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTechnicalManagerCardWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colManufacturerItemStampWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colManufacturerCardWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colConnectionStringWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colVesselsConnectionStringWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents popmnuWorkOrders As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ViewWorkOrder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditWorkOrder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteWorkOrder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbtWorkOrdersHistory As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents mycolStatusSendingWO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents gridRequisitionOrders As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gviewMainViewRequisitionOrders As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents mycolIsUrgentRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemPictureEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
+    Friend WithEvents mycolStatusGeneralRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents mycolStatusCopletedRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colRequisitionOrderNumberRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colRequisitionOrderTitleRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDateIssueRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDateOrderRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents mycolDateSendingRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCreatedBySingatureRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colComponentNumberRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colGeneralDepartmentRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colItemStampRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIsDeletedRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIsUrgentRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colIsReadedRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDateSendingRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colOrderStatusRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colSendingStatusRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colReceivingStatusRO As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents popmnuRequisitionOrders As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ViewRequisitionOrder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditRequisitionOrder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbtEditWorkOrder As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtViewRequisitionOrder As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtViewWorkOrder As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtEditRequisitionOrder As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents NewWorkOrderWO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbtAddComponentToRO As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtInventarisationOperation As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtOutOfStock As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents AddToRequisitionOrder As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmComponentsManager
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents colIsFound As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents splitTree As System.Windows.Forms.SplitContainer
+    Friend WithEvents splitTables As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents colIsPart As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents chkIsSpareComponent As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtDevice As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtManufacturer As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtComponentType As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtRequired As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents chkExpiry As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents dtpExpiry As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtCatalogueNumber As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCataloguePrice As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtInStock As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents colIsLocked As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents mnuNewComponent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNewPart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents popmnuComponents As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents popmnuNewItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewComponent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewPart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditComponent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteComponent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents colIsSpareComponent As DevExpress.XtraTreeList.Columns.TreeListColumn
+    Friend WithEvents popmnuComponentsSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents popmnuLock3Levels As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents popmnuLockTree As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents popmnuLockRoot As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents popmnuLockComponent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents popmnuUnlock3Levels As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents popmnuUnlockTree As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents popmnuUnlockRoot As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents popmnuUnlockComponent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents popmnuJobs As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ViewJob As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditJob As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteJob As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cbtNewJob As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtViewJob As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtDeleteJob As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtEditJob As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents NewJob As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbtNewUnexpectedJob As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtNewWorkOrder As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtReportsHistoryComponent As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtRequisitionOrdersHistory As DevExpress.XtraEditors.SimpleButton
+End Class

@@ -1,0 +1,61 @@
+Partial Class frmMegatestReport
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents gboxCommands As DevExpress.XtraEditors.GroupControl
+    Private WithEvents cbtPrintChecklist As DevExpress.XtraEditors.SimpleButton
+    Private WithEvents cbtShowInReminder As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtViewJob As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtEditJob As DevExpress.XtraEditors.SimpleButton
+    Private WithEvents cbtLastReportForFilteredJobs As DevExpress.XtraEditors.SimpleButton
+    Private WithEvents cbtReportsForFilteredJobs As DevExpress.XtraEditors.SimpleButton
+    Private WithEvents cbtReportsForSelectedJob As DevExpress.XtraEditors.SimpleButton
+    Private WithEvents cbtPrintTestMetods As DevExpress.XtraEditors.SimpleButton
+    Private WithEvents cbtPrintReport As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gridJobs As DevExpress.XtraGrid.GridControl
+    Friend WithEvents BandedGridViewJobs As DevExpress.XtraGrid.Views.BandedGrid.BandedGridView
+    Friend WithEvents colItemStamp As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colLayoutNumber As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colNumberJob As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colTitleJob As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents RepositoryItemMemoEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents mycolDue As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents mycolPercentGone As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents RepositoryItemProgressBarPercentGone As DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
+    Friend WithEvents colNumberComponent As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colIncharged As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colConfirmPosition As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colPercentGone As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colSurveyNumber As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colIsCriticalEquipment As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colCount As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colIsDeleted As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colIsReported As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colIsConfirmRequired As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colJobType As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colComponentItemStamp As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colComponentTitle As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colLayoutItemStamp As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colLayoutTitle As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colDepartment As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colDescription As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colPeriodType As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colPeriod As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colDueDate As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colDueRunHours As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colAdvanceDiffer As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colLastReportDate As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colLastReportRunHours As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colLastReportWeekNumber As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colRunHoursAlert As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colActualRunHours As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colAdvancedReportItemStamp As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colAdvancedReportTitle As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colAdvancedReportFile As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colConnectionString As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colAPNNumber As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colAPNCode As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents mycolAPNValue As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colAPNUnit As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colAPNFunction As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+
+End Class

@@ -1,0 +1,61 @@
+Partial Class frmPrintoutParts
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents gboxSearch As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cbtSearchAllCriteria As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents panLocation As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmbchkSelectedLocations As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents gboxX As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gridPartsList As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gviewMainView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents cbtShowAllParts As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtDefaultSearch As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSearchByLocation As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents dtpExpiryDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents cbtSearchByExpiryDate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmbchkDevices As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents cbtSearchByDevice As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbchkComponentTypes As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbSearchByComponentType As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents gboxValues As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gboxButtons As DevExpress.XtraEditors.GroupControl
+    Private WithEvents cbtPrintPartsList As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmbGroupBy As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ClsMAComponentBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents colComponentNumber As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents mycolComponentTitle As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDeviceTitle As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colComponentType As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents mycolUnit As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents mycolLocation As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemMemoEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents mycolInStock As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents gboxColumns As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents mycolExpiryDate As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents printsysPrintoutParts As DevExpress.XtraPrinting.PrintingSystem
+    Friend WithEvents PrintableComponentLinkPrintoutParts As DevExpress.XtraPrinting.PrintableComponentLink
+    Friend WithEvents panExpiry As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents gboxNumbers As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cbtSearchByNumbers As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbNumberTo As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents cmbNumberFrom As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents colReferenceNo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDescription As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemRichTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemRichTextEdit
+    Friend WithEvents colComponentNumberOwner As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents cmbLanguage As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents tabpanBase As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents TablePanel1 As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents TablePanel2 As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents TablePanel3 As DevExpress.Utils.Layout.TablePanel
+    Friend WithEvents LayoutControl1 As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmVessel
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents sbarDailyReport As System.Windows.Forms.StatusStrip
+    Friend WithEvents sbatitemDRDate As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ttVesselInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents HelpProvider As System.Windows.Forms.HelpProvider
+    Friend WithEvents sbaritemSeparator As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents sbaritemStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents IMLTV As System.Windows.Forms.ImageList
+    Friend WithEvents sbatitemDRNumber As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents sbaritemDBVersion As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents gboxSearchResults As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TVDR As System.Windows.Forms.TreeView
+    Friend WithEvents gboxSearch As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents cbtSearchByDRNumber As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSerachByOwnerVoyNo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSearchByChartererVoyNo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSearchByDate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtShowAllReports As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cbtSearchByAll As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents mnuDailyReport As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNewDR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNewDRVesselElement As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSeaPassage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuManouvering As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAnchorage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPortStay As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSplit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeleteDR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeleteDRElement As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUndelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUndeleteDR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRefresh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuManagers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuVoyages As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOils As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCargoes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFuelsOperations As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOilsOperations As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuLogChanges As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFarChangesLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStatistic As System.Windows.Forms.ToolStripMenuItem
+End Class

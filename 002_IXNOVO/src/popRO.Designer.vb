@@ -1,0 +1,53 @@
+Partial Class popRO
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents imlIML As DevExpress.Utils.ImageCollection
+    Friend WithEvents provErrEntry As System.Windows.Forms.ErrorProvider
+    Friend WithEvents tabBase As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabBaseHeader As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lstComponentsTree As DevExpress.XtraEditors.ListBoxControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbgridComponentManufacturer As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents cmbgridComponentTechnicalDesription As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbgridInvoicingAddress As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbgridAgent As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtDeliveryCondition As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbgridDeliveryPlace As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbgridVendorSupplier As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmbTechnicalManager As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl6 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents chkIsDeliveryDate As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cmbPriority As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents dtpDeliveryDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtplblReceiveDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents dtplblSentDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents chkIsOrderDate As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents dtpOrderDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents PanelControl5 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtlblOrderedBy As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents memtxtRemarks As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents dtplblIssueDate As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtlblIssuedBy As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents cmbGeneralDepartment As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents tabBaseItems As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents gridRequisitionOrderItems As DevExpress.XtraGrid.GridControl
+    Friend WithEvents gviewMainViewRequisitionOrderItems As DevExpress.XtraGrid.Views.Grid.GridView
+End Class

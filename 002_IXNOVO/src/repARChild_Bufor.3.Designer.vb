@@ -1,0 +1,4 @@
+Partial Class repARChild_Bufor
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class repCalendarDetails
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,5 @@
+Partial Class repCalendarDetails
+
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

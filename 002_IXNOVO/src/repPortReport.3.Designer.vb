@@ -1,0 +1,4 @@
+Partial Class repPortReport
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class
