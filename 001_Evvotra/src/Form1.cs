@@ -14,9 +14,9 @@ namespace Evvotra
 	/// <summary>
 	/// This class can be used to create FTP clients using the .NET framework.
 	/// </summary>
-	[ToolboxBitmap(typeof(NorsaTec))]
+	[ToolboxBitmap(typeof(EvvotraFTP))]
 	[LicenseProvider( typeof( EvvotraLicFileLicenseProvider ))]
-    public class NorsaTec : Component
+    public class EvvotraFTP : Component
 	{
 		
 #region Private members
@@ -63,17 +63,17 @@ namespace Evvotra
 		/// <summary>
 		/// Initializes a new instance of the Norsatec class
 		/// </summary>
-		public NorsaTec()
+		public EvvotraFTP()
 		{
 			m_dirDirty=true;
 			// The license is checked only at design time. At runtime m_lic stays null.
-			if(LicenseManager.UsageMode != LicenseUsageMode.Runtime) m_lic = LicenseManager.Validate(typeof(Evvotra.NorsaTec), this );
+			if(LicenseManager.UsageMode != LicenseUsageMode.Runtime) m_lic = LicenseManager.Validate(typeof(Evvotra.EvvotraFTP), this );
 			// Fires every 100 ms on a thread-pool thread. It drives CheckThreads, which raises
 			// Progress and the End* events once a background thread has finished.
 			timer = new System.Timers.Timer(100);
 			timer.Elapsed += new System.Timers.ElapsedEventHandler(CheckThreads);
 		}
-		~NorsaTec()
+		~EvvotraFTP()
 		{
 		}
 		#endregion
@@ -493,7 +493,7 @@ namespace Evvotra
 		public bool DeleteFile(string FileName)
 		{
 			if(m_busy) return false;
-			return (SendCommand("DELE " + FileName)==254);
+			return (SendCommand("DELE " + FileName)==250);
 		}
 		/// <summary>
 		/// Renames a file in the current directory
@@ -505,7 +505,7 @@ namespace Evvotra
 		{
 			if(m_busy) return false;
 			SendCommand("RNFR " + OldFileName);
-			return (SendCommand("RNTO " + NewFileName )==253);
+			return (SendCommand("RNTO " + NewFileName )==250);
 		}
 		/// <summary>
 		/// Makes a new directory

@@ -38,6 +38,9 @@ namespace Evvotra
 		private string m_routerConfigFile = "";
 		private DefaultLogOutput m_logOutput;
 		private string m_configFile = "";
+		private string m_renameFrom;
+		// Local paths are built with the system's own separator, so that they resolve on any system.
+		private static readonly string Sep = Path.DirectorySeparatorChar.ToString();
 
 		public FtpServerControl(TcpClient client, DefaultLogOutput loggingAssembly, string config, string rtconfig)
 		{
@@ -185,11 +188,11 @@ namespace Evvotra
 						WriteControl("200","Type set to " + GetDataType());
 						break;
 					case "LIST":
-						ListDirectory(m_clientIP, m_clientPort, m_currentDirectory.Replace('/', '\\'));
+						ListDirectory(m_clientIP, m_clientPort, m_currentDirectory.Replace('/', Path.DirectorySeparatorChar));
 						WriteControl("226","Listing completed.");
 						break;
 					case "NLST":
-						ListDirectory(m_clientIP, m_clientPort, m_currentDirectory.Replace('/', '\\'));
+						ListDirectory(m_clientIP, m_clientPort, m_currentDirectory.Replace('/', Path.DirectorySeparatorChar));
 						WriteControl("226","Name list completed.");
 						break;
 					case "PASV":
@@ -284,6 +287,29 @@ namespace Evvotra
 						{
 							WriteControl("521", "A file by that pathname already exists");
 						}
+						break;
+					case "RNFR":
+						m_renameFrom = strData == null ? null : GetPathInHome(strData);
+						if(m_renameFrom != null && (File.Exists(m_renameFrom) || Directory.Exists(m_renameFrom)))
+						{
+							WriteControl("350","Ready for destination name.");
+						}
+						else
+						{
+							m_renameFrom = null;
+							WriteControl("550","No such file or directory");
+						}
+						break;
+					case "RNTO":
+						if(strData != null && m_renameFrom != null && RenameFile(m_renameFrom, GetPathInHome(strData)))
+						{
+							WriteControl("250","Renamed.");
+						}
+						else
+						{
+							WriteControl("550","Unable to rename");
+						}
+						m_renameFrom = null;
 						break;
 					default:
 						WriteControl("502",""+strCommand+" not implemented.");
@@ -384,14 +410,14 @@ namespace Evvotra
 				if (directory.IndexOf("/") >= 0)
 				{
 					if (!IsWithinHome(directory)) return false;
-					Directory.CreateDirectory(directory.Replace("/","\\"));
+					Directory.CreateDirectory(directory.Replace("/",Sep));
 					return true;
 				}
 				else
 				{
 					dir = m_currentDirectory + "/" + directory;
 					if (!IsWithinHome(dir)) return false;
-					Directory.CreateDirectory(dir.Replace("/","\\"));
+					Directory.CreateDirectory(dir.Replace("/",Sep));
 					return true;
 				}
 				
@@ -422,14 +448,14 @@ namespace Evvotra
 				if (directory.IndexOf("/") >= 0)
 				{
 					if (!IsWithinHome(directory)) return false;
-					Directory.Delete(directory.Replace("/","\\"), true);
+					Directory.Delete(directory.Replace("/",Sep), true);
 					return true;
 				}
 				else
 				{
 					dir = m_currentDirectory + "/" + directory;
 					if (!IsWithinHome(dir)) return false;
-					Directory.Delete(dir.Replace("/","\\"));
+					Directory.Delete(dir.Replace("/",Sep));
 					return true;
 				}
 				
@@ -459,18 +485,43 @@ namespace Evvotra
 				if (file.IndexOf("/") >= 0)
 				{
 					if (!IsWithinHome(file)) return false;
-					File.Delete(file.Replace("/","\\"));
+					File.Delete(file.Replace("/",Sep));
 					return true;
 				}
 				else
 				{
 					// Since we are deleting the file, it must be in the Current Driectory.
 					fileAndPath = m_currentDirectory + "/" + file;
-					fileAndPath = fileAndPath.Replace("/","\\");
+					fileAndPath = fileAndPath.Replace("/",Sep);
 					if (!IsWithinHome(fileAndPath)) return false;
 					File.Delete(fileAndPath);
 					return true;
 				}	
+			}
+			catch (Exception e)
+			{
+				m_logOutput.WriteDebugOutput(e.Message);
+				return false;
+			}
+		}
+
+		/// <summary>
+		/// The local path of a file or folder named by the client, or null when it lies outside the home.
+		/// </summary>
+		private string GetPathInHome(string name)
+		{
+			string path = (name.IndexOf("/") >= 0 ? name : m_currentDirectory + "/" + name).Replace("/",Sep);
+			return name.IndexOf("..") < 0 && IsWithinHome(path) ? path : null;
+		}
+
+		private bool RenameFile(string from, string to)
+		{
+			try
+			{
+				if (to == null) return false;
+				if (Directory.Exists(from)) Directory.Move(from, to);
+				else File.Move(from, to);
+				return true;
 			}
 			catch (Exception e)
 			{
@@ -504,7 +555,7 @@ namespace Evvotra
 
 			if (!AllowAccessToDirectory(uploadPath)) return false;
 
-			file = file.Replace("/","\\");
+			file = file.Replace("/",Sep);
 			if (!IsWithinHome(file)) return false;
 
 			try
@@ -561,14 +612,14 @@ namespace Evvotra
 						return false; // not allowed access
 					}
 
-					fileAndPath = file.Replace('/','\\');
+					fileAndPath = file.Replace('/',Path.DirectorySeparatorChar);
 				}
 				else
 				{
 					if (m_currentDirectory[m_currentDirectory.Length - 1] == '/')
-						fileAndPath = m_currentDirectory.Replace('/','\\') + file;
+						fileAndPath = m_currentDirectory.Replace('/',Path.DirectorySeparatorChar) + file;
 					else
-						fileAndPath = m_currentDirectory.Replace('/','\\') + '\\' + file;
+						fileAndPath = m_currentDirectory.Replace('/',Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar + file;
 				}
 
 				if (IsWithinHome(fileAndPath) && File.Exists(fileAndPath))
@@ -650,9 +701,9 @@ namespace Evvotra
 				return true;
 			try
 			{
-				string home = Path.GetFullPath(m_clientAuthenticationToken.HomeDirectory.Replace("/","\\")).TrimEnd('\\');
-				string full = Path.GetFullPath(path.Replace("/","\\")).TrimEnd('\\');
-				return string.Compare(full, home, true) == 0 || full.StartsWith(home + "\\", StringComparison.OrdinalIgnoreCase);
+				string home = Path.GetFullPath(m_clientAuthenticationToken.HomeDirectory.Replace("/",Sep)).TrimEnd(Path.DirectorySeparatorChar);
+				string full = Path.GetFullPath(path.Replace("/",Sep)).TrimEnd(Path.DirectorySeparatorChar);
+				return string.Compare(full, home, true) == 0 || full.StartsWith(home + Sep, StringComparison.OrdinalIgnoreCase);
 			}
 			catch(Exception e)
 			{
@@ -692,7 +743,7 @@ namespace Evvotra
 
 			try
 			{
-				DirectoryInfo di = new DirectoryInfo(absoluteDirectory.Replace("/","\\"));
+				DirectoryInfo di = new DirectoryInfo(absoluteDirectory.Replace("/",Sep));
 				if (di.Exists)
 				{
 					m_currentDirectory = absoluteDirectory;
@@ -781,7 +832,7 @@ namespace Evvotra
 					requestedDir = requestedDir.Replace("//","/");
 				if (!IsWithinHome(requestedDir))
 					return false;
-				DirectoryInfo di = new DirectoryInfo(requestedDir.Replace("/","\\"));
+				DirectoryInfo di = new DirectoryInfo(requestedDir.Replace("/",Sep));
 				if (di.Exists)
 				{
 					m_currentDirectory = requestedDir;

@@ -1,0 +1,105 @@
+using System.Collections.Generic;
+using System.Data;
+using System.IO;
+using Xunit;
+
+namespace Evvotra.Tests
+{
+	/// <summary>
+	/// The FTP client (EvvotraFTP) against the program's own FTP server started on this machine.
+	/// </summary>
+	public class FtpClientServerTests : IClassFixture<FtpServerFixture>
+	{
+		private readonly FtpServerFixture m_server;
+
+		public FtpClientServerTests(FtpServerFixture server)
+		{
+			m_server = server;
+		}
+
+		private EvvotraFTP Connect(string user, string password)
+		{
+			EvvotraFTP ftp = new EvvotraFTP();
+			Assert.True(ftp.Connect(m_server.Host, m_server.Port, user, password), ftp.LastServerResponseText);
+			return ftp;
+		}
+
+		private static DataRow Find(DataTable listing, string name)
+		{
+			foreach (DataRow row in listing.Rows)
+			{
+				if ((string)row["NAME"] == name) return row;
+			}
+			return null;
+		}
+
+		[Fact]
+		public void PutListGetRenameDelete()
+		{
+			byte[] content = new byte[100000];
+			new System.Random(7).NextBytes(content);
+			string local = Path.Combine(m_server.Folder, "upload.bin");
+			File.WriteAllBytes(local, content);
+			EvvotraFTP ftp = Connect(FtpServerFixture.User, FtpServerFixture.Password);
+			List<long> progress = new List<long>();
+			ftp.Progress += (sender, e) => { lock (progress) progress.Add(e.BytesTransferred); };
+			try
+			{
+				Assert.True(ftp.Put(local, "data.bin"));
+				lock (progress) Assert.Contains((long)content.Length, progress);
+				Assert.Equal(content, File.ReadAllBytes(Path.Combine(m_server.Home, "data.bin")));
+
+				DataRow row = Find(ftp.List(), "data.bin");
+				Assert.NotNull(row);
+				Assert.Equal(content.Length.ToString(), row["SIZE"]);
+
+				string back = Path.Combine(m_server.Folder, "download.bin");
+				Assert.True(ftp.Get("data.bin", back, 0));
+				Assert.Equal(content, File.ReadAllBytes(back));
+
+				Assert.True(ftp.RenameFile("data.bin", "renamed.bin"));
+				Assert.True(File.Exists(Path.Combine(m_server.Home, "renamed.bin")));
+				Assert.False(File.Exists(Path.Combine(m_server.Home, "data.bin")));
+
+				Assert.True(ftp.DeleteFile("renamed.bin"));
+				Assert.False(File.Exists(Path.Combine(m_server.Home, "renamed.bin")));
+			}
+			finally
+			{
+				ftp.Disconnect();
+			}
+		}
+
+		[Fact]
+		public void MakeAndRemoveFolder()
+		{
+			EvvotraFTP ftp = Connect(FtpServerFixture.User, FtpServerFixture.Password);
+			try
+			{
+				Assert.True(ftp.MakeDirectory("folder"));
+				Assert.True(Directory.Exists(Path.Combine(m_server.Home, "folder")));
+				Assert.True(ftp.RemoveDirectory("folder"));
+				Assert.False(Directory.Exists(Path.Combine(m_server.Home, "folder")));
+			}
+			finally
+			{
+				ftp.Disconnect();
+			}
+		}
+
+		[Fact]
+		public void WrongPasswordIsRefused()
+		{
+			EvvotraFTP ftp = new EvvotraFTP();
+			Assert.False(ftp.Connect(m_server.Host, m_server.Port, FtpServerFixture.User, "wrong"));
+			Assert.False(ftp.IsConnected);
+		}
+
+		[Fact]
+		public void UserNotActivatedIsRefused()
+		{
+			EvvotraFTP ftp = new EvvotraFTP();
+			Assert.False(ftp.Connect(m_server.Host, m_server.Port, FtpServerFixture.InactiveUser, FtpServerFixture.Password));
+		}
+	}
+}

@@ -1,0 +1,13 @@
+#!/usr/bin/env bash
+# Builds everything and runs every test (xunit under Mono, windows under Xvfb).
+set -euo pipefail
+cd "$(dirname "$0")"
+for project in 001_Evvotra/src/Evvotra.csproj stubs/OpenPop/OpenPop.csproj stubs/Excel/Excel.csproj stubs/Translator/Translator.csproj \
+	001_Evvotra/tests/Evvotra.Tests.csproj; do
+	dotnet build "$project" -nologo -v q -clp:NoSummary
+done
+runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+export MONO_IOMAP=all
+# The tests reach only servers that they start on this machine: they run in a network namespace of their own,
+# where this machine's name resolves to the loopback address alone.
+unshare --net sh -c "ip link set lo up && xvfb-run -a mono '$runner' 001_Evvotra/tests/bin/Debug/net48/Evvotra.Tests.dll"
