@@ -5,6 +5,8 @@ Imports System.Text
 Public Class clsGTranslator
     Public IsTranslated As Boolean = False
     Public InputLanguage As String = "", OutputLanguage As String = "", InputString As String = "", OutputString As String = ""
+    ' The translation service's address; the IXNOVO_TRANSLATOR_URL environment variable may name another.
+    Private Shared ReadOnly ServiceAddress As String = If(Environment.GetEnvironmentVariable("IXNOVO_TRANSLATOR_URL"), "https://translate.googleapis.com/translate_a/single")
 
     Public Sub New()
 
@@ -31,7 +33,7 @@ Public Class clsGTranslator
         Try
             ' Source language is always auto-detected; fromlangid only goes in hl. A null input is
             ' sent as empty.
-            Dim jsonString = client.DownloadString("https://translate.googleapis.com/translate_a/single?client=gtx&sl=auto" & "&tl=" & tolangid & "&hl=" & fromlangid & "&dt=t&dt=bd&dj=1&source=icon&q=" & Uri.EscapeDataString(If(inputtext, "")) & "&time.sleep(2)")
+            Dim jsonString = client.DownloadString(ServiceAddress & "?client=gtx&sl=auto" & "&tl=" & tolangid & "&hl=" & fromlangid & "&dt=t&dt=bd&dj=1&source=icon&q=" & Uri.EscapeDataString(If(inputtext, "")) & "&time.sleep(2)")
             Dim jObj As JObject = JObject.Parse(jsonString)
             ' Only the first sentence is read; TranslateSingle joins all of them.
             Dim finalresult As String = jObj.SelectToken("sentences[0]").SelectToken("trans").ToString()
@@ -50,7 +52,7 @@ Public Class clsGTranslator
         Dim client As New WebClient()
         client.Encoding = Encoding.UTF8
         Try
-            Dim jsonString = client.DownloadString("https://translate.googleapis.com/translate_a/single?client=dict-chrome-ex&sl=auto" & "&tl=" + OutputLanguage + "&hl=" + InputLanguage & "&dt=t&dt=bd&dj=1&source=icon&q=" + Uri.EscapeDataString(If(InputString, "")))
+            Dim jsonString = client.DownloadString(ServiceAddress & "?client=dict-chrome-ex&sl=auto" & "&tl=" + OutputLanguage + "&hl=" + InputLanguage & "&dt=t&dt=bd&dj=1&source=icon&q=" + Uri.EscapeDataString(If(InputString, "")))
             Dim jObj As JObject = JObject.Parse(jsonString)
             Dim finalresult As String = ""
             Dim index = 0
