@@ -105,7 +105,7 @@ Public Class dlgConsumableGroupNewEdit
             Else
                 ' This is reached when cbtOK_Click set flagCanClose before closing. The splash is
                 ' modal to this dialog, and the close still goes ahead.
-                frmZALVINIA.SplashUpdated.ShowDialog(Me)
+                SplashUpdated.ShowDialog(Me)
                 e.Cancel = False
             End If
         End If
