@@ -2,7 +2,7 @@
 # Builds everything and runs every test (xunit under Mono, windows under Xvfb).
 set -euo pipefail
 cd "$(dirname "$0")"
-for project in 001_Evvotra/src/Evvotra.csproj stubs/OpenPop/OpenPop.csproj stubs/Excel/Excel.csproj stubs/Translator/Translator.csproj \
+for project in 001_Evvotra/src/Evvotra.csproj stubs/DevExpress/DevExpress.csproj stubs/OpenPop/OpenPop.csproj stubs/Excel/Excel.csproj stubs/Translator/Translator.csproj \
 	001_Evvotra/tests/Evvotra.Tests.csproj; do
 	dotnet build "$project" -nologo -v q -clp:NoSummary
 done

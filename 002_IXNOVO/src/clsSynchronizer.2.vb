@@ -5,7 +5,6 @@ Partial Public Class clsSynchronizer
 
 #Region "Primitive types Properties"
 
-    Public Property SyncFileName As String
 
 #End Region
 

@@ -3,7 +3,6 @@ Imports DevExpress.XtraEditors
 Partial Public Class ctrlDRItem
     Inherits System.Windows.Forms.UserControl
 
-    Public Property DRVesselIMONo As String
 
     Private Sub cbtDWTCarriedCheck_Click(sender As Object, e As EventArgs) Handles cbtDWTCarriedCheck.Click
         ' Each failing check overwrites this code, so when several inputs are missing only the

@@ -1,4 +1,4 @@
-Module modCls
+Public Module modCls
     Public Class clsItemSelectedKey 'Saves the last selected object key for every control that opens the frame
         Private _ControlName As String
         Public Property ControlName() As String
