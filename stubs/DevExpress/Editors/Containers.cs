@@ -643,7 +643,7 @@ namespace DevExpress.XtraEditors
             base.ItemCheck += (s, e) =>
             {
                 if (syncing) return;
-                var item = base.Items[e.Index] as CheckedListBoxItem; if (item != null) item.CheckState = e.NewValue;
+                var item = base.Items[e.Index] as CheckedListBoxItem; if (item != null) { var h = item.StateChanged; item.StateChanged = null; item.CheckState = e.NewValue; item.StateChanged = h; }
                 var a = new ItemCheckEventArgs(e.Index, e.NewValue);
                 BeginInvokeSafe(() => ItemCheck?.Invoke(this, a));
             };
@@ -684,9 +684,13 @@ namespace DevExpress.XtraEditors
             var o = owner.BaseItems[index];
             var i = o as CheckedListBoxItem;
             if (i == null) { i = new CheckedListBoxItem(o); }
+            i.StateChanged = null;
             i.CheckState = owner.GetItemCheckState(index);
+            var view = owner;
+            i.StateChanged = item => { int k = view.BaseItems.IndexOf(item); if (k >= 0) view.Sync(k); };
             return i;
         }
+        public CheckedListBoxItem this[object value] { get { int k = IndexOf(value); return k < 0 ? null : Wrap(k); } }
         public int Add(object item) { var i = item as CheckedListBoxItem ?? new CheckedListBoxItem(item); int k = owner.BaseItems.Add(i); owner.Sync(k); return k; }
         public int Add(object value, bool isChecked) { return Add(new CheckedListBoxItem(value, isChecked)); }
         public int Add(object value, string description) { return Add(new CheckedListBoxItem(value, description)); }

@@ -617,31 +617,57 @@ namespace DevExpress.XtraEditors
     public class SearchLookUpEdit : LookUpEditBase { }
     public class GridLookUpEdit : LookUpEditBase { }
 
-    /// <summary>A combo whose drop-down is a checked list; EditValue is the checked values joined by SeparatorChar.</summary>
+    /// <summary>A combo whose drop-down is a checked list: the items' check states are the value; EditValue is the
+    /// checked values joined by SeparatorChar, and setting EditValue checks the items it names.</summary>
     public class CheckedComboBoxEdit : PopupBaseEdit
     {
         CheckedListBox list;
+        bool syncing;
+        ComboBoxItemCollection hooked;
         public CheckedComboBoxEdit() { }
         protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemCheckedComboBoxEdit(); }
         public new RepositoryItemCheckedComboBoxEdit Properties { get { return (RepositoryItemCheckedComboBoxEdit)base.Properties; } }
         public event ItemCheckEventHandler ItemCheck;
-        public void CheckAll() { foreach (CheckedListBoxItem i in Properties.Items) i.CheckState = CheckState.Checked; RefreshValueFromItems(); }
-        public void UnCheckAll() { foreach (CheckedListBoxItem i in Properties.Items) i.CheckState = CheckState.Unchecked; RefreshValueFromItems(); }
+        public void CheckAll() { SetAll(CheckState.Checked); }
+        public void UnCheckAll() { SetAll(CheckState.Unchecked); }
+        void SetAll(CheckState s) { syncing = true; try { foreach (CheckedListBoxItem i in Properties.Items) i.CheckState = s; } finally { syncing = false; } OnItemsChanged(); }
         public void SetEditValue(object value) { EditValue = value; }
-        public new void RefreshEditValue() { RefreshValueFromItems(); }
-        void RefreshValueFromItems() { SetEditValueCore(Properties.GetCheckedItems(), true); UpdateDisplay(); }
-        protected override void OnEditValueChanged() { Properties.CheckByValue(EditValue); base.OnEditValueChanged(); }
-        protected override void UpdateDisplay() { if (Properties != null) Properties.CheckByValue(EditValue); base.UpdateDisplay(); }
+        public new void RefreshEditValue() { OnItemsChanged(); }
+        /// <summary>Follows the items: their checks give EditValue and the text.</summary>
+        void OnItemsChanged()
+        {
+            if (syncing) return;
+            syncing = true;
+            try { SetEditValueCore(Properties.GetCheckedItems(), false); UpdateDisplay(); }
+            finally { syncing = false; }
+        }
+        void Hook()
+        {
+            var items = Properties.Items;
+            if (!ReferenceEquals(hooked, items)) { hooked = items; items.CollectionChanged += (s, e) => { Hook(); OnItemsChanged(); }; }
+            foreach (CheckedListBoxItem i in items) i.StateChanged = x => OnItemsChanged();
+        }
+        protected override void OnPropertiesChanged() { if (Properties != null) Hook(); base.OnPropertiesChanged(); }
+        protected override void OnEditValueChanged()
+        {
+            if (!syncing) { syncing = true; try { Properties.CheckByValue(EditValue); UpdateDisplay(); } finally { syncing = false; } }
+            base.OnEditValueChanged();
+        }
+        protected override string FormatText(object value)
+        {
+            string t = Properties.GetCheckedItemsText();
+            return t.Length > 0 || Properties.Items.Count > 0 ? t : base.FormatText(value);
+        }
         protected override object ParseText(string text) { return EditValue; }
         protected override Control CreatePopupControl()
         {
-            Properties.CheckByValue(EditValue);
             list = new CheckedListBox { CheckOnClick = true, IntegralHeight = false, Font = box.Font, BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle };
             foreach (CheckedListBoxItem i in Properties.Items) list.Items.Add(i, i.CheckState);
             list.ItemCheck += (s, e) =>
             {
-                var item = (CheckedListBoxItem)list.Items[e.Index]; item.CheckState = e.NewValue;
-                var a = new ItemCheckEventArgs(e.Index, e.NewValue); ItemCheck?.Invoke(this, a); Properties.RaiseItemCheck(this, a);
+                var item = (CheckedListBoxItem)list.Items[e.Index];
+                var a = new ItemCheckEventArgs(e.Index, e.NewValue);
+                BeginInvoke((Action)(() => { item.CheckState = a.State; ItemCheck?.Invoke(this, a); Properties.RaiseItemCheck(this, a); }));
             };
             list.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) { FinishPopup(true, PopupCloseMode.Normal); e.Handled = true; } };
             int rows = Math.Max(1, Math.Min(Properties.Items.Count, Properties.DropDownRows > 0 ? Properties.DropDownRows : 7));
@@ -649,11 +675,6 @@ namespace DevExpress.XtraEditors
             return list;
         }
         protected override object GetPopupValue() { return Properties.GetCheckedItems(); }
-        protected override void OnClickButton(EditorButton button)
-        {
-            // a drop-down closed by a click outside keeps the checks made in it
-            base.OnClickButton(button);
-        }
     }
 
     /// <summary>A date editor: EditValue is a DateTime or null; the drop-down is a month calendar.</summary>

@@ -45,7 +45,6 @@ namespace DevExpress.XtraCharts
 
     public class SeriesPointCollection : List<SeriesPoint>
     {
-        public void AddPoint(object argument, double value) => Add(new SeriesPoint(argument, value));
     }
 
     public class Indicator : ChartElement { public string Name { get; set; } public bool Visible { get; set; } = true; }
@@ -76,7 +75,6 @@ namespace DevExpress.XtraCharts
         public bool LineVisible { get; set; }
         public bool ShowForZeroValues { get; set; }
         public TextOrientation TextOrientation { get; set; }
-        public string TextPattern { get; set; }
     }
     public class SideBySideBarSeriesLabel : SeriesLabelBase { }
     public class Bar3DSeriesLabel : SeriesLabelBase { }
@@ -89,8 +87,6 @@ namespace DevExpress.XtraCharts
         public SeriesLabelBase Label { get; set; } = new SideBySideBarSeriesLabel();
         public DefaultBoolean LabelsVisibility { get; set; }
         public ScaleType ArgumentScaleType { get; set; } = ScaleType.Auto;
-        public ScaleType ValueScaleType { get; set; } = ScaleType.Numerical;
-        public string ArgumentDataMember { get; set; }
     }
 
     public class Series : SeriesBase
@@ -104,7 +100,6 @@ namespace DevExpress.XtraCharts
         public string Name { get; set; }
         public string LegendText { get; set; }
         public bool Visible { get; set; } = true;
-        public bool ShowInLegend { get; set; } = true;
         public SeriesPointCollection Points { get; } = new SeriesPointCollection();
         public object Tag { get; set; }
         internal string Title => string.IsNullOrEmpty(LegendText) ? Name : LegendText;
@@ -141,7 +136,7 @@ namespace DevExpress.XtraCharts
 
     public class EmptyChartText { public string Text { get; set; } }
     public class GridLines { public bool Visible { get; set; } }
-    public class AxisLabel { public int Angle { get; set; } public bool Staggered { get; set; } public string TextPattern { get; set; } }
+    public class AxisLabel { public int Angle { get; set; } public bool Staggered { get; set; } }
     public class AxisRange { public bool SideMarginsEnabled { get; set; } = true; }
     public class AxisTitle { public string Text { get; set; } public DefaultBoolean Visibility { get; set; } public bool Visible { get; set; } }
     public class AutoScaleBreaks { public bool Enabled { get; set; } }
@@ -186,15 +181,12 @@ namespace DevExpress.XtraCharts
         public AxisY AxisY { get; } = new AxisY();
         public XYDiagramPane DefaultPane { get; } = new XYDiagramPane();
         public SecondaryAxisYCollection SecondaryAxesY { get; } = new SecondaryAxisYCollection();
-        public bool Rotated { get; set; }
     }
     public class XYDiagram3D : Diagram
     {
         public AxisX3D AxisX { get; } = new AxisX3D();
         public AxisY3D AxisY { get; } = new AxisY3D();
-        public int RotationAngleX { get; set; }
         public int RotationAngleY { get; set; }
-        public int RotationAngleZ { get; set; }
         public RotationOrder RotationOrder { get; set; }
         public RotationType RotationType { get; set; }
         public int ZoomPercent { get; set; } = 100;
@@ -206,7 +198,7 @@ namespace DevExpress.XtraCharts
         internal static IEnumerable<string> Lines(IEnumerable<ChartTitle> titles, IEnumerable<Series> series)
         {
             foreach (var t in titles) if (t.Visible && !string.IsNullOrEmpty(t.Text)) yield return t.Text;
-            foreach (var s in series.Where(s => s.Visible))
+            foreach (var s in series.Where(s => s.Visible && s.Points.Count > 0))
             {
                 yield return "[" + s.Title + "]";
                 foreach (var p in s.Points) yield return "  " + p;
@@ -218,7 +210,17 @@ namespace DevExpress.XtraCharts
     public class ChartControl : Control, ISupportInitialize
     {
         SeriesCollection series = new SeriesCollection();
-        public ChartControl() { DoubleBuffered = true; BackColor = Color.White; }
+        readonly Timer watch = new Timer { Interval = 300 };
+        string shownState;
+        public ChartControl()
+        {
+            DoubleBuffered = true; BackColor = Color.White;
+            // Series and points carry no link back to the control, so it redraws when they change.
+            watch.Tick += (s, e) => { if (State() != shownState) Invalidate(); };
+            watch.Start();
+        }
+        string State() => string.Join("|", series.Select(s => s.Visible + s.Title + s.Points.Count + string.Join(";", s.Points.Select(p => p.ToString()))));
+        protected override void Dispose(bool disposing) { if (disposing) watch.Dispose(); base.Dispose(disposing); }
         public SeriesCollection Series => series;
         public Series[] SeriesSerializable { get => series.ToArray(); set { series.Clear(); if (value != null) series.AddRange(value); } }
         public SeriesBase SeriesTemplate { get; } = new SeriesBase();
@@ -231,12 +233,12 @@ namespace DevExpress.XtraCharts
         public object DataSource { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
-        public void RefreshData() => Invalidate();
         public string GetPrintText() => string.Join(Environment.NewLine, ChartText.Lines(Titles, series));
 
         protected override void OnPaint(PaintEventArgs e)
         {
             base.OnPaint(e);
+            shownState = State();
             var g = e.Graphics;
             var shown = series.Where(s => s.Visible && s.Points.Count > 0).ToList();
             var area = new Rectangle(50, 20 + 18 * Titles.Count, Math.Max(10, Width - 220), Math.Max(10, Height - 70 - 18 * Titles.Count));

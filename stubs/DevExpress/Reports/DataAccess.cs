@@ -13,7 +13,6 @@ namespace DevExpress.DataAccess.Excel
         public string Name { get; set; }
         public string OriginalName { get; set; }
         public Type Type { get; set; } = typeof(string);
-        public bool Selected { get; set; } = true;
     }
 
     public class FieldInfoList : List<FieldInfo>
@@ -28,10 +27,8 @@ namespace DevExpress.DataAccess.Excel
         public CultureInfo Culture { get; set; } = CultureInfo.CurrentCulture;
         public bool DetectNewlineType { get; set; } = true;
         public bool DetectValueSeparator { get; set; } = true;
-        public bool DetectEncoding { get; set; } = true;
         public Encoding Encoding { get; set; } = Encoding.UTF8;
         public char ValueSeparator { get; set; } = ',';
-        public bool UseFirstRowAsHeader { get; set; } = true;
     }
 
     public class ExcelDataSource : Component

@@ -32,7 +32,6 @@ namespace DevExpress.XtraPrinting.Preview
         public void ViewWholePage() => Zoom = 1f;
         public void SetDocumentMapVisibility(bool visible) { }
         public void InitiateDocumentCreation() { ShowDocument(); BuildFields(); }
-        public void PrintDocument() { if (source is XtraReport r) r.PrintDialog(); }
 
         void ShowDocument()
         {

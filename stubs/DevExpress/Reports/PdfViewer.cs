@@ -27,8 +27,7 @@ namespace DevExpress.XtraPdfViewer
         public Color HighlightedFormFieldColor { get; set; }
         public PdfNavigationPanePageVisibility NavigationPanePageVisibility { get; set; }
         public PdfZoomMode ZoomMode { get; set; }
-        public string DocumentFilePath => path;
-        public int PageCount { get; private set; }
+        int PageCount;
 
         public void LoadDocument(string filePath)
         {
@@ -39,6 +38,5 @@ namespace DevExpress.XtraPdfViewer
             info.LinkArea = new LinkArea(info.Text.Length - 4, 4);
         }
 
-        public void CloseDocument() { path = null; PageCount = 0; info.Text = ""; }
     }
 }

@@ -18,7 +18,6 @@ namespace DevExpress.XtraReports.UI
     [Flags] public enum VerticalAnchorStyles { None = 0, Top = 1, Bottom = 2, Both = 3 }
     public enum ReportUnit { HundredthsOfAnInch, TenthsOfAMillimeter, Pixels }
     public enum WinControlPrintMode { Default, AsImage, AsBricks }
-    public enum TextFitMode { None, GrowOnly, ShrinkOnly, ShrinkAndGrow }
 
     public class StylePriority
     {
@@ -37,8 +36,6 @@ namespace DevExpress.XtraReports.UI
     {
         public string OnDraw { get; set; }
         public string OnBeforePrint { get; set; }
-        public string OnAfterPrint { get; set; }
-        public string OnPrintOnPage { get; set; }
     }
 
     /// <summary>Fields the user may fill in the preview.</summary>
@@ -133,7 +130,6 @@ namespace DevExpress.XtraReports.UI
         public virtual string Text { get => text; set => text = value ?? ""; }
         public object Tag { get; set; }
         public string Bookmark { get; set; } = "";
-        public string NavigateUrl { get; set; }
         public string Target { get; set; }
         public bool Visible { get; set; } = true;
         public TextAlignment TextAlignment { get; set; } = TextAlignment.TopLeft;
@@ -152,8 +148,7 @@ namespace DevExpress.XtraReports.UI
         public float TopF { get => LocationFloat.Y; set => LocationFloat = new PointFloat(LocationFloat.X, value); }
         public float WidthF { get => SizeF.Width; set => SizeF = new SizeF(value, SizeF.Height); }
         public virtual float HeightF { get => SizeF.Height; set => SizeF = new SizeF(SizeF.Width, value); }
-        public float BottomF => TopF + HeightF;
-        public float RightF => LeftF + WidthF;
+        internal float BottomF => TopF + HeightF;
         public bool CanGrow { get; set; } = true;
         public bool CanShrink { get; set; }
         public bool KeepTogether { get; set; }
@@ -161,20 +156,16 @@ namespace DevExpress.XtraReports.UI
         public bool Multiline { get; set; }
         public string TextFormatString { get; set; }
         public DXStringTrimming TextTrimming { get; set; }
-        public TextFitMode TextFitMode { get; set; }
         public HorizontalAnchorStyles AnchorHorizontal { get; set; }
         public VerticalAnchorStyles AnchorVertical { get; set; }
         public bool LockedInUserDesigner { get; set; }
-        public string StyleName { get; set; }
         public XRControlScripts Scripts { get; } = new XRControlScripts();
         public ExpressionBindingCollection ExpressionBindings { get; } = new ExpressionBindingCollection();
         public XRControlCollection Controls => controls ?? (controls = CreateControls());
         internal virtual XRControlCollection CreateControls() => new XRControlCollection(this);
         public XRControl Parent { get; internal set; }
         public Band Band { get { for (var c = this; c != null; c = c.Parent) if (c is Band b) return b; return null; } }
-        public XtraReport RootReport { get { XtraReport r = null; for (var c = this; c != null; c = c.Parent) if (c is XtraReport x) r = x; return r; } }
         public XtraReportBase Report { get { for (var c = Parent; c != null; c = c.Parent) if (c is XtraReportBase x) return x; return this as XtraReportBase; } }
-        public RectangleF BoundsF { get => new RectangleF(LeftF, TopF, WidthF, HeightF); set { LocationFloat = new PointFloat(value.X, value.Y); SizeF = value.Size; } }
         public void BeginInit() { }
         public void EndInit() { }
         public event EventHandler<CancelEventArgs> BeforePrint;
@@ -220,10 +211,7 @@ namespace DevExpress.XtraReports.UI
         public EditOptions EditOptions { get; } = new EditOptions();
         public bool AutoWidth { get; set; }
         public float Angle { get; set; }
-        public XRSummary Summary { get; set; }
     }
-
-    public class XRSummary { }
 
     public class XRTableCell : XRLabel
     {
@@ -266,8 +254,6 @@ namespace DevExpress.XtraReports.UI
     {
         internal XRTableRowCollection(XRControl owner) : base(owner) { }
         public new XRTableRow this[int index] => (XRTableRow)items[index];
-        public XRTableRow FirstRow => items.Count > 0 ? (XRTableRow)items[0] : null;
-        public XRTableRow LastRow => items.Count > 0 ? (XRTableRow)items[items.Count - 1] : null;
         public void AddRange(XRTableRow[] rows) { foreach (var r in rows) Add(r); }
     }
 
@@ -296,7 +282,6 @@ namespace DevExpress.XtraReports.UI
 
     public class XRPanel : XRControl
     {
-        public bool CanHaveChildren => true;
     }
 
     public class XRCheckBox : XRFieldEmbeddableControl
@@ -312,9 +297,7 @@ namespace DevExpress.XtraReports.UI
     {
         public DevExpress.XtraPrinting.Drawing.ImageSource ImageSource { get; set; }
         public Image Image { get => ImageSource?.Image; set => ImageSource = value == null ? null : new DevExpress.XtraPrinting.Drawing.ImageSource(value); }
-        public string ImageUrl { get; set; }
         public ImageSizeMode Sizing { get; set; }
-        public EditOptions EditOptions { get; } = new EditOptions();
         internal override string RenderText(ReportContext ctx) => ImageSource?.Image != null ? "[image]" : "";
     }
 
@@ -322,7 +305,6 @@ namespace DevExpress.XtraReports.UI
     {
         public PageInfo PageInfo { get; set; } = PageInfo.NumberOfTotal;
         public string Format { get => TextFormatString; set => TextFormatString = value; }
-        public int StartPageNumber { get; set; } = 1;
         internal override string RenderText(ReportContext ctx)
         {
             string fmt = string.IsNullOrEmpty(TextFormatString) ? null : TextFormatString;
@@ -341,7 +323,6 @@ namespace DevExpress.XtraReports.UI
     public class XRLine : XRControl
     {
         public float LineWidth { get; set; } = 1;
-        public System.Drawing.Drawing2D.DashStyle LineStyle { get; set; }
         internal override string RenderText(ReportContext ctx) => new string('-', 40);
     }
 
@@ -363,7 +344,6 @@ namespace DevExpress.XtraReports.UI
         string rtf;
         public string Rtf { get => rtf; set { rtf = value; base.Text = LinkBase.RtfText(value); } }
         public string SerializableRtfString { get => Rtf; set => Rtf = value; }
-        public void LoadFile(string path) => Rtf = System.IO.File.ReadAllText(path);
     }
 
     public class XRBarCode : XRControl
@@ -380,7 +360,6 @@ namespace DevExpress.XtraReports.UI
     public class XRSubreport : XRControl
     {
         public XtraReport ReportSource { get; set; }
-        public string ReportSourceUrl { get; set; }
         public bool GenerateOwnPages { get; set; }
         internal override IEnumerable<string> Render(ReportContext ctx)
         {

@@ -31,7 +31,6 @@ namespace DevExpress.XtraReports.UI
         public Band() { HeightF = 100; }
         public virtual BandKind BandKind => BandKind.Detail;
         public override float HeightF { get => base.HeightF; set => base.HeightF = value; }
-        public bool PageBreak { get; set; }
         public bool RepeatEveryPage { get; set; }
         public bool PrintAtBottom { get; set; }
         public bool FillEmptySpace { get; set; }
@@ -52,7 +51,7 @@ namespace DevExpress.XtraReports.UI
         public void AddRange(SubBand[] items) => base.AddRange(items);
     }
 
-    public class DetailBand : Band { public override BandKind BandKind => BandKind.Detail; public bool KeepTogetherWithDetailReports { get; set; } }
+    public class DetailBand : Band { public override BandKind BandKind => BandKind.Detail; }
     public class TopMarginBand : Band { public override BandKind BandKind => BandKind.TopMargin; }
     public class BottomMarginBand : Band { public override BandKind BandKind => BandKind.BottomMargin; }
     public class ReportHeaderBand : Band { public override BandKind BandKind => BandKind.ReportHeader; }
@@ -69,7 +68,6 @@ namespace DevExpress.XtraReports.UI
         public new Band this[int index] => (Band)items[index];
         public new Band this[string name] => (Band)items.FirstOrDefault(c => string.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase));
         public Band this[BandKind kind] => items.OfType<Band>().FirstOrDefault(b => b.BandKind == kind);
-        public Band GetBandByType(Type type) => items.OfType<Band>().FirstOrDefault(b => type.IsInstanceOfType(b));
         public void AddRange(Band[] bands) { foreach (var b in bands) Add(b); }
     }
 
@@ -80,7 +78,6 @@ namespace DevExpress.XtraReports.UI
         internal override XRControlCollection CreateControls() => new BandCollection(this);
         public object DataSource { get; set; }
         public string DataMember { get; set; } = "";
-        public string FilterString { get; set; }
         public override BandKind BandKind => BandKind.DetailReport;
 
         /// <summary>The rows this report prints its detail for; one empty row without data.</summary>
@@ -127,12 +124,10 @@ namespace DevExpress.XtraReports.UI
     {
         public HtmlExportOptions Html { get; } = new HtmlExportOptions();
         public NativeFormatOptions NativeFormat { get; } = new NativeFormatOptions();
-        public PdfExportOptions Pdf { get; } = new PdfExportOptions();
     }
     public class HtmlExportOptions { public bool EmbedImagesInHTML { get; set; } public string Title { get; set; } }
     public class NativeFormatOptions { public bool ShowOptionsBeforeSave { get; set; } }
-    public class PdfExportOptions { public bool ShowPrintDialogOnOpen { get; set; } }
-    public class XRDesignerOptions { public bool ShowExportWarnings { get; set; } = true; public bool ShowPrintingWarnings { get; set; } = true; public bool ShowDesignerHints { get; set; } = true; }
+    public class XRDesignerOptions { public bool ShowExportWarnings { get; set; } = true; }
 
     /// <summary>The report: a page layout, bands and controls, printed as text pages.</summary>
     public class XtraReport : XtraReportBase
@@ -153,8 +148,6 @@ namespace DevExpress.XtraReports.UI
         public string ScriptsSource { get; set; }
         public bool ShowPreviewMarginLines { get; set; } = true;
         public bool ShowPrintMarginsWarning { get; set; } = true;
-        public bool ShowPrintStatusDialog { get; set; } = true;
-        public bool RequestParameters { get; set; } = true;
         public VerticalContentSplitting VerticalContentSplitting { get; set; }
         public HorizontalContentSplitting HorizontalContentSplitting { get; set; }
         public XRWatermarkCollection Watermarks { get; } = new XRWatermarkCollection();
@@ -203,23 +196,17 @@ namespace DevExpress.XtraReports.UI
         public void ShowRibbonPreview() => ShowPreview();
         public void ShowRibbonPreview(object lookAndFeel) => ShowPreview();
         public void ShowPreviewDialog() => TextOutput.Preview(Title, DocumentText, null, true);
-        public void ShowPreviewDialog(object lookAndFeel) => ShowPreviewDialog();
         public void ShowRibbonPreviewDialog() => ShowPreviewDialog();
-        public void ShowRibbonPreviewDialog(object lookAndFeel) => ShowPreviewDialog();
         public void Print() => TextOutput.Print(Title, DocumentText);
-        public void Print(string printerName) => TextOutput.Print(Title, DocumentText, printerName);
         public bool? PrintDialog() => TextOutput.PrintDialog(Title, DocumentText);
         public void ExportToPdf(string path) => TextOutput.WriteFile(path, Title, DocumentText, "pdf");
         public void ExportToPdf(string path, object options) => ExportToPdf(path);
-        public void ExportToPdf(Stream stream) { var b = SimplePdf.Make(DocumentText); stream.Write(b, 0, b.Length); }
         public void ExportToXlsx(string path) => TextOutput.WriteFile(path, Title, DocumentText, "csv");
-        public void ExportToXls(string path) => TextOutput.WriteFile(path, Title, DocumentText, "csv");
         public void ExportToRtf(string path) => TextOutput.WriteFile(path, Title, DocumentText, "rtf");
         public void ExportToDocx(string path) => TextOutput.WriteFile(path, Title, DocumentText, "rtf");
         public void ExportToHtml(string path) => TextOutput.WriteFile(path, Title, DocumentText, "html");
         public void ExportToMht(string path) => TextOutput.WriteFile(path, Title, DocumentText, "html");
         public void ExportToCsv(string path) => TextOutput.WriteFile(path, Title, DocumentText, "csv");
-        public void ExportToText(string path) => TextOutput.WriteFile(path, Title, DocumentText, "txt");
         public void ExportToImage(string path) => TextOutput.SaveImage(path, DocumentText, null);
         public void ExportToImage(string path, System.Drawing.Imaging.ImageFormat format) => TextOutput.SaveImage(path, DocumentText, format);
         public void ExportToImage(string path, DXImageFormat format) => TextOutput.SaveImage(path, DocumentText, format?.Format);
@@ -240,10 +227,8 @@ namespace DevExpress.XtraReports.UI
 
         public void SaveLayout(string path) { using (var s = File.Create(path)) SaveLayout(s); }
         public void SaveLayout(Stream stream) => ReportLayoutFile.Save(this, stream);
-        public void SaveLayoutToXml(string path) => SaveLayout(path);
         public void LoadLayout(string path) { using (var s = File.OpenRead(path)) LoadLayout(s); }
         public void LoadLayout(Stream stream) => ReportLayoutFile.Load(this, stream);
-        public void LoadLayoutFromXml(string path) => LoadLayout(path);
         public static XtraReport FromFile(string path, bool loadState)
         {
             var r = new XtraReport();
@@ -277,7 +262,6 @@ namespace DevExpress.XtraReports.UI
             Title = () => report.Title;
         }
         public XtraReport Report { get; }
-        public bool AutoShowParametersPanel { get; set; }
     }
 
     /// <summary>The state of a print run: the report, the current data row and its position.</summary>

@@ -1,0 +1,74 @@
+#!/usr/bin/env bash
+# Starts the program on this machine: builds it, makes its databases from 002_IXNOVO/schema.sql (the first time),
+# starts MariaDB, the FTP server and the translator stand-in on loopback, points the program's settings at them and
+# runs the program under Xvfb. Log in as "Ship Master" with the password "master".
+# Everything runs in a network namespace of its own, where this machine's name resolves to the loopback address.
+set -euo pipefail
+cd "$(dirname "$0")"
+if [ -z "${IXNOVO_NETNS:-}" ]; then exec unshare --net env IXNOVO_NETNS=1 "$0" "$@"; fi
+ip link set lo up
+root=$PWD
+run=$root/out/run
+mkdir -p "$run/data" "$run/home"
+
+for project in 002_IXNOVO/src/IXNOVO.vbproj 001_Evvotra/src/Evvotra.csproj stubs/Translator/Translator.csproj; do
+	name=$(basename "$project" | sed 's/\.[a-z]*proj$//')
+	dotnet build "$project" -nologo -v q -clp:NoSummary -o "out/$name"
+done
+
+# The schema's parts, each from its marker line to the next.
+part() { awk -v m="$1" '/^-- ==== / {on = index($0, m) > 0; next} on' 002_IXNOVO/schema.sql; }
+
+if [ ! -f "$run/data/IXNOVO.sqlite" ]; then
+	paths=""
+	for p in Reports Documents Drawings Export Import Backup Layouts Temp; do
+		mkdir -p "$run/vessel/$p"
+		paths="$paths‡$p†$run/vessel/$p/"
+	done
+	{ part "SYSTEM DATABASE"; cat <<EOF
+INSERT INTO Vessels (ItemStamp, VesselNo, VesselName, VesselPrefix, ConnectionString, VesselDatabase, VesselPaths, VesselMailAddress, VoyagerPOP3Server, VoyagerSMTPServer, SynchronizationType)
+VALUES ('V0001', '01', 'Training Vessel', 'VSL01', 'Data Source=localhost;Initial Catalog=VSL01;User ID=sa;Password=ixnovo', 'VSL01', '$paths‡', 'vessel@localhost', 'localhost', 'localhost', 'Mail');
+INSERT INTO Users (ItemStamp, FirstName, LastName, Position, Login, Password, AccessLevel, Verified, Suspended)
+VALUES ('U0001', 'Ship', 'Master', 'Master', 'master', 'master', '9', 1, 0);
+EOF
+	} | sqlite3 "$run/data/IXNOVO.sqlite"
+	{ part "VESSEL DATABASE"; echo "INSERT INTO Status (DBOwner, DBVersion) VALUES ('VSL01', '8.2');"; } | sqlite3 "$run/data/VSL01.sqlite"
+fi
+
+# MariaDB on 127.0.0.1, with the web users database.
+if [ ! -d "$run/mariadb" ]; then
+	mariadb-install-db --user=root --datadir="$run/mariadb" >/dev/null
+	fresh=1
+fi
+mariadbd --user=root --datadir="$run/mariadb" --socket="$run/mysqld.sock" --pid-file="$run/mysqld.pid" \
+	--bind-address=127.0.0.1 --port=3306 >"$run/mariadb.log" 2>&1 &
+servers=$!
+for _ in $(seq 50); do [ -S "$run/mysqld.sock" ] && break; sleep 0.2; done
+if [ -n "${fresh:-}" ]; then
+	{ echo "CREATE DATABASE vousers; CREATE USER 'ixnovo'@'127.0.0.1' IDENTIFIED BY 'ixnovo';"
+	  echo "GRANT ALL ON vousers.* TO 'ixnovo'@'127.0.0.1'; USE vousers;"; part "MYSQL WEB DATABASE"; } |
+		mariadb --socket="$run/mysqld.sock" -u root
+fi
+
+# The FTP server, with the version file that the program checks at its start.
+(cd 001_Evvotra/server && mkdir -p logs ftproot && MONO_IOMAP=all exec mono "$root/out/Evvotra/Evvotra.exe" 21 EvvotraServer.xml) &
+servers="$servers $!"
+mono out/Translator/Translator.exe 5080 >"$run/translator.log" 2>&1 &
+servers="$servers $!"
+trap 'kill $servers 2>/dev/null || true' EXIT
+
+# The program's settings (Mono keeps the registry under HOME).
+key() {
+	local dir="$run/home/.mono/registry/CurrentUser/software/zalvinia/$1"; shift
+	mkdir -p "$dir"
+	{ echo "<values>"; while [ $# -gt 0 ]; do echo "<value name=\"$1\" type=\"string\">$2</value>"; shift 2; done; echo "</values>"; } >"$dir/values.xml"
+}
+key connectionstrings CS_VESSELSDB "Data Source=localhost;Initial Catalog=IXNOVO;User ID=sa;Password=ixnovo"
+key serversql ServerName localhost Login sa Password ixnovo
+key directories AppDirectory "$root/out/IXNOVO/"
+key serverftp ServerName localhost Login ixnovo Password ixnovo UsersRoot "" UpgradeRoot ""
+key servermysql ServerName 127.0.0.1 Login ixnovo Password ixnovo Port 3306 TimeOut 30 Users vousers
+
+cd "$run"
+HOME="$run/home" IXNOVO_SQL_DATA="$run/data" IXNOVO_TRANSLATOR_URL=http://127.0.0.1:5080/translate_a/single MONO_IOMAP=all \
+	xvfb-run -a -s "-screen 0 1600x1000x24" mono "$root/out/IXNOVO/IXNOVO.exe"
