@@ -27,12 +27,13 @@ if [ ! -f "$run/data/IXNOVO.sqlite" ]; then
 	done
 	{ part "SYSTEM DATABASE"; cat <<EOF
 INSERT INTO Vessels (ItemStamp, VesselNo, VesselName, VesselPrefix, ConnectionString, VesselDatabase, VesselPaths, VesselMailAddress, VoyagerPOP3Server, VoyagerSMTPServer, SynchronizationType)
-VALUES ('V0001', '01', 'Training Vessel', 'VSL01', 'Data Source=localhost;Initial Catalog=VSL01;User ID=sa;Password=ixnovo', 'VSL01', '$paths‡', 'vessel@localhost', 'localhost', 'localhost', 'Mail');
+VALUES ('V0001', '01', 'Training Vessel', 'VSL001', 'Data Source=localhost;Initial Catalog=VSL001;User ID=sa;Password=ixnovo', 'VSL001', '$paths‡', 'vessel@localhost', 'localhost', 'localhost', 'Mail');
+UPDATE Vessels SET VoyagerMailAddress = 'vessel@localhost', VoyagerMailLogin = 'vessel', VoyagerMailPassword = 'vessel';
 INSERT INTO Users (ItemStamp, FirstName, LastName, Position, Login, Password, AccessLevel, Verified, Suspended)
 VALUES ('U0001', 'Ship', 'Master', 'Master', 'master', 'master', '9', 1, 0);
 EOF
 	} | sqlite3 "$run/data/IXNOVO.sqlite"
-	{ part "VESSEL DATABASE"; echo "INSERT INTO Status (DBOwner, DBVersion) VALUES ('VSL01', '8.2');"; } | sqlite3 "$run/data/VSL01.sqlite"
+	{ part "VESSEL DATABASE"; echo "INSERT INTO Status (DBOwner, DBVersion) VALUES ('VSL001', '8.2');"; } | sqlite3 "$run/data/VSL001.sqlite"
 fi
 
 # MariaDB on 127.0.0.1, with the web users database.
@@ -49,6 +50,9 @@ if [ -n "${fresh:-}" ]; then
 	  echo "GRANT ALL ON vousers.* TO 'ixnovo'@'127.0.0.1'; USE vousers;"; part "MYSQL WEB DATABASE"; } |
 		mariadb --socket="$run/mysqld.sock" -u root
 fi
+
+# SMTP and POP3 on 127.0.0.1, one mailbox: vessel / vessel.
+servers="$servers $(./mail-server.sh "$run")"
 
 # The FTP server, with the version file that the program checks at its start.
 (cd 001_Evvotra/server && mkdir -p logs ftproot && MONO_IOMAP=all exec mono "$root/out/Evvotra/Evvotra.exe" 21 EvvotraServer.xml) &
@@ -67,6 +71,7 @@ key connectionstrings CS_VESSELSDB "Data Source=localhost;Initial Catalog=IXNOVO
 key serversql ServerName localhost Login sa Password ixnovo
 key directories AppDirectory "$root/out/IXNOVO/"
 key serverftp ServerName localhost Login ixnovo Password ixnovo UsersRoot "" UpgradeRoot ""
+HOME="$run/home" cert-sync --quiet --user "$run/mail-server/tls.pem" >/dev/null
 key servermysql ServerName 127.0.0.1 Login ixnovo Password ixnovo Port 3306 TimeOut 30 Users vousers
 
 cd "$run"

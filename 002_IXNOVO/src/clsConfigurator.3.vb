@@ -146,7 +146,7 @@ Partial Public Class clsConfigurator
                                     ' strings. It runs only when every port delete and load
                                     ' succeeded. After DoneWithErrors, no vessel database is
                                     ' touched.
-                                    ConvertPortsCodes(frmZALVINIA.ZALVINIA.Vessels().ElementAt(k).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.Vessels().ElementAt(k).Value.VesselsConnectionString)
+                                    ConvertPortsCodes(frmZALVINIA.ZALVINIA.Vessels.ElementAt(k).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.Vessels.ElementAt(k).Value.VesselsConnectionString)
                                 Next
                             Else
                                 varConfigurationResults.PortsResult = enuConfigurationResults.DoneWithErrors

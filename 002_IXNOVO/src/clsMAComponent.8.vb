@@ -560,7 +560,7 @@ Partial Public Class clsMAComponent
                     ' export entry.
                     If ToExport = True Then
                         Dim oExportLogger As New clsExportLogger("_clsExMAComponent", _ItemStamp, "E", VesselDBSystem, _ConnectionString, "", "", "")
-                        oExportLogger.UpdateNewEntry()
+                        oExportLogger.UpdateNewEntry(False)
                     End If
 
                     Return i

@@ -671,6 +671,213 @@ Partial Public Class clsSynchronizer
 
 #End Region
 
+#Region "Export and import files"
+    ''' <summary>
+    ''' Packs every entry of ExportLoggersCollection into the next synchronization file, named like the
+    ''' files GenerateExportLog and funCheckNoGap read: vessel prefix, "-", the 5-digit update number
+    ''' and ".vu" from a ship or ".ou" from the office. Each record holds the entry's own fields and
+    ''' the fields of the row it names, read through the _clsEx class of its TableName. The file is
+    ''' compressed (".vuz"/".ouz"), copied to the export folder and each entry is marked with its
+    ''' name. Returns 1 when generated, 0 with nothing to export and -1 on failure.
+    ''' </summary>
+    Public Function GenerateExportFile() As Int32
+        If ExportLoggersCollection.Count = 0 Then Return 0
+        Select Case frmZALVINIA.ZALVINIA.DBSystem
+            Case "Ship"
+                _SyncFileName = Vessel.VesselPrefix & "-" & NumExtender((Vessel.VesselStatus.LastUpdateGenerated + 1).ToString, 5) & ".vu"
+            Case "Office"
+                _SyncFileName = Vessel.VesselPrefix & "-" & NumExtender((Vessel.VesselStatus.LastUpdateGenerated + 1).ToString, 5) & ".ou"
+            Case Else
+                Return -1
+        End Select
+        _SyncFileNameCompressed = _SyncFileName & "z"
+        Try
+            Using SyncBinaryFileWriter As New IO.BinaryWriter(New IO.FileStream(_SyncTempFilePath & _SyncFileName, IO.FileMode.Create))
+                SyncBinaryFileWriter.Write(Date.Now.ToString)
+                SyncBinaryFileWriter.Write(Vessel.VesselPrefix)
+                For Each ExportLogger As clsExportLogger In ExportLoggersCollection.Values
+                    SyncBinaryFileWriter.Write(Chr(135) & Chr(135) & ExportLogger.TableName)
+                    SyncBinaryFileWriter.Write(Chr(135) & Chr(134) & ExportLogger.Operation)
+                    For Each LoggerField As String In New String() {"ItemStamp", "TimeStamp", "TableItemStamp", "SupportData", "DBSystem"}
+                        SyncBinaryFileWriter.Write(Chr(134) & Chr(135) & LoggerField)
+                        SyncBinaryFileWriter.Write(funSyncText(CallByName(ExportLogger, LoggerField, CallType.Get)))
+                    Next
+                    Dim Row As Object = funNewSyncRow(ExportLogger.TableName, ExportLogger.ItemStamp, ExportLogger.TableItemStamp)
+                    If Row IsNot Nothing Then
+                        For Each RowProperty As Reflection.PropertyInfo In funSyncProperties(Row.GetType)
+                            SyncBinaryFileWriter.Write(Chr(134) & Chr(134) & RowProperty.Name)
+                            SyncBinaryFileWriter.Write(funSyncText(RowProperty.GetValue(Row, Nothing)))
+                        Next
+                    End If
+                    SyncBinaryFileWriter.Write(Chr(135) & Chr(135) & Chr(135))
+                Next
+                SyncBinaryFileWriter.Write(Chr(135) & Chr(135) & Chr(135) & Chr(135))
+            End Using
+            With frmZALVINIA.zipCompressor
+                .CompressionLevel = Evvotra.ZIP.COMPRESS_LEVEL.ZIP_BEST
+                .Close()
+                .Create(_SyncTempFilePath & _SyncFileNameCompressed)
+                .AddFile(_SyncTempFilePath & _SyncFileName, _SyncFileName, AddressOf zipprogress, 0)
+                .Close()
+            End With
+            _SyncExportFileSize = New IO.FileInfo(_SyncTempFilePath & _SyncFileNameCompressed).Length
+            IO.File.Copy(_SyncTempFilePath & _SyncFileNameCompressed, _SyncExportFilePath & _SyncFileNameCompressed, True)
+            IO.File.Delete(_SyncTempFilePath & _SyncFileNameCompressed)
+            IO.File.Delete(_SyncTempFilePath & _SyncFileName)
+            For Each ExportLogger As clsExportLogger In ExportLoggersCollection.Values
+                ExportLogger.SyncFileName = _SyncFileNameCompressed
+                ExportLogger.UpdateEditEntry(False)
+            Next
+            If Not ExportFiles.ContainsKey(_SyncFileNameCompressed) Then ExportFiles.Add(_SyncFileNameCompressed, _SyncExportFilePath)
+            Return 1
+        Catch ex As Exception
+            frmZALVINIA.zipCompressor.Close()
+            Return -1
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Loads the files of ImportFiles, in name order, from the import folder: each record's entry is
+    ''' stored in the Export table and its row is written through the _clsEx class of its TableName
+    ''' (UpdateNew, UpdateEdit, UpdateDelete or UpdateUnDelete for the operations N, E, D and U), and
+    ''' the entry goes to ImportLoggersCollection for the log sent back. Files already loaded are
+    ''' skipped. The logs of ImportLogs mark the entries they list as synchronized. Returns the
+    ''' number of files loaded, or -1 when an update number is missing before a file.
+    ''' </summary>
+    Public Function LoadImportFiles() As Int32
+        Dim FilesLoaded As Int32 = 0
+        For Each ImportLog As String In ImportLogs.Keys
+            For Each SyncRecord As Dictionary(Of String, String) In funReadSyncFile(ImportLog)
+                If SyncRecord.ContainsKey(Chr(134) & Chr(134) & "ItemStamp") Then
+                    Dim SentLogger As New clsExportLogger(SyncRecord(Chr(134) & Chr(134) & "ItemStamp"), _ConnectionString)
+                    SentLogger.Synchronized = "Y"
+                    SentLogger.UpdateEditEntry(True)
+                End If
+            Next
+        Next
+        For Each ImportFile As String In ImportFiles.Keys
+            Select Case funCheckNoGap(ImportFile)
+                Case -1
+                    Return -1
+                Case 0
+                    Continue For
+            End Select
+            If funCheckFileLoaded(ImportFile) Then Continue For
+            For Each SyncRecord As Dictionary(Of String, String) In funReadSyncFile(ImportFile)
+                Dim ImportLogger As New clsExportLogger(SyncRecord("#Table"), "", SyncRecord("#Operation"), "", _ConnectionString)
+                For Each LoggerField As String In New String() {"ItemStamp", "TimeStamp", "TableItemStamp", "SupportData", "DBSystem"}
+                    If SyncRecord.ContainsKey(Chr(134) & Chr(135) & LoggerField) Then CallByName(ImportLogger, LoggerField, CallType.Let, funSyncValue(If(LoggerField = "TimeStamp", GetType(Date), GetType(String)), SyncRecord(Chr(134) & Chr(135) & LoggerField)))
+                Next
+                ImportLogger.SyncFileName = ImportFile
+                ImportLogger.UpdateNewEntry(True)
+                Dim Row As Object = funNewSyncRow(ImportLogger.TableName, ImportLogger.ItemStamp, "")
+                If Row Is Nothing Then
+                    ImportLogger.Synchronized = "Err"
+                    ImportLogger.SyncError = "-5"
+                    ImportLogger.UpdateEditEntry(False)
+                Else
+                    For Each RowProperty As Reflection.PropertyInfo In funSyncProperties(Row.GetType)
+                        If SyncRecord.ContainsKey(Chr(134) & Chr(134) & RowProperty.Name) Then RowProperty.SetValue(Row, funSyncValue(RowProperty.PropertyType, SyncRecord(Chr(134) & Chr(134) & RowProperty.Name)), Nothing)
+                    Next
+                    Select Case ImportLogger.Operation
+                        Case "N" : CallByName(Row, "UpdateNew", CallType.Method, ImportFile)
+                        Case "E" : CallByName(Row, "UpdateEdit", CallType.Method, ImportFile)
+                        Case "D" : CallByName(Row, "UpdateDelete", CallType.Method, ImportFile)
+                        Case "U" : CallByName(Row, "UpdateUnDelete", CallType.Method, ImportFile)
+                    End Select
+                End If
+                Dim LoadedLogger As New clsExportLogger(ImportLogger.ItemStamp, _ConnectionString)
+                ImportLoggersCollection(LoadedLogger.TimeStamp.ToString & LoadedLogger.TableName & LoadedLogger.ItemStamp) = LoadedLogger
+            Next
+            Vessel.VesselStatus.Refresh()
+            Vessel.VesselStatus.LastUpdateLoaded = CInt(ImportFile.Substring(7, 5))
+            Vessel.VesselStatus.LastUpdateLoadedDate = Date.Today
+            Vessel.VesselStatus.UpdateEdit()
+            FilesLoaded += 1
+        Next
+        Return FilesLoaded
+    End Function
+
+    ''' <summary>
+    ''' The records of a compressed synchronization file or log in the import folder, written as
+    ''' GenerateExportFile and GenerateExportLog write them: "#Table" and "#Operation", then each field
+    ''' under its marked name.
+    ''' </summary>
+    Private Function funReadSyncFile(ByVal FileNameCompressed As String) As List(Of Dictionary(Of String, String))
+        Dim SyncRecords As New List(Of Dictionary(Of String, String))
+        Dim FileName As String = FileNameCompressed.Substring(0, FileNameCompressed.Length - 1)
+        With frmZALVINIA.zipCompressor
+            .Close()
+            .Open(_SyncImportFilePath & FileNameCompressed)
+            .ExtractFile(Math.Max(.FindFile(FileName), 0), _SyncTempFilePath, FileName, AddressOf zipprogress, 0)
+            .Close()
+        End With
+        Using SyncBinaryFileReader As New IO.BinaryReader(New IO.FileStream(_SyncTempFilePath & FileName, IO.FileMode.Open))
+            SyncBinaryFileReader.ReadString()
+            SyncBinaryFileReader.ReadString()
+            Dim Marker As String = SyncBinaryFileReader.ReadString()
+            Do While Marker <> Chr(135) & Chr(135) & Chr(135) & Chr(135)
+                Dim SyncRecord As New Dictionary(Of String, String)
+                SyncRecord("#Table") = Marker.Substring(2)
+                SyncRecord("#Operation") = SyncBinaryFileReader.ReadString().Substring(2)
+                Marker = SyncBinaryFileReader.ReadString()
+                Do While Marker <> Chr(135) & Chr(135) & Chr(135)
+                    SyncRecord(Marker) = SyncBinaryFileReader.ReadString()
+                    Marker = SyncBinaryFileReader.ReadString()
+                Loop
+                SyncRecords.Add(SyncRecord)
+                Marker = SyncBinaryFileReader.ReadString()
+            Loop
+        End Using
+        IO.File.Delete(_SyncTempFilePath & FileName)
+        Return SyncRecords
+    End Function
+
+    ''' <summary>
+    ''' An instance of the _clsEx class named TableName: loaded by TableItemStamp when one is given,
+    ''' else a new row. Its constructor arguments are matched by name (export entry stamp, item stamp,
+    ''' vessel and vessels connection strings). Nothing when no such class exists.
+    ''' </summary>
+    Private Function funNewSyncRow(ByVal TableName As String, ByVal ExportLoggerItemStamp As String, ByVal TableItemStamp As String) As Object
+        Dim RowType As Type = GetType(clsSynchronizer).Assembly.GetType(GetType(clsSynchronizer).Namespace & "." & TableName)
+        If RowType Is Nothing Then Return Nothing
+        For Each RowConstructor As Reflection.ConstructorInfo In RowType.GetConstructors()
+            Dim Parameters() As Reflection.ParameterInfo = RowConstructor.GetParameters()
+            If Parameters.Length = 0 OrElse Parameters.Any(Function(x) x.ParameterType IsNot GetType(String)) Then Continue For
+            If Parameters.Any(Function(x) x.Name = "ItemStamp") <> (TableItemStamp <> "") OrElse Parameters(0).Name <> "ExportLoggerItemStamp" Then Continue For
+            Dim Arguments(Parameters.Length - 1) As Object
+            For i As Integer = 0 To Parameters.Length - 1
+                Select Case True
+                    Case Parameters(i).Name = "ExportLoggerItemStamp" : Arguments(i) = ExportLoggerItemStamp
+                    Case Parameters(i).Name = "ItemStamp" : Arguments(i) = TableItemStamp
+                    Case Parameters(i).Name.Contains("Vessels") : Arguments(i) = _VesselsConnectionString
+                    Case Else : Arguments(i) = _ConnectionString
+                End Select
+            Next
+            Return RowConstructor.Invoke(Arguments)
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The row fields carried in a synchronization file: public read-write properties of simple
+    ''' type, other than the export entry stamp and the connection strings.
+    ''' </summary>
+    Private Function funSyncProperties(ByVal RowType As Type) As IEnumerable(Of Reflection.PropertyInfo)
+        Return RowType.GetProperties().Where(Function(x) x.CanRead AndAlso x.CanWrite AndAlso x.GetIndexParameters().Length = 0 AndAlso (x.PropertyType.IsPrimitive OrElse x.PropertyType Is GetType(String) OrElse x.PropertyType Is GetType(Date)) AndAlso x.Name <> "ExportLoggerItemStamp" AndAlso Not x.Name.Contains("ConnectionString"))
+    End Function
+
+    Private Function funSyncText(ByVal Value As Object) As String
+        If TypeOf Value Is Date Then Return CDate(Value).ToString("o")
+        Return Convert.ToString(Value, Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    Private Function funSyncValue(ByVal ValueType As Type, ByVal Text As String) As Object
+        If ValueType Is GetType(Date) Then Return Date.Parse(Text, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.RoundtripKind)
+        Return Convert.ChangeType(Text, ValueType, Globalization.CultureInfo.InvariantCulture)
+    End Function
+#End Region
+
 #Region "IDisposable Support"
 
     ' IDisposable

@@ -141,7 +141,7 @@ Public Class ctrlEventControl
                         Cursor.Current = Cursors.WaitCursor
                         ' This Text is also the lookup key in the Else branch. Both must build it
                         ' the same way, from VesselName plus " - document's manager".
-                        Dim formDocumentsManager As New frmDocumentsManager With {.MdiParent = frmZALVINIA, .Text = .VesselName & " - document's manager"}
+                        Dim formDocumentsManager As New frmDocumentsManager With {.MdiParent = frmZALVINIA, .Text = InfoPanelEvent.VesselName & " - document's manager"}
                         formDocumentsManager.Vessel.LoadByIMONumber(.VesselIMONo)
                         ' The window is shown before the document is selected in it.
                         formDocumentsManager.flagOpenFrom = "AlertControl"
@@ -192,7 +192,7 @@ Public Class ctrlEventControl
                     If flgIsOpen = True Then
                         Dim formerCursor As Cursor = Cursor.Current
                         Cursor.Current = Cursors.WaitCursor
-                        Dim formDocumentsManager As New frmDocumentsManager With {.MdiParent = frmZALVINIA, .Text = .VesselName & " - document's manager"}
+                        Dim formDocumentsManager As New frmDocumentsManager With {.MdiParent = frmZALVINIA, .Text = InfoPanelEvent.VesselName & " - document's manager"}
                         formDocumentsManager.Vessel.LoadByIMONumber(.VesselIMONo)
                         formDocumentsManager.flagOpenFrom = "AlertControl"
                         formDocumentsManager.Show()
@@ -272,7 +272,7 @@ Public Class ctrlEventControl
                     If flgIsOpen = True Then
                         Dim formerCursor As Cursor = Cursor.Current
                         Cursor.Current = Cursors.WaitCursor
-                        Dim formDocumentsManager As New frmDocumentsManager With {.MdiParent = frmZALVINIA, .Text = .VesselName & " - document's manager"}
+                        Dim formDocumentsManager As New frmDocumentsManager With {.MdiParent = frmZALVINIA, .Text = InfoPanelEvent.VesselName & " - document's manager"}
                         formDocumentsManager.Vessel.LoadByIMONumber(.VesselIMONo)
                         formDocumentsManager.flagOpenFrom = "AlertControl"
                         formDocumentsManager.Show()

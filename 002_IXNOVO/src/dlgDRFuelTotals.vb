@@ -42,7 +42,7 @@ Public Class dlgDRFuelTotals
     End Sub
 
     Private Sub dlgDRFuelTotals_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim CurrGraphicsScale As Drawing.Graphics
+        Dim CurrGraphicsScale As System.Drawing.Graphics
         CurrGraphicsScale = CreateGraphics()
 
         ' At 96 DPI the designer sizes are kept and only the value labels turn bold. At any other
@@ -96,7 +96,7 @@ Public Class dlgDRFuelTotals
         lblFinalDate.Text = DateFinal.ToString
         lblDepartureHour.Text = strDepartureHour
         lblDailyReportNumber.Text = strDRNumber
-        Dim CurrGraphicsScale As Drawing.Graphics
+        Dim CurrGraphicsScale As System.Drawing.Graphics
         CurrGraphicsScale = CreateGraphics()
         ' Clearing first keeps a repeated refresh from adding the rows twice.
         dbgFuelTotal.Rows.Clear()

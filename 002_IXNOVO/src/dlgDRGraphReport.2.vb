@@ -45,7 +45,7 @@ Partial Public Class dlgDRGraphReport
     Private Sub btnHelp_Click(sender As System.Object, e As System.EventArgs) Handles btnHelp.Click
         Select Case frmZALVINIA.ZALVINIA.HelpFilesViewer
             Case "Help viewer"
-                If frmZALVINIA.ZALVINIA.ManageFrame(enmAction:="Open", enmDesiredFrame:="Help", enmDefaultReaction:=1, enmDefaultState:="View") Then
+                If frmZALVINIA.ZALVINIA.ManageFrame("Open", "Help", 1, "View") Then
                     Dim myfrmHelpDialog As New frmHelp
                     myfrmHelpDialog.HelpDirectoryOnLine = "http://www." & frmZALVINIA.ZALVINIA.HelpDirectoryOnLine & "/"
                     myfrmHelpDialog.HelpDirectoryLocal = frmZALVINIA.ZALVINIA.HelpDirectoryLocal

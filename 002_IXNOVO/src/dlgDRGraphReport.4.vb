@@ -480,4 +480,100 @@ Partial Public Class dlgDRGraphReport
 
     End Sub
 
+    ''' <summary>
+    ''' Builds the graph data of the chosen source (F fuels, O oils, C cargos, E EEOI) and shows it
+    ''' as a report: each checked operation of each selected item is one chart series of its
+    ''' X_Value points. Returns 1 when the preview is shown, 0 when the data could not be built.
+    ''' </summary>
+    Private Function funExportToGraphReport() As Integer
+        Dim Operations As New List(Of String)
+        For Each Item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In If(flagDataSource = "C", cmbOperationsC, cmbOperationsFO).Properties.Items
+            If Item.CheckState = CheckState.Checked Then Operations.Add(Item.Value.ToString)
+        Next
+        Dim ChartSeries As New List(Of DevExpress.XtraCharts.Series)
+        Try
+            Select Case flagDataSource
+                Case "F"
+                    With Vessel.VesselStatus
+                        Dim FuelsReport As New clsFuelsGraphReport(colFuelsCollection, colMastersCollection, Operations.Contains("Consumption"), Operations.Contains("Delivery"), datDateBegin, datDateEnd, strSubrangeFrom, strSubrangeTo, flagSubrangeResult, flagGroupingResult, flagCompareResult, chkNormalizeFuelsConsumption.Checked, chkFuelSummary.Checked, chkStandardRoundtripsOnly.Checked, .StandardDistance, .StandardTime, .StandardDistancePercent, .StandardTimePercent, Vessel.DatabaseConnectionString)
+                        For Each Serie As clsFuelGraphSerie In FuelsReport.FuelsGraphSeries.Values
+                            If Operations.Contains("Consumption") Then ChartSeries.Add(funGraphSerie(Serie.FuelName & " consumption", Serie.FuelGraphPoints, If(chkNormalizeFuelsConsumption.Checked, "Y_ValueConsumptionSurveyedNormalized", "Y_ValueConsumption")))
+                            If Operations.Contains("Delivery") Then ChartSeries.Add(funGraphSerie(Serie.FuelName & " delivery", Serie.FuelGraphPoints, "Y_ValueDelivery"))
+                            If chkEncloseDistance.Checked Then ChartSeries.Add(funGraphSerie(Serie.FuelName & " distance", Serie.FuelGraphPoints, "Y_ValueDistanceGone"))
+                            If chkEncloseWeatherFactor.Checked Then ChartSeries.Add(funGraphSerie(Serie.FuelName & " weather factor", Serie.FuelGraphPoints, "Y_ValueWeatherFactor"))
+                        Next
+                    End With
+                Case "O"
+                    Dim OilsReport As New clsOilsGraphReport(colOilsCollection, colMastersCollection, Operations.Contains("Consumption"), Operations.Contains("Delivery"), datDateBegin, datDateEnd, strSubrangeFrom, strSubrangeTo, flagSubrangeResult, flagGroupingResult, flagCompareResult, Vessel.DatabaseConnectionString)
+                    For Each Serie As clsOilGraphSerie In OilsReport.OilsGraphSeries.Values
+                        If Operations.Contains("Consumption") Then ChartSeries.Add(funGraphSerie(Serie.OilName & " consumption", Serie.OilGraphPoints, "Y_ValueConsumption"))
+                        If Operations.Contains("Delivery") Then ChartSeries.Add(funGraphSerie(Serie.OilName & " delivery", Serie.OilGraphPoints, "Y_ValueDelivery"))
+                    Next
+                Case "C"
+                    Dim CargosReport As New clsCargosGraphReport(colCargosCollection, colMastersCollection, colPortsCollection, Operations.Contains("Discharging"), Operations.Contains("Loading"), datDateBegin, datDateEnd, strSubrangeFrom, strSubrangeTo, flagSubrangeResult, flagGroupingResult, flagCompareResult, Vessel.DatabaseConnectionString)
+                    For Each Serie As clsCargoGraphSerie In CargosReport.CargosGraphSeries.Values
+                        If Operations.Contains("Discharging") Then ChartSeries.Add(funGraphSerie(Serie.CargoName & " discharging", Serie.CargoGraphPoints, "Y_ValueDischarging"))
+                        If Operations.Contains("Loading") Then ChartSeries.Add(funGraphSerie(Serie.CargoName & " loading", Serie.CargoGraphPoints, "Y_ValueLoading"))
+                    Next
+                Case "E"
+                    Dim EEOIReport As New clsEEOIGraphReport(Vessel, colFuelsCollection, colMastersCollection, datDateBegin, datDateEnd, strSubrangeFrom, strSubrangeTo, flagSubrangeResult, flagGroupingResult, flagCompareResult, Vessel.DatabaseConnectionString)
+                    ChartSeries.Add(funGraphSerie("EEOI", EEOIReport.EEOIGraphSeries.EEOIGraphPoints, "Y_ValueEEOI"))
+                Case Else
+                    Return 0
+            End Select
+        Catch ex As Exception
+            Return 0
+        End Try
+
+        Dim GraphReport As New repGraphReport
+        Dim GraphSubreport As DevExpress.XtraReports.UI.XtraReport
+        Dim GraphChart As DevExpress.XtraReports.UI.XRChart
+        If chkRegressionLine.Checked Then
+            Dim SubRegress As New repGraphReportSubRegress : GraphSubreport = SubRegress : GraphChart = SubRegress.chartGraph
+        ElseIf chkEncloseDistance.Checked Or chkEncloseWeatherFactor.Checked Then
+            Dim Sub2Yaxies As New repGraphReportSub2Yaxies : GraphSubreport = Sub2Yaxies : GraphChart = Sub2Yaxies.chartGraph
+        ElseIf cmbGraphType.Text = "Bars 3D" Then
+            Dim SubBars3D As New repGraphReportSubBars3D : GraphSubreport = SubBars3D : GraphChart = SubBars3D.chartGraph
+        ElseIf cmbGraphType.Text = "Bars 3D stacked" Then
+            Dim SubBars3DStacked As New repGraphReportSubBars3DStacked : GraphSubreport = SubBars3DStacked : GraphChart = SubBars3DStacked.chartGraph
+        Else
+            Dim SubNoRegress As New repGraphReportSubNoRegress : GraphSubreport = SubNoRegress : GraphChart = SubNoRegress.chartGraph
+        End If
+        GraphChart.Series.Clear()
+        GraphChart.Series.AddRange(ChartSeries)
+
+        With GraphReport
+            .detlblHeader.Text = txtmemHeader.Text
+            .detlblComments.Text = txtmemComments.Text
+            .detcelVesselName.Text = Vessel.VesselName
+            .detcelVesselPrefix.Text = Vessel.VesselPrefix
+            .detcellDateFrom.Text = datDateBegin.ToShortDateString
+            .detcelDateTo.Text = datDateEnd.ToShortDateString
+            .detcelSubrangeFromTo.Text = If(flagSubrangeResult = "-none-", "-none-", flagSubrangeResult & ": " & strSubrangeFrom & " - " & strSubrangeTo)
+            .detcelGrouping.Text = flagGroupingResult
+            .detcelValueCompare.Text = flagCompareResult
+            .detcelDataKind.Text = radgroupDataSource.Properties.Items(radgroupDataSource.SelectedIndex).Description
+            .detcelOperations.Text = String.Join(", ", Operations)
+            .detcelNormalize.Text = If(chkNormalizeFuelsConsumption.Checked, "Yes", "No")
+            .detcelPorts.Text = String.Join(", ", colPortsCollection)
+            .subreportGraph.ReportSource = GraphSubreport
+            .CreateDocument()
+        End With
+        Dim Printer As New DevExpress.XtraReports.UI.ReportPrintTool(GraphReport)
+        Printer.ShowRibbonPreview()
+        Return 1
+    End Function
+
+    ''' <summary>
+    ''' One chart series named SerieName from the graph points, each point giving its X_Value and the
+    ''' value of the property named ValueName.
+    ''' </summary>
+    Private Function funGraphSerie(ByVal SerieName As String, ByVal GraphPoints As ArrayList, ByVal ValueName As String) As DevExpress.XtraCharts.Series
+        Dim ChartSerie As New DevExpress.XtraCharts.Series(SerieName, If(cmbGraphType.Text.StartsWith("Lines"), DevExpress.XtraCharts.ViewType.Line, DevExpress.XtraCharts.ViewType.Bar))
+        For Each GraphPoint As Object In GraphPoints
+            ChartSerie.Points.Add(New DevExpress.XtraCharts.SeriesPoint(GraphPoint.X_Value, New Double() {CDbl(CallByName(GraphPoint, ValueName, CallType.Get))}))
+        Next
+        Return ChartSerie
+    End Function
+
 End Class

@@ -74,4 +74,26 @@ Partial Public Class dlgJobNewEdit
     Public WorkOrderHeaderNew As clsWOWorkOrderHeader
     Public WorkOrderItemNew As clsWOWorkOrderItem
 
+    Public Sub New(ByRef relJobEdited As clsMAJob, ByVal relVessel As clsVessel, ByVal relOpenMode As String, ByVal relOpenFrom As String)
+        flagLoadingData = True
+        InitializeComponent()
+        flagCanClose = False
+        Vessel = relVessel
+        JobEdited = relJobEdited
+        flagOpenMode = relOpenMode
+        flagOpenFrom = relOpenFrom
+        ' As in RefreshData: in Edit mode the ghost is a second copy of the job, otherwise an empty job.
+        If flagOpenMode = "Edit" Then
+            JobEditedGhost = New clsMAJob(JobEdited.ItemStamp, Vessel.DatabaseConnectionString, Vessel.VesselsConnectionString, True)
+        Else
+            JobEditedGhost = New clsMAJob(Vessel.DatabaseConnectionString, Vessel.VesselsConnectionString, True, True)
+        End If
+        Select Case Vessel.VesselStatus.DBLanguage
+            Case "Polish"
+                SpellCheckerPOL.Culture = New Globalization.CultureInfo("pl-PL")
+            Case "English"
+                SpellCheckerPOL.Culture = New Globalization.CultureInfo("en-US")
+        End Select
+    End Sub
+
 End Class

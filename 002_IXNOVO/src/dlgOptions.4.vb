@@ -556,7 +556,7 @@ Partial Public Class dlgOptions
                 Try
                     ' CDate reads the text as a time under the current culture. "23:59" passes,
                     ' while "24:00" and "12:60" throw and are rejected.
-                    CDate(myTextBox.Text)
+                    Dim checkedTime As Date = CDate(myTextBox.Text)
                 Catch ex As Exception
                     cancel_event = True
                 End Try

@@ -406,7 +406,7 @@ Partial Public Class dlgRequisitionOrderNewEdit
         ' Integer.MinValue is the grid's invalid row handle, meaning no focused row. In that case
         ' both selection stamps are cleared, so the components manager is not called below.
         If gviewMainViewRequisitionOrderItems.GetFocusedDataSourceRowIndex <> Integer.MinValue Then
-            Dim Part As New clsMAComponent(RequisitionOrderHeaderEdited.RequisitionOrderItems.Item(gviewMainViewRequisitionOrderItems.GetFocusedDataSourceRowIndex).ComponentNumber, Vessel.DatabaseConnectionString, , Vessel.VesselsConnectionString, Vessel.VesselStatus.dbLanguage)
+            Dim Part As New clsMAComponent(RequisitionOrderHeaderEdited.RequisitionOrderItems.Item(gviewMainViewRequisitionOrderItems.GetFocusedDataSourceRowIndex).ComponentNumber, Vessel.DatabaseConnectionString, False, Vessel.VesselsConnectionString, Vessel.VesselStatus.dbLanguage)
             flagSelectedPartItemStamp = Part.ItemStamp
             flagSelectedPartComponentNumber = Part.ComponentNumberOwner
         Else

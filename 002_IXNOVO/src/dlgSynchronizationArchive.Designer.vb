@@ -136,7 +136,7 @@ Partial Class dlgSynchronizationArchive
         '
         'ClsExportLoggerBindingSource
         '
-        Me.ClsExportLoggerBindingSource.DataSource = GetType(IXNOVO.ExportImport.clsExportLogger)
+        Me.ClsExportLoggerBindingSource.DataSource = GetType(IXNOVO.clsExportLogger)
         '
         'SeparatorControl1
         '

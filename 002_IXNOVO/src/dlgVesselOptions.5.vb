@@ -154,6 +154,45 @@ Partial Public Class dlgVesselOptions
 
     End Sub
 
+    ''' <summary>
+    ''' Reads the first sheet of the automation file from row 2 down to the first empty cell in column
+    ''' A: column A is the automation code and column B its description. Codes not yet listed are
+    ''' added; the number added is shown and returned.
+    ''' </summary>
+    Private Function funImportAutomation(ByVal FileName As String) As Integer
+        Dim xlApp As Object = Nothing
+        Dim xlWorkBook, xlWorkSheet As Object
+        Dim CountCodesCreated As Integer = 0
+        Try
+            xlApp = CreateObject("Excel.Application")
+            xlWorkBook = xlApp.Workbooks.Open(FileName, , True)
+            xlWorkSheet = xlWorkBook.Worksheets(1)
+            Dim i As Integer = 2
+            While IsNothing(xlWorkSheet.Range("A" & i.ToString).Value) = False AndAlso xlWorkSheet.Range("A" & i.ToString).Value.ToString.Trim <> ""
+                Dim AutomationCode As New clsMAAutomationCode(Vessel.VesselsConnectionString)
+                AutomationCode.AutomationCode = xlWorkSheet.Range("A" & i.ToString).Value.ToString.Trim
+                If IsNothing(xlWorkSheet.Range("B" & i.ToString).Value) = False Then AutomationCode.AutomationCodeDescription = xlWorkSheet.Range("B" & i.ToString).Value.ToString
+                If AutomationCode.IsAutomationCode(AutomationCode.AutomationCode, Vessel.VesselsConnectionString) = False Then
+                    If AutomationCode.UpdateNew() = 1 Then CountCodesCreated = CountCodesCreated + 1
+                End If
+                i = i + 1
+            End While
+            xlWorkBook.saved = True
+            xlWorkBook.close()
+            xlApp.Quit()
+        Catch ex As Exception
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Try
+                xlApp.Quit()
+            Catch exQuit As Exception
+            End Try
+        End Try
+        xlApp = Nothing
+        GC.Collect()
+        DevExpress.XtraEditors.XtraMessageBox.Show("Automation codes added: " & CountCodesCreated.ToString)
+        Return CountCodesCreated
+    End Function
+
     Private Sub cbtResetJobs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtResetJobs.Click
         Dim JobsCount As Integer = 0
         Dim JobsCountReset As Integer = 0

@@ -172,9 +172,9 @@ Partial Public Class frmAutomationReport
         End With
 
         Select Case ColorLimits
-            Case "G" : Return Drawing.Color.Green
-            Case "O" : Return Drawing.Color.Orange
-            Case "R" : Return Drawing.Color.Red
+            Case "G" : Return System.Drawing.Color.Green
+            Case "O" : Return System.Drawing.Color.Orange
+            Case "R" : Return System.Drawing.Color.Red
         End Select
     End Function
     Private Sub procViewJob()

@@ -173,7 +173,7 @@ Public Class frmAutosynchronizer
         AutosynchronizationTable.Clear()
         ' Builds slots at start time plus n periods, for n = 0 to 24. Start "06:15" with period 4
         ' gives 06:15, 10:15, 14:15, 18:15 and 22:15.
-        For Hour = 0 To 24
+        For Hour As Integer = 0 To 24
             T = Datum.AddHours(CDbl(frmZALVINIA.ZALVINIA.AutosynchronizationStartTime.Substring(0, 2)))
             T = T.AddHours(Hour * frmZALVINIA.ZALVINIA.AutosynchronizationPeriod)
             T = T.AddMinutes(CDbl(frmZALVINIA.ZALVINIA.AutosynchronizationStartTime.Substring(3, 2)))

@@ -77,24 +77,24 @@ Public Class frmDevicesManager
         ' Fonts are scaled back toward 96 DPI. For example, at 120 DPI a 9 pt form font becomes 9
         ' × 96 / 120 = 7.2 pt.
         If (g.DpiX <> RESOLUTIONBASE) Then
-            Me.Font = New Drawing.Font(Me.Font.FontFamily, Me.Font.Size * RESOLUTIONBASE / g.DpiX)
+            Me.Font = New System.Drawing.Font(Me.Font.FontFamily, Me.Font.Size * RESOLUTIONBASE / g.DpiX)
 
-            popmnuDevices.Font = New Drawing.Font(popmnuDevices.Font.FontFamily, popmnuDevices.Font.Size * RESOLUTIONBASE / g.DpiX)
+            popmnuDevices.Font = New System.Drawing.Font(popmnuDevices.Font.FontFamily, popmnuDevices.Font.Size * RESOLUTIONBASE / g.DpiX)
 
             ' These controls divide by 100 rather than 96, so at 120 DPI a 9 pt font becomes 7.5
             ' pt.
-            gboxX.AppearanceCaption.Font = New Drawing.Font(gboxX.AppearanceCaption.Font.FontFamily, gboxX.AppearanceCaption.Font.Size * 100 / g.DpiX)
-            cbtNew.Font = New Drawing.Font(cbtNew.Font.FontFamily, cbtNew.Font.Size * 100 / g.DpiX)
-            cbtEdit.Font = New Drawing.Font(cbtEdit.Font.FontFamily, cbtEdit.Font.Size * 100 / g.DpiX)
-            cbtDelete.Font = New Drawing.Font(cbtDelete.Font.FontFamily, cbtDelete.Font.Size * 100 / g.DpiX)
-            cbtView.Font = New Drawing.Font(cbtView.Font.FontFamily, cbtView.Font.Size * 100 / g.DpiX)
-            cbtClose.Font = New Drawing.Font(cbtClose.Font.FontFamily, cbtClose.Font.Size * 100 / g.DpiX)
+            gboxX.AppearanceCaption.Font = New System.Drawing.Font(gboxX.AppearanceCaption.Font.FontFamily, gboxX.AppearanceCaption.Font.Size * 100 / g.DpiX)
+            cbtNew.Font = New System.Drawing.Font(cbtNew.Font.FontFamily, cbtNew.Font.Size * 100 / g.DpiX)
+            cbtEdit.Font = New System.Drawing.Font(cbtEdit.Font.FontFamily, cbtEdit.Font.Size * 100 / g.DpiX)
+            cbtDelete.Font = New System.Drawing.Font(cbtDelete.Font.FontFamily, cbtDelete.Font.Size * 100 / g.DpiX)
+            cbtView.Font = New System.Drawing.Font(cbtView.Font.FontFamily, cbtView.Font.Size * 100 / g.DpiX)
+            cbtClose.Font = New System.Drawing.Font(cbtClose.Font.FontFamily, cbtClose.Font.Size * 100 / g.DpiX)
 
-            gridDevices.Font = New Drawing.Font(gridDevices.Font.FontFamily, gridDevices.Font.Size * 100 / g.DpiX)
-            colDeviceTitle.AppearanceHeader.Font = New Drawing.Font(colDeviceTitle.AppearanceHeader.Font.FontFamily, colDeviceTitle.AppearanceHeader.Font.Size * 100 / g.DpiX)
-            colDeviceTitle.AppearanceCell.Font = New Drawing.Font(colDeviceTitle.AppearanceCell.Font.FontFamily, colDeviceTitle.AppearanceCell.Font.Size * 100 / g.DpiX)
-            colDeviceDescription.AppearanceHeader.Font = New Drawing.Font(colDeviceDescription.AppearanceHeader.Font.FontFamily, colDeviceDescription.AppearanceHeader.Font.Size * 100 / g.DpiX)
-            colDeviceDescription.AppearanceCell.Font = New Drawing.Font(colDeviceDescription.AppearanceCell.Font.FontFamily, colDeviceDescription.AppearanceCell.Font.Size * 100 / g.DpiX)
+            gridDevices.Font = New System.Drawing.Font(gridDevices.Font.FontFamily, gridDevices.Font.Size * 100 / g.DpiX)
+            colDeviceTitle.AppearanceHeader.Font = New System.Drawing.Font(colDeviceTitle.AppearanceHeader.Font.FontFamily, colDeviceTitle.AppearanceHeader.Font.Size * 100 / g.DpiX)
+            colDeviceTitle.AppearanceCell.Font = New System.Drawing.Font(colDeviceTitle.AppearanceCell.Font.FontFamily, colDeviceTitle.AppearanceCell.Font.Size * 100 / g.DpiX)
+            colDeviceDescription.AppearanceHeader.Font = New System.Drawing.Font(colDeviceDescription.AppearanceHeader.Font.FontFamily, colDeviceDescription.AppearanceHeader.Font.Size * 100 / g.DpiX)
+            colDeviceDescription.AppearanceCell.Font = New System.Drawing.Font(colDeviceDescription.AppearanceCell.Font.FontFamily, colDeviceDescription.AppearanceCell.Font.Size * 100 / g.DpiX)
         End If
 
         ' Sizing runs again here, after the font changes above.

@@ -22,8 +22,8 @@ Partial Public Class frmLogReports
     Dim SelectedReportComponentNumber As String = ""
     Dim SelectedReportJobItemStamp As String = ""
 
-    Dim strRtfHeader As String = ""
-    Dim strRtfFooter As String = ""
+    Public strRtfHeader As String = ""
+    Public strRtfFooter As String = ""
 
     ''' <summary>
     ''' The starting filter is "All", matching the whole log the first constructor loads.

@@ -371,7 +371,7 @@ Partial Public Class frmTasksManager
     Private Sub procNewTask()
         ' ManageFrame returns whether another instance of the dialog frame could be opened. When
         ' it returns False, only the message below is shown.
-        Dim frameOpened As Boolean = frmZALVINIA.ZALVINIA.ManageFrame("Open", "TADLGSerie", clsZALVINIA.giFramePriorys.flPrior1RelationClosedItems, "New")
+        Dim frameOpened As Boolean = frmZALVINIA.ZALVINIA.ManageFrame("Open", "TADLGSerie", 1, "New")
 
         ' The three grid keys are added only for the first instance while the collection is empty.
         ' Later opens reuse the existing entries instead of adding them again.

@@ -248,7 +248,7 @@ Partial Public Class frmTasksManager
 
         Else
             If flagIsRemoteSelect Then
-                advgridvMainView.Appearance.FocusedRow.BackColor = Drawing.Color.Orange
+                advgridvMainView.Appearance.FocusedRow.BackColor = System.Drawing.Color.Orange
                 If e.RowHandle >= 0 Then '     Assign the intellisense class 
                     ' Linear search by ItemStamp. If nothing matches, TAListItem keeps its
                     ' previous value.
@@ -327,14 +327,14 @@ Partial Public Class frmTasksManager
         ' A task is overdue when it finished before today and is not complete. For example, a
         ' finish date of yesterday with Progress 0.5 is drawn red.
         If e.FinishDate < Date.Today AndAlso e.Progress < 1 Then
-            e.Appearance.BackColor = Drawing.Color.Red
-            e.Appearance.ProgressColor = Drawing.Color.DarkRed
+            e.Appearance.BackColor = System.Drawing.Color.Red
+            e.Appearance.ProgressColor = System.Drawing.Color.DarkRed
         End If
         ' A complete task (Progress = 1) is drawn grey whatever its finish date. It can never also
         ' meet the overdue test above.
         If e.Progress = 1 Then
-            e.Appearance.BackColor = Drawing.Color.Gray
-            e.Appearance.ProgressColor = Drawing.Color.DarkGray
+            e.Appearance.BackColor = System.Drawing.Color.Gray
+            e.Appearance.ProgressColor = System.Drawing.Color.DarkGray
         End If
     End Sub
 

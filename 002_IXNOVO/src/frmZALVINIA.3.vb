@@ -13,67 +13,67 @@ Partial Public Class frmZALVINIA
 
     Public Sub RefreshData()
         With Me
-            If VesselsConnectionString <> "" Then
-                For i As Integer = 0 To Vessels.Count - 1
-                    If Vessels.ElementAt(i).Value.VesselStatus.SyncState = True Then
-                        If Vessels.ElementAt(i).Value.VesselStatus.SyncUser = User.UserSignature Then
-                            Vessels.ElementAt(i).Value.VesselStatus.SyncState = False
-                            Vessels.ElementAt(i).Value.VesselStatus.SyncUser = ""
-                            Vessels.ElementAt(i).Value.VesselStatus.UpdateEdit()
-                            Vessels.ElementAt(i).Value.VesselStatus.Refresh()
+            If ZALVINIA.VesselsConnectionString <> "" Then
+                For i As Integer = 0 To ZALVINIA.Vessels.Count - 1
+                    If ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.SyncState = True Then
+                        If ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.SyncUser = ZALVINIA.User.UserSignature Then
+                            ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.SyncState = False
+                            ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.SyncUser = ""
+                            ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.UpdateEdit()
+                            ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.Refresh()
                         End If
                     End If
                 Next
                 .mnuCommonManagers.Enabled = True
                 .mnuTasksManagers.Enabled = True
-                .mnuSynchronization.Enabled = GetAccessGranted("frmZALVINIA", "mnuSynchronization", User.AccessLevel, VesselsConnectionString)
-                .mnuOptions.Enabled = GetAccessGranted("frmZALVINIA", "mnuOptions", User.AccessLevel, VesselsConnectionString)
-                .mnuRemoteManagement.Enabled = GetAccessGranted("frmZALVINIA", "mnuRemoteManagement", User.AccessLevel, VesselsConnectionString)
-                .mnuVessels.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageVessels", User.AccessLevel, VesselsConnectionString)
+                .mnuSynchronization.Enabled = GetAccessGranted("frmZALVINIA", "mnuSynchronization", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
+                .mnuOptions.Enabled = GetAccessGranted("frmZALVINIA", "mnuOptions", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
+                .mnuRemoteManagement.Enabled = GetAccessGranted("frmZALVINIA", "mnuRemoteManagement", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
+                .mnuVessels.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageVessels", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 '****************************************************************
                 .mnuPositions.Enabled = GetAccessGranted("frmZALVINIA", "mnuManagePositions",
-                                                         User.AccessLevel, VesselsConnectionString)
+                                                         ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 '****************************************************************
-                .mnuPorts.Enabled = GetAccessGranted("frmZALVINIA", "mnuManagePorts", User.AccessLevel, VesselsConnectionString)
-                .mnuUsers.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageUsers", User.AccessLevel, VesselsConnectionString)
+                .mnuPorts.Enabled = GetAccessGranted("frmZALVINIA", "mnuManagePorts", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
+                .mnuUsers.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageUsers", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 '****************************************************************
-                .mnuAccessDetails.Enabled = GetAccessGranted("frmZALVINIA", "mnuAccessDetails", User.AccessLevel, VesselsConnectionString)
+                .mnuAccessDetails.Enabled = GetAccessGranted("frmZALVINIA", "mnuAccessDetails", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 '****************************************************************
-                .mnuDocumentsGroupsManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageDocumentsGroups", User.AccessLevel, VesselsConnectionString)
+                .mnuDocumentsGroupsManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageDocumentsGroups", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 '**************************************************************************
                 .mnuDocumentsLocations.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageDocumentsLocations",
-                                                         User.AccessLevel, VesselsConnectionString)
+                                                         ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 '**************************************************************************
-                .mnuTasksScenariosManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageTasksScenarios", User.AccessLevel, VesselsConnectionString)
-                .mnuTasksLayoutsManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageTasksLayouts", User.AccessLevel, VesselsConnectionString)
-                .mnuTasksGroupsManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageTasksGroups", User.AccessLevel, VesselsConnectionString)
+                .mnuTasksScenariosManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageTasksScenarios", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
+                .mnuTasksLayoutsManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageTasksLayouts", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
+                .mnuTasksGroupsManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuManageTasksGroups", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
 
-                .mnuOptimizer.Enabled = GetAccessGranted("frmZALVINIA", "mnuOptimizer", User.AccessLevel, VesselsConnectionString)
+                .mnuOptimizer.Enabled = GetAccessGranted("frmZALVINIA", "mnuOptimizer", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 '****************************************************************
-                .mnuNewEvents.Enabled = GetAccessGranted("frmZALVINIA", "mnuNewEvents", User.AccessLevel, VesselsConnectionString)
+                .mnuNewEvents.Enabled = GetAccessGranted("frmZALVINIA", "mnuNewEvents", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 '****************************************************************
-                .mnuConfigurationManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuConfigurationManager", User.AccessLevel, VesselsConnectionString)
-                .mnuComponents.Enabled = GetAccessGranted("frmZALVINIA", "mnuComponents", User.AccessLevel, VesselsConnectionString)
-                .mnuDailyReports.Enabled = GetAccessGranted("frmZALVINIA", "mnuDailyReports", User.AccessLevel, VesselsConnectionString)
-                .mnuDocuments.Enabled = GetAccessGranted("frmZALVINIA", "mnuDocuments", User.AccessLevel, VesselsConnectionString)
-                .mnuTasks.Enabled = GetAccessGranted("frmZALVINIA", "mnuTasks", User.AccessLevel, VesselsConnectionString)
+                .mnuConfigurationManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuConfigurationManager", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
+                .mnuComponents.Enabled = GetAccessGranted("frmZALVINIA", "mnuComponents", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
+                .mnuDailyReports.Enabled = GetAccessGranted("frmZALVINIA", "mnuDailyReports", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
+                .mnuDocuments.Enabled = GetAccessGranted("frmZALVINIA", "mnuDocuments", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
+                .mnuTasks.Enabled = GetAccessGranted("frmZALVINIA", "mnuTasks", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 '****************************************************************
 
-                .mnuConsumablesManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuConsumablesManager", User.AccessLevel, VesselsConnectionString)
+                .mnuConsumablesManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuConsumablesManager", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 .mnuConsumablesGroupsManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuConsumablesGroupsManager",
-                                                                        User.AccessLevel, VesselsConnectionString)
+                                                                        ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 .mnuGeneralDepartmentsManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuGeneralDepartmentsManager",
-                                                                        User.AccessLevel, VesselsConnectionString)
+                                                                        ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
 
                 '****************************************************************
 
-                .mnuDevicesManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuDevicesManager", User.AccessLevel, VesselsConnectionString)
+                .mnuDevicesManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuDevicesManager", ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 .mnuComponentsTypesManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuComponentsTypesManager",
-                                                                        User.AccessLevel, VesselsConnectionString)
+                                                                        ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 .mnuAutomationCodesManager.Enabled = GetAccessGranted("frmZALVINIA", "mnuAutomationCodesManager",
-                                                                        User.AccessLevel, VesselsConnectionString)
+                                                                        ZALVINIA.User.AccessLevel, ZALVINIA.VesselsConnectionString)
                 '****************************************************************
-                If User.AccessLevel = "9" Or User.AccessLevel = "8" Then
+                If ZALVINIA.User.AccessLevel = "9" Or ZALVINIA.User.AccessLevel = "8" Then
                     .mnuConfigurationManager.Enabled = True
                 End If
             Else
@@ -81,51 +81,51 @@ Partial Public Class frmZALVINIA
                 .mnuTasksManagers.Enabled = False
                 .mnuOptions.Enabled = True
             End If
-            .sbarStatus.Items.Item("itmUser").Text = User.UserSignature
-            .sbarStatus.Items.Item("itmServerName").Text = "Server: " & MsSQLServer
+            .sbarStatus.Items.Item("itmUser").Text = ZALVINIA.User.UserSignature
+            .sbarStatus.Items.Item("itmServerName").Text = "Server: " & ZALVINIA.MsSQLServer
 
-            .sbarStatus.Items.Item("itmDBSystem").Text = DBSystem & " - installation"
+            .sbarStatus.Items.Item("itmDBSystem").Text = ZALVINIA.DBSystem & " - installation"
 
             mnuSynchronization.DropDownItems.Clear()
-            For i As Integer = 0 To Vessels.Count - 1
-                Dim kvp As KeyValuePair(Of String, clsVessel) = Vessels.ElementAt(i)
+            For i As Integer = 0 To ZALVINIA.Vessels.Count - 1
+                Dim kvp As KeyValuePair(Of String, clsVessel) = ZALVINIA.Vessels.ElementAt(i)
                 Dim vId As String = kvp.Key
-                mnuSynchronization.DropDownItems.Add(Vessels(vId).VesselName)
+                mnuSynchronization.DropDownItems.Add(ZALVINIA.Vessels(vId).VesselName)
                 mnuSynchronization.DropDownItems(i).Name = "mnuItemVesselSynchronization"
-                mnuSynchronization.DropDownItems(i).Tag = "SYNC" + Vessels(vId).ItemStamp
+                mnuSynchronization.DropDownItems(i).Tag = "SYNC" + ZALVINIA.Vessels(vId).ItemStamp
                 AddHandler mnuSynchronization.DropDownItems(i).Click, AddressOf Me.mnuItemVesselSynchronization_Click
             Next
             '****************************************************************
             mnuComponents.DropDownItems.Clear()
-            For i As Integer = 0 To Vessels.Count - 1
-                Dim kvp As KeyValuePair(Of String, clsVessel) = Vessels.ElementAt(i)
+            For i As Integer = 0 To ZALVINIA.Vessels.Count - 1
+                Dim kvp As KeyValuePair(Of String, clsVessel) = ZALVINIA.Vessels.ElementAt(i)
                 Dim vId As String = kvp.Key
                 '~~~~~~~~~~~~
-                mnuComponents.DropDownItems.Add(Vessels(vId).VesselName)
+                mnuComponents.DropDownItems.Add(ZALVINIA.Vessels(vId).VesselName)
                 mnuComponents.DropDownItems(i).Name = "mnuItemVesselComponents"
-                mnuComponents.DropDownItems(i).Tag = "COMP" + Vessels(vId).ItemStamp
+                mnuComponents.DropDownItems(i).Tag = "COMP" + ZALVINIA.Vessels(vId).ItemStamp
                 AddHandler mnuComponents.DropDownItems(i).Click, AddressOf Me.mnuItemVesselComponents_Click
             Next
             '****************************************************************
             mnuDailyReports.DropDownItems.Clear()
-            For i As Integer = 0 To Vessels.Count - 1
-                Dim kvp As KeyValuePair(Of String, clsVessel) = Vessels.ElementAt(i)
+            For i As Integer = 0 To ZALVINIA.Vessels.Count - 1
+                Dim kvp As KeyValuePair(Of String, clsVessel) = ZALVINIA.Vessels.ElementAt(i)
                 Dim vId As String = kvp.Key
                 '~~~~~~~~~~~~
-                mnuDailyReports.DropDownItems.Add(Vessels(vId).VesselName)
+                mnuDailyReports.DropDownItems.Add(ZALVINIA.Vessels(vId).VesselName)
                 mnuDailyReports.DropDownItems(i).Name = "mnuItemVesselDR"
-                mnuDailyReports.DropDownItems(i).Tag = "DR" + Vessels(vId).ItemStamp
+                mnuDailyReports.DropDownItems(i).Tag = "DR" + ZALVINIA.Vessels(vId).ItemStamp
                 AddHandler mnuDailyReports.DropDownItems(i).Click, AddressOf Me.mnuItemVesselDR_Click
             Next
             '****************************************************************
             mnuDocuments.DropDownItems.Clear()
-            For i As Integer = 0 To Vessels.Count - 1
-                Dim kvp As KeyValuePair(Of String, clsVessel) = Vessels.ElementAt(i)
+            For i As Integer = 0 To ZALVINIA.Vessels.Count - 1
+                Dim kvp As KeyValuePair(Of String, clsVessel) = ZALVINIA.Vessels.ElementAt(i)
                 Dim vId As String = kvp.Key
                 '~~~~~~~~~~~~
-                mnuDocuments.DropDownItems.Add(Vessels(vId).VesselName)
+                mnuDocuments.DropDownItems.Add(ZALVINIA.Vessels(vId).VesselName)
                 mnuDocuments.DropDownItems(i).Name = "mnuItemVesselDocuments"
-                mnuDocuments.DropDownItems(i).Tag = "DOMAN" + Vessels(vId).ItemStamp
+                mnuDocuments.DropDownItems(i).Tag = "DOMAN" + ZALVINIA.Vessels(vId).ItemStamp
                 AddHandler mnuDocuments.DropDownItems(i).Click, AddressOf Me.mnuItemVesselDocuments_Click
             Next
             '****************************************************************
@@ -257,66 +257,66 @@ Partial Public Class frmZALVINIA
 
                 '*************************************************************
                 SystemVersionKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\System")
-                SystemVersionKey.SetValue("SystemVersion", DBSystem)
+                SystemVersionKey.SetValue("SystemVersion", ZALVINIA.DBSystem)
 
                 CheckUpdatesKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Updates")
-                CheckUpdatesKey.SetValue("CheckUpdatesOnStartup", CheckForUpdates)
+                CheckUpdatesKey.SetValue("CheckUpdatesOnStartup", ZALVINIA.CheckForUpdates)
 
                 GeneralSaveFramesPositionsKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\View")
-                GeneralSaveFramesPositionsKey.SetValue("GeneralSaveFramesPositions", SaveWindowsPositions)
+                GeneralSaveFramesPositionsKey.SetValue("GeneralSaveFramesPositions", ZALVINIA.SaveWindowsPositions)
                 GeneralSaveFramesPositionsKey.SetValue("DRDisplayDeletedDR", blDisplayDeletedDailyReports)
                 GeneralSaveFramesPositionsKey.SetValue("TADisplayDeletedTA", blDisplayDeletedTasks)
 
-                GeneralSaveFramesPositionsKey.SetValue("ViewLastReportColumnInComponentManager", ViewLastReportColumn)
-                GeneralSaveFramesPositionsKey.SetValue("ViewPeriodColumnInComponentManager", ViewPeriodColumn)
+                GeneralSaveFramesPositionsKey.SetValue("ViewLastReportColumnInComponentManager", ZALVINIA.ViewLastReportColumn)
+                GeneralSaveFramesPositionsKey.SetValue("ViewPeriodColumnInComponentManager", ZALVINIA.ViewPeriodColumn)
                 ExpiryRangeKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ExpiryRange")
-                ExpiryRangeKey.SetValue("ExpiryRangeFrom", ExpiryRangeFrom.ToString)
-                ExpiryRangeKey.SetValue("ExpiryRangeTo", ExpiryRangeTo.ToString)
+                ExpiryRangeKey.SetValue("ExpiryRangeFrom", ZALVINIA.ExpiryRangeFrom.ToString)
+                ExpiryRangeKey.SetValue("ExpiryRangeTo", ZALVINIA.ExpiryRangeTo.ToString)
                 '***************************************************************************************
                 EditionKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Edition")
-                EditionKey.SetValue("ValidityEdit", funCode(ValidityEdit))
+                EditionKey.SetValue("ValidityEdit", funCode(ZALVINIA.ValidityEdit))
                 '***************************************************************************************
                 DirectoriesKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Directories")
-                DirectoriesKey.SetValue("HelpDirectory", HelpDirectoryLocal)
-                DirectoriesKey.SetValue("HelpDirectoryOnLine", HelpDirectoryOnLine)
-                DirectoriesKey.SetValue("HelpFilesLocation", HelpFilesLocation)
-                DirectoriesKey.SetValue("HelpFilesViewer", HelpFilesViewer)
-                DirectoriesKey.SetValue("HelpLanguage", HelpLanguage)
+                DirectoriesKey.SetValue("HelpDirectory", ZALVINIA.HelpDirectoryLocal)
+                DirectoriesKey.SetValue("HelpDirectoryOnLine", ZALVINIA.HelpDirectoryOnLine)
+                DirectoriesKey.SetValue("HelpFilesLocation", ZALVINIA.HelpFilesLocation)
+                DirectoriesKey.SetValue("HelpFilesViewer", ZALVINIA.HelpFilesViewer)
+                DirectoriesKey.SetValue("HelpLanguage", ZALVINIA.HelpLanguage)
                 '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
                 ServerFTPKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerFTP")
-                ServerFTPKey.SetValue("ServerName", FTPServer)
-                ServerFTPKey.SetValue("Login", FTPLogin)
-                ServerFTPKey.SetValue("Password", funCode(FTPPassword))
-                ServerFTPKey.SetValue("UsersRoot", UsersRoot)
-                ServerFTPKey.SetValue("UpgradeRoot", UpgradeRoot)
+                ServerFTPKey.SetValue("ServerName", ZALVINIA.FTPServer)
+                ServerFTPKey.SetValue("Login", ZALVINIA.FTPLogin)
+                ServerFTPKey.SetValue("Password", funCode(ZALVINIA.FTPPassword))
+                ServerFTPKey.SetValue("UsersRoot", ZALVINIA.UsersRoot)
+                ServerFTPKey.SetValue("UpgradeRoot", ZALVINIA.UpgradeRoot)
 
                 '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
                 ServerMySQLKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerMySQL")
 
-                ServerMySQLKey.SetValue("ServerName", MySQLServer)
-                ServerMySQLKey.SetValue("Login", MySQLLogin)
-                ServerMySQLKey.SetValue("Password", funCode(MySQLPassword))
-                ServerMySQLKey.SetValue("Port", MySQLPort)
-                ServerMySQLKey.SetValue("TimeOut", MySQLTimeOut)
-                ServerMySQLKey.SetValue("Users", MySQLUsersDatabase)
+                ServerMySQLKey.SetValue("ServerName", ZALVINIA.MySQLServer)
+                ServerMySQLKey.SetValue("Login", ZALVINIA.MySQLLogin)
+                ServerMySQLKey.SetValue("Password", funCode(ZALVINIA.MySQLPassword))
+                ServerMySQLKey.SetValue("Port", ZALVINIA.MySQLPort)
+                ServerMySQLKey.SetValue("TimeOut", ZALVINIA.MySQLTimeOut)
+                ServerMySQLKey.SetValue("Users", ZALVINIA.MySQLUsersDatabase)
                 '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
                 SynchronizationKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Synchronization")
-                SynchronizationKey.SetValue("Autosynchronization", Autosynchronization)
-                SynchronizationKey.SetValue("AutosynchronizationTime", AutosynchronizationTime)
-                SynchronizationKey.SetValue("DocumentEnclosureMaxSize", DocumentEnclosureMaxSize)
-                SynchronizationKey.SetValue("DrawingMaxSize", DrawingMaxSize)
+                SynchronizationKey.SetValue("Autosynchronization", ZALVINIA.Autosynchronization)
+                SynchronizationKey.SetValue("AutosynchronizationTime", ZALVINIA.AutosynchronizationTime)
+                SynchronizationKey.SetValue("DocumentEnclosureMaxSize", ZALVINIA.DocumentEnclosureMaxSize)
+                SynchronizationKey.SetValue("DrawingMaxSize", ZALVINIA.DrawingMaxSize)
 
                 '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
                 EventsNotificationKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\EventsNotification")
-                EventsNotificationKey.SetValue("Document", NotificationDocument)
-                EventsNotificationKey.SetValue("Task", NotificationTask)
-                EventsNotificationKey.SetValue("ReportToConfirm", NotificationReportToConfirm)
-                EventsNotificationKey.SetValue("RequisitionOrder", NotificationRequisitionOrder)
-                EventsNotificationKey.SetValue("WorkOrder", NotificationWorkOrder)
+                EventsNotificationKey.SetValue("Document", ZALVINIA.NotificationDocument)
+                EventsNotificationKey.SetValue("Task", ZALVINIA.NotificationTask)
+                EventsNotificationKey.SetValue("ReportToConfirm", ZALVINIA.NotificationReportToConfirm)
+                EventsNotificationKey.SetValue("RequisitionOrder", ZALVINIA.NotificationRequisitionOrder)
+                EventsNotificationKey.SetValue("WorkOrder", ZALVINIA.NotificationWorkOrder)
 
 
                 blConfigureAllStations = True

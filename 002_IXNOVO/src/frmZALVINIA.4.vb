@@ -434,7 +434,7 @@ Partial Public Class frmZALVINIA
         Try
             ' Unlike the internet check, this one updates only the status label and sets no flag
             ' in ZALVINIA.
-            pingResult = funTestInternalConnectionMSSQL(ZALVINIA.VesselsConnectionString)
+            pingResult = funTestInternalConnectionMSSQL(ZALVINIA.MsSQLServer, ZALVINIA.MsSQLLogin, ZALVINIA.MsSQLPassword, "", True) <> ""
 
             If pingResult = True Then
                 itmServerConnection.Image = My.Resources.NetBlueEna_16

@@ -27,7 +27,7 @@ Public Module modCls
                 _MustRefresh = value
             End Set
         End Property
-        Public Sub New(ByVal ControlName As String, ByVal ItemKey As String, ByVal MustRefresh As Boolean)
+        Public Sub New(ByVal ControlName As String, ByVal ItemKey As String, Optional ByVal MustRefresh As Boolean = False)
             _ControlName = ControlName
             _ItemKey = ItemKey
             _MustRefresh = MustRefresh
