@@ -1,20 +1,24 @@
 #!/usr/bin/env bash
 # Starts the program on this machine: builds it, makes its databases from 002_IXNOVO/schema.sql (the first time),
 # starts MariaDB, the FTP server and the translator stand-in on loopback, points the program's settings at them and
-# runs the program under Xvfb. Log in as "Ship Master" with the password "master".
+# runs the program under Xvfb (or on the display that DISPLAY names). Log in as "Ship Master" with the password "master".
 # Everything runs in a network namespace of its own, where this machine's name resolves to the loopback address.
 set -euo pipefail
 cd "$(dirname "$0")"
-if [ -z "${IXNOVO_NETNS:-}" ]; then exec unshare --net env IXNOVO_NETNS=1 "$0" "$@"; fi
+# Built before the network goes: the build restores its packages from NuGet.
+if [ -z "${IXNOVO_NETNS:-}" ]; then
+	for project in 002_IXNOVO/src/IXNOVO.vbproj 001_Evvotra/src/Evvotra.csproj stubs/Translator/Translator.csproj; do
+		name=$(basename "$project" | sed 's/\.[a-z]*proj$//')
+		dotnet build "$project" -nologo -v q -clp:NoSummary -o "out/$name"
+	done
+	exec unshare --net env IXNOVO_NETNS=1 "$0" "$@"
+fi
 ip link set lo up
 root=$PWD
 run=$root/out/run
-mkdir -p "$run/data" "$run/home"
-
-for project in 002_IXNOVO/src/IXNOVO.vbproj 001_Evvotra/src/Evvotra.csproj stubs/Translator/Translator.csproj; do
-	name=$(basename "$project" | sed 's/\.[a-z]*proj$//')
-	dotnet build "$project" -nologo -v q -clp:NoSummary -o "out/$name"
-done
+# "C:" stands for the drive C: that the program writes to (C:\_vversion.txt): under MONO_IOMAP, a folder of that name in
+# its working folder.
+mkdir -p "$run/data" "$run/home" "$run/C:"
 
 # The schema's parts, each from its marker line to the next.
 part() { awk -v m="$1" '/^-- ==== / {on = index($0, m) > 0; next} on' 002_IXNOVO/schema.sql; }
@@ -33,7 +37,14 @@ INSERT INTO Users (ItemStamp, FirstName, LastName, Position, Login, Password, Ac
 VALUES ('U0001', 'Ship', 'Master', 'Master', 'master', 'master', '9', 1, 0);
 EOF
 	} | sqlite3 "$run/data/IXNOVO.sqlite"
-	{ part "VESSEL DATABASE"; echo "INSERT INTO Status (DBOwner, DBVersion) VALUES ('VSL001', '8.2');"; } | sqlite3 "$run/data/VSL001.sqlite"
+	# With the fuels that the program stores in a vessel database the first time it opens the vessel (clsFuels).
+	{ part "VESSEL DATABASE"; echo "INSERT INTO Status (DBOwner, DBVersion) VALUES ('VSL001', '8.2');"; cat <<EOF
+INSERT INTO Fuels (ItemStamp, FuelName, Fuels_CoalCoeficient) VALUES ('F0001', 'HSFO 380', 3.114), ('F0002', 'LSFO 380', 3.114),
+	('F0003', 'HSFO 180', 3.114), ('F0004', 'LSFO 180', 3.114), ('F0005', 'MDO', 3.206), ('F0006', 'MDO c/b', 3.206),
+	('F0007', 'MGO', 3.206), ('F0008', '01LS 080', 3.151), ('F0009', '01LS 700', 3.114), ('F0010', '05LS 080', 3.151),
+	('F0011', '05LS 700', 3.114);
+EOF
+	} | sqlite3 "$run/data/VSL001.sqlite"
 fi
 
 # MariaDB on 127.0.0.1, with the web users database.
@@ -54,7 +65,11 @@ fi
 # SMTP and POP3 on 127.0.0.1, one mailbox: vessel / vessel.
 servers="$servers $(./mail-server.sh "$run")"
 
-# The FTP server, with the version file that the program checks at its start.
+# The FTP server, with the version file that the program checks at its start: the running program's major and minor
+# version, one a line, in the FTP user's home (the program's UpgradeRoot is that home itself).
+version=$(ikdasm out/IXNOVO/IXNOVO.exe | awk '/^\.assembly IXNOVO/ {on = 1} on && /\.ver / && !v {v = $2} END {print v}')
+mkdir -p 001_Evvotra/server/ftproot
+echo "$version" | awk -F: '{print $1; print $2}' >001_Evvotra/server/ftproot/_vversion.txt
 (cd 001_Evvotra/server && mkdir -p logs ftproot && MONO_IOMAP=all exec mono "$root/out/Evvotra/Evvotra.exe" 21 EvvotraServer.xml) &
 servers="$servers $!"
 mono out/Translator/Translator.exe 5080 >"$run/translator.log" 2>&1 &
@@ -68,12 +83,13 @@ key() {
 	{ echo "<values>"; while [ $# -gt 0 ]; do echo "<value name=\"$1\" type=\"string\">$2</value>"; shift 2; done; echo "</values>"; } >"$dir/values.xml"
 }
 key connectionstrings CS_VESSELSDB "Data Source=localhost;Initial Catalog=IXNOVO;User ID=sa;Password=ixnovo"
-key serversql ServerName localhost Login sa Password ixnovo
+key serversql ServerName localhost Login sa Password ixnovo Vessels IXNOVO
 key directories AppDirectory "$root/out/IXNOVO/"
 key serverftp ServerName localhost Login ixnovo Password ixnovo UsersRoot "" UpgradeRoot ""
 HOME="$run/home" cert-sync --quiet --user "$run/mail-server/tls.pem" >/dev/null
 key servermysql ServerName 127.0.0.1 Login ixnovo Password ixnovo Port 3306 TimeOut 30 Users vousers
 
 cd "$run"
+show=(xvfb-run -a -s "-screen 0 1600x1000x24"); [ -z "${DISPLAY:-}" ] || show=()
 HOME="$run/home" IXNOVO_SQL_DATA="$run/data" IXNOVO_TRANSLATOR_URL=http://127.0.0.1:5080/translate_a/single MONO_IOMAP=all \
-	xvfb-run -a -s "-screen 0 1600x1000x24" mono "$root/out/IXNOVO/IXNOVO.exe"
+	"${show[@]}" mono "$root/out/IXNOVO/IXNOVO.exe"

@@ -2,12 +2,12 @@
 # Builds everything and runs every test (xunit under Mono, windows under Xvfb).
 set -euo pipefail
 cd "$(dirname "$0")"
-for project in 001_Evvotra/src/Evvotra.csproj stubs/DevExpress/DevExpress.csproj stubs/OpenPop/OpenPop.csproj stubs/Excel/Excel.csproj stubs/Translator/Translator.csproj \
-	001_Evvotra/tests/Evvotra.Tests.csproj; do
+for project in 001_Evvotra/tests/Evvotra.Tests.csproj stubs/Translator/Translator.csproj 002_IXNOVO/tests/IXNOVO.Tests.vbproj; do
 	dotnet build "$project" -nologo -v q -clp:NoSummary
 done
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 export MONO_IOMAP=all
 # The tests reach only servers that they start on this machine: they run in a network namespace of their own,
-# where this machine's name resolves to the loopback address alone.
-unshare --net sh -c "ip link set lo up && xvfb-run -a mono '$runner' 001_Evvotra/tests/bin/Debug/net48/Evvotra.Tests.dll"
+# where this machine's name resolves to the loopback address alone. The program's registry goes to a fresh HOME.
+HOME=$(mktemp -d) timeout 1800 unshare --net sh -c "ip link set lo up && xvfb-run -a mono '$runner' \
+	001_Evvotra/tests/bin/Debug/net48/Evvotra.Tests.dll 002_IXNOVO/tests/bin/Debug/net48/IXNOVO.Tests.dll"

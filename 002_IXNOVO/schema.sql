@@ -4,9 +4,10 @@
 -- The SQL Server parts are written so that SQLite takes them as they are (the SqlClient stand-in keeps its databases
 -- as SQLite files DBNAME.sqlite); bits hold 1/0 and times the text 'yyyy-MM-dd HH:mm:ss.fff'.
 -- The program's startup upgrade steps then run on these databases as written: the system database starts at
--- version 1.0 (the program creates its Status table and climbs to 1.6, adding ServersConfiguration, MATransfers,
--- MATransferLocations and the Vessels/Users columns of those steps); a vessel database starts at version 8.2 (its
--- Status row holds DBVersion '8.2'; the steps 8.2 -> 10.1 add their tables and columns). The tables and columns
+-- version 1.0 (its Status table is empty, and the program climbs to 1.6, adding ServersConfiguration, MATransfers,
+-- MATransferLocations and the Users columns of those steps; the Vessels columns of steps 1.4 and 1.5 are here, since
+-- the 1.4 step saves each vessel with every column of the current program); a vessel database starts at version
+-- 8.2 (its Status row holds DBVersion '8.2'; the steps 8.2 -> 10.1 add their tables and columns). The tables and columns
 -- of the earlier upgrade steps, which the program no longer runs, are part of this file.
 -- Each part runs from its marker line to the next marker line.
 
@@ -141,7 +142,9 @@ CREATE TABLE Vessels (
     MRVMotorcycleWeight real NOT NULL DEFAULT '0.2',
     MRVVesselEmptyWeight real NOT NULL DEFAULT '5526.82',
     MRVDWT integer NOT NULL DEFAULT '17356',
-    MRVPassengers integer NOT NULL DEFAULT '12'
+    MRVPassengers integer NOT NULL DEFAULT '12',
+    VesselMaxSpeed integer NOT NULL DEFAULT '16',
+    VesselBlockCoefficient real NOT NULL DEFAULT '0.8'
 );
 CREATE TABLE VoyagerStations (
     ItemStamp nvarchar(255) DEFAULT '',
@@ -221,6 +224,14 @@ CREATE TABLE MAGeneralDepartments (
     MAG_CompanyDepartment nvarchar(50) NOT NULL DEFAULT '',
     MAG_GeneralDepartmentDescription nvarchar(255) NOT NULL DEFAULT '',
     PRIMARY KEY(MAG_ItemStamp)
+);
+-- The system status: clsStatusSystem.UpdateNew inserts its five columns by position in the first upgrade step.
+CREATE TABLE Status (
+    STS_ItemStamp nvarchar(50) NOT NULL DEFAULT 'DBVessels',
+    STS_DBVersion nvarchar(10) NOT NULL DEFAULT '1.0',
+    STS_DBSystem nvarchar(10) NOT NULL DEFAULT 'Ship',
+    STS_OwnerName nvarchar(250) NOT NULL DEFAULT '',
+    STS_OwnerLogoByte varbinary
 );
 
 -- ==== VESSEL DATABASE (DatabaseConnectionString) ====
@@ -489,11 +500,11 @@ CREATE TABLE RCCounter (
 CREATE TABLE Status (
     DBOwner nvarchar(255) DEFAULT '',
     DBSystem nvarchar(255) DEFAULT '',
-    SyncState nvarchar(255) DEFAULT '',
+    SyncState bit DEFAULT 0,
     SyncUser nvarchar(255) DEFAULT '',
     DBVersion nvarchar(255) DEFAULT '',
-    LastUpdateGenerated nvarchar(255) DEFAULT '',
-    LastUpdateLoaded nvarchar(255) DEFAULT '',
+    LastUpdateGenerated integer DEFAULT 0,
+    LastUpdateLoaded integer DEFAULT 0,
     Status_UpdatesGeneratedDate date NOT NULL DEFAULT (strftime('%Y-%m-%d %H:%M:%f','now','localtime')),
     Status_UpdatesLoadedDate date NOT NULL DEFAULT (strftime('%Y-%m-%d %H:%M:%f','now','localtime')),
     Status_IsTTVessel bit NOT NULL DEFAULT 0,

@@ -31,7 +31,7 @@ Partial Public Class clsZALVINIA
         Me.User = User
 
         ' With an empty connection string, none of the upgrade, loading or registration steps
-        ' below run, and Vessels, StatusSystem and VoyagerStation are not assigned here.
+        ' below run: Vessels stays empty, and StatusSystem and VoyagerStation are not assigned here.
         If VesselsConnectionString <> "" Then
             Dim c As String = VesselsConnectionString
             Dim sqlc As New SqlConnection(c)

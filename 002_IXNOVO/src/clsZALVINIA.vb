@@ -87,18 +87,18 @@ Partial Public Class clsZALVINIA
     ''' throws ArgumentException, and a Nothing key throws ArgumentNullException. Assigning through
     ''' the indexer replaces an existing entry instead of throwing.
     ''' </summary>
-    Public Frames As SortedList(Of String, modCls.clsFrame)
+    Public Frames As New SortedList(Of String, modCls.clsFrame)
     Public StatusSystem As clsStatusSystem
     ''' <summary>
     ''' Vessels follows the same rules as Frames: one vessel per key, Add rejects duplicate keys,
     ''' and iteration runs in sorted key order.
     ''' </summary>
-    Public Vessels As SortedList(Of String, clsVessel)
+    Public Vessels As New SortedList(Of String, clsVessel)
     ''' <summary>
     ''' ArrayList holds its items as Object, so each notification has to be cast when read, and
     ''' nothing here stops items of different types from being added.
     ''' </summary>
-    Public Notifications As ArrayList
+    Public Notifications As New ArrayList
 
     Public VoyagerStation As clsVoyagerStation
 

@@ -1,5 +1,5 @@
 ' Part of the System.Data.SqlClient stand-in: turns the program's SQL Server statements into SQLite ones, translating
-' only what SQLite lacks and the program's SQL uses: TOP n, GETDATE(), DATEPART, 'True'/'False' for bit columns,
+' only what SQLite lacks and the program's SQL uses: GETDATE(), DATEPART, 'True'/'False' for bit columns,
 ' DELETE without FROM, (MAX) type sizes, a 0 default of a date column, several columns in one ALTER TABLE ... ADD,
 ' ALTER COLUMN (SQLite keeps no column types, so only the column's presence is checked).
 Imports System.Collections.Generic
@@ -17,7 +17,6 @@ Namespace Global.System.Data.SqlClient
         Private ReadOnly DatePart As New Regex("\bDATEPART\(\s*(\w+)\s*,\s*([^()]+?)\s*\)", Opt)
         Private ReadOnly MaxSize As New Regex("\(\s*MAX\s*\)", Opt)
         Private ReadOnly DeleteNoFrom As New Regex("^(\s*DELETE)\s+(?!FROM\b)", Opt)
-        Private ReadOnly Top As New Regex("^(\s*SELECT\s+(?:DISTINCT\s+)?)TOP\s*\(?\s*(\d+|@\w+)\s*\)?\s+(.*?)\s*;?\s*$", Opt)
         Private ReadOnly DateZero As New Regex("\b(datetime|smalldatetime|date)((?:\s+NOT)?\s+NULL)?\s+DEFAULT\s+'?0'?(?=\s*(,|\)|$))", Opt)
         Private ReadOnly AlterAdd As New Regex("^\s*ALTER\s+TABLE\s+(\S+)\s+ADD\s+(?!CONSTRAINT\b)(.*?)\s*;?\s*$", Opt)
         Private ReadOnly AlterColumn As New Regex("^\s*ALTER\s+TABLE\s+(\S+)\s+ALTER\s+COLUMN\s+(\S+)", Opt)
@@ -32,7 +31,6 @@ Namespace Global.System.Data.SqlClient
             s = MaxSize.Replace(s, "")
             s = DateZero.Replace(s, "$1$2 DEFAULT '1900-01-01 00:00:00.000'")
             s = DeleteNoFrom.Replace(s, "$1 FROM ")
-            s = Top.Replace(s, "$1$3 LIMIT $2")
 
             Dim m As Match = AlterColumn.Match(s)
             If m.Success Then Return {"SELECT " & m.Groups(2).Value & " FROM " & m.Groups(1).Value & " LIMIT 0"}

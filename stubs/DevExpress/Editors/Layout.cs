@@ -110,6 +110,10 @@ namespace DevExpress.Utils.Layout
             foreach (var i in items)
                 if (i.Visible && i.Style != TablePanelEntityStyle.Absolute && i.Style != TablePanelEntityStyle.Separator && i.Style != TablePanelEntityStyle.AutoSize && i.Style != TablePanelEntityStyle.Auto)
                     i.Actual = relative > 0 ? (int)(rest * Math.Max(0f, i.Size) / relative) : 0;
+            // Space that no relative entity takes stretches the last entity when it is an absolute one.
+            T last = default(T);
+            foreach (var i in items) if (i.Visible) last = i;
+            if (relative == 0 && last != null && last.Style == TablePanelEntityStyle.Absolute) last.Actual += rest;
         }
         protected override void Arrange()
         {

@@ -1,0 +1,42 @@
+Imports Xunit
+
+''' <summary>The program's SQL Server databases (here through the SqlClient stand-in) read and written by its own classes.</summary>
+<Collection("System")>
+Public Class DatabaseTests
+    Private ReadOnly Db As TestDatabases
+
+    Public Sub New(databases As TestDatabases)
+        Db = databases
+    End Sub
+
+    <Fact>
+    Public Sub VoyageIsSavedLoadedChangedAndDeleted()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Dim voyage As New clsVoyage(cs) With {.VoyageNo = "12/2024", .DateBegin = #3/1/2024#, .DateEnd = #3/10/2024#,
+            .HourBegin = "08:00", .PlaceBegin = "Gdynia", .PlaceEnd = "Rotterdam"}
+        Assert.Equal(1, voyage.UpdateNew())
+        ' The same number for the same owner is refused, whatever the key.
+        Assert.Equal(-1, New clsVoyage(cs) With {.VoyageNo = "12/2024"}.UpdateNew())
+
+        Dim loaded As New clsVoyage(voyage.ItemStamp, cs)
+        Assert.Equal({"12/2024", "Owner", "08:00", "Gdynia", "Rotterdam"}, {loaded.VoyageNo, loaded.VoyageOwner, loaded.HourBegin, loaded.PlaceBegin, loaded.PlaceEnd})
+        Assert.Equal(#3/10/2024#, loaded.DateEnd)
+        Assert.False(loaded.IsDeleted)
+
+        loaded.PlaceEnd = "Hamburg"
+        Assert.Equal(1, loaded.UpdateEdit())
+        Assert.Equal("Hamburg", New clsVoyage(voyage.ItemStamp, cs).PlaceEnd)
+
+        Assert.Equal(1, loaded.UpdateDelete())
+        Assert.True(New clsVoyage(voyage.ItemStamp, cs).IsDeleted)
+        Assert.Equal(-3, New clsVoyage(cs).UpdateDelete())
+    End Sub
+
+    <Fact>
+    Public Sub FailingStatementReachesTheCallerAsSqlException()
+        ' The start stored the servers configuration under its fixed key; a second insert breaks the key.
+        Dim configuration As New clsServersConfiguration With {.VesselsConnectionString = Db.System.VesselsConnectionString}
+        Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() configuration.UpdateNew())
+        Assert.Equal("System.Data.SqlClient.SqlException", ex.GetType().FullName)
+    End Sub
+End Class

@@ -1,0 +1,66 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>Requisition and work orders, stored and changed as their dialogs store and change them.</summary>
+<Collection("System")>
+Public Class OrderTests
+    Private ReadOnly Db As TestDatabases
+
+    Public Sub New(databases As TestDatabases)
+        Db = databases
+    End Sub
+
+    ''' <summary>A consumable line as the consumable item dialog fills it.</summary>
+    Private Function Line(order As clsRORequisitionOrderHeader, title As String, quantity As Integer) As clsRORequisitionOrderItem
+        Dim item As New clsRORequisitionOrderItem(order.RequisitionOrderNumber, 0, "Consumable", "", Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselsConnectionString)
+        item.ComponentTitle = title
+        item.UnitTitle = "pcs"
+        item.QuantityOrdered = quantity
+        item.QuantityExpected = quantity
+        item.SetOrderItemStatus("")
+        Return item
+    End Function
+
+    <Fact>
+    Public Sub RequisitionOrderIsSavedAndLoadedBackWithItsItems()
+        Dim order As New clsRORequisitionOrderHeader(Db.Vessel, "Consumables", "English") With {.RequisitionOrderTitle = "Deck stores"}
+        Assert.Equal(1, order.OrderItem(Line(order, "Rope", 20)))
+        Assert.Equal(1, order.OrderItem(Line(order, "Shackle", 4)))
+        ' The same line twice is refused.
+        Assert.False(order.CanAddOrderItem(Line(order, "Rope", 20)))
+        Assert.Equal(1, order.UpdateNew())
+        Assert.Equal(-1, order.UpdateNew())
+
+        Dim loaded As New clsRORequisitionOrderHeader(Db.Vessel, order.ItemStamp, True, False)
+        Assert.False(loaded.IsNew)
+        Assert.Equal({order.RequisitionOrderNumber, "Deck stores", "Active"}, {loaded.RequisitionOrderNumber, loaded.RequisitionOrderTitle, loaded.OrderStatus})
+        Assert.Equal({"Rope", "Shackle"}, loaded.RequisitionOrderItems.Cast(Of clsRORequisitionOrderItem).Select(Function(i) i.ComponentTitle))
+        Assert.Equal({1, 2}, loaded.RequisitionOrderItems.Cast(Of clsRORequisitionOrderItem).Select(Function(i) i.Count))
+        Assert.Equal(20, loaded.RequisitionOrderItems(0).QuantityOrdered)
+        ' The next order of the year takes the next number.
+        Assert.Equal(order.Count + 1, New clsRORequisitionOrderHeader(Db.Vessel, "Consumables", "English").Count)
+    End Sub
+
+    <Fact>
+    Public Sub ApproveCheckApprovesTheSentWorkOrder()
+        ' Logged in as the master (level 9), as the login dialog leaves the system.
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim order As New clsWOWorkOrderHeader(Db.Vessel, "4.2.1", "English") With {.WorkOrderTitle = "Purifier overhaul"}
+        Assert.Equal(1, order.UpdateNew())
+        Assert.Equal(1, order.SendWorkOrder())
+
+        ' Opened as the "Work order to approve" alert opens it.
+        Assert.True(Db.System.ManageFrame("Open", "WODLG" & Db.Vessel.ItemStamp, 1, "Edit"))
+        Using dialog As New dlgWorkOrderNewEdit(New clsWOWorkOrderHeader(Db.Vessel, order.ItemStamp, True, False), Db.Vessel, "Edit", "AlertControl")
+            dialog.Show()
+            Dim approve As DevExpress.XtraEditors.CheckEdit = dialog.Controls.Find("chkApproveOrder", True).Single()
+            Assert.True(approve.Enabled)
+            approve.Checked = True
+            Dim stored As New clsWOWorkOrderHeader(Db.Vessel, order.ItemStamp, True, False)
+            Assert.True(stored.IsApproved)
+            Assert.Equal(Db.System.User.UserSignature, stored.ApprovedBySignature)
+            approve.Checked = False
+            Assert.False(New clsWOWorkOrderHeader(Db.Vessel, order.ItemStamp, True, False).IsApproved)
+        End Using
+    End Sub
+End Class

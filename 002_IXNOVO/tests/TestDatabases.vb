@@ -1,0 +1,97 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Microsoft.Win32
+Imports Mono.Data.Sqlite
+Imports Xunit
+
+''' <summary>
+''' The program's system as the start command makes it: a system database and a vessel database made from the schema,
+''' with one vessel and one user, in a folder of their own, the program's settings (IXNOVO_SQL_DATA and the registry)
+''' pointing at them, and the running system (clsZALVINIA) made on them as the main form makes it at the start. All
+''' tests share it, one at a time: the program reaches its system through the main form's default instance.
+''' </summary>
+Public Class TestDatabases
+    Implements IDisposable
+
+    Public Const SystemConnectionString As String = "Data Source=localhost;Initial Catalog=IXNOVO;User ID=sa;Password=x"
+    Public Const VesselConnectionString As String = "Data Source=localhost;Initial Catalog=VSL001;User ID=sa;Password=x"
+    Public ReadOnly Folder As String
+    Public ReadOnly System As clsZALVINIA
+    Public ReadOnly Vessel As clsVessel
+
+    Public Sub New()
+        Dim watcher As New Threading.Thread(AddressOf CloseMessageBoxes) With {.IsBackground = True}
+        watcher.Start()
+        Folder = Path.Combine(Path.GetTempPath(), "ixnovo-tests-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Environment.SetEnvironmentVariable("IXNOVO_SQL_DATA", Folder)
+        Dim schema As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql"))
+        Dim paths As String = ""
+        For Each name As String In {"Reports", "Documents", "Drawings", "Export", "Import", "Backup", "Layouts", "Temp"}
+            Directory.CreateDirectory(Path.Combine(Folder, name))
+            paths &= ChrW(&H2021) & name & ChrW(&H2020) & Path.Combine(Folder, name) & "/"
+        Next
+        Run("IXNOVO", Part(schema, "SYSTEM DATABASE"))
+        Run("IXNOVO", "INSERT INTO Vessels (ItemStamp, VesselNo, VesselName, VesselPrefix, ConnectionString, VesselDatabase, VesselPaths) " &
+            "VALUES ('V0001', '01', 'Training Vessel', 'VSL001', @ConnectionString, 'VSL001', @VesselPaths)",
+            "@ConnectionString", VesselConnectionString, "@VesselPaths", paths & ChrW(&H2021))
+        Run("IXNOVO", "INSERT INTO Users (ItemStamp, FirstName, LastName, Position, Login, Password, AccessLevel, Verified, Suspended) " &
+            "VALUES ('U0001', 'Ship', 'Master', 'Master', 'master', @Password, '9', 1, 0)", "@Password", "master")
+        Run("VSL001", Part(schema, "VESSEL DATABASE"))
+        Run("VSL001", "INSERT INTO Status (DBOwner, DBVersion) VALUES ('VSL001', '8.2')")
+        Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ConnectionStrings").SetValue("CS_VESSELSDB", SystemConnectionString)
+        With Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerSQL")
+            .SetValue("ServerName", "localhost") : .SetValue("Login", "sa") : .SetValue("Password", "x") : .SetValue("Vessels", "IXNOVO")
+        End With
+        ' The main form's default instance (My.Forms, inside the program), whose system every class of the program uses.
+        Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
+            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        System = CType(forms.frmZALVINIA, frmZALVINIA).ZALVINIA
+        Vessel = System.Vessels("V0001")
+    End Sub
+
+    ''' <summary>
+    ''' Closes each message box the program shows (a test run has nobody to press OK) and writes its text to the error output,
+    ''' so that a test fails on what follows instead of waiting.
+    ''' </summary>
+    Private Shared Sub CloseMessageBoxes()
+        Do
+            Threading.Thread.Sleep(300)
+            Try
+                For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToArray()
+                    Dim text As Object = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(box)
+                    Console.Error.WriteLine("Message box: " & box.Text & ": " & CStr(text))
+                    box.BeginInvoke(New MethodInvoker(AddressOf box.Close))
+                Next
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
+    End Sub
+
+    ''' <summary>The schema's part from its marker line to the next.</summary>
+    Private Shared Function Part(schema As String, marker As String) As String
+        Dim start As Integer = schema.IndexOf(vbLf, schema.IndexOf("-- ==== " & marker)) + 1
+        Return schema.Substring(start, schema.IndexOf(vbLf & "-- ==== ", start) - start + 1)
+    End Function
+
+    Private Sub Run(database As String, sql As String, ParamArray parameters As String())
+        Using cn As New SqliteConnection("Data Source=" & Path.Combine(Folder, database & ".sqlite") & ";Version=3")
+            cn.Open()
+            Using cmd As New SqliteCommand(sql, cn)
+                For i As Integer = 0 To parameters.Length - 1 Step 2
+                    cmd.Parameters.AddWithValue(parameters(i), parameters(i + 1))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Folder, True)
+    End Sub
+End Class
+
+<CollectionDefinition("System")>
+Public Class SystemCollection
+    Implements ICollectionFixture(Of TestDatabases)
+End Class
