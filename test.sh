@@ -8,6 +8,8 @@ done
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 export MONO_IOMAP=all
 # The tests reach only servers that they start on this machine: they run in a network namespace of their own,
-# where this machine's name resolves to the loopback address alone. The program's registry goes to a fresh HOME.
-HOME=$(mktemp -d) timeout 1800 unshare --net sh -c "ip link set lo up && xvfb-run -a mono '$runner' \
-	001_Evvotra/tests/bin/Debug/net48/Evvotra.Tests.dll 002_IXNOVO/tests/bin/Debug/net48/IXNOVO.Tests.dll"
+# where this machine's name resolves to the loopback address alone, with MariaDB for the web users database. The
+# program's registry and the database's files go to a fresh HOME.
+HOME=$(mktemp -d) timeout 1800 unshare --net sh -c "ip link set lo up && db=\$(./mariadb-server.sh \$HOME/run) &&
+	xvfb-run -a mono '$runner' 001_Evvotra/tests/bin/Debug/net48/Evvotra.Tests.dll 002_IXNOVO/tests/bin/Debug/net48/IXNOVO.Tests.dll;
+	rc=\$?; kill \$db; exit \$rc"

@@ -221,7 +221,7 @@ Public Class clsDRCargoesOperations
     ''' added after this call.
     ''' </summary>
     Public Sub DisposeMe()
-        For x = Me.CargosOperations.Count - 1 To 0 Step -1
+        For x As Integer = Me.CargosOperations.Count - 1 To 0 Step -1
             Me.CargosOperations.ElementAt(x).Value.Dispose()
         Next
         Me.CargosOperations = Nothing

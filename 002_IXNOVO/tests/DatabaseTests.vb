@@ -39,4 +39,22 @@ Public Class DatabaseTests
         Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() configuration.UpdateNew())
         Assert.Equal("System.Data.SqlClient.SqlException", ex.GetType().FullName)
     End Sub
+
+    <Fact>
+    Public Sub WebUserIsSavedFoundByLoginAndDeleted()
+        ' The web users database on MariaDB, through MySql.Data, at the address the registry gives the running system.
+        Dim cs As String = Db.System.VoyagerdataConnectionString
+        Dim user As New clsUserMySQL(cs) With {.FirstName = "Anna", .LastName = "Nowak", .Login = "anowak", .Password = "secret", .AccessLevel = 5, .Activated = True}
+        Assert.Equal(1, user.UpdateNew())
+        Assert.Equal(-1, user.UpdateNew())
+
+        Dim found As New clsUserMySQL("anowak", "secret", cs)
+        Assert.Equal({user.ItemStamp, "Anna", "Nowak"}, {found.ItemStamp, found.FirstName, found.LastName})
+        Assert.Equal(5, found.AccessLevel)
+        Assert.True(found.Activated)
+        Assert.Equal("", New clsUserMySQL("anowak", "wrong", cs).Login)
+
+        Assert.Equal(1, found.UpdateDelete())
+        Assert.True(New clsUserMySQL(user.ItemStamp, cs).IsDeleted)
+    End Sub
 End Class

@@ -43,6 +43,10 @@ Public Class TestDatabases
         With Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerSQL")
             .SetValue("ServerName", "localhost") : .SetValue("Login", "sa") : .SetValue("Password", "x") : .SetValue("Vessels", "IXNOVO")
         End With
+        ' The web users database on MariaDB, which the test command starts (mariadb-server.sh).
+        With Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerMySQL")
+            .SetValue("ServerName", "127.0.0.1") : .SetValue("Login", "ixnovo") : .SetValue("Password", "ixnovo") : .SetValue("Users", "vousers")
+        End With
         ' The main form's default instance (My.Forms, inside the program), whose system every class of the program uses.
         Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
             GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
