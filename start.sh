@@ -38,7 +38,7 @@ VALUES ('U0001', 'Ship', 'Master', 'Master', 'master', 'master', '9', 1, 0);
 EOF
 	} | sqlite3 "$run/data/IXNOVO.sqlite"
 	# With the fuels that the program stores in a vessel database the first time it opens the vessel (clsFuels).
-	{ part "VESSEL DATABASE"; echo "INSERT INTO Status (DBOwner, DBVersion) VALUES ('VSL001', '8.2');"; cat <<EOF
+	{ part "VESSEL DATABASE"; echo "INSERT INTO Status (DBOwner, DBSystem, DBVersion) VALUES ('VSL001', 'Ship', '8.2');"; cat <<EOF
 INSERT INTO Fuels (ItemStamp, FuelName, Fuels_CoalCoeficient) VALUES ('F0001', 'HSFO 380', 3.114), ('F0002', 'LSFO 380', 3.114),
 	('F0003', 'HSFO 180', 3.114), ('F0004', 'LSFO 180', 3.114), ('F0005', 'MDO', 3.206), ('F0006', 'MDO c/b', 3.206),
 	('F0007', 'MGO', 3.206), ('F0008', '01LS 080', 3.151), ('F0009', '01LS 700', 3.114), ('F0010', '05LS 080', 3.151),
@@ -48,19 +48,7 @@ EOF
 fi
 
 # MariaDB on 127.0.0.1, with the web users database.
-if [ ! -d "$run/mariadb" ]; then
-	mariadb-install-db --user=root --datadir="$run/mariadb" >/dev/null
-	fresh=1
-fi
-mariadbd --user=root --datadir="$run/mariadb" --socket="$run/mysqld.sock" --pid-file="$run/mysqld.pid" \
-	--bind-address=127.0.0.1 --port=3306 >"$run/mariadb.log" 2>&1 &
-servers=$!
-for _ in $(seq 50); do [ -S "$run/mysqld.sock" ] && break; sleep 0.2; done
-if [ -n "${fresh:-}" ]; then
-	{ echo "CREATE DATABASE vousers; CREATE USER 'ixnovo'@'127.0.0.1' IDENTIFIED BY 'ixnovo';"
-	  echo "GRANT ALL ON vousers.* TO 'ixnovo'@'127.0.0.1'; USE vousers;"; part "MYSQL WEB DATABASE"; } |
-		mariadb --socket="$run/mysqld.sock" -u root
-fi
+servers=$(./mariadb-server.sh "$run")
 
 # SMTP and POP3 on 127.0.0.1, one mailbox: vessel / vessel.
 servers="$servers $(./mail-server.sh "$run")"

@@ -7,8 +7,8 @@
 -- version 1.0 (its Status table is empty, and the program climbs to 1.6, adding ServersConfiguration, MATransfers,
 -- MATransferLocations and the Users columns of those steps; the Vessels columns of steps 1.4 and 1.5 are here, since
 -- the 1.4 step saves each vessel with every column of the current program); a vessel database starts at version
--- 8.2 (its Status row holds DBVersion '8.2'; the steps 8.2 -> 10.1 add their tables and columns). The tables and columns
--- of the earlier upgrade steps, which the program no longer runs, are part of this file.
+-- 8.2 (its Status row holds DBVersion '8.2'; the steps 8.2 -> 10.1 add their tables and columns). The tables and
+-- columns of the earlier upgrade steps, which the program no longer runs, are part of this file.
 -- Each part runs from its marker line to the next marker line.
 
 -- ==== SYSTEM DATABASE (VesselsConnectionString) ====

@@ -127,7 +127,10 @@ namespace DevExpress.XtraEditors
         static bool Same(object a, object b) { if (IsNull(a) && IsNull(b)) return (a == null) == (b == null); return Equals(a, b); }
 
         /// <summary>Changes the value: EditValueChanging may cancel or replace it, then EditValueChanged.</summary>
-        protected internal bool SetEditValueCore(object value, bool fromUser)
+        protected internal bool SetEditValueCore(object value, bool fromUser) { return SetEditValueCore(value, fromUser, !fromUser); }
+        /// <summary>As above; showValue shows the new value before EditValueChanged (a value the user picked rather
+        /// than typed, so that the handlers read the new Text).</summary>
+        protected internal bool SetEditValueCore(object value, bool fromUser, bool showValue)
         {
             if (Same(editValue, value)) { if (!fromUser) UpdateDisplay(); return false; }
             var args = new ChangingEventArgs(editValue, value);
@@ -136,7 +139,7 @@ namespace DevExpress.XtraEditors
             if (args.Cancel) { UpdateDisplay(); return false; }
             oldEditValue = editValue; editValue = args.NewValue;
             if (fromUser) { IsModified = true; Modified?.Invoke(this, EventArgs.Empty); }
-            if (!fromUser || !Same(args.NewValue, value)) UpdateDisplay();
+            if (showValue || !Same(args.NewValue, value)) UpdateDisplay();
             OnEditValueChanged();
             return true;
         }
@@ -410,8 +413,9 @@ namespace DevExpress.XtraEditors
                 CloseUp?.Invoke(this, args); Properties.RaiseCloseUp(this, args);
                 var dd = dropDown; dropDown = null;
                 if (dd.Visible) dd.Close();
+                ReleaseKeyboard(dd);
                 dd.Dispose();
-                if (args.AcceptValue) { SetEditValueCore(args.Value, true); UpdateDisplay(); }
+                if (args.AcceptValue) { SetEditValueCore(args.Value, true, true); UpdateDisplay(); }
                 if (box.Visible && !box.IsDisposed) box.Focus();
                 var ce = new ClosedEventArgs(mode);
                 Closed?.Invoke(this, ce); Properties.RaiseClosed(this, ce);
@@ -419,6 +423,14 @@ namespace DevExpress.XtraEditors
             finally { closing = false; }
         }
         protected int PopupWidth(int minimum) { return Math.Max(Width, Math.Max(minimum, Properties.PopupFormMinSize.Width)); }
+        /// <summary>Mono's Windows Forms keeps a shown drop-down as the keyboard capture after it closes (only its menu
+        /// tracking lets go), so keys would go on to the closed drop-down and the next click would reach it disposed;
+        /// the drop-down lets go of the keyboard here, as Mono's own menus do.</summary>
+        static void ReleaseKeyboard(ToolStrip strip)
+        {
+            var active = typeof(ToolStrip).GetProperty("KeyboardActive", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
+            if (active != null) active.SetValue(strip, false, null);
+        }
     }
 
     /// <summary>A list that closes its owner's drop-down on click or Enter.</summary>
