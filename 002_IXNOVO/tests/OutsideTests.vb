@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Net.Mail
 Imports System.Windows.Forms
 Imports Xunit
 
@@ -51,5 +52,58 @@ Public Class OutsideTests
         Dim gasket As New clsMAComponent("12.34-15", cs, False, Db.Vessel.VesselsConnectionString, "Polish")
         Assert.Equal({"FG-7", "Uszczelka filtra", ""}, {gasket.CodeNumber, gasket.ComponentTitleUni, gasket.ComponentTitleEng})
         Assert.Equal(10, gasket.InStock)
+    End Sub
+
+    <Fact>
+    Public Sub SynchronizationFilesGoAndComeByMail()
+        ' The mail servers that the vessel's settings name, as the start command starts them: SMTP and POP3 on this machine,
+        ' one mailbox for every address.
+        Dim script As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(script, "mail-server.sh"))
+            script = Path.GetDirectoryName(script.TrimEnd("/"c))
+        Loop
+        Dim start As New ProcessStartInfo("bash", """" & Path.Combine(script, "mail-server.sh") & """ """ & Db.Folder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim servers As String() = Process.Start(start).StandardOutput.ReadToEnd().Split({" "c, vbLf(0)}, StringSplitOptions.RemoveEmptyEntries)
+        Dim log As String = Path.Combine(Db.Folder, "mail-server", "exim", "log", "mainlog")
+        Dim delivered = Function(count As Integer) Threading.SpinWait.SpinUntil(Function() File.Exists(log) AndAlso File.ReadAllText(log).Split({" => vessel "}, StringSplitOptions.None).Length > count, 10000)
+        Dim side As String = Db.System.DBSystem
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Try
+            Assert.Equal(2, servers.Length)
+            ' The ship: a change packed into its next synchronization file, which the ship's user mails to the office as the
+            ' program asks (from a ship it sends nothing itself).
+            Db.System.DBSystem = "Ship"
+            Assert.Equal(1, New clsMALocation(cs) With {.LocationTitle = "Bosun store"}.UpdateNew())
+            Dim ship As New clsSynchronizer(Db.Vessel, Db.Vessel.VesselsConnectionString, Db.System.Notifications, New ArrayList())
+            Assert.Equal(1, ship.GenerateExportFile())
+            Assert.Equal("VSL001-00001.vuz", ship.SyncFileNameCompressed)
+            Using mail As New MailMessage(Db.Vessel.VesselMailAddress, Db.Vessel.VoyagerMailAddress, "Training Vessel", "")
+                mail.Attachments.Add(New Attachment(ship.SyncExportFilePath & ship.SyncFileNameCompressed))
+                Call New SmtpClient(Db.Vessel.VoyagerSMTPServer, 25).Send(mail)
+            End Using
+            Assert.True(delivered(1))
+
+            ' The office: a change of its own, and Synchronize pressed in the vessel's synchronization dialog, opened as the
+            ' Synchronization menu opens it. It mails its own file to the vessel, then fetches the ship's file from its mailbox.
+            Db.System.DBSystem = "Office"
+            Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+            Assert.Equal(1, New clsMALocation(cs) With {.LocationTitle = "Office store"}.UpdateNew())
+            Using dialog As New dlgSynchronizer With {.flagAutosynchronization = False, .VesselsConnectionString = Db.System.VesselsConnectionString}
+                dialog.Vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
+                dialog.Show()
+                CType(dialog.Controls.Find("cbtSynchronize", True).Single(), Button).PerformClick()
+                Assert.Equal("VSL001-00001.ouz", dialog.Synchronizer.SyncFileNameCompressed)
+                Assert.StartsWith("Export information sent", dialog.Controls.Find("lblDescriptionExportSending", True).Single().Text)
+                Assert.True(delivered(2))
+                Assert.True(dialog.Synchronizer.ImportFiles(ship.SyncFileNameCompressed))
+                Assert.Equal(File.ReadAllBytes(ship.SyncExportFilePath & ship.SyncFileNameCompressed),
+                             File.ReadAllBytes(dialog.Synchronizer.SyncImportFilePath & ship.SyncFileNameCompressed))
+            End Using
+        Finally
+            Db.System.DBSystem = side
+            For Each id As String In servers
+                Process.GetProcessById(CInt(id)).Kill()
+            Next
+        End Try
     End Sub
 End Class

@@ -32,8 +32,10 @@ Public Class TestDatabases
             paths &= ChrW(&H2021) & name & ChrW(&H2020) & Path.Combine(Folder, name) & "/"
         Next
         Run("IXNOVO", Part(schema, "SYSTEM DATABASE"))
-        Run("IXNOVO", "INSERT INTO Vessels (ItemStamp, VesselNo, VesselName, VesselPrefix, ConnectionString, VesselDatabase, VesselPaths) " &
-            "VALUES ('V0001', '01', 'Training Vessel', 'VSL001', @ConnectionString, 'VSL001', @VesselPaths)",
+        Run("IXNOVO", "INSERT INTO Vessels (ItemStamp, VesselNo, VesselName, VesselPrefix, ConnectionString, VesselDatabase, VesselPaths, " &
+            "VesselMailAddress, VoyagerMailAddress, VoyagerMailLogin, VoyagerMailPassword, VoyagerPOP3Server, VoyagerSMTPServer, SynchronizationType) " &
+            "VALUES ('V0001', '01', 'Training Vessel', 'VSL001', @ConnectionString, 'VSL001', @VesselPaths, " &
+            "'vessel@localhost', 'vessel@localhost', 'vessel', 'vessel', 'localhost', 'localhost', 'Mail')",
             "@ConnectionString", VesselConnectionString, "@VesselPaths", paths & ChrW(&H2021))
         Run("IXNOVO", "INSERT INTO Users (ItemStamp, FirstName, LastName, Position, Login, Password, AccessLevel, Verified, Suspended) " &
             "VALUES ('U0001', 'Ship', 'Master', 'Master', 'master', @Password, '9', 1, 0)", "@Password", "master")
