@@ -37,14 +37,7 @@ INSERT INTO Users (ItemStamp, FirstName, LastName, Position, Login, Password, Ac
 VALUES ('U0001', 'Ship', 'Master', 'Master', 'master', 'master', '9', 1, 0);
 EOF
 	} | sqlite3 "$run/data/IXNOVO.sqlite"
-	# With the fuels that the program stores in a vessel database the first time it opens the vessel (clsFuels).
-	{ part "VESSEL DATABASE"; echo "INSERT INTO Status (DBOwner, DBSystem, DBVersion) VALUES ('VSL001', 'Ship', '8.2');"; cat <<EOF
-INSERT INTO Fuels (ItemStamp, FuelName, Fuels_CoalCoeficient) VALUES ('F0001', 'HSFO 380', 3.114), ('F0002', 'LSFO 380', 3.114),
-	('F0003', 'HSFO 180', 3.114), ('F0004', 'LSFO 180', 3.114), ('F0005', 'MDO', 3.206), ('F0006', 'MDO c/b', 3.206),
-	('F0007', 'MGO', 3.206), ('F0008', '01LS 080', 3.151), ('F0009', '01LS 700', 3.114), ('F0010', '05LS 080', 3.151),
-	('F0011', '05LS 700', 3.114);
-EOF
-	} | sqlite3 "$run/data/VSL001.sqlite"
+	{ part "VESSEL DATABASE"; cat 002_IXNOVO/vessel-start.sql; } | sqlite3 "$run/data/VSL001.sqlite"
 fi
 
 # MariaDB on 127.0.0.1, with the web users database.

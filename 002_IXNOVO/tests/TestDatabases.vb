@@ -40,7 +40,7 @@ Public Class TestDatabases
         Run("IXNOVO", "INSERT INTO Users (ItemStamp, FirstName, LastName, Position, Login, Password, AccessLevel, Verified, Suspended) " &
             "VALUES ('U0001', 'Ship', 'Master', 'Master', 'master', @Password, '9', 1, 0)", "@Password", "master")
         Run("VSL001", Part(schema, "VESSEL DATABASE"))
-        Run("VSL001", "INSERT INTO Status (DBOwner, DBVersion) VALUES ('VSL001', '8.2')")
+        Run("VSL001", File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "vessel-start.sql")))
         Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ConnectionStrings").SetValue("CS_VESSELSDB", SystemConnectionString)
         With Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerSQL")
             .SetValue("ServerName", "localhost") : .SetValue("Login", "sa") : .SetValue("Password", "x") : .SetValue("Vessels", "IXNOVO")
