@@ -209,10 +209,12 @@ namespace DevExpress.XtraEditors
     public class TextEdit : BaseEdit
     {
         protected readonly TextBoxMaskBox box = new TextBoxMaskBox();
+        /// <summary>The advanced mode's label (AdvancedModeOptions.Label), shown above the text.</summary>
+        readonly Label caption = new Label { Dock = DockStyle.Top, Visible = false, ForeColor = SystemColors.GrayText, BackColor = Color.Transparent, AutoEllipsis = true };
         public TextEdit()
         {
             box.Dock = DockStyle.Fill; box.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle;
-            Controls.Add(box);
+            Controls.Add(box); Controls.Add(caption);
             box.TextChanged += (s, e) => { if (!updating) OnUserText(box.Text); OnTextChanged(e); };
             box.Leave += (s, e) => OnBoxLeave();
             Forward(box);
@@ -270,13 +272,15 @@ namespace DevExpress.XtraEditors
                 box.MaxLength = p.MaxLength > 0 ? p.MaxLength : 32767;
                 box.PasswordChar = p.PasswordChar; box.CharacterCasing = p.CharacterCasing;
                 box.UseSystemPasswordChar = p.UseSystemPasswordChar;
+                caption.Text = p.UseAdvancedMode == DefaultBoolean.True ? p.AdvancedModeOptions.Label : ""; caption.Visible = caption.Text.Length > 0;
             }
             var h = base.Properties.Appearance.TextOptions.HAlignment;
             box.TextAlign = h == HorzAlignment.Far ? HorizontalAlignment.Right : h == HorzAlignment.Center ? HorizontalAlignment.Center : HorizontalAlignment.Left;
             ApplyAppearance(box);
+            caption.Font = box.Font; caption.Height = box.Font.Height + 2;
             base.OnPropertiesChanged();
         }
-        protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); ApplyAppearance(box); }
+        protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); ApplyAppearance(box); caption.Font = box.Font; caption.Height = box.Font.Height + 2; }
     }
 
     /// <summary>A multi-line text editor.</summary>

@@ -198,7 +198,7 @@ namespace DevExpress.XtraEditors.Repository
         public MaskProperties Mask { get; private set; }
         public MaskSettings MaskSettings { get; private set; }
         public AdvancedModeOptions AdvancedModeOptions { get; private set; }
-        public bool UseAdvancedMode { get; set; }
+        public DefaultBoolean UseAdvancedMode { get; set; } = DefaultBoolean.Default;
         public DefaultBoolean UseAdvancedModeDefault { get; set; }
         public int MaxLength { get { return maxLength; } set { maxLength = value; OnPropertiesChanged(); } }
         public char PasswordChar { get { return passwordChar; } set { passwordChar = value; OnPropertiesChanged(); } }
@@ -253,7 +253,7 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemButtonEdit : RepositoryItemTextEdit
     {
         TextEditStyles textEditStyle;
-        public RepositoryItemButtonEdit() { Buttons = new EditorButtonCollection(); Buttons.Add(new EditorButton()); Buttons.CollectionChanged += (s, e) => OnPropertiesChanged(); }
+        public RepositoryItemButtonEdit() { Buttons = new EditorButtonCollection(); Buttons.Add(new EditorButton()); Buttons.HoldsDefaults = true; Buttons.CollectionChanged += (s, e) => OnPropertiesChanged(); }
         public EditorButtonCollection Buttons { get; private set; }
         public TextEditStyles TextEditStyle { get { return textEditStyle; } set { textEditStyle = value; OnPropertiesChanged(); } }
         public BorderStyles ButtonsBorderStyle { get; set; }
