@@ -39,8 +39,6 @@ namespace Evvotra
 		private DefaultLogOutput m_logOutput;
 		private string m_configFile = "";
 		private string m_renameFrom;
-		// Local paths are built with the system's own separator, so that they resolve on any system.
-		private static readonly string Sep = Path.DirectorySeparatorChar.ToString();
 
 		public FtpServerControl(TcpClient client, DefaultLogOutput loggingAssembly, string config, string rtconfig)
 		{
@@ -410,14 +408,14 @@ namespace Evvotra
 				if (directory.IndexOf("/") >= 0)
 				{
 					if (!IsWithinHome(directory)) return false;
-					Directory.CreateDirectory(directory.Replace("/",Sep));
+					Directory.CreateDirectory(directory.Replace('/',Path.DirectorySeparatorChar));
 					return true;
 				}
 				else
 				{
 					dir = m_currentDirectory + "/" + directory;
 					if (!IsWithinHome(dir)) return false;
-					Directory.CreateDirectory(dir.Replace("/",Sep));
+					Directory.CreateDirectory(dir.Replace('/',Path.DirectorySeparatorChar));
 					return true;
 				}
 				
@@ -448,14 +446,14 @@ namespace Evvotra
 				if (directory.IndexOf("/") >= 0)
 				{
 					if (!IsWithinHome(directory)) return false;
-					Directory.Delete(directory.Replace("/",Sep), true);
+					Directory.Delete(directory.Replace('/',Path.DirectorySeparatorChar), true);
 					return true;
 				}
 				else
 				{
 					dir = m_currentDirectory + "/" + directory;
 					if (!IsWithinHome(dir)) return false;
-					Directory.Delete(dir.Replace("/",Sep));
+					Directory.Delete(dir.Replace('/',Path.DirectorySeparatorChar));
 					return true;
 				}
 				
@@ -485,14 +483,14 @@ namespace Evvotra
 				if (file.IndexOf("/") >= 0)
 				{
 					if (!IsWithinHome(file)) return false;
-					File.Delete(file.Replace("/",Sep));
+					File.Delete(file.Replace('/',Path.DirectorySeparatorChar));
 					return true;
 				}
 				else
 				{
 					// Since we are deleting the file, it must be in the Current Driectory.
 					fileAndPath = m_currentDirectory + "/" + file;
-					fileAndPath = fileAndPath.Replace("/",Sep);
+					fileAndPath = fileAndPath.Replace('/',Path.DirectorySeparatorChar);
 					if (!IsWithinHome(fileAndPath)) return false;
 					File.Delete(fileAndPath);
 					return true;
@@ -510,7 +508,7 @@ namespace Evvotra
 		/// </summary>
 		private string GetPathInHome(string name)
 		{
-			string path = (name.IndexOf("/") >= 0 ? name : m_currentDirectory + "/" + name).Replace("/",Sep);
+			string path = (name.IndexOf("/") >= 0 ? name : m_currentDirectory + "/" + name).Replace('/',Path.DirectorySeparatorChar);
 			return name.IndexOf("..") < 0 && IsWithinHome(path) ? path : null;
 		}
 
@@ -555,7 +553,7 @@ namespace Evvotra
 
 			if (!AllowAccessToDirectory(uploadPath)) return false;
 
-			file = file.Replace("/",Sep);
+			file = file.Replace('/',Path.DirectorySeparatorChar);
 			if (!IsWithinHome(file)) return false;
 
 			try
@@ -701,9 +699,9 @@ namespace Evvotra
 				return true;
 			try
 			{
-				string home = Path.GetFullPath(m_clientAuthenticationToken.HomeDirectory.Replace("/",Sep)).TrimEnd(Path.DirectorySeparatorChar);
-				string full = Path.GetFullPath(path.Replace("/",Sep)).TrimEnd(Path.DirectorySeparatorChar);
-				return string.Compare(full, home, true) == 0 || full.StartsWith(home + Sep, StringComparison.OrdinalIgnoreCase);
+				string home = Path.GetFullPath(m_clientAuthenticationToken.HomeDirectory.Replace('/',Path.DirectorySeparatorChar)).TrimEnd(Path.DirectorySeparatorChar);
+				string full = Path.GetFullPath(path.Replace('/',Path.DirectorySeparatorChar)).TrimEnd(Path.DirectorySeparatorChar);
+				return string.Compare(full, home, true) == 0 || full.StartsWith(home + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase);
 			}
 			catch(Exception e)
 			{
@@ -743,7 +741,7 @@ namespace Evvotra
 
 			try
 			{
-				DirectoryInfo di = new DirectoryInfo(absoluteDirectory.Replace("/",Sep));
+				DirectoryInfo di = new DirectoryInfo(absoluteDirectory.Replace('/',Path.DirectorySeparatorChar));
 				if (di.Exists)
 				{
 					m_currentDirectory = absoluteDirectory;
@@ -832,7 +830,7 @@ namespace Evvotra
 					requestedDir = requestedDir.Replace("//","/");
 				if (!IsWithinHome(requestedDir))
 					return false;
-				DirectoryInfo di = new DirectoryInfo(requestedDir.Replace("/",Sep));
+				DirectoryInfo di = new DirectoryInfo(requestedDir.Replace('/',Path.DirectorySeparatorChar));
 				if (di.Exists)
 				{
 					m_currentDirectory = requestedDir;
