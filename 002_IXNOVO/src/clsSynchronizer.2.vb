@@ -682,14 +682,13 @@ Partial Public Class clsSynchronizer
     ''' </summary>
     Public Function GenerateExportFile() As Int32
         If ExportLoggersCollection.Count = 0 Then Return 0
+        Dim Extension As String
         Select Case frmZALVINIA.ZALVINIA.DBSystem
-            Case "Ship"
-                _SyncFileName = Vessel.VesselPrefix & "-" & NumExtender((Vessel.VesselStatus.LastUpdateGenerated + 1).ToString, 5) & ".vu"
-            Case "Office"
-                _SyncFileName = Vessel.VesselPrefix & "-" & NumExtender((Vessel.VesselStatus.LastUpdateGenerated + 1).ToString, 5) & ".ou"
-            Case Else
-                Return -1
+            Case "Ship" : Extension = ".vu"
+            Case "Office" : Extension = ".ou"
+            Case Else : Return -1
         End Select
+        _SyncFileName = Vessel.VesselPrefix & "-" & NumExtender((Vessel.VesselStatus.LastUpdateGenerated + 1).ToString, 5) & Extension
         _SyncFileNameCompressed = _SyncFileName & "z"
         Try
             Using SyncBinaryFileWriter As New IO.BinaryWriter(New IO.FileStream(_SyncTempFilePath & _SyncFileName, IO.FileMode.Create))

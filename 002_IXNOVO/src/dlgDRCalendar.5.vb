@@ -320,53 +320,8 @@ Partial Public Class dlgDRCalendar
     ''' </summary>
     Private Function funExportToExcel() As Integer
         Dim ItemColumns() As String = {"DRNumber", "DRDate", "HireStatus", "DRTypes", "TotalHoursSea", "TotalHoursManouvering", "TotalHoursAnchor", "TotalHoursPort", "TotalDistanceSea", "TotalDistanceManouvering", "CPPRunHoursSea", "CPPRevolutions", "CPPFuelIndex", "CPPSlip", "ME1RunHours", "ME2RunHours", "SGRunHours", "SGPowerConsumed", "AE1PowerConsumed", "AE2PowerConsumed", "AE3PowerConsumed", "AE4PowerConsumed", "WeatherWind", "WeatherWindForce", "WeatherSeaState", "WeatherFactor"}
-        Dim myNewFileName As String = Vessel.VesselPaths.VesselPathCollection(5).Path & "EngineeringRep_" & Vessel.VesselName & "_" & EngineeringReport.DateBegin.ToString("yyyy-M-d") & "_to_" & EngineeringReport.DateEnd.ToString("yyyy-M-d") & ".xls"
-        Dim xlApp As Object = Nothing
-        Dim xlBook As Object, xlSheet As Object
-        Try
-            xlApp = CreateObject("Excel.Application")
-            xlBook = xlApp.Workbooks.Add()
-            xlSheet = xlBook.Worksheets(1)
-            xlSheet.Range("A1").Value = Vessel.VesselName
-            xlSheet.Range("B1").Value = Vessel.VesselPrefix
-            xlSheet.Range("A2").Value = "Engineering report"
-            xlSheet.Range("A2").Font.Bold = True
-            xlSheet.Range("A3").Value = EngineeringReport.DateBegin.ToShortDateString
-            xlSheet.Range("B3").Value = EngineeringReport.DateEnd.ToShortDateString
-            Dim ixRow As Integer = 5
-            For ixCol As Integer = 0 To ItemColumns.Length - 1
-                xlSheet.Range(Chr(65 + ixCol) & ixRow.ToString).Value = ItemColumns(ixCol)
-                xlSheet.Range(Chr(65 + ixCol) & ixRow.ToString).Font.Bold = True
-            Next
-            For Each Item As clsEngineeringReportItem In EngineeringReport.EngineeringReportItems.Values
-                ixRow += 1
-                For ixCol As Integer = 0 To ItemColumns.Length - 1
-                    xlSheet.Range(Chr(65 + ixCol) & ixRow.ToString).Value = CallByName(Item, ItemColumns(ixCol), CallType.Get)
-                Next
-            Next
-            ixRow += 1
-            For Each Total As Object In New Object() {EngineeringReport.EngineeringReportResults, EngineeringReport.EngineeringReportConsumptions}
-                For Each TotalField As System.Reflection.FieldInfo In Total.GetType.GetFields()
-                    ixRow += 1
-                    xlSheet.Range("A" & ixRow.ToString).Value = TotalField.Name
-                    xlSheet.Range("B" & ixRow.ToString).Value = TotalField.GetValue(Total)
-                Next
-            Next
-            xlBook.SaveAs(myNewFileName)
-            xlBook.Close()
-            xlApp.Quit()
-            xlApp = Nothing
-            GC.Collect()
-            Return 1
-        Catch ex As Exception
-            Try
-                xlApp.Quit()
-            Catch exQuit As Exception
-            End Try
-            xlApp = Nothing
-            GC.Collect()
-            Return 0
-        End Try
+        Return If(funEngineeringReportToExcel(Vessel, EngineeringReport.DateBegin, EngineeringReport.DateEnd, "", ItemColumns, EngineeringReport.EngineeringReportItems.Values,
+                                              EngineeringReport.EngineeringReportResults, EngineeringReport.EngineeringReportConsumptions), 1, 0)
     End Function
 
 End Class

@@ -210,53 +210,9 @@ Partial Public Class dlgDREngineeringReport
     ''' </summary>
     Private Function funExportToExcel_V4(ByVal datBeginningDateTime As DateTime, ByVal datEndDateTime As DateTime) As Boolean
         Dim ItemColumns() As String = {"DRNumber", "DRDate", "OwnerVoyageNumber", "ChartererVoyageNumber", "HireStatus", "DRTypes", "TotalHoursSea", "TotalHoursManouvering", "TotalHoursAnchor", "TotalHoursPort", "TotalDistanceSea", "TotalDistanceManouvering", "CPPRunHoursSea", "CPPRevolutions", "CPPFuelIndex", "CPPSlip", "ME1RunHours", "ME2RunHours", "SGRunHours", "SGPowerConsumed", "AE1PowerConsumed", "AE2PowerConsumed", "AE3PowerConsumed", "AE4PowerConsumed", "WeatherFactor", "HSFO380"}
-        Dim myNewFileName As String = Vessel.VesselPaths.VesselPathCollection(5).Path & "EngineeringRep_" & Vessel.VesselName & "_" & datDateBegin.ToString("yyyy-M-d") & "_to_" & datDateEnd.ToString("yyyy-M-d") & ".xls"
-        Dim xlApp As Object = Nothing
-        Dim xlBook As Object, xlSheet As Object
         Try
-            xlApp = CreateObject("Excel.Application")
-            xlBook = xlApp.Workbooks.Add()
-            xlSheet = xlBook.Worksheets(1)
-            xlSheet.Range("A1").Value = Vessel.VesselName
-            xlSheet.Range("B1").Value = Vessel.VesselPrefix
-            xlSheet.Range("A2").Value = "Engineering report"
-            xlSheet.Range("A2").Font.Bold = True
-            xlSheet.Range("A3").Value = datDateBegin.ToShortDateString
-            xlSheet.Range("B3").Value = datDateEnd.ToShortDateString
-            xlSheet.Range("C3").Value = "Generated in " & (datEndDateTime - datBeginningDateTime).ToString("hh\:mm\:ss")
-            Dim ixRow As Integer = 5
-            For ixCol As Integer = 0 To ItemColumns.Length - 1
-                xlSheet.Range(Chr(65 + ixCol) & ixRow.ToString).Value = ItemColumns(ixCol)
-                xlSheet.Range(Chr(65 + ixCol) & ixRow.ToString).Font.Bold = True
-            Next
-            For Each Item As cls_EngineeringReportReportItem In EngineeringReportNew.EngineeringReportReportItems
-                ixRow += 1
-                For ixCol As Integer = 0 To ItemColumns.Length - 1
-                    xlSheet.Range(Chr(65 + ixCol) & ixRow.ToString).Value = CallByName(Item, ItemColumns(ixCol), CallType.Get)
-                Next
-            Next
-            ixRow += 1
-            For Each Total As Object In New Object() {EngineeringReportNew.EngineeringReportResults, EngineeringReportNew.EngineeringReportConsumptions}
-                For Each TotalField As System.Reflection.FieldInfo In Total.GetType.GetFields()
-                    ixRow += 1
-                    xlSheet.Range("A" & ixRow.ToString).Value = TotalField.Name
-                    xlSheet.Range("B" & ixRow.ToString).Value = TotalField.GetValue(Total)
-                Next
-            Next
-            xlBook.SaveAs(myNewFileName)
-            xlBook.Close()
-            xlApp.Quit()
-            xlApp = Nothing
-            GC.Collect()
-            Return True
-        Catch ex As Exception
-            Try
-                xlApp.Quit()
-            Catch exQuit As Exception
-            End Try
-            xlApp = Nothing
-            GC.Collect()
-            Return False
+            Return funEngineeringReportToExcel(Vessel, datDateBegin, datDateEnd, "Generated in " & (datEndDateTime - datBeginningDateTime).ToString("hh\:mm\:ss"), ItemColumns,
+                                               EngineeringReportNew.EngineeringReportReportItems, EngineeringReportNew.EngineeringReportResults, EngineeringReportNew.EngineeringReportConsumptions)
         Finally
             lblGenerateExcel.Visible = False
             pbarGenerateExcel.Visible = False

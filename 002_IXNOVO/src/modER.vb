@@ -362,4 +362,61 @@ Module modER
             AverageHullDirection = "-"
         End If
     End Function
+    ''' <summary>
+    ''' Writes an engineering report to a new Excel workbook saved under vessel path 5: the vessel, the
+    ''' range (and a note beside it, when given), a header row of ItemColumns, one row per item with
+    ''' those properties, then each field of the totals. Returns True when the workbook is saved.
+    ''' </summary>
+    Public Function funEngineeringReportToExcel(ByVal Vessel As clsVessel, ByVal DateBegin As Date, ByVal DateEnd As Date, ByVal Note As String,
+                                                ByVal ItemColumns() As String, ByVal Items As IEnumerable, ByVal ParamArray Totals() As Object) As Boolean
+        Dim myNewFileName As String = Vessel.VesselPaths.VesselPathCollection(5).Path & "EngineeringRep_" & Vessel.VesselName & "_" & DateBegin.ToString("yyyy-M-d") & "_to_" & DateEnd.ToString("yyyy-M-d") & ".xls"
+        Dim xlApp As Object = Nothing
+        Dim xlBook As Object, xlSheet As Object
+        Try
+            xlApp = CreateObject("Excel.Application")
+            xlBook = xlApp.Workbooks.Add()
+            xlSheet = xlBook.Worksheets(1)
+            xlSheet.Range("A1").Value = Vessel.VesselName
+            xlSheet.Range("B1").Value = Vessel.VesselPrefix
+            xlSheet.Range("A2").Value = "Engineering report"
+            xlSheet.Range("A2").Font.Bold = True
+            xlSheet.Range("A3").Value = DateBegin.ToShortDateString
+            xlSheet.Range("B3").Value = DateEnd.ToShortDateString
+            If Note <> "" Then xlSheet.Range("C3").Value = Note
+            Dim ixRow As Integer = 5
+            For ixCol As Integer = 0 To ItemColumns.Length - 1
+                xlSheet.Range(Chr(65 + ixCol) & ixRow.ToString).Value = ItemColumns(ixCol)
+                xlSheet.Range(Chr(65 + ixCol) & ixRow.ToString).Font.Bold = True
+            Next
+            For Each Item As Object In Items
+                ixRow += 1
+                For ixCol As Integer = 0 To ItemColumns.Length - 1
+                    xlSheet.Range(Chr(65 + ixCol) & ixRow.ToString).Value = CallByName(Item, ItemColumns(ixCol), CallType.Get)
+                Next
+            Next
+            ixRow += 1
+            For Each Total As Object In Totals
+                For Each TotalField As System.Reflection.FieldInfo In Total.GetType.GetFields()
+                    ixRow += 1
+                    xlSheet.Range("A" & ixRow.ToString).Value = TotalField.Name
+                    xlSheet.Range("B" & ixRow.ToString).Value = TotalField.GetValue(Total)
+                Next
+            Next
+            xlBook.SaveAs(myNewFileName)
+            xlBook.Close()
+            xlApp.Quit()
+            xlApp = Nothing
+            GC.Collect()
+            Return True
+        Catch ex As Exception
+            Try
+                xlApp.Quit()
+            Catch exQuit As Exception
+            End Try
+            xlApp = Nothing
+            GC.Collect()
+            Return False
+        End Try
+    End Function
+
 End Module
