@@ -110,6 +110,8 @@ namespace DevExpress.XtraEditors
         public bool EnterMoveNextControl { get; set; }
         public bool InplaceType { get; set; }
         public bool IsEditorActive { get { return ContainsFocus; } }
+        /// <summary>True while the Properties are initialised (BeginInit ... EndInit): a value set then raises no change events.</summary>
+        public override bool IsLoading { get { return properties.IsLoading; } }
         public virtual string DisplayText { get { return Properties.GetDisplayText(editValue); } }
         public bool ReadOnly { get { return properties.ReadOnly; } set { properties.ReadOnly = value; } }
         public string ErrorText { get { return errorText; } set { errorText = value ?? ""; errors.SetError(this, errorText); } }
@@ -134,8 +136,7 @@ namespace DevExpress.XtraEditors
         {
             if (Same(editValue, value)) { if (!fromUser) UpdateDisplay(); return false; }
             var args = new ChangingEventArgs(editValue, value);
-            EditValueChanging?.Invoke(this, args);
-            properties.RaiseEditValueChanging(this, args);
+            if (!IsLoading) { EditValueChanging?.Invoke(this, args); properties.RaiseEditValueChanging(this, args); }
             if (args.Cancel) { UpdateDisplay(); return false; }
             oldEditValue = editValue; editValue = args.NewValue;
             if (fromUser) { IsModified = true; Modified?.Invoke(this, EventArgs.Empty); }
@@ -145,6 +146,7 @@ namespace DevExpress.XtraEditors
         }
         protected virtual void OnEditValueChanged()
         {
+            if (IsLoading) return;
             EditValueChanged?.Invoke(this, EventArgs.Empty);
             properties.RaiseEditValueChanged(this);
         }
@@ -482,8 +484,8 @@ namespace DevExpress.XtraEditors
         {
             int i = SelectedIndex;
             base.OnEditValueChanged();
-            if (i != lastIndex) { lastIndex = i; OnSelectedIndexChanged(EventArgs.Empty); }
-            SelectedValueChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedValueChanged(this);
+            if (i != lastIndex) { lastIndex = i; if (!IsLoading) OnSelectedIndexChanged(EventArgs.Empty); }
+            if (!IsLoading) { SelectedValueChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedValueChanged(this); }
         }
         protected virtual void OnSelectedIndexChanged(EventArgs e) { SelectedIndexChanged?.Invoke(this, e); Properties.RaiseSelectedIndexChanged(this); }
         protected override object ParseText(string text)
@@ -708,7 +710,7 @@ namespace DevExpress.XtraEditors
             set { EditValue = value; }
         }
         public DateTime DateTimeOffset { get { return DateTime; } }
-        protected override void OnEditValueChanged() { base.OnEditValueChanged(); DateTimeChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseDateTimeChanged(this); }
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (IsLoading) return; DateTimeChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseDateTimeChanged(this); }
         protected override object ParseText(string text)
         {
             if (text.Trim().Length == 0) return null;
@@ -898,6 +900,7 @@ namespace DevExpress.XtraEditors
         {
             base.OnEditValueChanged();
             var st = CheckState;
+            if (IsLoading) return;
             if (st != lastState) { lastState = st; CheckStateChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseCheckStateChanged(this); }
             bool c = st == CheckState.Checked;
             if (c != lastChecked) { lastChecked = c; OnCheckedChanged(EventArgs.Empty); }
@@ -946,7 +949,7 @@ namespace DevExpress.XtraEditors
             selectedIndex = index;
             SetEditValueCore(index >= 0 ? Properties.Items[index].Value : null, fromUser);
             ShowSelection();
-            SelectedIndexChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedIndexChanged(this);
+            if (!IsLoading) { SelectedIndexChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedIndexChanged(this); }
         }
         protected override void OnEditValueChanged()
         {
@@ -954,7 +957,7 @@ namespace DevExpress.XtraEditors
             {
                 int i = Properties.Items.GetItemIndexByValue(EditValue);
                 if (i < 0) for (int k = 0; k < Properties.Items.Count; k++) if (RepositoryItemLookUpEditBase.ValuesEqual(Properties.Items[k].Value, EditValue)) { i = k; break; }
-                if (i != selectedIndex) { selectedIndex = i; ShowSelection(); base.OnEditValueChanged(); SelectedIndexChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedIndexChanged(this); return; }
+                if (i != selectedIndex) { selectedIndex = i; ShowSelection(); base.OnEditValueChanged(); if (!IsLoading) { SelectedIndexChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseSelectedIndexChanged(this); } return; }
             }
             base.OnEditValueChanged();
         }
@@ -1051,7 +1054,7 @@ namespace DevExpress.XtraEditors
         public void CutImage() { CopyImage(); if (!Properties.ReadOnly) SetEditValueCore(null, true); }
         public void CopyImage() { if (Image != null) Clipboard.SetImage(Image); }
         public void PasteImage() { if (!Properties.ReadOnly && Clipboard.ContainsImage()) SetEditValueCore(Clipboard.GetImage(), true); }
-        protected override void OnEditValueChanged() { base.OnEditValueChanged(); ImageChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseImageChanged(this); }
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (IsLoading) return; ImageChanged?.Invoke(this, EventArgs.Empty); Properties.RaiseImageChanged(this); }
         protected override void UpdateDisplay() { if (picture != null) picture.Image = Image; }
         protected override void OnPropertiesChanged()
         {
@@ -1083,7 +1086,7 @@ namespace DevExpress.XtraEditors
         public void PerformStep() { Position = Position + Properties.Step; }
         public void Increment(int value) { Position = Position + value; }
         public void Reset() { Position = Properties.Minimum; }
-        protected override void OnEditValueChanged() { base.OnEditValueChanged(); PositionChanged?.Invoke(this, EventArgs.Empty); }
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (IsLoading) return; PositionChanged?.Invoke(this, EventArgs.Empty); }
         protected override void UpdateDisplay()
         {
             if (bar == null) return;
@@ -1129,7 +1132,7 @@ namespace DevExpress.XtraEditors.Controls
             }
             finally { updating = false; }
         }
-        protected override void OnEditValueChanged() { base.OnEditValueChanged(); DateTimeChanged?.Invoke(this, EventArgs.Empty); }
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (IsLoading) return; DateTimeChanged?.Invoke(this, EventArgs.Empty); }
         protected override void UpdateDisplay()
         {
             if (calendar == null || !(EditValue is DateTime)) return;

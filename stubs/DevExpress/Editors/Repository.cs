@@ -21,6 +21,7 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItem : Component, ISupportInitialize
     {
         bool readOnly, enabled = true;
+        int initCount;
         internal BaseEdit owner;
         public RepositoryItem()
         {
@@ -103,8 +104,10 @@ namespace DevExpress.XtraEditors.Repository
             EditValueChanged += (s, e) => item.EditValueChanged?.Invoke(s, e);
         }
         public virtual RepositoryItem Clone() { var c = (RepositoryItem)Activator.CreateInstance(GetType()); c.Assign(this); return c; }
-        public void BeginInit() { }
-        public void EndInit() { OnPropertiesChanged(); }
+        /// <summary>True between BeginInit and EndInit (a counter): the editor raises no value change events then.</summary>
+        public bool IsLoading { get { return initCount > 0; } }
+        public void BeginInit() { initCount++; }
+        public void EndInit() { if (initCount > 0) initCount--; OnPropertiesChanged(); }
         public void BeginUpdate() { }
         public void EndUpdate() { OnPropertiesChanged(); }
         public bool IsLockUpdate { get { return false; } }
