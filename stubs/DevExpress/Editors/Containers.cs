@@ -637,6 +637,7 @@ namespace DevExpress.XtraEditors
     public class CheckedListBoxControl : CheckedListBox, ISupportInitialize
     {
         bool syncing;
+        SelectionMode selectionMode = SelectionMode.One;
         public CheckedListBoxControl()
         {
             CheckOnClick = true; IntegralHeight = false;
@@ -658,6 +659,12 @@ namespace DevExpress.XtraEditors
         public bool HotTrackItems { get; set; }
         public HighlightStyle HighlightedItemStyle { get; set; }
         public bool CheckOnClickValue { get; set; }
+        /// <summary>Any selection mode, multiple ones included; the Windows Forms check list below selects one item at a time.</summary>
+        public new SelectionMode SelectionMode
+        {
+            get { return selectionMode; }
+            set { selectionMode = value; base.SelectionMode = value == SelectionMode.None ? SelectionMode.None : SelectionMode.One; }
+        }
         public new CheckedItemsView Items { get { return new CheckedItemsView(this); } }
         internal ObjectCollection BaseItems { get { return base.Items; } }
         internal void Sync(int index) { var item = base.Items[index] as CheckedListBoxItem; if (item == null) return; syncing = true; SetItemCheckState(index, item.CheckState); syncing = false; }
