@@ -119,7 +119,7 @@ namespace DevExpress.XtraGrid
         {
             object ds = dataSource;
             if (ds is DataSet set && !string.IsNullOrEmpty(dataMember) && set.Tables.Contains(dataMember)) ds = set.Tables[dataMember];
-            else if (ds is IListSource ls) ds = ls.GetList();
+            if (ds is IListSource ls) ds = ls.GetList();
             if (ds is IList list) return list;
             if (ds is IEnumerable e) return e.Cast<object>().ToList();
             return null;
