@@ -21,9 +21,12 @@ namespace DevExpress.XtraLayout
         public bool ShowPropertyGrid { get; set; }
     }
 
-    public class LayoutControl : ContainerControl, ISupportInitialize
+    /// <summary>The container of layout items; as a style controller, the appearance its controls share.</summary>
+    public class LayoutControl : ContainerControl, ISupportInitialize, DevExpress.XtraEditors.IStyleController
     {
         LayoutControlGroup root;
+        readonly AppearanceObject controlAppearance = new AppearanceObject();
+        AppearanceObject DevExpress.XtraEditors.IStyleController.Appearance { get { return controlAppearance; } }
 
         public LayoutControl() { }
         public LayoutControlGroup Root
