@@ -1,0 +1,134 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Columns
+Imports DevExpress.XtraGrid.Views.Base
+Imports Xunit
+
+''' <summary>
+''' Jobs that rest on the DevExpress stand-in's editors and grid: windows whose designers set editor values while the
+''' editors' settings are initialised (the port dialog, the automation and megatest reports), the trends dialog's check
+''' list, the documents manager's grid on a data set's table, the transactions log's operation icons and the parts
+''' list printout. Each window is opened as its menu opens it.
+''' </summary>
+<Collection("System")>
+Public Class StandInJobsATests
+    Private ReadOnly Db As TestDatabases
+
+    Public Sub New(databases As TestDatabases)
+        Db = databases
+    End Sub
+
+    ''' <summary>Registers the window's frame and its selection key as the menu does before it opens the window.</summary>
+    Private Sub OpenFrame(frame As String, key As String)
+        Db.System.ManageFrame("Open", frame, 1, "View")
+        If Db.System.Frames(frame).ItemSelectedKeys.Count = 0 Then Db.System.Frames(frame).ItemSelectedKeys.Add(key, New clsItemSelectedKey(key, "", False))
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(form As Form, name As String) As T
+        Return CType(form.Controls.Find(name, True).Single(), T)
+    End Function
+
+    ''' <summary>A designer member that is no control (a view, an image collection).</summary>
+    Private Shared Function Member(form As Form, name As String) As Object
+        Return form.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(form)
+    End Function
+
+    <Fact>
+    Public Sub PortDialogOpensAndAnswersTheUsersTicks()
+        Using dialog As New dlgPortNewEdit(Db.System.VesselsConnectionString) With {.flagOpenMode = "New"}
+            dialog.Show()
+            Dim toDate As CheckEdit = Find(Of CheckEdit)(dialog, "chkEUPortToDate")
+            Dim dateEdit As DateEdit = Find(Of DateEdit)(dialog, "dtpEUPortToDate")
+            ' Ticked, the box brings back the port's date; unticked, it clears it.
+            dialog.PortEdited.EUPortToDateCommon = New Date(2024, 5, 1)
+            toDate.Checked = True
+            Assert.Equal(New Date(2024, 5, 1), dateEdit.DateTime)
+            toDate.Checked = False
+            Assert.Null(dateEdit.EditValue)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AutomationAndMegatestReportsOpenGroupedByDevice()
+        OpenFrame("AUTOMA" & Db.Vessel.ItemStamp, "gridJobs")
+        OpenFrame("MEGATE" & Db.Vessel.ItemStamp, "gridJobs")
+        For Each report As Form In {New frmAutomationReport(Db.Vessel), CType(New frmMegatestReport(Db.Vessel), Form)}
+            Using report
+                report.Show()
+                Dim byDevice As CheckEdit = Find(Of CheckEdit)(report, "chkGroupByDevice")
+                Dim device As GridColumn = CType(Member(report, "BandedGridViewJobs"), ColumnView).Columns("DeviceTitle")
+                Assert.True(byDevice.Checked)
+                Assert.Equal(0, device.GroupIndex)
+                byDevice.Checked = False
+                Assert.Equal(-1, device.GroupIndex)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TrendsDialogOpensWithItsReportValuesChecked()
+        Dim job As New clsMAJob(Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselsConnectionString, False, False)
+        Using dialog As New dlgTrendsSelect(job, Db.Vessel.DatabaseConnectionString, Db.Vessel.ItemStamp, "ReportValuesTrends")
+            dialog.Show()
+            Dim trends As CheckedListBoxControl = Find(Of CheckedListBoxControl)(dialog, "chkListTrends")
+            Assert.Equal(SelectionMode.MultiSimple, trends.SelectionMode)
+            Assert.Equal(1, trends.CheckedItemsCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DocumentsManagerListsTheSavedDocumentsAndOpensTheChosenOne()
+        For Each name As String In {"Ballast water plan", "Garbage plan"}
+            Assert.Equal(1, New clsDocument(name, "Ship Master", Db.Vessel.DatabaseConnectionString) With {.GenerationDateTime = Date.Now}.UpdateNew())
+        Next
+        Dim frame As String = "DOMAN" & Db.Vessel.ItemStamp
+        OpenFrame(frame, "dbgDocuments")
+        Using manager As New frmDocumentsManager
+            manager.Vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
+            manager.Show()
+            Dim view As ColumnView = CType(Find(Of GridControl)(manager, "dbgDocuments").MainView, ColumnView)
+            Dim names As New List(Of String)
+            For row As Integer = 0 To view.RowCount - 1
+                names.Add(CStr(view.GetRowCellValue(row, "DocumentName")))
+            Next
+            Assert.Contains("Ballast water plan", names)
+            Assert.Contains("Garbage plan", names)
+            ' The user picks a document: it is the one the manager's buttons then open.
+            view.FocusedRowHandle = names.IndexOf("Garbage plan")
+            Dim chosen As New clsDocument(Db.System.Frames(frame).ItemSelectedKeys("dbgDocuments").ItemKey, Db.Vessel.DatabaseConnectionString)
+            Assert.Equal("Garbage plan", chosen.DocumentName)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TransactionsLogShowsTheOperationOfEachRow()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        For Each operation As String In {"D", "C"}
+            Dim item As New clsMALogTransactionItem(cs) With {.ComponentNumber = "77-" & operation, .Operation = operation, .Quantity = 3}
+            Assert.Equal(1, item.UpdateNew())
+        Next
+        OpenFrame("LOGTRA" & Db.Vessel.ItemStamp, "gridLT")
+        Using log As New frmLogTransactions(Db.Vessel)
+            log.Show()
+            Dim view As ColumnView = CType(Member(log, "gviewMainView"), ColumnView)
+            Dim icons As DevExpress.Utils.ImageCollection = CType(Member(log, "imlIML"), DevExpress.Utils.ImageCollection)
+            ' The plus icon for a delivery (D), the minus icon for a consumption (C).
+            For Each expected As KeyValuePair(Of String, Integer) In {New KeyValuePair(Of String, Integer)("77-D", 4), New KeyValuePair(Of String, Integer)("77-C", 5)}
+                Dim row As Integer = Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "ComponentNumber")) = expected.Key)
+                Assert.Same(icons.Images(expected.Value), view.GetRowCellValue(row, "mycolOperation"))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PartsListPrintoutOpensWithTheVesselsParts()
+        Using printout As New frmPrintoutParts(Db.Vessel)
+            printout.Show()
+            Dim parts As New clsMAComponentList(Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselsConnectionString, True, "")
+            Assert.Equal(parts.Count, CType(Find(Of GridControl)(printout, "gridPartsList").MainView, ColumnView).RowCount)
+        End Using
+    End Sub
+End Class
