@@ -10,7 +10,7 @@ using DevExpress.Utils;
 
 namespace DevExpress.Utils.Layout
 {
-    public enum TablePanelEntityStyle { Absolute, Relative, AutoSize, Percent, Share, Separator, Auto }
+    public enum TablePanelEntityStyle { Absolute, Relative, AutoSize, Separator }
     public enum StackPanelLayoutDirection { LeftToRight, RightToLeft, TopDown, BottomUp }
 
     public abstract class TablePanelEntity
@@ -59,7 +59,7 @@ namespace DevExpress.Utils.Layout
         public bool FireScrollEventOnMouseWheel { get; set; }
         public bool ShowGrid { get; set; }
         public void BeginInit() { }
-        public void EndInit() { PerformLayout(); }
+        public virtual void EndInit() { PerformLayout(); }
         /// <summary>The panel lays out its children itself, in place of docking.</summary>
         class Engine : System.Windows.Forms.Layout.LayoutEngine
         {
@@ -70,11 +70,16 @@ namespace DevExpress.Utils.Layout
         protected virtual void Arrange() { }
     }
 
-    /// <summary>Places each child in the cell SetRow / SetColumn give it.</summary>
+    /// <summary>Places each child in the cell SetRow / SetColumn give it. An AutoSize row or column takes the largest
+    /// preferred or designed size (the size last given to the child by anything but this panel) of the children in it
+    /// that the program has not hidden; Absolute sizes scale with the form as its fonts do.</summary>
     public class TablePanel : XtraLayoutPanelBase
     {
-        class Cell { public int Row, Column, RowSpan = 1, ColumnSpan = 1; }
+        // The size of an AutoSize row or column with no child in it.
+        const int EmptyAutoSize = 20;
+        class Cell { public int Row, Column, RowSpan = 1, ColumnSpan = 1; public bool RowSet, ColumnSet; public Size Designed; }
         readonly Dictionary<Control, Cell> cells = new Dictionary<Control, Cell>();
+        bool arranging;
         public TablePanel()
         {
             Columns = new TablePanelColumnCollection(); Rows = new TablePanelRowCollection();
@@ -82,17 +87,51 @@ namespace DevExpress.Utils.Layout
         }
         public TablePanelColumnCollection Columns { get; private set; }
         public TablePanelRowCollection Rows { get; private set; }
-        Cell CellOf(Control c) { Cell x; if (!cells.TryGetValue(c, out x)) { x = new Cell(); cells[c] = x; } return x; }
-        public void SetRow(Control control, int row) { CellOf(control).Row = row; PerformLayout(); }
-        public void SetColumn(Control control, int column) { CellOf(control).Column = column; PerformLayout(); }
+        Cell CellOf(Control c) { Cell x; if (!cells.TryGetValue(c, out x)) { x = new Cell { Designed = c.Size }; cells[c] = x; } return x; }
+        public void SetRow(Control control, int row) { var c = CellOf(control); c.Row = row; c.RowSet = true; PerformLayout(); }
+        public void SetColumn(Control control, int column) { var c = CellOf(control); c.Column = column; c.ColumnSet = true; PerformLayout(); }
         public void SetRowSpan(Control control, int span) { CellOf(control).RowSpan = Math.Max(1, span); PerformLayout(); }
         public void SetColumnSpan(Control control, int span) { CellOf(control).ColumnSpan = Math.Max(1, span); PerformLayout(); }
-        public void SetCell(Control control, int row, int column) { var c = CellOf(control); c.Row = row; c.Column = column; PerformLayout(); }
+        public void SetCell(Control control, int row, int column) { var c = CellOf(control); c.Row = row; c.Column = column; c.RowSet = c.ColumnSet = true; PerformLayout(); }
         public int GetRow(Control control) { return CellOf(control).Row; }
         public int GetColumn(Control control) { return CellOf(control).Column; }
         public int GetRowSpan(Control control) { return CellOf(control).RowSpan; }
         public int GetColumnSpan(Control control) { return CellOf(control).ColumnSpan; }
-        protected override void OnControlRemoved(ControlEventArgs e) { base.OnControlRemoved(e); cells.Remove(e.Control); }
+        protected override void OnControlAdded(ControlEventArgs e) { CellOf(e.Control); e.Control.SizeChanged += ChildSizeChanged; base.OnControlAdded(e); }
+        protected override void OnControlRemoved(ControlEventArgs e) { base.OnControlRemoved(e); e.Control.SizeChanged -= ChildSizeChanged; cells.Remove(e.Control); }
+        void ChildSizeChanged(object sender, EventArgs e)
+        {
+            var c = (Control)sender; var x = CellOf(c);
+            if (arranging || x.Designed == c.Size) return;
+            x.Designed = c.Size; PerformLayout();
+        }
+        protected override void OnVisibleChanged(EventArgs e) { base.OnVisibleChanged(e); PerformLayout(); }
+        protected override void ScaleControl(SizeF factor, BoundsSpecified specified)
+        {
+            base.ScaleControl(factor, specified);
+            foreach (var c in Columns) if (c.Style == TablePanelEntityStyle.Absolute) c.Width *= factor.Width;
+            foreach (var r in Rows) if (r.Style == TablePanelEntityStyle.Absolute) r.Height *= factor.Height;
+        }
+        /// <summary>A child that no SetRow / SetColumn placed goes to the row (column) after those of the children that
+        /// its designed place lies below (right of).</summary>
+        void PlaceByDesign()
+        {
+            var placed = new List<Control>(); var rest = new List<Control>();
+            foreach (Control ch in Controls) { var x = CellOf(ch); (x.RowSet && x.ColumnSet ? placed : rest).Add(ch); }
+            rest.Sort((a, b) => a.Top != b.Top ? a.Top.CompareTo(b.Top) : a.Left.CompareTo(b.Left));
+            foreach (var ch in rest)
+            {
+                var x = CellOf(ch);
+                foreach (var p in placed)
+                {
+                    var y = CellOf(p);
+                    if (!x.RowSet && p.Bottom + p.Margin.Bottom <= ch.Top - ch.Margin.Top + 2) x.Row = Math.Max(x.Row, y.Row + y.RowSpan);
+                    if (!x.ColumnSet && p.Right + p.Margin.Right <= ch.Left - ch.Margin.Left + 2) x.Column = Math.Max(x.Column, y.Column + y.ColumnSpan);
+                }
+                x.RowSet = x.ColumnSet = true; placed.Add(ch);
+            }
+        }
+        public override void EndInit() { PlaceByDesign(); base.EndInit(); }
         static void Distribute<T>(IList<T> items, int total, Func<T, int> autoSize) where T : TablePanelEntity
         {
             float relative = 0; int used = 0;
@@ -102,18 +141,31 @@ namespace DevExpress.Utils.Layout
                 switch (i.Style)
                 {
                     case TablePanelEntityStyle.Absolute: case TablePanelEntityStyle.Separator: i.Actual = (int)i.Size; used += i.Actual; break;
-                    case TablePanelEntityStyle.AutoSize: case TablePanelEntityStyle.Auto: i.Actual = autoSize(i); used += i.Actual; break;
+                    case TablePanelEntityStyle.AutoSize: i.Actual = autoSize(i); used += i.Actual; break;
                     default: relative += Math.Max(0f, i.Size); break;
                 }
             }
             int rest = Math.Max(0, total - used);
             foreach (var i in items)
-                if (i.Visible && i.Style != TablePanelEntityStyle.Absolute && i.Style != TablePanelEntityStyle.Separator && i.Style != TablePanelEntityStyle.AutoSize && i.Style != TablePanelEntityStyle.Auto)
+                if (i.Visible && i.Style == TablePanelEntityStyle.Relative)
                     i.Actual = relative > 0 ? (int)(rest * Math.Max(0f, i.Size) / relative) : 0;
             // Space that no relative entity takes stretches the last entity when it is an absolute one.
             T last = default(T);
             foreach (var i in items) if (i.Visible) last = i;
             if (relative == 0 && last != null && last.Style == TablePanelEntityStyle.Absolute) last.Actual += rest;
+        }
+        /// <summary>The largest designed size, margins included, of the shown children in entity k of one direction.</summary>
+        int Measure(int k, bool row)
+        {
+            int size = 0; bool any = false;
+            foreach (Control ch in Controls)
+            {
+                var x = CellOf(ch);
+                if ((row ? x.Row : x.Column) != k || (row ? x.RowSpan : x.ColumnSpan) != 1 || (Visible && !ch.Visible)) continue;
+                any = true;
+                size = Math.Max(size, row ? x.Designed.Height + ch.Margin.Vertical : x.Designed.Width + ch.Margin.Horizontal);
+            }
+            return any ? size : EmptyAutoSize;
         }
         protected override void Arrange()
         {
@@ -121,28 +173,33 @@ namespace DevExpress.Utils.Layout
             var area = DisplayRectangle; area = new Rectangle(area.Left + Padding.Left, area.Top + Padding.Top, Math.Max(0, area.Width - Padding.Horizontal), Math.Max(0, area.Height - Padding.Vertical));
             var cols = Columns.Count > 0 ? (IList<TablePanelColumn>)Columns : new[] { new TablePanelColumn() };
             var rows = Rows.Count > 0 ? (IList<TablePanelRow>)Rows : new[] { new TablePanelRow() };
-            Distribute(cols, area.Width, c => { int k = cols.IndexOf(c), w = 0; foreach (Control ch in Controls) { var x = CellOf(ch); if (ch.Visible && x.Column == k && x.ColumnSpan == 1) w = Math.Max(w, ch.Width + ch.Margin.Horizontal); } return w; });
-            Distribute(rows, area.Height, r => { int k = rows.IndexOf(r), h = 0; foreach (Control ch in Controls) { var x = CellOf(ch); if (ch.Visible && x.Row == k && x.RowSpan == 1) h = Math.Max(h, ch.Height + ch.Margin.Vertical); } return h; });
-            foreach (Control ch in Controls)
+            Distribute(cols, area.Width, c => Measure(cols.IndexOf(c), false));
+            Distribute(rows, area.Height, r => Measure(rows.IndexOf(r), true));
+            arranging = true;
+            try
             {
-                var x = CellOf(ch);
-                int c0 = Math.Min(Math.Max(0, x.Column), cols.Count - 1), r0 = Math.Min(Math.Max(0, x.Row), rows.Count - 1);
-                int left = area.Left, top = area.Top, w = 0, h = 0;
-                for (int i = 0; i < c0; i++) left += cols[i].Actual;
-                for (int i = 0; i < r0; i++) top += rows[i].Actual;
-                for (int i = c0; i < Math.Min(cols.Count, c0 + x.ColumnSpan); i++) w += cols[i].Actual;
-                for (int i = r0; i < Math.Min(rows.Count, r0 + x.RowSpan); i++) h += rows[i].Actual;
-                var cell = new Rectangle(left + ch.Margin.Left, top + ch.Margin.Top, Math.Max(0, w - ch.Margin.Horizontal), Math.Max(0, h - ch.Margin.Vertical));
-                if (ch.Dock == DockStyle.Fill) { ch.SetBounds(cell.Left, cell.Top, cell.Width, cell.Height); continue; }
-                int cw = ch.Width, chh = ch.Height, cx = cell.Left, cy = cell.Top;
-                var a = ch.Anchor;
-                bool l = (a & AnchorStyles.Left) != 0, r = (a & AnchorStyles.Right) != 0, t = (a & AnchorStyles.Top) != 0, b = (a & AnchorStyles.Bottom) != 0;
-                if (ch.Dock == DockStyle.Top || ch.Dock == DockStyle.Bottom) { l = r = true; t = ch.Dock == DockStyle.Top; b = !t; }
-                if (ch.Dock == DockStyle.Left || ch.Dock == DockStyle.Right) { t = b = true; l = ch.Dock == DockStyle.Left; r = !l; }
-                if (l && r) cw = cell.Width; else if (r) cx = cell.Right - cw; else if (!l) cx = cell.Left + (cell.Width - cw) / 2;
-                if (t && b) chh = cell.Height; else if (b) cy = cell.Bottom - chh; else if (!t) cy = cell.Top + (cell.Height - chh) / 2;
-                ch.SetBounds(cx, cy, cw, chh);
+                foreach (Control ch in Controls)
+                {
+                    var x = CellOf(ch);
+                    int c0 = Math.Min(Math.Max(0, x.Column), cols.Count - 1), r0 = Math.Min(Math.Max(0, x.Row), rows.Count - 1);
+                    int left = area.Left, top = area.Top, w = 0, h = 0;
+                    for (int i = 0; i < c0; i++) left += cols[i].Actual;
+                    for (int i = 0; i < r0; i++) top += rows[i].Actual;
+                    for (int i = c0; i < Math.Min(cols.Count, c0 + x.ColumnSpan); i++) w += cols[i].Actual;
+                    for (int i = r0; i < Math.Min(rows.Count, r0 + x.RowSpan); i++) h += rows[i].Actual;
+                    var cell = new Rectangle(left + ch.Margin.Left, top + ch.Margin.Top, Math.Max(0, w - ch.Margin.Horizontal), Math.Max(0, h - ch.Margin.Vertical));
+                    if (ch.Dock == DockStyle.Fill) { ch.SetBounds(cell.Left, cell.Top, cell.Width, cell.Height); continue; }
+                    int cw = x.Designed.Width, chh = x.Designed.Height, cx = cell.Left, cy = cell.Top;
+                    var a = ch.Anchor;
+                    bool l = (a & AnchorStyles.Left) != 0, r = (a & AnchorStyles.Right) != 0, t = (a & AnchorStyles.Top) != 0, b = (a & AnchorStyles.Bottom) != 0;
+                    if (ch.Dock == DockStyle.Top || ch.Dock == DockStyle.Bottom) { l = r = true; t = ch.Dock == DockStyle.Top; b = !t; }
+                    if (ch.Dock == DockStyle.Left || ch.Dock == DockStyle.Right) { t = b = true; l = ch.Dock == DockStyle.Left; r = !l; }
+                    if (l && r) cw = cell.Width; else if (r) cx = cell.Right - cw; else if (!l) cx = cell.Left + (cell.Width - cw) / 2;
+                    if (t && b) chh = cell.Height; else if (b) cy = cell.Bottom - chh; else if (!t) cy = cell.Top + (cell.Height - chh) / 2;
+                    ch.SetBounds(cx, cy, cw, chh);
+                }
             }
+            finally { arranging = false; }
         }
     }
 
