@@ -48,7 +48,7 @@ Partial Class dlgAdvancedReporInternalEdit
         Me.tabpanBase.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tabpanBase.Location = New System.Drawing.Point(0, 0)
         Me.tabpanBase.Name = "tabpanBase"
-        Me.tabpanBase.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 40.0!)})
+        Me.tabpanBase.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.AutoSize, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 40.0!)})
         Me.tabpanBase.Size = New System.Drawing.Size(679, 518)
         Me.tabpanBase.TabIndex = 2
         '

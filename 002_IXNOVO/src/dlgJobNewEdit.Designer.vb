@@ -1716,21 +1716,21 @@ Partial Class dlgJobNewEdit
         '
         'tabpanBase
         '
-        Me.tabpanBase.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Percent, 55.0!)})
+        Me.tabpanBase.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 55.0!)})
         Me.tabpanBase.Controls.Add(Me.TablePanel2)
         Me.tabpanBase.Controls.Add(Me.TablePanel1)
         Me.tabpanBase.Controls.Add(Me.panHeader)
         Me.tabpanBase.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tabpanBase.Location = New System.Drawing.Point(0, 0)
         Me.tabpanBase.Name = "tabpanBase"
-        Me.tabpanBase.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 60.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Percent, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 80.0!)})
+        Me.tabpanBase.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 60.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 80.0!)})
         Me.tabpanBase.Size = New System.Drawing.Size(918, 880)
         Me.tabpanBase.TabIndex = 15
         '
         'TablePanel2
         '
         Me.tabpanBase.SetColumn(Me.TablePanel2, 0)
-        Me.TablePanel2.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Percent, 46.79!), New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Percent, 13.21!)})
+        Me.TablePanel2.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 46.79!), New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 13.21!)})
         Me.TablePanel2.Controls.Add(Me.StackPanel3)
         Me.TablePanel2.Controls.Add(Me.StackPanel2)
         Me.TablePanel2.Controls.Add(Me.StackPanel1)
@@ -1739,7 +1739,7 @@ Partial Class dlgJobNewEdit
         Me.TablePanel2.Margin = New System.Windows.Forms.Padding(0)
         Me.TablePanel2.Name = "TablePanel2"
         Me.tabpanBase.SetRow(Me.TablePanel2, 2)
-        Me.TablePanel2.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Percent, 35.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Percent, 35.0!)})
+        Me.TablePanel2.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 35.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 35.0!)})
         Me.TablePanel2.Size = New System.Drawing.Size(918, 80)
         Me.TablePanel2.TabIndex = 13
         '
@@ -1798,7 +1798,7 @@ Partial Class dlgJobNewEdit
         'TablePanel1
         '
         Me.tabpanBase.SetColumn(Me.TablePanel1, 0)
-        Me.TablePanel1.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Percent, 55.0!)})
+        Me.TablePanel1.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 55.0!)})
         Me.TablePanel1.Controls.Add(Me.gboxJobGeneral)
         Me.TablePanel1.Controls.Add(Me.gboxPeriod)
         Me.TablePanel1.Dock = System.Windows.Forms.DockStyle.Fill
@@ -1806,7 +1806,7 @@ Partial Class dlgJobNewEdit
         Me.TablePanel1.Margin = New System.Windows.Forms.Padding(0)
         Me.TablePanel1.Name = "TablePanel1"
         Me.tabpanBase.SetRow(Me.TablePanel1, 1)
-        Me.TablePanel1.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 547.5987!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Percent, 26.0!)})
+        Me.TablePanel1.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 547.5987!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 26.0!)})
         Me.TablePanel1.Size = New System.Drawing.Size(918, 740)
         Me.TablePanel1.TabIndex = 12
         '

@@ -468,7 +468,7 @@ Partial Class dlgLogChangesView
         'TablePanel1
         '
         Me.tabpanBase.SetColumn(Me.TablePanel1, 0)
-        Me.TablePanel1.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 288.9995!), New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 45.85!)})
+        Me.TablePanel1.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.AutoSize, 288.9995!), New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 45.85!)})
         Me.TablePanel1.Controls.Add(Me.gboxSearch)
         Me.TablePanel1.Controls.Add(Me.dbgLogChanges)
         Me.TablePanel1.Dock = System.Windows.Forms.DockStyle.Fill

@@ -204,7 +204,7 @@ Partial Class dlgPictiresWORO
         Me.TablePanel1.Margin = New System.Windows.Forms.Padding(0)
         Me.TablePanel1.Name = "TablePanel1"
         Me.tabpanBase.SetRow(Me.TablePanel1, 0)
-        Me.TablePanel1.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 226.0001!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 205.2002!)})
+        Me.TablePanel1.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 226.0001!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 205.2002!)})
         Me.TablePanel1.Size = New System.Drawing.Size(322, 475)
         Me.TablePanel1.TabIndex = 5
         '
@@ -219,7 +219,7 @@ Partial Class dlgPictiresWORO
         Me.TablePanel2.Margin = New System.Windows.Forms.Padding(0)
         Me.TablePanel2.Name = "TablePanel2"
         Me.TablePanel1.SetRow(Me.TablePanel2, 1)
-        Me.TablePanel2.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 200.4002!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 26.0!)})
+        Me.TablePanel2.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 200.4002!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 26.0!)})
         Me.TablePanel2.Size = New System.Drawing.Size(322, 249)
         Me.TablePanel2.TabIndex = 6
         '

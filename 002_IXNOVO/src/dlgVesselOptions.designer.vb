@@ -760,7 +760,7 @@ Partial Class dlgVesselOptions
         '
         'tabpanBase
         '
-        Me.tabpanBase.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Share, 55.0!)})
+        Me.tabpanBase.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 55.0!)})
         Me.tabpanBase.Controls.Add(Me.panHeader)
         Me.tabpanBase.Controls.Add(Me.TabPane1)
         Me.tabpanBase.Controls.Add(Me.StackPanel1)
@@ -768,7 +768,7 @@ Partial Class dlgVesselOptions
         Me.tabpanBase.Location = New System.Drawing.Point(0, 0)
         Me.tabpanBase.Margin = New Padding(6)
         Me.tabpanBase.Name = "tabpanBase"
-        Me.tabpanBase.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 60.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Share, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 50.0!)})
+        Me.tabpanBase.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 60.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 50.0!)})
         Me.tabpanBase.Size = New System.Drawing.Size(615, 622)
         Me.tabpanBase.TabIndex = 13
         '
@@ -883,7 +883,7 @@ Partial Class dlgVesselOptions
         '
         'TablePanel1
         '
-        Me.TablePanel1.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Share, 55.0!)})
+        Me.TablePanel1.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 55.0!)})
         Me.TablePanel1.Controls.Add(Me.chkIsTimetableVessel)
         Me.TablePanel1.Controls.Add(Me.gboxMiscellaneous)
         Me.TablePanel1.Dock = DockStyle.Fill

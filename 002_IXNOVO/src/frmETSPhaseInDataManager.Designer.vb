@@ -71,7 +71,7 @@ Partial Class frmETSPhaseInDataManager
         Me.tabpanBase.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tabpanBase.Location = New System.Drawing.Point(0, 0)
         Me.tabpanBase.Name = "tabpanBase"
-        Me.tabpanBase.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 40.0!)})
+        Me.tabpanBase.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 40.0!)})
         Me.tabpanBase.Size = New System.Drawing.Size(598, 360)
         Me.tabpanBase.TabIndex = 3
         '

@@ -1100,7 +1100,7 @@ Partial Class frmVessel
         '
         'tabBase
         '
-        Me.tabBase.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 265.2!), New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 50.2!)})
+        Me.tabBase.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 265.2!), New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 50.2!)})
         Me.tabBase.Controls.Add(Me.TablePanel1)
         Me.tabBase.Controls.Add(Me.tabMenu)
         Me.tabBase.Dock = System.Windows.Forms.DockStyle.Fill
@@ -1121,7 +1121,7 @@ Partial Class frmVessel
         Me.TablePanel1.Location = New System.Drawing.Point(268, 3)
         Me.TablePanel1.Name = "TablePanel1"
         Me.tabBase.SetRow(Me.TablePanel1, 0)
-        Me.TablePanel1.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.AutoSize, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 111.6!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.AutoSize, 26.0!)})
+        Me.TablePanel1.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.AutoSize, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 111.6!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.AutoSize, 26.0!)})
         Me.TablePanel1.Size = New System.Drawing.Size(1057, 756)
         Me.TablePanel1.TabIndex = 14
         '
@@ -1168,7 +1168,7 @@ Partial Class frmVessel
         Me.tabMenu.Location = New System.Drawing.Point(3, 3)
         Me.tabMenu.Name = "tabMenu"
         Me.tabBase.SetRow(Me.tabMenu, 0)
-        Me.tabMenu.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 245.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 129.2001!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 245.0!)})
+        Me.tabMenu.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 245.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.AutoSize, 129.2001!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 245.0!)})
         Me.tabMenu.Size = New System.Drawing.Size(259, 756)
         Me.tabMenu.TabIndex = 0
         '
@@ -1203,7 +1203,7 @@ Partial Class frmVessel
         Me.tabpanCIIData.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tabpanCIIData.Location = New System.Drawing.Point(2, 28)
         Me.tabpanCIIData.Name = "tabpanCIIData"
-        Me.tabpanCIIData.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 30.0!)})
+        Me.tabpanCIIData.Rows.AddRange(New DevExpress.Utils.Layout.TablePanelRow() {New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.AutoSize, 26.0!), New DevExpress.Utils.Layout.TablePanelRow(DevExpress.Utils.Layout.TablePanelEntityStyle.Relative, 30.0!)})
         Me.tabpanCIIData.Size = New System.Drawing.Size(249, 209)
         Me.tabpanCIIData.TabIndex = 0
         '
@@ -1510,7 +1510,7 @@ Partial Class frmVessel
         'TablePanel2
         '
         Me.tabpanCIIData.SetColumn(Me.TablePanel2, 0)
-        Me.TablePanel2.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 35.2!), New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 64.8!)})
+        Me.TablePanel2.Columns.AddRange(New DevExpress.Utils.Layout.TablePanelColumn() {New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.AutoSize, 35.2!), New DevExpress.Utils.Layout.TablePanelColumn(DevExpress.Utils.Layout.TablePanelEntityStyle.Absolute, 64.8!)})
         Me.TablePanel2.Controls.Add(Me.cmbCIIYear)
         Me.TablePanel2.Controls.Add(Me.cbtCIISymulation)
         Me.TablePanel2.Dock = System.Windows.Forms.DockStyle.Fill
