@@ -475,6 +475,8 @@ namespace DevExpress.XtraEditors
                 var r = CustomHeaderButtonsLocation == GroupElementLocation.AfterText ? new Rectangle(bx, 2, w, HeaderHeight - 4) : new Rectangle(bx - w, 2, w, HeaderHeight - 4);
                 bx = CustomHeaderButtonsLocation == GroupElementLocation.AfterText ? bx + w + ButtonInterval : bx - w - ButtonInterval;
                 if (b.Properties.Checked) g.FillRectangle(SystemBrushes.ControlDark, r);
+                // A frame shows where the button is, whatever its image.
+                ControlPaint.DrawBorder(g, r, SystemColors.ControlDark, ButtonBorderStyle.Solid);
                 if (bimg != null) g.DrawImage(bimg, new Rectangle(r.Left + 1, r.Top + (r.Height - 16) / 2, 16, 16));
                 if (cap.Length > 0) TextRenderer.DrawText(g, cap, Font, new Rectangle(r.Left + (bimg != null ? 18 : 0), r.Top, r.Width, r.Height), b.Properties.Enabled ? ForeColor : SystemColors.GrayText, TextFormatFlags.VerticalCenter);
                 buttonRects.Add(new KeyValuePair<IBaseButton, Rectangle>(b, r));
