@@ -467,34 +467,12 @@ namespace Evvotra
 
 		private bool DeleteFile(string file)
 		{
-			//first check for square one access
-			if ((file.IndexOf("/") >= 0) || (file.IndexOf("..") >= 0))
-			{
-				// Check if we are trying to step outside of our bounds
-				if(!AllowAccessToDirectory(file.Substring(0,file.LastIndexOf("/"))))
-				{
-					return false; // restricted access + attempt to maneuvoer through directories.
-				}
-			}
-
 			try
 			{
-				string fileAndPath;
-				if (file.IndexOf("/") >= 0)
-				{
-					if (!IsWithinHome(file)) return false;
-					File.Delete(file.Replace('/',Path.DirectorySeparatorChar));
-					return true;
-				}
-				else
-				{
-					// Since we are deleting the file, it must be in the Current Driectory.
-					fileAndPath = m_currentDirectory + "/" + file;
-					fileAndPath = fileAndPath.Replace('/',Path.DirectorySeparatorChar);
-					if (!IsWithinHome(fileAndPath)) return false;
-					File.Delete(fileAndPath);
-					return true;
-				}	
+				string fileAndPath = GetPathInHome(file);
+				if (fileAndPath == null) return false;
+				File.Delete(fileAndPath);
+				return true;
 			}
 			catch (Exception e)
 			{
@@ -504,11 +482,21 @@ namespace Evvotra
 		}
 
 		/// <summary>
+		/// A file or folder named by the client, on the server: a name that starts with "/" lies in the user's home (in the
+		/// server's root when the home is not restricted), any other in the current folder.
+		/// </summary>
+		private string GetServerName(string name)
+		{
+			if (!name.StartsWith("/")) return m_currentDirectory + "/" + name;
+			return m_clientAuthenticationToken.RestrictHomeDirectory ? m_clientAuthenticationToken.HomeDirectory + name : name;
+		}
+
+		/// <summary>
 		/// The local path of a file or folder named by the client, or null when it lies outside the home.
 		/// </summary>
 		private string GetPathInHome(string name)
 		{
-			string path = (name.IndexOf("/") >= 0 ? name : m_currentDirectory + "/" + name).Replace('/',Path.DirectorySeparatorChar);
+			string path = GetServerName(name).Replace('/',Path.DirectorySeparatorChar);
 			return name.IndexOf("..") < 0 && IsWithinHome(path) ? path : null;
 		}
 
@@ -539,22 +527,8 @@ namespace Evvotra
 			xdoc.Load(m_routerConfigFile);
 			startNode = xdoc.DocumentElement;
 
-			string uploadPath;
-			//if not then work out the subdir
-			if (file.IndexOf("/") < 0)
-			{
-				uploadPath = m_currentDirectory + "/";
-				file = uploadPath + file;
-			}
-			else
-			{
-				uploadPath = file.Substring(0,file.LastIndexOf("/"))+ "/";
-			}
-
-			if (!AllowAccessToDirectory(uploadPath)) return false;
-
-			file = file.Replace('/',Path.DirectorySeparatorChar);
-			if (!IsWithinHome(file)) return false;
+			file = GetPathInHome(file);
+			if (file == null) return false;
 
 			try
 			{
@@ -602,25 +576,8 @@ namespace Evvotra
 			Socket socket = GetClientConnection();
 			try
 			{	
-				string fileAndPath;
-				if (file.IndexOf("/") >= 0)
-				{
-					if(!AllowAccessToDirectory(file.Substring(0,file.LastIndexOf("/"))))
-					{
-						return false; // not allowed access
-					}
-
-					fileAndPath = file.Replace('/',Path.DirectorySeparatorChar);
-				}
-				else
-				{
-					if (m_currentDirectory[m_currentDirectory.Length - 1] == '/')
-						fileAndPath = m_currentDirectory.Replace('/',Path.DirectorySeparatorChar) + file;
-					else
-						fileAndPath = m_currentDirectory.Replace('/',Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar + file;
-				}
-
-				if (IsWithinHome(fileAndPath) && File.Exists(fileAndPath))
+				string fileAndPath = GetPathInHome(file);
+				if (fileAndPath != null && File.Exists(fileAndPath))
 				{
 					if (fileType == FtpType.Binary || fileType == FtpType.Image)
 					{
@@ -776,14 +733,14 @@ namespace Evvotra
 			}
 			else if (directory.IndexOf("/") >= 0)
 			{
-				// if have c:/windows or /windows/system32, strip off last '/' and create absolute dir
-				// if have c:/ or / or C:, they are requesting the base-bbs dir
+				// a folder with a path, such as sub/folder/ or /sub: strip off last '/', then place it in the home
+				// or the current folder
 				if (directory[directory.Length - 1] == '/' && directory.Length > 1)
 				{
 					directory = directory.Substring(0,directory.Length - 1);
 				}
 
-				requestedDir = directory;
+				requestedDir = GetServerName(directory);
 			}
 			else if (directory.Length >= 2 && directory[0] == '.' && directory[1] == '.' && m_currentDirectory.Length > 1)
 			{
