@@ -17,15 +17,19 @@ ip link set lo up
 root=$PWD
 run=$root/out/run
 # "C:" stands for the drive C: that the program writes to (C:\_vversion.txt): under MONO_IOMAP, a folder of that name in
-# its working folder.
+# its working folder. A file stream finds C:\_vversion.txt in that folder, while FileInfo and File (Exists, Delete) take
+# the name as it stands, a file "C:\_vversion.txt" in the working folder: the files that the program downloads to the
+# drive and then looks at are links in the folder to those names, so that both calls see one file.
 mkdir -p "$run/data" "$run/home" "$run/C:"
+for file in _vversion.txt _test.txt; do ln -sfn "../C:\\$file" "$run/C:/$file"; done
 
 # The schema's parts, each from its marker line to the next.
 part() { awk -v m="$1" '/^-- ==== / {on = index($0, m) > 0; next} on' 002_IXNOVO/schema.sql; }
 
 if [ ! -f "$run/data/IXNOVO.sqlite" ]; then
-	paths=""
-	for p in Reports Documents Drawings Export Import Backup Layouts Temp; do
+	# The first path is the vessel's folder on the FTP server, in the FTP user's home.
+	paths="‡Network†/VSL001/"
+	for p in Documents Drawings Export Import Backup Layouts Temp; do
 		mkdir -p "$run/vessel/$p"
 		paths="$paths‡$p†$run/vessel/$p/"
 	done
@@ -49,7 +53,7 @@ servers="$servers $(./mail-server.sh "$run")"
 # The FTP server, with the version file that the program checks at its start: the running program's major and minor
 # version, one a line, in the FTP user's home (the program's UpgradeRoot is that home itself).
 version=$(ikdasm out/IXNOVO/IXNOVO.exe | awk '/^\.assembly IXNOVO/ {on = 1} on && /\.ver / && !v {v = $2} END {print v}')
-mkdir -p 001_Evvotra/server/ftproot
+mkdir -p 001_Evvotra/server/ftproot/VSL001
 echo "$version" | awk -F: '{print $1; print $2}' >001_Evvotra/server/ftproot/_vversion.txt
 (cd 001_Evvotra/server && mkdir -p logs ftproot && MONO_IOMAP=all exec mono "$root/out/Evvotra/Evvotra.exe" 21 EvvotraServer.xml) &
 servers="$servers $!"
@@ -70,7 +74,10 @@ key serverftp ServerName localhost Login ixnovo Password ixnovo UsersRoot "" Upg
 HOME="$run/home" cert-sync --quiet --user "$run/mail-server/tls.pem" >/dev/null
 key servermysql ServerName 127.0.0.1 Login ixnovo Password ixnovo Port 3306 TimeOut 30 Users vousers
 
+# The ship's computer writes its dates yyyy-MM-dd, as the synchronization requires of the system's short date: the
+# program runs in a culture whose short date is that.
 cd "$run"
-show=(xvfb-run -a -s "-screen 0 1600x1000x24"); [ -z "${DISPLAY:-}" ] || show=()
-HOME="$run/home" IXNOVO_SQL_DATA="$run/data" IXNOVO_TRANSLATOR_URL=http://127.0.0.1:5080/translate_a/single MONO_IOMAP=all \
+# A screen that holds the program's largest window (the components manager, 1285 x 1135).
+show=(xvfb-run -a -s "-screen 0 1920x1200x24"); [ -z "${DISPLAY:-}" ] || show=()
+HOME="$run/home" IXNOVO_SQL_DATA="$run/data" IXNOVO_TRANSLATOR_URL=http://127.0.0.1:5080/translate_a/single MONO_IOMAP=all LANG=sv_SE.UTF-8 \
 	"${show[@]}" mono "$root/out/IXNOVO/IXNOVO.exe"
