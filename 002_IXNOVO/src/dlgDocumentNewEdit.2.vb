@@ -7,6 +7,8 @@ Partial Public Class dlgDocumentNewEdit
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub dlgDocumentNewEdit_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The grid clears its selection when the window is disposed, after its frame is closed below.
+        flagLoadingData = True
 
         Call SaveFormSize(Me, Nothing)
         ' FormClosed runs after FormClosing, so the ManageFrame result replaces the value

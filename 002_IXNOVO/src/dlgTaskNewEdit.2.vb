@@ -7,6 +7,8 @@ Partial Public Class dlgTaskNewEdit
     'flagOwnerVesselItemStamp  - jesli new  - to statek , na ktorym zadanie zostanie utworzone
 
     Private Sub dlgTaskNewEdit_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The grid clears its selection when the window is disposed, after its frame is closed below.
+        flagLoadingData = True
         Dim OKConstant As Boolean = True
 
         SaveFormSize(Me, Nothing)

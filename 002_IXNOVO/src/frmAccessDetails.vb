@@ -25,6 +25,8 @@ Public Class frmAccessDetails
    ''' frame name that holds the stored selection.
    ''' </summary>
    Private Sub frmAccessDetails_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+      ' The grid clears its selection when the window is disposed, after its frame is closed below.
+      flagLoadingData = True
       SaveFormSize(Me, Nothing)
       frmZALVINIA.ZALVINIA.ManageFrame("Close", "AccessDetails", 1, "View")
    End Sub

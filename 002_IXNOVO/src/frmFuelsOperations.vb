@@ -41,6 +41,8 @@ Public Class frmFuelsOperations
     End Sub
 
     Private Sub frmFuelsOperations_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' The grid clears its selection when the window is disposed, after its frame is closed below.
+        flagLoadingData = True
 
         'Si verifica al momento della chiusura
         'Salva dimensioni e posizione della form

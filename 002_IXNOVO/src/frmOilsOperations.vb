@@ -73,6 +73,8 @@ Public Class frmOilsOperations
 
     Private Sub frmOilsOperations_FormClosing(sender As Object, _
                                               e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The grid clears its selection when the window is disposed, after its frame is closed below.
+        flagLoadingData = True
 
         ' Saves the window size before the frame is closed; Load restores it with GetFormSize.
         SaveFormSize(Me, Nothing)

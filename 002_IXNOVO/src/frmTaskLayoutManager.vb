@@ -14,6 +14,8 @@ Public Class frmTaskLayoutManager
 
     End Sub
     Private Sub frmTaskLayoutManager_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The grid clears its selection when the window is disposed, after its frame is closed below.
+        flagLoadingData = True
 
         ' Saves the window size for GetFormSize to restore on the next Load.
         SaveFormSize(Me, Nothing)

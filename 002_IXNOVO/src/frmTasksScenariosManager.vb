@@ -15,6 +15,8 @@ Public Class frmTasksScenariosManager
     ''' The window size is saved and this frame is reported as closed to the frame manager.
     ''' </summary>
     Private Sub frmTasksScenariosManager_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The grid clears its selection when the window is disposed, after its frame is closed below.
+        flagLoadingData = True
         SaveFormSize(Me, Nothing)
         frmZALVINIA.ZALVINIA.ManageFrame("Close", "TasksScenariosManager", 1, "View")
     End Sub

@@ -215,6 +215,8 @@ Public Class popTask
     ''' <remarks></remarks>
     Private Sub dlgTaskNewEdit_FormClosed(ByVal sender As Object,
                                           ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' The grid clears its selection when the window is disposed, after its frame is closed below.
+        flagLoadingData = True
 
         '5.Removing that frame
         Select Case flagEditSerie
