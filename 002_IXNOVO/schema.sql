@@ -70,7 +70,7 @@ CREATE TABLE Positions (
 );
 CREATE TABLE TasksGroups (
     ItemStamp nvarchar(255) DEFAULT '',
-    TaskNo integer DEFAULT 0,
+    TaskNo nvarchar(255) DEFAULT '',
     TaskName nvarchar(255) DEFAULT '',
     TaskDescription nvarchar(255) DEFAULT ''
 );
@@ -268,7 +268,7 @@ CREATE TABLE DRDocuments (
 CREATE TABLE DRFuelOperation (
     ItemStamp nvarchar(255) DEFAULT '',
     DRItemItemStamp nvarchar(255) DEFAULT '',
-    DRNumber integer DEFAULT 0,
+    DRNumber nvarchar(255) DEFAULT '',
     DRItemType nvarchar(255) DEFAULT '',
     OwnerVoyageNumber nvarchar(255) DEFAULT '',
     ChartererVoyageNumber nvarchar(255) DEFAULT '',
@@ -296,8 +296,8 @@ CREATE TABLE DRHeaders (
     Status nvarchar(255) DEFAULT '',
     DateDRBegin datetime DEFAULT (strftime('%Y-%m-%d %H:%M:%f','now','localtime')),
     DateDREnd datetime DEFAULT (strftime('%Y-%m-%d %H:%M:%f','now','localtime')),
-    HourFrom float DEFAULT 0,
-    HourTo float DEFAULT 0,
+    HourFrom nvarchar(255) DEFAULT '',
+    HourTo nvarchar(255) DEFAULT '',
     OwnerVoyageNumber nvarchar(255) DEFAULT '',
     ChartererVoyageNumber nvarchar(255) DEFAULT '',
     MasterName nvarchar(255) DEFAULT '',
@@ -330,8 +330,8 @@ CREATE TABLE DRItems (
     DateBegin datetime DEFAULT (strftime('%Y-%m-%d %H:%M:%f','now','localtime')),
     DateEnd datetime DEFAULT (strftime('%Y-%m-%d %H:%M:%f','now','localtime')),
     TimeZone integer DEFAULT 0,
-    HourBegin integer DEFAULT 0,
-    HourEnd float DEFAULT 0,
+    HourBegin nvarchar(255) DEFAULT '',
+    HourEnd nvarchar(255) DEFAULT '',
     OwnerVoyageDayNo integer DEFAULT 0,
     ChartererVoyageDayNo integer DEFAULT 0,
     WeatherGeneral nvarchar(255) DEFAULT '',
