@@ -1,0 +1,87 @@
+Imports System.Windows.Forms
+Imports DevExpress.XtraEditors
+Imports Xunit
+
+''' <summary>Faults seen in use: managers closed with a row selected, components on a new vessel database, a job made
+''' from a layout, task group numbers.</summary>
+<Collection("System")>
+Public Class ManagerFaultsTests
+    Private ReadOnly Db As TestDatabases
+
+    Public Sub New(databases As TestDatabases)
+        Db = databases
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+    End Sub
+
+    ''' <summary>Runs the job and returns the exceptions that the program's handlers raised meanwhile (the program's start
+    ''' ends the program on them).</summary>
+    Private Shared Function Faults(job As Action) As List(Of Exception)
+        Dim raised As New List(Of Exception)
+        Dim handler As New Threading.ThreadExceptionEventHandler(Sub(s, e) raised.Add(e.Exception))
+        AddHandler Application.ThreadException, handler
+        Try
+            job()
+        Finally
+            RemoveHandler Application.ThreadException, handler
+        End Try
+        Return raised
+    End Function
+
+    <Fact>
+    Public Sub ManagerClosesWithARowSelected()
+        Assert.Equal(1, New clsLevelAccessDetails With {.FrameName = "frmUsersManager", .ControlName = "cbtEdit", .L9 = True}.UpdateNew())
+        ' Opened as the main window's Access details menu opens it.
+        Assert.True(Db.System.ManageFrame("Open", "AccessDetails", 1, "View"))
+        Db.System.Frames("AccessDetails").ItemSelectedKeys.Add("dbgAccessDetails", New clsItemSelectedKey("dbgAccessDetails", "", False))
+        Dim manager As New frmAccessDetails
+        manager.Show()
+        Dim grid As DataGridView = manager.Controls.Find("dbgAccessDetails", True).Single()
+        grid.Rows(grid.Rows.Count - 1).Selected = True
+        Assert.Empty(Faults(AddressOf manager.Close))
+        Assert.True(manager.IsDisposed)
+        Assert.False(Db.System.Frames.ContainsKey("AccessDetails"))
+    End Sub
+
+    <Fact>
+    Public Sub NewVesselDatabaseTakesComponentsUnderItsGroups()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim language As String = Db.Vessel.VesselStatus.DBLanguage
+        ' The tree as the components manager loads it holds a main group, its group and subgroup.
+        Dim tree As New clsMAComponentList(cs, vcs, language, False, False, False)
+        Dim numbers = tree.Cast(Of clsMAComponent).ToDictionary(Function(c) c.ComponentNumber, Function(c) c.ComponentNumberOwner)
+        Assert.Equal({"-1", "2", "21"}, {numbers("2"), numbers("21"), numbers("211")})
+        ' New component, sub-component and part, numbered as the manager numbers them and saved as its dialog saves them.
+        For Each made In {({"211", "211.1", "C"}), ({"211.1", "211.1.1", "C"}), ({"211.1.1", "211.1.1-10", "P"})}
+            Dim predicted As String = If(made(2) = "P", tree.GetPredictedNewPartNumber(made(0), cs), tree.GetPredictedNewComponentNumber(made(0), cs))
+            Dim component As New clsMAComponent(made(0), predicted, made(2) = "P", False, language, cs, vcs)
+            component.ComponentNumber = component.ComponentNumberDefault
+            Assert.Equal(made(1), component.ComponentNumber)
+            Assert.Equal(1, component.UpdateNew())
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub JobTakesItsLayoutsDueWindow()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim layout As New clsMAJobLayout(cs) With {.LayoutCodeName = "O", .LayoutTitle = "Purifier overhaul", .Description = "Overhaul",
+            .Department = "Engine", .Incharged = "Chief Engineer", .PeriodType = "M", .Period = 6, .IsDueWindow = True, .DueWindowType = "W", .DueWindowValue = 2}
+        Assert.Equal(1, layout.UpdateNew())
+        ' Opened as the components manager's New periodic job opens it, then the layout picked.
+        Assert.True(Db.System.ManageFrame("Open", "JOBDLG" & Db.Vessel.ItemStamp, 2, "New"))
+        Dim component As New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage)
+        Using dialog As New dlgJobNewEdit(New clsMAJob(component, cs, vcs), Db.Vessel, "New", "ComponentsManager")
+            dialog.Show()
+            Dim number As ComboBoxEdit = dialog.Controls.Find("cmbLayoutNumber", True).Single()
+            number.SelectedIndex = number.Properties.Items.IndexOf(layout.LayoutCodeName)
+            Assert.Equal({"W", "2"}, {dialog.JobEdited.DueWindowType, dialog.JobEdited.DueWindowValue.ToString()})
+            Assert.Equal(2D, CType(dialog.Controls.Find("spinDueWindow", True).Single(), SpinEdit).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TaskGroupNumberKeepsItsLeadingZero()
+        Dim group As New clsTaskGroup With {.TaskNo = "01", .TaskName = "Safety group"}
+        Assert.Equal(1, group.UpdateNew())
+        Assert.Equal("01", New clsTaskGroup(group.ItemStamp, Db.System.VesselsConnectionString).TaskNo)
+    End Sub
+End Class
