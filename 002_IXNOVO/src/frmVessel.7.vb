@@ -91,6 +91,13 @@ Partial Public Class frmVessel
 	End Function
 
 	Private Function funUnloadGraphicLayer() As Boolean
+		' The focused field leaves with its panel and is validated only once it has left the form, which its handlers
+		' (they read ParentForm) can't do; the report is dropped, so no field of it validates on the way out.
+		Dim tmpFocused As Control = If(scrolDailyReport.Contains(Me.ActiveControl), Me.ActiveControl, Nothing)
+		Do While tmpFocused IsNot Nothing
+			tmpFocused.CausesValidation = False
+			tmpFocused = If(TypeOf tmpFocused Is ContainerControl, CType(tmpFocused, ContainerControl).ActiveControl, Nothing)
+		Loop
 		' Removing controls while enumerating Controls can step over the next panel, so the sweep
 		' is repeated ten times. Panels left after the tenth pass stay on screen.
 		For tmpCNT As Integer = 0 To 9

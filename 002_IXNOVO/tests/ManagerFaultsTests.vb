@@ -84,4 +84,27 @@ Public Class ManagerFaultsTests
         Assert.Equal(1, group.UpdateNew())
         Assert.Equal("01", New clsTaskGroup(group.ItemStamp, Db.System.VesselsConnectionString).TaskNo)
     End Sub
+
+    <Fact>
+    Public Sub UnsavedNewDailyReportCloses()
+        ' Opened as Daily reports > vessel opens it; Edit, New > Daily report, the master's name field focused.
+        Dim frame As String = "DR" & Db.Vessel.ItemStamp
+        Assert.True(Db.System.ManageFrame("Open", frame, 1, "View"))
+        For Each key As String In {"dbgDocuments", "dbgDeliveries", "dbgStoppages"}
+            Db.System.Frames(frame).ItemSelectedKeys.Add(key, New clsItemSelectedKey(key, "", False))
+        Next
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Using window As New frmVessel
+            window.Vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
+            window.Show()
+            For Each item As String In {"mnuEdit", "mnuNewDR"}
+                CType(GetType(frmVessel).GetProperty(item, flags).GetValue(window), ToolStripMenuItem).PerformClick()
+            Next
+            Dim master As Control = window.Controls.Find("cmbMAName", True).Single()
+            Assert.True(master.Focus())
+            ' Close, answered Yes to "Daily report not updated! Close?", unloads the report.
+            GetType(frmVessel).GetMethod("funUnloadGraphicLayer", flags).Invoke(window, Nothing)
+            Assert.Empty(window.Controls.Find("cmbMAName", True))
+        End Using
+    End Sub
 End Class
