@@ -107,4 +107,21 @@ Public Class ManagerFaultsTests
             Assert.Empty(window.Controls.Find("cmbMAName", True))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EventsWindowListsTheProgramsEvents()
+        ' A job report that needs confirmation makes a "Report to confirm" event for the confirming position.
+        Dim report As New clsMALogReportItem(Db.Vessel) With {.JobNumber = "OE 09001", .JobTitle = "Purifier overhaul", .IsConfirmRequired = True}
+        Assert.Equal(1, report.UpdateNew())
+        ' General > New events, Show all.
+        Assert.True(Db.System.ManageFrame("Open", "EventsManager", 1, "View"))
+        Db.System.Frames("EventsManager").ItemSelectedKeys.Add("dbgEvents", New clsItemSelectedKey("dbgEvents", "", False))
+        Using window As New frmEventsManager("ma", Db.System.User.UserSignature, "Voyager")
+            window.Show()
+            CType(window.Controls.Find("cbtShowAll", True).Single(), SimpleButton).PerformClick()
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(window.Controls.Find("gridEvents", True).Single(), DevExpress.XtraGrid.GridControl).MainView
+            Dim listed = Enumerable.Range(0, view.RowCount).Select(Function(i) CStr(view.GetRowCellValue(i, "EventDescription")))
+            Assert.Contains("Report to confirm by: OE 09001 Purifier overhaul", listed)
+        End Using
+    End Sub
 End Class
