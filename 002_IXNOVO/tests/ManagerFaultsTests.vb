@@ -124,4 +124,20 @@ Public Class ManagerFaultsTests
             Assert.Contains("Report to confirm by: OE 09001 Purifier overhaul", listed)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ComponentsManagerClosesOnANewVesselDatabase()
+        ' Opened as Components > vessel opens it; its tree starts on a group, so a click into its lists has a component.
+        Dim frame As String = "COMP" & Db.Vessel.ItemStamp
+        Assert.True(Db.System.ManageFrame("Open", frame, 1, "View"))
+        For Each key As String In {"treelistComponents", "gridJobs", "gridWorkOrders", "gridRequisitionOrders", "gridParts"}
+            Db.System.Frames(frame).ItemSelectedKeys.Add(key, New clsItemSelectedKey(key, "", False))
+        Next
+        Dim manager As New frmComponentsManager(New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection))
+        manager.Show()
+        Assert.NotNull(CType(manager.Controls.Find("treelistComponents", True).Single(), DevExpress.XtraTreeList.TreeList).FocusedNode)
+        ' Ctrl+F4 closes it.
+        Assert.Empty(Faults(AddressOf manager.Close))
+        Assert.True(manager.IsDisposed)
+    End Sub
 End Class
