@@ -75,6 +75,10 @@ Partial Public Class dlgJobNewEdit
                     End If
             End Select
 
+            ' regSet is JobEdited itself, so the due window handlers stay quiet while the window is shown: they would write
+            ' the spin's old value into the job before the spin gets the layout's.
+            Dim wasLoadingData As Boolean = flagLoadingData
+            flagLoadingData = True
             chkIsDueWindow.Checked = regSet.IsDueWindow
 
             ' These are the same code-to-text rules as the period type, applied to the due window.
@@ -94,6 +98,7 @@ Partial Public Class dlgJobNewEdit
             End Select
 
             spinDueWindow.Value = regSet.DueWindowValue
+            flagLoadingData = wasLoadingData
 
             ' A job past its due point can report more than 100 percent, so the maximum grows to
             ' fit it. For example, 130 sets the maximum to 130, and anything up to 100 keeps the

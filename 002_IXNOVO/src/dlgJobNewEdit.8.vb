@@ -202,10 +202,8 @@ Partial Public Class dlgJobNewEdit
             JobEdited.GetLayoutDataByNumber(cmbLayoutNumber.Text)
             JobEdited.GetLastReportData()
             ' The job is reloaded from the selected template and its last report before the fields
-            ' are shown, with the handlers quiet so that they don't write the old fields back.
-            flagLoadingData = True
+            ' are shown.
             procGetLayoutData(JobEdited.LayoutItemStamp)
-            flagLoadingData = False
             ' A template with an item stamp supplies these fields, so they are locked. Otherwise
             ' they stay editable for a new layout.
             If JobEdited.LayoutItemStamp <> "" Then
@@ -226,9 +224,7 @@ Partial Public Class dlgJobNewEdit
             Else
                 JobEdited.GetLayoutDataByNumber(cmbLayoutNumber.Text)
                 JobEdited.GetLastReportData()
-                flagLoadingData = True
                 procGetLayoutData(JobEdited.LayoutItemStamp)
-                flagLoadingData = False
                 'preset for new layout
                 cmbAdvancedReportTitle.Properties.ReadOnly = False
                 txtDescription.Properties.ReadOnly = False
@@ -250,9 +246,7 @@ Partial Public Class dlgJobNewEdit
         If Not flagLoadingData Then
             JobEdited.GetLayoutDataByTitle(cmbLayoutTitle.Text)
             JobEdited.GetLastReportData()
-            flagLoadingData = True
             procGetLayoutData(JobEdited.LayoutItemStamp)
-            flagLoadingData = False
             If JobEdited.LayoutItemStamp <> "" Then
                 cmbAdvancedReportTitle.Properties.ReadOnly = True
                 txtDescription.Properties.ReadOnly = True

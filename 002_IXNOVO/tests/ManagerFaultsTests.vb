@@ -72,7 +72,10 @@ Public Class ManagerFaultsTests
         Using dialog As New dlgJobNewEdit(New clsMAJob(component, cs, vcs), Db.Vessel, "New", "ComponentsManager")
             dialog.Show()
             Dim number As ComboBoxEdit = dialog.Controls.Find("cmbLayoutNumber", True).Single()
+            Dim jobNumber As String = dialog.JobEdited.JobNumber
             number.SelectedIndex = number.Properties.Items.IndexOf(layout.LayoutCodeName)
+            ' The layout's job type gives the job its number, and its due window stays.
+            Assert.NotEqual(jobNumber, dialog.JobEdited.JobNumber)
             Assert.Equal({"W", "2"}, {dialog.JobEdited.DueWindowType, dialog.JobEdited.DueWindowValue.ToString()})
             Assert.Equal(2D, CType(dialog.Controls.Find("spinDueWindow", True).Single(), SpinEdit).Value)
         End Using
