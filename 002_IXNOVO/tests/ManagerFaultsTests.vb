@@ -1,0 +1,146 @@
+Imports System.Windows.Forms
+Imports DevExpress.XtraEditors
+Imports Xunit
+
+''' <summary>Faults seen in use: managers closed with a row selected, components on a new vessel database, a job made
+''' from a layout, task group numbers.</summary>
+<Collection("System")>
+Public Class ManagerFaultsTests
+    Private ReadOnly Db As TestDatabases
+
+    Public Sub New(databases As TestDatabases)
+        Db = databases
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+    End Sub
+
+    ''' <summary>Runs the job and returns the exceptions that the program's handlers raised meanwhile (the program's start
+    ''' ends the program on them).</summary>
+    Private Shared Function Faults(job As Action) As List(Of Exception)
+        Dim raised As New List(Of Exception)
+        Dim handler As New Threading.ThreadExceptionEventHandler(Sub(s, e) raised.Add(e.Exception))
+        AddHandler Application.ThreadException, handler
+        Try
+            job()
+        Finally
+            RemoveHandler Application.ThreadException, handler
+        End Try
+        Return raised
+    End Function
+
+    <Fact>
+    Public Sub ManagerClosesWithARowSelected()
+        Assert.Equal(1, New clsLevelAccessDetails With {.FrameName = "frmUsersManager", .ControlName = "cbtEdit", .L9 = True}.UpdateNew())
+        ' Opened as the main window's Access details menu opens it.
+        Assert.True(Db.System.ManageFrame("Open", "AccessDetails", 1, "View"))
+        Db.System.Frames("AccessDetails").ItemSelectedKeys.Add("dbgAccessDetails", New clsItemSelectedKey("dbgAccessDetails", "", False))
+        Dim manager As New frmAccessDetails
+        manager.Show()
+        Dim grid As DataGridView = manager.Controls.Find("dbgAccessDetails", True).Single()
+        grid.Rows(grid.Rows.Count - 1).Selected = True
+        Assert.Empty(Faults(AddressOf manager.Close))
+        Assert.True(manager.IsDisposed)
+        Assert.False(Db.System.Frames.ContainsKey("AccessDetails"))
+    End Sub
+
+    <Fact>
+    Public Sub NewVesselDatabaseTakesComponentsUnderItsGroups()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim language As String = Db.Vessel.VesselStatus.DBLanguage
+        ' The tree as the components manager loads it holds a main group, its group and subgroup.
+        Dim tree As New clsMAComponentList(cs, vcs, language, False, False, False)
+        Dim numbers = tree.Cast(Of clsMAComponent).ToDictionary(Function(c) c.ComponentNumber, Function(c) c.ComponentNumberOwner)
+        Assert.Equal({"-1", "2", "21"}, {numbers("2"), numbers("21"), numbers("211")})
+        ' New component, sub-component and part, numbered as the manager numbers them and saved as its dialog saves them.
+        For Each made In {({"211", "211.1", "C"}), ({"211.1", "211.1.1", "C"}), ({"211.1.1", "211.1.1-10", "P"})}
+            Dim predicted As String = If(made(2) = "P", tree.GetPredictedNewPartNumber(made(0), cs), tree.GetPredictedNewComponentNumber(made(0), cs))
+            Dim component As New clsMAComponent(made(0), predicted, made(2) = "P", False, language, cs, vcs)
+            component.ComponentNumber = component.ComponentNumberDefault
+            Assert.Equal(made(1), component.ComponentNumber)
+            Assert.Equal(1, component.UpdateNew())
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub JobTakesItsLayoutsDueWindow()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim layout As New clsMAJobLayout(cs) With {.LayoutCodeName = "O", .LayoutTitle = "Purifier overhaul", .Description = "Overhaul",
+            .Department = "Engine", .Incharged = "Chief Engineer", .PeriodType = "M", .Period = 6, .IsDueWindow = True, .DueWindowType = "W", .DueWindowValue = 2}
+        Assert.Equal(1, layout.UpdateNew())
+        ' Opened as the components manager's New periodic job opens it, then the layout picked.
+        Assert.True(Db.System.ManageFrame("Open", "JOBDLG" & Db.Vessel.ItemStamp, 2, "New"))
+        Dim component As New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage)
+        Using dialog As New dlgJobNewEdit(New clsMAJob(component, cs, vcs), Db.Vessel, "New", "ComponentsManager")
+            dialog.Show()
+            Dim number As ComboBoxEdit = dialog.Controls.Find("cmbLayoutNumber", True).Single()
+            Dim jobNumber As String = dialog.JobEdited.JobNumber
+            number.SelectedIndex = number.Properties.Items.IndexOf(layout.LayoutCodeName)
+            ' The layout's job type gives the job its number, and its due window stays.
+            Assert.NotEqual(jobNumber, dialog.JobEdited.JobNumber)
+            Assert.Equal({"W", "2"}, {dialog.JobEdited.DueWindowType, dialog.JobEdited.DueWindowValue.ToString()})
+            Assert.Equal(2D, CType(dialog.Controls.Find("spinDueWindow", True).Single(), SpinEdit).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TaskGroupNumberKeepsItsLeadingZero()
+        Dim group As New clsTaskGroup With {.TaskNo = "01", .TaskName = "Safety group"}
+        Assert.Equal(1, group.UpdateNew())
+        Assert.Equal("01", New clsTaskGroup(group.ItemStamp, Db.System.VesselsConnectionString).TaskNo)
+    End Sub
+
+    <Fact>
+    Public Sub UnsavedNewDailyReportCloses()
+        ' Opened as Daily reports > vessel opens it; Edit, New > Daily report, the master's name field focused.
+        Dim frame As String = "DR" & Db.Vessel.ItemStamp
+        Assert.True(Db.System.ManageFrame("Open", frame, 1, "View"))
+        For Each key As String In {"dbgDocuments", "dbgDeliveries", "dbgStoppages"}
+            Db.System.Frames(frame).ItemSelectedKeys.Add(key, New clsItemSelectedKey(key, "", False))
+        Next
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Using window As New frmVessel
+            window.Vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
+            window.Show()
+            For Each item As String In {"mnuEdit", "mnuNewDR"}
+                CType(GetType(frmVessel).GetProperty(item, flags).GetValue(window), ToolStripMenuItem).PerformClick()
+            Next
+            Dim master As Control = window.Controls.Find("cmbMAName", True).Single()
+            Assert.True(master.Focus())
+            ' Close, answered Yes to "Daily report not updated! Close?", unloads the report.
+            GetType(frmVessel).GetMethod("funUnloadGraphicLayer", flags).Invoke(window, Nothing)
+            Assert.Empty(window.Controls.Find("cmbMAName", True))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EventsWindowListsTheProgramsEvents()
+        ' A job report that needs confirmation makes a "Report to confirm" event for the confirming position.
+        Dim report As New clsMALogReportItem(Db.Vessel) With {.JobNumber = "OE 09001", .JobTitle = "Purifier overhaul", .IsConfirmRequired = True}
+        Assert.Equal(1, report.UpdateNew())
+        ' General > New events, Show all.
+        Assert.True(Db.System.ManageFrame("Open", "EventsManager", 1, "View"))
+        Db.System.Frames("EventsManager").ItemSelectedKeys.Add("dbgEvents", New clsItemSelectedKey("dbgEvents", "", False))
+        Using window As New frmEventsManager("ma", Db.System.User.UserSignature, "Voyager")
+            window.Show()
+            CType(window.Controls.Find("cbtShowAll", True).Single(), SimpleButton).PerformClick()
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(window.Controls.Find("gridEvents", True).Single(), DevExpress.XtraGrid.GridControl).MainView
+            Dim listed = Enumerable.Range(0, view.RowCount).Select(Function(i) CStr(view.GetRowCellValue(i, "EventDescription")))
+            Assert.Contains("Report to confirm by: OE 09001 Purifier overhaul", listed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ComponentsManagerClosesOnANewVesselDatabase()
+        ' Opened as Components > vessel opens it; its tree starts on a group, so a click into its lists has a component.
+        Dim frame As String = "COMP" & Db.Vessel.ItemStamp
+        Assert.True(Db.System.ManageFrame("Open", frame, 1, "View"))
+        For Each key As String In {"treelistComponents", "gridJobs", "gridWorkOrders", "gridRequisitionOrders", "gridParts"}
+            Db.System.Frames(frame).ItemSelectedKeys.Add(key, New clsItemSelectedKey(key, "", False))
+        Next
+        Dim manager As New frmComponentsManager(New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection))
+        manager.Show()
+        Assert.NotNull(CType(manager.Controls.Find("treelistComponents", True).Single(), DevExpress.XtraTreeList.TreeList).FocusedNode)
+        ' Ctrl+F4 closes it.
+        Assert.Empty(Faults(AddressOf manager.Close))
+        Assert.True(manager.IsDisposed)
+    End Sub
+End Class
