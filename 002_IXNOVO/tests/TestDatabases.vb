@@ -18,6 +18,8 @@ Public Class TestDatabases
     Public ReadOnly Folder As String
     Public ReadOnly System As clsZALVINIA
     Public ReadOnly Vessel As clsVessel
+    ''' <summary>True while a test answers the program's message boxes itself.</summary>
+    Public Shared KeepMessageBoxes As Boolean
 
     Public Sub New()
         Dim watcher As New Threading.Thread(AddressOf CloseMessageBoxes) With {.IsBackground = True}
@@ -63,9 +65,11 @@ Public Class TestDatabases
     Private Shared Sub CloseMessageBoxes()
         Do
             Threading.Thread.Sleep(300)
+            If KeepMessageBoxes Then Continue Do
             Try
-                For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToArray()
-                    Dim text As Object = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(box)
+                For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.EndsWith("MessageBoxForm")).ToArray()
+                    Dim text As Object = If(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(box),
+                        String.Join(" ", box.Controls.OfType(Of Label).Select(Function(l) l.Text)))
                     Console.Error.WriteLine("Message box: " & box.Text & ": " & CStr(text))
                     box.BeginInvoke(New MethodInvoker(AddressOf box.Close))
                 Next

@@ -327,10 +327,10 @@ namespace DevExpress.XtraEditors
             {
                 if (!ReferenceEquals(wired, p.Buttons)) { wired = p.Buttons; wired.CollectionChanged += (s, e) => { buttonsDirty = true; if (!IsDisposed) BuildButtons(); }; buttonsDirty = true; }
                 if (buttonsDirty) BuildButtons();
-                box.Visible = p.TextEditStyle != TextEditStyles.HideTextEditor;
             }
             base.OnPropertiesChanged();
-            if (p != null && box != null && p.TextEditStyle == TextEditStyles.DisableTextEditor) box.ReadOnly = true;
+            // Without a text editor (DisableTextEditor, HideTextEditor) the value is shown and can't be typed.
+            if (p != null && box != null && p.TextEditStyle != TextEditStyles.Standard) box.ReadOnly = true;
         }
         void BuildButtons()
         {
@@ -363,7 +363,7 @@ namespace DevExpress.XtraEditors
     {
         ToolStripDropDown dropDown;
         bool closing;
-        public PopupBaseEdit() { box.Click += (s, e) => { if (base.Properties is RepositoryItemPopupBase && ((TextEditStyleOf() == TextEditStyles.DisableTextEditor) || ((RepositoryItemPopupBase)base.Properties).ShowDropDownOnClick)) TogglePopup(); }; }
+        public PopupBaseEdit() { box.Click += (s, e) => { if (base.Properties is RepositoryItemPopupBase && ((TextEditStyleOf() != TextEditStyles.Standard) || ((RepositoryItemPopupBase)base.Properties).ShowDropDownOnClick)) TogglePopup(); }; }
         protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemPopupBase(); }
         public new RepositoryItemPopupBase Properties { get { return (RepositoryItemPopupBase)base.Properties; } }
         public bool IsPopupOpen { get { return dropDown != null && dropDown.Visible; } }
@@ -376,7 +376,8 @@ namespace DevExpress.XtraEditors
         void TogglePopup() { if (IsPopupOpen) ClosePopup(); else ShowPopup(); }
         protected override void OnClickButton(EditorButton button)
         {
-            if (button.Kind == ButtonPredefines.Combo || button.Kind == ButtonPredefines.DropDown) TogglePopup();
+            // The button at ActionButtonIndex opens and closes the drop-down, whatever its kind.
+            if (button.Index == Properties.ActionButtonIndex) TogglePopup();
             base.OnClickButton(button);
         }
         protected override void OnKeyDown(KeyEventArgs e)

@@ -87,32 +87,35 @@ namespace DevExpress.XtraEditors
     }
     public enum ScrollUIMode { Default, Desktop, Touch, Fluent }
 
-    /// <summary>Shows a Windows Forms message box and returns the button pressed.</summary>
+    /// <summary>Shows a message box of its own (XtraMessageBoxForm) and returns the button pressed.</summary>
     public static class XtraMessageBox
     {
         public static bool AllowHtmlText { get; set; }
         public static DefaultBoolean SmartTextWrap { get; set; }
         static string Plain(string text, bool html) { return html ? LabelControl.StripHtml(text) : text; }
-        public static DialogResult Show(string text) { return MessageBox.Show(Plain(text, AllowHtmlText)); }
-        public static DialogResult Show(string text, string caption) { return MessageBox.Show(Plain(text, AllowHtmlText), caption); }
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons) { return MessageBox.Show(Plain(text, AllowHtmlText), caption, buttons); }
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) { return MessageBox.Show(Plain(text, AllowHtmlText), caption, buttons, icon); }
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton) { return MessageBox.Show(Plain(text, AllowHtmlText), caption, buttons, icon, defaultButton); }
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, DefaultBoolean allowHtmlText) { return MessageBox.Show(Plain(text, allowHtmlText == DefaultBoolean.True), caption, buttons, icon); }
-        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton, DefaultBoolean allowHtmlText) { return MessageBox.Show(Plain(text, allowHtmlText == DefaultBoolean.True), caption, buttons, icon, defaultButton); }
-        public static DialogResult Show(IWin32Window owner, string text) { return MessageBox.Show(owner, Plain(text, AllowHtmlText)); }
-        public static DialogResult Show(IWin32Window owner, string text, string caption) { return MessageBox.Show(owner, Plain(text, AllowHtmlText), caption); }
-        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons) { return MessageBox.Show(owner, Plain(text, AllowHtmlText), caption, buttons); }
-        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) { return MessageBox.Show(owner, Plain(text, AllowHtmlText), caption, buttons, icon); }
-        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton) { return MessageBox.Show(owner, Plain(text, AllowHtmlText), caption, buttons, icon, defaultButton); }
-        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, DefaultBoolean allowHtmlText) { return MessageBox.Show(owner, Plain(text, allowHtmlText == DefaultBoolean.True), caption, buttons, icon); }
+        static DialogResult Box(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton)
+        {
+            using (var form = new XtraMessageBoxForm(text, caption, buttons, icon, defaultButton)) return form.ShowDialog(owner ?? Form.ActiveForm);
+        }
+        public static DialogResult Show(string text) { return Box(null, Plain(text, AllowHtmlText), "", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1); }
+        public static DialogResult Show(string text, string caption) { return Box(null, Plain(text, AllowHtmlText), caption, MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1); }
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons) { return Box(null, Plain(text, AllowHtmlText), caption, buttons, MessageBoxIcon.None, MessageBoxDefaultButton.Button1); }
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) { return Box(null, Plain(text, AllowHtmlText), caption, buttons, icon, MessageBoxDefaultButton.Button1); }
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton) { return Box(null, Plain(text, AllowHtmlText), caption, buttons, icon, defaultButton); }
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, DefaultBoolean allowHtmlText) { return Box(null, Plain(text, allowHtmlText == DefaultBoolean.True), caption, buttons, icon, MessageBoxDefaultButton.Button1); }
+        public static DialogResult Show(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton, DefaultBoolean allowHtmlText) { return Box(null, Plain(text, allowHtmlText == DefaultBoolean.True), caption, buttons, icon, defaultButton); }
+        public static DialogResult Show(IWin32Window owner, string text) { return Box(owner, Plain(text, AllowHtmlText), "", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1); }
+        public static DialogResult Show(IWin32Window owner, string text, string caption) { return Box(owner, Plain(text, AllowHtmlText), caption, MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1); }
+        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons) { return Box(owner, Plain(text, AllowHtmlText), caption, buttons, MessageBoxIcon.None, MessageBoxDefaultButton.Button1); }
+        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) { return Box(owner, Plain(text, AllowHtmlText), caption, buttons, icon, MessageBoxDefaultButton.Button1); }
+        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton) { return Box(owner, Plain(text, AllowHtmlText), caption, buttons, icon, defaultButton); }
+        public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, DefaultBoolean allowHtmlText) { return Box(owner, Plain(text, allowHtmlText == DefaultBoolean.True), caption, buttons, icon, MessageBoxDefaultButton.Button1); }
         public static DialogResult Show(DevExpress.LookAndFeel.UserLookAndFeel lookAndFeel, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) { return Show(text, caption, buttons, icon); }
         public static DialogResult Show(DevExpress.LookAndFeel.UserLookAndFeel lookAndFeel, IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon) { return Show(owner, text, caption, buttons, icon); }
         public static DialogResult Show(XtraMessageBoxArgs args)
         {
             var buttons = args.Buttons != null && args.Buttons.Length > 0 ? ButtonsFor(args.Buttons) : MessageBoxButtons.OK;
-            return args.Owner != null ? MessageBox.Show(args.Owner, Plain(args.Text, args.AllowHtmlText == DefaultBoolean.True), args.Caption, buttons, args.Icon)
-                : MessageBox.Show(Plain(args.Text, args.AllowHtmlText == DefaultBoolean.True), args.Caption, buttons, args.Icon);
+            return Box(args.Owner, Plain(args.Text, args.AllowHtmlText == DefaultBoolean.True), args.Caption, buttons, args.Icon, (MessageBoxDefaultButton)(Math.Max(0, Math.Min(2, args.DefaultButtonIndex)) * 256));
         }
         static MessageBoxButtons ButtonsFor(DialogResult[] b)
         {
@@ -135,6 +138,57 @@ namespace DevExpress.XtraEditors
         public int DefaultButtonIndex { get; set; }
         public DefaultBoolean AllowHtmlText { get; set; }
         public int AutoCloseOptionsDelay { get; set; }
+    }
+
+    /// <summary>The message box: its text beside the icon asked for, and its buttons, the default one focused. Each
+    /// button's caption marks its first letter, which presses it; Enter presses the default button, Escape Cancel (or
+    /// the only button).</summary>
+    public class XtraMessageBoxForm : Form
+    {
+        public XtraMessageBoxForm(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton)
+        {
+            Text = caption ?? ""; FormBorderStyle = FormBorderStyle.FixedDialog; MinimizeBox = MaximizeBox = false; ShowInTaskbar = false;
+            StartPosition = FormStartPosition.CenterParent;
+            Icon shown = IconFor(icon);
+            int left = 12;
+            if (shown != null) { Controls.Add(new PictureBox { Image = shown.ToBitmap(), Size = new Size(32, 32), Location = new Point(12, 14) }); left = 56; }
+            var label = new Label { Text = text ?? "", AutoSize = true, MaximumSize = new Size(560, 0), Location = new Point(left, 18) };
+            Controls.Add(label);
+            var results = ResultsFor(buttons);
+            var size = label.GetPreferredSize(new Size(560, 0));
+            int buttonsWidth = results.Length * 86, top = Math.Max(size.Height + 18, shown != null ? 46 : 0) + 16;
+            ClientSize = new Size(Math.Max(left + size.Width + 16, buttonsWidth + 24), top + 40);
+            for (int i = 0; i < results.Length; i++)
+            {
+                var b = new Button { Text = "&" + results[i], DialogResult = results[i], Size = new Size(80, 26), Location = new Point((ClientSize.Width - buttonsWidth) / 2 + i * 86 + 3, top) };
+                Controls.Add(b);
+                if (i == Math.Min(results.Length - 1, (int)defaultButton / 256)) { AcceptButton = b; b.TabIndex = 0; ActiveControl = b; }
+                if (results[i] == DialogResult.Cancel || results.Length == 1) CancelButton = b;
+            }
+        }
+        static DialogResult[] ResultsFor(MessageBoxButtons buttons)
+        {
+            switch (buttons)
+            {
+                case MessageBoxButtons.OKCancel: return new[] { DialogResult.OK, DialogResult.Cancel };
+                case MessageBoxButtons.AbortRetryIgnore: return new[] { DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore };
+                case MessageBoxButtons.YesNoCancel: return new[] { DialogResult.Yes, DialogResult.No, DialogResult.Cancel };
+                case MessageBoxButtons.YesNo: return new[] { DialogResult.Yes, DialogResult.No };
+                case MessageBoxButtons.RetryCancel: return new[] { DialogResult.Retry, DialogResult.Cancel };
+                default: return new[] { DialogResult.OK };
+            }
+        }
+        static Icon IconFor(MessageBoxIcon icon)
+        {
+            switch (icon)
+            {
+                case MessageBoxIcon.Error: return SystemIcons.Error;
+                case MessageBoxIcon.Question: return SystemIcons.Question;
+                case MessageBoxIcon.Warning: return SystemIcons.Warning;
+                case MessageBoxIcon.Information: return SystemIcons.Information;
+                default: return null;
+            }
+        }
     }
 }
 

@@ -325,6 +325,7 @@ namespace DevExpress.XtraEditors.Repository
         public bool ShowPopupCloseButton { get; set; }
         public KeyShortcut CloseUpKey { get; set; } = new KeyShortcut(Keys.F4);
         public bool ImmediatePopup { get; set; }
+        public int ActionButtonIndex { get; set; }
         public DefaultBoolean AllowDropDownWhenReadOnly { get; set; }
         public ShowDropDown ShowDropDown { get; set; }
         public bool CloseOnLostFocus { get; set; } = true;

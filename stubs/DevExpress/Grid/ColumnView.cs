@@ -263,7 +263,7 @@ namespace DevExpress.XtraGrid.Views.Base
             if (rows.Count == 0) focused = GridControl.InvalidRowHandle;
             else if (focused < 0 || focused >= rows.Count) focused = focused >= rows.Count ? rows.Count - 1 : 0;
             if (old != focused) RaiseFocusedRowChanged(old, focused);
-            Show();
+            ShowRows();
         }
 
         void EnsureData() { if (dirty) Build(); }
@@ -567,6 +567,25 @@ namespace DevExpress.XtraGrid.Views.Base
 
         bool Editable { get { return OptionsBehavior.Editable && !OptionsBehavior.ReadOnly; } }
 
+        /// <summary>Shows the rows again in the columns already shown (a refresh of the data, which may come from a
+        /// handler of the grid's own edit): only a changed set of columns is built anew.</summary>
+        void ShowRows()
+        {
+            var g = Grid;
+            if (g == null || !attached) return;
+            EnsureData();
+            var shown = ShownColumns().ToList();
+            if (shown.Count == 0 || g.Columns.Count != shown.Count || shown.Where((c, i) => g.Columns[i].Tag != c).Any()) { Show(); return; }
+            syncing = true;
+            try
+            {
+                if (g.RowCount != rows.Count) g.RowCount = rows.Count;
+                if (g.CurrentCell?.RowIndex != focused) ShowFocus();
+            }
+            finally { syncing = false; }
+            g.Invalidate();
+        }
+
         internal void Show()
         {
             var g = Grid;
@@ -575,7 +594,10 @@ namespace DevExpress.XtraGrid.Views.Base
             syncing = true;
             try
             {
+                // The grid lets go of its current cell before its rows and columns go, so that no later
+                // edit or move reaches a cell that is no longer there.
                 g.CancelEdit();
+                g.CurrentCell = null;
                 g.RowCount = 0;
                 g.Columns.Clear();
                 g.ColumnHeadersVisible = ShowHeaders;

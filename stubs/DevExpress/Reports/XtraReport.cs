@@ -201,7 +201,7 @@ namespace DevExpress.XtraReports.UI
         public bool? PrintDialog() => TextOutput.PrintDialog(Title, DocumentText);
         public void ExportToPdf(string path) => TextOutput.WriteFile(path, Title, DocumentText, "pdf");
         public void ExportToPdf(string path, object options) => ExportToPdf(path);
-        public void ExportToXlsx(string path) => TextOutput.WriteFile(path, Title, DocumentText, "csv");
+        public void ExportToXlsx(string path) => TextOutput.WriteFile(path, Title, DocumentText, "xlsx");
         public void ExportToRtf(string path) => TextOutput.WriteFile(path, Title, DocumentText, "rtf");
         public void ExportToDocx(string path) => TextOutput.WriteFile(path, Title, DocumentText, "rtf");
         public void ExportToHtml(string path) => TextOutput.WriteFile(path, Title, DocumentText, "html");
