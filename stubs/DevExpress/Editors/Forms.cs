@@ -152,7 +152,7 @@ namespace DevExpress.XtraEditors
             Icon shown = IconFor(icon);
             int left = 12;
             if (shown != null) { Controls.Add(new PictureBox { Image = shown.ToBitmap(), Size = new Size(32, 32), Location = new Point(12, 14) }); left = 56; }
-            var label = new Label { Text = text ?? "", AutoSize = true, MaximumSize = new Size(560, 0), Location = new Point(left, 18) };
+            var label = new Label { Text = text ?? "", UseMnemonic = false, UseCompatibleTextRendering = true, AutoSize = true, MaximumSize = new Size(560, 0), Location = new Point(left, 18) };
             Controls.Add(label);
             var results = ResultsFor(buttons);
             var size = label.GetPreferredSize(new Size(560, 0));
