@@ -21,6 +21,25 @@ Public Class LayoutTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PositionDialogDrawsItsFieldLabels()
+        ' Opened as the positions manager opens a new position.
+        Using dialog As New dlgPositionNewEdit With {.flagOpenMode = "New"}
+            dialog.PositionEdited.Load("")
+            dialog.Show()
+            For Each name As String In {"txtPositionPolish", "txtPositionEnglish", "txtPrefix"}
+                ' The editor's advanced-mode label, still tall enough for its text once the form has been scaled.
+                Dim label As Label = dialog.Controls.Find(name, True).Single().Controls.OfType(Of Label).Single()
+                Using picture As New Drawing.Bitmap(label.Width, label.Height)
+                    label.DrawToBitmap(picture, New Drawing.Rectangle(Drawing.Point.Empty, label.Size))
+                    Dim background As Drawing.Color = picture.GetPixel(0, 0)
+                    Dim drawn As Boolean = Enumerable.Range(0, picture.Width * picture.Height).Any(Function(i) picture.GetPixel(i Mod picture.Width, i \ picture.Width) <> background)
+                    Assert.True(label.Visible AndAlso drawn, name & " label " & label.Text & " " & label.Bounds.ToString())
+                End Using
+            Next
+        End Using
+    End Sub
+
     Private Shared Function BottomInForm(control As Control) As Integer
         Dim bottom As Integer = control.Bottom
         Dim parent As Control = control.Parent

@@ -283,6 +283,8 @@ namespace DevExpress.XtraEditors
             base.OnPropertiesChanged();
         }
         protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); ApplyAppearance(box); caption.Font = box.Font; caption.Height = box.Font.Height + 2; }
+        /// <summary>The label keeps the height of its font's line when a form's scaling has shrunk it below.</summary>
+        protected override void OnLayout(LayoutEventArgs e) { if (caption.Height != caption.Font.Height + 2) caption.Height = caption.Font.Height + 2; base.OnLayout(e); }
     }
 
     /// <summary>A multi-line text editor.</summary>

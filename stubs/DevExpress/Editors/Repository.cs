@@ -196,12 +196,12 @@ namespace DevExpress.XtraEditors.Repository
 
     public class RepositoryItemTextEdit : RepositoryItem
     {
-        int maxLength; char passwordChar; CharacterCasing casing;
+        int maxLength; char passwordChar; CharacterCasing casing; DefaultBoolean useAdvancedMode = DefaultBoolean.Default;
         public RepositoryItemTextEdit() { Mask = new MaskProperties(); MaskSettings = new MaskSettings(Mask); AdvancedModeOptions = new AdvancedModeOptions(); NullValuePrompt = ""; }
         public MaskProperties Mask { get; private set; }
         public MaskSettings MaskSettings { get; private set; }
         public AdvancedModeOptions AdvancedModeOptions { get; private set; }
-        public DefaultBoolean UseAdvancedMode { get; set; } = DefaultBoolean.Default;
+        public DefaultBoolean UseAdvancedMode { get { return useAdvancedMode; } set { useAdvancedMode = value; OnPropertiesChanged(); } }
         public DefaultBoolean UseAdvancedModeDefault { get; set; }
         public int MaxLength { get { return maxLength; } set { maxLength = value; OnPropertiesChanged(); } }
         public char PasswordChar { get { return passwordChar; } set { passwordChar = value; OnPropertiesChanged(); } }
