@@ -94,7 +94,8 @@ Public Class EditorsGridExportTests
             Find(Of CheckButton)(form, "chkbtnNewEngineReport").Checked = True
             clickNext() : clickNext() : clickNext()
 
-            ' The user types a number into the second row's Number cell and presses Enter.
+            ' The grid is shown; the user types a number into the second row's Number cell and presses Enter.
+            Application.DoEvents()
             Dim grid As DevExpress.XtraGrid.GridControl = Find(Of DevExpress.XtraGrid.GridControl)(form, "gridEngineReportItems")
             Dim view As DevExpress.XtraGrid.Views.Grid.GridView = CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
             code = CStr(view.GetRowCellValue(1, "ItemCode"))

@@ -95,6 +95,9 @@ Public Class StandInJobsATests
             Next
             Assert.Contains("Ballast water plan", names)
             Assert.Contains("Garbage plan", names)
+            ' Shown, the grid focuses its first row once the manager has loaded: that document is the chosen one.
+            Application.DoEvents()
+            Assert.Equal(names(0), New clsDocument(Db.System.Frames(frame).ItemSelectedKeys("dbgDocuments").ItemKey, Db.Vessel.DatabaseConnectionString).DocumentName)
             ' The user picks a document: it is the one the manager's buttons then open.
             view.FocusedRowHandle = names.IndexOf("Garbage plan")
             Dim chosen As New clsDocument(Db.System.Frames(frame).ItemSelectedKeys("dbgDocuments").ItemKey, Db.Vessel.DatabaseConnectionString)

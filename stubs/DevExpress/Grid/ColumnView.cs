@@ -45,6 +45,7 @@ namespace DevExpress.XtraGrid.Views.Base
         internal abstract void Attach();
         internal abstract void Detach();
         internal abstract void DataSourceChanged();
+        internal abstract void GridLoaded();
         internal abstract void ListChanged();
         public abstract void RefreshData();
         public abstract object DataSource { get; set; }
@@ -232,10 +233,25 @@ namespace DevExpress.XtraGrid.Views.Base
             set { dataSource = value; DataSourceChanged(); }
         }
 
+        /// <summary>Whether the grid has finished its initialization: until then the view focuses no row by itself
+        /// and raises no FocusedRowChanged for its data (rows are read as asked for).</summary>
+        bool Loaded { get { return GridControl != null && GridControl.IsLoaded; } }
+
         // ---------------- data ----------------
+        internal override void GridLoaded()
+        {
+            dirty = true;
+            Build();
+            // A row that code focused before the grid was shown stays focused; otherwise the first row is.
+            if (focused < 0 || focused >= rows.Count) focused = rows.Count > 0 ? 0 : GridControl.InvalidRowHandle;
+            if (focused >= 0) RaiseFocusedRowChanged(GridControl.InvalidRowHandle, focused);
+            Show();
+        }
+
         internal override void DataSourceChanged()
         {
             dirty = true;
+            if (!Loaded) { focused = GridControl.InvalidRowHandle; Show(); return; }
             int old = focused;
             focused = GridControl.InvalidRowHandle;
             Build();
@@ -258,6 +274,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public override void RefreshData()
         {
             dirty = true;
+            if (!Loaded) { ShowRows(); return; }
             int old = focused;
             Build();
             if (rows.Count == 0) focused = GridControl.InvalidRowHandle;

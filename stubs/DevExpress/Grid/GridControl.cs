@@ -109,7 +109,30 @@ namespace DevExpress.XtraGrid
         public void BeginUpdate() { }
         public void EndUpdate() { RefreshDataSource(); }
         public void RefreshDataSource() { if (mainView != null) mainView.RefreshData(); }
-        public void ForceInitialize() { if (mainView != null) mainView.Attach(); }
+
+        /// <summary>The grid finishes its initialization (its view loads the data source's rows and focuses a row)
+        /// when it is displayed for the first time, after its form's Load: once its window exists, on the next message.
+        /// ForceInitialize does it at once, and does nothing before the form's Load (while the grid has no window).</summary>
+        internal bool IsLoaded { get; private set; }
+
+        public void ForceInitialize()
+        {
+            if (IsHandleCreated) FinishInitialization();
+            if (mainView != null) mainView.Attach();
+        }
+
+        protected override void OnHandleCreated(EventArgs e)
+        {
+            base.OnHandleCreated(e);
+            if (!IsLoaded) BeginInvoke((MethodInvoker)(() => { if (!IsDisposed) FinishInitialization(); }));
+        }
+
+        void FinishInitialization()
+        {
+            if (IsLoaded) return;
+            IsLoaded = true;
+            if (mainView != null && !initializing) mainView.GridLoaded();
+        }
     }
 
     /// <summary>Reads a data source (list, list source, data set member) as a list and its item properties.</summary>
