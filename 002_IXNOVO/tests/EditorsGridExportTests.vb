@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports DevExpress.XtraEditors
 Imports Xunit
@@ -58,6 +59,39 @@ Public Class EditorsGridExportTests
             general.CancelPopup()
         End Using
         Db.System.ManageFrame("Close", frame, 1, "New")
+    End Sub
+
+    <Fact>
+    Public Sub EnterInAnOpenDropDownChoosesItsItem()
+        Using login As New dlgLogin
+            Dim users As LookUpEdit = Find(Of LookUpEdit)(login, "cmbUsers")
+            Dim closedUp As Boolean = False
+            ' The user opens the list of users, presses Down and Enter: keys that the message loop hands to the window
+            ' that has the keyboard, as the keyboard's own do.
+            AddHandler login.Shown, Sub()
+                                        users.ShowPopup()
+                                        PressKeys(Keys.Down, Keys.Enter)
+                                    End Sub
+            AddHandler users.Closed, Sub() closedUp = True
+            Using timer As New Timer With {.Interval = 50}
+                AddHandler timer.Tick, Sub() If closedUp Then login.Close()
+                timer.Start()
+                login.ShowDialog()
+            End Using
+            ' The first user is chosen, and the dialog's default button (log in) was not pressed.
+            Assert.NotNull(users.EditValue)
+            Assert.Null(login.User)
+        End Using
+    End Sub
+
+    Private Shared Sub PressKeys(ParamArray keys As Keys())
+        Dim xplat As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Dim focused As Object = xplat.GetMethod("GetFocus", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+        Dim keyDown As Object = [Enum].ToObject(GetType(Control).Assembly.GetType("System.Windows.Forms.Msg"), &H100)
+        For Each key As Keys In keys
+            xplat.GetMethod("PostMessage", BindingFlags.Static Or BindingFlags.NonPublic, Nothing, {GetType(IntPtr), keyDown.GetType(), GetType(IntPtr), GetType(IntPtr)}, Nothing).
+                Invoke(Nothing, {focused, keyDown, New IntPtr(CInt(key)), IntPtr.Zero})
+        Next
     End Sub
 
     <Fact>

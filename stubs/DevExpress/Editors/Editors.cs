@@ -398,11 +398,13 @@ namespace DevExpress.XtraEditors
             var q = new CancelEventArgs(); QueryPopUp?.Invoke(this, q); Properties.RaiseQueryPopUp(this, q); if (q.Cancel) return;
             var c = CreatePopupControl(); if (c == null) return;
             var host = new ToolStripControlHost(c) { Margin = Padding.Empty, Padding = Padding.Empty, AutoSize = false, Size = c.Size };
-            dropDown = new ToolStripDropDown { Padding = Padding.Empty, AutoSize = true };
+            dropDown = new PopupWindow { Padding = Padding.Empty, AutoSize = true };
             dropDown.Items.Add(host);
             dropDown.Closed += (s, e) => { if (!closing) FinishPopup(false, PopupCloseMode.Cancel); };
             dropDown.Show(this, new Point(0, Height));
-            c.Focus();
+            // The keys go to the drop-down's control, or to the first one that a panel holds (the date editor's calendar).
+            var target = c; while (!target.CanSelect && target.Controls.Count > 0) target = target.Controls[0];
+            target.Focus();
             Popup?.Invoke(this, EventArgs.Empty); Properties.RaisePopup(this);
         }
         public void ClosePopup() { if (IsPopupOpen) FinishPopup(true, PopupCloseMode.Normal); }
@@ -438,6 +440,14 @@ namespace DevExpress.XtraEditors
             var active = typeof(ToolStrip).GetProperty("KeyboardActive", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
             if (active != null) active.SetValue(strip, false, null);
         }
+    }
+
+    /// <summary>A popup editor's drop-down window. While it is open it has the keyboard, as the editor's popup does:
+    /// Esc closes it, and every other key goes on to the control it shows (the list's arrows move its highlighted item,
+    /// Enter chooses it), where a menu's drop-down would take the arrows and Enter for its own items.</summary>
+    internal class PopupWindow : ToolStripDropDown
+    {
+        protected override bool ProcessDialogKey(Keys keyData) { return keyData == Keys.Escape && base.ProcessDialogKey(keyData); }
     }
 
     /// <summary>A list that closes its owner's drop-down on click or Enter.</summary>
