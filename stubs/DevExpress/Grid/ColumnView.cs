@@ -687,6 +687,9 @@ namespace DevExpress.XtraGrid.Views.Base
             return g != null && index >= 0 && index < g.Columns.Count ? g.Columns[index].Tag as GridColumn : null;
         }
 
+        /// <summary>A cell without an image shows nothing (the grid's own image cell would draw its missing-image cross).</summary>
+        static readonly Image NoImage = new Bitmap(1, 1);
+
         void OnCellValueNeeded(object sender, DataGridViewCellValueEventArgs e)
         {
             var c = ColumnAt(e.ColumnIndex);
@@ -694,7 +697,7 @@ namespace DevExpress.XtraGrid.Views.Base
             object v = GetListValue(rows[e.RowIndex], c);
             var dc = Grid.Columns[e.ColumnIndex];
             if (dc is DataGridViewCheckBoxColumn) e.Value = v is bool ? v : v != null && !(v is DBNull) && Convert.ToBoolean(v);
-            else if (dc is DataGridViewImageColumn) e.Value = v is byte[] b ? Image.FromStream(new System.IO.MemoryStream(b)) : v as Image;
+            else if (dc is DataGridViewImageColumn) e.Value = (v is byte[] b ? Image.FromStream(new System.IO.MemoryStream(b)) : v as Image) ?? NoImage;
             else e.Value = c.DisplayFormat.GetDisplayText(v);
         }
 
