@@ -79,7 +79,7 @@ Public Class EditorsGridExportTests
                 login.ShowDialog()
             End Using
             ' The first user is chosen, and the dialog's default button (log in) was not pressed.
-            Assert.NotNull(users.EditValue)
+            Assert.Equal(0, users.ItemIndex)
             Assert.Null(login.User)
         End Using
     End Sub

@@ -450,7 +450,8 @@ namespace DevExpress.XtraEditors
         protected override bool ProcessDialogKey(Keys keyData) { return keyData == Keys.Escape && base.ProcessDialogKey(keyData); }
     }
 
-    /// <summary>A list that closes its owner's drop-down on click or Enter.</summary>
+    /// <summary>A list that closes its owner's drop-down on click or Enter. With no item chosen yet, Down or Up chooses
+    /// the first item, as the editor's popup does (the list would start from its first item and skip it).</summary>
     internal class PopupList : ListBox
     {
         public PopupList(PopupBaseEdit owner, Action<bool> finish)
@@ -458,6 +459,14 @@ namespace DevExpress.XtraEditors
             IntegralHeight = false; BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle;
             MouseClick += (s, e) => { if (IndexFromPoint(e.Location) >= 0) finish(true); };
             KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) { finish(true); e.Handled = true; } else if (e.KeyCode == Keys.Escape) { finish(false); e.Handled = true; } };
+        }
+
+        public override bool PreProcessMessage(ref Message msg)
+        {
+            var key = (Keys)(int)msg.WParam;
+            if (msg.Msg != 0x100 || (key != Keys.Down && key != Keys.Up) || Items.Count == 0 || SelectedIndex >= 0) return base.PreProcessMessage(ref msg);
+            SelectedIndex = 0;
+            return true;
         }
     }
 
@@ -597,7 +606,7 @@ namespace DevExpress.XtraEditors
         protected virtual IList<LookUpColumnInfo> PopupColumns() { return new[] { new LookUpColumnInfo(Properties.ShownMember, Properties.ShownMember, 100) }; }
         protected override Control CreatePopupControl()
         {
-            view = new ListView { View = View.Details, FullRowSelect = true, MultiSelect = false, HideSelection = false, GridLines = Properties.ShowLines, Font = box.Font };
+            view = new PopupListView { View = View.Details, FullRowSelect = true, MultiSelect = false, HideSelection = false, GridLines = Properties.ShowLines, Font = box.Font };
             view.HeaderStyle = Properties.ShowHeader ? ColumnHeaderStyle.Nonclickable : ColumnHeaderStyle.None;
             var cols = PopupColumns();
             int total = 0;
@@ -630,6 +639,19 @@ namespace DevExpress.XtraEditors
             if (view == null || view.SelectedItems.Count == 0) return EditValue;
             var r = Properties.GetDataSourceRowByIndex((int)view.SelectedItems[0].Tag);
             return r == null ? EditValue : RepositoryItemLookUpEditBase.GetFieldValue(r, Properties.KeyMember);
+        }
+    }
+
+    /// <summary>A look-up's list: with no row chosen yet, Down or Up chooses the first row, as the look-up's popup does
+    /// (the list would start from its first row and skip it).</summary>
+    internal class PopupListView : ListView
+    {
+        public override bool PreProcessMessage(ref Message msg)
+        {
+            var key = (Keys)(int)msg.WParam;
+            if (msg.Msg != 0x100 || (key != Keys.Down && key != Keys.Up) || Items.Count == 0 || SelectedItems.Count > 0) return base.PreProcessMessage(ref msg);
+            Items[0].Selected = true; Items[0].Focused = true;
+            return true;
         }
     }
 
