@@ -363,7 +363,7 @@ namespace DevExpress.XtraEditors
     /// <summary>A button editor with a drop-down window (ShowPopup, ClosePopup, CloseUp, Closed).</summary>
     public class PopupBaseEdit : ButtonEdit
     {
-        ToolStripDropDown dropDown;
+        PopupWindow dropDown;
         bool closing;
         public PopupBaseEdit() { box.Click += (s, e) => { if (base.Properties is RepositoryItemPopupBase && ((TextEditStyleOf() != TextEditStyles.Standard) || ((RepositoryItemPopupBase)base.Properties).ShowDropDownOnClick)) TogglePopup(); }; }
         protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemPopupBase(); }
@@ -398,13 +398,11 @@ namespace DevExpress.XtraEditors
             var q = new CancelEventArgs(); QueryPopUp?.Invoke(this, q); Properties.RaiseQueryPopUp(this, q); if (q.Cancel) return;
             var c = CreatePopupControl(); if (c == null) return;
             var host = new ToolStripControlHost(c) { Margin = Padding.Empty, Padding = Padding.Empty, AutoSize = false, Size = c.Size };
-            dropDown = new PopupWindow { Padding = Padding.Empty, AutoSize = true };
+            dropDown = new PopupWindow { Padding = Padding.Empty, AutoSize = true, Editor = this };
             dropDown.Items.Add(host);
             dropDown.Closed += (s, e) => { if (!closing) FinishPopup(false, PopupCloseMode.Cancel); };
             dropDown.Show(this, new Point(0, Height));
-            // The keys go to the drop-down's control, or to the first one that a panel holds (the date editor's calendar).
-            var target = c; while (!target.CanSelect && target.Controls.Count > 0) target = target.Controls[0];
-            target.Focus();
+            dropDown.FocusContent();
             Popup?.Invoke(this, EventArgs.Empty); Properties.RaisePopup(this);
         }
         public void ClosePopup() { if (IsPopupOpen) FinishPopup(true, PopupCloseMode.Normal); }
@@ -435,11 +433,7 @@ namespace DevExpress.XtraEditors
         /// <summary>Mono's Windows Forms keeps a shown drop-down as the keyboard capture after it closes (only its menu
         /// tracking lets go), so keys would go on to the closed drop-down and the next click would reach it disposed;
         /// the drop-down lets go of the keyboard here, as Mono's own menus do.</summary>
-        static void ReleaseKeyboard(ToolStrip strip)
-        {
-            var active = typeof(ToolStrip).GetProperty("KeyboardActive", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
-            if (active != null) active.SetValue(strip, false, null);
-        }
+        static void ReleaseKeyboard(ToolStrip strip) { PopupWindow.SetKeyboard(strip, false); }
     }
 
     /// <summary>A popup editor's drop-down window. While it is open it has the keyboard, as the editor's popup does:
@@ -447,7 +441,35 @@ namespace DevExpress.XtraEditors
     /// Enter chooses it), where a menu's drop-down would take the arrows and Enter for its own items.</summary>
     internal class PopupWindow : ToolStripDropDown
     {
+        internal Control Editor;
         protected override bool ProcessDialogKey(Keys keyData) { return keyData == Keys.Escape && base.ProcessDialogKey(keyData); }
+
+        /// <summary>Another window coming to the front closes the drop-down, but its own editor's window does not (the
+        /// first click into a window that was shown without being brought to the front both opens the drop-down and
+        /// brings the window to the front); the drop-down then keeps the keyboard.</summary>
+        protected override void OnClosing(ToolStripDropDownClosingEventArgs e)
+        {
+            if (e.CloseReason == ToolStripDropDownCloseReason.AppFocusChange && Editor != null && Form.ActiveForm != null && Form.ActiveForm == Editor.TopLevelControl)
+            {
+                e.Cancel = true;
+                BeginInvoke((MethodInvoker)(() => { if (Visible) { SetKeyboard(this, true); FocusContent(); } }));
+            }
+            base.OnClosing(e);
+        }
+
+        /// <summary>The keys go to the drop-down's control, or to the first one that a panel holds (the date editor's calendar).</summary>
+        internal void FocusContent()
+        {
+            if (Items.Count == 0 || !(Items[0] is ToolStripControlHost host)) return;
+            var target = host.Control; while (!target.CanSelect && target.Controls.Count > 0) target = target.Controls[0];
+            target.Focus();
+        }
+
+        internal static void SetKeyboard(ToolStrip strip, bool active)
+        {
+            var property = typeof(ToolStrip).GetProperty("KeyboardActive", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
+            if (property != null) property.SetValue(strip, active, null);
+        }
     }
 
     /// <summary>A list that closes its owner's drop-down on click or Enter. With no item chosen yet, Down or Up chooses
