@@ -365,7 +365,7 @@ namespace DevExpress.XtraEditors
     /// <summary>A button editor with a drop-down window (ShowPopup, ClosePopup, CloseUp, Closed).</summary>
     public class PopupBaseEdit : ButtonEdit
     {
-        ToolStripDropDown dropDown;
+        PopupWindow dropDown;
         bool closing;
         public PopupBaseEdit() { box.Click += (s, e) => { if (base.Properties is RepositoryItemPopupBase && ((TextEditStyleOf() != TextEditStyles.Standard) || ((RepositoryItemPopupBase)base.Properties).ShowDropDownOnClick)) TogglePopup(); }; }
         protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemPopupBase(); }
@@ -400,11 +400,11 @@ namespace DevExpress.XtraEditors
             var q = new CancelEventArgs(); QueryPopUp?.Invoke(this, q); Properties.RaiseQueryPopUp(this, q); if (q.Cancel) return;
             var c = CreatePopupControl(); if (c == null) return;
             var host = new ToolStripControlHost(c) { Margin = Padding.Empty, Padding = Padding.Empty, AutoSize = false, Size = c.Size };
-            dropDown = new ToolStripDropDown { Padding = Padding.Empty, AutoSize = true };
+            dropDown = new PopupWindow { Padding = Padding.Empty, AutoSize = true, Editor = this };
             dropDown.Items.Add(host);
             dropDown.Closed += (s, e) => { if (!closing) FinishPopup(false, PopupCloseMode.Cancel); };
             dropDown.Show(this, new Point(0, Height));
-            c.Focus();
+            dropDown.FocusContent();
             Popup?.Invoke(this, EventArgs.Empty); Properties.RaisePopup(this);
         }
         public void ClosePopup() { if (IsPopupOpen) FinishPopup(true, PopupCloseMode.Normal); }
@@ -435,14 +435,47 @@ namespace DevExpress.XtraEditors
         /// <summary>Mono's Windows Forms keeps a shown drop-down as the keyboard capture after it closes (only its menu
         /// tracking lets go), so keys would go on to the closed drop-down and the next click would reach it disposed;
         /// the drop-down lets go of the keyboard here, as Mono's own menus do.</summary>
-        static void ReleaseKeyboard(ToolStrip strip)
+        static void ReleaseKeyboard(ToolStrip strip) { PopupWindow.SetKeyboard(strip, false); }
+    }
+
+    /// <summary>A popup editor's drop-down window. While it is open it has the keyboard, as the editor's popup does:
+    /// Esc closes it, and every other key goes on to the control it shows (the list's arrows move its highlighted item,
+    /// Enter chooses it), where a menu's drop-down would take the arrows and Enter for its own items.</summary>
+    internal class PopupWindow : ToolStripDropDown
+    {
+        internal Control Editor;
+        protected override bool ProcessDialogKey(Keys keyData) { return keyData == Keys.Escape && base.ProcessDialogKey(keyData); }
+
+        /// <summary>Another window coming to the front closes the drop-down, but its own editor's window does not (the
+        /// first click into a window that was shown without being brought to the front both opens the drop-down and
+        /// brings the window to the front); the drop-down then keeps the keyboard.</summary>
+        protected override void OnClosing(ToolStripDropDownClosingEventArgs e)
         {
-            var active = typeof(ToolStrip).GetProperty("KeyboardActive", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
-            if (active != null) active.SetValue(strip, false, null);
+            if (e.CloseReason == ToolStripDropDownCloseReason.AppFocusChange && Editor != null && Form.ActiveForm != null && Form.ActiveForm == Editor.TopLevelControl)
+            {
+                e.Cancel = true;
+                BeginInvoke((MethodInvoker)(() => { if (Visible) { SetKeyboard(this, true); FocusContent(); } }));
+            }
+            base.OnClosing(e);
+        }
+
+        /// <summary>The keys go to the drop-down's control, or to the first one that a panel holds (the date editor's calendar).</summary>
+        internal void FocusContent()
+        {
+            if (Items.Count == 0 || !(Items[0] is ToolStripControlHost host)) return;
+            var target = host.Control; while (!target.CanSelect && target.Controls.Count > 0) target = target.Controls[0];
+            target.Focus();
+        }
+
+        internal static void SetKeyboard(ToolStrip strip, bool active)
+        {
+            var property = typeof(ToolStrip).GetProperty("KeyboardActive", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
+            if (property != null) property.SetValue(strip, active, null);
         }
     }
 
-    /// <summary>A list that closes its owner's drop-down on click or Enter.</summary>
+    /// <summary>A list that closes its owner's drop-down on click or Enter. With no item chosen yet, Down or Up chooses
+    /// the first item, as the editor's popup does (the list would start from its first item and skip it).</summary>
     internal class PopupList : ListBox
     {
         public PopupList(PopupBaseEdit owner, Action<bool> finish)
@@ -450,6 +483,14 @@ namespace DevExpress.XtraEditors
             IntegralHeight = false; BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle;
             MouseClick += (s, e) => { if (IndexFromPoint(e.Location) >= 0) finish(true); };
             KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) { finish(true); e.Handled = true; } else if (e.KeyCode == Keys.Escape) { finish(false); e.Handled = true; } };
+        }
+
+        public override bool PreProcessMessage(ref Message msg)
+        {
+            var key = (Keys)(int)msg.WParam;
+            if (msg.Msg != 0x100 || (key != Keys.Down && key != Keys.Up) || Items.Count == 0 || SelectedIndex >= 0) return base.PreProcessMessage(ref msg);
+            SelectedIndex = 0;
+            return true;
         }
     }
 
@@ -589,7 +630,7 @@ namespace DevExpress.XtraEditors
         protected virtual IList<LookUpColumnInfo> PopupColumns() { return new[] { new LookUpColumnInfo(Properties.ShownMember, Properties.ShownMember, 100) }; }
         protected override Control CreatePopupControl()
         {
-            view = new ListView { View = View.Details, FullRowSelect = true, MultiSelect = false, HideSelection = false, GridLines = Properties.ShowLines, Font = box.Font };
+            view = new PopupListView { View = View.Details, FullRowSelect = true, MultiSelect = false, HideSelection = false, GridLines = Properties.ShowLines, Font = box.Font };
             view.HeaderStyle = Properties.ShowHeader ? ColumnHeaderStyle.Nonclickable : ColumnHeaderStyle.None;
             var cols = PopupColumns();
             int total = 0;
@@ -622,6 +663,19 @@ namespace DevExpress.XtraEditors
             if (view == null || view.SelectedItems.Count == 0) return EditValue;
             var r = Properties.GetDataSourceRowByIndex((int)view.SelectedItems[0].Tag);
             return r == null ? EditValue : RepositoryItemLookUpEditBase.GetFieldValue(r, Properties.KeyMember);
+        }
+    }
+
+    /// <summary>A look-up's list: with no row chosen yet, Down or Up chooses the first row, as the look-up's popup does
+    /// (the list would start from its first row and skip it).</summary>
+    internal class PopupListView : ListView
+    {
+        public override bool PreProcessMessage(ref Message msg)
+        {
+            var key = (Keys)(int)msg.WParam;
+            if (msg.Msg != 0x100 || (key != Keys.Down && key != Keys.Up) || Items.Count == 0 || SelectedItems.Count > 0) return base.PreProcessMessage(ref msg);
+            Items[0].Selected = true; Items[0].Focused = true;
+            return true;
         }
     }
 

@@ -45,6 +45,7 @@ namespace DevExpress.XtraGrid.Views.Base
         internal abstract void Attach();
         internal abstract void Detach();
         internal abstract void DataSourceChanged();
+        internal abstract void GridLoaded();
         internal abstract void ListChanged();
         public abstract void RefreshData();
         public abstract object DataSource { get; set; }
@@ -232,10 +233,25 @@ namespace DevExpress.XtraGrid.Views.Base
             set { dataSource = value; DataSourceChanged(); }
         }
 
+        /// <summary>Whether the grid has finished its initialization: until then the view focuses no row by itself
+        /// and raises no FocusedRowChanged for its data (rows are read as asked for).</summary>
+        bool Loaded { get { return GridControl != null && GridControl.IsLoaded; } }
+
         // ---------------- data ----------------
+        internal override void GridLoaded()
+        {
+            dirty = true;
+            Build();
+            // A row that code focused before the grid was shown stays focused; otherwise the first row is.
+            if (focused < 0 || focused >= rows.Count) focused = rows.Count > 0 ? 0 : GridControl.InvalidRowHandle;
+            if (focused >= 0) RaiseFocusedRowChanged(GridControl.InvalidRowHandle, focused);
+            Show();
+        }
+
         internal override void DataSourceChanged()
         {
             dirty = true;
+            if (!Loaded) { focused = GridControl.InvalidRowHandle; Show(); return; }
             int old = focused;
             focused = GridControl.InvalidRowHandle;
             Build();
@@ -258,6 +274,7 @@ namespace DevExpress.XtraGrid.Views.Base
         public override void RefreshData()
         {
             dirty = true;
+            if (!Loaded) { ShowRows(); return; }
             int old = focused;
             Build();
             if (rows.Count == 0) focused = GridControl.InvalidRowHandle;
@@ -670,6 +687,9 @@ namespace DevExpress.XtraGrid.Views.Base
             return g != null && index >= 0 && index < g.Columns.Count ? g.Columns[index].Tag as GridColumn : null;
         }
 
+        /// <summary>A cell without an image shows nothing (the grid's own image cell would draw its missing-image cross).</summary>
+        static readonly Image NoImage = new Bitmap(1, 1);
+
         void OnCellValueNeeded(object sender, DataGridViewCellValueEventArgs e)
         {
             var c = ColumnAt(e.ColumnIndex);
@@ -677,7 +697,7 @@ namespace DevExpress.XtraGrid.Views.Base
             object v = GetListValue(rows[e.RowIndex], c);
             var dc = Grid.Columns[e.ColumnIndex];
             if (dc is DataGridViewCheckBoxColumn) e.Value = v is bool ? v : v != null && !(v is DBNull) && Convert.ToBoolean(v);
-            else if (dc is DataGridViewImageColumn) e.Value = v is byte[] b ? Image.FromStream(new System.IO.MemoryStream(b)) : v as Image;
+            else if (dc is DataGridViewImageColumn) e.Value = (v is byte[] b ? Image.FromStream(new System.IO.MemoryStream(b)) : v as Image) ?? NoImage;
             else e.Value = c.DisplayFormat.GetDisplayText(v);
         }
 
