@@ -834,18 +834,18 @@ Partial Public Class ctrlDRHeader
 
 #Region "TextBox ManagersNames Changing Event Delegates"
 
-    Private Sub cmbMasterName_TextChanged(sender As Object, e As EventArgs) Handles cmbMAName.TextChanged
+    Private Sub cmbMasterName_TextChanged(sender As Object, e As EventArgs) Handles cmbMAName.TextChanged, cmbMAName.SelectedIndexChanged
         Me.lblMasterName.Text = Me.cmbMAName.Text
         Me.tlpanlblOwner.Text = "Master"
         Call procSetUncompleted()
     End Sub
 
-    Private Sub cmbCEName_TextChanged(sender As Object, e As EventArgs) Handles cmbCEName.TextChanged
+    Private Sub cmbCEName_TextChanged(sender As Object, e As EventArgs) Handles cmbCEName.TextChanged, cmbCEName.SelectedIndexChanged
         Me.lblCEName.Text = Me.cmbCEName.Text
         Call procSetUncompleted()
     End Sub
 
-    Private Sub cmbCOName_TextChanged(sender As Object, e As EventArgs) Handles cmbCOName.TextChanged
+    Private Sub cmbCOName_TextChanged(sender As Object, e As EventArgs) Handles cmbCOName.TextChanged, cmbCOName.SelectedIndexChanged
         Me.lblCOName.Text = Me.cmbCOName.Text
         Call procSetUncompleted()
     End Sub

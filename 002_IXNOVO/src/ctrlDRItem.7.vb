@@ -271,31 +271,31 @@ Partial Public Class ctrlDRItem
 		lblMADateEnd.Text = dtpMADateEnd.Value.ToShortDateString
 		procSetUncompletedMA()
 	End Sub
-	Private Sub cmbMATimeZone_TextChanged(sender As Object, e As EventArgs) Handles cmbMATimeZone.TextChanged
+	Private Sub cmbMATimeZone_TextChanged(sender As Object, e As EventArgs) Handles cmbMATimeZone.TextChanged, cmbMATimeZone.SelectedIndexChanged
 		lblMATimeZone.Text = cmbMATimeZone.Text
 		procSetUncompletedMA()
 	End Sub
-	Private Sub cmbMAWeatherGeneral_TextChanged(sender As Object, e As EventArgs) Handles cmbMAWeatherGeneral.TextChanged
+	Private Sub cmbMAWeatherGeneral_TextChanged(sender As Object, e As EventArgs) Handles cmbMAWeatherGeneral.TextChanged, cmbMAWeatherGeneral.SelectedIndexChanged
 		' Setting the label text fires its TextChanged, which picks the weather icon. The combo
 		' therefore drives the icon through the label.
 		lblMAWeatherGeneral.Text = cmbMAWeatherGeneral.Text
 		procSetUncompletedMA()
 	End Sub
-	Private Sub cmbMAWindDirection_TextChanged(sender As Object, e As EventArgs) Handles cmbMAWindDirection.TextChanged
+	Private Sub cmbMAWindDirection_TextChanged(sender As Object, e As EventArgs) Handles cmbMAWindDirection.TextChanged, cmbMAWindDirection.SelectedIndexChanged
 		' Setting the label text fires its TextChanged, which picks the wind icon.
 		lblMAWindDirection.Text = cmbMAWindDirection.Text
 		procSetUncompletedMA()
 	End Sub
-	Private Sub cmbMAWindForce_TextChanged(sender As Object, e As EventArgs) Handles cmbMAWindForce.TextChanged
+	Private Sub cmbMAWindForce_TextChanged(sender As Object, e As EventArgs) Handles cmbMAWindForce.TextChanged, cmbMAWindForce.SelectedIndexChanged
 		lblMAWindForce.Text = cmbMAWindForce.Text
 		procSetUncompletedMA()
 	End Sub
-	Private Sub cmbMAHullDirection_TextChanged1(sender As Object, e As EventArgs) Handles cmbMAHullDirection.TextChanged
+	Private Sub cmbMAHullDirection_TextChanged1(sender As Object, e As EventArgs) Handles cmbMAHullDirection.TextChanged, cmbMAHullDirection.SelectedIndexChanged
 		' Setting the label text fires its TextChanged, which picks the hull icon.
 		lblMAHullDirection.Text = cmbMAHullDirection.Text
 		procSetUncompletedMA()
 	End Sub
-	Private Sub cmbMASeaState_TextChanged(sender As Object, e As EventArgs) Handles cmbMASeaState.TextChanged
+	Private Sub cmbMASeaState_TextChanged(sender As Object, e As EventArgs) Handles cmbMASeaState.TextChanged, cmbMASeaState.SelectedIndexChanged
 		lblMASeaState.Text = cmbMASeaState.Text
 		procSetUncompletedMA()
 	End Sub

@@ -27,7 +27,7 @@ Partial Public Class ctrlDRItem
         End Try
     End Sub
 
-    Private Sub cmbMAAnchorOperation_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMAAnchorOperation.TextChanged
+    Private Sub cmbMAAnchorOperation_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMAAnchorOperation.TextChanged, cmbMAAnchorOperation.SelectedIndexChanged
         lblMAAnchorOperation.Text = cmbMAAnchorOperation.Text
         procSetUncompletedMA()
     End Sub
@@ -47,7 +47,7 @@ Partial Public Class ctrlDRItem
         procSetUncompletedMA()
     End Sub
 
-    Private Sub cmbMANextPort_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMANextPort.TextChanged
+    Private Sub cmbMANextPort_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMANextPort.TextChanged, cmbMANextPort.SelectedIndexChanged
         lblMANextPort.Text = cmbMANextPort.Text
         procSetUncompletedMA()
     End Sub
