@@ -6,7 +6,7 @@ Imports Xunit
 
 ''' <summary>
 ''' Jobs that rest on the program's editors, grids, exports and message boxes: a drop-down opened by its button, the
-''' values of editors without a text box, an edited grid cell saved, a report exported as a workbook and a letter
+''' values of editors without a text box, a date editor's calendar, an edited grid cell saved, a report exported as a workbook and a letter
 ''' typed at a message box.
 ''' </summary>
 <Collection("System")>
@@ -114,6 +114,24 @@ Public Class EditorsGridExportTests
             Assert.Equal(stored.DateDueEndRescheduled.Date, Date.Parse(dueEnd.MaskBox.Text).Date)
         End Using
         Db.System.ManageFrame("Close", frame, 1, "Edit")
+    End Sub
+
+    <Fact>
+    Public Sub EngineeringReportDateShowsWithItsWholeCalendar()
+        ' Opened as the vessel window's Statistic > Engineering Report opens it.
+        Using dialog As New dlgDREngineeringReport With {.flgVesselItemStamp = Db.Vessel.ItemStamp}
+            dialog.Show()
+            Dim initial As DateEdit = Find(Of DateEdit)(dialog, "dtpInitialDate")
+            Assert.True(initial.MaskBox.Visible)
+            Assert.Equal(initial.DateTime.Date, Date.Parse(initial.MaskBox.Text).Date)
+            ' Its button opens the calendar: the whole month shows in the drop-down, its arrows too.
+            initial.PerformClick(initial.Properties.Buttons(0))
+            Application.DoEvents()
+            Dim dropDown As ToolStripDropDown = CType(GetType(PopupBaseEdit).GetField("dropDown", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(initial), ToolStripDropDown)
+            Dim calendar As MonthCalendar = CType(dropDown.Items(0), ToolStripControlHost).Control.Controls.OfType(Of MonthCalendar).Single()
+            Assert.True(calendar.Parent.ClientRectangle.Contains(calendar.Bounds), calendar.Bounds.ToString() & " in " & calendar.Parent.ClientSize.ToString())
+            initial.CancelPopup()
+        End Using
     End Sub
 
     <Fact>

@@ -779,7 +779,9 @@ namespace DevExpress.XtraEditors
         }
         protected override Control CreatePopupControl()
         {
-            var panel = new Panel { BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle };
+            // The drop-down's own font (the menu font) from the start, as the calendar grows with its font: measured at
+            // a smaller one it outgrew the panel once shown; at the editor's font Mono's calendar draws no days.
+            var panel = new Panel { BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, Font = SystemFonts.MenuFont };
             calendar = new MonthCalendar { MaxSelectionCount = 1, Location = new Point(0, 0) };
             var min = Properties.MinValue; var max = Properties.MaxValue;
             if (min > calendar.MinDate && min < calendar.MaxDate) calendar.MinDate = min.Date;
