@@ -3066,6 +3066,7 @@ Public Class clsMAJob
                     Dim myReader As SqlDataReader = myCommand.ExecuteReader()
                     If myReader.Read Then
                         _LayoutItemStamp = myReader("MAY_ItemStamp").ToString
+                        _LayoutNumber = myReader("MAY_LayoutCodeName").ToString
                         _LayoutTitle = myReader("MAY_LayoutTitle").ToString
                         _Description = myReader("MAY_Description").ToString
                         _Department = myReader("MAY_Department").ToString

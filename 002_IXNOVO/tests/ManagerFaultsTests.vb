@@ -82,6 +82,24 @@ Public Class ManagerFaultsTests
     End Sub
 
     <Fact>
+    Public Sub JobTakesTheLayoutPickedByTitle()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim layout As New clsMAJobLayout(cs) With {.LayoutCodeName = "I", .LayoutTitle = "Windlass inspection", .Description = "Inspection",
+            .Department = "Deck", .Incharged = "Chief Officer", .PeriodType = "M", .Period = 3, .IsDueWindow = True, .DueWindowType = "D", .DueWindowValue = 5}
+        Assert.Equal(1, layout.UpdateNew())
+        ' The components manager's New periodic job, then the layout picked by its title.
+        Assert.True(Db.System.ManageFrame("Open", "JOBDLG" & Db.Vessel.ItemStamp, 2, "New"))
+        Dim component As New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage)
+        Using dialog As New dlgJobNewEdit(New clsMAJob(component, cs, vcs), Db.Vessel, "New", "ComponentsManager")
+            dialog.Show()
+            Dim title As ComboBoxEdit = dialog.Controls.Find("cmbLayoutTitle", True).Single()
+            title.SelectedIndex = title.Properties.Items.IndexOf(layout.LayoutTitle)
+            Assert.Equal({layout.LayoutCodeName, "Inspection", "D", "5"}, {dialog.JobEdited.LayoutNumber,
+                CType(dialog.Controls.Find("cmbJobType", True).Single(), ComboBoxEdit).Text, dialog.JobEdited.DueWindowType, dialog.JobEdited.DueWindowValue.ToString()})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TaskGroupNumberKeepsItsLeadingZero()
         Dim group As New clsTaskGroup With {.TaskNo = "01", .TaskName = "Safety group"}
         Assert.Equal(1, group.UpdateNew())
