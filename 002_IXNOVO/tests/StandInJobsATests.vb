@@ -9,8 +9,8 @@ Imports Xunit
 ''' <summary>
 ''' Jobs that rest on the DevExpress stand-in's editors and grid: windows whose designers set editor values while the
 ''' editors' settings are initialised (the port dialog, the automation and megatest reports), the trends dialog's check
-''' list, the documents manager's grid on a data set's table, the transactions log's operation icons and the parts
-''' list printout. Each window is opened as its menu opens it.
+''' list, the documents manager's grid on a data set's table, the transactions log's operation icons, the parts
+''' list printout and a new part's number beside its spin button. Each window is opened as its menu opens it.
 ''' </summary>
 <Collection("System")>
 Public Class StandInJobsATests
@@ -124,6 +124,42 @@ Public Class StandInJobsATests
                 Assert.Same(icons.Images(expected.Value), view.GetRowCellValue(row, "mycolOperation"))
             Next
         End Using
+    End Sub
+
+    ''' <summary>A component under the subgroup 211 and a part of it with three in stock, numbered as the manager numbers them.</summary>
+    Private Function NewPart() As clsMAComponent
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim language As String = Db.Vessel.VesselStatus.DBLanguage
+        Dim tree As New clsMAComponentList(cs, vcs, language, False, False, False)
+        Dim component As New clsMAComponent("211", tree.GetPredictedNewComponentNumber("211", cs), False, False, language, cs, vcs)
+        component.ComponentNumber = component.ComponentNumberDefault
+        Assert.Equal(1, component.UpdateNew())
+        Dim part As New clsMAComponent(component.ComponentNumber, tree.GetPredictedNewPartNumber(component.ComponentNumber, cs), True, False, language, cs, vcs) With {.InStock = 3}
+        part.ComponentNumber = part.ComponentNumberDefault
+        Assert.Equal(1, part.UpdateNew())
+        Return part
+    End Function
+
+    <Fact>
+    Public Sub NewPartDialogShowsItsNumberAndSpinsIt()
+        Dim owner As clsMAComponent = New clsMAComponent(NewPart().ComponentNumberOwner, Db.Vessel.DatabaseConnectionString, False, Db.Vessel.VesselsConnectionString, Db.Vessel.VesselStatus.DBLanguage)
+        Dim predicted As String = New clsMAComponentList(Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselsConnectionString, Db.Vessel.VesselStatus.DBLanguage, False, False, False).GetPredictedNewPartNumber(owner.ComponentNumber, Db.Vessel.DatabaseConnectionString)
+        ' Opened as the components manager's New part opens it.
+        Assert.True(Db.System.ManageFrame("Open", "COMDLG" & Db.Vessel.ItemStamp, 1, "New"))
+        Dim part As New clsMAComponent(owner.ComponentNumber, predicted, True, False, Db.Vessel.VesselStatus.DBLanguage, Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselsConnectionString)
+        Using dialog As New dlgComponentNewEdit(part, owner, predicted, Db.Vessel, "New", "ComponentsManager", True)
+            dialog.Show()
+            ' The part's own number after its component's number shows whole beside the spin button ...
+            Dim suffix As SpinEdit = Find(Of SpinEdit)(dialog, "spinComponentNumberSufix")
+            Dim number As Integer = CInt(predicted.Substring(predicted.LastIndexOf("-"c) + 1))
+            Assert.Equal(CStr(number), suffix.Text)
+            Assert.True(TextRenderer.MeasureText(suffix.Text, suffix.MaskBox.Font).Width <= suffix.MaskBox.ClientSize.Width)
+            ' ... whose upper arrow raises it.
+            Dim arrows = suffix.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control)).SelectMany(Function(c) c.Controls.OfType(Of Button))
+            arrows.OrderBy(Function(a) suffix.PointToClient(a.PointToScreen(Drawing.Point.Empty)).Y).First().PerformClick()
+            Assert.Equal(number + 1, CInt(suffix.Value))
+        End Using
+        Db.System.ManageFrame("Close", "COMDLG" & Db.Vessel.ItemStamp, 1, "New")
     End Sub
 
     <Fact>

@@ -350,9 +350,12 @@ namespace DevExpress.XtraEditors
                 if (!string.IsNullOrEmpty(b.ToolTip)) new ToolTip().SetToolTip(btn, b.ToolTip);
                 var eb = b; btn.Click += (s, e) => OnClickButton(eb);
                 var panel = b.IsLeft ? leftPanel : rightPanel;
-                panel.Controls.Add(btn); btn.BringToFront(); panel.Width += btn.Width;
+                var shown = ButtonControl(b, btn);
+                panel.Controls.Add(shown); shown.BringToFront(); panel.Width += shown.Width;
             }
         }
+        /// <summary>The control that shows a button: the plain button, unless the editor draws that button otherwise.</summary>
+        protected virtual Control ButtonControl(EditorButton button, Button plain) { return plain; }
         protected override void OnKeyDown(KeyEventArgs e)
         {
             base.OnKeyDown(e);
@@ -868,6 +871,28 @@ namespace DevExpress.XtraEditors
             if (Properties.ReadOnly) return;
             if (Properties.RaiseSpin(this, up)) return;
             SetEditValueCore(Clamp(Value + (up ? Properties.Increment : -Properties.Increment)), false);
+        }
+        /// <summary>The spin button (the first, whatever its kind) shows two arrows, one above the other, in one narrow
+        /// button: the upper one increments the value, the lower one decrements it.</summary>
+        protected override Control ButtonControl(EditorButton button, Button plain)
+        {
+            if (button.Index != 0) return plain;
+            var spin = new Panel { Dock = plain.Dock, Width = button.Width > 0 ? button.Width : 17, Margin = Padding.Empty };
+            foreach (var up in new[] { false, true })
+            {
+                var arrow = new Button { FlatStyle = FlatStyle.Flat, TabStop = false, Dock = up ? DockStyle.Top : DockStyle.Fill, Enabled = button.Enabled, Margin = Padding.Empty };
+                arrow.FlatAppearance.BorderSize = 1;
+                bool isUp = up; arrow.Click += (s, e) => Spin(isUp);
+                arrow.Paint += (s, e) =>
+                {
+                    int x = arrow.Width / 2, y = arrow.Height / 2, d = isUp ? -1 : 1;
+                    e.Graphics.FillPolygon(arrow.Enabled ? SystemBrushes.ControlText : SystemBrushes.GrayText, new[] { new Point(x - 3, y - d * 2), new Point(x + 4, y - d * 2), new Point(x, y + d * 2) });
+                };
+                spin.Controls.Add(arrow);
+                if (up) spin.Resize += (s, e) => arrow.Height = spin.Height / 2;
+            }
+            plain.Dispose();
+            return spin;
         }
         protected override void OnClickButton(EditorButton button)
         {

@@ -277,7 +277,8 @@ namespace DevExpress.XtraEditors.Repository
 
     public class RepositoryItemSpinEdit : RepositoryItemButtonEdit
     {
-        public RepositoryItemSpinEdit() { Buttons.Clear(); Buttons.Add(new EditorButton(ButtonPredefines.SpinUp)); Buttons.Add(new EditorButton(ButtonPredefines.SpinDown)); Increment = 1m; }
+        // One spin button by default, as DevExpress makes it (SpinButtonIndex 0); the designers put theirs in its place.
+        public RepositoryItemSpinEdit() { Increment = 1m; }
         public decimal MinValue { get; set; }
         public decimal MaxValue { get; set; }
         public decimal Increment { get; set; }
