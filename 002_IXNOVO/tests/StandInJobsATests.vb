@@ -10,7 +10,8 @@ Imports Xunit
 ''' Jobs that rest on the DevExpress stand-in's editors and grid: windows whose designers set editor values while the
 ''' editors' settings are initialised (the port dialog, the automation and megatest reports), the trends dialog's check
 ''' list, the documents manager's grid on a data set's table, the transactions log's operation icons, the parts
-''' list printout and a new part's number beside its spin button. Each window is opened as its menu opens it.
+''' list printout, a part clicked in the components manager and taken out of stock, and a new part's number beside
+''' its spin button. Each window is opened as its menu opens it.
 ''' </summary>
 <Collection("System")>
 Public Class StandInJobsATests
@@ -139,6 +140,50 @@ Public Class StandInJobsATests
         Assert.Equal(1, part.UpdateNew())
         Return part
     End Function
+
+    <Fact>
+    Public Sub PartClickedInTheComponentsManagerIsTakenOutOfStock()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim part As clsMAComponent = NewPart()
+        ' Opened as Components > vessel opens it, the part's component chosen in the tree.
+        Dim frame As String = "COMP" & Db.Vessel.ItemStamp
+        Assert.True(Db.System.ManageFrame("Open", frame, 1, "View"))
+        For Each key As String In {"treelistComponents", "gridJobs", "gridWorkOrders", "gridRequisitionOrders", "gridParts"}
+            Db.System.Frames(frame).ItemSelectedKeys.Add(key, New clsItemSelectedKey(key, "", False))
+        Next
+        Using manager As New frmComponentsManager(New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection))
+            manager.Show()
+            Dim tree As DevExpress.XtraTreeList.TreeList = Find(Of DevExpress.XtraTreeList.TreeList)(manager, "treelistComponents")
+            tree.FocusedNode = tree.FindNodeByFieldValue("ComponentNumber", part.ComponentNumberOwner)
+            Dim outOfStock As SimpleButton = Find(Of SimpleButton)(manager, "cbtOutOfStock")
+            Assert.False(outOfStock.Enabled)
+            ' The user clicks the part's row: the manager turns to the part.
+            Dim table As DataGridView = Find(Of GridControl)(manager, "gridParts").Controls.OfType(Of DataGridView).Single()
+            Dim cell As Drawing.Rectangle = table.GetCellDisplayRectangle(table.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, 0, False)
+            Dim xplat As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+            Dim msg As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
+            Dim post As MethodInfo = xplat.GetMethod("PostMessage", BindingFlags.Static Or BindingFlags.NonPublic, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+            For Each button As Integer In {&H201, &H202}
+                post.Invoke(Nothing, {table.Handle, [Enum].ToObject(msg, button), New IntPtr(1), New IntPtr((cell.Y + 3) << 16 Or (cell.X + 3))})
+            Next
+            Application.DoEvents()
+            Assert.True(outOfStock.Enabled)
+            ' Out of stock: two taken, as the dialog's quantity says.
+            Using timer As New Timer With {.Interval = 100}
+                AddHandler timer.Tick, Sub()
+                                           For Each dialog As dlgPartOutReturnStock In Application.OpenForms.OfType(Of dlgPartOutReturnStock).ToArray()
+                                               timer.Stop()
+                                               Find(Of SpinEdit)(dialog, "spinQuantity").Value = 2
+                                               Find(Of SimpleButton)(dialog, "cbtOK").PerformClick()
+                                           Next
+                                       End Sub
+                timer.Start()
+                outOfStock.PerformClick()
+            End Using
+            manager.Close()
+        End Using
+        Assert.Equal(1, New clsMAComponent(part.ComponentNumber, Db.Vessel.DatabaseConnectionString, False, Db.Vessel.VesselsConnectionString, Db.Vessel.VesselStatus.DBLanguage).InStock)
+    End Sub
 
     <Fact>
     Public Sub NewPartDialogShowsItsNumberAndSpinsIt()
