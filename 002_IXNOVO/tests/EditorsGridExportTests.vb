@@ -6,8 +6,8 @@ Imports Xunit
 
 ''' <summary>
 ''' Jobs that rest on the program's editors, grids, exports and message boxes: a drop-down opened by its button, the
-''' values of editors without a text box, a date editor's calendar, an edited grid cell saved, a report exported as a workbook and a letter
-''' typed at a message box.
+''' values of editors without a text box, a remote command picked by keyboard, a date editor's calendar, an edited grid cell saved,
+''' a report exported as a workbook and a letter typed at a message box.
 ''' </summary>
 <Collection("System")>
 Public Class EditorsGridExportTests
@@ -84,14 +84,56 @@ Public Class EditorsGridExportTests
         End Using
     End Sub
 
+    Private Shared ReadOnly XplatUI As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+
+    ''' <summary>The window that has the keyboard.</summary>
+    Private Shared Function Focused() As Control
+        Return Control.FromHandle(CType(XplatUI.GetMethod("GetFocus", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing), IntPtr))
+    End Function
+
     Private Shared Sub PressKeys(ParamArray keys As Keys())
-        Dim xplat As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
-        Dim focused As Object = xplat.GetMethod("GetFocus", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing)
         Dim keyDown As Object = [Enum].ToObject(GetType(Control).Assembly.GetType("System.Windows.Forms.Msg"), &H100)
         For Each key As Keys In keys
-            xplat.GetMethod("PostMessage", BindingFlags.Static Or BindingFlags.NonPublic, Nothing, {GetType(IntPtr), keyDown.GetType(), GetType(IntPtr), GetType(IntPtr)}, Nothing).
-                Invoke(Nothing, {focused, keyDown, New IntPtr(CInt(key)), IntPtr.Zero})
+            XplatUI.GetMethod("PostMessage", BindingFlags.Static Or BindingFlags.NonPublic, Nothing, {GetType(IntPtr), keyDown.GetType(), GetType(IntPtr), GetType(IntPtr)}, Nothing).
+                Invoke(Nothing, {Focused().Handle, keyDown, New IntPtr(CInt(key)), IntPtr.Zero})
         Next
+    End Sub
+
+    <Fact>
+    Public Sub RemoteCommandIsChosenByKeyboardInListsOpenedByTheirButtons()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        ' Remote commands are made in an office installation; opened as General > Remote management opens them.
+        Dim installation As String = Db.System.DBSystem
+        Db.System.DBSystem = "Office"
+        Assert.True(Db.System.ManageFrame("Open", "RemoteManagement", 1, "View"))
+        Try
+            Using dialog As New dlgRemoteManagement(Db.System.VesselsConnectionString)
+                Dim vessels As LookUpEdit = Find(Of LookUpEdit)(dialog, "cmbgridVessels")
+                Dim commands As ComboBoxEdit = Find(Of ComboBoxEdit)(dialog, "cmbRemoteCommand")
+                ' A click on the list's arrow in the dialog just shown opens the list and brings the dialog to the
+                ' front, which gives the keyboard to the editor's box; the user then picks by keyboard.
+                AddHandler dialog.Shown, Sub()
+                                             vessels.PerformClick(vessels.Properties.Buttons(0))
+                                             vessels.MaskBox.Focus()
+                                             dialog.BeginInvoke(Sub() PressKeys(Keys.Down, Keys.Enter))
+                                         End Sub
+                AddHandler vessels.Closed, Sub() dialog.BeginInvoke(Sub()
+                                                                          commands.PerformClick(commands.Properties.Buttons(0))
+                                                                          PressKeys(Keys.Down, Keys.Down, Keys.Down, Keys.Enter)
+                                                                      End Sub)
+                AddHandler commands.Closed, Sub() dialog.BeginInvoke(Sub() dialog.Close())
+                Using timeout As New Timer With {.Interval = 5000}
+                    AddHandler timeout.Tick, Sub() dialog.Close()
+                    timeout.Start()
+                    dialog.ShowDialog()
+                End Using
+                Assert.Equal(Db.Vessel.ItemStamp, CStr(vessels.EditValue))
+                Assert.Equal("Change export counter to value", commands.Text)
+                Assert.True(Find(Of SimpleButton)(dialog, "cbtSaveRemoteCommand").Enabled)
+            End Using
+        Finally
+            Db.System.DBSystem = installation
+        End Try
     End Sub
 
     <Fact>

@@ -370,7 +370,13 @@ namespace DevExpress.XtraEditors
     {
         PopupWindow dropDown;
         bool closing;
-        public PopupBaseEdit() { box.Click += (s, e) => { if (base.Properties is RepositoryItemPopupBase && ((TextEditStyleOf() != TextEditStyles.Standard) || ((RepositoryItemPopupBase)base.Properties).ShowDropDownOnClick)) TogglePopup(); }; }
+        public PopupBaseEdit()
+        {
+            box.Click += (s, e) => { if (base.Properties is RepositoryItemPopupBase && ((TextEditStyleOf() != TextEditStyles.Standard) || ((RepositoryItemPopupBase)base.Properties).ShowDropDownOnClick)) TogglePopup(); };
+            // The window that a click on the editor brings to the front gives the keyboard to the editor; while the
+            // drop-down is open, its list keeps it.
+            box.GotFocus += (s, e) => { if (IsPopupOpen) BeginInvoke((MethodInvoker)(() => { if (IsPopupOpen) dropDown.FocusContent(); })); };
+        }
         protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemPopupBase(); }
         public new RepositoryItemPopupBase Properties { get { return (RepositoryItemPopupBase)base.Properties; } }
         public bool IsPopupOpen { get { return dropDown != null && dropDown.Visible; } }
