@@ -221,7 +221,8 @@ namespace DevExpress.XtraTabbedMdi
     public delegate void MdiTabPageEventHandler(object sender, MdiTabPageEventArgs e);
 
     /// <summary>Shows the MDI children of its parent form as tabs: a tab strip on top of the MDI area, one page
-    /// a child, maximized children; picking a tab activates its child, closing a child drops its tab.</summary>
+    /// a child, maximized children; picking a tab activates its child, closing a child drops its tab, a page's Close
+    /// button (ClosePageButtonShowMode) closes its child.</summary>
     public class XtraTabbedMdiManager : Component, ISupportInitialize
     {
         Form mdiParent;
@@ -254,7 +255,19 @@ namespace DevExpress.XtraTabbedMdi
                 if (mdiParent == null) return;
                 if (strip == null)
                 {
-                    strip = new TabControl { Dock = DockStyle.Top, Height = 24 };
+                    // Owner drawn, so that a page's header can hold its Close button.
+                    strip = new TabControl { Dock = DockStyle.Top, Height = 24, DrawMode = TabDrawMode.OwnerDrawFixed, Padding = new Point(12, 3) };
+                    strip.DrawItem += DrawHeader;
+                    strip.MouseUp += (s, e) =>
+                    {
+                        for (int i = 0; i < strip.TabCount; i++)
+                        {
+                            if (e.Button != MouseButtons.Left || !HasCloseButton(i) || !CloseButtonBounds(i).Contains(e.Location)) continue;
+                            var p = Pages.FirstOrDefault(x => x.Tab == strip.TabPages[i]);
+                            if (p != null) p.MdiChild.Close();
+                            break;
+                        }
+                    };
                     strip.SelectedIndexChanged += (s, e) =>
                     {
                         if (selecting) return;
@@ -291,6 +304,25 @@ namespace DevExpress.XtraTabbedMdi
             strip.Visible = Pages.Count > 0;
             PlaceStrip();
             if (SelectedPageChanged != null) SelectedPageChanged(this, EventArgs.Empty);
+        }
+        /// <summary>Whether page i's header shows a Close button, as ClosePageButtonShowMode says.</summary>
+        bool HasCloseButton(int i)
+        {
+            switch (ClosePageButtonShowMode)
+            {
+                case DevExpress.XtraTab.ClosePageButtonShowMode.InAllTabPageHeaders:
+                case DevExpress.XtraTab.ClosePageButtonShowMode.InAllTabPagesAndTabControlHeader: return true;
+                case DevExpress.XtraTab.ClosePageButtonShowMode.InActiveTabPageHeader:
+                case DevExpress.XtraTab.ClosePageButtonShowMode.InActiveTabPageHeaderAndOnMouseHover: return i == strip.SelectedIndex;
+                default: return false;
+            }
+        }
+        Rectangle CloseButtonBounds(int i) { var r = strip.GetTabRect(i); return new Rectangle(r.Right - 18, r.Top + (r.Height - 14) / 2, 14, 14); }
+        void DrawHeader(object sender, DrawItemEventArgs e)
+        {
+            var r = strip.GetTabRect(e.Index);
+            TextRenderer.DrawText(e.Graphics, strip.TabPages[e.Index].Text, e.Font, new Rectangle(r.Left + 4, r.Top, r.Width - 22, r.Height), SystemColors.ControlText, TextFormatFlags.VerticalCenter | TextFormatFlags.Left | TextFormatFlags.EndEllipsis);
+            if (HasCloseButton(e.Index)) TextRenderer.DrawText(e.Graphics, "\u00d7", e.Font, CloseButtonBounds(e.Index), SystemColors.ControlText, TextFormatFlags.VerticalCenter | TextFormatFlags.HorizontalCenter);
         }
         /// <summary>Keeps the tab strip docked innermost, next to the MDI area, inside the form's menus and bars.</summary>
         void PlaceStrip() { if (mdiParent.Controls.GetChildIndex(strip) != 0) strip.BringToFront(); }
