@@ -62,6 +62,22 @@ Public Class EditorsGridExportTests
     End Sub
 
     <Fact>
+    Public Sub PartsLabelsPaperLayoutListOpensOnAClickInItsBox()
+        ' Opened as the components manager's Print > Print parts labels opens it.
+        Dim frame As String = "LABEPRI" & Db.Vessel.ItemStamp
+        Assert.True(Db.System.ManageFrame("Open", frame, 1, "View"))
+        Using dialog As New dlgPrintoutLabels(Db.Vessel, "AllParts", "")
+            dialog.Show()
+            Dim layout As ImageComboBoxEdit = Find(Of ImageComboBoxEdit)(dialog, "cmbLabelsPaperLayout")
+            ' Its one button clears it; the user clicks in its box to see the paper layouts.
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(layout.Controls.OfType(Of TextBox).Single(), {EventArgs.Empty})
+            Assert.True(layout.IsPopupOpen)
+            layout.CancelPopup()
+        End Using
+        Db.System.ManageFrame("Close", frame, 1, "View")
+    End Sub
+
+    <Fact>
     Public Sub EnterInAnOpenDropDownChoosesItsItem()
         Using login As New dlgLogin
             Dim users As LookUpEdit = Find(Of LookUpEdit)(login, "cmbUsers")

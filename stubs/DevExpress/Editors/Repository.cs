@@ -377,6 +377,8 @@ namespace DevExpress.XtraEditors.Repository
 
     public class RepositoryItemImageComboBox : RepositoryItemComboBox
     {
+        // Its text can't be typed: a click on its box opens its list (ShowDropDown SingleClick).
+        public RepositoryItemImageComboBox() { TextEditStyle = TextEditStyles.DisableTextEditor; }
         protected override ComboBoxItemCollection CreateItems() { return new ImageComboBoxItemCollection(); }
         public new ImageComboBoxItemCollection Items { get { return (ImageComboBoxItemCollection)base.Items; } }
         public object SmallImages { get; set; }
