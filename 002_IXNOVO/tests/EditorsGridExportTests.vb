@@ -100,18 +100,9 @@ Public Class EditorsGridExportTests
         End Using
     End Sub
 
-    Private Shared ReadOnly XplatUI As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
-
-    ''' <summary>The window that has the keyboard.</summary>
-    Private Shared Function Focused() As Control
-        Return Control.FromHandle(CType(XplatUI.GetMethod("GetFocus", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing), IntPtr))
-    End Function
-
     Private Shared Sub PressKeys(ParamArray keys As Keys())
-        Dim keyDown As Object = [Enum].ToObject(GetType(Control).Assembly.GetType("System.Windows.Forms.Msg"), &H100)
         For Each key As Keys In keys
-            XplatUI.GetMethod("PostMessage", BindingFlags.Static Or BindingFlags.NonPublic, Nothing, {GetType(IntPtr), keyDown.GetType(), GetType(IntPtr), GetType(IntPtr)}, Nothing).
-                Invoke(Nothing, {Focused().Handle, keyDown, New IntPtr(CInt(key)), IntPtr.Zero})
+            PostMessage(FocusedWindow(), &H100, New IntPtr(CInt(key)), IntPtr.Zero)
         Next
     End Sub
 

@@ -160,11 +160,8 @@ Public Class StandInJobsATests
             ' The user clicks the part's row: the manager turns to the part.
             Dim table As DataGridView = Find(Of GridControl)(manager, "gridParts").Controls.OfType(Of DataGridView).Single()
             Dim cell As Drawing.Rectangle = table.GetCellDisplayRectangle(table.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, 0, False)
-            Dim xplat As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
-            Dim msg As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
-            Dim post As MethodInfo = xplat.GetMethod("PostMessage", BindingFlags.Static Or BindingFlags.NonPublic, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
             For Each button As Integer In {&H201, &H202}
-                post.Invoke(Nothing, {table.Handle, [Enum].ToObject(msg, button), New IntPtr(1), New IntPtr((cell.Y + 3) << 16 Or (cell.X + 3))})
+                PostMessage(table.Handle, button, New IntPtr(1), New IntPtr((cell.Y + 3) << 16 Or (cell.X + 3)))
             Next
             Application.DoEvents()
             Assert.True(outOfStock.Enabled)
