@@ -10,8 +10,9 @@ Imports Xunit
 ''' Jobs that rest on the DevExpress stand-in's editors and grid: windows whose designers set editor values while the
 ''' editors' settings are initialised (the port dialog, the automation and megatest reports), the trends dialog's check
 ''' list, the documents manager's grid on a data set's table, the transactions log's operation icons, the parts
-''' list printout, a part clicked in the components manager and taken out of stock, and a new part's number beside
-''' its spin button. Each window is opened as its menu opens it.
+''' list printout, a part clicked in the components manager and taken out of stock, a new part's number beside
+''' its spin button, and a part's label printed from the location clicked on the paper layout. Each window is opened
+''' as its menu opens it.
 ''' </summary>
 <Collection("System")>
 Public Class StandInJobsATests
@@ -211,5 +212,34 @@ Public Class StandInJobsATests
             Dim parts As New clsMAComponentList(Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselsConnectionString, True, "")
             Assert.Equal(parts.Count, CType(Find(Of GridControl)(printout, "gridPartsList").MainView, ColumnView).RowCount)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub PartsLabelPrintsFromTheLocationClickedOnThePaperLayout()
+        Dim part As clsMAComponent = NewPart()
+        ' Opened as the components manager's Print > Print parts labels opens it.
+        Dim frame As String = "LABEPRI" & Db.Vessel.ItemStamp
+        Assert.True(Db.System.ManageFrame("Open", frame, 1, "View"))
+        Using dialog As New dlgPrintoutLabels(Db.Vessel, "AllParts", "")
+            dialog.Show()
+            ' The part picked as the first and the last, on sheets of 3 x 8 labels.
+            Find(Of ComboBoxEdit)(dialog, "cmbNumberFrom").EditValue = part.ComponentNumber
+            Find(Of ComboBoxEdit)(dialog, "cmbNumberTo").EditValue = part.ComponentNumber
+            Find(Of ImageComboBoxEdit)(dialog, "cmbLabelsPaperLayout").SelectedIndex = 3
+            ' The user clicks the middle label of the second row, the fifth: it is selected.
+            Dim layout As SvgImageBox = Find(Of SvgImageBox)(dialog, "svgboxPaperLayout")
+            For Each button As Integer In {&H201, &H202}
+                PostMessage(layout.Handle, button, New IntPtr(1), New IntPtr(CInt(layout.Height * 0.2) << 16 Or layout.Width \ 2))
+            Next
+            Application.DoEvents()
+            Assert.Equal({"LBL05"}, layout.RootItems(0).Items.Where(Function(i) i.Selected).Select(Function(i) i.Id))
+            ' Print: no "not selected" message, the labels' preview comes with the part's label.
+            Dim before As Form() = Application.OpenForms.Cast(Of Form).ToArray()
+            Find(Of SimpleButton)(dialog, "cbtOK").PerformClick()
+            Dim preview As Form = Application.OpenForms.Cast(Of Form).Except(before).Single()
+            Assert.Contains(part.ComponentNumber, preview.Controls.OfType(Of TextBox).Single().Text)
+            preview.Close()
+        End Using
+        Db.System.ManageFrame("Close", frame, 1, "View")
     End Sub
 End Class
