@@ -126,7 +126,7 @@ Partial Class frmEventsManager
         Me.advgridvMainView.OptionsView.ShowGroupPanel = False
         Me.advgridvMainView.OptionsView.ShowIndicator = False
         Me.advgridvMainView.OptionsView.ShowVerticalLines = DevExpress.Utils.DefaultBoolean.[False]
-        Me.advgridvMainView.SortInfo.AddRange(New DevExpress.XtraGrid.Columns.GridColumnSortInfo() {New DevExpress.XtraGrid.Columns.GridColumnSortInfo(Me.colTimeStamp, DevExpress.Data.ColumnSortOrder.Descending)})
+        Me.advgridvMainView.SortInfo.AddRange(New DevExpress.XtraGrid.Columns.GridColumnSortInfo() {New DevExpress.XtraGrid.Columns.GridColumnSortInfo(Me.colMyTimeGroup, DevExpress.Data.ColumnSortOrder.Descending), New DevExpress.XtraGrid.Columns.GridColumnSortInfo(Me.colTimeStamp, DevExpress.Data.ColumnSortOrder.Descending)})
         '
         'gridBand1
         '

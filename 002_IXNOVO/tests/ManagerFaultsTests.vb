@@ -130,19 +130,32 @@ Public Class ManagerFaultsTests
     End Sub
 
     <Fact>
-    Public Sub EventsWindowListsTheProgramsEvents()
-        ' A job report that needs confirmation makes a "Report to confirm" event for the confirming position.
+    Public Sub EventsWindowListsTheProgramsEventsByTime()
+        ' A job report that needs confirmation makes a "Report to confirm" event for the confirming position; two such
+        ' events came earlier this week and last month.
         Dim report As New clsMALogReportItem(Db.Vessel) With {.JobNumber = "OE 09001", .JobTitle = "Purifier overhaul", .IsConfirmRequired = True}
         Assert.Equal(1, report.UpdateNew())
+        Dim thisWeek As Date = If(Date.Today.DayOfWeek = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek, Date.Today.AddDays(1), Date.Today.AddDays(-1))
+        For Each earlier As Date In {thisWeek, Date.Today.AddDays(-40)}
+            Assert.Equal(1, New clsInfoPanelEvent With {.TimeStamp = earlier.AddHours(9), .EventName = "Report to confirm", .VesselName = Db.Vessel.VesselName,
+                .EventDescription = "Report to confirm by: " & earlier.ToString("yyyy-MM-dd"), .UsersInterested = "+All"}.UpdateNew())
+        Next
         ' General > New events, Show all.
         Assert.True(Db.System.ManageFrame("Open", "EventsManager", 1, "View"))
         Db.System.Frames("EventsManager").ItemSelectedKeys.Add("dbgEvents", New clsItemSelectedKey("dbgEvents", "", False))
         Using window As New frmEventsManager("ma", Db.System.User.UserSignature, "Voyager")
             window.Show()
             CType(window.Controls.Find("cbtShowAll", True).Single(), SimpleButton).PerformClick()
-            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(window.Controls.Find("gridEvents", True).Single(), DevExpress.XtraGrid.GridControl).MainView
-            Dim listed = Enumerable.Range(0, view.RowCount).Select(Function(i) CStr(view.GetRowCellValue(i, "EventDescription")))
-            Assert.Contains("Report to confirm by: OE 09001 Purifier overhaul", listed)
+            Dim grid As DevExpress.XtraGrid.GridControl = window.Controls.Find("gridEvents", True).Single()
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = grid.MainView
+            ' The rows are grouped by their Time (Today, This week, Earlier), and each shows its Event date.
+            Dim listed = Enumerable.Range(0, view.RowCount).Select(Function(i) CStr(view.GetRowCellValue(i, "colMyTimeGroup")) & " " & CStr(view.GetRowCellValue(i, "EventDescription"))).ToList()
+            Dim today As Integer = listed.IndexOf("Today Report to confirm by: OE 09001 Purifier overhaul")
+            Assert.InRange(today, 0, listed.IndexOf("This week Report to confirm by: " & thisWeek.ToString("yyyy-MM-dd")) - 1)
+            Assert.InRange(listed.IndexOf("This week Report to confirm by: " & thisWeek.ToString("yyyy-MM-dd")), 0, listed.IndexOf("Earlier Report to confirm by: " & Date.Today.AddDays(-40).ToString("yyyy-MM-dd")) - 1)
+            Dim table As DataGridView = grid.Controls.OfType(Of DataGridView).Single()
+            Dim dateColumn As DataGridViewColumn = table.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText = "Event date")
+            Assert.Equal(Date.Today, Date.Parse(CStr(table.Rows(today).Cells(dateColumn.Index).FormattedValue)).Date)
         End Using
     End Sub
 

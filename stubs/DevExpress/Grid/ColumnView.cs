@@ -1,6 +1,7 @@
 // Stands in for DevExpress.XtraGrid.Views.Base: BaseView and ColumnView, the views of a GridControl.
 // A view reads its grid's DataSource as a list, orders its rows by the grouped and sorted columns,
-// shows them in the grid's DataGridView (virtual mode) in its visible columns, keeps the focused row,
+// shows them in the grid's DataGridView (virtual mode) in its visible columns, each group's row above
+// its first row, computes unbound columns (by their expression or the program's handler), keeps the focused row,
 // writes edited cells back to the data source and raises the view events that the program handles.
 using System;
 using System.Collections;
@@ -188,6 +189,9 @@ namespace DevExpress.XtraGrid.Views.Base
         IList list;
         PropertyDescriptorCollection props;
         List<int> rows = new List<int>();
+        // Per shown row, the group rows (level, text) that begin above it, outermost first; null where none does.
+        (int Level, string Text)[][] groupRows;
+        bool groupRowsShown;
         bool dirty = true, refreshPosted, attached, syncing, userInput;
         int focused = GridControl.InvalidRowHandle;
         object dataSource;
@@ -318,8 +322,32 @@ namespace DevExpress.XtraGrid.Views.Base
                     });
                     rows = order.ToList();
                 }
+                FindGroupRows();
             }
+            else groupRows = null;
             if (oldCount != rows.Count) RowCountChanged?.Invoke(this, EventArgs.Empty);
+        }
+
+        /// <summary>A row whose value of a grouped column differs from the row before it begins a group there and in each
+        /// grouped column after it; a group row shows the column's caption and value.</summary>
+        void FindGroupRows()
+        {
+            groupRows = null;
+            if (!(this is Views.Grid.GridView)) return;
+            var grouped = Columns.Cast<GridColumn>().Where(c => c.GroupIndex >= 0).OrderBy(c => c.GroupIndex).ToList();
+            if (grouped.Count == 0) return;
+            groupRows = new (int, string)[rows.Count][];
+            object[] previous = null;
+            for (int i = 0; i < rows.Count; i++)
+            {
+                var values = grouped.Select(c => GetListValue(rows[i], c)).ToArray();
+                int level = 0;
+                if (previous != null) while (level < values.Length && CompareValues(values[level], previous[level]) == 0) level++;
+                if (level < values.Length)
+                    groupRows[i] = Enumerable.Range(level, values.Length - level)
+                        .Select(k => (k, grouped[k].GetCaption() + ": " + grouped[k].DisplayFormat.GetDisplayText(values[k]))).ToArray();
+                previous = values;
+            }
         }
 
         static int CompareValues(object a, object b)
@@ -364,6 +392,17 @@ namespace DevExpress.XtraGrid.Views.Base
             if (list == null || listIndex < 0 || listIndex >= list.Count) return null;
             if (IsUnbound(column))
             {
+                // A column with an unbound expression takes its value from it, computed on the row's fields.
+                if (!string.IsNullOrEmpty(column.UnboundExpression))
+                {
+                    object row = list[listIndex];
+                    return column.EvaluateUnboundExpression(name =>
+                    {
+                        var p = props == null ? null : props.Find(name, true);
+                        object v = p == null ? null : p.GetValue(row);
+                        return v is DBNull ? null : v;
+                    });
+                }
                 var e = new CustomColumnDataEventArgs(column, listIndex, list[listIndex], null, true);
                 CustomUnboundColumnData?.Invoke(this, e);
                 return e.Value;
@@ -521,6 +560,7 @@ namespace DevExpress.XtraGrid.Views.Base
             g.CellValuePushed += OnCellValuePushed;
             g.CellFormatting += OnCellFormatting;
             g.CellPainting += OnCellPainting;
+            g.RowPostPaint += OnRowPostPaint;
             g.CurrentCellChanged += OnCurrentCellChanged;
             g.CellMouseClick += OnCellMouseClick;
             g.CurrentCellDirtyStateChanged += OnDirtyStateChanged;
@@ -549,6 +589,7 @@ namespace DevExpress.XtraGrid.Views.Base
             g.CellValuePushed -= OnCellValuePushed;
             g.CellFormatting -= OnCellFormatting;
             g.CellPainting -= OnCellPainting;
+            g.RowPostPaint -= OnRowPostPaint;
             g.CurrentCellChanged -= OnCurrentCellChanged;
             g.CellMouseClick -= OnCellMouseClick;
             g.CurrentCellDirtyStateChanged -= OnDirtyStateChanged;
@@ -597,6 +638,7 @@ namespace DevExpress.XtraGrid.Views.Base
             try
             {
                 if (g.RowCount != rows.Count) g.RowCount = rows.Count;
+                ShowGroupRows();
                 if (g.CurrentCell?.RowIndex != focused) ShowFocus();
             }
             finally { syncing = false; }
@@ -638,10 +680,47 @@ namespace DevExpress.XtraGrid.Views.Base
                     g.Columns.Add(dc);
                 }
                 if (g.Columns.Count > 0) g.RowCount = rows.Count;
+                ShowGroupRows();
                 ShowFocus();
             }
             finally { syncing = false; }
             g.Invalidate();
+        }
+
+        /// <summary>The group rows that begin above a row take the top of it: the row is as much taller, and its cells show
+        /// their content below them. Groups are always expanded.</summary>
+        void ShowGroupRows()
+        {
+            var g = Grid;
+            if (groupRows == null && !groupRowsShown) return;
+            groupRowsShown = groupRows != null;
+            int h = g.RowTemplate.Height;
+            for (int i = 0; i < g.RowCount && i < rows.Count; i++)
+            {
+                int k = groupRows == null || groupRows[i] == null ? 0 : groupRows[i].Length;
+                var r = g.Rows[i];
+                r.Height = h * (k + 1);
+                r.DefaultCellStyle.Padding = new Padding(0, h * k, 0, 0);
+            }
+        }
+
+        void OnRowPostPaint(object sender, DataGridViewRowPostPaintEventArgs e)
+        {
+            var heads = groupRows != null && e.RowIndex >= 0 && e.RowIndex < groupRows.Length ? groupRows[e.RowIndex] : null;
+            if (heads == null) return;
+            var g = Grid;
+            int h = g.RowTemplate.Height;
+            var a = Appearance.GroupRow;
+            Font font = a.Options.UseFont && !a.IsFontDefault ? a.Font : g.Font;
+            Color back = a.Options.UseBackColor ? a.BackColor : SystemColors.Control, fore = a.Options.UseForeColor ? a.ForeColor : SystemColors.ControlText;
+            for (int k = 0; k < heads.Length; k++)
+            {
+                var band = new Rectangle(e.RowBounds.Left, e.RowBounds.Top + k * h, g.ClientSize.Width - e.RowBounds.Left, h);
+                using (var brush = new SolidBrush(back)) e.Graphics.FillRectangle(brush, band);
+                e.Graphics.DrawLine(SystemPens.ControlDark, band.Left, band.Bottom - 1, band.Right, band.Bottom - 1);
+                var text = new Rectangle(band.Left + 4 + heads[k].Level * 16, band.Top, Math.Max(0, band.Width - 4 - heads[k].Level * 16), h);
+                TextRenderer.DrawText(e.Graphics, heads[k].Text, font, text, fore, TextFormatFlags.VerticalCenter | TextFormatFlags.Left | TextFormatFlags.NoPrefix | TextFormatFlags.EndEllipsis);
+            }
         }
 
         static bool IsEditor(GridColumn c, string kind) { return c.ColumnEdit != null && c.ColumnEdit.GetType().Name.EndsWith(kind); }
@@ -758,7 +837,9 @@ namespace DevExpress.XtraGrid.Views.Base
             var a = new AppearanceObject();
             a.BackColor = e.CellStyle.BackColor; a.ForeColor = e.CellStyle.ForeColor; a.Font = e.CellStyle.Font;
             a.Options.UseBackColor = a.Options.UseForeColor = a.Options.UseFont = false;
-            var args = new RowCellCustomDrawEventArgs(e.Graphics, e.CellBounds, a, e.RowIndex, c, GetListValue(rows[e.RowIndex], c), Convert.ToString(e.FormattedValue));
+            var bounds = e.CellBounds;
+            bounds.Y += e.CellStyle.Padding.Top; bounds.Height -= e.CellStyle.Padding.Top;
+            var args = new RowCellCustomDrawEventArgs(e.Graphics, bounds, a, e.RowIndex, c, GetListValue(rows[e.RowIndex], c), Convert.ToString(e.FormattedValue));
             CustomDrawCell(this, args);
             if (args.Handled) { e.Handled = true; return; }
             if (a.Options.UseBackColor || a.Options.UseForeColor || a.Options.UseFont)
@@ -769,7 +850,7 @@ namespace DevExpress.XtraGrid.Views.Base
             if (args.DisplayText != Convert.ToString(e.FormattedValue))
             {
                 e.PaintBackground(e.CellBounds, e.State.HasFlag(DataGridViewElementStates.Selected));
-                TextRenderer.DrawText(e.Graphics, args.DisplayText, e.CellStyle.Font, e.CellBounds, e.CellStyle.ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.Left);
+                TextRenderer.DrawText(e.Graphics, args.DisplayText, e.CellStyle.Font, bounds, e.CellStyle.ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.Left);
                 e.Handled = true;
             }
         }

@@ -53,6 +53,8 @@ namespace DevExpress.XtraGrid.Columns
         bool visible;
         int visibleIndex = -1, groupIndex = -1;
         ColumnSortOrder sortOrder;
+        string unboundExpression;
+        Func<Func<string, object>, object> expression;
 
         public GridColumn() { DisplayFormat = new FormatInfo(); GroupFormat = new FormatInfo(); }
 
@@ -71,7 +73,7 @@ namespace DevExpress.XtraGrid.Columns
         public FormatInfo GroupFormat { get; private set; }
         public UnboundColumnType UnboundType { get; set; }
         public Type UnboundDataType { get; set; }
-        public string UnboundExpression { get; set; }
+        public string UnboundExpression { get { return unboundExpression; } set { unboundExpression = value; expression = null; } }
         public FixedStyle Fixed { get; set; }
         public ShowButtonModeEnum ShowButtonMode { get; set; }
         public OptionsColumn OptionsColumn { get; } = new OptionsColumn();
@@ -123,6 +125,13 @@ namespace DevExpress.XtraGrid.Columns
         public string GetCaption() { return string.IsNullOrEmpty(Caption) ? FieldName : Caption; }
         public string GetTextCaption() { return GetCaption(); }
         public override string ToString() { return GetCaption(); }
+
+        /// <summary>The value of the unbound expression for the row whose fields the reader gives.</summary>
+        internal object EvaluateUnboundExpression(Func<string, object> field)
+        {
+            if (expression == null) expression = CriteriaExpression.Parse(unboundExpression);
+            return expression(field);
+        }
 
         void Changed() { if (View != null) View.ColumnsChanged(); }
     }
