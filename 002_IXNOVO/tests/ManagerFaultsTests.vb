@@ -160,6 +160,19 @@ Public Class ManagerFaultsTests
     End Sub
 
     <Fact>
+    Public Sub SidePanelShowsNoOrdersBannerWithoutOrders()
+        ' The main window's events timer loads the events and fills its side panel; no order waits for approval.
+        Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
+            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim main As frmZALVINIA = CType(forms.frmZALVINIA, frmZALVINIA)
+        main.GetEvents()
+        main.ShowEvents()
+        ' The banner's own visibility: Visible also asks the main window, which shows after the login.
+        Dim banner As Control = main.Controls.Find("memoMonit", True).Single()
+        Assert.False(CBool(GetType(Control).GetField("is_visible", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(banner)))
+    End Sub
+
+    <Fact>
     Public Sub ComponentsManagerClosesOnANewVesselDatabase()
         ' Opened as Components > vessel opens it; its tree starts on a group, so a click into its lists has a component.
         Dim frame As String = "COMP" & Db.Vessel.ItemStamp

@@ -70,7 +70,8 @@ namespace DevExpress.Utils.Layout
         protected virtual void Arrange() { }
     }
 
-    /// <summary>Places each child in the cell SetRow / SetColumn give it. An AutoSize row or column takes the largest
+    /// <summary>Places each child in the cell SetRow / SetColumn give it; a hidden row or column takes no room and hides the
+    /// children in it. An AutoSize row or column takes the largest
     /// preferred or designed size (the size last given to the child by anything but this panel) of the children in it
     /// that the program has not hidden; Absolute sizes scale with the form as its fonts do.</summary>
     public class TablePanel : XtraLayoutPanelBase
@@ -79,6 +80,8 @@ namespace DevExpress.Utils.Layout
         const int EmptyAutoSize = 20;
         class Cell { public int Row, Column, RowSpan = 1, ColumnSpan = 1; public bool RowSet, ColumnSet; public Size Designed; }
         readonly Dictionary<Control, Cell> cells = new Dictionary<Control, Cell>();
+        // The children that this panel hides because their row or column is hidden.
+        readonly HashSet<Control> hidden = new HashSet<Control>();
         bool arranging;
         public TablePanel()
         {
@@ -98,7 +101,7 @@ namespace DevExpress.Utils.Layout
         public int GetRowSpan(Control control) { return CellOf(control).RowSpan; }
         public int GetColumnSpan(Control control) { return CellOf(control).ColumnSpan; }
         protected override void OnControlAdded(ControlEventArgs e) { CellOf(e.Control); e.Control.SizeChanged += ChildSizeChanged; base.OnControlAdded(e); }
-        protected override void OnControlRemoved(ControlEventArgs e) { base.OnControlRemoved(e); e.Control.SizeChanged -= ChildSizeChanged; cells.Remove(e.Control); }
+        protected override void OnControlRemoved(ControlEventArgs e) { base.OnControlRemoved(e); e.Control.SizeChanged -= ChildSizeChanged; cells.Remove(e.Control); hidden.Remove(e.Control); }
         void ChildSizeChanged(object sender, EventArgs e)
         {
             var c = (Control)sender; var x = CellOf(c);
@@ -182,6 +185,9 @@ namespace DevExpress.Utils.Layout
                 {
                     var x = CellOf(ch);
                     int c0 = Math.Min(Math.Max(0, x.Column), cols.Count - 1), r0 = Math.Min(Math.Max(0, x.Row), rows.Count - 1);
+                    // A hidden row or column shows none of its children.
+                    if (!rows[r0].Visible || !cols[c0].Visible) { if (hidden.Add(ch)) ch.Visible = false; continue; }
+                    if (hidden.Remove(ch)) ch.Visible = true;
                     int left = area.Left, top = area.Top, w = 0, h = 0;
                     for (int i = 0; i < c0; i++) left += cols[i].Actual;
                     for (int i = 0; i < r0; i++) top += rows[i].Actual;
