@@ -16,11 +16,14 @@ fi
 ip link set lo up
 root=$PWD
 run=$root/out/run
+# "./start.sh office" starts the office's installation (remote management is the office's job): its own run folder,
+# whose registry and vessel database say "Office", with the same servers.
+system=Ship; [ "${1:-}" != office ] || { system=Office; run=$root/out/office; }
 # "C:" stands for the drive C: that the program writes to (C:\_vversion.txt): under MONO_IOMAP, a folder of that name in
 # its working folder. A file stream finds C:\_vversion.txt in that folder, while FileInfo and File (Exists, Delete) take
 # the name as it stands, a file "C:\_vversion.txt" in the working folder: the files that the program downloads to the
 # drive and then looks at are links in the folder to those names, so that both calls see one file.
-mkdir -p "$run/data" "$run/home" "$run/C:"
+mkdir -p "$run/data" "$run/home/Desktop" "$run/C:"
 for file in _vversion.txt _test.txt; do ln -sfn "../C:\\$file" "$run/C:/$file"; done
 
 # The schema's parts, each from its marker line to the next.
@@ -41,7 +44,8 @@ INSERT INTO Users (ItemStamp, FirstName, LastName, Position, Login, Password, Ac
 VALUES ('U0001', 'Ship', 'Master', 'Master', 'master', 'master', '9', 1, 0);
 EOF
 	} | sqlite3 "$run/data/IXNOVO.sqlite"
-	{ part "VESSEL DATABASE"; cat 002_IXNOVO/vessel-start.sql; } | sqlite3 "$run/data/VSL001.sqlite"
+	{ part "VESSEL DATABASE"; cat 002_IXNOVO/vessel-start.sql; echo "UPDATE Status SET DBSystem = '$system';"; } |
+		sqlite3 "$run/data/VSL001.sqlite"
 fi
 
 # MariaDB on 127.0.0.1, with the web users database.
@@ -73,6 +77,8 @@ key directories AppDirectory "$root/out/IXNOVO/"
 key serverftp ServerName localhost Login ixnovo Password ixnovo UsersRoot "" UpgradeRoot ""
 HOME="$run/home" cert-sync --quiet --user "$run/mail-server/tls.pem" >/dev/null
 key servermysql ServerName 127.0.0.1 Login ixnovo Password ixnovo Port 3306 TimeOut 30 Users vousers
+# The installation's type, which the program keeps there and copies to its system database's status.
+[ -d "$run/home/.mono/registry/CurrentUser/software/zalvinia/system" ] || key system SystemVersion "$system"
 
 # The ship's computer writes its dates yyyy-MM-dd, as the synchronization requires of the system's short date: the
 # program runs in a culture whose short date is that.
