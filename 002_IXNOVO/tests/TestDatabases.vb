@@ -84,8 +84,9 @@ Public Class TestDatabases
         Return schema.Substring(start, schema.IndexOf(vbLf & "-- ==== ", start) - start + 1)
     End Function
 
-    Private Sub Run(database As String, sql As String, ParamArray parameters As String())
-        Using cn As New SqliteConnection("Data Source=" & Path.Combine(Folder, database & ".sqlite") & ";Version=3")
+    ''' <summary>Runs a statement on one of the databases, opened as the SqlClient stand-in opens it, beside the program's own connections.</summary>
+    Friend Sub Run(database As String, sql As String, ParamArray parameters As String())
+        Using cn As New SqliteConnection("Data Source=" & Path.Combine(Folder, database & ".sqlite") & ";Version=3;Default Timeout=30;Journal Mode=Wal")
             cn.Open()
             Using cmd As New SqliteCommand(sql, cn)
                 For i As Integer = 0 To parameters.Length - 1 Step 2
