@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>Requisition and work orders, stored and changed as their dialogs store and change them.</summary>
+''' <summary>Requisition and work orders, stored and changed as their dialogs store and change them, and a work order's picture shown.</summary>
 <Collection("System")>
 Public Class OrderTests
     Private ReadOnly Db As TestDatabases
@@ -61,6 +61,25 @@ Public Class OrderTests
             Assert.Equal(Db.System.User.UserSignature, stored.ApprovedBySignature)
             approve.Checked = False
             Assert.False(New clsWOWorkOrderHeader(Db.Vessel, order.ItemStamp, True, False).IsApproved)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderPictureClickedIsShown()
+        ' A new work order of component 41 with a picture added (Add picture copies it to the vessel's temporary folder).
+        Dim order As New clsWOWorkOrderHeader(Db.Vessel, "41", "English")
+        Dim name As String = "PIC_" & Guid.NewGuid().ToString() & ".png"
+        Using picture As New Drawing.Bitmap(40, 30)
+            picture.Save(IO.Path.Combine(Db.Vessel.VesselPaths.VesselPathCollection(5).Path, name), Drawing.Imaging.ImageFormat.Png)
+        End Using
+        order.DrawingsList.Add(name)
+        ' Opened as the work order dialog's Enclosed drawings opens it; the user clicks the picture in the list.
+        Using dialog As New dlgPictiresWORO(order, Db.Vessel, "New")
+            dialog.Show()
+            Dim pictures As DevExpress.XtraEditors.ImageListBoxControl = dialog.Controls.Find("lstimgPictures", True).Single()
+            pictures.SelectedIndex = 0
+            Assert.Equal(name, pictures.SelectedValue)
+            Assert.NotNull(CType(dialog.Controls.Find("picPicturePreview", True).Single(), DevExpress.XtraEditors.PictureEdit).Image)
         End Using
     End Sub
 End Class

@@ -592,6 +592,8 @@ namespace DevExpress.XtraEditors
         public int ItemCount { get { return Items.Count; } }
         public object GetItem(int index) { return index >= 0 && index < Items.Count ? Items[index] : null; }
         public object GetItemValue(int index) { var i = GetItem(index); var lb = i as ListBoxItem; if (lb != null) return lb.Value; return string.IsNullOrEmpty(ValueMember) ? i : DevExpress.XtraEditors.Repository.RepositoryItemLookUpEditBase.GetFieldValue(i, ValueMember); }
+        /// <summary>The selected item's value, with a data source or without one (the ListBox below gives none without).</summary>
+        public new object SelectedValue { get { return DataSource != null ? base.SelectedValue : GetItemValue(SelectedIndex); } }
         public void SetSelected(int index, bool value, bool multi) { SetSelected(index, value); }
         public void UnSelectAll() { ClearSelected(); }
         public void BeginInit() { }
