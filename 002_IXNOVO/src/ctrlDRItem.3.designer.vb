@@ -337,7 +337,7 @@ Partial Class ctrlDRItem
         Me.dbgItemFuelConsumption.RowHeadersWidth = 51
         Me.dbgItemFuelConsumption.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         Me.dbgItemFuelConsumption.RowTemplate.DefaultCellStyle.NullValue = Nothing
-        Me.dbgItemFuelConsumption.RowTemplate.Height = 16
+        Me.dbgItemFuelConsumption.RowTemplate.Height = 18
         Me.dbgItemFuelConsumption.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.dbgItemFuelConsumption.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
         Me.dbgItemFuelConsumption.Size = New System.Drawing.Size(577, 247)

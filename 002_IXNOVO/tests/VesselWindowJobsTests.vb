@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>Jobs of the vessel window: a new daily report's users.</summary>
+''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -38,6 +38,28 @@ Public Class VesselWindowJobsTests
             Next
             Assert.Equal("Kapitan Jan", window.Controls.Find("lblMasterName", True).Single().Text)
             GetType(frmVessel).GetMethod("funUnloadGraphicLayer", flags).Invoke(window, Nothing)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewElementFuelTableDrawsItsRowNames()
+        ' A sea passage element of a new report, its panel made and filled as the vessel window makes it.
+        Dim item As New clsDRItem(New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString), "Sea")
+        Using form As New Form With {.Width = 1300, .Height = 900}
+            Dim panel As New ctrlDRItem(Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselIMONo, item, False, form)
+            panel.RefreshData(item, False)
+            form.Controls.Add(panel)
+            form.Show()
+            Application.DoEvents()
+            ' The first row's name is drawn in its cell: dark text on the cell's light ground.
+            Dim table As DataGridView = form.Controls.Find("dbgItemFuelConsumption", True).Single()
+            Assert.Equal("Run hours", table.Rows(0).Cells(0).Value)
+            Dim cell As Drawing.Rectangle = table.GetCellDisplayRectangle(0, 0, False)
+            Using picture As New Drawing.Bitmap(table.Width, table.Height)
+                table.DrawToBitmap(picture, New Drawing.Rectangle(Drawing.Point.Empty, table.Size))
+                Dim drawn As Boolean = Enumerable.Range(0, (cell.Width - 1) * (cell.Height - 1)).Any(Function(i) picture.GetPixel(cell.X + i Mod (cell.Width - 1), cell.Y + i \ (cell.Width - 1)).GetBrightness() < 0.4)
+                Assert.True(drawn, "Run hours not drawn in " & cell.ToString())
+            End Using
         End Using
     End Sub
 End Class
