@@ -148,9 +148,7 @@ Partial Public Class dlgTaskNewEdit
                 ' first, so it stays empty unless a selected row is found.
                 frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskItems").ItemKey = ""
                 vdbg = TryCast(sender, DataGridView)
-                ' SelectedRows(0) is read with no count check, so this handler expects at least
-                ' one selected row.
-                If vdbg.SelectedRows(0).Selected Then
+                If vdbg.SelectedRows.Count > 0 AndAlso vdbg.SelectedRows(0).Selected Then
                     ' The row index is kept for procEditRealization, which has no event row to
                     ' read from. Cell 0 of each grid holds the item key.
                     flagSelectedRealizationRow = vdbg.SelectedRows(0).Cells(0).RowIndex
@@ -159,7 +157,7 @@ Partial Public Class dlgTaskNewEdit
             Case False
                 frmZALVINIA.ZALVINIA.Frames("TADLG" + flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskItems").ItemKey = ""
                 vdbg = TryCast(sender, DataGridView)
-                If vdbg.SelectedRows(0).Selected Then
+                If vdbg.SelectedRows.Count > 0 AndAlso vdbg.SelectedRows(0).Selected Then
                     flagSelectedRealizationRow = vdbg.SelectedRows(0).Cells(0).RowIndex
                     frmZALVINIA.ZALVINIA.Frames("TADLG" + flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskItems").ItemKey = vdbg.SelectedRows(0).Cells(0).Value.ToString
                 End If
@@ -180,13 +178,13 @@ Partial Public Class dlgTaskNewEdit
             Case True
                 frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey = ""
                 vdbg = TryCast(sender, DataGridView)
-                If vdbg.SelectedRows(0).Selected Then
+                If vdbg.SelectedRows.Count > 0 AndAlso vdbg.SelectedRows(0).Selected Then
                     frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey = vdbg.SelectedRows(0).Cells(0).Value.ToString
                 End If
             Case False
                 frmZALVINIA.ZALVINIA.Frames("TADLG" + flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey = ""
                 vdbg = TryCast(sender, DataGridView)
-                If vdbg.SelectedRows(0).Selected Then
+                If vdbg.SelectedRows.Count > 0 AndAlso vdbg.SelectedRows(0).Selected Then
                     frmZALVINIA.ZALVINIA.Frames("TADLG" + flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey = vdbg.SelectedRows(0).Cells(0).Value.ToString
                 End If
         End Select
@@ -207,7 +205,7 @@ Partial Public Class dlgTaskNewEdit
         ' frame, also in series mode.
         frmZALVINIA.ZALVINIA.Frames("TADLG" + flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey = ""
         vdbg = TryCast(sender, DataGridView)
-        If vdbg.SelectedRows(0).Selected Then
+        If vdbg.SelectedRows.Count > 0 AndAlso vdbg.SelectedRows(0).Selected Then
             frmZALVINIA.ZALVINIA.Frames("TADLG" + flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey = vdbg.SelectedRows(0).Cells(0).Value.ToString
         End If
         procSetUpButtons(frmZALVINIA.ZALVINIA.Frames("TADLG" + flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskItems").ItemKey, frmZALVINIA.ZALVINIA.Frames("TADLG" + flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey, frmZALVINIA.ZALVINIA.Frames("TADLG" + flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey)

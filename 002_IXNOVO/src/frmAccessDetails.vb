@@ -172,7 +172,7 @@ Public Class frmAccessDetails
          ' The key is cleared first so it stays empty when no row ends up selected.
          frmZALVINIA.ZALVINIA.Frames("AccessDetails").ItemSelectedKeys("dbgAccessDetails").ItemKey = ""
          Dim dg = TryCast(sender, DataGridView)
-         If dg.SelectedRows(0).Selected Then
+         If dg.SelectedRows.Count > 0 AndAlso dg.SelectedRows(0).Selected Then
             frmZALVINIA.ZALVINIA.Frames("AccessDetails").ItemSelectedKeys("dbgAccessDetails").ItemKey = dg.SelectedRows(0).Cells(0).Value.ToString
          End If
          procSetUpButtons(frmZALVINIA.ZALVINIA.Frames("AccessDetails").ItemSelectedKeys("dbgAccessDetails").ItemKey)

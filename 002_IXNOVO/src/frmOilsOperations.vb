@@ -889,13 +889,13 @@ Public Class frmOilsOperations
 
             ' If there is selected row - set item keys
             Dim rowSender As DataGridView = TryCast(sender, DataGridView)
-            If rowSender.SelectedRows(0).Selected Then
+            If rowSender.SelectedRows.Count > 0 AndAlso rowSender.SelectedRows(0).Selected Then
                 frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "OilsOperations").ItemSelectedKeys.Item("dbgOperations").ItemKey = rowSender.SelectedRows(0).Cells(0).Value.ToString
             End If
 
             'Update menus accessibility
             procSetUpButtons(frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "OilsOperations").ItemSelectedKeys.Item("dbgOperations").ItemKey, _
-                             rowSender.SelectedRows(0).Cells(2).Value.ToString)
+                             If(rowSender.SelectedRows.Count > 0, rowSender.SelectedRows(0).Cells(2).Value.ToString, ""))
         End If
 
     End Sub

@@ -1501,13 +1501,11 @@ Public Class popTask
         If flagLoadingData = False Then
 
             ' Clears the stored key first, so the key stays empty when no row ends up selected.
-            ' SelectedRows(0) needs at least one selected row. Refreshes set flagLoadingData, so
-            ' their Rows.Clear calls, which can leave no selection, never reach this code.
             Select Case flagEditSerie
                 Case True
                     frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskItems").ItemKey = ""
                     Dim selectedGrid As DataGridView = (TryCast(sender, DataGridView))
-                    If selectedGrid.SelectedRows(0).Selected Then
+                    If selectedGrid.SelectedRows.Count > 0 AndAlso selectedGrid.SelectedRows(0).Selected Then
                         ' The row index is kept for procEditRealization, which passes it as
                         ' flagTAItemCount together with the stored stamp.
                         flagSelectedRealizationRow = selectedGrid.SelectedRows(0).Cells(0).RowIndex
@@ -1519,7 +1517,7 @@ Public Class popTask
 
                     frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskItems").ItemKey = ""
                     Dim selectedGrid As DataGridView = (TryCast(sender, DataGridView))
-                    If selectedGrid.SelectedRows(0).Selected Then
+                    If selectedGrid.SelectedRows.Count > 0 AndAlso selectedGrid.SelectedRows(0).Selected Then
                         flagSelectedRealizationRow = selectedGrid.SelectedRows(0).Cells(0).RowIndex
                         frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskItems").ItemKey = selectedGrid.SelectedRows(0).Cells(0).Value.ToString
 
@@ -1547,19 +1545,18 @@ Public Class popTask
         If flagLoadingData = False Then
 
             ' Same pattern as the realization grid. The stored key is cleared, then set from the
-            ' selected row. SelectedRows(0) needs a selected row, so loading code must keep
-            ' flagLoadingData True while it changes rows.
+            ' selected row.
             Select Case flagEditSerie
                 Case True
                     frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey = ""
                     Dim selectedGrid As DataGridView = (TryCast(sender, DataGridView))
-                    If selectedGrid.SelectedRows(0).Selected Then
+                    If selectedGrid.SelectedRows.Count > 0 AndAlso selectedGrid.SelectedRows(0).Selected Then
                         frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey = selectedGrid.SelectedRows(0).Cells(0).Value.ToString
                     End If
                 Case Else
                     frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey = ""
                     Dim selectedGrid As DataGridView = (TryCast(sender, DataGridView))
-                    If selectedGrid.SelectedRows(0).Selected Then
+                    If selectedGrid.SelectedRows.Count > 0 AndAlso selectedGrid.SelectedRows(0).Selected Then
                         frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey = selectedGrid.SelectedRows(0).Cells(0).Value.ToString
                     End If
             End Select
@@ -1591,7 +1588,7 @@ Public Class popTask
             ' keys in the per-vessel frame.
             frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey = ""
             Dim selectedGrid As DataGridView = (TryCast(sender, DataGridView))
-            If selectedGrid.SelectedRows(0).Selected Then
+            If selectedGrid.SelectedRows.Count > 0 AndAlso selectedGrid.SelectedRows(0).Selected Then
                 frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey = selectedGrid.SelectedRows(0).Cells(0).Value.ToString
             End If
 

@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraEditors
 Imports Xunit
 
-''' <summary>Faults seen in use: managers closed with a row selected, components on a new vessel database, a job made
-''' from a layout, task group numbers.</summary>
+''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
+''' a new vessel database, a job made from a layout, task group numbers.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -27,6 +27,14 @@ Public Class ManagerFaultsTests
         Return raised
     End Function
 
+    ''' <summary>The user's click in the middle of a grid's cell, posted as the mouse posts it.</summary>
+    Private Shared Sub ClickCell(grid As DataGridView, row As Integer, column As Integer)
+        Dim cell As Drawing.Rectangle = grid.GetCellDisplayRectangle(column, row, False)
+        For Each button As Integer In {&H201, &H202}
+            PostMessage(grid.Handle, button, New IntPtr(1), New IntPtr((cell.Y + cell.Height \ 2) << 16 Or (cell.X + cell.Width \ 2)))
+        Next
+    End Sub
+
     <Fact>
     Public Sub ManagerClosesWithARowSelected()
         Assert.Equal(1, New clsLevelAccessDetails With {.FrameName = "frmUsersManager", .ControlName = "cbtEdit", .L9 = True}.UpdateNew())
@@ -40,6 +48,30 @@ Public Class ManagerFaultsTests
         Assert.Empty(Faults(AddressOf manager.Close))
         Assert.True(manager.IsDisposed)
         Assert.False(Db.System.Frames.ContainsKey("AccessDetails"))
+    End Sub
+
+    <Fact>
+    Public Sub AccessRowsClickedOneAfterAnother()
+        Dim points = {"cbtDeckLog", "cbtEngineLog"}.Select(Function(c) New clsLevelAccessDetails With {.Description = c, .FrameName = "frmVessel", .ControlName = c, .L9 = True}).ToArray()
+        For Each point In points
+            Assert.Equal(1, point.UpdateNew())
+        Next
+        ' General > Common managers > Access, then a click on each row: Mono deselects the old row first.
+        Assert.True(Db.System.ManageFrame("Open", "AccessDetails", 1, "View"))
+        Db.System.Frames("AccessDetails").ItemSelectedKeys.Add("dbgAccessDetails", New clsItemSelectedKey("dbgAccessDetails", "", False))
+        Using manager As New frmAccessDetails
+            manager.Show()
+            Dim grid As DataGridView = manager.Controls.Find("dbgAccessDetails", True).Single()
+            For Each point In points
+                Dim row As Integer = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = point.ItemStamp).Index
+                Assert.Empty(Faults(Sub()
+                                        ClickCell(grid, row, grid.Columns("Description").Index)
+                                        Application.DoEvents()
+                                    End Sub))
+                Assert.Equal(point.ItemStamp, Db.System.Frames("AccessDetails").ItemSelectedKeys("dbgAccessDetails").ItemKey)
+            Next
+            manager.Close()
+        End Using
     End Sub
 
     <Fact>
