@@ -37,8 +37,8 @@ if [ ! -f "$run/data/IXNOVO.sqlite" ]; then
 		paths="$paths‡$p†$run/vessel/$p/"
 	done
 	{ part "SYSTEM DATABASE"; cat <<EOF
-INSERT INTO Vessels (ItemStamp, VesselNo, VesselName, VesselPrefix, ConnectionString, VesselDatabase, VesselPaths, VesselMailAddress, VoyagerPOP3Server, VoyagerSMTPServer, SynchronizationType)
-VALUES ('V0001', '01', 'Training Vessel', 'VSL001', 'Data Source=localhost;Initial Catalog=VSL001;User ID=sa;Password=ixnovo', 'VSL001', '$paths‡', 'vessel@localhost', 'localhost', 'localhost', 'Mail');
+INSERT INTO Vessels (ItemStamp, VesselNo, VesselName, VesselPrefix, VesselIMONo, ConnectionString, VesselDatabase, VesselPaths, VesselMailAddress, VoyagerPOP3Server, VoyagerSMTPServer, SynchronizationType)
+VALUES ('V0001', '01', 'Training Vessel', 'VSL001', '1234567', 'Data Source=localhost;Initial Catalog=VSL001;User ID=sa;Password=ixnovo', 'VSL001', '$paths‡', 'vessel@localhost', 'localhost', 'localhost', 'Mail');
 UPDATE Vessels SET VoyagerMailAddress = 'vessel@localhost', VoyagerMailLogin = 'vessel', VoyagerMailPassword = 'vessel';
 INSERT INTO Users (ItemStamp, FirstName, LastName, Position, Login, Password, AccessLevel, Verified, Suspended)
 VALUES ('U0001', 'Ship', 'Master', 'Master', 'master', 'master', '9', 1, 0);

@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
-''' a new vessel database, a job made from a layout, task group numbers.</summary>
+''' a new vessel database, a job made from a layout, task group numbers, a task saved, reopened and reported.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -218,5 +218,62 @@ Public Class ManagerFaultsTests
         ' Ctrl+F4 closes it.
         Assert.Empty(Faults(AddressOf manager.Close))
         Assert.True(manager.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub TaskIsSavedReopenedAndItsRealizationReported()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString, path As String = Db.Vessel.VesselPaths.VesselPathCollection(2).Path
+        ' The master's position and a private layout with one realization, made as their managers make them.
+        Assert.Equal(1, New clsPosition With {.PositionPolish = "Master", .PositionEnglish = "Master", .Prefix = "ma"}.UpdateNew())
+        Dim layout As New clsTaskLayout With {.TaskNo = "0901", .TaskName = "Hatch inspection", .TaskDescription = "Hatch covers"}
+        layout.TaskString = layout.TaskLayoutToString(New structTaskLayoutFromString With {.CreatorsNumber = 1, .ReceiversNumber = 1, .PrivateTask = True})
+        Assert.Equal(1, layout.UpdateNew())
+        ' Saved as the New task dialog saves it, its realization given to the master, and forwarded to realization.
+        Dim task As New clsTAHeader(Db.Vessel, "", Db.System.DBSystem, cs, vcs, path)
+        task.ChangeLayoutByName(layout.TaskName)
+        task.Title = "Hatch covers" : task.Description = "Inspect the hatch covers"
+        With task.TAItems.TAItemsCollection(1)
+            .OwnerPosition = "ma" : .OwnerPositionDisplayed = "Master" : .OwnerSignature = Db.System.User.UserSignature
+        End With
+        Assert.Equal(1, task.Update(Db.System.DBSystem, True, ""))
+        Assert.Equal(1, New clsTAHeader(Db.Vessel, task.ItemStamp, path, cs, vcs).ForwardToRealization(Db.System.DBSystem))
+        ' Tasks > Tasks, as its menu opens it: the manager lists the task, focused, and sets up its buttons.
+        Assert.True(Db.System.ManageFrame("Open", "TasksManager", 1, "View"))
+        Db.System.Frames("TasksManager").ItemSelectedKeys.Add("dbgTasks", New clsItemSelectedKey("dbgTasks", "", False))
+        Using manager As New frmTasksManager With {.flagOpenFrom = "Voyager"}
+            manager.Show()
+            Dim edit As SimpleButton = manager.Controls.Find("cbtEditTask", True).Single()
+            Assert.True(edit.Enabled)
+            ' Edit task: a click on the creation row, then on the realization row's Edit, which reports it completed.
+            Dim clicked As Boolean, reported As Boolean
+            Using timer As New Timer With {.Interval = 200}
+                AddHandler timer.Tick, Sub()
+                                           Dim item As dlgTaskItemNewEdit = Application.OpenForms.OfType(Of dlgTaskItemNewEdit).FirstOrDefault()
+                                           Dim dialog As dlgTaskNewEdit = Application.OpenForms.OfType(Of dlgTaskNewEdit).FirstOrDefault()
+                                           If item IsNot Nothing AndAlso reported Then
+                                               item.Close()
+                                           ElseIf item IsNot Nothing Then
+                                               reported = True
+                                               CType(item.Controls.Find("chkIsCompleted", True).Single(), CheckEdit).Checked = True
+                                               item.Controls.Find("txtTaskItemComments", True).Single().Text = "Hatch covers tight"
+                                               CType(item.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+                                           ElseIf dialog IsNot Nothing AndAlso Not clicked Then
+                                               clicked = True
+                                               Dim grid As DataGridView = dialog.Controls.Find("dbgTaskItems", True).Single()
+                                               ClickCell(grid, 0, grid.Columns("OwnerType").Index)
+                                               ClickCell(grid, 1, grid.Columns("EditTaskItem").Index)
+                                           ElseIf dialog IsNot Nothing Then
+                                               timer.Stop()
+                                               dialog.Close()
+                                           End If
+                                       End Sub
+                timer.Start()
+                Assert.Empty(Faults(AddressOf edit.PerformClick))
+            End Using
+            Assert.True(reported)
+            manager.Close()
+        End Using
+        Dim saved As New clsTAHeader(Db.Vessel, task.ItemStamp, path, cs, vcs)
+        Assert.Equal({"Completed", "Completed", "Hatch covers tight"}, {saved.Status, saved.TAItems.TAItemsCollection(1).Status, saved.TAItems.TAItemsCollection(1).Comments})
     End Sub
 End Class

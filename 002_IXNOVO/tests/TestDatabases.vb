@@ -34,9 +34,9 @@ Public Class TestDatabases
             paths &= ChrW(&H2021) & name & ChrW(&H2020) & Path.Combine(Folder, name) & "/"
         Next
         Run("IXNOVO", Part(schema, "SYSTEM DATABASE"))
-        Run("IXNOVO", "INSERT INTO Vessels (ItemStamp, VesselNo, VesselName, VesselPrefix, ConnectionString, VesselDatabase, VesselPaths, " &
+        Run("IXNOVO", "INSERT INTO Vessels (ItemStamp, VesselNo, VesselName, VesselPrefix, VesselIMONo, ConnectionString, VesselDatabase, VesselPaths, " &
             "VesselMailAddress, VoyagerMailAddress, VoyagerMailLogin, VoyagerMailPassword, VoyagerPOP3Server, VoyagerSMTPServer, SynchronizationType) " &
-            "VALUES ('V0001', '01', 'Training Vessel', 'VSL001', @ConnectionString, 'VSL001', @VesselPaths, " &
+            "VALUES ('V0001', '01', 'Training Vessel', 'VSL001', '1234567', @ConnectionString, 'VSL001', @VesselPaths, " &
             "'vessel@localhost', 'vessel@localhost', 'vessel', 'vessel', 'localhost', 'localhost', 'Mail')",
             "@ConnectionString", VesselConnectionString, "@VesselPaths", paths & ChrW(&H2021))
         Run("IXNOVO", "INSERT INTO Users (ItemStamp, FirstName, LastName, Position, Login, Password, AccessLevel, Verified, Suspended) " &
