@@ -187,7 +187,8 @@ Public Class ManagerFaultsTests
             Assert.InRange(listed.IndexOf("This week Report to confirm by: " & thisWeek.ToString("yyyy-MM-dd")), 0, listed.IndexOf("Earlier Report to confirm by: " & Date.Today.AddDays(-40).ToString("yyyy-MM-dd")) - 1)
             Dim table As DataGridView = grid.Controls.OfType(Of DataGridView).Single()
             Dim dateColumn As DataGridViewColumn = table.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText = "Event date")
-            Assert.Equal(Date.Today, Date.Parse(CStr(table.Rows(today).Cells(dateColumn.Index).FormattedValue)).Date)
+            ' The Event date sets no format: it shows as its default editor, a date editor, shows it (the short date).
+            Assert.Equal(Date.Today.ToShortDateString(), CStr(table.Rows(today).Cells(dateColumn.Index).FormattedValue))
         End Using
     End Sub
 

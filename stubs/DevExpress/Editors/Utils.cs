@@ -125,6 +125,13 @@ namespace DevExpress.Utils
             return Convert.ToString(value);
         }
         public void Assign(FormatInfo f) { FormatType = f.FormatType; FormatString = f.FormatString; Format = f.Format; }
+        /// <summary>A grid or tree list cell's text under its column's format. A column with no editor of its own shows a
+        /// DateTime as its default editor, a DateEdit, does: in the culture's short date pattern ("d").</summary>
+        internal string GetCellText(object value, object columnEdit)
+        {
+            if (value is DateTime && columnEdit == null && string.IsNullOrEmpty(FormatString)) return ((DateTime)value).ToString("d");
+            return GetDisplayText(value);
+        }
     }
 
     public struct PointFloat

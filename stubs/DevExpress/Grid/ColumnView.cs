@@ -345,7 +345,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 if (previous != null) while (level < values.Length && CompareValues(values[level], previous[level]) == 0) level++;
                 if (level < values.Length)
                     groupRows[i] = Enumerable.Range(level, values.Length - level)
-                        .Select(k => (k, grouped[k].GetCaption() + ": " + grouped[k].DisplayFormat.GetDisplayText(values[k]))).ToArray();
+                        .Select(k => (k, grouped[k].GetCaption() + ": " + grouped[k].DisplayFormat.GetCellText(values[k], grouped[k].ColumnEdit))).ToArray();
                 previous = values;
             }
         }
@@ -445,7 +445,7 @@ namespace DevExpress.XtraGrid.Views.Base
 
         public string GetRowCellDisplayText(int rowHandle, GridColumn column)
         {
-            return column.DisplayFormat.GetDisplayText(GetRowCellValue(rowHandle, column));
+            return column.DisplayFormat.GetCellText(GetRowCellValue(rowHandle, column), column.ColumnEdit);
         }
         public string GetRowCellDisplayText(int rowHandle, string fieldName) { return GetRowCellDisplayText(rowHandle, Columns.ColumnByFieldName(fieldName)); }
         public string GetFocusedRowCellDisplayText(GridColumn column) { return GetRowCellDisplayText(FocusedRowHandle, column); }
@@ -777,7 +777,7 @@ namespace DevExpress.XtraGrid.Views.Base
             var dc = Grid.Columns[e.ColumnIndex];
             if (dc is DataGridViewCheckBoxColumn) e.Value = v is bool ? v : v != null && !(v is DBNull) && Convert.ToBoolean(v);
             else if (dc is DataGridViewImageColumn) e.Value = (v is byte[] b ? Image.FromStream(new System.IO.MemoryStream(b)) : v as Image) ?? NoImage;
-            else e.Value = c.DisplayFormat.GetDisplayText(v);
+            else e.Value = c.DisplayFormat.GetCellText(v, c.ColumnEdit);
         }
 
         void OnCellValuePushed(object sender, DataGridViewCellValueEventArgs e)

@@ -235,7 +235,7 @@ namespace DevExpress.XtraTreeList
         {
             var shown = Columns.Where(c => c.Visible).OrderBy(c => c.VisibleIndex).ToList();
             if (shown.Count == 0 && Columns.Count == 0) return Convert.ToString(node.GetValue(0));
-            return string.Join("   ", shown.Select(c => c.Format.GetDisplayText(node.GetValue(c))).Where(s => s.Length > 0));
+            return string.Join("   ", shown.Select(c => c.Format.GetCellText(node.GetValue(c), c.ColumnEdit)).Where(s => s.Length > 0));
         }
 
         internal void ApplyState(TreeListNode node)
