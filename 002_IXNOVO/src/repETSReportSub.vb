@@ -45,14 +45,14 @@ Public Class repETSReportSub
                 tabcellMGOEmission.Text = Math.Round(ETSItem.MGOConsumed / 1000, 3)
                 tabcellMGO_EF.Text = Math.Round(ETSItem.MGOEF, 3)
                 tabcellMGO_CO2.Text = Math.Round(ETSItem.MGOCO2Emited / 1000, 3)
-                tabcellCO2EmissionTotal.Text = Math.Round(ETSItem.CO2Emited / 1000, 3)
+                tabcellCO2EmissionTotal.Text = Math.Round(ETSItem.CO2Emited, 3)
                 ' Casting to Single drops double-precision noise. For example, 0.07 * 100 gives
                 ' 7.000000000000001 as a Double but prints as "7%" once cast.
                 tabcellPhaseInScope.Text = CSng(CSng(ETSItem.PhaseInScope * 100)) & "%"
                 ' This shows the share removed from the emission, not the factor itself. For
                 ' example, a ReductionFactor of 0.95 prints "5%", and 1 prints "0%".
                 tabcellIceClassReduction.Text = Math.Round((CSng(100) - CSng(ETSItem.ReductionFactor * 100)), 0) & "%"
-                tabcellEmmisionOnHireSummary.Text = Math.Round((ETSItem.CO2EmitedUnderEUA / 1000), 3)
+                tabcellEmmisionOnHireSummary.Text = Math.Round(ETSItem.CO2EmitedUnderEUA, 3)
             Else
                 Dim ETSrow As New XRTableRow
                 ' Each new row has exactly 19 cells, matching the template row and the header
@@ -179,7 +179,7 @@ Public Class repETSReportSub
                         ETSrow.Cells(i).TextAlignment = TextAlignment.MiddleCenter
                         ETSrow.Cells(i).Font = BaseFont
                         ETSrow.Cells(i).Borders = BorderSide.Right Or BorderSide.Bottom Or BorderSide.Left
-                        CType(ETSrow.Cells(i), XRTableCell).Text = Math.Round(ETSItem.CO2Emited / 1000, 3)
+                        CType(ETSrow.Cells(i), XRTableCell).Text = Math.Round(ETSItem.CO2Emited, 3)
                     End If
                     If i = 16 Then 'Scope
                         ETSrow.Cells(i).WidthF = 145
@@ -201,7 +201,7 @@ Public Class repETSReportSub
                         ETSrow.Cells(i).TextAlignment = TextAlignment.MiddleCenter
                         ETSrow.Cells(i).Font = BaseFont
                         ETSrow.Cells(i).Borders = BorderSide.Right Or BorderSide.Bottom Or BorderSide.Left
-                        CType(ETSrow.Cells(i), XRTableCell).Text = Math.Round(ETSItem.CO2EmitedUnderEUA / 1000, 3)
+                        CType(ETSrow.Cells(i), XRTableCell).Text = Math.Round(ETSItem.CO2EmitedUnderEUA, 3)
                     End If
                 Next
                 ' The row must be added only after all 19 cells are filled.

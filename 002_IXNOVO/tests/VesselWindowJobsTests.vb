@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table.</summary>
+''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table and the ETS report's emission rows.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -60,6 +60,22 @@ Public Class VesselWindowJobsTests
                 Dim drawn As Boolean = Enumerable.Range(0, (cell.Width - 1) * (cell.Height - 1)).Any(Function(i) picture.GetPixel(cell.X + i Mod (cell.Width - 1), cell.Y + i \ (cell.Width - 1)).GetBrightness() < 0.4)
                 Assert.True(drawn, "Run hours not drawn in " & cell.ToString())
             End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ETSReportRowsAgreeWithItsSummary()
+        ' A sea passage between two EU ports that burnt 9 t of MGO, in a year with a phase-in of 70 %.
+        Assert.Equal(1, New clsDRETSPhaseInData(Db.Vessel.DatabaseConnectionString) With {.ETSPhaseInYear = 2025, .ETSPhaseInScope = 0.7F}.UpdateNew())
+        Dim passage As New clsETSReportItem(Db.Vessel, 1, "Sea") With {.DateInitial = New Date(2025, 3, 1), .PortOfDepartureIsEUPort = True, .PortOfArrivalIsEUPort = True}
+        passage.EngineerinReportItemsList.Add(New cls_EngineeringReportDetailItem With {.MGO_ME = 9000})
+        passage.GetData()
+        Dim items As New clsETSReportItemList From {passage}
+        Using report As New repETSReportSub(items, passage.CO2Emited, passage.CO2EmitedUnderEUA)
+            Dim cell = Function(name As String) CDbl(CType(GetType(repETSReportSub).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(report), DevExpress.XtraReports.UI.XRTableCell).Text)
+            Assert.True(cell("tabcellCO2EmissionTotal") > 28)
+            Assert.Equal(cell("tabcellConsumptionSummary"), cell("tabcellCO2EmissionTotal"))
+            Assert.Equal(cell("tabcellConsumptionForEUASummary"), cell("tabcellEmmisionOnHireSummary"))
         End Using
     End Sub
 End Class
