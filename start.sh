@@ -23,8 +23,11 @@ system=Ship; [ "${1:-}" != office ] || { system=Office; run=$root/out/office; }
 # its working folder. A file stream finds C:\_vversion.txt in that folder, while FileInfo and File (Exists, Delete) take
 # the name as it stands, a file "C:\_vversion.txt" in the working folder: the files that the program downloads to the
 # drive and then looks at are links in the folder to those names, so that both calls see one file.
-mkdir -p "$run/data" "$run/home/Desktop" "$run/C:"
+mkdir -p "$run/data" "$run/home" "$run/C:"
 for file in _vversion.txt _test.txt; do ln -sfn "../C:\\$file" "$run/C:/$file"; done
+# The user's own folders that the program writes to: the desktop (the MRV logs and their notes), the local application
+# data and the application data.
+mkdir -p "$run/home/Desktop" "$run/home/.local/share" "$run/home/.config"
 
 # The schema's parts, each from its marker line to the next.
 part() { awk -v m="$1" '/^-- ==== / {on = index($0, m) > 0; next} on' 002_IXNOVO/schema.sql; }

@@ -37,7 +37,7 @@ Public Class OutsideTests
         ' Opened as the vessel options open it, and filled in as the user fills it in.
         Using dialog As New dlgImportSpareParts(Db.Vessel)
             dialog.Show()
-            For Each field As String() In {({"txtImportFile", workbookFile}), ({"txtSparePartsPage", "Sheet1"}), ({"txtFromRow", "2"}), ({"txtToRow", "3"})}
+            For Each field As String() In {({"txtImportFile", workbookFile}), ({"txtSparePartsPage", "Arkusz1"}), ({"txtFromRow", "2"}), ({"txtToRow", "3"})}
                 dialog.Controls.Find(field(0), True).Single().Text = field(1)
             Next
             CType(dialog.Controls.Find("cbtOK", True).Single(), Button).PerformClick()

@@ -1,7 +1,10 @@
+Imports System.IO
 Imports System.Windows.Forms
+Imports DevExpress.XtraEditors
 Imports Xunit
 
-''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table and the ETS report's emission rows.</summary>
+''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, the MRV logs
+''' exported and the ETS report's emission rows.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -61,6 +64,22 @@ Public Class VesselWindowJobsTests
                 Assert.True(drawn, "Run hours not drawn in " & cell.ToString())
             End Using
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub MRVLogExportWritesTheBunkeringLogOnTheDesktop()
+        ' A bunker delivered today, as the fuels operations save it; the user's desktop, as the start makes it.
+        Dim delivery As New clsDRFuelOperation(Db.Vessel.DatabaseConnectionString) With {.OperationDate = Date.Today, .OperationKind = "D", .FuelName = "MGO", .Quantity = 25000, .DeliveryNote = "BDN-7"}
+        Assert.Equal(1, delivery.UpdateNew())
+        Dim desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+        Directory.CreateDirectory(desktop)
+        Using dialog As New dlgMRVReport(Db.Vessel)
+            dialog.Show()
+            CType(dialog.Controls.Find("cbtExportLogExtract", True).Single(), SimpleButton).PerformClick()
+        End Using
+        Dim log As String = Directory.GetFiles(desktop, "*_" & Db.Vessel.VesselPrefix & "_br.csv").Single()
+        Assert.Equal({"BDN_Number,Bunker_Delivery_Date,IMO,Fuel_Type,Mass", "BDN-7," & Date.Today.ToShortDateString() & ",0,MGO,25.000"},
+                     File.ReadAllLines(log).Select(Function(line) line.Trim(""""c)))
     End Sub
 
     <Fact>

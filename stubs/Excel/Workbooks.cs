@@ -6,11 +6,11 @@ namespace Excel
 {
     public class Workbooks
     {
-        // A new workbook has one sheet, named as an English-language Excel names it.
+        // A new workbook has one sheet, named as the Polish-language Excel that the program is written for names it.
         public Workbook Add(object Template = null)
         {
             var book = new XLWorkbook();
-            book.AddWorksheet("Sheet1");
+            book.AddWorksheet("Arkusz1");
             return new Workbook(book, null, false);
         }
 
