@@ -57,6 +57,10 @@ servers=$(./mariadb-server.sh "$run")
 # SMTP and POP3 on 127.0.0.1, one mailbox: vessel / vessel.
 servers="$servers $(./mail-server.sh "$run")"
 
+# The printer, a CUPS server on 127.0.0.1 whose default queue "PDF" writes what it prints as PDF files in out/run/print.
+servers="$servers $(./print-server.sh "$run")"
+export CUPS_SERVER=127.0.0.1
+
 # The FTP server, with the version file that the program checks at its start: the running program's major and minor
 # version, one a line, in the FTP user's home (the program's UpgradeRoot is that home itself).
 version=$(ikdasm out/IXNOVO/IXNOVO.exe | awk '/^\.assembly IXNOVO/ {on = 1} on && /\.ver / && !v {v = $2} END {print v}')

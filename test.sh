@@ -6,7 +6,8 @@ for project in 001_Evvotra/tests/Evvotra.Tests.csproj stubs/Translator/Translato
 	dotnet build "$project" -nologo -v q -clp:NoSummary
 done
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-export MONO_IOMAP=all
+# The program prints through the CUPS server that a test starts on 127.0.0.1 (print-server.sh).
+export MONO_IOMAP=all CUPS_SERVER=127.0.0.1
 # The tests reach only servers that they start on this machine: they run in a network namespace of their own,
 # where this machine's name resolves to the loopback address alone, with MariaDB for the web users database. The
 # program's registry and the database's files go to a fresh HOME.

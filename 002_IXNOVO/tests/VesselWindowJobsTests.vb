@@ -3,8 +3,8 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraEditors
 Imports Xunit
 
-''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, the MRV logs
-''' exported and the ETS report's emission rows.</summary>
+''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, the operating
+''' report printed from its preview, the MRV logs exported and the ETS report's emission rows.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -42,6 +42,58 @@ Public Class VesselWindowJobsTests
             Assert.Equal("Kapitan Jan", window.Controls.Find("lblMasterName", True).Single().Text)
             GetType(frmVessel).GetMethod("funUnloadGraphicLayer", flags).Invoke(window, Nothing)
         End Using
+    End Sub
+
+    ''' <summary>The controls of a window, its own and theirs, all the way down.</summary>
+    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    <Fact>
+    Public Sub OperatingReportIsPrintedAndPrintedToAFileFromItsPreview()
+        ' The ship's printer as the start starts it (print-server.sh): a CUPS server on this machine whose default queue
+        ' writes each job as a PDF file in the folder "print".
+        Dim script As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(script, "print-server.sh"))
+            script = Path.GetDirectoryName(script.TrimEnd("/"c))
+        Loop
+        Dim start As New ProcessStartInfo("bash", """" & Path.Combine(script, "print-server.sh") & """ """ & Db.Folder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim server As Integer = CInt(Process.Start(start).StandardOutput.ReadToEnd())
+        Dim printed As String = Path.Combine(Db.Folder, "print")
+        Dim printFile As String = Path.Combine(Db.Folder, "Export", "operating report.prn")
+        Try
+            Using dialog As New dlgDROperatingReport With {.flgVesselItemStamp = Db.Vessel.ItemStamp}
+                dialog.Show()
+                CType(dialog.Controls.Find("cbtShowReport", True).Single(), SimpleButton).PerformClick()
+                Dim preview As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "repOperatingReport")
+                Dim print As Button = AllControls(preview).OfType(Of Button).Single(Function(b) b.Text = "Print...")
+                ' The print dialog is answered with OK, the second time with Print to file ticked, and the file dialog
+                ' that follows with the file's name.
+                For Each toFile As Boolean In {False, True}
+                    Using timer As New Timer With {.Interval = 100}
+                        AddHandler timer.Tick, Sub()
+                                                   For Each form As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                                       If form.Text = "Print" Then
+                                                           AllControls(form).OfType(Of CheckBox).Single(Function(c) c.Text = "Print to fil&e").Checked = toFile
+                                                       ElseIf form.Text = "Save As" Then
+                                                           AllControls(form).OfType(Of ComboBox).Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = printFile
+                                                       Else
+                                                           Continue For
+                                                       End If
+                                                       CType(form.AcceptButton, Button).PerformClick()
+                                                   Next
+                                               End Sub
+                        timer.Start()
+                        print.PerformClick()
+                    End Using
+                Next
+                preview.Close()
+            End Using
+            Assert.StartsWith("%!PS", File.ReadAllText(printFile))
+            Assert.True(Threading.SpinWait.SpinUntil(Function() Directory.GetFiles(printed, "*.pdf").Length > 0, 30000))
+        Finally
+            Process.GetProcessById(server).Kill()
+        End Try
     End Sub
 
     <Fact>

@@ -195,10 +195,9 @@ namespace DevExpress.XtraMap
         public void ShowPrintDialog()
         {
             using (var doc = new PrintDocument())
-            using (var dlg = new PrintDialog { Document = doc, UseEXDialog = true })
             {
                 doc.PrintPage += (s, e) => { Draw(e.Graphics, e.MarginBounds); e.HasMorePages = false; };
-                if (dlg.ShowDialog(FindForm()) == DialogResult.OK) doc.Print();
+                DevExpress.XtraPrinting.TextOutput.PrintDialog(doc, FindForm());
             }
         }
         public void BeginInit() { }
