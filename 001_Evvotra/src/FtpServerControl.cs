@@ -226,7 +226,7 @@ namespace Evvotra
 						}
 						break;
 					case "CDUP":
-						if(ChangeDirectory(m_currentDirectory.Substring(0,m_currentDirectory.LastIndexOf("/"))))
+						if(ChangeDirectory(m_currentDirectory.Substring(0,Math.Max(0,m_currentDirectory.LastIndexOf("/")))))
 						{
 							WriteControl("250","\""+ m_currentDirectory + "\" is new cwd.");
 						}
@@ -392,33 +392,12 @@ namespace Evvotra
 		// file and dir commands
 		private bool CreateDirectory(string directory)
 		{
-			//first check for square one access
-			if ((directory.IndexOf("/") >= 0) || (directory.IndexOf("..") >= 0))
-			{
-				// Check if we are trying to step outside of our bounds
-				if(!AllowAccessToDirectory(directory))
-				{
-					return false; // restricted access + attempt to maneuvoer through directories.
-				}
-			}
-
 			try
 			{
-				string dir;
-				if (directory.IndexOf("/") >= 0)
-				{
-					if (!IsWithinHome(directory)) return false;
-					Directory.CreateDirectory(directory.Replace('/',Path.DirectorySeparatorChar));
-					return true;
-				}
-				else
-				{
-					dir = m_currentDirectory + "/" + directory;
-					if (!IsWithinHome(dir)) return false;
-					Directory.CreateDirectory(dir.Replace('/',Path.DirectorySeparatorChar));
-					return true;
-				}
-				
+				string dir = GetPathInHome(directory);
+				if (dir == null) return false;
+				Directory.CreateDirectory(dir);
+				return true;
 			}
 			catch (Exception e)
 			{
@@ -430,33 +409,12 @@ namespace Evvotra
 
 		private bool DeleteDirectory(string directory)
 		{
-			//first check for square one access
-			if ((directory.IndexOf("/") >= 0) || (directory.IndexOf("..") >= 0))
-			{
-				// Check if we are trying to step outside of our bounds
-				if(!AllowAccessToDirectory(directory))
-				{
-					return false; // restricted access + attempt to maneuvoer through directories.
-				}
-			}
-
 			try
 			{
-				string dir;
-				if (directory.IndexOf("/") >= 0)
-				{
-					if (!IsWithinHome(directory)) return false;
-					Directory.Delete(directory.Replace('/',Path.DirectorySeparatorChar), true);
-					return true;
-				}
-				else
-				{
-					dir = m_currentDirectory + "/" + directory;
-					if (!IsWithinHome(dir)) return false;
-					Directory.Delete(dir.Replace('/',Path.DirectorySeparatorChar));
-					return true;
-				}
-				
+				string dir = GetPathInHome(directory);
+				if (dir == null) return false;
+				Directory.Delete(dir, directory.IndexOf("/") >= 0);
+				return true;
 			}
 			catch (Exception e)
 			{
@@ -745,7 +703,7 @@ namespace Evvotra
 			else if (directory.Length >= 2 && directory[0] == '.' && directory[1] == '.' && m_currentDirectory.Length > 1)
 			{
 				// traverse current output
-				requestedDir = m_currentDirectory.Substring(0,m_currentDirectory.LastIndexOf("/"));
+				requestedDir = m_currentDirectory.Substring(0,Math.Max(0,m_currentDirectory.LastIndexOf("/")));
 			}
 			else
 			{

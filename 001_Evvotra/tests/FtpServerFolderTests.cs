@@ -1,4 +1,5 @@
 using System.IO;
+using System.Linq;
 using Xunit;
 
 namespace Evvotra.Tests
@@ -44,6 +45,36 @@ namespace Evvotra.Tests
 				// A name outside the home is refused, and the transfer after it goes on.
 				Assert.False(ftp.Get("../server.xml", back, 0));
 				Assert.True(ftp.Get("c.txt", back, 0));
+			}
+			finally
+			{
+				ftp.Disconnect();
+			}
+		}
+
+		[Fact]
+		public void GoingUpStopsAtTheHomeAndFoldersAreMadeAndRemovedByPath()
+		{
+			string folder = Path.Combine(m_server.Home, "Docs");
+			EvvotraFTP ftp = new EvvotraFTP();
+			Assert.True(ftp.Connect(m_server.Host, m_server.Port, FtpServerFixture.User, FtpServerFixture.Password));
+			try
+			{
+				// Going up from the home is refused, and the server goes on.
+				Assert.Equal(550, ftp.SendCommand("CDUP"));
+				Assert.Equal(550, ftp.SendCommand("CWD .."));
+
+				Assert.True(ftp.MakeDirectory("Docs/2026"));
+				Assert.True(ftp.MakeDirectory("/Docs/2027"));
+				Assert.Equal(new[] { Path.Combine(folder, "2026"), Path.Combine(folder, "2027") }, Directory.GetDirectories(folder).OrderBy(d => d));
+
+				Assert.Equal(250, ftp.SendCommand("CWD Docs"));
+				Assert.True(ftp.RemoveDirectory("/Docs/2026"));
+				Assert.True(ftp.RemoveDirectory("2027"));
+				Assert.Empty(Directory.GetDirectories(folder));
+				Assert.Equal(250, ftp.SendCommand("CDUP"));
+				Assert.True(ftp.RemoveDirectory("Docs"));
+				Assert.False(Directory.Exists(folder));
 			}
 			finally
 			{
