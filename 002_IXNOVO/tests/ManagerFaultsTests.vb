@@ -110,6 +110,10 @@ Public Class ManagerFaultsTests
             Assert.NotEqual(jobNumber, dialog.JobEdited.JobNumber)
             Assert.Equal({"W", "2"}, {dialog.JobEdited.DueWindowType, dialog.JobEdited.DueWindowValue.ToString()})
             Assert.Equal(2D, CType(dialog.Controls.Find("spinDueWindow", True).Single(), SpinEdit).Value)
+            ' The layout's due window type is read-only: a click on its button opens no list to pick another from.
+            Dim windowType As ComboBoxEdit = dialog.Controls.Find("cmbDueWindowType", True).Single()
+            windowType.PerformClick(windowType.Properties.Buttons(0))
+            Assert.False(windowType.IsPopupOpen)
         End Using
     End Sub
 

@@ -405,7 +405,10 @@ namespace DevExpress.XtraEditors
         public virtual void ShowPopup()
         {
             if (IsPopupOpen || !Enabled) return;
-            if (Properties.ReadOnly && Properties.AllowDropDownWhenReadOnly != DefaultBoolean.True) return;
+            // A read-only editor opens its drop-down when AllowDropDownWhenReadOnly is True, and by Default only a date
+            // editor or a memo's does, as DevExpress documents; the drop-down then takes no pick.
+            var allow = Properties.AllowDropDownWhenReadOnly;
+            if (Properties.ReadOnly && !(allow == DefaultBoolean.True || allow == DefaultBoolean.Default && (this is DateEdit || this is MemoExEdit))) return;
             var q = new CancelEventArgs(); QueryPopUp?.Invoke(this, q); Properties.RaiseQueryPopUp(this, q); if (q.Cancel) return;
             var c = CreatePopupControl(); if (c == null) return;
             var host = new ToolStripControlHost(c) { Margin = Padding.Empty, Padding = Padding.Empty, AutoSize = false, Size = c.Size };
@@ -433,7 +436,7 @@ namespace DevExpress.XtraEditors
                 if (dd.Visible) dd.Close();
                 ReleaseKeyboard(dd);
                 dd.Dispose();
-                if (args.AcceptValue) { SetEditValueCore(args.Value, true, true); UpdateDisplay(); }
+                if (args.AcceptValue && !Properties.ReadOnly) { SetEditValueCore(args.Value, true, true); UpdateDisplay(); }
                 if (box.Visible && !box.IsDisposed) box.Focus();
                 var ce = new ClosedEventArgs(mode);
                 Closed?.Invoke(this, ce); Properties.RaiseClosed(this, ce);
@@ -749,6 +752,7 @@ namespace DevExpress.XtraEditors
             foreach (CheckedListBoxItem i in Properties.Items) list.Items.Add(i, i.CheckState);
             list.ItemCheck += (s, e) =>
             {
+                if (Properties.ReadOnly) { e.NewValue = e.CurrentValue; return; }
                 var item = (CheckedListBoxItem)list.Items[e.Index];
                 var a = new ItemCheckEventArgs(e.Index, e.NewValue);
                 BeginInvoke((Action)(() => { item.CheckState = a.State; ItemCheck?.Invoke(this, a); Properties.RaiseItemCheck(this, a); }));

@@ -330,7 +330,7 @@ namespace DevExpress.XtraEditors.Repository
         public KeyShortcut CloseUpKey { get; set; } = new KeyShortcut(Keys.F4);
         public bool ImmediatePopup { get; set; }
         public int ActionButtonIndex { get; set; }
-        public DefaultBoolean AllowDropDownWhenReadOnly { get; set; }
+        public DefaultBoolean AllowDropDownWhenReadOnly { get; set; } = DefaultBoolean.Default;
         public ShowDropDown ShowDropDown { get; set; }
         public bool CloseOnLostFocus { get; set; } = true;
         public bool CloseOnOuterMouseClick { get; set; } = true;
