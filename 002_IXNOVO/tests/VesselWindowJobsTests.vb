@@ -3,8 +3,8 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraEditors
 Imports Xunit
 
-''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, the operating
-''' report printed from its preview, the MRV logs exported and the ETS report's emission rows.</summary>
+''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, a fuel
+''' delivery, the operating report printed from its preview, the MRV logs exported and the ETS report's emission rows.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -148,5 +148,44 @@ Public Class VesselWindowJobsTests
             Assert.Equal(cell("tabcellConsumptionSummary"), cell("tabcellCO2EmissionTotal"))
             Assert.Equal(cell("tabcellConsumptionForEUASummary"), cell("tabcellEmmisionOnHireSummary"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub FuelDeliveryPickedOpensAtTheFirstOK()
+        Dim shown As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList(), opened As New List(Of String)
+        Using dialog As New dlgSelectDelivery With {.flagVesselItemStamp = Db.Vessel.ItemStamp, .flagDRNumber = "0001", .flagDRType = "Sea",
+                                                    .flagDateInitial = Today, .flagDateFinal = Today},
+              user As New Timer With {.Interval = 50}, watcher As New Timer With {.Interval = 50}
+            ' Shown as a daily report element's Deliveries/surveys New shows it, the user clicks "Fuel delivery", then OK.
+            shown.Add(dialog)
+            AddHandler user.Tick, Sub()
+                                      user.Stop()
+                                      Dim kinds As DevExpress.XtraEditors.RadioGroup = dialog.Controls.Find("rbtgroupSelection", True).Single()
+                                      Dim fuel As RadioButton = kinds.Controls.OfType(Of RadioButton).First(Function(b) b.Text = "Fuel delivery")
+                                      For Each button As Integer In {&H201, &H202}
+                                          PostMessage(fuel.Handle, button, New IntPtr(1), New IntPtr(5 << 16 Or 5))
+                                      Next
+                                      Application.DoEvents()
+                                      Assert.Equal(0, kinds.SelectedIndex)
+                                      CType(dialog.Controls.Find("cbtOK", True).Single(), Button).PerformClick()
+                                  End Sub
+            ' Each form that comes up after it is seen, and closed.
+            AddHandler watcher.Tick, Sub()
+                                         For Each form As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso Not shown.Contains(f)).ToArray()
+                                             opened.Add(form.GetType().Name)
+                                             form.Close()
+                                         Next
+                                     End Sub
+            TestDatabases.KeepMessageBoxes = True
+            user.Start()
+            watcher.Start()
+            Try
+                dialog.ShowDialog()
+            Finally
+                TestDatabases.KeepMessageBoxes = False
+            End Try
+        End Using
+        ' The fuel delivery form opened, with no "Nothing selected" question before it.
+        Assert.Equal({"dlgFuelDeliveryNewEdit"}, opened)
     End Sub
 End Class

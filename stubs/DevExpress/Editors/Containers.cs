@@ -194,6 +194,18 @@ namespace DevExpress.XtraEditors
         }
         public void BeginInit() { }
         public void EndInit() { ApplyImage(); }
+        /// <summary>A modal dialog closes with the button's DialogResult after the Click handlers have run, unless they
+        /// closed it themselves, as on .NET. Mono's Button gives the form its DialogResult before raising Click, and Mono's
+        /// modal form raises its closing events as soon as it has one, before the button's own handler has run.</summary>
+        protected override void OnClick(EventArgs e)
+        {
+            var form = FindForm(); var result = DialogResult;
+            if (form == null || !form.Modal || result == DialogResult.None) { base.OnClick(e); return; }
+            bool closed = false; FormClosingEventHandler seen = (s, a) => closed = true;
+            form.FormClosing += seen; DialogResult = DialogResult.None;
+            try { base.OnClick(e); } finally { DialogResult = result; form.FormClosing -= seen; }
+            if (!closed && !form.IsDisposed) form.DialogResult = result;
+        }
     }
 
     /// <summary>A toggle button: Checked, CheckedChanged, GroupIndex (one checked per group).</summary>
