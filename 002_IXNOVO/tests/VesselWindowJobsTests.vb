@@ -130,7 +130,7 @@ Public Class VesselWindowJobsTests
             CType(dialog.Controls.Find("cbtExportLogExtract", True).Single(), SimpleButton).PerformClick()
         End Using
         Dim log As String = Directory.GetFiles(desktop, "*_" & Db.Vessel.VesselPrefix & "_br.csv").Single()
-        Assert.Equal({"BDN_Number,Bunker_Delivery_Date,IMO,Fuel_Type,Mass", "BDN-7," & Date.Today.ToShortDateString() & ",0,MGO,25.000"},
+        Assert.Equal({"BDN_Number,Bunker_Delivery_Date,IMO,Fuel_Type,Mass", "BDN-7," & Date.Today.ToShortDateString() & "," & Db.Vessel.VesselIMONo & ",MGO,25.000"},
                      File.ReadAllLines(log).Select(Function(line) line.Trim(""""c)))
     End Sub
 
