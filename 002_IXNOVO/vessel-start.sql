@@ -6,6 +6,9 @@ INSERT INTO Fuels (ItemStamp, FuelName, Fuels_CoalCoeficient) VALUES ('F0001', '
 	('F0003', 'HSFO 180', 3.114), ('F0004', 'LSFO 180', 3.114), ('F0005', 'MDO', 3.206), ('F0006', 'MDO c/b', 3.206),
 	('F0007', 'MGO', 3.206), ('F0008', '01LS 080', 3.151), ('F0009', '01LS 700', 3.114), ('F0010', '05LS 080', 3.151),
 	('F0011', '05LS 700', 3.114);
+-- The vessel's engines and devices, one row that the vessel options update (ItemStamp "EngineDevice") and that the daily
+-- reports read for their engine columns; nothing in the program makes it. No engines or devices until the options set them.
+INSERT INTO EngineDevices (ItemStamp) VALUES ('EngineDevice');
 -- The component tree's first groups, which nothing in the program makes: a number of one digit is a main group, of two
 -- a group in it, of three a subgroup (owner "-1" for a main group). The components manager adds components only under
 -- a group of more than two characters ("111" gives "111.1", "111.1" gives "111.1.1" and the part "111.1-10"). Locked

@@ -3,8 +3,9 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraEditors
 Imports Xunit
 
-''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, a fuel
-''' delivery, the operating report printed from its preview, the MRV logs exported and the ETS report's emission rows.</summary>
+''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
+''' columns from the options, a fuel delivery, the operating report printed from its preview, the MRV logs exported and
+''' the ETS report's emission rows.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -115,6 +116,34 @@ Public Class VesselWindowJobsTests
                 Dim drawn As Boolean = Enumerable.Range(0, (cell.Width - 1) * (cell.Height - 1)).Any(Function(i) picture.GetPixel(cell.X + i Mod (cell.Width - 1), cell.Y + i \ (cell.Width - 1)).GetBrightness() < 0.4)
                 Assert.True(drawn, "Run hours not drawn in " & cell.ToString())
             End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OptionsEngineCountsGiveANewElementItsFuelFigures()
+        ' Managers > Options as the vessel window opens it: two main and two auxiliary engines, MDO burnt by both, Update.
+        Assert.True(Db.System.ManageFrame("Open", Db.Vessel.VesselIMONo & "VesselOptions", 1, "View"))
+        Using dialog As New dlgVesselOptions(Db.Vessel.ItemStamp) With {.flagOpenFrom = "DailyReportWindow"}
+            dialog.Show()
+            For Each name As String In {"cmbMENumber", "cmbAENumber"}
+                CType(dialog.Controls.Find(name, True).Single(), ComboBoxEdit).SelectedIndex = 2
+            Next
+            Dim fuels As DataGridView = dialog.Controls.Find("dbgFuelMatrix", True).Single()
+            Dim mdo As DataGridViewRow = fuels.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("FuelName").Value) = "MDO")
+            mdo.Cells("MERefers").Value = True
+            mdo.Cells("AERefers").Value = True
+            CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+        End Using
+        Assert.Equal(2, New clsEngineDevices(Db.Vessel.DatabaseConnectionString).MEnginesNumber)
+        ' A new sea passage element takes the figures of MDO for each engine.
+        Dim item As New clsDRItem(New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString), "Sea")
+        Using form As New Form
+            Dim panel As New ctrlDRItem(Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselIMONo, item, False, form)
+            panel.RefreshData(item, False)
+            Dim table As DataGridView = panel.Controls.Find("dbgItemFuelConsumption", True).Single()
+            Assert.Equal({"ME1", "ME2", "AE1", "AE2"}, {"ME1", "ME2", "ME3", "AE1", "AE2", "AE3"}.Where(Function(c) table.Columns(c).Visible))
+            Dim row As DataGridViewRow = table.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "MDO")
+            Assert.Equal({FormatNumber(0, 1), FormatNumber(0, 1)}, {row.Cells("ME2").Value, row.Cells("AE2").Value})
         End Using
     End Sub
 
