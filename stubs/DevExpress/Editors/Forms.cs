@@ -284,6 +284,7 @@ namespace DevExpress.XtraSplashScreen
     {
         static SplashScreenManager defaultManager;
         Form form;
+        List<Form> formsBefore;
         public SplashScreenManager() { }
         public SplashScreenManager(IContainer container) { if (container != null) container.Add(this); }
         public SplashScreenManager(Form parentForm, Type formType, bool useFadeIn, bool useFadeOut) { ParentForm = parentForm; ActiveSplashFormTypeInfo = formType; }
@@ -331,6 +332,8 @@ namespace DevExpress.XtraSplashScreen
 
         void Open()
         {
+            formsBefore = new List<Form>();
+            foreach (Form open in Application.OpenForms) formsBefore.Add(open);
             var t = ActiveSplashFormTypeInfo ?? typeof(WaitForm);
             form = Activator.CreateInstance(t) as Form ?? new WaitForm();
             form.ShowInTaskbar = false;
@@ -350,7 +353,14 @@ namespace DevExpress.XtraSplashScreen
             if (form == null) return;
             var f = form; form = null;
             if (!f.IsDisposed) { f.Close(); f.Dispose(); }
-            if (ParentForm != null && !ParentForm.IsDisposed && ParentForm.Visible) ParentForm.Activate();
+            // The parent gets back the activation that the wait form took; a form shown while the wait form was up (a
+            // report's preview) has taken the activation since, and keeps it and its place in front.
+            if (ParentForm != null && !ParentForm.IsDisposed && ParentForm.Visible && !ShownSince()) ParentForm.Activate();
+        }
+        bool ShownSince()
+        {
+            foreach (Form open in Application.OpenForms) if (open.Visible && !formsBefore.Contains(open)) return true;
+            return false;
         }
     }
 
