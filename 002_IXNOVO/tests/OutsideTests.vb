@@ -58,12 +58,7 @@ Public Class OutsideTests
     Public Sub SynchronizationFilesGoAndComeByMail()
         ' The mail servers that the vessel's settings name, as the start command starts them: SMTP and POP3 on this machine,
         ' one mailbox for every address.
-        Dim script As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(script, "mail-server.sh"))
-            script = Path.GetDirectoryName(script.TrimEnd("/"c))
-        Loop
-        Dim start As New ProcessStartInfo("bash", """" & Path.Combine(script, "mail-server.sh") & """ """ & Db.Folder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Dim servers As String() = Process.Start(start).StandardOutput.ReadToEnd().Split({" "c, vbLf(0)}, StringSplitOptions.RemoveEmptyEntries)
+        Dim servers As String() = Db.StartServers("mail-server.sh").Split({" "c, vbLf(0)}, StringSplitOptions.RemoveEmptyEntries)
         Dim log As String = Path.Combine(Db.Folder, "mail-server", "exim", "log", "mainlog")
         Dim delivered = Function(count As Integer) Threading.SpinWait.SpinUntil(Function() File.Exists(log) AndAlso File.ReadAllText(log).Split({" => vessel "}, StringSplitOptions.None).Length > count, 10000)
         Dim side As String = Db.System.DBSystem

@@ -97,6 +97,17 @@ Public Class TestDatabases
         End Using
     End Sub
 
+    ''' <summary>Starts one of the repository's server scripts (mail-server.sh, print-server.sh) on this folder, as the start
+    ''' command starts it; what it prints, its servers' PIDs.</summary>
+    Friend Function StartServers(script As String) As String
+        Dim repository As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(repository, script))
+            repository = Path.GetDirectoryName(repository.TrimEnd("/"c))
+        Loop
+        Dim start As New ProcessStartInfo("bash", """" & Path.Combine(repository, script) & """ """ & Folder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Return Process.Start(start).StandardOutput.ReadToEnd()
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.Delete(Folder, True)
     End Sub

@@ -54,12 +54,7 @@ Public Class VesselWindowJobsTests
     Public Sub OperatingReportIsPrintedAndPrintedToAFileFromItsPreview()
         ' The ship's printer as the start starts it (print-server.sh): a CUPS server on this machine whose default queue
         ' writes each job as a PDF file in the folder "print".
-        Dim script As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(script, "print-server.sh"))
-            script = Path.GetDirectoryName(script.TrimEnd("/"c))
-        Loop
-        Dim start As New ProcessStartInfo("bash", """" & Path.Combine(script, "print-server.sh") & """ """ & Db.Folder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Dim server As Integer = CInt(Process.Start(start).StandardOutput.ReadToEnd())
+        Dim server As Integer = CInt(Db.StartServers("print-server.sh"))
         Dim printed As String = Path.Combine(Db.Folder, "print")
         Dim printFile As String = Path.Combine(Db.Folder, "Export", "operating report.prn")
         Try
