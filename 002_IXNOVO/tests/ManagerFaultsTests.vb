@@ -167,12 +167,12 @@ Public Class ManagerFaultsTests
 
     <Fact>
     Public Sub EventsWindowListsTheProgramsEventsByTime()
-        ' A job report that needs confirmation makes a "Report to confirm" event for the confirming position; two such
-        ' events came earlier this week and last month.
+        ' A job report that needs confirmation makes a "Report to confirm" event for the confirming position; three such
+        ' events came today, earlier this week and last month.
         Dim report As New clsMALogReportItem(Db.Vessel) With {.JobNumber = "OE 09001", .JobTitle = "Purifier overhaul", .IsConfirmRequired = True}
         Assert.Equal(1, report.UpdateNew())
         Dim thisWeek As Date = If(Date.Today.DayOfWeek = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek, Date.Today.AddDays(1), Date.Today.AddDays(-1))
-        For Each earlier As Date In {thisWeek, Date.Today.AddDays(-40)}
+        For Each earlier As Date In {Date.Today, thisWeek, Date.Today.AddDays(-40)}
             Assert.Equal(1, New clsInfoPanelEvent With {.TimeStamp = earlier.AddHours(9), .EventName = "Report to confirm", .VesselName = Db.Vessel.VesselName,
                 .EventDescription = "Report to confirm by: " & earlier.ToString("yyyy-MM-dd"), .UsersInterested = "+All"}.UpdateNew())
         Next
@@ -193,6 +193,18 @@ Public Class ManagerFaultsTests
             Dim dateColumn As DataGridViewColumn = table.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText = "Event date")
             ' The Event date sets no format: it shows as its default editor, a date editor, shows it (the short date).
             Assert.Equal(Date.Today.ToShortDateString(), CStr(table.Rows(today).Cells(dateColumn.Index).FormattedValue))
+            ' Each row draws its own description on its line below its group's caption, the rows of one group too.
+            Dim column As Integer = table.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText = "Event description").Index
+            Using picture As New Drawing.Bitmap(table.Width, table.Height)
+                table.DrawToBitmap(picture, New Drawing.Rectangle(Drawing.Point.Empty, table.Size))
+                For row As Integer = 0 To table.RowCount - 1
+                    Dim cell As Drawing.Rectangle = table.GetCellDisplayRectangle(column, row, False)
+                    Dim line As New Drawing.Rectangle(cell.X + 2, cell.Bottom - table.RowTemplate.Height + 2, 150, table.RowTemplate.Height - 4)
+                    Dim ground As Drawing.Color = picture.GetPixel(line.X, line.Y)
+                    Dim drawn As Boolean = Enumerable.Range(0, line.Width * line.Height).Any(Function(i) picture.GetPixel(line.X + i Mod line.Width, line.Y + i \ line.Width) <> ground)
+                    Assert.True(drawn, listed(row) & " not drawn in " & line.ToString())
+                Next
+            End Using
         End Using
     End Sub
 

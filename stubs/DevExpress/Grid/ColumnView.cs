@@ -688,7 +688,8 @@ namespace DevExpress.XtraGrid.Views.Base
         }
 
         /// <summary>The group rows that begin above a row take the top of it: the row is as much taller, and its cells show
-        /// their content below them. Groups are always expanded.</summary>
+        /// their content below them, by a cell style of the row's own (Mono's rows share their template's). Groups are always
+        /// expanded.</summary>
         void ShowGroupRows()
         {
             var g = Grid;
@@ -700,7 +701,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 int k = groupRows == null || groupRows[i] == null ? 0 : groupRows[i].Length;
                 var r = g.Rows[i];
                 r.Height = h * (k + 1);
-                r.DefaultCellStyle.Padding = new Padding(0, h * k, 0, 0);
+                r.DefaultCellStyle = new DataGridViewCellStyle(r.DefaultCellStyle) { Padding = new Padding(0, h * k, 0, 0) };
             }
         }
 
