@@ -11,8 +11,8 @@ Imports Xunit
 ''' editors' settings are initialised (the port dialog, the automation and megatest reports), the trends dialog's check
 ''' list, the documents manager's grid on a data set's table, the transactions log's operation icons, the parts
 ''' list printout, a part clicked in the components manager and taken out of stock, a new part's number beside
-''' its spin button, and a part's label printed from the location clicked on the paper layout. Each window is opened
-''' as its menu opens it.
+''' its spin button, a part's label printed from the location clicked on the paper layout, and the engine report's
+''' figures. Each window is opened as its menu opens it.
 ''' </summary>
 <Collection("System")>
 Public Class StandInJobsATests
@@ -125,6 +125,33 @@ Public Class StandInJobsATests
                 Dim row As Integer = Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "ComponentNumber")) = expected.Key)
                 Assert.Same(icons.Images(expected.Value), view.GetRowCellValue(row, "mycolOperation"))
             Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EngineReportShowsItsEnginesFigures()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim language As String = Db.Vessel.VesselStatus.DBLanguage
+        Dim component As New clsMAComponent("211", New clsMAComponentList(cs, vcs, language, False, False, False).GetPredictedNewComponentNumber("211", cs), False, False, language, cs, vcs) With {.IsRunHours = True, .RunHours = 1500}
+        component.ComponentNumber = component.ComponentNumberDefault
+        Assert.Equal(1, component.UpdateNew())
+        ' A main engine with two injection valves, the first on that component, saved as the configurator saves it.
+        Dim configured As New clsEREngineReport(0, 1, cs, vcs, Db.Vessel)
+        With configured.MEngines("ME1")
+            .EngineType = "In-line slow revolution" : .EngineCylinderCountType = "1,2,3,4,5,6..." : .NumberInjectionValves = 2
+            .GenerateStructure(Db.Vessel)
+            .InjectionValves(1).ComponentNumber = component.ComponentNumber
+        End With
+        Assert.Equal(1, configured.Update())
+        ' Opened as the components manager's Reports > Engine report opens it: the valves' pads show their figures.
+        Assert.True(Db.System.ManageFrame("Open", "ENGREP" & Db.Vessel.ItemStamp, 1, "View"))
+        Using report As New frmEngineReport(Db.Vessel, New clsEREngineReport(cs, vcs, Db.Vessel))
+            report.Show()
+            Dim pads = report.Controls.Find("scrBaseEngineDetails", True).Single().Controls.OfType(Of ctrlEngineReportItemPad).
+                Where(Function(p) p.EngineReportItem.ItemCode.StartsWith("ME1IV")).OrderBy(Function(p) p.Left).ToArray()
+            Dim shown = Function(label As String) pads.Select(Function(p) p.Controls.Find(label, True).Single().Text)
+            Assert.Equal({"1", "2"}, shown("lblNo"))
+            Assert.Equal({"1500", "0"}, shown("lblActualRunHours"))
         End Using
     End Sub
 

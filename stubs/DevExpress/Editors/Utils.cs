@@ -343,7 +343,10 @@ namespace DevExpress.Utils
         readonly Images images;
         public ImageCollection() { images = new Images(this); }
         public ImageCollection(IContainer container) : this() { if (container != null) container.Add(this); }
-        public Size ImageSize { get { return list.ImageSize; } set { list.ImageSize = value; } }
+        Size imageSize = new Size(16, 16);
+        // DevExpress takes any size here, and its Images give the images as added; a WinForms ImageList (the one that
+        // controls given this collection draw from) takes no side above 256, so it gets the size cut to that.
+        public Size ImageSize { get { return imageSize; } set { list.ImageSize = new Size(Math.Min(value.Width, 256), Math.Min(value.Height, 256)); imageSize = value; } }
         public Color TransparentColor { get { return list.TransparentColor; } set { list.TransparentColor = value; } }
         public ImageCollectionStreamer ImageStream { get { return new ImageCollectionStreamer(this); } set { if (value != null && value.Source != null) foreach (Image i in value.Source.images.list) AddImage(i); } }
         public ImageList ImageList { get { return list; } }
