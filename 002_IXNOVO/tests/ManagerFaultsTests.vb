@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
-''' a new vessel database, a job made from a layout, task group numbers, a task saved, reopened and reported.</summary>
+''' a new vessel database, a job made from a layout, task group numbers, a task saved, reopened and reported, its printout.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -292,5 +292,54 @@ Public Class ManagerFaultsTests
         End Using
         Dim saved As New clsTAHeader(Db.Vessel, task.ItemStamp, path, cs, vcs)
         Assert.Equal({"Completed", "Completed", "Hatch covers tight"}, {saved.Status, saved.TAItems.TAItemsCollection(1).Status, saved.TAItems.TAItemsCollection(1).Comments})
+    End Sub
+
+    <Fact>
+    Public Sub TaskPrintoutComesToTheFront()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString, path As String = Db.Vessel.VesselPaths.VesselPathCollection(2).Path
+        ' A task of a private layout, saved as the New task dialog saves it.
+        Dim layout As New clsTaskLayout With {.TaskNo = "0902", .TaskName = "Davits inspection", .TaskDescription = "Lifeboat davits"}
+        layout.TaskString = layout.TaskLayoutToString(New structTaskLayoutFromString With {.CreatorsNumber = 1, .ReceiversNumber = 1, .PrivateTask = True})
+        Assert.Equal(1, layout.UpdateNew())
+        Dim task As New clsTAHeader(Db.Vessel, "", Db.System.DBSystem, cs, vcs, path)
+        task.ChangeLayoutByName(layout.TaskName)
+        task.Title = "Davits"
+        Assert.Equal(1, task.Update(Db.System.DBSystem, True, ""))
+        ' Under the start's window manager, Tasks > Tasks, Edit task: the realization row's Edit, its dialog closed, then
+        ' Print task.
+        Assert.True(Db.System.ManageFrame("Open", "TasksManager", 1, "View"))
+        Db.System.Frames("TasksManager").ItemSelectedKeys.Add("dbgTasks", New clsItemSelectedKey("dbgTasks", "", False))
+        Dim manager As Process = Db.StartWindowManager(), printout As Form = Nothing, active As Form = Nothing, edited As Boolean
+        Try
+            Using tasks As New frmTasksManager With {.flagOpenFrom = "Voyager"}, user As New Timer With {.Interval = 1000}
+                tasks.Show()
+                AddHandler user.Tick, Sub()
+                                          Dim dialog As dlgTaskNewEdit = Application.OpenForms.OfType(Of dlgTaskNewEdit).FirstOrDefault()
+                                          Dim item As dlgTaskItemNewEdit = Application.OpenForms.OfType(Of dlgTaskItemNewEdit).FirstOrDefault()
+                                          If item IsNot Nothing Then
+                                              item.Close()
+                                          ElseIf Not edited Then
+                                              edited = True
+                                              Dim grid As DataGridView = dialog.Controls.Find("dbgTaskItems", True).Single()
+                                              ClickCell(grid, 1, grid.Columns("EditTaskItem").Index)
+                                          ElseIf printout Is Nothing Then
+                                              CType(dialog.Controls.Find("cbtPrint", True).Single(), SimpleButton).PerformClick()
+                                              printout = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text.EndsWith(" - printout"))
+                                          Else
+                                              ' A second later the printout is the window with the focus.
+                                              user.Stop()
+                                              active = Form.ActiveForm
+                                              printout.Close()
+                                              dialog.Close()
+                                          End If
+                                      End Sub
+                user.Start()
+                CType(tasks.Controls.Find("cbtEditTask", True).Single(), SimpleButton).PerformClick()
+                tasks.Close()
+            End Using
+        Finally
+            manager.Kill()
+        End Try
+        Assert.Same(printout, active)
     End Sub
 End Class

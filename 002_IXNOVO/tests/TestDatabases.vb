@@ -108,6 +108,15 @@ Public Class TestDatabases
         Return Process.Start(start).StandardOutput.ReadToEnd()
     End Function
 
+    ''' <summary>Starts the start's window manager (openbox) on the tests' screen, as the start command starts it, and waits
+    ''' until it runs; the caller kills it.</summary>
+    Friend Function StartWindowManager() As Process
+        Dim started As String = Path.Combine(Folder, "openbox-started")
+        Dim manager As Process = Process.Start(New ProcessStartInfo("openbox", "--startup ""touch " & started & """") With {.UseShellExecute = False})
+        Threading.SpinWait.SpinUntil(Function() File.Exists(started), 10000)
+        Return manager
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.Delete(Folder, True)
     End Sub

@@ -5,7 +5,7 @@ Imports Xunit
 
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery, the operating report printed from its preview, the MRV logs exported and
-''' the ETS report's emission rows.</summary>
+''' the ETS report's emission rows and its preview in front.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -172,6 +172,36 @@ Public Class VesselWindowJobsTests
             Assert.Equal(cell("tabcellConsumptionSummary"), cell("tabcellCO2EmissionTotal"))
             Assert.Equal(cell("tabcellConsumptionForEUASummary"), cell("tabcellEmmisionOnHireSummary"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ETSReportPreviewComesToTheFront()
+        ' Under the start's window manager, Reports > ETS report as its menu opens it: Show report with the owner voyage
+        ' numbers ticked and empty (its message box is closed), then with them unticked.
+        Dim manager As Process = Db.StartWindowManager(), preview As Form = Nothing, active As Form = Nothing
+        Try
+            Using wizard As New dlgETSReport(Db.Vessel), user As New Timer With {.Interval = 1000}
+                Dim numbers As CheckEdit = wizard.Controls.Find("chkACOwnerVoyageNo", True).Single()
+                AddHandler user.Tick, Sub()
+                                          If preview Is Nothing Then
+                                              numbers.Checked = Not numbers.Checked
+                                              CType(wizard.Controls.Find("cbtShowReport", True).Single(), SimpleButton).PerformClick()
+                                              preview = Application.OpenForms.Cast(Of Form).SingleOrDefault(Function(f) f.Text = "EU ETS summary report")
+                                          Else
+                                              ' A second later the preview is the window with the focus.
+                                              user.Stop()
+                                              active = Form.ActiveForm
+                                              preview.Close()
+                                              wizard.Close()
+                                          End If
+                                      End Sub
+                user.Start()
+                wizard.ShowDialog()
+            End Using
+        Finally
+            manager.Kill()
+        End Try
+        Assert.Same(preview, active)
     End Sub
 
     <Fact>
