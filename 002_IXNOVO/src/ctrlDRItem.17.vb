@@ -442,10 +442,10 @@ Partial Public Class ctrlDRItem
                 ' the same entry, so UpdateDelete must leave that entry reachable by its stamp.
                 ' Otherwise the Catch reports "Can't delete" even though the delete has already
                 ' happened.
-                MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).FuelsDeliveries.FuelsDeliveries(DeliveryItemStamp).UpdateDelete(False, "")
+                MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).FuelsDeliveries.FuelsDeliveries.Values.First(Function(d) d.ItemStamp = DeliveryItemStamp).UpdateDelete(False, "")
                 ' The "-", "-", "1" arguments are passed to procLogInChangeDRItem unchanged. Keep
                 ' their order in line with that method's parameters.
-                procLogInChangeDRItem(DRItemItemStamp, "Fuel delivery - fuel " + MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).FuelsDeliveries.FuelsDeliveries(DeliveryItemStamp).FuelName + " deleted", "-", "-", "1")
+                procLogInChangeDRItem(DRItemItemStamp, "Fuel delivery - fuel " + MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).FuelsDeliveries.FuelsDeliveries.Values.First(Function(d) d.ItemStamp = DeliveryItemStamp).FuelName + " deleted", "-", "-", "1")
                 ' The refresh follows the log so the list reloads after both steps. A failure here
                 ' also lands in the Catch after the record is already deleted.
                 procRefreshTableDeliveries(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
@@ -464,8 +464,8 @@ Partial Public Class ctrlDRItem
         Try
             MyVessel = TryCast(Me.ParentForm, frmVessel)
             If XtraMessageBox.Show("Delete selected oil delivery?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).OilsDeliveries.OilsDeliveries(DeliveryItemStamp).UpdateDelete(False, "")
-                procLogInChangeDRItem(DRItemItemStamp, "Oil delivery - oil " + MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).OilsDeliveries.OilsDeliveries(DeliveryItemStamp).OilName + " deleted", "-", "-", "1")
+                MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).OilsDeliveries.OilsDeliveries.Values.First(Function(d) d.ItemStamp = DeliveryItemStamp).UpdateDelete(False, "")
+                procLogInChangeDRItem(DRItemItemStamp, "Oil delivery - oil " + MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).OilsDeliveries.OilsDeliveries.Values.First(Function(d) d.ItemStamp = DeliveryItemStamp).OilName + " deleted", "-", "-", "1")
                 procRefreshTableDeliveries(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
                 XtraMessageBox.Show("Oil delivery deleted.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
@@ -481,8 +481,8 @@ Partial Public Class ctrlDRItem
         Try
             MyVessel = TryCast(Me.ParentForm, frmVessel)
             If XtraMessageBox.Show("Delete selected fuel survey?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).FuelsSurveys.FuelsSurveys(SurveyItemStamp).UpdateDelete(False, "")
-                procLogInChangeDRItem(DRItemItemStamp, "Fuel survey - fuel " + MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).FuelsSurveys.FuelsSurveys(SurveyItemStamp).FuelName + " deleted", "-", "-", "1")
+                MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).FuelsSurveys.FuelsSurveys.Values.First(Function(s) s.ItemStamp = SurveyItemStamp).UpdateDelete(False, "")
+                procLogInChangeDRItem(DRItemItemStamp, "Fuel survey - fuel " + MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).FuelsSurveys.FuelsSurveys.Values.First(Function(s) s.ItemStamp = SurveyItemStamp).FuelName + " deleted", "-", "-", "1")
                 procRefreshTableDeliveries(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
                 XtraMessageBox.Show("Fuel survey deleted.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
@@ -498,8 +498,8 @@ Partial Public Class ctrlDRItem
         Try
             MyVessel = TryCast(Me.ParentForm, frmVessel)
             If XtraMessageBox.Show("Delete selected oil survey?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).OilsSurveys.OilsSurveys(SurveyItemStamp).UpdateDelete(False, "")
-                procLogInChangeDRItem(DRItemItemStamp, "Oil survey - oil " + MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).OilsSurveys.OilsSurveys(SurveyItemStamp).OilName + " deleted", "-", "-", "1")
+                MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).OilsSurveys.OilsSurveys.Values.First(Function(s) s.ItemStamp = SurveyItemStamp).UpdateDelete(False, "")
+                procLogInChangeDRItem(DRItemItemStamp, "Oil survey - oil " + MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).OilsSurveys.OilsSurveys.Values.First(Function(s) s.ItemStamp = SurveyItemStamp).OilName + " deleted", "-", "-", "1")
                 procRefreshTableDeliveries(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
                 XtraMessageBox.Show("Oil survey deleted.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
