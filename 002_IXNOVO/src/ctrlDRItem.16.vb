@@ -754,7 +754,7 @@ Partial Public Class ctrlDRItem
         If Not Me.DRItemIsNew Then
 
             ' Each selected row opens its own modal edit dialog, one after another.
-            For Each mySelected As DataGridViewRow In dbgDocuments.Rows
+            For Each mySelected As DataGridViewRow In dbgDocuments.SelectedRows
                 If mySelected.Selected Then
                     procEditDocument(mySelected.Cells(0).Value.ToString)
                 End If
@@ -774,7 +774,7 @@ Partial Public Class ctrlDRItem
 
             ' Confirmation is asked once per selected row, so answering No skips only that
             ' document.
-            For Each mySelected As DataGridViewRow In dbgDocuments.Rows
+            For Each mySelected As DataGridViewRow In dbgDocuments.SelectedRows
                 If mySelected.Selected Then
                     If DevExpress.XtraEditors.XtraMessageBox.Show("Delete selected document?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         procDeleteDocument(mySelected.Cells(0).Value.ToString)

@@ -116,11 +116,11 @@ Partial Public Class ctrlDRItem
     End Sub
     Private Sub cbtEditDelivery_Click(sender As Object, e As EventArgs) Handles cbtEditDelivery.Click
         If DRItemIsNew = False Then
-            For Each dbgRow As DataGridViewRow In dbgDeliveries.Rows
+            For Each dbgRow As DataGridViewRow In dbgDeliveries.SelectedRows
                 ' Selected is tested first, so AndAlso only reads the cells of selected rows.
-                ' Every selected row is handled in grid order, which means one dialog or delete
-                ' per row. Rows whose column 2 is neither "Fuel" nor "Oil" are skipped without a
-                ' message.
+                ' Every row selected at the click is handled, one dialog or delete per row, though
+                ' each one refills the grid. Rows whose column 2 is neither "Fuel" nor "Oil" are
+                ' skipped without a message.
                 If dbgRow.Selected = True AndAlso dbgRow.Cells(1).Value.ToString = "Delivery" Then
                     Select Case dbgRow.Cells(2).Value.ToString
                         Case "Fuel"
@@ -136,7 +136,7 @@ Partial Public Class ctrlDRItem
     End Sub
     Private Sub cbtDeleteDelivery_Click(sender As Object, e As EventArgs) Handles cbtDeleteDelivery.Click
         If DRItemIsNew = False Then
-            For Each dbgRow As DataGridViewRow In dbgDeliveries.Rows
+            For Each dbgRow As DataGridViewRow In dbgDeliveries.SelectedRows
                 If dbgRow.Selected = True AndAlso dbgRow.Cells(1).Value.ToString = "Delivery" Then
                     Select Case dbgRow.Cells(2).Value.ToString
                         Case "Fuel"
@@ -162,7 +162,7 @@ Partial Public Class ctrlDRItem
         If DRItemIsNew = False Then
             ' Surveys share the deliveries grid. Column 1 ("Delivery" or "Survey") separates them,
             ' so survey actions scan dbgDeliveries.
-            For Each dbgRow As DataGridViewRow In dbgDeliveries.Rows
+            For Each dbgRow As DataGridViewRow In dbgDeliveries.SelectedRows
                 If dbgRow.Selected = True AndAlso dbgRow.Cells(1).Value.ToString = "Survey" Then
                     Select Case dbgRow.Cells(2).Value.ToString
                         Case "Fuel"
@@ -178,7 +178,7 @@ Partial Public Class ctrlDRItem
     End Sub
     Private Sub cbtDeleteSurvey_Click(sender As Object, e As EventArgs) Handles cbtDeleteSurvey.Click
         If DRItemIsNew = False Then
-            For Each dbgRow As DataGridViewRow In dbgDeliveries.Rows
+            For Each dbgRow As DataGridViewRow In dbgDeliveries.SelectedRows
                 If dbgRow.Selected = True AndAlso dbgRow.Cells(1).Value.ToString = "Survey" Then
                     Select Case dbgRow.Cells(2).Value.ToString
                         Case "Fuel"
@@ -203,7 +203,7 @@ Partial Public Class ctrlDRItem
     End Sub
     Private Sub cbtEditStoppage_Click(sender As Object, e As EventArgs) Handles cbtEditStoppage.Click
         If DRItemIsNew = False Then
-            For Each dbgRow As DataGridViewRow In dbgStoppages.Rows
+            For Each dbgRow As DataGridViewRow In dbgStoppages.SelectedRows
                 If dbgRow.Selected = True Then
                     procEditStoppage(dbgRow.Cells(0).Value.ToString())
                 End If
@@ -214,7 +214,7 @@ Partial Public Class ctrlDRItem
     End Sub
     Private Sub cbtDeleteStoppage_Click(sender As Object, e As EventArgs) Handles cbtDeleteStoppage.Click
         If DRItemIsNew = False Then
-            For Each dbgRow As DataGridViewRow In dbgStoppages.Rows
+            For Each dbgRow As DataGridViewRow In dbgStoppages.SelectedRows
                 If dbgRow.Selected = True Then
                     procDeleteStoppage(dbgRow.Cells(0).Value.ToString())
                 End If
@@ -253,7 +253,7 @@ Partial Public Class ctrlDRItem
     Private Sub dbgDocuments_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dbgDocuments.CellContentClick
         ' Column 2 opens the document. Column 0 of each selected row holds the stamp passed on.
         If e.ColumnIndex = 2 Then
-            For Each dbgRow As DataGridViewRow In dbgDocuments.Rows
+            For Each dbgRow As DataGridViewRow In dbgDocuments.SelectedRows
                 If dbgRow.Selected = True Then
                     procViewDocument(dbgRow.Cells(0).Value.ToString())
                 End If

@@ -4,8 +4,8 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
-''' columns from the options, a fuel delivery, the operating report printed from its preview, the MRV logs exported and
-''' the ETS report's emission rows and its preview in front.</summary>
+''' columns from the options, a fuel delivery picked, one edited and deleted in an element, the operating report printed
+''' from its preview, the MRV logs exported and the ETS report's emission rows and its preview in front.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -202,6 +202,51 @@ Public Class VesselWindowJobsTests
             manager.Kill()
         End Try
         Assert.Same(preview, active)
+    End Sub
+
+    <Fact>
+    Public Sub ElementFuelDeliveryIsEditedAndDeleted()
+        ' A daily report with a port stay element and a fuel delivery, saved as the vessel window saves them.
+        Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString)
+        Assert.Equal(1, header.UpdateNew())
+        Dim item As New clsDRItem(header, "Port") With {.HourBegin = "00:00", .HourEnd = "23:59"}
+        Assert.Equal(1, item.UpdateNew())
+        Dim delivery As New clsDRFuelDelivery(item.ItemStamp, header.Number, "Port", Db.Vessel.DatabaseConnectionString) With {.FuelName = "MDO", .Quantity = 25000}
+        Assert.Equal(1, delivery.UpdateNew())
+        Dim frame As String = "DR" & Db.Vessel.ItemStamp
+        Db.System.ManageFrame("Open", frame, 1, "View")
+        For Each key As String In {"dbgDocuments", "dbgDeliveries", "dbgStoppages"}
+            Db.System.Frames(frame).ItemSelectedKeys(key) = New clsItemSelectedKey(key, "", False)
+        Next
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, opened As New List(Of String)
+        Using window As New frmVessel, user As New Timer With {.Interval = 50}
+            window.Vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
+            window.Show()
+            ' The report picked in the list, Edit, the delivery's row selected; its dialog is cancelled, Delete answered Yes.
+            Dim reports As TreeView = window.Controls.Find("TVDR", True).Single()
+            reports.SelectedNode = reports.Nodes.Find(header.ItemStamp & "N", True).Single()
+            CType(GetType(frmVessel).GetProperty("mnuEdit", flags).GetValue(window), ToolStripMenuItem).PerformClick()
+            Dim deliveries As DataGridView = window.Controls.Find("dbgDeliveries", True).Single()
+            AddHandler user.Tick, Sub()
+                                      For Each form As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso (TypeOf f Is dlgFuelDeliveryNewEdit OrElse f.GetType().Name.EndsWith("MessageBoxForm"))).ToArray()
+                                          opened.Add(form.GetType().Name)
+                                          CType(If(TypeOf form Is dlgFuelDeliveryNewEdit, form.Controls.Find("cbtCancel", True).Single(), form.AcceptButton), IButtonControl).PerformClick()
+                                      Next
+                                  End Sub
+            TestDatabases.KeepMessageBoxes = True
+            user.Start()
+            Try
+                For Each button As String In {"cbtEditDelivery", "cbtDeleteDelivery"}
+                    deliveries.Rows(0).Selected = True
+                    CType(window.Controls.Find(button, True).Single(), SimpleButton).PerformClick()
+                Next
+            Finally
+                TestDatabases.KeepMessageBoxes = False
+            End Try
+            Assert.Equal(0, deliveries.Rows.Count)
+        End Using
+        Assert.Equal({"dlgFuelDeliveryNewEdit", "XtraMessageBoxForm", "XtraMessageBoxForm"}, opened)
+        Assert.True(New clsDRFuelDelivery(delivery.ItemStamp, Db.Vessel.DatabaseConnectionString).IsDeleted)
     End Sub
 
     <Fact>
