@@ -40,6 +40,32 @@ Public Class LayoutTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SidePanelEventTileLaysOutWithoutALoop()
+        ' An event of the main window's side panel, its tile made as ShowEvents makes it.
+        Dim tile As New ctrlEventControl(New clsInfoPanelEvent With {.EventName = "Report to confirm", .EventTitle = "Report to confirm",
+            .EventDescription = "Report to confirm by: OE 09001 Purifier overhaul"})
+        Dim labels = tile.Controls.Find("tabpanEventBase", True).Single().Controls.OfType(Of DevExpress.XtraEditors.LabelControl)().ToList()
+        ' A layout that never settles resizes its labels without end: past 100 resizes they stop fitting, so that it ends.
+        Dim resized As Integer = 0
+        For Each label In labels
+            AddHandler label.SizeChanged, Sub(s, e)
+                                              resized += 1
+                                              If resized = 100 Then labels.ForEach(Sub(l) l.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None)
+                                          End Sub
+        Next
+        Using window As New Form
+            window.Controls.Add(tile)
+            window.Show()
+            Dim until As Date = Date.Now.AddSeconds(1)
+            Do While Date.Now < until
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            Loop
+        End Using
+        Assert.True(resized < 100, resized & " label resizes")
+    End Sub
+
     Private Shared Function BottomInForm(control As Control) As Integer
         Dim bottom As Integer = control.Bottom
         Dim parent As Control = control.Parent

@@ -289,9 +289,10 @@ namespace DevExpress.XtraEditors
             TextAlign = (ContentAlignment)(1 << (row * 4 + col));
             FitHeight();
         }
+        // A label docked Fill keeps the size its container gives it, as the designers record it (its cell in a TablePanel).
         void FitHeight()
         {
-            if (autoSizeMode != LabelAutoSizeMode.Vertical || Width <= 0) return;
+            if (autoSizeMode != LabelAutoSizeMode.Vertical || Dock == DockStyle.Fill || Width <= 0) return;
             var s = TextRenderer.MeasureText(ShownText, Font, new Size(Width - Padding.Horizontal, int.MaxValue), TextFormatFlags.WordBreak);
             int h = s.Height + Padding.Vertical;
             if (h != Height && h > 0) Height = h;
