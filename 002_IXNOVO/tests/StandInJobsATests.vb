@@ -152,6 +152,8 @@ Public Class StandInJobsATests
             Dim shown = Function(label As String) pads.Select(Function(p) p.Controls.Find(label, True).Single().Text)
             Assert.Equal({"1", "2"}, shown("lblNo"))
             Assert.Equal({"1500", "0"}, shown("lblActualRunHours"))
+            ' ... centred as their designer sets them.
+            Assert.All(pads, Sub(p) Assert.Equal(Drawing.ContentAlignment.TopCenter, CType(p.Controls.Find("lblActualRunHours", True).Single(), Label).TextAlign))
         End Using
     End Sub
 

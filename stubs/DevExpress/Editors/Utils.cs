@@ -26,8 +26,10 @@ namespace DevExpress.Utils
 
     public class TextOptions
     {
-        public HorzAlignment HAlignment { get; set; }
-        public VertAlignment VAlignment { get; set; }
+        HorzAlignment hAlignment; VertAlignment vAlignment;
+        internal Action Changed;
+        public HorzAlignment HAlignment { get { return hAlignment; } set { hAlignment = value; Changed?.Invoke(); } }
+        public VertAlignment VAlignment { get { return vAlignment; } set { vAlignment = value; Changed?.Invoke(); } }
         public WordWrap WordWrap { get; set; }
         public Trimming Trimming { get; set; }
         public HKeyPrefix HotkeyPrefix { get; set; }
@@ -57,7 +59,7 @@ namespace DevExpress.Utils
         Font font;
         Color foreColor, backColor, backColor2, borderColor;
         public event EventHandler Changed;
-        public AppearanceObject() { Options = new AppearanceOptions(); TextOptions = new TextOptions(); }
+        public AppearanceObject() { Options = new AppearanceOptions(); TextOptions = new TextOptions { Changed = OnChanged }; }
         public AppearanceOptions Options { get; private set; }
         public TextOptions TextOptions { get; private set; }
         public string Name { get; set; }
