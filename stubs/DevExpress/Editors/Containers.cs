@@ -225,7 +225,7 @@ namespace DevExpress.XtraEditors
                 isChecked = value;
                 if (value && GroupIndex >= 0 && Parent != null) foreach (Control c in Parent.Controls) { var o = c as CheckButton; if (o != null && o != this && o.GroupIndex == GroupIndex) o.Checked = false; }
                 FlatStyle = value ? FlatStyle.Flat : FlatStyle.Standard;
-                if (value) { FlatAppearance.BorderSize = 2; BackColor = SystemColors.ControlDark; } else { UseVisualStyleBackColor = true; }
+                if (value) { FlatAppearance.BorderSize = 2; BackColor = SystemColors.ControlDark; } else { BackColor = Appearance.Options.UseBackColor ? Appearance.BackColor : Color.Empty; UseVisualStyleBackColor = true; }
                 CheckedChanged?.Invoke(this, EventArgs.Empty);
             }
         }
