@@ -152,8 +152,9 @@ Public Class StandInJobsATests
             Dim shown = Function(label As String) pads.Select(Function(p) p.Controls.Find(label, True).Single().Text)
             Assert.Equal({"1", "2"}, shown("lblNo"))
             Assert.Equal({"1500", "0"}, shown("lblActualRunHours"))
-            ' ... centred as their designer sets them.
+            ' ... centred as their designer sets them, and each bar at its item's percent gone.
             Assert.All(pads, Sub(p) Assert.Equal(Drawing.ContentAlignment.TopCenter, CType(p.Controls.Find("lblActualRunHours", True).Single(), Label).TextAlign))
+            Assert.Equal(pads.Select(Function(p) p.EngineReportItem.PercentGone), pads.Select(Function(p) p.Controls.Find("pbarPercentGone", True).OfType(Of ProgressBarControl).Single().Position))
         End Using
     End Sub
 

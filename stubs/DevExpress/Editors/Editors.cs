@@ -1164,11 +1164,14 @@ namespace DevExpress.XtraEditors
         }
     }
 
-    /// <summary>A progress bar: Position within Properties.Minimum..Maximum; PerformStep and Increment move it.</summary>
+    /// <summary>A progress bar: Position within Properties.Minimum..Maximum; PerformStep and Increment move it, and so does
+    /// Text, which sets EditValue. It is drawn along its ProgressKind; under the Flat, UltraFlat and Style3D looks in
+    /// StartColor to EndColor and, ProgressViewStyle Broken, in blocks; under the others in one solid colour.</summary>
     public class ProgressBarControl : BaseEdit
     {
-        readonly ProgressBar bar = new ProgressBar { Dock = DockStyle.Fill };
-        public ProgressBarControl() { Controls.Add(bar); Forward(bar); SetEditValueCore(0, false); Size = new Size(100, 18); }
+        readonly Control bar = new Control { Dock = DockStyle.Fill };
+        public ProgressBarControl() { Controls.Add(bar); Forward(bar); bar.Paint += PaintBar; bar.Resize += (s, e) => bar.Invalidate(); SetEditValueCore(0, false); Size = new Size(100, 18); }
+        public override string Text { get { return Convert.ToString(EditValue); } set { EditValue = value; } }
         protected override RepositoryItem CreateRepositoryItem() { return new RepositoryItemProgressBar(); }
         public new RepositoryItemProgressBar Properties { get { return (RepositoryItemProgressBar)base.Properties; } }
         public event EventHandler PositionChanged;
@@ -1181,12 +1184,28 @@ namespace DevExpress.XtraEditors
         public void Increment(int value) { Position = Position + value; }
         public void Reset() { Position = Properties.Minimum; }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (IsLoading) return; PositionChanged?.Invoke(this, EventArgs.Empty); }
-        protected override void UpdateDisplay()
+        protected override void UpdateDisplay() { if (bar != null) bar.Invalidate(); }
+        void PaintBar(object sender, PaintEventArgs e)
         {
-            if (bar == null) return;
-            bar.Minimum = Math.Min(Properties.Minimum, Properties.Maximum); bar.Maximum = Math.Max(Properties.Minimum, Properties.Maximum);
-            bar.Value = Math.Max(bar.Minimum, Math.Min(bar.Maximum, Position));
-            bar.Style = ProgressBarStyle.Continuous;
+            var p = Properties; var r = bar.ClientRectangle; var look = p.LookAndFeel.ActiveStyle;
+            Color back = p.Appearance.Options.UseBackColor ? p.Appearance.BackColor : SystemColors.Control;
+            e.Graphics.Clear(back);
+            ControlPaint.DrawBorder(e.Graphics, r, SystemColors.ControlDark, ButtonBorderStyle.Solid);
+            r.Inflate(-1, -1);
+            bool vertical = p.ProgressKind == ProgressKind.Vertical, flat = look == DevExpress.LookAndFeel.LookAndFeelStyle.Flat || look == DevExpress.LookAndFeel.LookAndFeelStyle.UltraFlat || look == DevExpress.LookAndFeel.LookAndFeelStyle.Style3D;
+            int min = Math.Min(p.Minimum, p.Maximum), max = Math.Max(p.Minimum, p.Maximum), length = vertical ? r.Height : r.Width;
+            int done = max == min ? 0 : (int)((long)length * (Math.Max(min, Math.Min(max, Position)) - min) / (max - min));
+            if (done <= 0 || r.Width <= 0 || r.Height <= 0) return;
+            Color start = flat && !p.StartColor.IsEmpty ? p.StartColor : SystemColors.Highlight, end = flat && !p.EndColor.IsEmpty ? p.EndColor : start;
+            // The start colour where the progress starts: the left end, or the bottom of a vertical bar.
+            using (var brush = vertical ? new System.Drawing.Drawing2D.LinearGradientBrush(r, end, start, System.Drawing.Drawing2D.LinearGradientMode.Vertical) : new System.Drawing.Drawing2D.LinearGradientBrush(r, start, end, System.Drawing.Drawing2D.LinearGradientMode.Horizontal))
+                e.Graphics.FillRectangle(brush, vertical ? new Rectangle(r.Left, r.Bottom - done, r.Width, done) : new Rectangle(r.Left, r.Top, done, r.Height));
+            if (!flat || p.ProgressViewStyle != ProgressViewStyle.Broken) return;
+            // Blocks as long as the bar is thick, two pixels apart.
+            int block = vertical ? r.Width : r.Height;
+            using (var gap = new SolidBrush(back))
+                for (int at = block; at < done; at += block + 2)
+                    e.Graphics.FillRectangle(gap, vertical ? new Rectangle(r.Left, r.Bottom - at - 2, r.Width, 2) : new Rectangle(r.Left + at, r.Top, 2, r.Height));
         }
     }
     public class MarqueeProgressBarControl : ProgressBarControl { }
