@@ -664,7 +664,7 @@ namespace DevExpress.XtraGrid.Views.Base
                 foreach (var c in ShownColumns())
                 {
                     Type t = ColumnType(c);
-                    DataGridViewColumn dc = t == typeof(bool) || IsEditor(c, "CheckEdit") ? new DataGridViewCheckBoxColumn()
+                    DataGridViewColumn dc = t == typeof(bool) || IsEditor(c, "CheckEdit") ? new DataGridViewCheckBoxColumn { CellTemplate = new CaptionedCheckBoxCell() }
                         : typeof(Image).IsAssignableFrom(t) || IsEditor(c, "PictureEdit") ? new DataGridViewImageColumn { ImageLayout = DataGridViewImageCellLayout.Zoom }
                         : (DataGridViewColumn)new DataGridViewTextBoxColumn();
                     dc.Name = c.Name ?? c.FieldName;
@@ -702,6 +702,19 @@ namespace DevExpress.XtraGrid.Views.Base
                 var r = g.Rows[i];
                 r.Height = h * (k + 1);
                 r.DefaultCellStyle = new DataGridViewCellStyle(r.DefaultCellStyle) { Padding = new Padding(0, h * k, 0, 0) };
+            }
+        }
+
+        /// <summary>A check box cell that draws its box in its row's part below the group captions (below its style's top
+        /// padding); Mono's centres the box in the whole row, half under the captions.</summary>
+        class CaptionedCheckBoxCell : DataGridViewCheckBoxCell
+        {
+            protected override void Paint(Graphics graphics, Rectangle clipBounds, Rectangle cellBounds, int rowIndex, DataGridViewElementStates elementState, object value, object formattedValue, string errorText, DataGridViewCellStyle cellStyle, DataGridViewAdvancedBorderStyle advancedBorderStyle, DataGridViewPaintParts paintParts)
+            {
+                base.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts & ~DataGridViewPaintParts.ContentForeground);
+                graphics.TranslateTransform(0, cellStyle.Padding.Top / 2);
+                base.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts & DataGridViewPaintParts.ContentForeground);
+                graphics.TranslateTransform(0, -(cellStyle.Padding.Top / 2));
             }
         }
 
