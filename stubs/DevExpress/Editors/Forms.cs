@@ -29,6 +29,7 @@ namespace DevExpress.XtraEditors
     /// <summary>A Windows Forms Form with the product's look-and-feel, icon and appearance settings.</summary>
     public class XtraForm : Form
     {
+        static XtraForm() { Application.AddMessageFilter(new SmartMouseWheel()); }
         public XtraForm()
         {
             IconOptions = new FormIconOptions(this);
@@ -56,6 +57,24 @@ namespace DevExpress.XtraEditors
         public bool CloseBox { get; set; } = true;
         public FormShowMode ShowMode { get; set; }
         public bool IsMdiChildMaximized { get { return IsMdiChild && WindowState == FormWindowState.Maximized; } }
+
+        /// <summary>The mouse wheel turned over a control of an XtraForm goes to that control, not to the focused one, as
+        /// DevExpress's WindowsFormsSettings.SmartMouseWheelProcessing (true by default) has it; Mono gives it to the focused
+        /// control. While the focused editor's drop-down is open, the wheel stays with it.</summary>
+        class SmartMouseWheel : IMessageFilter
+        {
+            static readonly System.Reflection.MethodInfo wndProc = typeof(Control).GetMethod("WndProc", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance);
+            public bool PreFilterMessage(ref Message m)
+            {
+                Control focused = m.Msg == 0x020A ? Control.FromHandle(m.HWnd) : null, under = focused == null ? null : focused.FindForm() as XtraForm;
+                if (under == null || !under.RectangleToScreen(under.ClientRectangle).Contains(Cursor.Position)) return false;
+                for (var c = focused; c != null; c = c.Parent) if (c is PopupBaseEdit && ((PopupBaseEdit)c).IsPopupOpen) return false;
+                for (Control child; (child = under.GetChildAtPoint(under.PointToClient(Cursor.Position), GetChildAtPointSkip.Invisible)) != null; ) under = child;
+                if (under == focused) return false;
+                wndProc.Invoke(under, new object[] { Message.Create(under.Handle, m.Msg, m.WParam, m.LParam) });
+                return true;
+            }
+        }
     }
 
     /// <summary>A Windows Forms UserControl with the product's look-and-feel and appearance settings.</summary>
