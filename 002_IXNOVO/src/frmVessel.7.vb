@@ -91,12 +91,16 @@ Partial Public Class frmVessel
 	End Function
 
 	Private Function funUnloadGraphicLayer() As Boolean
-		' The focused field leaves with its panel and is validated only once it has left the form, which its handlers
-		' (they read ParentForm) can't do; the report is dropped, so no field of it validates on the way out.
+		' The focused field leaves with its panel and is validated, with the controls that hold it (an editor holds its
+		' text box), only once it has left the form, which its handlers (they read ParentForm) can't do; the report is
+		' dropped, so no field of it validates on the way out.
 		Dim tmpFocused As Control = If(scrolDailyReport.Contains(Me.ActiveControl), Me.ActiveControl, Nothing)
-		Do While tmpFocused IsNot Nothing
+		Do While TypeOf tmpFocused Is ContainerControl AndAlso CType(tmpFocused, ContainerControl).ActiveControl IsNot Nothing
+			tmpFocused = CType(tmpFocused, ContainerControl).ActiveControl
+		Loop
+		Do While tmpFocused IsNot Nothing AndAlso tmpFocused IsNot scrolDailyReport
 			tmpFocused.CausesValidation = False
-			tmpFocused = If(TypeOf tmpFocused Is ContainerControl, CType(tmpFocused, ContainerControl).ActiveControl, Nothing)
+			tmpFocused = tmpFocused.Parent
 		Loop
 		' Removing controls while enumerating Controls can step over the next panel, so the sweep
 		' is repeated ten times. Panels left after the tenth pass stay on screen.

@@ -244,6 +244,9 @@ Public Class VesselWindowJobsTests
                 TestDatabases.KeepMessageBoxes = False
             End Try
             Assert.Equal(0, deliveries.Rows.Count)
+            ' Close, answered Yes, with the element's port focused, unloads the report.
+            Assert.True(CType(window.Controls.Find("cmbMAPortsLocal", True).Single(), LookUpEdit).MaskBox.Focus())
+            GetType(frmVessel).GetMethod("funUnloadGraphicLayer", flags).Invoke(window, Nothing)
         End Using
         Assert.Equal({"dlgFuelDeliveryNewEdit", "XtraMessageBoxForm", "XtraMessageBoxForm"}, opened)
         Assert.True(New clsDRFuelDelivery(delivery.ItemStamp, Db.Vessel.DatabaseConnectionString).IsDeleted)
