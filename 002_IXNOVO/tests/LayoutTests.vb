@@ -66,6 +66,37 @@ Public Class LayoutTests
         Assert.True(resized < 100, resized & " label resizes")
     End Sub
 
+    <Fact>
+    Public Sub SidePanelScrollsToItsLastEvent()
+        ' Six events listed by the main window's side panel, which is shown here in a window of its own and put back after.
+        Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
+            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim main As frmZALVINIA = CType(forms.frmZALVINIA, frmZALVINIA)
+        Dim side As Control = main.Controls.Find("sidepanEvents", True).Single()
+        Dim list As ScrollableControl = CType(side.Controls.Find("stpanEvents", True).Single(), ScrollableControl)
+        main.EventsSideList.Clear()
+        For i As Integer = 1 To 6
+            main.EventsSideList.Add(New clsInfoPanelEvent With {.EventName = "Document to renew", .EventDescription = "Certificate " & i, .EventItemStamp = "D" & i})
+        Next
+        Using window As New Form With {.ClientSize = side.Size}
+            window.Controls.Add(side)
+            window.Show()
+            Try
+                main.ShowEvents()
+                side.Visible = True ' as ShowEvents shows it once GetEvents has counted events
+                Application.DoEvents()
+                ' The list's scroll bar dragged to its end shows the last event whole.
+                list.VerticalScroll.Value = list.VerticalScroll.Maximum - list.VerticalScroll.LargeChange + 1
+                Dim last As Control = list.Controls(list.Controls.Count - 1)
+                Assert.True(last.Top >= 0 AndAlso last.Bottom <= list.ClientSize.Height, last.Bounds.ToString() & " in " & list.ClientSize.ToString())
+            Finally
+                main.EventsSideList.Clear()
+                main.ShowEvents(True)
+                main.Controls.Add(side)
+            End Try
+        End Using
+    End Sub
+
     Private Shared Function BottomInForm(control As Control) As Integer
         Dim bottom As Integer = control.Bottom
         Dim parent As Control = control.Parent

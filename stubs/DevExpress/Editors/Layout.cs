@@ -67,6 +67,9 @@ namespace DevExpress.Utils.Layout
         }
         static readonly Engine engine = new Engine();
         public override System.Windows.Forms.Layout.LayoutEngine LayoutEngine { get { return engine; } }
+        /// <summary>Mono measures the scroll range from where the children stand before the layout engine places them (and
+        /// again after it only for its own FlowLayoutPanel): a panel that scrolls measures again once they are placed.</summary>
+        protected override void OnLayout(LayoutEventArgs e) { base.OnLayout(e); if (AutoScroll) base.OnLayout(e); }
         protected virtual void Arrange() { }
     }
 
