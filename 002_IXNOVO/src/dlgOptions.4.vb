@@ -242,7 +242,7 @@ Partial Public Class dlgOptions
         'set default value
         '-----------
         ''''''''''''''''''''''''''''''''''''''''''''''''''
-        cmbDefaultCurrency.Text = SubKey.GetValue("DefaultValue", "USD")
+        cmbDefaultCurrency.Text = SubKey.GetValue("DefaultCurrency", "USD")
         ''''''''''''''''''''''''''''''''''''''''''''''''''
         txtDefaultDeliveryConditions.Text = SubKey.GetValue("DefaultDeliveryConditions", "FOB (free on board)")
         ''''''''''''''''''''''''''''''''''''''''''''''''''

@@ -3,7 +3,8 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
-''' a new vessel database, a job made from a layout, task group numbers, a task saved, reopened and reported, its printout.</summary>
+''' a new vessel database, a job made from a layout, task group numbers, the options' saved default currency, a task saved,
+''' reopened and reported, its printout.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -219,6 +220,18 @@ Public Class ManagerFaultsTests
         ' The banner's own visibility: Visible also asks the main window, which shows after the login.
         Dim banner As Control = main.Controls.Find("memoMonit", True).Single()
         Assert.False(CBool(GetType(Control).GetField("is_visible", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(banner)))
+    End Sub
+
+    <Fact>
+    Public Sub OptionsShowTheSavedDefaultCurrency()
+        ' The default order currency as the Options' Update saves it and the program reads it at its start.
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Orders").SetValue("DefaultCurrency", "EUR")
+        ' General > Options as the main window opens it, then Cancel.
+        Assert.True(Db.System.ManageFrame("Open", "Options", 1, "View"))
+        Dim options As New dlgOptions With {.flagOpenFrom = "MainWindow"}
+        options.Show()
+        Assert.Equal("EUR", options.Controls.Find("cmbDefaultCurrency", True).Single().Text)
+        CType(options.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
     End Sub
 
     <Fact>
