@@ -114,7 +114,9 @@ namespace DevExpress.XtraEditors
         static string Plain(string text, bool html) { return html ? LabelControl.StripHtml(text) : text; }
         static DialogResult Box(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton)
         {
-            using (var form = new XtraMessageBoxForm(text, caption, buttons, icon, defaultButton)) return form.ShowDialog(owner ?? Form.ActiveForm);
+            // Without an owner (no window active yet, as just after another box closed) the box is centred on the screen,
+            // where .NET puts a dialog that has no parent; Mono would leave it at the top left.
+            using (var form = new XtraMessageBoxForm(text, caption, buttons, icon, defaultButton)) { if ((owner = owner ?? Form.ActiveForm) == null) form.StartPosition = FormStartPosition.CenterScreen; return form.ShowDialog(owner); }
         }
         public static DialogResult Show(string text) { return Box(null, Plain(text, AllowHtmlText), "", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1); }
         public static DialogResult Show(string text, string caption) { return Box(null, Plain(text, AllowHtmlText), caption, MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1); }
