@@ -112,6 +112,7 @@ Public Class TestDatabases
     ''' until it runs; the caller kills it.</summary>
     Friend Function StartWindowManager() As Process
         Dim started As String = Path.Combine(Folder, "openbox-started")
+        File.Delete(started) ' left by an earlier start
         Dim manager As Process = Process.Start(New ProcessStartInfo("openbox", "--startup ""touch " & started & """") With {.UseShellExecute = False})
         Threading.SpinWait.SpinUntil(Function() File.Exists(started), 10000)
         Return manager
