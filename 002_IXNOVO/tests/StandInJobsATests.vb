@@ -70,6 +70,27 @@ Public Class StandInJobsATests
     End Sub
 
     <Fact>
+    Public Sub AutomationReportShowsTheComponentsRemarksAsText()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim language As String = Db.Vessel.VesselStatus.DBLanguage
+        ' A component whose remarks the component dialog saved as rich text, with an automation job on it.
+        Dim component As New clsMAComponent("311", New clsMAComponentList(cs, vcs, language, False, False, False).GetPredictedNewComponentNumber("311", cs), False, False, language, cs, vcs) With {
+            .Remarks = "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 Check the \b sensor\b0.\par}"}
+        component.ComponentNumber = component.ComponentNumberDefault
+        Assert.Equal(1, component.UpdateNew())
+        Dim job As New clsMAJob(component, cs, vcs) With {.JobTitle = "Alarm test"}
+        job.SetJobNumber("", "Automation", False)
+        Assert.Equal(1, job.UpdateNew())
+        OpenFrame("AUTOMA" & Db.Vessel.ItemStamp, "gridJobs")
+        Using report As New frmAutomationReport(Db.Vessel)
+            report.Show()
+            Dim view As ColumnView = CType(Member(report, "BandedGridViewJobs"), ColumnView)
+            Dim row As Integer = Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "ItemStamp")) = job.ItemStamp)
+            Assert.Equal("Check the sensor.", view.GetRowCellDisplayText(row, "ComponentRemarks").TrimEnd())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TrendsDialogOpensWithItsReportValuesChecked()
         Dim job As New clsMAJob(Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselsConnectionString, False, False)
         Using dialog As New dlgTrendsSelect(job, Db.Vessel.DatabaseConnectionString, Db.Vessel.ItemStamp, "ReportValuesTrends")

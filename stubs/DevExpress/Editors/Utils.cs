@@ -127,11 +127,13 @@ namespace DevExpress.Utils
             return Convert.ToString(value);
         }
         public void Assign(FormatInfo f) { FormatType = f.FormatType; FormatString = f.FormatString; Format = f.Format; }
-        /// <summary>A grid or tree list cell's text under its column's format. A column with no editor of its own shows a
-        /// DateTime as its default editor, a DateEdit, does: in the culture's short date pattern ("d").</summary>
+        /// <summary>A grid or tree list cell's text: its column's editor gives it, under the column's format where one is set,
+        /// else under the editor's own. A column with no editor of its own shows a DateTime as its default editor, a
+        /// DateEdit, does: in the culture's short date pattern ("d").</summary>
         internal string GetCellText(object value, object columnEdit)
         {
-            if (value is DateTime && columnEdit == null && string.IsNullOrEmpty(FormatString)) return ((DateTime)value).ToString("d");
+            if (columnEdit is XtraEditors.Repository.RepositoryItem edit) return edit.GetDisplayText(string.IsNullOrEmpty(FormatString) ? edit.DisplayFormat : this, value);
+            if (value is DateTime && string.IsNullOrEmpty(FormatString)) return ((DateTime)value).ToString("d");
             return GetDisplayText(value);
         }
     }
