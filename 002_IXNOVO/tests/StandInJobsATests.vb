@@ -75,18 +75,37 @@ Public Class StandInJobsATests
         Dim language As String = Db.Vessel.VesselStatus.DBLanguage
         ' A component whose remarks the component dialog saved as rich text, with an automation job on it.
         Dim component As New clsMAComponent("311", New clsMAComponentList(cs, vcs, language, False, False, False).GetPredictedNewComponentNumber("311", cs), False, False, language, cs, vcs) With {
-            .Remarks = "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 Check the \b sensor\b0.\par}"}
+            .Remarks = "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 MAN B&W: check the \b sensor\b0.\par}"}
         component.ComponentNumber = component.ComponentNumberDefault
         Assert.Equal(1, component.UpdateNew())
         Dim job As New clsMAJob(component, cs, vcs) With {.JobTitle = "Alarm test"}
         job.SetJobNumber("", "Automation", False)
         Assert.Equal(1, job.UpdateNew())
         OpenFrame("AUTOMA" & Db.Vessel.ItemStamp, "gridJobs")
-        Using report As New frmAutomationReport(Db.Vessel)
+        ' As wide as on a screen 1600 pixels wide, where the remarks column shows whole.
+        Using report As New frmAutomationReport(Db.Vessel) With {.Width = 1600}
             report.Show()
             Dim view As ColumnView = CType(Member(report, "BandedGridViewJobs"), ColumnView)
             Dim row As Integer = Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "ItemStamp")) = job.ItemStamp)
-            Assert.Equal("Check the sensor.", view.GetRowCellDisplayText(row, "ComponentRemarks").TrimEnd())
+            Assert.Equal("MAN B&W: check the sensor.", view.GetRowCellDisplayText(row, "ComponentRemarks").TrimEnd())
+            ' The cell draws that text whole, its "&" too: its ink is as wide as the text's drawn alone.
+            Dim table As DataGridView = CType(Member(report, "gridJobs"), GridControl).Controls.OfType(Of DataGridView).Single()
+            Dim column As Integer = table.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText = "Component remarks").Index
+            Dim cell As Drawing.Rectangle = table.GetCellDisplayRectangle(column, row, False)
+            Dim line As New Drawing.Rectangle(cell.X + 2, cell.Bottom - table.RowTemplate.Height + 2, cell.Width - 4, table.RowTemplate.Height - 4)
+            Dim inkWidth = Function(picture As Drawing.Bitmap, box As Drawing.Rectangle) As Integer
+                               Dim inked = Enumerable.Range(box.X, box.Width).Where(Function(x) Enumerable.Range(box.Y, box.Height).Any(Function(y) picture.GetPixel(x, y) <> picture.GetPixel(box.X, box.Y))).ToList()
+                               Return inked.Last() - inked.First()
+                           End Function
+            Using picture As New Drawing.Bitmap(table.Width, table.Height), alone As New Drawing.Bitmap(line.Width, line.Height)
+                table.DrawToBitmap(picture, New Drawing.Rectangle(Drawing.Point.Empty, table.Size))
+                Using g As Drawing.Graphics = Drawing.Graphics.FromImage(alone)
+                    g.Clear(Drawing.Color.White)
+                    TextRenderer.DrawText(g, "MAN B&W: check the sensor.", table.Rows(row).Cells(column).InheritedStyle.Font, New Drawing.Point(2, 0), Drawing.Color.Black, TextFormatFlags.NoPrefix)
+                End Using
+                Dim whole As Integer = inkWidth(alone, New Drawing.Rectangle(Drawing.Point.Empty, alone.Size))
+                Assert.InRange(inkWidth(picture, line), whole - 2, whole + 2)
+            End Using
         End Using
     End Sub
 

@@ -666,7 +666,7 @@ namespace DevExpress.XtraGrid.Views.Base
                     Type t = ColumnType(c);
                     DataGridViewColumn dc = t == typeof(bool) || IsEditor(c, "CheckEdit") ? new DataGridViewCheckBoxColumn { CellTemplate = new CaptionedCheckBoxCell() }
                         : typeof(Image).IsAssignableFrom(t) || IsEditor(c, "PictureEdit") ? new DataGridViewImageColumn { ImageLayout = DataGridViewImageCellLayout.Zoom }
-                        : (DataGridViewColumn)new DataGridViewTextBoxColumn();
+                        : (DataGridViewColumn)new DataGridViewTextBoxColumn { CellTemplate = new LiteralTextCell() };
                     dc.Name = c.Name ?? c.FieldName;
                     dc.HeaderText = c.GetCaption();
                     dc.Width = Math.Max(c.Width > 0 ? c.Width : 75, 5);
@@ -715,6 +715,16 @@ namespace DevExpress.XtraGrid.Views.Base
                 graphics.TranslateTransform(0, cellStyle.Padding.Top / 2);
                 base.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts & DataGridViewPaintParts.ContentForeground);
                 graphics.TranslateTransform(0, -(cellStyle.Padding.Top / 2));
+            }
+        }
+
+        /// <summary>A text cell that shows its text as it stands, as .NET's and DevExpress's cells do: Mono's draws it with '&amp;'
+        /// as a mnemonic prefix ("MAN B&amp;W" showed "MAN BW"), so the '&amp;' goes to it doubled.</summary>
+        class LiteralTextCell : DataGridViewTextBoxCell
+        {
+            protected override void Paint(Graphics graphics, Rectangle clipBounds, Rectangle cellBounds, int rowIndex, DataGridViewElementStates elementState, object value, object formattedValue, string errorText, DataGridViewCellStyle cellStyle, DataGridViewAdvancedBorderStyle advancedBorderStyle, DataGridViewPaintParts paintParts)
+            {
+                base.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue is string s ? s.Replace("&", "&&") : formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts);
             }
         }
 
@@ -864,7 +874,7 @@ namespace DevExpress.XtraGrid.Views.Base
             if (args.DisplayText != Convert.ToString(e.FormattedValue))
             {
                 e.PaintBackground(e.CellBounds, e.State.HasFlag(DataGridViewElementStates.Selected));
-                TextRenderer.DrawText(e.Graphics, args.DisplayText, e.CellStyle.Font, bounds, e.CellStyle.ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.Left);
+                TextRenderer.DrawText(e.Graphics, args.DisplayText, e.CellStyle.Font, bounds, e.CellStyle.ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.Left | TextFormatFlags.NoPrefix);
                 e.Handled = true;
             }
         }
