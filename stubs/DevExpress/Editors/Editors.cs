@@ -279,12 +279,16 @@ namespace DevExpress.XtraEditors
             var h = base.Properties.Appearance.TextOptions.HAlignment;
             box.TextAlign = h == HorzAlignment.Far ? HorizontalAlignment.Right : h == HorzAlignment.Center ? HorizontalAlignment.Center : HorizontalAlignment.Left;
             ApplyAppearance(box);
-            caption.Font = box.Font; caption.Height = box.Font.Height + 2;
+            caption.Font = box.Font; caption.Height = box.Font.Height + 2; Height = AutoHeight(Height);
             base.OnPropertiesChanged();
         }
-        protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); ApplyAppearance(box); caption.Font = box.Font; caption.Height = box.Font.Height + 2; }
+        protected override void OnFontChanged(EventArgs e) { base.OnFontChanged(e); ApplyAppearance(box); caption.Font = box.Font; caption.Height = box.Font.Height + 2; Height = AutoHeight(Height); }
         /// <summary>The label keeps the height of its font's line when a form's scaling has shrunk it below.</summary>
         protected override void OnLayout(LayoutEventArgs e) { if (caption.Height != caption.Font.Height + 2) caption.Height = caption.Font.Height + 2; base.OnLayout(e); }
+        /// <summary>DevExpress's AutoHeight (true by default): a one-line editor is high enough for its label and its text box,
+        /// whatever lower height its designer or a form's font scaling gives it.</summary>
+        protected override void SetBoundsCore(int x, int y, int width, int height, BoundsSpecified specified) { base.SetBoundsCore(x, y, width, AutoHeight(height), specified); }
+        int AutoHeight(int height) { return box != null && !box.Multiline && base.Properties != null && base.Properties.AutoHeight ? Math.Max(height, (caption.Text.Length > 0 ? caption.Font.Height + 2 : 0) + box.PreferredHeight) : height; }
     }
 
     /// <summary>A multi-line text editor.</summary>
