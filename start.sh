@@ -93,5 +93,5 @@ cd "$run"
 # A screen that holds the program's largest window (the components manager, 1285 x 1135), with a window manager
 # (Debian's openbox), which the main window needs to open maximized as its designer sets it.
 show=(xvfb-run -a -s "-screen 0 1920x1200x24" sh -c 'openbox >/dev/null 2>&1 & exec "$@"' sh); [ -z "${DISPLAY:-}" ] || show=()
-HOME="$run/home" IXNOVO_SQL_DATA="$run/data" IXNOVO_TRANSLATOR_URL=http://127.0.0.1:5080/translate_a/single MONO_IOMAP=all LANG=sv_SE.UTF-8 \
+HOME="$run/home" IXNOVO_SQL_DATA="$run/data" IXNOVO_TRANSLATOR_URL=http://127.0.0.1:5080/translate_a/single MONO_IOMAP=all LANG=sv_SE.UTF-8 FONTCONFIG_FILE="$root/fonts.conf" \
 	"${show[@]}" mono "$root/out/IXNOVO/IXNOVO.exe"

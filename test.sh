@@ -8,6 +8,8 @@ done
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 # The program prints through the CUPS server that a test starts on 127.0.0.1 (print-server.sh).
 export MONO_IOMAP=all CUPS_SERVER=127.0.0.1
+# The fonts of the program's designs (fonts.conf).
+export FONTCONFIG_FILE="$PWD/fonts.conf"
 # The tests reach only servers that they start on this machine: they run in a network namespace of their own,
 # where this machine's name resolves to the loopback address alone, with MariaDB for the web users database. The
 # program's registry and the database's files go to a fresh HOME.

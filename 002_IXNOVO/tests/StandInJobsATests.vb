@@ -12,7 +12,7 @@ Imports Xunit
 ''' list, the documents manager's grid on a data set's table, the transactions log's operation icons, the parts
 ''' list printout, a part clicked in the components manager and taken out of stock, a new part's number beside
 ''' its spin button, a part's label printed from the location clicked on the paper layout, and the engine report's
-''' figures. Each window is opened as its menu opens it.
+''' figures and bars. Each window is opened as its menu opens it.
 ''' </summary>
 <Collection("System")>
 Public Class StandInJobsATests
@@ -195,6 +195,10 @@ Public Class StandInJobsATests
             ' ... centred as their designer sets them, and each bar at its item's percent gone.
             Assert.All(pads, Sub(p) Assert.Equal(Drawing.ContentAlignment.TopCenter, CType(p.Controls.Find("lblActualRunHours", True).Single(), Label).TextAlign))
             Assert.Equal(pads.Select(Function(p) p.EngineReportItem.PercentGone), pads.Select(Function(p) p.Controls.Find("pbarPercentGone", True).OfType(Of ProgressBarControl).Single().Position))
+            ' The report places the pads 85 px apart, each over the one before: the first pad's bar, at its right edge, ends
+            ' before the second pad begins.
+            Dim firstBar As Control = pads(0).Controls.Find("pbarPercentGone", True).Single()
+            Assert.True(pads(0).Left + firstBar.Right <= pads(1).Left, $"bar ends at {pads(0).Left + firstBar.Right}, next pad at {pads(1).Left}")
         End Using
     End Sub
 
