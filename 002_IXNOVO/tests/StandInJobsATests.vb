@@ -73,12 +73,13 @@ Public Class StandInJobsATests
     Public Sub AutomationReportShowsTheComponentsRemarksAsText()
         Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
         Dim language As String = Db.Vessel.VesselStatus.DBLanguage
-        ' A component whose remarks the component dialog saved as rich text, with an automation job on it.
+        ' A component whose remarks the component dialog saved as rich text, with an automation job on it (the job
+        ' dialog asks for its automation code).
         Dim component As New clsMAComponent("311", New clsMAComponentList(cs, vcs, language, False, False, False).GetPredictedNewComponentNumber("311", cs), False, False, language, cs, vcs) With {
             .Remarks = "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 MAN B&W: check the \b sensor\b0.\par}"}
         component.ComponentNumber = component.ComponentNumberDefault
         Assert.Equal(1, component.UpdateNew())
-        Dim job As New clsMAJob(component, cs, vcs) With {.JobTitle = "Alarm test"}
+        Dim job As New clsMAJob(component, cs, vcs) With {.JobTitle = "Alarm test", .APNCode = "TA"}
         job.SetJobNumber("", "Automation", False)
         Assert.Equal(1, job.UpdateNew())
         OpenFrame("AUTOMA" & Db.Vessel.ItemStamp, "gridJobs")
