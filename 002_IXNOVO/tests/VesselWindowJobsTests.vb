@@ -240,6 +240,44 @@ Public Class VesselWindowJobsTests
     End Sub
 
     <Fact>
+    Public Sub ETSReportPreviewStaysInFrontAfterPrint()
+        ' Under the start's window manager, Reports > ETS report: Show report with the owner voyage numbers ticked and
+        ' empty, its message box answered, then unticked; in the preview Print... and OK, on the ship's printer.
+        Dim server As Integer = CInt(Db.StartServers("print-server.sh"))
+        Dim manager As Process = Db.StartWindowManager(), preview As Form = Nothing, active As Form = Nothing, printed As Boolean
+        Try
+            Using wizard As New dlgETSReport(Db.Vessel), user As New Timer With {.Interval = 1000}
+                Dim numbers As CheckEdit = wizard.Controls.Find("chkACOwnerVoyageNo", True).Single()
+                AddHandler user.Tick, Sub()
+                                          Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Print")
+                                          If dialog IsNot Nothing Then
+                                              CType(dialog.AcceptButton, Button).PerformClick()
+                                          ElseIf preview Is Nothing Then
+                                              numbers.Checked = Not numbers.Checked
+                                              CType(wizard.Controls.Find("cbtShowReport", True).Single(), SimpleButton).PerformClick()
+                                              preview = Application.OpenForms.Cast(Of Form).SingleOrDefault(Function(f) f.Text = "EU ETS summary report")
+                                          ElseIf Not printed Then
+                                              printed = True
+                                              preview.BeginInvoke(New MethodInvoker(AddressOf AllControls(preview).OfType(Of Button).Single(Function(b) b.Text = "Print...").PerformClick))
+                                          Else
+                                              ' A second after its print dialog the preview is the window with the focus.
+                                              user.Stop()
+                                              active = Form.ActiveForm
+                                              preview.Close()
+                                              wizard.Close()
+                                          End If
+                                      End Sub
+                user.Start()
+                wizard.ShowDialog()
+            End Using
+        Finally
+            manager.Kill()
+            Process.GetProcessById(server).Kill()
+        End Try
+        Assert.Same(preview, active)
+    End Sub
+
+    <Fact>
     Public Sub ElementFuelDeliveryIsEditedAndDeleted()
         ' A daily report with a port stay element and a fuel delivery, saved as the vessel window saves them.
         Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString)
