@@ -6,7 +6,7 @@ Imports Xunit
 
 ''' <summary>
 ''' Jobs that rest on the program's editors, grids, exports and message boxes: a drop-down opened by its button, the
-''' values of editors without a text box, a remote command picked by keyboard, a date editor's calendar, an edited grid cell saved,
+''' values of editors without a text box, a remote command picked by keyboard, a date editor's calendar and its days, an edited grid cell saved,
 ''' a report exported as a workbook and a letter typed at a message box.
 ''' </summary>
 <Collection("System")>
@@ -180,6 +180,28 @@ Public Class EditorsGridExportTests
             Dim calendar As MonthCalendar = CType(dropDown.Items(0), ToolStripControlHost).Control.Controls.OfType(Of MonthCalendar).Single()
             Assert.True(calendar.Parent.ClientRectangle.Contains(calendar.Bounds), calendar.Bounds.ToString() & " in " & calendar.Parent.ClientSize.ToString())
             initial.CancelPopup()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PortEUDateCalendarDrawsItsDays()
+        ' Opened as the ports manager opens a new port; the user ticks "EU port" and its "to date", and opens its calendar.
+        Using dialog As New dlgPortNewEdit(Db.System.VesselsConnectionString) With {.flagOpenMode = "New"}
+            dialog.Show()
+            Find(Of CheckEdit)(dialog, "chkEUPort").Checked = True
+            Find(Of CheckEdit)(dialog, "chkEUPortToDate").Checked = True
+            Dim euDate As DateEdit = Find(Of DateEdit)(dialog, "dtpEUPortToDate")
+            euDate.ShowPopup()
+            Dim dropDown As ToolStripDropDown = CType(GetType(PopupBaseEdit).GetField("dropDown", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(euDate), ToolStripDropDown)
+            Dim calendar As MonthCalendar = CType(dropDown.Items(0), ToolStripControlHost).Control.Controls.OfType(Of MonthCalendar).Single()
+            ' Below its title (two rows high), its weekday names and the line under them, its six rows draw the days' black figures.
+            Using picture As New Drawing.Bitmap(calendar.Width, calendar.Height)
+                calendar.DrawToBitmap(picture, New Drawing.Rectangle(Drawing.Point.Empty, calendar.Size))
+                Dim row As Integer = calendar.Font.Height
+                Dim figures As Integer = Enumerable.Range(3 * row + 1, 6 * row - 1).Sum(Function(y) Enumerable.Range(0, picture.Width).Count(Function(x) picture.GetPixel(x, y).GetBrightness() < 0.3F))
+                Assert.True(figures > 200, figures & " dark pixels in the days of a calendar in " & calendar.Font.ToString())
+            End Using
+            euDate.CancelPopup()
         End Using
     End Sub
 

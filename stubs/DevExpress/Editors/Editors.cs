@@ -796,9 +796,10 @@ namespace DevExpress.XtraEditors
         }
         protected override Control CreatePopupControl()
         {
-            // The drop-down's own font (the menu font) from the start, as the calendar grows with its font: measured at
-            // a smaller one it outgrew the panel once shown; at the editor's font Mono's calendar draws no days.
-            var panel = new Panel { BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, Font = SystemFonts.MenuFont };
+            // The drop-down's own font (AppearanceDropDown's) from the start, as the calendar grows with its font:
+            // measured at another one it outgrew the panel once shown. Mono's calendar makes each row of days as tall as
+            // its font's Height and leaves out a day whose line is taller: at the menu font (11 pt) it drew no days.
+            var panel = new Panel { BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, Font = Properties.AppearanceDropDown.Font };
             calendar = new MonthCalendar { MaxSelectionCount = 1, Location = new Point(0, 0) };
             var min = Properties.MinValue; var max = Properties.MaxValue;
             if (min > calendar.MinDate && min < calendar.MaxDate) calendar.MinDate = min.Date;
