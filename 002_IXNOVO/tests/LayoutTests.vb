@@ -41,6 +41,23 @@ Public Class LayoutTests
     End Sub
 
     <Fact>
+    Public Sub DocumentLocationInchargedButtonDrawsItsArrow()
+        ' Opened as the document locations manager opens a new location.
+        Using dialog As New dlgDocumentsLocationNewEdit With {.flagOpenMode = "New"}
+            dialog.DocumentLocationEdited.Load("")
+            dialog.Show()
+            ' The button of the Incharged list, scaled with the dialog, draws its arrow inside its border.
+            Dim arrow As Button = dialog.Controls.Find("cmbDLIncharged", True).Single().Controls.OfType(Of Panel).SelectMany(Function(p) p.Controls.OfType(Of Button)).Single()
+            Using picture As New Drawing.Bitmap(arrow.Width, arrow.Height)
+                arrow.DrawToBitmap(picture, New Drawing.Rectangle(Drawing.Point.Empty, arrow.Size))
+                Dim inside As New Drawing.Rectangle(2, 2, arrow.Width - 4, arrow.Height - 4)
+                Dim drawn As Boolean = Enumerable.Range(0, inside.Width * inside.Height).Any(Function(i) picture.GetPixel(inside.X + i Mod inside.Width, inside.Y + i \ inside.Width).GetBrightness() < 0.3F)
+                Assert.True(drawn, arrow.Text & " not drawn in a button of " & arrow.Size.ToString())
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SidePanelEventTileLaysOutWithoutALoop()
         ' An event of the main window's side panel, its tile made as ShowEvents makes it.
         Dim tile As New ctrlEventControl(New clsInfoPanelEvent With {.EventName = "Report to confirm", .EventTitle = "Report to confirm",
