@@ -57,6 +57,8 @@ namespace DevExpress.XtraEditors
         public bool CloseBox { get; set; } = true;
         public FormShowMode ShowMode { get; set; }
         public bool IsMdiChildMaximized { get { return IsMdiChild && WindowState == FormWindowState.Maximized; } }
+        /// <summary>The form's minimum size scales with it, its border and caption as they are (see XtraLayoutPanelBase).</summary>
+        protected override void ScaleControl(SizeF factor, BoundsSpecified specified) { MinimumSize = DevExpress.Utils.Layout.XtraLayoutPanelBase.ScaledMinimum(this, factor); base.ScaleControl(factor, specified); }
 
         /// <summary>The mouse wheel turned over a control of an XtraForm goes to that control, not to the focused one, as
         /// DevExpress's WindowsFormsSettings.SmartMouseWheelProcessing (true by default) has it; Mono gives it to the focused

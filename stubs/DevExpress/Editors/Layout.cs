@@ -60,6 +60,14 @@ namespace DevExpress.Utils.Layout
         public bool ShowGrid { get; set; }
         public void BeginInit() { }
         public virtual void EndInit() { PerformLayout(); }
+        /// <summary>Windows Forms scales a control's minimum size with the control, all but its border; Mono's scaling leaves it
+        /// as designed.</summary>
+        protected override void ScaleControl(SizeF factor, BoundsSpecified specified) { MinimumSize = ScaledMinimum(this, factor); base.ScaleControl(factor, specified); }
+        internal static Size ScaledMinimum(Control control, SizeF factor)
+        {
+            Size min = control.MinimumSize, frame = control.Size - control.ClientSize;
+            return min.IsEmpty ? min : Size.Round(new SizeF((min.Width - frame.Width) * factor.Width, (min.Height - frame.Height) * factor.Height)) + frame;
+        }
         /// <summary>The panel lays out its children itself, in place of docking.</summary>
         class Engine : System.Windows.Forms.Layout.LayoutEngine
         {
