@@ -3,8 +3,8 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
-''' a new vessel database, a job made from a layout, task group numbers, the options' saved default currency, a task saved,
-''' reopened and reported, its printout.</summary>
+''' a new vessel database, a job made from a layout, a job's report dialog laid out whole, task group numbers, the options'
+''' saved default currency, a task saved, reopened and reported, its printout.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -133,6 +133,25 @@ Public Class ManagerFaultsTests
             title.SelectedIndex = title.Properties.Items.IndexOf(layout.LayoutTitle)
             Assert.Equal({layout.LayoutCodeName, "Inspection", "D", "5"}, {dialog.JobEdited.LayoutNumber,
                 CType(dialog.Controls.Find("cmbJobType", True).Single(), ComboBoxEdit).Text, dialog.JobEdited.DueWindowType, dialog.JobEdited.DueWindowValue.ToString()})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub JobReportDialogShowsItsReportGroupWhole()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        ' The components manager's Unplanned job report on a component.
+        Assert.True(Db.System.ManageFrame("Open", "JREPDLG" & Db.Vessel.ItemStamp, 1, "New"))
+        Dim component As New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage)
+        Using dialog As New dlgJobReportNewEdit(component, Db.Vessel, "New", "ComponentsManager")
+            dialog.Show()
+            ' The title's button and the boxes right of the Report group end left of the advanced report panel beside it.
+            Dim panel As Control = dialog.Controls.Find("gboxAdvancedReportEdit", True).Single()
+            Dim panelLeft As Integer = dialog.PointToClient(panel.PointToScreen(Drawing.Point.Empty)).X
+            For Each name As String In {"cbtChangeComponent", "txtDescription", "txtlblReportedBy"}
+                Dim field As Control = dialog.Controls.Find(name, True).Single()
+                Dim right As Integer = dialog.PointToClient(field.PointToScreen(New Drawing.Point(field.Width, 0))).X
+                Assert.True(right <= panelLeft AndAlso right <= dialog.ClientSize.Width, name & " ends at " & right & ", the panel starts at " & panelLeft)
+            Next
         End Using
     End Sub
 
