@@ -5,8 +5,8 @@ Imports Xunit
 
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery picked, one edited and deleted in an element, the operating report printed
-''' from its preview, the MRV logs exported and the ETS report's emission rows and its preview in front; and the
-''' automation list printed from its preview with its lines whole.</summary>
+''' from its preview, the MRV logs exported and the ETS report's emission rows, its preview in front and exported whole;
+''' and the automation list printed from its preview with its lines whole.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -275,6 +275,32 @@ Public Class VesselWindowJobsTests
             Process.GetProcessById(server).Kill()
         End Try
         Assert.Same(preview, active)
+    End Sub
+
+    <Fact>
+    Public Sub ETSReportIsExportedToPdfWhole()
+        ' Reports > ETS report, Show report, and in its preview Export... to a PDF file; the report's table lines are longer
+        ' than a line of the page.
+        Dim pdf As String = Path.Combine(Db.Folder, "Export", "ETS report.pdf"), shown As String
+        Using wizard As New dlgETSReport(Db.Vessel), timer As New Timer With {.Interval = 100}
+            wizard.Show()
+            CType(wizard.Controls.Find("cbtShowReport", True).Single(), SimpleButton).PerformClick()
+            Dim preview As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "EU ETS summary report")
+            shown = AllControls(preview).OfType(Of TextBox).Single().Text
+            AddHandler timer.Tick, Sub()
+                                       For Each form As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = "Save As").ToArray()
+                                           AllControls(form).OfType(Of ComboBox).Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = pdf
+                                           CType(form.AcceptButton, Button).PerformClick()
+                                       Next
+                                   End Sub
+            timer.Start()
+            AllControls(preview).OfType(Of Button).Single(Function(b) b.Text = "Export...").PerformClick()
+            preview.Close()
+        End Using
+        ' Read back as text on its pages (CUPS's own pdftotext), it holds every character that the preview shows.
+        Dim read As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim solid = Function(text As String) String.Concat(text.Where(Function(c) Not Char.IsWhiteSpace(c)))
+        Assert.Equal(solid(shown), solid(read.StandardOutput.ReadToEnd()))
     End Sub
 
     <Fact>
