@@ -406,22 +406,23 @@ Partial Public Class frmZALVINIA
             ' connection unavailable; ZALVINIA.IsInternetConnection is updated together with the status
             ' icon.
             pingResult = My.Computer.Network.Ping("www.microsoft.com")
-
-            If pingResult = True Then
-                itmInternetConnection.Image = My.Resources.InterBlueEna_16
-                itmInternetConnection.ToolTipText = "Network connection - available"
-                ZALVINIA.IsInternetConnection = True
-            Else
-                itmInternetConnection.Image = My.Resources.InterBlueDis_16
-                itmInternetConnection.ToolTipText = "Network connection - not available"
-                ZALVINIA.IsInternetConnection = False
-            End If
-
         Catch ex As Exception
-            itmInternetConnection.Image = My.Resources.InterBlueDis_16
-            itmInternetConnection.ToolTipText = "Network connection - not available"
-            ZALVINIA.IsInternetConnection = False
+            pingResult = False
         End Try
+
+        ' The check runs on its worker's thread, the status item is set on the window's: Mono lays the status strip out
+        ' on the thread that sets an item's image, while the window's thread paints it.
+        Invoke(Sub()
+                   If pingResult = True Then
+                       itmInternetConnection.Image = My.Resources.InterBlueEna_16
+                       itmInternetConnection.ToolTipText = "Network connection - available"
+                       ZALVINIA.IsInternetConnection = True
+                   Else
+                       itmInternetConnection.Image = My.Resources.InterBlueDis_16
+                       itmInternetConnection.ToolTipText = "Network connection - not available"
+                       ZALVINIA.IsInternetConnection = False
+                   End If
+               End Sub)
 
         ' ################################# End
 
@@ -435,19 +436,20 @@ Partial Public Class frmZALVINIA
             ' Unlike the internet check, this one updates only the status label and sets no flag
             ' in ZALVINIA.
             pingResult = funTestInternalConnectionMSSQL(ZALVINIA.MsSQLServer, ZALVINIA.MsSQLLogin, ZALVINIA.MsSQLPassword, "", True) <> ""
-
-            If pingResult = True Then
-                itmServerConnection.Image = My.Resources.NetBlueEna_16
-                itmServerConnection.ToolTipText = "Server connection - available"
-            Else
-                itmServerConnection.Image = My.Resources.NetBlueDis_16
-                itmServerConnection.ToolTipText = "Server connection - not available"
-            End If
-
         Catch ex As Exception
-            itmServerConnection.Image = My.Resources.NetBlueDis_16
-            itmServerConnection.ToolTipText = "Server connection - not available"
+            pingResult = False
         End Try
+
+        ' Set on the window's thread, as the internet check sets its item.
+        Invoke(Sub()
+                   If pingResult = True Then
+                       itmServerConnection.Image = My.Resources.NetBlueEna_16
+                       itmServerConnection.ToolTipText = "Server connection - available"
+                   Else
+                       itmServerConnection.Image = My.Resources.NetBlueDis_16
+                       itmServerConnection.ToolTipText = "Server connection - not available"
+                   End If
+               End Sub)
 
         ' ################################# End
     End Sub

@@ -4,7 +4,8 @@ Imports Xunit
 
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
 ''' a new vessel database, a job made from a layout, a job's report dialog laid out whole, task group numbers, the options'
-''' saved default currency, a task saved, reopened and reported, its printout.</summary>
+''' saved default currency, a task saved, reopened and reported, its printout, the main window's status bar set by its
+''' server check.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -239,6 +240,31 @@ Public Class ManagerFaultsTests
         ' The banner's own visibility: Visible also asks the main window, which shows after the login.
         Dim banner As Control = main.Controls.Find("memoMonit", True).Single()
         Assert.False(CBool(GetType(Control).GetField("is_visible", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(banner)))
+    End Sub
+
+    <Fact>
+    Public Sub ServerCheckSetsTheStatusBarOnTheWindowsThread()
+        ' The main window's server connection worker, as its timer starts it every 30 s once the window is made, with the
+        ' window's status strip shown (here in a window of its own, put back after): the strip is redrawn for the item's
+        ' new image on the window's thread alone, not on the worker's while the window paints it.
+        Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
+            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim main As frmZALVINIA = CType(forms.frmZALVINIA, frmZALVINIA), handle As IntPtr = main.Handle, threads As New List(Of Integer)
+        Dim strip As StatusStrip = main.Controls.Find("sbarStatus", True).Single()
+        Dim worker As Global.System.ComponentModel.BackgroundWorker = GetType(frmZALVINIA).GetProperty("backwServerConnection", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main)
+        AddHandler strip.Invalidated, Sub() threads.Add(Threading.Thread.CurrentThread.ManagedThreadId)
+        Using window As New Form With {.ClientSize = strip.Size}
+            window.Controls.Add(strip)
+            window.Show()
+            worker.RunWorkerAsync()
+            Assert.True(Threading.SpinWait.SpinUntil(Function()
+                                                         Application.DoEvents()
+                                                         Return Not worker.IsBusy
+                                                     End Function, 10000))
+            main.Controls.Add(strip)
+        End Using
+        Assert.StartsWith("Server connection - ", strip.Items("itmServerConnection").ToolTipText)
+        Assert.All(threads, Sub(thread) Assert.Equal(Threading.Thread.CurrentThread.ManagedThreadId, thread))
     End Sub
 
     <Fact>
