@@ -878,6 +878,10 @@ Public Class frmPrintPreview
     ''' </summary>
     Private Sub tsbtnPrint_Click(sender As Object, e As EventArgs) Handles tsbtnPrint.Click
         Dim PrintDialog1 As New PrintDialog()
+        ' The preview keeps its own print controller on the document it shows, which would draw the print into the
+        ' preview again: the document is printed through a standard controller and hands the preview's back after.
+        Dim PreviewController As Printing.PrintController = prevPreview.Document.PrintController
+        prevPreview.Document.PrintController = New Printing.StandardPrintController()
         flgPrinting = True
 
         Select Case flgCaller
@@ -965,6 +969,7 @@ Public Class frmPrintPreview
                 End If
         End Select
         flgPrinting = False
+        prevPreview.Document.PrintController = PreviewController
     End Sub
     Private Sub tsbtn1c_Click(sender As Object, e As EventArgs) Handles tsbtn1c.Click
         prevPreview.Columns = 1
