@@ -166,6 +166,9 @@ Public Class frmPrintPreview
         ' same x.
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top
+        ' Mono's printer draws lines in this unit, 1/100 inch, but lays text out in points taken as 96-dpi pixels: a
+        ' print run draws in points scaled to 1/100 inch, so its text stands inside the margins as the preview shows it.
+        If flgPrinting Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New System.Drawing.Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
 
 
         ' Pages are counted only for preview renderings. During a print run flgPrinting is True,
@@ -576,6 +579,8 @@ Public Class frmPrintPreview
 
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top
+        ' A print run draws in points scaled to 1/100 inch, as the task sheet does.
+        If flgPrinting Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New System.Drawing.Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
 
 
         If Not flgPrinting Then
@@ -704,6 +709,8 @@ Public Class frmPrintPreview
 
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top
+        ' A print run draws in points scaled to 1/100 inch, as the task sheet does.
+        If flgPrinting Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New System.Drawing.Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
 
         If Not flgPrinting Then
             intPageNumber += 1
