@@ -5,7 +5,7 @@ Imports Xunit
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
 ''' a new vessel database, a job made from a layout, a job's report dialog laid out whole, task group numbers, the options'
 ''' saved default currency, a task saved, reopened and reported, its printout, the main window's status bar set by its
-''' server check.</summary>
+''' server check; a user's and the new events' printouts printed from their preview.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -399,5 +399,79 @@ Public Class ManagerFaultsTests
             manager.Kill()
         End Try
         Assert.Same(printout, active)
+    End Sub
+
+    ''' <summary>Runs the job, which opens the program's print preview, then the preview's Print, the print dialog answered
+    ''' with OK on the printer of print-server.sh, and closes the preview. What the printed PDF holds, read as text by
+    ''' CUPS-PDF's own Ghostscript, without white space.</summary>
+    Private Function PrintedFromPreview(job As Action) As String
+        Dim server As Integer = CInt(Db.StartServers("print-server.sh"))
+        Dim printed As String = IO.Path.Combine(Db.Folder, "print"), start As Date = Date.Now, pdf As String = Nothing, clicked As Boolean
+        Try
+            Using timer As New Timer With {.Interval = 200}
+                AddHandler timer.Tick, Sub()
+                                           Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Print")
+                                           Dim preview As frmPrintPreview = Application.OpenForms.OfType(Of frmPrintPreview).FirstOrDefault()
+                                           If dialog IsNot Nothing Then
+                                               CType(dialog.AcceptButton, Button).PerformClick()
+                                           ElseIf preview IsNot Nothing AndAlso Not clicked Then
+                                               clicked = True
+                                               ' Clicked after this tick, so that the timer answers the print dialog that it opens.
+                                               Dim print As ToolStripItem = CType(preview.Controls.Find("tsPrintMenu", True).Single(), ToolStrip).Items("tsbtnPrint")
+                                               preview.BeginInvoke(New MethodInvoker(AddressOf print.PerformClick))
+                                           ElseIf preview IsNot Nothing Then
+                                               preview.Close()
+                                           End If
+                                       End Sub
+                timer.Start()
+                Assert.Empty(Faults(job))
+            End Using
+            Assert.True(Threading.SpinWait.SpinUntil(Function()
+                                                         pdf = IO.Directory.GetFiles(printed, "*.pdf").FirstOrDefault(Function(f) IO.File.GetLastWriteTime(f) >= start)
+                                                         Return pdf IsNot Nothing AndAlso IO.File.ReadAllText(pdf).TrimEnd().EndsWith("%%EOF")
+                                                     End Function, 30000))
+        Finally
+            Process.GetProcessById(server).Kill()
+        End Try
+        Dim gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & pdf & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return String.Concat(gs.StandardOutput.ReadToEnd().Where(Function(c) Not Char.IsWhiteSpace(c)))
+    End Function
+
+    <Fact>
+    Public Sub UserPrintoutReachesThePrinterWhole()
+        ' General > Users, the master's Edit, Print, and Print in its preview.
+        Using dialog As New dlgUserNewEdit("Edit", "U0001", Db.System.VoyagerdataConnectionString)
+            dialog.Show()
+            Dim print As SimpleButton = dialog.Controls.Find("cbtPrint", True).Single()
+            Dim printed As String = PrintedFromPreview(AddressOf print.PerformClick)
+            ' The date at the right margin, the longest line and the last one, each whole.
+            For Each line As String In {Date.Today.ToShortDateString(), "Note: VOYAGER users are defined by system administrators. New defined users are not activated",
+                                        "6. Succesfully loaded user can login to VOYAGER system."}
+                Assert.Contains(line.Replace(" ", ""), printed)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewEventsPrintoutReachesThePrinterWhole()
+        ' Two events of the main window's side panel, the first one's tile, its Print, and Print in its preview.
+        Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
+            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim main As frmZALVINIA = CType(forms.frmZALVINIA, frmZALVINIA)
+        main.EventsSideList.Clear()
+        For Each description As String In {"Safety Management Certificate issued by the flag state administration for the Training Vessel, version 02",
+                                           "International Oil Pollution Prevention Certificate renewed after the annual survey at the yard"}
+            main.EventsSideList.Add(New clsInfoPanelEvent With {.EventName = "New work order", .EventDescription = description, .VesselName = Db.Vessel.VesselName, .VesselIMONo = Db.Vessel.VesselIMONo})
+        Next
+        Try
+            Dim print As SimpleButton = New ctrlEventControl(main.EventsSideList(0)).Controls.Find("cbtPrintEvents", True).Single()
+            Dim printed As String = PrintedFromPreview(AddressOf print.PerformClick)
+            ' Each event's row whole: its vessel, name and date, and its description wrapped in the last column.
+            For Each listed As clsInfoPanelEvent In main.EventsSideList
+                Assert.Contains((listed.VesselName & listed.EventName & listed.TimeStamp.ToShortDateString() & listed.EventDescription).Replace(" ", ""), printed)
+            Next
+        Finally
+            main.EventsSideList.Clear()
+        End Try
     End Sub
 End Class
