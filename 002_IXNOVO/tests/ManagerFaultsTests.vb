@@ -246,7 +246,8 @@ Public Class ManagerFaultsTests
     Public Sub ServerCheckSetsTheStatusBarOnTheWindowsThread()
         ' The main window's server connection worker, as its timer starts it every 30 s once the window is made, with the
         ' window's status strip shown (here in a window of its own, put back after): the strip is redrawn for the item's
-        ' new image on the window's thread alone, not on the worker's while the window paints it.
+        ' new image on the window's thread alone, not on the worker's while the window paints it, and the item finds the
+        ' server, whose login the check opens without naming a database.
         Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
             GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
         Dim main As frmZALVINIA = CType(forms.frmZALVINIA, frmZALVINIA), handle As IntPtr = main.Handle, threads As New List(Of Integer)
@@ -263,7 +264,7 @@ Public Class ManagerFaultsTests
                                                      End Function, 10000))
             main.Controls.Add(strip)
         End Using
-        Assert.StartsWith("Server connection - ", strip.Items("itmServerConnection").ToolTipText)
+        Assert.Equal("Server connection - available", strip.Items("itmServerConnection").ToolTipText)
         Assert.All(threads, Sub(thread) Assert.Equal(Threading.Thread.CurrentThread.ManagedThreadId, thread))
     End Sub
 

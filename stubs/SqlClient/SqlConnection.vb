@@ -64,7 +64,8 @@ Namespace Global.System.Data.SqlClient
                 Throw New InvalidOperationException("The connection was not closed. The connection's current state is open.")
             End If
             Dim file As String = DatabaseFile(Database)
-            If Not IO.File.Exists(file) Then
+            ' The server's own database, master, which a connection naming no database opens, is always there.
+            If Not IO.File.Exists(file) AndAlso Database <> "master" Then
                 Throw New SqlException("Cannot open database """ & Database & """ requested by the login. The login failed.", 4060)
             End If
             Inner = OpenFile(file)
