@@ -144,6 +144,15 @@ Public Class frmPrintPreview
 
     End Sub
     '================================================================================================================================================================================================
+
+    ''' <summary>
+    ''' Mono's printer draws lines in 1/100 inch, the page's unit, but lays text out in points taken as 96-dpi pixels: a
+    ''' print run draws in points scaled to 1/100 inch, so that its text stands inside the margins as the preview shows it.
+    ''' </summary>
+    Private Shared Sub DrawInHundredthsOfAnInch(g As Graphics)
+        g.PageUnit = GraphicsUnit.Point
+        g.Transform = New System.Drawing.Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+    End Sub
     Private Sub PrintDocTaskNewEdit_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) _
     Handles PrintDocTaskNewEdit.PrintPage
         'Notes - A4 paper = 210 x 297 mm
@@ -166,9 +175,7 @@ Public Class frmPrintPreview
         ' same x.
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top
-        ' Mono's printer draws lines in this unit, 1/100 inch, but lays text out in points taken as 96-dpi pixels: a
-        ' print run draws in points scaled to 1/100 inch, so its text stands inside the margins as the preview shows it.
-        If flgPrinting Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New System.Drawing.Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        If flgPrinting Then DrawInHundredthsOfAnInch(e.Graphics)
 
 
         ' Pages are counted only for preview renderings. During a print run flgPrinting is True,
@@ -579,8 +586,7 @@ Public Class frmPrintPreview
 
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top
-        ' A print run draws in points scaled to 1/100 inch, as the task sheet does.
-        If flgPrinting Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New System.Drawing.Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        If flgPrinting Then DrawInHundredthsOfAnInch(e.Graphics)
 
 
         If Not flgPrinting Then
@@ -709,8 +715,7 @@ Public Class frmPrintPreview
 
         Dim leftMargin As Single = e.MarginBounds.Left
         Dim topMargin As Single = e.MarginBounds.Top
-        ' A print run draws in points scaled to 1/100 inch, as the task sheet does.
-        If flgPrinting Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.Transform = New System.Drawing.Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        If flgPrinting Then DrawInHundredthsOfAnInch(e.Graphics)
 
         If Not flgPrinting Then
             intPageNumber += 1
