@@ -108,9 +108,7 @@ Public Class FtpTests
             Process.Start(New ProcessStartInfo("ln", "-sfn ""../C:\_vversion.txt"" C:/_vversion.txt") With {.UseShellExecute = False}).WaitForExit()
             ' The check that the main form makes at the start and from Help, Check for updates, against the program's version
             ' 10.1, the one that it upgrades the databases to.
-            Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
-                GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-            Dim main As frmZALVINIA = CType(forms.frmZALVINIA, frmZALVINIA)
+            Dim main As frmZALVINIA = TestDatabases.Main
             IO.File.WriteAllLines(versionFile, {"10", "2"})
             Xunit.Assert.True(main.IsInNewVersionAvailable())
             IO.File.WriteAllLines(versionFile, {"10", "1"})

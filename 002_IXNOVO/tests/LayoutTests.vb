@@ -86,9 +86,7 @@ Public Class LayoutTests
     <Fact>
     Public Sub SidePanelScrollsToItsLastEvent()
         ' Six events listed by the main window's side panel, which is shown here in a window of its own and put back after.
-        Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
-            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Dim main As frmZALVINIA = CType(forms.frmZALVINIA, frmZALVINIA)
+        Dim main As frmZALVINIA = TestDatabases.Main
         Dim side As Control = main.Controls.Find("sidepanEvents", True).Single()
         Dim list As ScrollableControl = CType(side.Controls.Find("stpanEvents", True).Single(), ScrollableControl)
         main.EventsSideList.Clear()

@@ -232,9 +232,7 @@ Public Class ManagerFaultsTests
     <Fact>
     Public Sub SidePanelShowsNoOrdersBannerWithoutOrders()
         ' The main window's events timer loads the events and fills its side panel; no order waits for approval.
-        Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
-            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Dim main As frmZALVINIA = CType(forms.frmZALVINIA, frmZALVINIA)
+        Dim main As frmZALVINIA = TestDatabases.Main
         main.GetEvents()
         main.ShowEvents()
         ' The banner's own visibility: Visible also asks the main window, which shows after the login.
@@ -248,9 +246,7 @@ Public Class ManagerFaultsTests
         ' window's status strip shown (here in a window of its own, put back after): the strip is redrawn for the item's
         ' new image on the window's thread alone, not on the worker's while the window paints it, and the item finds the
         ' server, whose login the check opens without naming a database.
-        Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
-            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Dim main As frmZALVINIA = CType(forms.frmZALVINIA, frmZALVINIA), handle As IntPtr = main.Handle, threads As New List(Of Integer)
+        Dim main As frmZALVINIA = TestDatabases.Main, handle As IntPtr = main.Handle, threads As New List(Of Integer)
         Dim strip As StatusStrip = main.Controls.Find("sbarStatus", True).Single()
         Dim worker As Global.System.ComponentModel.BackgroundWorker = GetType(frmZALVINIA).GetProperty("backwServerConnection", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main)
         AddHandler strip.Invalidated, Sub() threads.Add(Threading.Thread.CurrentThread.ManagedThreadId)
@@ -403,39 +399,30 @@ Public Class ManagerFaultsTests
     End Sub
 
     ''' <summary>Runs the job, which opens the program's print preview, then the preview's Print, the print dialog answered
-    ''' with OK on the printer of print-server.sh, and closes the preview. What the printed PDF holds, read as text by
-    ''' CUPS-PDF's own Ghostscript, without white space.</summary>
+    ''' with OK on the printer of print-server.sh, and closes the preview. What the printed PDF holds, without white
+    ''' space.</summary>
     Private Function PrintedFromPreview(job As Action) As String
-        Dim server As Integer = CInt(Db.StartServers("print-server.sh"))
-        Dim printed As String = IO.Path.Combine(Db.Folder, "print"), start As Date = Date.Now, pdf As String = Nothing, clicked As Boolean
-        Try
-            Using timer As New Timer With {.Interval = 200}
-                AddHandler timer.Tick, Sub()
-                                           Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Print")
-                                           Dim preview As frmPrintPreview = Application.OpenForms.OfType(Of frmPrintPreview).FirstOrDefault()
-                                           If dialog IsNot Nothing Then
-                                               CType(dialog.AcceptButton, Button).PerformClick()
-                                           ElseIf preview IsNot Nothing AndAlso Not clicked Then
-                                               clicked = True
-                                               ' Clicked after this tick, so that the timer answers the print dialog that it opens.
-                                               Dim print As ToolStripItem = CType(preview.Controls.Find("tsPrintMenu", True).Single(), ToolStrip).Items("tsbtnPrint")
-                                               preview.BeginInvoke(New MethodInvoker(AddressOf print.PerformClick))
-                                           ElseIf preview IsNot Nothing Then
-                                               preview.Close()
-                                           End If
-                                       End Sub
-                timer.Start()
-                Assert.Empty(Faults(job))
-            End Using
-            Assert.True(Threading.SpinWait.SpinUntil(Function()
-                                                         pdf = IO.Directory.GetFiles(printed, "*.pdf").FirstOrDefault(Function(f) IO.File.GetLastWriteTime(f) >= start)
-                                                         Return pdf IsNot Nothing AndAlso IO.File.ReadAllText(pdf).TrimEnd().EndsWith("%%EOF")
-                                                     End Function, 30000))
-        Finally
-            Process.GetProcessById(server).Kill()
-        End Try
-        Dim gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & pdf & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Return String.Concat(gs.StandardOutput.ReadToEnd().Where(Function(c) Not Char.IsWhiteSpace(c)))
+        Dim clicked As Boolean
+        Return Db.PrintedText(Sub()
+                                  Using timer As New Timer With {.Interval = 200}
+                                      AddHandler timer.Tick, Sub()
+                                                                 Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Print")
+                                                                 Dim preview As frmPrintPreview = Application.OpenForms.OfType(Of frmPrintPreview).FirstOrDefault()
+                                                                 If dialog IsNot Nothing Then
+                                                                     CType(dialog.AcceptButton, Button).PerformClick()
+                                                                 ElseIf preview IsNot Nothing AndAlso Not clicked Then
+                                                                     clicked = True
+                                                                     ' Clicked after this tick, so that the timer answers the print dialog that it opens.
+                                                                     Dim print As ToolStripItem = CType(preview.Controls.Find("tsPrintMenu", True).Single(), ToolStrip).Items("tsbtnPrint")
+                                                                     preview.BeginInvoke(New MethodInvoker(AddressOf print.PerformClick))
+                                                                 ElseIf preview IsNot Nothing Then
+                                                                     preview.Close()
+                                                                 End If
+                                                             End Sub
+                                      timer.Start()
+                                      Assert.Empty(Faults(job))
+                                  End Using
+                              End Sub)
     End Function
 
     <Fact>
@@ -456,9 +443,7 @@ Public Class ManagerFaultsTests
     <Fact>
     Public Sub NewEventsPrintoutReachesThePrinterWhole()
         ' Two events of the main window's side panel, the first one's tile, its Print, and Print in its preview.
-        Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
-            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Dim main As frmZALVINIA = CType(forms.frmZALVINIA, frmZALVINIA)
+        Dim main As frmZALVINIA = TestDatabases.Main
         main.EventsSideList.Clear()
         For Each description As String In {"Safety Management Certificate issued by the flag state administration for the Training Vessel, version 02",
                                            "International Oil Pollution Prevention Certificate renewed after the annual survey at the yard"}

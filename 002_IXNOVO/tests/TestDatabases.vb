@@ -18,6 +18,15 @@ Public Class TestDatabases
     Public ReadOnly Folder As String
     Public ReadOnly System As clsZALVINIA
     Public ReadOnly Vessel As clsVessel
+    ''' <summary>The main form's default instance (My.Forms, inside the program), whose system every class of the program
+    ''' uses.</summary>
+    Public Shared ReadOnly Property Main As frmZALVINIA
+        Get
+            Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
+                GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+            Return CType(forms.frmZALVINIA, frmZALVINIA)
+        End Get
+    End Property
     ''' <summary>True while a test answers the program's message boxes itself.</summary>
     Public Shared KeepMessageBoxes As Boolean
 
@@ -51,10 +60,7 @@ Public Class TestDatabases
         With Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerMySQL")
             .SetValue("ServerName", "127.0.0.1") : .SetValue("Login", "ixnovo") : .SetValue("Password", "ixnovo") : .SetValue("Users", "vousers")
         End With
-        ' The main form's default instance (My.Forms, inside the program), whose system every class of the program uses.
-        Dim forms As Object = GetType(frmZALVINIA).Assembly.GetType("IXNOVO.My.MyProject").
-            GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        System = CType(forms.frmZALVINIA, frmZALVINIA).ZALVINIA
+        System = Main.ZALVINIA
         Vessel = System.Vessels("V0001")
     End Sub
 
@@ -106,6 +112,25 @@ Public Class TestDatabases
         Loop
         Dim start As New ProcessStartInfo("bash", """" & Path.Combine(repository, script) & """ """ & Folder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Return Process.Start(start).StandardOutput.ReadToEnd()
+    End Function
+
+    ''' <summary>Runs the job, which prints on the printer of print-server.sh, started for it; what the PDF that CUPS-PDF
+    ''' writes holds, read as text by CUPS-PDF's own Ghostscript, without white space.</summary>
+    Friend Function PrintedText(job As Action) As String
+        Dim server As Integer = CInt(StartServers("print-server.sh"))
+        Dim printed As String = Path.Combine(Folder, "print"), start As Date = Date.Now, pdf As String = Nothing
+        Try
+            job()
+            ' A restarted server numbers its jobs afresh: the PDF may bear an earlier job's name.
+            Assert.True(Threading.SpinWait.SpinUntil(Function()
+                                                         pdf = Directory.GetFiles(printed, "*.pdf").FirstOrDefault(Function(f) File.GetLastWriteTime(f) >= start)
+                                                         Return pdf IsNot Nothing AndAlso File.ReadAllText(pdf).TrimEnd().EndsWith("%%EOF")
+                                                     End Function, 30000))
+        Finally
+            Process.GetProcessById(server).Kill()
+        End Try
+        Dim gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & pdf & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return String.Concat(gs.StandardOutput.ReadToEnd().Where(Function(c) Not Char.IsWhiteSpace(c)))
     End Function
 
     ''' <summary>Starts the start's window manager (openbox) on the tests' screen, as the start command starts it, and waits

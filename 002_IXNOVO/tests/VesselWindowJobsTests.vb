@@ -98,33 +98,23 @@ Public Class VesselWindowJobsTests
         ' Components manager > Reports > Automation report, Print automation list for filt. jobs, and in its preview Print...
         ' answered with OK, on the printer of print-server.sh. The list's header line (91 characters) is longer than a line
         ' of the page.
-        Dim server As Integer = CInt(Db.StartServers("print-server.sh"))
-        Dim printed As String = Path.Combine(Db.Folder, "print"), start As Date = Date.Now, shown As String, pdf As String = Nothing
-        Try
-            Db.System.ManageFrame("Open", "AUTOMA" & Db.Vessel.ItemStamp, 1, "View")
-            Db.System.Frames("AUTOMA" & Db.Vessel.ItemStamp).ItemSelectedKeys("gridJobs") = New clsItemSelectedKey("gridJobs", "", False)
-            Using report As New frmAutomationReport(Db.Vessel), timer As New Timer With {.Interval = 100}
-                report.Show()
-                CType(report.Controls.Find("cbtPrintReport", True).Single(), SimpleButton).PerformClick()
-                Dim preview As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "Automation report")
-                shown = AllControls(preview).OfType(Of TextBox).Single().Text
-                AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = "Print").ToList().ForEach(Sub(f) CType(f.AcceptButton, Button).PerformClick())
-                timer.Start()
-                AllControls(preview).OfType(Of Button).Single(Function(b) b.Text = "Print...").PerformClick()
-                preview.Close()
-            End Using
-            ' The PDF that CUPS-PDF writes (a restarted server numbers its jobs afresh: it may bear an earlier job's name).
-            Assert.True(Threading.SpinWait.SpinUntil(Function()
-                                                         pdf = Directory.GetFiles(printed, "*.pdf").FirstOrDefault(Function(f) File.GetLastWriteTime(f) >= start)
-                                                         Return pdf IsNot Nothing AndAlso File.ReadAllText(pdf).TrimEnd().EndsWith("%%EOF")
-                                                     End Function, 30000))
-        Finally
-            Process.GetProcessById(server).Kill()
-        End Try
-        ' Read back as text by CUPS-PDF's own Ghostscript, it holds every character that the preview shows.
-        Dim gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & pdf & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim solid = Function(text As String) String.Concat(text.Where(Function(c) Not Char.IsWhiteSpace(c)))
-        Assert.Equal(solid(shown), solid(gs.StandardOutput.ReadToEnd()))
+        Dim shown As String = Nothing
+        Dim printed As String = Db.PrintedText(Sub()
+                                                   Db.System.ManageFrame("Open", "AUTOMA" & Db.Vessel.ItemStamp, 1, "View")
+                                                   Db.System.Frames("AUTOMA" & Db.Vessel.ItemStamp).ItemSelectedKeys("gridJobs") = New clsItemSelectedKey("gridJobs", "", False)
+                                                   Using report As New frmAutomationReport(Db.Vessel), timer As New Timer With {.Interval = 100}
+                                                       report.Show()
+                                                       CType(report.Controls.Find("cbtPrintReport", True).Single(), SimpleButton).PerformClick()
+                                                       Dim preview As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "Automation report")
+                                                       shown = AllControls(preview).OfType(Of TextBox).Single().Text
+                                                       AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = "Print").ToList().ForEach(Sub(f) CType(f.AcceptButton, Button).PerformClick())
+                                                       timer.Start()
+                                                       AllControls(preview).OfType(Of Button).Single(Function(b) b.Text = "Print...").PerformClick()
+                                                       preview.Close()
+                                                   End Using
+                                               End Sub)
+        ' Read back as text, it holds every character that the preview shows.
+        Assert.Equal(String.Concat(shown.Where(Function(c) Not Char.IsWhiteSpace(c))), printed)
     End Sub
 
     <Fact>
