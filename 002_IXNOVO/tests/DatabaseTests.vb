@@ -33,6 +33,27 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub OfficeNumbersTheAddressesOfAGroupOneAfterAnother()
+        ' The office numbers a group's addresses in the group's thousand (technical managers: 3000 to 3999) by the
+        ' highest number there, a text that SQL Server compares with the range's ends as a number.
+        Dim installation As String = Db.System.DBSystem
+        Db.System.DBSystem = "Office"
+        Try
+            For Each number As String In {"03001", "03002"}
+                ' As the address dialog makes a new address: its group picked, its number set, its fields typed, Update.
+                Dim address As New clsMAAddress(Db.Vessel.DatabaseConnectionString, True) With {.IsTechnicalManager = True}
+                address.SetAddressNumber()
+                Assert.Equal(number, address.VOYAddressNumber)
+                address.AddressTitle = "Technical manager " & number
+                address.AddressLine = "Gdynia"
+                Assert.Equal(1, address.UpdateNew(True, False, ""))
+            Next
+        Finally
+            Db.System.DBSystem = installation
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FailingStatementReachesTheCallerAsSqlException()
         ' The start stored the servers configuration under its fixed key; a second insert breaks the key.
         Dim configuration As New clsServersConfiguration With {.VesselsConnectionString = Db.System.VesselsConnectionString}

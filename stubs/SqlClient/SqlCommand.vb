@@ -1,6 +1,7 @@
 ' Stands in for System.Data.SqlClient.SqlCommand (SQL Server): runs the program's statement, translated where SQLite
 ' lacks what it uses, on the connection's SQLite database; BACKUP DATABASE ... TO DISK copies the database's file. A
 ' failing statement raises SqlException with the message.
+Imports System.Collections.Generic
 Imports System.Data.SqlTypes
 Imports System.IO
 Imports Mono.Data.Sqlite
@@ -87,9 +88,16 @@ Namespace Global.System.Data.SqlClient
 
         Private Function Bind(inner As SqliteConnection, statement As String) As SqliteCommand
             Dim cmd As New SqliteCommand(statement, inner)
+            Dim numbers As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
             For Each p As SqlParameter In Parameters
-                cmd.Parameters.Add(New SqliteParameter(p.ParameterName, ToSqlite(p.Value)))
+                Dim value As Object = ToSqlite(p.Value)
+                cmd.Parameters.Add(New SqliteParameter(p.ParameterName, value))
+                Select Case Type.GetTypeCode(value.GetType())
+                    Case TypeCode.SByte To TypeCode.UInt64 : numbers(p.ParameterName) = "INTEGER"
+                    Case TypeCode.Single, TypeCode.Double : numbers(p.ParameterName) = "REAL"
+                End Select
             Next
+            cmd.CommandText = SqlTranslator.TypeNumbers(statement, numbers)
             Return cmd
         End Function
 

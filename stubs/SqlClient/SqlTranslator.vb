@@ -1,7 +1,8 @@
 ' Part of the System.Data.SqlClient stand-in: turns the program's SQL Server statements into SQLite ones, translating
 ' only what SQLite lacks and the program's SQL uses: GETDATE(), DATEPART, 'True'/'False' for bit columns,
 ' DELETE without FROM, (MAX) type sizes, a 0 default of a date column, several columns in one ALTER TABLE ... ADD,
-' ALTER COLUMN (SQLite keeps no column types, so only the column's presence is checked).
+' ALTER COLUMN (SQLite keeps no column types, so only the column's presence is checked), number parameters compared
+' with a text column as numbers.
 Imports System.Collections.Generic
 Imports System.Linq
 Imports System.Text
@@ -20,6 +21,7 @@ Namespace Global.System.Data.SqlClient
         Private ReadOnly DateZero As New Regex("\b(datetime|smalldatetime|date)((?:\s+NOT)?\s+NULL)?\s+DEFAULT\s+'?0'?(?=\s*(,|\)|$))", Opt)
         Private ReadOnly AlterAdd As New Regex("^\s*ALTER\s+TABLE\s+(\S+)\s+ADD\s+(?!CONSTRAINT\b)(.*?)\s*;?\s*$", Opt)
         Private ReadOnly AlterColumn As New Regex("^\s*ALTER\s+TABLE\s+(\S+)\s+ALTER\s+COLUMN\s+(\S+)", Opt)
+        Private ReadOnly LiteralOrName As New Regex("'[^']*'|@\w+", Opt)
         Private ReadOnly NowExpr As New Regex("\(strftime\('%Y-%m-%d %H:%M:%f','now','localtime'\)\)")
         Friend ReadOnly Backup As New Regex("^\s*BACKUP\s+DATABASE\s+(@\w+|\[[^\]]+\]|\w+)\s+TO\s+DISK\s*=\s*(@\w+|'[^']*')", Opt)
 
@@ -44,6 +46,12 @@ Namespace Global.System.Data.SqlClient
                     Function(c) "ALTER TABLE " & m.Groups(1).Value & " ADD COLUMN " & NowExpr.Replace(c, stamp)).ToArray()
             End If
             Return {s}
+        End Function
+
+        ''' <summary>The statement with each number parameter cast to its SQLite type (INTEGER or REAL), whose affinity
+        ''' makes SQLite compare a text column with it as numbers, as SQL Server does (a number outranks text).</summary>
+        Friend Function TypeNumbers(statement As String, numbers As Dictionary(Of String, String)) As String
+            Return LiteralOrName.Replace(statement, Function(m) If(numbers.ContainsKey(m.Value), "CAST(" & m.Value & " AS " & numbers(m.Value) & ")", m.Value))
         End Function
 
         Private Function DatePartOf(m As Match) As String
