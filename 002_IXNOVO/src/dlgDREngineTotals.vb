@@ -23,7 +23,7 @@ Public Class dlgDREngineTotals
     Public FuelsReports As clsDRFuelsTotals
     Public OilsReports As clsDROilsTotals
 
-    Public RunHourTotals As clsDRRunHourTotals
+    Public RunHourTotals As New clsDRRunHourTotals
 
     Dim Vessel As New clsVessel(New clsVesselPathCollection())
 

@@ -6,7 +6,8 @@ Imports Xunit
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery picked, one edited and deleted in an element, the operating report printed
 ''' from its preview, the MRV logs exported and the ETS report's emission rows, its preview in front and exported whole;
-''' and the automation list printed from its preview with its lines whole.</summary>
+''' the fuels and oils operations' selection report previewed and printed; and the automation list printed from its
+''' preview with its lines whole.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -378,5 +379,46 @@ Public Class VesselWindowJobsTests
         End Using
         ' The fuel delivery form opened, with no "Nothing selected" question before it.
         Assert.Equal({"dlgFuelDeliveryNewEdit"}, opened)
+    End Sub
+
+    <Fact>
+    Public Sub OperationsSelectionReportIsPreviewedAndPrintedWhole()
+        ' A fuel and an oil delivered today, as the fuels and oils operations save them.
+        Assert.Equal(1, New clsDRFuelOperation(Db.Vessel.DatabaseConnectionString) With {.OperationDate = Date.Today, .OperationKind = "D", .FuelName = "LSFO 180", .Quantity = 31250}.UpdateNew())
+        Assert.Equal(1, New clsDROilOperation(Db.Vessel.DatabaseConnectionString) With {.OperationDate = Date.Today, .OperationKind = "D", .OilName = "ME-SYS-30", .Quantity = 410}.UpdateNew())
+        ' Managers > Fuels operations, then Oils operations, each on its frame as its menu opens it: Operations report -
+        ' for selection, in the totals Show report, and in the preview Print... answered with OK.
+        For Each window As Form In {New frmFuelsOperations With {.flgVesselItemStamp = Db.Vessel.ItemStamp}, New frmOilsOperations With {.flgVesselItemStamp = Db.Vessel.ItemStamp}}
+            Dim frame As String = Db.Vessel.VesselIMONo & window.GetType().Name.Substring(3), totals As New List(Of String), shown As String = Nothing
+            Db.System.ManageFrame("Open", frame, 1, "View")
+            Db.System.Frames(frame).ItemSelectedKeys("dbgOperations") = New clsItemSelectedKey("dbgOperations", "", False)
+            Dim printed As String = Db.PrintedText(Sub()
+                                                       Using user As New Timer With {.Interval = 100}, answer As New Timer With {.Interval = 100}
+                                                           AddHandler answer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = "Print").ToList().ForEach(Sub(f) CType(f.AcceptButton, Button).PerformClick())
+                                                           AddHandler user.Tick, Sub()
+                                                                                     Dim dialog As dlgDREngineTotals = Application.OpenForms.OfType(Of dlgDREngineTotals).SingleOrDefault()
+                                                                                     If dialog Is Nothing Then Return
+                                                                                     user.Stop()
+                                                                                     totals.AddRange(AllControls(dialog).OfType(Of DataGridView).SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value))))
+                                                                                     CType(dialog.Controls.Find("cbtExport", True).Single(), SimpleButton).PerformClick()
+                                                                                     Dim preview As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text.StartsWith("DR Engine Report"))
+                                                                                     shown = AllControls(preview).OfType(Of TextBox).Single().Text
+                                                                                     answer.Start()
+                                                                                     AllControls(preview).OfType(Of Button).Single(Function(b) b.Text = "Print...").PerformClick()
+                                                                                     preview.Close()
+                                                                                     dialog.Close()
+                                                                                 End Sub
+                                                           window.Show()
+                                                           user.Start()
+                                                           CType(window.Controls.Find("cbtSelectedTotals", True).Single(), SimpleButton).PerformClick()
+                                                           window.Close()
+                                                       End Using
+                                                   End Sub)
+            ' The preview shows each figure of the totals' fuel and oil rows, and the printout every character of the preview.
+            Assert.Contains("LSFO 180", totals)
+            Assert.Contains("ME-SYS-30", totals)
+            Assert.All(totals, Sub(figure) Assert.Contains(figure, shown))
+            Assert.Equal(String.Concat(shown.Where(Function(c) Not Char.IsWhiteSpace(c))), printed)
+        Next
     End Sub
 End Class
