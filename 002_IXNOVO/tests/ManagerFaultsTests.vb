@@ -3,9 +3,10 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
-''' a new vessel database, a job made from a layout, a job's report dialog laid out whole, task group numbers, the options'
-''' saved default currency, a task saved, reopened and reported, its printout, the main window's status bar set by its
-''' server check; a user's and the new events' printouts printed from their preview.</summary>
+''' a new vessel database, a job made from a layout, a job's report dialog laid out whole, a job reported with its Internal
+''' advanced report, task group numbers, the options' saved default currency, a task saved, reopened and reported, its
+''' printout, the main window's status bar set by its server check; a user's and the new events' printouts printed from
+''' their preview.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -154,6 +155,43 @@ Public Class ManagerFaultsTests
                 Assert.True(right <= panelLeft AndAlso right <= dialog.ClientSize.Width, name & " ends at " & right & ", the panel starts at " & panelLeft)
             Next
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub JobWithAnInternalAdvancedReportIsReported()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        ' An Internal advanced report whose layout is the program's advanced report form, saved to a file and enclosed.
+        Dim layout As String = IO.Path.Combine(Db.Folder, "Engine measures.repx")
+        Using form As New repARChild()
+            form.SaveLayout(layout)
+        End Using
+        Assert.Equal(1, New clsMAAdvancedReport(cs) With {.AdvancedReportTitle = "Engine measures", .AdvancedReportType = "Internal",
+            .AdvancedReportFile = "Engine measures.repx", .AdvancedReportXml = IO.File.ReadAllText(layout)}.UpdateNew())
+        Dim job As New clsMAJob(New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage), cs, vcs) With {.JobTitle = "Main engine measures"}
+        job.SetJobNumber("", "Checking", False)
+        job.GetAdvancedReportDataByTitle("Engine measures")
+        Assert.Equal(1, job.UpdateNew())
+        ' The user's local application data, where the report dialog writes the filled-in form on its way to the database;
+        ' the main window's events, loaded by its timer, which a report updates.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
+        TestDatabases.Main.GetEvents()
+        ' Edit job, Report; every field of the advanced report filled in, OK.
+        Assert.True(Db.System.ManageFrame("Open", "JOBDLG" & Db.Vessel.ItemStamp, 2, "Edit"))
+        Using dialog As New dlgJobNewEdit(New clsMAJob(job.ItemStamp, cs, vcs, True), Db.Vessel, "Edit", "ComponentsManager")
+            dialog.Show()
+            CType(dialog.Controls.Find("cbtReportJob", True).Single(), SimpleButton).PerformClick()
+            Dim report As Form = dialog.OwnedForms.OfType(Of dlgJobReportNewEdit).Single()
+            Dim fields As Control = report.Controls.Find("docviewAdvancedReportEdit", True).Single().Controls.OfType(Of FlowLayoutPanel).Single()
+            For i As Integer = 1 To fields.Controls.Count - 1
+                If TypeOf fields.Controls(i) Is TextBox Then fields.Controls(i).Text = If(fields.Controls(i - 1).Text.Contains("Date"), "2026-03-01", "7")
+            Next
+            report.Controls.Find("txtDescription", True).Single().Text = "Measures taken at sea"
+            CType(report.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+        End Using
+        ' The report's data are saved, one row a field, with the values typed.
+        Dim saved As New clsMAAdvancedReportsDataList(job.GetLastReportItemStamp(), cs)
+        Assert.Equal(32, saved.Count)
+        Assert.Equal({"7", "7"}, {saved(saved.GetDataIndex("ENGPressure01Field")).ARSingle.ToString(), saved(saved.GetDataIndex("MeasurePlaceField")).ARString})
     End Sub
 
     <Fact>

@@ -128,7 +128,7 @@ namespace DevExpress.XtraReports.UI
         public string Name { get; set; }
         public float Dpi { get; set; } = 100f;
         public virtual string Text { get => text; set => text = value ?? ""; }
-        public object Tag { get; set; }
+        public object Tag { get; set; } = "";
         public string Bookmark { get; set; } = "";
         public string Target { get; set; }
         public bool Visible { get; set; } = true;
