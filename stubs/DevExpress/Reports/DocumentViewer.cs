@@ -33,6 +33,14 @@ namespace DevExpress.XtraPrinting.Preview
         public void SetDocumentMapVisibility(bool visible) { }
         public void InitiateDocumentCreation() { ShowDocument(); BuildFields(); }
 
+        /// <summary>A viewer too narrow for the page and the fields side by side keeps its fields below the page.</summary>
+        protected override void OnSizeChanged(EventArgs e)
+        {
+            base.OnSizeChanged(e);
+            fields.Dock = Width < 2 * 320 ? DockStyle.Bottom : DockStyle.Right;
+            fields.Height = Height / 2;
+        }
+
         void ShowDocument()
         {
             if (source is XtraReport r) { r.CreateDocument(); text.Text = r.DocumentText.Replace("\f", Environment.NewLine + new string('=', 60) + Environment.NewLine); }
