@@ -118,6 +118,7 @@ Public Class ManagerFaultsTests
             windowType.PerformClick(windowType.Properties.Buttons(0))
             Assert.False(windowType.IsPopupOpen)
         End Using
+        Db.System.ManageFrame("Close", "JOBDLG" & Db.Vessel.ItemStamp, 2, "New")
     End Sub
 
     <Fact>
@@ -136,6 +137,7 @@ Public Class ManagerFaultsTests
             Assert.Equal({layout.LayoutCodeName, "Inspection", "D", "5"}, {dialog.JobEdited.LayoutNumber,
                 CType(dialog.Controls.Find("cmbJobType", True).Single(), ComboBoxEdit).Text, dialog.JobEdited.DueWindowType, dialog.JobEdited.DueWindowValue.ToString()})
         End Using
+        Db.System.ManageFrame("Close", "JOBDLG" & Db.Vessel.ItemStamp, 2, "New")
     End Sub
 
     <Fact>
@@ -155,6 +157,7 @@ Public Class ManagerFaultsTests
                 Assert.True(right <= panelLeft AndAlso right <= dialog.ClientSize.Width, name & " ends at " & right & ", the panel starts at " & panelLeft)
             Next
         End Using
+        Db.System.ManageFrame("Close", "JREPDLG" & Db.Vessel.ItemStamp, 1, "New")
     End Sub
 
     <Fact>
@@ -188,6 +191,7 @@ Public Class ManagerFaultsTests
             report.Controls.Find("txtDescription", True).Single().Text = "Measures taken at sea"
             CType(report.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
         End Using
+        Db.System.ManageFrame("Close", "JOBDLG" & Db.Vessel.ItemStamp, 2, "Edit")
         ' The report's data are saved, one row a field, with the values typed.
         Dim saved As New clsMAAdvancedReportsDataList(job.GetLastReportItemStamp(), cs)
         Assert.Equal(32, saved.Count)
