@@ -13,7 +13,8 @@ namespace DevExpress.XtraPrinting.Preview
     public class DocumentViewer : UserControl
     {
         readonly TextBox text = new TextBox { Multiline = true, ReadOnly = true, ScrollBars = ScrollBars.Both, WordWrap = false, Dock = DockStyle.Fill, Font = new Font(FontFamily.GenericMonospace, 9f), BackColor = Color.White };
-        readonly FlowLayoutPanel fields = new FlowLayoutPanel { Dock = DockStyle.Right, Width = 320, AutoScroll = true, FlowDirection = FlowDirection.TopDown, WrapContents = false, Visible = false };
+        const int FieldsWidth = 320;
+        readonly FlowLayoutPanel fields = new FlowLayoutPanel { Dock = DockStyle.Right, Width = FieldsWidth, AutoScroll = true, FlowDirection = FlowDirection.TopDown, WrapContents = false, Visible = false };
         object source;
         float zoom = 1f;
 
@@ -33,12 +34,13 @@ namespace DevExpress.XtraPrinting.Preview
         public void SetDocumentMapVisibility(bool visible) { }
         public void InitiateDocumentCreation() { ShowDocument(); BuildFields(); }
 
-        /// <summary>A viewer too narrow for the page and the fields side by side keeps its fields below the page.</summary>
+        /// <summary>A viewer too narrow for the page and the fields side by side keeps its fields below the page, a wider one at its right.</summary>
         protected override void OnSizeChanged(EventArgs e)
         {
             base.OnSizeChanged(e);
-            fields.Dock = Width < 2 * 320 ? DockStyle.Bottom : DockStyle.Right;
-            fields.Height = Height / 2;
+            bool narrow = Width < 2 * FieldsWidth;
+            fields.Dock = narrow ? DockStyle.Bottom : DockStyle.Right;
+            if (narrow) fields.Height = Height / 2; else fields.Width = FieldsWidth;
         }
 
         void ShowDocument()
