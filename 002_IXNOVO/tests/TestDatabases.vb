@@ -130,7 +130,12 @@ Public Class TestDatabases
             Process.GetProcessById(server).Kill()
         End Try
         Dim gs As Process = Process.Start(New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & pdf & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Return String.Concat(gs.StandardOutput.ReadToEnd().Where(Function(c) Not Char.IsWhiteSpace(c)))
+        Return Solid(gs.StandardOutput.ReadToEnd())
+    End Function
+
+    ''' <summary>The text without its white space, as a printout and its preview are compared.</summary>
+    Friend Shared Function Solid(text As String) As String
+        Return String.Concat(text.Where(Function(c) Not Char.IsWhiteSpace(c)))
     End Function
 
     ''' <summary>Starts the start's window manager (openbox) on the tests' screen, as the start command starts it, and waits

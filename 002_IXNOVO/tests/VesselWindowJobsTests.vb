@@ -47,6 +47,18 @@ Public Class VesselWindowJobsTests
         End Using
     End Sub
 
+    ''' <summary>The text that a report's preview shows, then its Print... answered with OK and the preview closed.</summary>
+    Private Shared Function PrintFromPreview(preview As Form) As String
+        Dim shown As String = AllControls(preview).OfType(Of TextBox).Single().Text
+        Using answer As New Timer With {.Interval = 100}
+            AddHandler answer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = "Print").ToList().ForEach(Sub(f) CType(f.AcceptButton, Button).PerformClick())
+            answer.Start()
+            AllControls(preview).OfType(Of Button).Single(Function(b) b.Text = "Print...").PerformClick()
+        End Using
+        preview.Close()
+        Return shown
+    End Function
+
     ''' <summary>The controls of a window, its own and theirs, all the way down.</summary>
     Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
@@ -103,19 +115,14 @@ Public Class VesselWindowJobsTests
         Dim printed As String = Db.PrintedText(Sub()
                                                    Db.System.ManageFrame("Open", "AUTOMA" & Db.Vessel.ItemStamp, 1, "View")
                                                    Db.System.Frames("AUTOMA" & Db.Vessel.ItemStamp).ItemSelectedKeys("gridJobs") = New clsItemSelectedKey("gridJobs", "", False)
-                                                   Using report As New frmAutomationReport(Db.Vessel), timer As New Timer With {.Interval = 100}
+                                                   Using report As New frmAutomationReport(Db.Vessel)
                                                        report.Show()
                                                        CType(report.Controls.Find("cbtPrintReport", True).Single(), SimpleButton).PerformClick()
-                                                       Dim preview As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "Automation report")
-                                                       shown = AllControls(preview).OfType(Of TextBox).Single().Text
-                                                       AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = "Print").ToList().ForEach(Sub(f) CType(f.AcceptButton, Button).PerformClick())
-                                                       timer.Start()
-                                                       AllControls(preview).OfType(Of Button).Single(Function(b) b.Text = "Print...").PerformClick()
-                                                       preview.Close()
+                                                       shown = PrintFromPreview(Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text = "Automation report"))
                                                    End Using
                                                End Sub)
         ' Read back as text, it holds every character that the preview shows.
-        Assert.Equal(String.Concat(shown.Where(Function(c) Not Char.IsWhiteSpace(c))), printed)
+        Assert.Equal(TestDatabases.Solid(shown), printed)
     End Sub
 
     <Fact>
@@ -290,8 +297,7 @@ Public Class VesselWindowJobsTests
         End Using
         ' Read back as text on its pages (CUPS's own pdftotext), it holds every character that the preview shows.
         Dim read As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim solid = Function(text As String) String.Concat(text.Where(Function(c) Not Char.IsWhiteSpace(c)))
-        Assert.Equal(solid(shown), solid(read.StandardOutput.ReadToEnd()))
+        Assert.Equal(TestDatabases.Solid(shown), TestDatabases.Solid(read.StandardOutput.ReadToEnd()))
     End Sub
 
     <Fact>
@@ -393,19 +399,14 @@ Public Class VesselWindowJobsTests
             Db.System.ManageFrame("Open", frame, 1, "View")
             Db.System.Frames(frame).ItemSelectedKeys("dbgOperations") = New clsItemSelectedKey("dbgOperations", "", False)
             Dim printed As String = Db.PrintedText(Sub()
-                                                       Using user As New Timer With {.Interval = 100}, answer As New Timer With {.Interval = 100}
-                                                           AddHandler answer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = "Print").ToList().ForEach(Sub(f) CType(f.AcceptButton, Button).PerformClick())
+                                                       Using user As New Timer With {.Interval = 100}
                                                            AddHandler user.Tick, Sub()
                                                                                      Dim dialog As dlgDREngineTotals = Application.OpenForms.OfType(Of dlgDREngineTotals).SingleOrDefault()
                                                                                      If dialog Is Nothing Then Return
                                                                                      user.Stop()
                                                                                      totals.AddRange(AllControls(dialog).OfType(Of DataGridView).SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value))))
                                                                                      CType(dialog.Controls.Find("cbtExport", True).Single(), SimpleButton).PerformClick()
-                                                                                     Dim preview As Form = Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text.StartsWith("DR Engine Report"))
-                                                                                     shown = AllControls(preview).OfType(Of TextBox).Single().Text
-                                                                                     answer.Start()
-                                                                                     AllControls(preview).OfType(Of Button).Single(Function(b) b.Text = "Print...").PerformClick()
-                                                                                     preview.Close()
+                                                                                     shown = PrintFromPreview(Application.OpenForms.Cast(Of Form).Single(Function(f) f.Text.StartsWith("DR Engine Report")))
                                                                                      dialog.Close()
                                                                                  End Sub
                                                            window.Show()
@@ -418,7 +419,7 @@ Public Class VesselWindowJobsTests
             Assert.Contains("LSFO 180", totals)
             Assert.Contains("ME-SYS-30", totals)
             Assert.All(totals, Sub(figure) Assert.Contains(figure, shown))
-            Assert.Equal(String.Concat(shown.Where(Function(c) Not Char.IsWhiteSpace(c))), printed)
+            Assert.Equal(TestDatabases.Solid(shown), printed)
         Next
     End Sub
 End Class
