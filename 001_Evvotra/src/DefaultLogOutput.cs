@@ -127,8 +127,8 @@ namespace Evvotra
         {
             if (CheckLog(m_activityStream))
             {
-                // Concatenating a byte array writes its type name, not its contents.
-                m_activityStream.WriteLine(DateTime.Now + "\t" + "000" + "\t" + uid + "\t" + streamOutput);
+                // The byte array is written as its contents, as hex pairs.
+                m_activityStream.WriteLine(DateTime.Now + "\t" + "000" + "\t" + uid + "\t" + (streamOutput == null ? "" : BitConverter.ToString(streamOutput)));
             }
         }
 
@@ -162,7 +162,7 @@ namespace Evvotra
         {
             if (CheckLog(m_errorStream))
             {
-                m_errorStream.WriteLine(DateTime.Now + "\t" + "000" + "\t" + uid + "\t" + streamOutput);
+                m_errorStream.WriteLine(DateTime.Now + "\t" + "000" + "\t" + uid + "\t" + (streamOutput == null ? "" : BitConverter.ToString(streamOutput)));
 
             }
         }
