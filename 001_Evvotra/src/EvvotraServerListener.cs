@@ -99,6 +99,10 @@ namespace Evvotra
 					FtpServerControl newClient = new FtpServerControl(client,m_logOutput,m_configFile,configPortString);
 					Thread thread = new Thread(new ThreadStart(newClient.StartProcessing));
 					thread.Start();
+					for(int i = m_clients.Count - 1; i >= 0; i--)
+					{
+						if(!((Thread)m_clients[i]).IsAlive) m_clients.RemoveAt(i);
+					}
 					m_clients.Add(thread); // to our arraylist for referencing if we have a multi connection.
 				}
 			}
@@ -111,8 +115,9 @@ namespace Evvotra
 			catch(System.Exception e)
 			{
 				m_logOutput.WriteDebugOutput(e.Message);
-				if(listenCounter > 4)
+				if(listenCounter < 4)
 				{
+					listenCounter++;
 					m_logOutput.WriteErrorOutput("Unable to listen to incoming connections, trying again...");
 					// lets sleep for a few and try to listen again.						
 					Thread.Sleep(5000); // 5 second
