@@ -250,7 +250,7 @@ Public Class clsEREngineReportItem
                             _JobNumber = ""
                             _ItemCode = ""
                             _EngineCylinderCountType = EngineCylinderCountType
-                            _EngineCylinderCount = funSetCylinderCount()
+                            If _ItemCode.Length >= 7 Then _EngineCylinderCount = funSetCylinderCount()
                             _Number = 0
                             _ItemName = ""
                             _EngineName = ""
@@ -309,7 +309,7 @@ Public Class clsEREngineReportItem
             _JobNumber = ""
             _ItemCode = ""
             _EngineCylinderCountType = EngineCylinderCountType
-            _EngineCylinderCount = funSetCylinderCount()
+            If _ItemCode.Length >= 7 Then _EngineCylinderCount = funSetCylinderCount()
             _Number = 0
             _ItemName = ""
             _EngineName = ""
