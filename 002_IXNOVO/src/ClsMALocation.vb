@@ -139,6 +139,7 @@ Public Class clsMALocation : Implements IDisposable
                 Catch ex As Exception
                     ' Errors are shown to the user, not rethrown, so the caller cannot tell a
                     ' failed load from an empty record.
+                    conn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -212,6 +213,7 @@ Public Class clsMALocation : Implements IDisposable
                     rd.Close()
                     conn.Close()
                 Catch ex As Exception
+                    conn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -285,6 +287,7 @@ Public Class clsMALocation : Implements IDisposable
                     rd.Close()
                     conn.Close()
                 Catch ex As Exception
+                    conn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -414,6 +417,7 @@ Public Class clsMALocation : Implements IDisposable
                 End If
 
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -466,6 +470,7 @@ Public Class clsMALocation : Implements IDisposable
                     Return -2
                 End If
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -492,13 +497,12 @@ Public Class clsMALocation : Implements IDisposable
 
                     sql = "UPDATE MALocations SET MAL_IsDeleted=@MAL_IsDeleted WHERE MAL_ItemStamp=@MAL_ItemStamp"
                     Dim cmdB As New SqlClient.SqlCommand(sql, conn)
-                    ' The flag is set before it is bound, so the object and the row agree once the
-                    ' update runs.
-                    Me._IsDeleted = True
+                    ' The flag is set after the update runs, so the object and the row agree.
 
                     cmdB.Parameters.AddWithValue("@MAL_ItemStamp", Me._ItemStamp)
-                    cmdB.Parameters.AddWithValue("@MAL_IsDeleted", Me._IsDeleted)
+                    cmdB.Parameters.AddWithValue("@MAL_IsDeleted", True)
                     Dim iResult As Integer = cmdB.ExecuteNonQuery
+                    Me._IsDeleted = True
                     conn.Close()
 
 
@@ -511,6 +515,7 @@ Public Class clsMALocation : Implements IDisposable
                     Return -3
                 End If
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
