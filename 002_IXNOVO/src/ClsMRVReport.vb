@@ -512,16 +512,17 @@ Public Class clsMRVReport
         'This is a contraction of the strict period, because if some port departure after the strict period would be excluded here.
 
         If nStrictDates = True Then
-            ' nPositionDateOut becomes the last event not after nDateFinal. A value of 0 is taken
-            ' to mean no event lies past nDateFinal, and the range then runs to the last event.
+            ' nPositionDateOut becomes the last event not after nDateFinal. If no event lies past
+            ' nDateFinal, the range runs to the last event.
             For i As Integer = 0 To Me.MRVEventsList.Count - 1
                 If DateTime.Compare(Me.MRVEventsList.Item(i).DRItemDate, nDateFinal) > 0 Then
                     nPositionDateOut = i - 1
+                    nDateOutReached = True
                     Exit For
                 End If
             Next
 
-            If nPositionDateOut = 0 Then
+            If Not nDateOutReached Then
                 nPositionDateOut = Me.MRVEventsList.Count - 1
             End If
 
@@ -959,8 +960,7 @@ Public Class clsMRVReport
 
         ' The report start and end come from the first and last events with a nonzero EventCount
         ' anywhere in MRVEventsList. Counts assigned above start at 1. Any exception, such as a
-        ' malformed time or a failed DR item read, leaves the remaining dates and hours at their
-        ' defaults, and the comment text below is still written with them.
+        ' malformed time or a failed DR item read, is passed on to the caller.
         Try
             For i = 0 To Me.MRVEventsList.Count - 1
                 If Me.MRVEventsList.Item(i).EventCount <> 0 Then
@@ -982,7 +982,7 @@ Public Class clsMRVReport
                 End If
             Next
         Catch ex As Exception
-
+            Throw
         End Try
 
         If Me._IsTimetableVessel Then
