@@ -155,6 +155,7 @@ Public Class dlgAdvancedReportNewEdit
 
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        gr.Dispose()
 
         ' A "POPUP" tag places the form at X, Y from the second constructor. Any other tag, or
         ' none, restores the saved size instead.
@@ -832,8 +833,12 @@ Public Class dlgAdvancedReportNewEdit
                                 ' already stored in index 6.
                                 If .AdvancedReportType = "File" And .AdvancedReportFile <> .AdvancedReportFileGhost Then
                                     Dim nfo As New System.IO.FileInfo(Vessel.VesselPaths.VesselPathCollection(5).Path & .AdvancedReportFile)
-                                    nfo.CopyTo(Vessel.VesselPaths.VesselPathCollection(6).Path & .AdvancedReportFile, True)
-                                    nfo.Delete()
+                                    If nfo.Exists Then
+                                        nfo.CopyTo(Vessel.VesselPaths.VesselPathCollection(6).Path & .AdvancedReportFile, True)
+                                        nfo.Delete()
+                                    Else
+                                        XtraMessageBox.Show("Advanced report not found in \temp location.", "Advanced report", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    End If
                                 End If
 
                                 frmZALVINIA.ZALVINIA.Frames("ADVREP" & Vessel.ItemStamp).ItemSelectedKeys("gridAR").ItemKey = .ItemStamp
