@@ -92,6 +92,7 @@ Public Class dlgJobReschedule
             Me.spinDueHoursRescheduled.Font = New Font(Me.spinDueHoursRescheduled.Font.FontFamily, Me.spinDueHoursRescheduled.Font.Size * 100 / g.DpiX)
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
 
         ' Get form size
         Call GetFormSize(Me, True)
