@@ -27,7 +27,7 @@ Public Class clsVesselList
 
     Public Sub New(ByVal VesselsConnectionString As String)
 
-        ' Without a connection string the list stays empty. Any load error is swallowed and leaves
+        ' Without a connection string the list stays empty. Any load error is shown and leaves
         ' the list partly filled.
         If VesselsConnectionString <> "" Then
             Dim conn As New SqlClient.SqlConnection(VesselsConnectionString)
@@ -45,6 +45,7 @@ Public Class clsVesselList
                 conn.Close()
             Catch ex As System.Exception
                 conn.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
 
@@ -240,6 +241,7 @@ Public Class clsVoyagerStation
                 ' If opening or reading fails, the error is shown and only StationNumber and the
                 ' connection string are set. ItemStamp stays Nothing and TimeStamp stays
                 ' DateTime.MinValue.
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -304,6 +306,7 @@ Public Class clsVoyagerStation
                     Return -1
                 End If
             Catch ex As System.Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -358,6 +361,7 @@ Public Class clsVoyagerStation
                     Return -2
                 End If
             Catch ex As System.Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -402,6 +406,7 @@ Public Class clsVoyagerStation
 
 
             Catch ex As System.Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -447,6 +452,7 @@ Public Class clsVoyagerStation
 
 
             Catch ex As System.Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -488,6 +494,7 @@ Public Class clsVoyagerStation
 
 
             Catch ex As System.Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
