@@ -103,6 +103,8 @@ Public Class _clsExCargo
                     conn.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExCargo_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    conn.Close()
                 End Try
             End If
         Else
@@ -171,6 +173,8 @@ Public Class _clsExCargo
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExCargo_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                conn.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -227,6 +231,8 @@ Public Class _clsExCargo
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExCargo_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                conn.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -280,6 +286,8 @@ Public Class _clsExCargo
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExCargo_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                conn.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
