@@ -173,7 +173,7 @@ Public Class _clsExCargoOperation
 
     ''' <summary>
     ''' Created in each constructor from ExportLoggerItemStamp. Every Update method writes exactly
-    ''' one entry through it, except when OperationKind is empty or an exception is caught.
+    ''' one entry through it, except when OperationKind is empty.
     ''' </summary>
     Public ExportLogger As clsExportLogger
 
@@ -331,6 +331,8 @@ Public Class _clsExCargoOperation
                     ' Errors are shown to the user and not rethrown. Fields assigned before the
                     ' failure keep their values, and the rest stay at their type defaults.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExCargoOperation_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    conn.Close()
                 End Try
 
             End If
@@ -430,6 +432,12 @@ Public Class _clsExCargoOperation
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExCargoOperation_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
+                Finally
+                    conn.Close()
                 End Try
             End If
         Else
@@ -496,6 +504,12 @@ Public Class _clsExCargoOperation
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExCargoOperation_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
+                Finally
+                    conn.Close()
                 End Try
             End If
         Else
@@ -527,13 +541,13 @@ Public Class _clsExCargoOperation
                         ' Soft delete: the row stays in the table and only IsDeleted is set.
                         selectSQL = "UPDATE DRCargoOperation SET IsDeleted=@IsDeleted WHERE ItemStamp=@ItemStamp"
                         Dim UpdateComm = New SqlCommand(selectSQL, conn)
-                        ' The in-memory flag is set before the parameters are built, so the value
+                        ' The in-memory flag is set only after the write succeeds, so the value
                         ' written and the object's state agree.
-                        _IsDeleted = True
                         UpdateComm.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                        UpdateComm.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                        UpdateComm.Parameters.AddWithValue("@IsDeleted", True)
 
                         Dim success As Integer = UpdateComm.ExecuteNonQuery()
+                        _IsDeleted = True
                         conn.Close()
                         ExportLogger.Synchronized = "Y"
                         ExportLogger.SyncFileName = SyncFileName
@@ -552,6 +566,12 @@ Public Class _clsExCargoOperation
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExCargoOperation_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
+                Finally
+                    conn.Close()
                 End Try
             End If
         Else
@@ -584,11 +604,11 @@ Public Class _clsExCargoOperation
                         Dim UpdateComm = New SqlCommand(selectSQL, conn)
                         ' Restoring clears the flag the same way UpdateDelete sets it. Only
                         ' IsDeleted changes in the row.
-                        _IsDeleted = False
                         UpdateComm.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                        UpdateComm.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                        UpdateComm.Parameters.AddWithValue("@IsDeleted", False)
 
                         Dim success As Integer = UpdateComm.ExecuteNonQuery()
+                        _IsDeleted = False
                         conn.Close()
                         ExportLogger.Synchronized = "Y"
                         ExportLogger.SyncFileName = SyncFileName
@@ -605,6 +625,12 @@ Public Class _clsExCargoOperation
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExCargoOperation_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
+                Finally
+                    conn.Close()
                 End Try
             End If
         Else
