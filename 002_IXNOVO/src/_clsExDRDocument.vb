@@ -147,6 +147,8 @@ Public Class _clsExDRDocument
 					' Errors are only shown to the user; the object is still returned with
 					' whatever fields were already loaded.
 					DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRDocument_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+				Finally
+					oMySQL_Connection.Dispose()
 				End Try
 			End If
 		Else
@@ -218,9 +220,15 @@ Public Class _clsExDRDocument
 					Return -1 ' Err: already done
 				End If
 			Catch ex As Exception
-				' After an exception no log entry is written and the function returns the Integer
-				' default, 0.
+				' After an exception an error log entry is written and the function returns 0.
 				DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRDocument_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+				ExportLogger.Synchronized = "Err"
+				ExportLogger.SyncError = ex.Message
+				ExportLogger.SyncFileName = SyncFileName
+				ExportLogger.UpdateEditEntry(False)
+				Return 0
+			Finally
+				oMySQL_Connection.Dispose()
 			End Try
 		Else ' bad connection string
 			ExportLogger.Synchronized = "Err"
@@ -275,8 +283,15 @@ Public Class _clsExDRDocument
 					Return -2 'Not in the IXNOVO_EDRS database table, ERROR!!!!
 				End If
 			Catch ex As Exception
-				' After an exception no log entry is written and the function returns 0.
+				' After an exception an error log entry is written and the function returns 0.
 				DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRDocument_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+				ExportLogger.Synchronized = "Err"
+				ExportLogger.SyncError = ex.Message
+				ExportLogger.SyncFileName = SyncFileName
+				ExportLogger.UpdateEditEntry(False)
+				Return 0
+			Finally
+				oMySQL_Connection.Dispose()
 			End Try
 		Else ' bad connection string
 			ExportLogger.Synchronized = "Err"
@@ -293,6 +308,7 @@ Public Class _clsExDRDocument
 	'
 	Public Function UpdateDelete(SyncFileName As String) As Integer
 		If _ConnectionString <> "" Then
+			Dim wasDeleted As Boolean = _IsDeleted
 			Dim connection_string As String
 			connection_string = ConnectionString
 			Dim oMySQL_Connection As New SqlClient.SqlConnection(connection_string)
@@ -332,8 +348,16 @@ Public Class _clsExDRDocument
 					Return -3 ' not in database
 				End If
 			Catch ex As Exception
-				' After an exception no log entry is written and the function returns 0.
+				' After an exception an error log entry is written and the function returns 0.
 				DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRDocument_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+				_IsDeleted = wasDeleted
+				ExportLogger.Synchronized = "Err"
+				ExportLogger.SyncError = ex.Message
+				ExportLogger.SyncFileName = SyncFileName
+				ExportLogger.UpdateEditEntry(False)
+				Return 0
+			Finally
+				oMySQL_Connection.Dispose()
 			End Try
 		Else ' bad connection string
 			ExportLogger.Synchronized = "Err"
