@@ -156,9 +156,12 @@ Public Class _clsExDRETSPhaseInData
                     drDb.Close()
                     cnDb.Close()
                 Catch ex As Exception
-                    ' When a database error occurs, the message is shown and the fields not yet
-                    ' read keep their type defaults, 0 for the year and Nothing for the comments.
+                    ' When a database error occurs, the message is shown and no connection string is
+                    ' left, so no Update method writes the partly loaded fields over the stored row.
+                    _ConnectionString = ""
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRETSPhaseInData_New_2", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnDb.Close()
                 End Try
             Else
                 ' NO CONNECTIONSTRING
@@ -170,6 +173,7 @@ Public Class _clsExDRETSPhaseInData
             End If
         Else
             ' NEW ENTRY
+            _ExportLoggerItemStamp = ExportLoggerItemStamp
             _ItemStamp = Guid.NewGuid.ToString()
             _IsDeleted = False
             _ETSPhaseInYear = Date.Now.Year
@@ -229,9 +233,15 @@ Public Class _clsExDRETSPhaseInData
                     UpdateNew = -1
                 End If
             Catch ex As Exception
-                ' If an exception occurs, the logger is not updated and the function returns 0,
-                ' the Int32 default, since no value is assigned on this path.
+                ' If an exception occurs, the logger records the error message and the function
+                ' returns 0, the Int32 default, since no value is assigned on this path.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRETSPhaseInData_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                cnDb.Close()
             End Try
         Else
             'NO CONNECTIONSTRING
@@ -293,6 +303,12 @@ Public Class _clsExDRETSPhaseInData
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRETSPhaseInData_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                cnDb.Close()
             End Try
         Else
             'NO CONNECTIONSTRING
@@ -325,13 +341,13 @@ Public Class _clsExDRETSPhaseInData
                            "ETSPhaseIn_IsDeleted=@ETSPhaseIn_IsDeleted " & _
                            "WHERE ETSPhaseIn_ItemStamp=@ETSPhaseIn_ItemStamp"
                     Dim cmdDb As New SqlCommand(SSQL, cnDb)
-                    ' The object's flag is set before binding so the parameter carries True. It
-                    ' stays True on this object afterwards.
-                    _IsDeleted = True
+                    ' The parameter carries True. The object's flag is set once the update has run
+                    ' and stays True on this object afterwards.
                     cmdDb.Parameters.AddWithValue("@ETSPhaseIn_ItemStamp", _ItemStamp)
-                    cmdDb.Parameters.AddWithValue("@ETSPhaseIn_IsDeleted", _IsDeleted)
+                    cmdDb.Parameters.AddWithValue("@ETSPhaseIn_IsDeleted", True)
                     Dim intResult As Int32
                     intResult = cmdDb.ExecuteNonQuery
+                    _IsDeleted = True
                     cnDb.Close()
                     ExportLogger.Synchronized = "Y"
                     ExportLogger.SyncFileName = SyncFileName
@@ -349,6 +365,12 @@ Public Class _clsExDRETSPhaseInData
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRETSPhaseInData_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                cnDb.Close()
             End Try
         Else
             'NO CONNECTIONSTRING
