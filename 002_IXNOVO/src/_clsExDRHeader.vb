@@ -287,6 +287,7 @@ Public Class _clsExDRHeader
                     SQLdrVessel.Close()
                     SQLcnVessel.Close()
                 Catch ex As Exception
+                    SQLcnVessel.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExDRHeader_New", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
             End If
@@ -404,7 +405,12 @@ Public Class _clsExDRHeader
                     Return -1
                 End If
             Catch ex As Exception
+                SQLcnVessel.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExDRHeader_UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -482,7 +488,12 @@ Public Class _clsExDRHeader
                     Return -2
                 End If
             Catch ex As Exception
+                SQLcnVessel.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExDRHeader_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -498,6 +509,7 @@ Public Class _clsExDRHeader
     ''' </summary>
     Public Function UpdateDelete(SyncFileName As String) As Integer
         If ConnectionString <> "" Then
+            Dim WasDeleted As Boolean = _IsDeleted
             Dim SQLcnVessel As SqlConnection
             Dim SQLcmVessel As SqlCommand
             Dim SQLdrVessel As SqlDataReader
@@ -538,7 +550,13 @@ Public Class _clsExDRHeader
                     Return -3
                 End If
             Catch ex As Exception
+                SQLcnVessel.Close()
+                _IsDeleted = WasDeleted
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExDRHeader_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -594,7 +612,12 @@ Public Class _clsExDRHeader
                     Return -3
                 End If
             Catch ex As Exception
+                SQLcnVessel.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExDRHeader_UpdateUndelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
