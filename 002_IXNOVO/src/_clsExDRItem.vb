@@ -637,6 +637,8 @@ Public Class _clsExDRItem
                     ' rethrown, and the object is still created. Columns read before the failure
                     ' keep their loaded values; the rest keep their type defaults.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRItem_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    mySQLConnection.Close()
                 End Try
             End If
         Else
@@ -840,6 +842,8 @@ Public Class _clsExDRItem
                 ' without a Return, so it gives 0, and no export log entry is written for that
                 ' attempt.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRItem_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                mySQLConnection.Close()
             End Try
         Else
             ' No connection string --> Vessel is N/A or Connection is N/A
@@ -1026,6 +1030,8 @@ Public Class _clsExDRItem
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRItem_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                mySQLConnection.Close()
             End Try
         Else
             ' No connection string --> Vessel is N/A or Connection is N/A
@@ -1083,6 +1089,8 @@ Public Class _clsExDRItem
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRItem_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                mySQLConnection.Close()
             End Try
         Else
             ' No connection string --> Vessel is N/A or Connection is N/A
@@ -1136,6 +1144,8 @@ Public Class _clsExDRItem
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRItem_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                mySQLConnection.Close()
             End Try
         Else
             ' No connection string --> Vessel is N/A or Connection is N/A
