@@ -42,7 +42,8 @@ Public Class _clsExDRMonitoring
         Me._MonitoringNumber = 0
         Me._MonitoringType = "I"
         Me._MonitoringDetails = ""
-        Me._MonitoringIncharged = MonitoringIncharged
+        Me._MonitoringIncharged = ""
+        Me._MonitoringSolved = True
         Me._ConnectionString = VesselConnectionString
 
     End Sub
@@ -142,7 +143,7 @@ Public Class _clsExDRMonitoring
             Me._MonitoringNumber = 0
             Me._MonitoringType = "I"
             Me._MonitoringDetails = ""
-            Me._MonitoringIncharged = MonitoringIncharged
+            Me._MonitoringIncharged = ""
             Me._MonitoringSolved = True
             Me._ConnectionString = VesselConnectionString
         End If
@@ -203,7 +204,12 @@ Public Class _clsExDRMonitoring
                     Return -1
                 End If
             Catch ex As Exception
+                conDRMonitoring.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRMonitoring_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = ex.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -262,7 +268,12 @@ Public Class _clsExDRMonitoring
                     Return -2
                 End If
             Catch ex As Exception
+                conDRMonitoring.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRMonitoring_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = ex.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -291,12 +302,12 @@ Public Class _clsExDRMonitoring
                     dtrDRMonitoring.Close()
                     cmdText = "UPDATE DRMonitoring SET DRM_IsDeleted=@DRM_IsDeleted WHERE DRM_ItemStamp=@DRM_ItemStamp"
                     Dim cmdDRMonitoringUpd As New Data.SqlClient.SqlCommand(cmdText, conDRMonitoring)
-                    ' The flag is set in memory before the UPDATE runs, so it reads True even when
+                    ' The flag is set in memory once the UPDATE has run, so it reads True even when
                     ' no row is changed.
-                    Me._IsDeleted = True
                     cmdDRMonitoringUpd.Parameters.AddWithValue("@DRM_ItemStamp", Me._ItemStamp)
-                    cmdDRMonitoringUpd.Parameters.AddWithValue("@DRM_IsDeleted", Me._IsDeleted)
+                    cmdDRMonitoringUpd.Parameters.AddWithValue("@DRM_IsDeleted", True)
                     Dim intResult = cmdDRMonitoringUpd.ExecuteNonQuery
+                    Me._IsDeleted = True
                     If intResult = 1 Then
                         Me._IsNew = False
                     End If
@@ -315,9 +326,18 @@ Public Class _clsExDRMonitoring
                     Return -3
                 End If
             Catch ex As Exception
+                conDRMonitoring.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRMonitoring_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = ex.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
             End Try
         Else
+            Me.ExportLogger.Synchronized = "Err"
+            Me.ExportLogger.SyncError = -4
+            Me.ExportLogger.SyncFileName = SyncFileName
+            Me.ExportLogger.UpdateEditEntry(False)
             Return -4
         End If
     End Function
@@ -364,7 +384,12 @@ Public Class _clsExDRMonitoring
                     Return -3
                 End If
             Catch ex As Exception
+                conDRMonitoring.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRMonitoring_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = ex.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
