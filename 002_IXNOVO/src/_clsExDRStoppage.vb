@@ -140,7 +140,7 @@ Public Class _clsExDRStoppage : Implements IDisposable
                         End If
                         _IsNew = False
                     Else
-                        _ItemStamp = ""
+                        _ItemStamp = ItemStamp
                         _DRItemItemStamp = ""
                         _DRNumber = ""
                         _OwnerVoyageNumber = ""
@@ -159,6 +159,8 @@ Public Class _clsExDRStoppage : Implements IDisposable
                     cn.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExDRStoppage_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cn.Close()
                 End Try
             End If
         Else
@@ -265,6 +267,12 @@ Public Class _clsExDRStoppage : Implements IDisposable
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "_clsExDRStoppage_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ExportLogger.Synchronized = "Err"
+            ExportLogger.SyncError = ex.Message
+            ExportLogger.SyncFileName = SyncFileName
+            ExportLogger.UpdateEditEntry(False)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -344,6 +352,12 @@ Public Class _clsExDRStoppage : Implements IDisposable
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "_clsExDRStoppage_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ExportLogger.Synchronized = "Err"
+            ExportLogger.SyncError = ex.Message
+            ExportLogger.SyncFileName = SyncFileName
+            ExportLogger.UpdateEditEntry(False)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -402,6 +416,12 @@ Public Class _clsExDRStoppage : Implements IDisposable
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "_clsExDRStoppage_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ExportLogger.Synchronized = "Err"
+            ExportLogger.SyncError = ex.Message
+            ExportLogger.SyncFileName = SyncFileName
+            ExportLogger.UpdateEditEntry(False)
+        Finally
+            cn.Close()
         End Try
     End Function
 
@@ -458,6 +478,12 @@ Public Class _clsExDRStoppage : Implements IDisposable
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "_clsExDRStoppage_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ExportLogger.Synchronized = "Err"
+            ExportLogger.SyncError = ex.Message
+            ExportLogger.SyncFileName = SyncFileName
+            ExportLogger.UpdateEditEntry(False)
+        Finally
+            cn.Close()
         End Try
     End Function
 
