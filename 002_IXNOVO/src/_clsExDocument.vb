@@ -276,6 +276,7 @@ Public Class _clsExDocument
         ' A new GUID string makes this record distinct from every existing ItemStamp, so a later
         ' UpdateNew inserts it rather than returning -1.
         _ItemStamp = Guid.NewGuid.ToString()
+        _GenerationDateTime = Date.Now
         _VersionNumber = ""
         _VersionDate = Date.Now
         _VersionMatrix = ""
@@ -466,13 +467,15 @@ Public Class _clsExDocument
                         _ActiveToDate = Date.Today
                         _ConnectionString = VesselConnectionString
                     End If
-                    ' Both the reader and the connection are closed only on the success path. When
+                    ' The connection is closed on every path, which also releases the reader. When
                     ' an exception occurs, the message box is the only result and the fields keep
                     ' whatever was read before the failure.
                     VesselDBDataReader.Close()
                     VesselDBConnection.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDocument_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VesselDBConnection.Close()
                 End Try
 
             End If
@@ -586,7 +589,13 @@ Public Class _clsExDocument
                     Exit Function
                 End If
             Catch ex As Exception
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDocument_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                VesselDBConnection.Close()
             End Try
         Else
             ' Code -4 means no connection string, and it is shared by all three Update methods.
@@ -673,7 +682,13 @@ Public Class _clsExDocument
                     Exit Function
                 End If
             Catch ex As Exception
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDocument_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                VesselDBConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -741,7 +756,13 @@ Public Class _clsExDocument
                     Exit Function
                 End If
             Catch ex As Exception
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDocument_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                VesselDBConnection.Close()
             End Try
 
         Else
