@@ -194,6 +194,8 @@ Public Class _clsExDocumentSingle
 
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExDocumentSingle_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SQLconnection.Close()
                 End Try
             End If
         Else
@@ -222,8 +224,8 @@ Public Class _clsExDocumentSingle
     ''' <summary>
     ''' Inserts the row only when no row with this ItemStamp exists yet. Returns the rows affected,
     ''' 1 on success, and logs "Y". An existing row returns -1 and an empty connection string
-    ''' returns -4; both are logged as "Err". A caught exception shows its message, logs nothing and
-    ''' returns 0, the Integer default.
+    ''' returns -4; both are logged as "Err". A caught exception shows its message, logs "Err" with
+    ''' that message and returns 0, the Integer default.
     ''' </summary>
     Public Function UpdateNew(SyncFileName As String) As Integer
 
@@ -283,6 +285,12 @@ Public Class _clsExDocumentSingle
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExDocumentSingle_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                SQLconnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -297,7 +305,8 @@ Public Class _clsExDocumentSingle
     ''' <summary>
     ''' Updates every column except IsDeleted on the row with this ItemStamp. Returns the rows
     ''' affected and logs "Y". A missing row returns -2 and an empty connection string returns -4;
-    ''' both are logged as "Err". A caught exception shows its message, logs nothing and returns 0.
+    ''' both are logged as "Err". A caught exception shows its message, logs "Err" with that
+    ''' message and returns 0.
     ''' </summary>
     Public Function UpdateEdit(SyncFileName As String) As Integer
 
@@ -350,6 +359,12 @@ Public Class _clsExDocumentSingle
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExDocumentSingle_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                SQLconnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -364,7 +379,7 @@ Public Class _clsExDocumentSingle
     ''' <summary>
     ''' Soft delete: the row stays and only IsDeleted is set to True. Returns the rows affected and
     ''' logs "Y". A missing row returns -3 and an empty connection string returns -4. A caught
-    ''' exception shows its message, logs nothing and returns 0.
+    ''' exception shows its message, logs "Err" with that message and returns 0.
     ''' </summary>
     Public Function UpdateDelete(SyncFileName As String) As Integer
 
@@ -382,12 +397,12 @@ Public Class _clsExDocumentSingle
                                "SET IsDeleted=@IsDeleted " &
                                "WHERE ItemStamp=@ItemStamp"
                     Dim SQLcommandDELETE As New SqlClient.SqlCommand(SQLquery, SQLconnection)
-                    ' The flag is set on this object before the command runs, so it stays True
-                    ' even if ExecuteNonQuery throws.
-                    _IsDeleted = True
+                    ' The flag is set on this object only after the command runs, so it keeps its
+                    ' old value if ExecuteNonQuery throws.
                     SQLcommandDELETE.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                    SQLcommandDELETE.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                    SQLcommandDELETE.Parameters.AddWithValue("@IsDeleted", True)
                     Dim iResult As Integer = SQLcommandDELETE.ExecuteNonQuery
+                    _IsDeleted = True
                     SQLconnection.Close()
                     ExportLogger.Synchronized = "Y"
                     ExportLogger.SyncFileName = SyncFileName
@@ -406,6 +421,12 @@ Public Class _clsExDocumentSingle
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExDocumentSingle_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                SQLconnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
