@@ -1628,22 +1628,22 @@ Public Class _clsExERDetailItem
                         If myReader.Item("ERD_CPPTechnicalDistance") Is DBNull.Value Then
                             _CPPTechnicalDistance = 0.0
                         Else
-                            _CPPTechnicalDistance = CType(myReader.Item("ERD_CPPTechnicalDistance"), Single)
+                            _CPPTechnicalDistance = CType(myReader.Item("ERD_CPPTechnicalDistance"), Double)
                         End If
                         If myReader.Item("ERD_CPPRevolutions") Is DBNull.Value Then
                             _CPPRevolutions = 0.0
                         Else
-                            _CPPRevolutions = CType(myReader.Item("ERD_CPPRevolutions"), Single)
+                            _CPPRevolutions = CType(myReader.Item("ERD_CPPRevolutions"), Double)
                         End If
                         If myReader.Item("ERD_CPPFuelIndex") Is DBNull.Value Then
                             _CPPFuelIndex = 0.0
                         Else
-                            _CPPFuelIndex = CType(myReader.Item("ERD_CPPFuelIndex"), Single)
+                            _CPPFuelIndex = CType(myReader.Item("ERD_CPPFuelIndex"), Double)
                         End If
                         If myReader.Item("ERD_CPPSlip") Is DBNull.Value Then
                             _CPPSlip = 0.0
                         Else
-                            _CPPSlip = CType(myReader.Item("ERD_CPPSlip"), Single)
+                            _CPPSlip = CType(myReader.Item("ERD_CPPSlip"), Double)
                         End If
                         If myReader.Item("ERD_ME1RunHours") Is DBNull.Value Then
                             _ME1RunHours = 0.0
@@ -1653,17 +1653,17 @@ Public Class _clsExERDetailItem
                         If myReader.Item("ERD_ME1Revolutions") Is DBNull.Value Then
                             _ME1Revolutions = 0.0
                         Else
-                            _ME1Revolutions = CType(myReader.Item("ERD_ME1Revolutions"), Single)
+                            _ME1Revolutions = CType(myReader.Item("ERD_ME1Revolutions"), Double)
                         End If
                         If myReader.Item("ERD_ME1FuelIndex") Is DBNull.Value Then
                             _ME1FuelIndex = 0.0
                         Else
-                            _ME1FuelIndex = CType(myReader.Item("ERD_ME1FuelIndex"), Single)
+                            _ME1FuelIndex = CType(myReader.Item("ERD_ME1FuelIndex"), Double)
                         End If
                         If myReader.Item("ERD_ME1Slip") Is DBNull.Value Then
                             _ME1Slip = 0.0
                         Else
-                            _ME1Slip = CType(myReader.Item("ERD_ME1Slip"), Single)
+                            _ME1Slip = CType(myReader.Item("ERD_ME1Slip"), Double)
                         End If
                         If myReader.Item("ERD_ME2RunHours") Is DBNull.Value Then
                             _ME2RunHours = 0.0
@@ -1673,17 +1673,17 @@ Public Class _clsExERDetailItem
                         If myReader.Item("ERD_ME2Revolutions") Is DBNull.Value Then
                             _ME2Revolutions = 0.0
                         Else
-                            _ME2Revolutions = CType(myReader.Item("ERD_ME2Revolutions"), Single)
+                            _ME2Revolutions = CType(myReader.Item("ERD_ME2Revolutions"), Double)
                         End If
                         If myReader.Item("ERD_ME2FuelIndex") Is DBNull.Value Then
                             _ME2FuelIndex = 0.0
                         Else
-                            _ME2FuelIndex = CType(myReader.Item("ERD_ME2FuelIndex"), Single)
+                            _ME2FuelIndex = CType(myReader.Item("ERD_ME2FuelIndex"), Double)
                         End If
                         If myReader.Item("ERD_ME2Slip") Is DBNull.Value Then
                             _ME2Slip = 0.0
                         Else
-                            _ME2Slip = CType(myReader.Item("ERD_ME2Slip"), Single)
+                            _ME2Slip = CType(myReader.Item("ERD_ME2Slip"), Double)
                         End If
                         If myReader.Item("ERD_ME3RunHours") Is DBNull.Value Then
                             _ME3RunHours = 0.0
@@ -1693,17 +1693,17 @@ Public Class _clsExERDetailItem
                         If myReader.Item("ERD_ME3Revolutions") Is DBNull.Value Then
                             _ME3Revolutions = 0.0
                         Else
-                            _ME3Revolutions = CType(myReader.Item("ERD_ME3Revolutions"), Single)
+                            _ME3Revolutions = CType(myReader.Item("ERD_ME3Revolutions"), Double)
                         End If
                         If myReader.Item("ERD_ME3FuelIndex") Is DBNull.Value Then
                             _ME3FuelIndex = 0.0
                         Else
-                            _ME3FuelIndex = CType(myReader.Item("ERD_ME3FuelIndex"), Single)
+                            _ME3FuelIndex = CType(myReader.Item("ERD_ME3FuelIndex"), Double)
                         End If
                         If myReader.Item("ERD_ME3Slip") Is DBNull.Value Then
                             _ME3Slip = 0.0
                         Else
-                            _ME3Slip = CType(myReader.Item("ERD_ME3Slip"), Single)
+                            _ME3Slip = CType(myReader.Item("ERD_ME3Slip"), Double)
                         End If
                         If myReader.Item("ERD_ME4RunHours") Is DBNull.Value Then
                             _ME4RunHours = 0.0
@@ -1713,17 +1713,17 @@ Public Class _clsExERDetailItem
                         If myReader.Item("ERD_ME4Revolutions") Is DBNull.Value Then
                             _ME4Revolutions = 0.0
                         Else
-                            _ME4Revolutions = CType(myReader.Item("ERD_ME4Revolutions"), Single)
+                            _ME4Revolutions = CType(myReader.Item("ERD_ME4Revolutions"), Double)
                         End If
                         If myReader.Item("ERD_ME4FuelIndex") Is DBNull.Value Then
                             _ME4FuelIndex = 0.0
                         Else
-                            _ME4FuelIndex = CType(myReader.Item("ERD_ME4FuelIndex"), Single)
+                            _ME4FuelIndex = CType(myReader.Item("ERD_ME4FuelIndex"), Double)
                         End If
                         If myReader.Item("ERD_ME4Slip") Is DBNull.Value Then
                             _ME4Slip = 0.0
                         Else
-                            _ME4Slip = CType(myReader.Item("ERD_ME4Slip"), Single)
+                            _ME4Slip = CType(myReader.Item("ERD_ME4Slip"), Double)
                         End If
                         If myReader.Item("ERD_SGRunHours") Is DBNull.Value Then
                             _SGRunHours = 0.0
@@ -2192,7 +2192,7 @@ Public Class _clsExERDetailItem
                         End If
                     Else
                         _IsDeleted = False
-                        _ConnectionString = ""
+                        _ConnectionString = VesselConnectionString
                         _ItemStamp = Guid.NewGuid.ToString
                         _DRNumber = ""
                         _DRItemCount = 0
@@ -2330,6 +2330,7 @@ Public Class _clsExERDetailItem
                     cn.Close()
                 Catch ex As System.Exception
                     cn.Close()
+                    _ConnectionString = ""
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExERDetailItem_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else    'No connection
@@ -2777,6 +2778,10 @@ Public Class _clsExERDetailItem
             Catch ex As System.Exception
                 cn.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExERDetailItem_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else    'No connectionstring
             ExportLogger.Synchronized = "Err"
@@ -2956,6 +2961,10 @@ Public Class _clsExERDetailItem
             Catch ex As System.Exception
                 cn.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExERDetailItem_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else    'No connectionstring
             ExportLogger.Synchronized = "Err"
@@ -3002,6 +3011,10 @@ Public Class _clsExERDetailItem
             Catch ex As System.Exception
                 cn.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExERDetailItem_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else    'No connectionstring
             ExportLogger.Synchronized = "Err"
@@ -3048,6 +3061,10 @@ Public Class _clsExERDetailItem
             Catch ex As System.Exception
                 cn.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExERDetailItem_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else    'No connectionstring
             ExportLogger.Synchronized = "Err"
