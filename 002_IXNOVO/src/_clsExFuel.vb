@@ -136,7 +136,7 @@ Public Class _clsExFuel
         Dim myConnectionString As String
         Dim myCommand As SqlClient.SqlCommand
         Dim mySQL As String
-        Dim myReader As SqlClient.SqlDataReader
+        Dim myReader As SqlClient.SqlDataReader = Nothing
 
         ' The logger is created before any branch, so it exists on every path, including an empty
         ' stamp or a failed read.
@@ -220,6 +220,9 @@ Public Class _clsExFuel
                     ' On a database error the message is shown and the object keeps whatever
                     ' fields were set before the failure.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExFuel_New", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Finally
+                    If myReader IsNot Nothing Then myReader.Close()
+                    myConnection.Close()
                 End Try
             End If
         Else
@@ -251,7 +254,7 @@ Public Class _clsExFuel
         Dim myConnectionString As String
         Dim myCommand As SqlClient.SqlCommand
         Dim mySQL As String
-        Dim myReader As SqlClient.SqlDataReader
+        Dim myReader As SqlClient.SqlDataReader = Nothing
 
         If ConnectionString <> "" Then
             myConnectionString = ConnectionString
@@ -308,6 +311,9 @@ Public Class _clsExFuel
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExFuel_UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
 
+            Finally
+                If myReader IsNot Nothing Then myReader.Close()
+                myConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -328,7 +334,7 @@ Public Class _clsExFuel
         Dim myConnectionString As String
         Dim myCommand As SqlClient.SqlCommand
         Dim mySQL As String
-        Dim myReader As SqlClient.SqlDataReader
+        Dim myReader As SqlClient.SqlDataReader = Nothing
 
         If ConnectionString <> "" Then
             myConnectionString = ConnectionString
@@ -375,6 +381,9 @@ Public Class _clsExFuel
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExFuel_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Finally
+                If myReader IsNot Nothing Then myReader.Close()
+                myConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
