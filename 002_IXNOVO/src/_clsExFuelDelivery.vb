@@ -453,14 +453,17 @@ Public Class _clsExFuelDelivery
                         _IsNew = True
                         _ConnectionString = VesselConnectionString
                     End If
-                    ' The reader and connection are closed only on this path. If an exception
-                    ' occurs, the catch block below shows a message and leaves them as they are.
+                    ' The reader and connection are closed here on success. If an exception
+                    ' occurs, the catch block below shows a message and Finally closes the
+                    ' connection.
                     SelectSQLReader.Close()
                     SelectSQLConn.Close()
                 Catch ex As Exception
                     ' On failure the error is only shown to the user. Fields read before the error
                     ' keep their values, and the rest keep whatever they held before.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExFuelDelivery_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SelectSQLConn.Close()
                 End Try
 
             End If
@@ -576,6 +579,8 @@ Public Class _clsExFuelDelivery
                     ' On an exception a message is shown, no log entry is written, and the
                     ' function returns 0.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExFuelDelivery_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SelectSQLConn.Close()
                 End Try
 
             End If
@@ -660,6 +665,8 @@ Public Class _clsExFuelDelivery
                     ' On an exception a message is shown, no log entry is written, and the
                     ' function returns 0.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExFuelDelivery_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SelectSQLConn.Close()
                 End Try
             End If
         Else
@@ -726,6 +733,8 @@ Public Class _clsExFuelDelivery
                     ' On an exception a message is shown, no log entry is written, and the
                     ' function returns 0.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExFuelDelivery_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SelectSQLConn.Close()
                 End Try
             End If
 
@@ -791,6 +800,8 @@ Public Class _clsExFuelDelivery
                     ' On an exception a message is shown, no log entry is written, and the
                     ' function returns 0.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExFuelDelivery_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SelectSQLConn.Close()
                 End Try
             End If
 
