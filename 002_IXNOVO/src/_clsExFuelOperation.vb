@@ -84,7 +84,7 @@ Public Class _clsExFuelOperation
         Me._ChartererVoyageNumber = ""
         ' Subtracting the time of day and adding 12 hours gives noon today. For example, a call at
         ' 14:35 yields the same date at 12:00:00.
-        Me._OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
+        Me._OperationDate = Date.Today.AddHours(12)
         ' "C" is the default operation kind. The Update* methods only act when this is not empty.
         Me._OperationKind = "C"
         Me._UserSignature = ""
@@ -166,7 +166,7 @@ Public Class _clsExFuelOperation
                         End If
                         If SQLReader.Item("OperationDate") Is System.DBNull.Value Then
                             ' A null date falls back to noon today, the same as a new record.
-                            Me._OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
+                            Me._OperationDate = Date.Today.AddHours(12)
                         Else
                             Me._OperationDate = CType(SQLReader.Item("OperationDate"), Date)
                         End If
@@ -258,7 +258,7 @@ Public Class _clsExFuelOperation
                         Me._DRItemType = ""
                         Me._OwnerVoyageNumber = ""
                         Me._ChartererVoyageNumber = ""
-                        Me._OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
+                        Me._OperationDate = Date.Today.AddHours(12)
                         Me._OperationKind = "C"
                         Me._UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
                         Me._FuelName = ""
@@ -284,6 +284,8 @@ Public Class _clsExFuelOperation
                     ' returns normally. Fields assigned before the failure keep their values, and
                     ' the rest keep type defaults.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExFuelOperation_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SQLConnect.Close()
                 End Try
             End If
         Else
@@ -294,7 +296,7 @@ Public Class _clsExFuelOperation
             Me._DRItemType = ""
             Me._OwnerVoyageNumber = ""
             Me._ChartererVoyageNumber = ""
-            Me._OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
+            Me._OperationDate = Date.Today.AddHours(12)
             Me._OperationKind = "C"
             Me._UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
             Me._FuelName = ""
@@ -395,6 +397,8 @@ Public Class _clsExFuelOperation
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExFuelOperation_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SQLConnect.Close()
                 End Try
             End If
         Else
@@ -478,6 +482,8 @@ Public Class _clsExFuelOperation
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExFuelOperation_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SQLConnect.Close()
                 End Try
             End If
         Else
@@ -538,6 +544,8 @@ Public Class _clsExFuelOperation
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExFuelOperation_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SQLConnect.Close()
                 End Try
             End If
         Else
@@ -595,6 +603,8 @@ Public Class _clsExFuelOperation
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExFuelOperation_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SQLConnect.Close()
                 End Try
             End If
         Else
