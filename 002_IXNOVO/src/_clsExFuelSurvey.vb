@@ -386,6 +386,8 @@ Public Class _clsExFuelSurvey
                     ' On an exception the record keeps whatever was assigned before the failing
                     ' read, and the caption names the method that failed.
                     DevExpress.XtraEditors.XtraMessageBox.Show(vdmException.Message.ToString, "_clsExFuelSurvey_New", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Finally
+                    vdmConnection.Close()
                 End Try
             End If
         Else
@@ -486,6 +488,8 @@ Public Class _clsExFuelSurvey
                     End If
                 Catch vdmException As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(vdmException.Message.ToString, "_clsExFuelSurvey_UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Finally
+                    vdmConnection.Close()
                 End Try
             End If
         Else
@@ -561,6 +565,8 @@ Public Class _clsExFuelSurvey
                     End If
                 Catch vdmException As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(vdmException.Message.ToString, "_clsExFuelSurvey_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Finally
+                    vdmConnection.Close()
                 End Try
             End If
         Else
@@ -614,6 +620,8 @@ Public Class _clsExFuelSurvey
                     End If
                 Catch vdmException As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(vdmException.Message.ToString, "_clsExFuelSurvey_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Finally
+                    vdmConnection.Close()
                 End Try
             End If
         Else
@@ -666,6 +674,8 @@ Public Class _clsExFuelSurvey
                     End If
                 Catch vdmException As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(vdmException.Message.ToString, "_clsExFuelSurvey_UpdateUndelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Finally
+                    vdmConnection.Close()
                 End Try
             End If
         Else
