@@ -127,6 +127,8 @@ Public Class _clsExLogChangesItems
                     myConn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExLogChangesItems_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    myConn.Dispose()
                 End Try
             End If
         Else
@@ -196,6 +198,12 @@ Public Class _clsExLogChangesItems
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExLogChangesItems_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                myConn.Dispose()
             End Try
         Else
             ' With no connection string the database is never touched, but the failure is still
@@ -258,6 +266,12 @@ Public Class _clsExLogChangesItems
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExLogChangesItems_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                myConn.Dispose()
             End Try
         Else
             ' With no connection string the failure is still written to the export log as -4.
