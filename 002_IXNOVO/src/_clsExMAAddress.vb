@@ -150,6 +150,7 @@ Public Class _clsExMAAddress
                     ' A failed load shows the error and leaves the constructor early. Properties
                     ' not yet assigned keep their type defaults (False, Nothing), and the object
                     ' is still handed back to the caller.
+                    cnConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAddress_New", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                     Exit Sub
                 End Try
@@ -279,6 +280,7 @@ Public Class _clsExMAAddress
                 ' On any exception the message is shown and the function returns 0, the Integer
                 ' default. No export log entry is written on this path, so a return of 0 can mean
                 ' either a failure or a statement that changed no rows.
+                cnConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAddress_UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 Exit Function
             End Try
@@ -357,6 +359,7 @@ Public Class _clsExMAAddress
                 End If
 
             Catch ex As Exception
+                cnConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAddress_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 Exit Function
             End Try
@@ -416,6 +419,7 @@ Public Class _clsExMAAddress
                 End If
 
             Catch ex As Exception
+                cnConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAddress_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 Exit Function
             End Try
