@@ -119,6 +119,8 @@ Public Class _clsExMAAdvancedReport
                     ' If the load fails, the fields set before the error keep their values and the
                     ' rest stay at type defaults.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAdvancedReport_New_2", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cn.Close()
                 End Try
             End If
         Else
@@ -196,6 +198,8 @@ Public Class _clsExMAAdvancedReport
                 ' function returns 0, which looks like zero rows written rather than an error
                 ' code.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAdvancedReport_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn.Close()
             End Try
         Else
             ' Without a connection string nothing is read or written, but the failure is still
@@ -257,6 +261,8 @@ Public Class _clsExMAAdvancedReport
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAdvancedReport_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn.Close()
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -313,6 +319,8 @@ Public Class _clsExMAAdvancedReport
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAdvancedReport_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn.Close()
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
