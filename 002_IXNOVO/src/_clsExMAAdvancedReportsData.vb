@@ -184,6 +184,11 @@ Public Class _clsExMAAdvancedReportsData
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAdvancedReportsData_New_2", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ' A failed load leaves no connection string, so no Update method writes the
+                    ' partly loaded fields over the stored row.
+                    _ConnectionString = ""
+                Finally
+                    SQLConnect.Close()
                 End Try
 
             Else
@@ -302,6 +307,12 @@ Public Class _clsExMAAdvancedReportsData
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReportsData_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                SQLConnect.Close()
             End Try
 
         Else
@@ -399,6 +410,12 @@ Public Class _clsExMAAdvancedReportsData
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAdvancedReportsData_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                SQLConnect.Close()
             End Try
 
         Else
@@ -440,14 +457,14 @@ Public Class _clsExMAAdvancedReportsData
 
                     SQLString = "UPDATE MAAdvancedReportsData SET ARD_IsDeleted=@ARD_IsDeleted WHERE ARD_ItemStamp=@ARD_ItemStamp"
                     SQLCommand = New SqlClient.SqlCommand(SQLString, SQLConnect)
-                    ' The flag is set on the object before it is bound, so the in-memory copy
-                    ' matches the row after a successful delete. The row is only flagged, never
+                    ' The flag is set on the object only after the row is updated, so the in-memory
+                    ' copy matches the row after a successful delete. The row is only flagged, never
                     ' removed.
-                    _IsDeleted = True
                     SQLCommand.Parameters.AddWithValue("@ARD_ItemStamp", _ItemStamp)
-                    SQLCommand.Parameters.AddWithValue("@ARD_IsDeleted", _IsDeleted)
+                    SQLCommand.Parameters.AddWithValue("@ARD_IsDeleted", True)
 
                     Dim RowsAffected As Integer = SQLCommand.ExecuteNonQuery()
+                    _IsDeleted = True
                     SQLConnect.Close()
 
                     ExportLogger.Synchronized = "Y"
@@ -473,6 +490,12 @@ Public Class _clsExMAAdvancedReportsData
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAAdvancedReportsData_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                SQLConnect.Close()
             End Try
 
         Else
