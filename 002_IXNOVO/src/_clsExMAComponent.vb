@@ -329,6 +329,7 @@ Public Class _clsExMAComponent
                     ' database values. The rest stay at their type defaults, and the caller only
                     ' learns of it through the message box.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExMAComponent_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    cn.Close()
                 End Try
             End If
         Else
@@ -517,11 +518,15 @@ Public Class _clsExMAComponent
                     Return -1
                 End If
             Catch ex As Exception
-                ' On an exception the message box is shown, then execution falls out of the Try.
-                ' The function then returns 0, the Integer default, and no export log entry is
-                ' written for this attempt. A caller cannot tell this apart from a statement that
-                ' affected no rows.
+                ' On an exception the message box is shown, the connection is closed and the
+                ' attempt is logged as an error, then execution falls out of the Try. The
+                ' function then returns 0, the Integer default.
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExMAComponent_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                cn.Close()
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
 
         Else
@@ -645,8 +650,13 @@ Public Class _clsExMAComponent
                     Return -2
                 End If
             Catch ex As Exception
-                ' As in UpdateNew, an exception here returns 0 without a log entry.
+                ' As in UpdateNew, an exception here is logged as an error and returns 0.
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExMAComponent_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                cn.Close()
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
 
         Else
@@ -680,13 +690,12 @@ Public Class _clsExMAComponent
                         "MAC_IsDeleted=@MAC_IsDeleted " &
                         "WHERE MAC_ItemStamp=@MAC_ItemStamp",
                  cn)
-                    ' The flag must be set before AddWithValue, because the parameter takes the
-                    ' Boolean's value at the moment it is added. Assigning _IsDeleted after this
-                    ' line would send the old value.
-                    _IsDeleted = True
+                    ' The in-memory flag is set only after the write succeeds, so a failed
+                    ' statement leaves the object as it was.
                     cmd.Parameters.AddWithValue("@MAC_ItemStamp", _ItemStamp)
-                    cmd.Parameters.AddWithValue("@MAC_IsDeleted", _IsDeleted)
+                    cmd.Parameters.AddWithValue("@MAC_IsDeleted", True)
                     Dim Result As Integer = cmd.ExecuteNonQuery
+                    _IsDeleted = True
                     cn.Close()
 
                     ExportLogger.Synchronized = "Y"
@@ -708,8 +717,13 @@ Public Class _clsExMAComponent
                     Return -3
                 End If
             Catch ex As Exception
-                ' An exception returns 0 without a log entry, as in the other Update methods.
+                ' An exception is logged as an error and returns 0, as in the other Update methods.
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExMAComponent_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                cn.Close()
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
 
         Else
@@ -742,8 +756,8 @@ Public Class _clsExMAComponent
                                          "MAC_IsDeleted=@MAC_IsDeleted " &
                                          "WHERE MAC_ItemStamp=@MAC_ItemStamp",
                                          cn)
-                    ' Cleared before AddWithValue for the same reason as in UpdateDelete: the
-                    ' parameter keeps the value it had when it was added.
+                    ' Cleared before AddWithValue, because the parameter keeps the value it had
+                    ' when it was added.
                     _IsDeleted = False
                     cmd.Parameters.AddWithValue("@MAC_ItemStamp", _ItemStamp)
                     cmd.Parameters.AddWithValue("@MAC_IsDeleted", _IsDeleted)
@@ -769,6 +783,11 @@ Public Class _clsExMAComponent
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExMAComponent_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                cn.Close()
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
 
         Else
