@@ -178,6 +178,8 @@ Public Class _clsExMADrawing
                     ' If the query throws, the error is only shown. Fields not read before the
                     ' failure keep their default value of Nothing, not an empty string.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMADrawing_New_2", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    MyAdoConnection.Close()
                 End Try
             Else : _ExportLoggerItemStamp = ExportLoggerItemStamp
                 _ConnectionString = VesselConnectionString
@@ -246,9 +248,15 @@ Public Class _clsExMADrawing
                     Return -1
                 End If
             Catch ex As Exception
-                ' After an exception the error is shown and the function ends without a Return, so
-                ' the caller receives 0 and no log entry is written.
+                ' After an exception the error is shown and logged as an error, and the function
+                ' ends without a Return, so the caller receives 0.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMADrawing_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                MyAdoConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -302,9 +310,15 @@ Public Class _clsExMADrawing
                     Return -2
                 End If
             Catch ex As Exception
-                ' Same as in UpdateNew: after an exception the caller receives 0 and no log entry
-                ' is written.
+                ' Same as in UpdateNew: after an exception the error is logged and the caller
+                ' receives 0.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMADrawing_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                MyAdoConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -333,12 +347,12 @@ Public Class _clsExMADrawing
                     MyAdoSqlDataReader.Close()
                     MyAdoSqlString = "UPDATE MADrawings SET MAD_IsDeleted=@MAD_IsDeleted WHERE MAD_ItemStamp=@MAD_ItemStamp"
                     MyAdoSqlCommand = New SqlCommand(MyAdoSqlString, MyAdoConnection)
-                    ' The in-memory flag is set before the update runs. If ExecuteNonQuery throws,
-                    ' this object already reads as deleted while the row does not.
-                    _IsDeleted = True
                     MyAdoSqlCommand.Parameters.AddWithValue("@MAD_ItemStamp", _ItemStamp)
-                    MyAdoSqlCommand.Parameters.AddWithValue("@MAD_IsDeleted", _IsDeleted)
+                    MyAdoSqlCommand.Parameters.AddWithValue("@MAD_IsDeleted", True)
                     Dim rowsAffected As Integer = MyAdoSqlCommand.ExecuteNonQuery()
+                    ' The in-memory flag is set only after the update ran, so it never reads as
+                    ' deleted while the row does not.
+                    _IsDeleted = True
                     MyAdoConnection.Close()
                     ExportLogger.Synchronized = "Y"
                     ExportLogger.SyncFileName = SyncFileName
@@ -355,8 +369,14 @@ Public Class _clsExMADrawing
                     Return -3
                 End If
             Catch ex As Exception
-                ' After an exception the caller receives 0 and no log entry is written.
+                ' After an exception the error is logged and the caller receives 0.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMADrawing_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                MyAdoConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
