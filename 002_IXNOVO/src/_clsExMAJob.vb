@@ -855,9 +855,10 @@ Public Class _clsExMAJob
                     SQLreader.Close()
                     SQLconnection.Close()
                 Catch ex As Exception
-                    ' The error is not rethrown, so the object can come back partly filled. Fields
-                    ' after the failing column keep whatever they held before, which for a fresh
-                    ' object is the type default.
+                    ' The error is shown and no connection string is left, so no Update method writes
+                    ' the partly filled object over the stored row.
+                    SQLconnection.Close()
+                    _ConnectionString = ""
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAJob_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -1032,6 +1033,7 @@ Public Class _clsExMAJob
                 ' The error is only shown in a message box, and this method writes no Err entry.
                 ' The return value is assigned only after logging, so the function returns 0, the
                 ' Integer default, which callers cannot tell apart from zero rows affected.
+                SQLconnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAJob_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1144,6 +1146,7 @@ Public Class _clsExMAJob
             Catch ex As Exception
                 ' As in UpdateNew, an exception returns 0 and writes no Err entry from this
                 ' method.
+                SQLconnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAJob_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1201,6 +1204,7 @@ Public Class _clsExMAJob
             Catch ex As Exception
                 ' As in UpdateNew, an exception returns 0 and writes no Err entry from this
                 ' method.
+                SQLconnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAJob_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
