@@ -3,7 +3,7 @@
 ''' ExportLogger and returns a result code: 0 or more is the number of rows affected, -1 means the
 ''' code name already exists, -2 means there is no row to edit, -3 means there is no row to delete,
 ''' and -4 means there is no connection string. If an exception is caught, a message box is shown,
-''' no log entry is written, and the Integer default 0 is returned.
+''' an "Err" entry is written, and the Integer default 0 is returned.
 ''' </summary>
 Public Class _clsExMAJobLayout
     Implements IDisposable
@@ -355,6 +355,8 @@ Public Class _clsExMAJobLayout
                     VesselConnection.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAJobLayout_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VesselConnection.Close()
                 End Try
             End If
         Else
@@ -448,6 +450,12 @@ Public Class _clsExMAJobLayout
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAJobLayout_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                VesselConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -523,6 +531,12 @@ Public Class _clsExMAJobLayout
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAJobLayout_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                VesselConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -555,13 +569,13 @@ Public Class _clsExMAJobLayout
                     DBCommand = "UPDATE MALayouts SET MAY_IsDeleted=@MAY_IsDeleted WHERE MAY_ItemStamp=@MAY_ItemStamp"
                     Dim VesselCommandD As New SqlClient.SqlCommand(DBCommand, VesselConnection)
 
-                    ' The flag is set on the object before the statement runs, so it stays True
-                    ' even if ExecuteNonQuery throws.
-                    _IsDeleted = True
+                    ' The flag is set on the object only after the statement has run, so it
+                    ' stays as it was if ExecuteNonQuery throws.
                     VesselCommandD.Parameters.AddWithValue("@MAY_ItemStamp", _ItemStamp)
-                    VesselCommandD.Parameters.AddWithValue("@MAY_IsDeleted", _IsDeleted)
+                    VesselCommandD.Parameters.AddWithValue("@MAY_IsDeleted", True)
 
                     Dim RecordsAffected As Integer = VesselCommandD.ExecuteNonQuery
+                    _IsDeleted = True
                     VesselConnection.Close()
 
                     ExportLogger.Synchronized = "Y"
@@ -584,6 +598,12 @@ Public Class _clsExMAJobLayout
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMAJobLayout_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                VesselConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
