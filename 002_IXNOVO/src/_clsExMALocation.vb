@@ -102,6 +102,12 @@ Public Class _clsExMALocation : Implements IDisposable
                     sccn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALocation_New", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Stop)
+                    _LocationTitle = ""
+                    _GeneralDepartment = ""
+                    _LocationIncharged = ""
+                    _LocationDescription = ""
+                Finally
+                    sccn.Close()
                 End Try
             End If
         Else
@@ -169,6 +175,8 @@ Public Class _clsExMALocation : Implements IDisposable
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALocation_UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Stop)
+            Finally
+                sccn.Close()
             End Try
         Else
             'Log
@@ -227,6 +235,8 @@ Public Class _clsExMALocation : Implements IDisposable
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALocation_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Stop)
+            Finally
+                sccn.Close()
             End Try
         Else
             'Log
@@ -282,6 +292,8 @@ Public Class _clsExMALocation : Implements IDisposable
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALocation_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Stop)
+            Finally
+                sccn.Close()
             End Try
         Else
             'Log
