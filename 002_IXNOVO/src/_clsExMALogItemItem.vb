@@ -26,7 +26,7 @@ Public Class _clsExMALogItemItem
     Private _ConnectionString As String
     ''' <summary>
     ''' Created in every constructor for the same ExportLoggerItemStamp and connection string;
-    ''' UpdateNew and UpdateEdit write their result to it through UpdateEditEntry(False), except
+    ''' UpdateNew and UpdateEdit write their result to it through UpdateEditEntry(False), also
     ''' when an exception is caught.
     ''' </summary>
     Public ExportLogger As clsExportLogger
@@ -310,6 +310,8 @@ Public Class _clsExMALogItemItem
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALogItemItem_New",
                                                         MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnTemp.Close()
                 End Try
             End If
         Else
@@ -400,6 +402,12 @@ Public Class _clsExMALogItemItem
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALogItemItem_UpdateNew",
                                                         MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                cnTemp.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -480,6 +488,12 @@ Public Class _clsExMALogItemItem
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALogItemItem_UpdateEdit",
                                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                cnTemp.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
