@@ -624,6 +624,8 @@ Public Class _clsExMALogReportItem
                     ' Errors are only shown, not rethrown. The object keeps whatever fields were
                     ' set before the failure, and the rest stay at their type defaults.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALogReportItem_New", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Finally
+                    SqlConn.Close()
                 End Try
             End If
         Else
@@ -741,6 +743,8 @@ Public Class _clsExMALogReportItem
                 UpdateNew = -1
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALogReportItem_UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Finally
+                SqlConn.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -827,6 +831,8 @@ Public Class _clsExMALogReportItem
                 UpdateEdit = -2
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALogReportItem_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Finally
+                SqlConn.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -888,6 +894,8 @@ Public Class _clsExMALogReportItem
                 Exit Function
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALogReportItem_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Finally
+                SqlConn.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
