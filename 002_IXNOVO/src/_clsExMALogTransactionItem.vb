@@ -506,6 +506,7 @@ Public Class _clsExMALogTransactionItem
                 Catch ex As Exception
                     ' The constructor does not rethrow, so the caller gets an object whether or
                     ' not the load succeeded.
+                    cn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALogTransactionItem_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -636,9 +637,15 @@ Public Class _clsExMALogTransactionItem
                 End If
 
             Catch ex As Exception
-                ' If anything throws, the message is shown, the export log is not updated, and the
-                ' function ends without a Return, so the caller receives 0.
+                ' If anything throws, the connection is closed, the message is shown, the export log
+                ' is marked as an error, and the function ends without a Return, so the caller
+                ' receives 0.
+                cn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALogTransactionItem_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
 
@@ -734,9 +741,14 @@ Public Class _clsExMALogTransactionItem
                 End If
 
             Catch ex As Exception
-                ' As in UpdateNew, an exception shows the message, skips the export log and
-                ' returns 0 to the caller.
+                ' As in UpdateNew, an exception closes the connection, shows the message, marks
+                ' the export log as an error and returns 0 to the caller.
+                cn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMALogTransactionItem_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
 
