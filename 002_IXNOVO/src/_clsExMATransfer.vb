@@ -244,6 +244,8 @@ Public Class _clsExMATransfer
                         Vessel = New clsVessel(New clsVesselPathCollection)
                         PartTransferred = New clsMAComponent(Vessel.DatabaseConnectionString, Vessel.VesselsConnectionString, Vessel.VesselStatus.DBLanguage, False)
                     End If
+                    reader.Close()
+                    conn.Close()
                 Catch ex As Exception
                     conn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMATransfer_New_2", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
@@ -371,7 +373,12 @@ Public Class _clsExMATransfer
                     Return -1
                 End If
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMATransfer_UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -448,7 +455,12 @@ Public Class _clsExMATransfer
                     Return -2
                 End If
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMATransfer_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -510,7 +522,12 @@ Public Class _clsExMATransfer
                     Return -3
                 End If
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExMATransfer_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -557,6 +574,9 @@ Public Class _clsExMATransfer
                     Catch ex As Exception
                         ReturnCode = -3
                     End Try
+
+                    mailMessage.Dispose()
+                    smtpClient.Dispose()
                 Else
                     ReturnCode = -2
                 End If
