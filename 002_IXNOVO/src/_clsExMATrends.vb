@@ -124,6 +124,8 @@ Public Class _clsExMATrends
           ' Read errors are shown in a message box and not rethrown, so the constructor still
           ' completes.
           XtraMessageBox.Show(ex.Message.ToString, "_clsExMATrends_New_2", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+          Conn.Dispose()
         End Try
       End If
     Else
@@ -180,7 +182,7 @@ Public Class _clsExMATrends
           Dim Ret As Integer = SQLcmd.ExecuteNonQuery()
           Conn.Close()
           ' "Y" marks a synchronized entry. The failure paths set "Err" instead, with the negative
-          ' return code in SyncError.
+          ' return code, or the exception's message, in SyncError.
           Me.ExportLogger.Synchronized = "Y"
           Me.ExportLogger.SyncFileName = SyncFileName
           Me.ExportLogger.UpdateEditEntry(False)
@@ -196,6 +198,12 @@ Public Class _clsExMATrends
         End If
       Catch ex As Exception
         XtraMessageBox.Show(ex.Message.ToString, "_clsExMATrends_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Me.ExportLogger.Synchronized = "Err"
+        Me.ExportLogger.SyncError = ex.Message
+        Me.ExportLogger.SyncFileName = SyncFileName
+        Me.ExportLogger.UpdateEditEntry(False)
+      Finally
+        Conn.Dispose()
       End Try
     Else
       Me.ExportLogger.Synchronized = "Err"
@@ -262,6 +270,12 @@ Public Class _clsExMATrends
         End If
       Catch ex As Exception
         XtraMessageBox.Show(ex.Message.ToString, "_clsExMATrends_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Me.ExportLogger.Synchronized = "Err"
+        Me.ExportLogger.SyncError = ex.Message
+        Me.ExportLogger.SyncFileName = SyncFileName
+        Me.ExportLogger.UpdateEditEntry(False)
+      Finally
+        Conn.Dispose()
       End Try
     Else
       Me.ExportLogger.Synchronized = "Err"
@@ -277,6 +291,7 @@ Public Class _clsExMATrends
   ''' </summary>
   Public Function UpdateDelete(SyncFileName As String) As Integer
     If Not Me.ConnectionString = "" Then
+      Dim WasDeleted As Boolean = Me._IsDeleted
       Dim ConnString As String = Me.ConnectionString
       Dim Conn As SqlConnection = New SqlConnection(ConnString)
       Dim SQL As String = "SELECT * FROM MATrends " +
@@ -314,6 +329,13 @@ Public Class _clsExMATrends
         End If
       Catch ex As Exception
         XtraMessageBox.Show(ex.Message.ToString, "_clsExMATrends_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Me._IsDeleted = WasDeleted
+        Me.ExportLogger.Synchronized = "Err"
+        Me.ExportLogger.SyncError = ex.Message
+        Me.ExportLogger.SyncFileName = SyncFileName
+        Me.ExportLogger.UpdateEditEntry(False)
+      Finally
+        Conn.Dispose()
       End Try
     Else
       Me.ExportLogger.Synchronized = "Err"
