@@ -116,6 +116,7 @@ Public Class _clsExMATrendsReports : Implements IDisposable
                     objConnection.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExMATrendsReports_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    objConnection.Close()
                 End Try
             End If
         Else
@@ -180,7 +181,8 @@ Public Class _clsExMATrendsReports : Implements IDisposable
                     objConnection.Close()
 
                     ' Each outcome is written to the log entry named by ExportLoggerItemStamp: "Y"
-                    ' on success, "Err" with SyncError set to the negative return code otherwise.
+                    ' on success, "Err" with SyncError set to the negative return code otherwise, or
+                    ' to the exception's message after an exception.
                     Me.ExportLogger.Synchronized = "Y"
                     Me.ExportLogger.SyncFileName = SyncFileName
                     Me.ExportLogger.UpdateEditEntry(False)
@@ -198,6 +200,11 @@ Public Class _clsExMATrendsReports : Implements IDisposable
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExMATrendsReports_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                objConnection.Close()
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = ex.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ' Error -4 is recorded without opening a connection.
@@ -268,6 +275,7 @@ Public Class _clsExMATrendsReports : Implements IDisposable
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExMATrendsReports_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                objConnection.Close()
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -328,6 +336,7 @@ Public Class _clsExMATrendsReports : Implements IDisposable
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExMATrendsReports_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                objConnection.Close()
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
