@@ -117,6 +117,8 @@ Public Class _clsExMAUnit
                     ' A database error is shown to the user instead of being thrown. The object
                     ' keeps whatever fields were read before the failure.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExMAUnit_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    connVessel.Close()
                 End Try
             End If
         Else
@@ -140,7 +142,7 @@ Public Class _clsExMAUnit
     ''' <summary>
     ''' Returns the insert's row count (1 for one row), or the UpdateUnDelete result when a live row
     ''' with the same title already exists. After an exception the function ends without a Return,
-    ''' so the caller gets 0 and no log entry is written.
+    ''' so the caller gets 0, and an error log entry is written.
     ''' </summary>
     Public Function UpdateNew(SyncFileName As String) As Integer
         ' 1 - Success
@@ -211,6 +213,12 @@ Public Class _clsExMAUnit
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExMAUnit_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                connVessel.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -224,8 +232,8 @@ Public Class _clsExMAUnit
 
     ''' <summary>
     ''' Finds the row by stamp, including soft-deleted rows, and rewrites the three text fields; the
-    ''' deleted flag is left as stored. After an exception it returns 0 without a log entry, as
-    ''' UpdateNew does.
+    ''' deleted flag is left as stored. After an exception it returns 0 and writes an error log
+    ''' entry, as UpdateNew does.
     ''' </summary>
     Public Function UpdateEdit(SyncFileName As String) As Integer
         ' 1 - Success
@@ -278,6 +286,12 @@ Public Class _clsExMAUnit
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExMAUnit_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                connVessel.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -315,13 +329,13 @@ Public Class _clsExMAUnit
                     dataread.Close()
                     sql = "UPDATE MAUnits SET MAU_IsDeleted=@MAU_IsDeleted WHERE MAU_ItemStamp=@MAU_ItemStamp"
                     Dim cmdDelete As New SqlCommand(sql, connVessel)
-                    ' The in-memory flag is set before the update runs and stays True even if the
-                    ' command throws.
-                    _IsDeleted = True
+                    ' The in-memory flag is set only after the update has run, so it keeps its old
+                    ' value if the command throws.
                     cmdDelete.Parameters.AddWithValue("@MAU_ItemStamp", _ItemStamp)
-                    cmdDelete.Parameters.AddWithValue("@MAU_IsDeleted", _IsDeleted)
+                    cmdDelete.Parameters.AddWithValue("@MAU_IsDeleted", True)
 
                     Dim retValue As Integer = cmdDelete.ExecuteNonQuery()
+                    _IsDeleted = True
                     connVessel.Close()
 
                     ExportLogger.Synchronized = "Y"
@@ -342,6 +356,12 @@ Public Class _clsExMAUnit
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExMAUnit_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                connVessel.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
