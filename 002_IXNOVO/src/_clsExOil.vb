@@ -115,6 +115,8 @@ Public Class _clsExOil
                     ' A database error is shown to the user instead of being thrown. Fields read
                     ' before the failure are kept.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExOil_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    conn.Close()
                 End Try
             End If
         Else
@@ -195,6 +197,8 @@ Public Class _clsExOil
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExOil_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                conn.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -261,6 +265,8 @@ Public Class _clsExOil
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExOil_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                conn.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -325,6 +331,8 @@ Public Class _clsExOil
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExOil_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                conn.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
