@@ -435,6 +435,8 @@ Public Class _clsExOilDelivery
                     ' The error is shown but not rethrown. The caller still gets an object,
                     ' holding whatever fields were set before the failure.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExOilDelivery_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
@@ -566,9 +568,15 @@ Public Class _clsExOilDelivery
                     End If
 
                 Catch ex As Exception
-                    ' After an exception, nothing is logged and the function falls through to
+                    ' After an exception, the error is logged and the function falls through to
                     ' return 0.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExOilDelivery_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False) 'Keep latest SyncFileName
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
 
@@ -678,8 +686,14 @@ Public Class _clsExOilDelivery
                     End If
 
                 Catch ex As Exception
-                    ' After an exception, nothing is logged and the function returns 0.
+                    ' After an exception, the error is logged and the function returns 0.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExOilDelivery_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False) 'Keep latest SyncFileName
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
@@ -731,15 +745,15 @@ Public Class _clsExOilDelivery
 
                         cmd = New SqlClient.SqlCommand(sqlStatement, sqlConnection)
 
-                        ' The field is set before the statement runs, so the object shows the
-                        ' deleted state the row is about to get.
-                        _IsDeleted = True
-
                         'Set parameters
                         cmd.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                        cmd.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                        cmd.Parameters.AddWithValue("@IsDeleted", True)
 
                         Dim result As Integer = cmd.ExecuteNonQuery
+
+                        ' The field is set once the statement has run, so the object shows the
+                        ' deleted state the row now has.
+                        _IsDeleted = True
 
                         sqlConnection.Close()
 
@@ -765,8 +779,14 @@ Public Class _clsExOilDelivery
                     End If
 
                 Catch ex As Exception
-                    ' After an exception, nothing is logged and the function returns 0.
+                    ' After an exception, the error is logged and the function returns 0.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExOilDelivery_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False) 'Keep latest SyncFileName
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
@@ -847,8 +867,14 @@ Public Class _clsExOilDelivery
                     End If
 
                 Catch ex As Exception
-                    ' After an exception, nothing is logged and the function returns 0.
+                    ' After an exception, the error is logged and the function returns 0.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExOilDelivery_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False) 'Keep latest SyncFileName
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
