@@ -146,6 +146,7 @@ Public Class _clsExOilOperation
                     Reader.Close()
                     Connection.Close()
                 Catch ex As Exception : DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "_clsExOilOperation_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Connection.Close()
                 End Try
             End If
         Else
@@ -182,8 +183,8 @@ Public Class _clsExOilOperation
         ' affected row count.
         If Not _ConnectionString = "" Then
             ' An empty OperationKind, or an exception caught below, makes the function fall
-            ' through and return 0, the Integer default. No export log entry is written in those
-            ' cases.
+            ' through and return 0, the Integer default. No export log entry is written for an
+            ' empty OperationKind.
             If Not _OperationKind = "" Then
                 Dim ConnString As String = _ConnectionString
                 Dim Connection As SqlClient.SqlConnection = New SqlClient.SqlConnection(ConnString)
@@ -240,6 +241,11 @@ Public Class _clsExOilOperation
                         Return -1
                     End If
                 Catch ex As Exception : DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "_clsExOilOperation_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Connection.Close()
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
                 End Try
             End If
         Else
@@ -304,6 +310,11 @@ Public Class _clsExOilOperation
                         Return -2
                     End If
                 Catch ex As Exception : DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "_clsExOilOperation_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Connection.Close()
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
                 End Try
             End If
         Else
@@ -333,12 +344,11 @@ Public Class _clsExOilOperation
                         Reader.Close()
                         SqlString = "UPDATE DROilOperation SET IsDeleted=@IsDeleted WHERE ItemStamp=@ItemStamp"
                         Dim Command2 As SqlClient.SqlCommand = New SqlClient.SqlCommand(SqlString, Connection)
-                        ' The flag is set on this object before the command runs and stays True
-                        ' even if the UPDATE then throws.
-                        _IsDeleted = True
+                        ' The flag is set on this object only after the command succeeds.
                         Command2.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                        Command2.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                        Command2.Parameters.AddWithValue("@IsDeleted", True)
                         Dim RowCount As Integer = CInt(Command2.ExecuteNonQuery())
+                        _IsDeleted = True
                         Connection.Close()
                         ExportLogger.Synchronized = "Y"
                         ExportLogger.SyncFileName = SyncFileName
@@ -354,6 +364,11 @@ Public Class _clsExOilOperation
                         Return -3
                     End If
                 Catch ex As Exception : DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "_clsExOilOperation_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Connection.Close()
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
                 End Try
             End If
         Else
@@ -383,12 +398,11 @@ Public Class _clsExOilOperation
                         Reader.Close()
                         SqlString = "UPDATE DROilOperation SET IsDeleted=@IsDeleted WHERE ItemStamp=@ItemStamp"
                         Dim Command2 As SqlClient.SqlCommand = New SqlClient.SqlCommand(SqlString, Connection)
-                        ' The flag is set on this object before the command runs and stays False
-                        ' even if the UPDATE then throws.
-                        _IsDeleted = False
+                        ' The flag is set on this object only after the command succeeds.
                         Command2.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                        Command2.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                        Command2.Parameters.AddWithValue("@IsDeleted", False)
                         Dim RowCount As Integer = CInt(Command2.ExecuteNonQuery())
+                        _IsDeleted = False
                         Connection.Close()
                         ExportLogger.Synchronized = "Y"
                         ExportLogger.SyncFileName = SyncFileName
@@ -403,6 +417,11 @@ Public Class _clsExOilOperation
                         Return -3
                     End If
                 Catch ex As Exception : DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "_clsExOilOperation_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Connection.Close()
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
                 End Try
             End If
         Else
