@@ -175,7 +175,7 @@ Public Class _clsExOilSurvey
                         Else
                             _IsDeleted = reader("IsDeleted")
                         End If
-                        _IsNew = True
+                        _IsNew = False
                     Else
                         _DRItemItemStamp = ""
                         _DRNumber = ""
@@ -200,6 +200,8 @@ Public Class _clsExOilSurvey
                     connection.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExOilSurvey_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    connection.Dispose()
                 End Try
 
             End If
@@ -304,6 +306,12 @@ Public Class _clsExOilSurvey
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExOilSurvey_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
+                Finally
+                    connection.Dispose()
                 End Try
 
             End If
@@ -388,6 +396,12 @@ Public Class _clsExOilSurvey
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExOilSurvey_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
+                Finally
+                    connection.Dispose()
                 End Try
 
             End If
@@ -456,6 +470,12 @@ Public Class _clsExOilSurvey
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExOilSurvey_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
+                Finally
+                    connection.Dispose()
                 End Try
 
             End If
@@ -523,6 +543,12 @@ Public Class _clsExOilSurvey
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExOilSurvey_UpdateUndelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ExportLogger.Synchronized = "Err"
+                    ExportLogger.SyncError = ex.Message
+                    ExportLogger.SyncFileName = SyncFileName
+                    ExportLogger.UpdateEditEntry(False)
+                Finally
+                    connection.Dispose()
                 End Try
 
             End If
