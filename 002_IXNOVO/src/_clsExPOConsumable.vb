@@ -233,6 +233,7 @@ Public Class _clsExPOConsumable
                 Catch ex As Exception
                     ' On a load error the message is shown and construction continues. The fields
                     ' keep whatever values were assigned before the failure.
+                    VCN.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExPOConsumable_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
@@ -328,9 +329,15 @@ Public Class _clsExPOConsumable
                 ExportLogger.UpdateEditEntry(False)
                 Return -1
             Catch ex As Exception
-                ' After an exception the function ends without reaching a Return, so the caller
-                ' receives 0 (the Integer default) and no entry is written to the export log.
+                ' After an exception the connection is closed, the error is logged and -4 (Unknown
+                ' Error) is returned to the caller.
+                VCN.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExPOConsumable_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = -4
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+                Return -4
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -399,7 +406,13 @@ Public Class _clsExPOConsumable
                 ExportLogger.UpdateEditEntry(False)
                 Return -2
             Catch ex As Exception
+                VCN.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExPOConsumable_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = -4
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+                Return -4
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -454,7 +467,13 @@ Public Class _clsExPOConsumable
                 ExportLogger.UpdateEditEntry(False)
                 Return -3
             Catch ex As Exception
+                VCN.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExPOConsumable_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = -4
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+                Return -4
             End Try
         Else
             ExportLogger.Synchronized = "Err"
