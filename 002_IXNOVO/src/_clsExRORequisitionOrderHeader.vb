@@ -1,7 +1,7 @@
 Public Class _clsExRORequisitionOrderHeader
     Implements IDisposable
 
-    Private _ApproverdBySingature As String
+    Private _ApproverdBySingature As String = ""
 
     Public Property ExportLoggerItemStamp As String
     Public Property ItemStamp As String
@@ -445,6 +445,7 @@ Public Class _clsExRORequisitionOrderHeader
                     Return -3
                 End If
             Catch ex As Exception
+                ROHeadersConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -524,7 +525,12 @@ Public Class _clsExRORequisitionOrderHeader
                     Return -1
                 End If
             Catch ex As Exception
+                ROHeadersConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "_clsExRORequisitionOrderHeader_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -617,7 +623,12 @@ Public Class _clsExRORequisitionOrderHeader
                     Return -2
                 End If
             Catch ex As Exception
+                ROHeadersConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "_clsExRORequisitionOrderHeader_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -664,7 +675,12 @@ Public Class _clsExRORequisitionOrderHeader
                     Return -3
                 End If
             Catch ex As Exception
+                ROHeadersConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "_clsExRORequisitionOrderHeader_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -715,6 +731,7 @@ Public Class _clsExRORequisitionOrderHeader
                     Catch ex As Exception
                         ErrorCounter = -3
                     End Try
+                    mailMessage.Dispose()
                 Else
                     ErrorCounter = -2
                 End If
@@ -784,6 +801,7 @@ Public Class _clsExRORequisitionOrderHeader
                     Catch ex As Exception
                         ErrorCounter = -3
                     End Try
+                    mailMessage.Dispose()
                 Else
                     ErrorCounter = -2
                 End If
