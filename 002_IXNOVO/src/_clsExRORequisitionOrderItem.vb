@@ -448,10 +448,10 @@ Public Class _clsExRORequisitionOrderItem : Implements IDisposable
                         _IsDeleted = False
                         _IsSplited = False
                         _IsCanceled = False
-                        _RequisitionOrderNumber = RequisitionOrderNumber
-                        _Count = Count
-                        _ComponentNumber = ComponentNumber
-                        _ComponentTitle = ComponentTitle
+                        _RequisitionOrderNumber = ""
+                        _Count = 0
+                        _ComponentNumber = ""
+                        _ComponentTitle = ""
                         _CodeNumber = ""
                         _CatalogNumber = ""
                         _OwnerNumber = ""
@@ -490,10 +490,10 @@ Public Class _clsExRORequisitionOrderItem : Implements IDisposable
             _IsDeleted = False
             _IsSplited = False
             _IsCanceled = False
-            _RequisitionOrderNumber = RequisitionOrderNumber
-            _Count = Count
-            _ComponentNumber = ComponentNumber
-            _ComponentTitle = ComponentTitle
+            _RequisitionOrderNumber = ""
+            _Count = 0
+            _ComponentNumber = ""
+            _ComponentTitle = ""
             _CodeNumber = ""
             _CatalogNumber = ""
             _OwnerNumber = ""
@@ -593,6 +593,7 @@ Public Class _clsExRORequisitionOrderItem : Implements IDisposable
                 ' When an exception is shown here the export log is not updated and the method
                 ' returns 0, since return_value was never assigned; callers cannot tell this from
                 ' a zero-row write.
+                connection_001.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExRORequisitionOrderItem_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -690,6 +691,7 @@ Public Class _clsExRORequisitionOrderItem : Implements IDisposable
                 End If
             Catch ex As Exception
                 ' As in UpdateNew, an exception leaves the log unchanged and returns 0.
+                connection_001.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExRORequisitionOrderItem_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -767,6 +769,7 @@ Public Class _clsExRORequisitionOrderItem : Implements IDisposable
 
             Catch ex As Exception
                 ' As in UpdateNew, an exception leaves the log unchanged and returns 0.
+                connection_001.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExRORequisitionOrderItem_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
