@@ -92,6 +92,8 @@ Public Class _clsExRunHour : Implements IDisposable
                 Catch ex As Exception
                     ' The error is only shown; the object is still built, with 0 run hours.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExRunHour_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    connection_001.Close()
                 End Try
 
             End If
@@ -148,6 +150,8 @@ Public Class _clsExRunHour : Implements IDisposable
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExRunHour_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                connection_001.Close()
             End Try
 
         Else
