@@ -30,6 +30,7 @@ Public Class _clsExRunHourList
                 myVesselConnExRunHour.Close()
             Catch ex As Exception
                 myVesselConnExRunHour.Close()
+                Throw
             End Try
         End If
     End Sub
