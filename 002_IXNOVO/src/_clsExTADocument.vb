@@ -145,6 +145,8 @@ Public Class _clsExTADocument
                     ' On failure the error is shown and the constructor still returns. Fields are
                     ' set only as far as the read got.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExTADocument_New", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Finally
+                    myConn.Dispose()
                 End Try
             End If
         Else
@@ -209,6 +211,8 @@ Public Class _clsExTADocument
                 ' On an exception the message is shown, nothing is logged and the function returns
                 ' 0, the Integer default.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExTADocument_UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Finally
+                myConn.Dispose()
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -266,6 +270,8 @@ Public Class _clsExTADocument
             Catch ex As Exception
                 ' On an exception nothing is logged and the function returns 0.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExTADocument_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Finally
+                myConn.Dispose()
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -321,6 +327,8 @@ Public Class _clsExTADocument
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExTADocument_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Finally
+                myConn.Dispose()
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
