@@ -222,6 +222,8 @@ Public Class _clsExTAEnclosure
                     ' On failure the error is shown. Fields keep only what was read before it, and
                     ' those not reached stay Nothing.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExTAEnclosure_New", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Finally
+                    myConn.Close()
                 End Try
             Else
                 _TANumber = "ERRO00-TA-0000"
@@ -278,7 +280,8 @@ Public Class _clsExTAEnclosure
                     Dim intReturn As Integer = myCmd2.ExecuteNonQuery
                     myConn.Close()
 
-                    ' The log entry is written only after the insert ran. An exception skips it.
+                    ' The success entry is written only after the insert ran. An exception logs an
+                    ' error instead.
                     Me.ExportLogger.Synchronized = "Y"
                     Me.ExportLogger.SyncFileName = SyncFileName
                     Me.ExportLogger.UpdateEditEntry(False)
@@ -295,9 +298,15 @@ Public Class _clsExTAEnclosure
                     Return -1
                 End If
             Catch ex As Exception
-                ' On an exception the message is shown, nothing is logged and the function returns
-                ' 0, the Integer default.
+                ' On an exception the message is shown, the failure is logged and the function
+                ' returns 0, the Integer default.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExTAEnclosure_UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = ex.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
+            Finally
+                myConn.Close()
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -357,8 +366,14 @@ Public Class _clsExTAEnclosure
                     Return -2
                 End If
             Catch ex As Exception
-                ' On an exception nothing is logged and the function returns 0.
+                ' On an exception the failure is logged and the function returns 0.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExTAEnclosure_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = ex.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
+            Finally
+                myConn.Close()
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -388,13 +403,12 @@ Public Class _clsExTAEnclosure
                             "WHERE ItemStamp=@ItemStamp"
                     Dim myCmd2 As New SqlClient.SqlCommand(mySQL, myConn)
 
-                    ' The flag is set in memory before the update runs, so it reads True even if
-                    ' the update throws.
-                    _IsDeleted = True
                     myCmd2.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                    myCmd2.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                    myCmd2.Parameters.AddWithValue("@IsDeleted", True)
 
                     Dim intReturn As Integer = myCmd2.ExecuteNonQuery
+                    ' The flag is set in memory only after the update ran.
+                    _IsDeleted = True
                     myConn.Close()
 
                     ' Logged as "Y" whatever the affected row count, including 0.
@@ -415,6 +429,12 @@ Public Class _clsExTAEnclosure
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExTAEnclosure_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = ex.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
+            Finally
+                myConn.Close()
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
