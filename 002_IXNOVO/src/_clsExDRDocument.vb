@@ -308,7 +308,6 @@ Public Class _clsExDRDocument
 	'
 	Public Function UpdateDelete(SyncFileName As String) As Integer
 		If _ConnectionString <> "" Then
-			Dim wasDeleted As Boolean = _IsDeleted
 			Dim connection_string As String
 			connection_string = ConnectionString
 			Dim oMySQL_Connection As New SqlClient.SqlConnection(connection_string)
@@ -326,13 +325,13 @@ Public Class _clsExDRDocument
 					' still be synchronised.
 					query = "UPDATE DRDocuments SET IsDeleted=@IsDeleted WHERE ItemStamp=@ItemStamp"
 					Dim myCommand2 As New SqlClient.SqlCommand(query, oMySQL_Connection)
-					' Set before the update so this object matches the row. It is only set when
-					' the row exists.
-					_IsDeleted = True
 					myCommand2.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-					myCommand2.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+					myCommand2.Parameters.AddWithValue("@IsDeleted", True)
 					Dim RowCount As Integer
 					RowCount = myCommand2.ExecuteNonQuery
+					' Set once the update has run, so this object matches the row. It is only set
+					' when the row exists.
+					_IsDeleted = True
 					oMySQL_Connection.Close()
 					ExportLogger.Synchronized = "Y"
 					ExportLogger.SyncFileName = SyncFileName
@@ -350,7 +349,6 @@ Public Class _clsExDRDocument
 			Catch ex As Exception
 				' After an exception an error log entry is written and the function returns 0.
 				DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExDRDocument_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
-				_IsDeleted = wasDeleted
 				ExportLogger.Synchronized = "Err"
 				ExportLogger.SyncError = ex.Message
 				ExportLogger.SyncFileName = SyncFileName

@@ -509,7 +509,6 @@ Public Class _clsExDRHeader
     ''' </summary>
     Public Function UpdateDelete(SyncFileName As String) As Integer
         If ConnectionString <> "" Then
-            Dim WasDeleted As Boolean = _IsDeleted
             Dim SQLcnVessel As SqlConnection
             Dim SQLcmVessel As SqlCommand
             Dim SQLdrVessel As SqlDataReader
@@ -528,13 +527,12 @@ Public Class _clsExDRHeader
                     SQLstVessel = "UPDATE DRHeaders SET ItemStamp=@ItemStamp, IsDeleted=@IsDeleted WHERE ItemStamp=@ItemStamp"
                     SQLcmVessel = New SqlCommand(SQLstVessel, SQLcnVessel)
                     With SQLcmVessel
-                        ' The in-memory flag is set before the statement runs so the parameter
-                        ' below carries True.
-                        _IsDeleted = True
                         .Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                        .Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                        .Parameters.AddWithValue("@IsDeleted", True)
                     End With
                     Dim Result As Integer = SQLcmVessel.ExecuteNonQuery
+                    ' The in-memory flag is set once the statement has run.
+                    _IsDeleted = True
                     SQLcnVessel.Close()
                     ExportLogger.Synchronized = "Y"
                     ExportLogger.SyncFileName = SyncFileName
@@ -551,7 +549,6 @@ Public Class _clsExDRHeader
                 End If
             Catch ex As Exception
                 SQLcnVessel.Close()
-                _IsDeleted = WasDeleted
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExDRHeader_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 ExportLogger.Synchronized = "Err"
                 ExportLogger.SyncError = ex.Message

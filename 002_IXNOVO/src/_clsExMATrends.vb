@@ -291,7 +291,6 @@ Public Class _clsExMATrends
   ''' </summary>
   Public Function UpdateDelete(SyncFileName As String) As Integer
     If Not Me.ConnectionString = "" Then
-      Dim WasDeleted As Boolean = Me._IsDeleted
       Dim ConnString As String = Me.ConnectionString
       Dim Conn As SqlConnection = New SqlConnection(ConnString)
       Dim SQL As String = "SELECT * FROM MATrends " +
@@ -304,15 +303,15 @@ Public Class _clsExMATrends
         If SQLdr.Read() Then
           SQLdr.Close()
           ' Soft delete: the row stays in MATrends and only its flag is set. The object's own flag
-          ' is set to True first, so the parameter sends True.
+          ' is set to True once the update has run.
           SQL = "UPDATE MATrends " +
                     "SET MAB_IsDeleted=@MAB_IsDeleted " +
                     "WHERE MAB_ItemStamp=@MAB_ItemStamp"
           SQLcmd = New SqlCommand(SQL, Conn)
-          Me._IsDeleted = True
           SQLcmd.Parameters.AddWithValue("@MAB_ItemStamp", Me._ItemStamp)
-          SQLcmd.Parameters.AddWithValue("@MAB_IsDeleted", Me._IsDeleted)
+          SQLcmd.Parameters.AddWithValue("@MAB_IsDeleted", True)
           Dim Ret As Integer = SQLcmd.ExecuteNonQuery()
+          Me._IsDeleted = True
           Conn.Close()
           Me.ExportLogger.Synchronized = "Y"
           Me.ExportLogger.SyncFileName = SyncFileName
@@ -329,7 +328,6 @@ Public Class _clsExMATrends
         End If
       Catch ex As Exception
         XtraMessageBox.Show(ex.Message.ToString, "_clsExMATrends_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        Me._IsDeleted = WasDeleted
         Me.ExportLogger.Synchronized = "Err"
         Me.ExportLogger.SyncError = ex.Message
         Me.ExportLogger.SyncFileName = SyncFileName
