@@ -302,6 +302,8 @@ Public Class _clsExTAHeader
                     ' Errors are only shown, never rethrown. Fields read before the failure keep
                     ' their values, and the rest keep type defaults.
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExTAHeader_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    MySQLConnection.Close()
                 End Try
             Else
                 _EnclosersPath = EnclosersPath
@@ -369,6 +371,8 @@ Public Class _clsExTAHeader
                 Catch ex As Exception
                     ' On a database error the displayed name keeps whatever value it held before.
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    MySQLConnection.Close()
                 End Try
             Else
                 _OwnerPositionDisplayed = "Not found"
@@ -445,6 +449,8 @@ Public Class _clsExTAHeader
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExTAHeader_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                MySQLConnection.Close()
             End Try
         Else
             ' Without a connection string no query runs, but the failure is still logged with code
@@ -518,6 +524,8 @@ Public Class _clsExTAHeader
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExTAHeader_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                MySQLConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -572,6 +580,8 @@ Public Class _clsExTAHeader
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExTAHeader_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                MySQLConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -754,6 +764,9 @@ Public Class _clsExTAHeader
                 Return 1 '1=ok
             Catch ex As Exception 'When user mailaddress is not properly or any internet connection error.
                 Return -1
+            Finally
+                message.Dispose()
+                client.Dispose()
             End Try
         Else
             Return 0 'No mail address
