@@ -191,8 +191,8 @@ Public Class _clsExTAItem
                         End If
 
                         'Opener's info
-                        _OpenerPosition = OpenerPosition
-                        _OpenerSignature = OpenerSignature
+                        _OpenerPosition = frmZALVINIA.ZALVINIA.User.Login.Substring(0, 2)
+                        _OpenerSignature = frmZALVINIA.ZALVINIA.User.UserSignature
 
                         'Completion info
                         If reader("DateType") Is DBNull.Value Then
@@ -291,6 +291,8 @@ Public Class _clsExTAItem
                 Catch ex As Exception
                     'An error occured
                     XtraMessageBox.Show(ex.Message.ToString, "_clsExTAItem_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    connection.Close()
                 End Try
             Else
                 'TA infos
@@ -436,9 +438,15 @@ Public Class _clsExTAItem
                     Return -1
                 End If
             Catch ex As Exception
-                ' Falling out of the Try yields 0, the Integer default, with only the message box
-                ' to show the failure.
+                ' Falling out of the Try yields 0, the Integer default; the failure is shown in a
+                ' message box and logged as an error.
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExTAItem_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                connection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -511,6 +519,12 @@ Public Class _clsExTAItem
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExTAItem_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                connection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -542,13 +556,12 @@ Public Class _clsExTAItem
                     'Mark the record as deleted
                     sql = "UPDATE TAItems SET ItemStamp=@ItemStamp, IsDeleted=@IsDeleted WHERE ItemStamp=@ItemStamp"
                     Dim insertCommand As New SqlCommand(sql, connection)
-                    ' The instance is flagged before the write, so it reads as deleted even if the
-                    ' update then fails.
-                    _IsDeleted = True
                     insertCommand.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                    insertCommand.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                    insertCommand.Parameters.AddWithValue("@IsDeleted", True)
                     'execute and return result
                     Dim Result As Integer = insertCommand.ExecuteNonQuery()
+                    ' The instance is flagged once the write has run.
+                    _IsDeleted = True
                     connection.Close()
 
                     ExportLogger.Synchronized = "Y"
@@ -569,6 +582,12 @@ Public Class _clsExTAItem
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "_clsExTAItem_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                connection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
