@@ -264,6 +264,7 @@ Public Class _clsExUser
         ' AccessLevel "0" and ValidUser False, and the database is not queried.
         If ItemStamp = "" Then
             _ExportLoggerItemStamp = ExportLoggerItemStamp
+            _VesselsConnectionString = VesselsConnectionString
             _IsNew = False
             _IsDeleted = False
             _Login = ""
@@ -442,6 +443,8 @@ Public Class _clsExUser
             ' Load errors are shown to the user and not rethrown, so the object is returned in
             ' whatever state it had reached.
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExUser_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Connection.Close()
         End Try
     End Sub
 
@@ -511,6 +514,12 @@ Public Class _clsExUser
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExUser_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                Connection.Close()
             End Try
         Else
             ' Without a vessel connection string nothing is queried; the log gets "Err" with code
@@ -547,7 +556,7 @@ Public Class _clsExUser
                     ' ItemStamp is set to its own value, so the key never changes here. IsDeleted
                     ' is not written, so an edit leaves the deleted flag in the database as it
                     ' was.
-                    SqlString = "UPDATE Users SET ItemStamp=@NewItemStamp, FirstName=@FirstName, LastName=@LastName, UserSignature=@UserSignature, Position=@Position, Login=@Login, Password=@Password, AccessLevel=@AccessLevel,Verified=@Verified ,MailAddress=@MailAddress, RemindMePassword=@RemindMePassword, Suspended=@Suspended, DateModified=@DateModified, Department=@Department WHERE ItemStamp=@ItemStamp"
+                    SqlString = "UPDATE Users SET ItemStamp=@NewItemStamp, FirstName=@FirstName, LastName=@LastName, UserSignature=@UserSignature, Position=@Position, Login=@Login, Password=@Password, AccessLevel=@AccessLevel,Verified=@Verified ,VerificationString=@VerificationString, MailAddress=@MailAddress, RemindMePassword=@RemindMePassword, Suspended=@Suspended, DateModified=@DateModified, Department=@Department WHERE ItemStamp=@ItemStamp"
                     Command = New SqlCommand(SqlString, Connection)
                     Command.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
                     ' Both parameters carry the same value: @ItemStamp selects the row and
@@ -588,6 +597,12 @@ Public Class _clsExUser
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                Connection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -622,12 +637,12 @@ Public Class _clsExUser
                     SqlString = "UPDATE Users SET IsDeleted=@IsDeleted, DateModified=@DateModified WHERE ItemStamp=@ItemStamp"
                     Command = New SqlCommand(SqlString, Connection)
                     Command.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                    ' The flag is set on the object before it is bound, so the instance reflects
-                    ' the deleted state after a successful call.
-                    _IsDeleted = True
-                    Command.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                    Command.Parameters.AddWithValue("@IsDeleted", True)
                     Command.Parameters.AddWithValue("@DateModified", _DateModified)
                     UpdateDeleteRes = Command.ExecuteNonQuery
+                    ' The flag is set on the object once the update has run, so the instance
+                    ' reflects the deleted state after a successful call.
+                    _IsDeleted = True
                     Connection.Close()
 
                     ExportLogger.Synchronized = "Y"
@@ -647,6 +662,12 @@ Public Class _clsExUser
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                Connection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
