@@ -51,8 +51,10 @@ Public Class _clsExUserList
                 reader.Close()
                 connection.Close()
             Catch ex As Exception
-                ' The error is not reported, so a failed load looks like a shorter or empty list.
+                ' The error is shown to the user, so a failed load is not mistaken for a shorter or
+                ' empty list.
                 connection.Close()
+                XtraMessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
