@@ -207,6 +207,8 @@ Public Class _clsExVoyage
                     Connection.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExVoyage_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    Connection.Dispose()
                 End Try
             End If
             ' Leaving here keeps the loaded or given stamp. Without it, the fresh GUID below would
@@ -301,6 +303,8 @@ Public Class _clsExVoyage
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExVoyage_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Connection.Dispose()
             End Try
         Else
             Exists = True
@@ -380,6 +384,12 @@ Public Class _clsExVoyage
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExVoyage_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                Connection.Dispose()
             End Try
         Else
             Exists = True
@@ -422,12 +432,11 @@ Public Class _clsExVoyage
 
                     SQL = "UPDATE Voyages SET IsDeleted=@IsDeleted WHERE ItemStamp=@ItemStamp"
                     Dim Command2 = New SqlCommand(SQL, Connection)
-                    ' The object's own flag is set as well, so it matches the row after the
-                    ' update.
-                    _IsDeleted = True
                     Command2.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                    Command2.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                    Command2.Parameters.AddWithValue("@IsDeleted", True)
                     Result = Command2.ExecuteNonQuery()
+                    ' The object's own flag is set once the update has run, so it matches the row.
+                    _IsDeleted = True
 
                     Connection.Close()
 
@@ -450,6 +459,12 @@ Public Class _clsExVoyage
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExVoyage_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                Connection.Dispose()
             End Try
         Else
             Exists = True
