@@ -105,6 +105,8 @@ Public Class _clsExWOWorkOrderGroup
                     DBConnection.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExWOWorkOrderGroup_New", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                Finally
+                    DBConnection.Close()
                 End Try
             End If
 
@@ -177,8 +179,14 @@ Public Class _clsExWOWorkOrderGroup
 
                 End If
             Catch ex As Exception
-                ' An exception only shows a message box; no log entry is written on this path.
+                ' An exception shows a message box and is logged as an error.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExWOWorkOrderGroup_UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                DBConnection.Close()
             End Try
         Else
             ' Without a connection string no query is tried and -4 is logged and returned.
@@ -237,6 +245,12 @@ Public Class _clsExWOWorkOrderGroup
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExWOWorkOrderGroup_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                DBConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -269,12 +283,12 @@ Public Class _clsExWOWorkOrderGroup
                     ' Update Deleted = True
                     DBQuery = "UPDATE WOWorkOrderGroups SET WOG_IsDeleted=@WOG_IsDeleted WHERE WOG_ItemStamp=@WOG_ItemStamp"
                     DBCommand = New SqlClient.SqlCommand(DBQuery, DBConnection)
-                    ' The flag is set on the object before binding, so the object matches the row
-                    ' after the soft delete; the row itself stays in the table.
-                    _IsDeleted = True
                     DBCommand.Parameters.AddWithValue("@WOG_ItemStamp", _ItemStamp)
-                    DBCommand.Parameters.AddWithValue("@WOG_IsDeleted", _IsDeleted)
+                    DBCommand.Parameters.AddWithValue("@WOG_IsDeleted", True)
                     ReturnValue = DBCommand.ExecuteNonQuery
+                    ' The flag is set on the object once the update has run, so the object matches
+                    ' the row after the soft delete; the row itself stays in the table.
+                    _IsDeleted = True
                     DBConnection.Close()
 
                     ' Export Logger
@@ -299,6 +313,12 @@ Public Class _clsExWOWorkOrderGroup
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "_clsExWOWorkOrderGroup_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ex.Message
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
+            Finally
+                DBConnection.Close()
             End Try
         Else
             ExportLogger.Synchronized = "Err"
