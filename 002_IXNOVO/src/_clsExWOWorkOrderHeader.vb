@@ -439,6 +439,7 @@ Public Class _clsExWOWorkOrderHeader
             Me._ContractorType = "Service"
             Me._CreatedBySingature = frmZALVINIA.ZALVINIA.User.UserSignature
             Me._ApproverdBySingature = ""
+            Me._ReadedByTechnicalManagerSingature = ""
             Me._DateIssue = Date.Today
             Me._DateDueBegin = Date.Today
             Me._DateDueEnd = Date.Today
@@ -564,6 +565,10 @@ Public Class _clsExWOWorkOrderHeader
                 VesselDBConnection.Close()
                 XtraMessageBox.Show(Exception.Message.ToString, "_clsExWOWorkOrderHeader_UpdateNew",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = Exception.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -794,6 +799,10 @@ Public Class _clsExWOWorkOrderHeader
                 VesselDBConnection.Close()
                 XtraMessageBox.Show(Exception.Message.ToString, "_clsExWOWorkOrderHeader_UpdateEdit",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = Exception.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -824,12 +833,12 @@ Public Class _clsExWOWorkOrderHeader
                     SelectReader.Close()
                     SelectString = "UPDATE WOHeaders SET WOH_IsDeleted=@WOH_IsDeleted WHERE WOH_ItemStamp=@WOH_ItemStamp"
                     Dim UpdateCommand As New SqlCommand(SelectString, VesselDBConnection)
-                    Me._IsDeleted = True
 
                     UpdateCommand.Parameters.AddWithValue("@WOH_ItemStamp", Me._ItemStamp)
-                    UpdateCommand.Parameters.AddWithValue("@WOH_IsDeleted", Me._IsDeleted)
+                    UpdateCommand.Parameters.AddWithValue("@WOH_IsDeleted", True)
 
                     Dim updatedRows As Integer = UpdateCommand.ExecuteNonQuery()
+                    Me._IsDeleted = True
                     VesselDBConnection.Close()
 
                     Me.ExportLogger.Synchronized = "Y"
@@ -847,8 +856,13 @@ Public Class _clsExWOWorkOrderHeader
 
                 Return (-3)
             Catch Exception As Exception
+                VesselDBConnection.Close()
                 XtraMessageBox.Show(Exception.Message.ToString, "_clsExWOWorkOrderHeader_UpdateDelete",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.ExportLogger.Synchronized = "Err"
+                Me.ExportLogger.SyncError = Exception.Message
+                Me.ExportLogger.SyncFileName = SyncFileName
+                Me.ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             Me.ExportLogger.Synchronized = "Err"
@@ -914,6 +928,9 @@ Public Class _clsExWOWorkOrderHeader
                             Return 0
                         Catch ex As Exception
                             Return -3
+                        Finally
+                            WOMailMessage.Dispose()
+                            smtp.Dispose()
                         End Try
                 Else
                     Return -2
@@ -990,6 +1007,9 @@ Public Class _clsExWOWorkOrderHeader
                         Return 0
                     Catch ex As Exception
                         Return -3
+                    Finally
+                        WOMailMessage.Dispose()
+                        smtp.Dispose()
                     End Try
                 Else
                     Return -2
