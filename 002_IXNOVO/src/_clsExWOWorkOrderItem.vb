@@ -138,6 +138,7 @@ Public Class _clsExWOWorkOrderItem
     Public Sub New(ByVal ExportLoggerItemStamp As String, ByVal ItemStamp As String, ByVal VesselConnectionString As String)
         ExportLogger = New clsExportLogger(ExportLoggerItemStamp, VesselConnectionString)
         If ItemStamp <> "" Then
+            _ExportLoggerItemStamp = ExportLoggerItemStamp
             _ItemStamp = ItemStamp
             _ConnectionString = VesselConnectionString
             If _ConnectionString <> "" Then
@@ -388,6 +389,7 @@ Public Class _clsExWOWorkOrderItem
                     Return -3
                 End If
             Catch ex As Exception
+                _SqlConnectionCrLast.Close()
                 Dim ErrorMessage As String = ex.Message.ToString
                 DevExpress.XtraEditors.XtraMessageBox.Show(ErrorMessage,
                                                            "_clsExWOWorkOrderItem_UpdateDelete",
