@@ -98,6 +98,8 @@ Public Class clsCargo
                     Conn.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    Conn.Close()
                 End Try
             End If
         Else
@@ -165,6 +167,8 @@ Public Class clsCargo
                     Conn.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    Conn.Close()
                 End Try
             End If
         Else
@@ -224,6 +228,8 @@ Public Class clsCargo
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Conn.Close()
             End Try
         Else
             Return -4
@@ -270,6 +276,8 @@ Public Class clsCargo
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Conn.Close()
             End Try
         Else
             Return -4
@@ -315,6 +323,8 @@ Public Class clsCargo
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Conn.Close()
             End Try
         Else
             Return -4
