@@ -154,7 +154,7 @@ Public Class clsCargoGraphPoint
                 ' gives "IN ('')", which matches only a blank OperationPlace. The @PortN names
                 ' written here must match the parameters added below, index for index.
                 Dim sql = "SELECT OperationKind, CargoUnit, Quantity, OperationPlace, IsDeleted FROM DRCargoOperation WHERE CargoName=@CargoName" &
-                        querystring & " AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) ORDER BY OperationDate ASC"
+                        querystring & " AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) ORDER BY OperationDate ASC"
                 'Create statement
                 Dim cms As New SqlCommand(sql, cnn)
                 cms.Parameters.AddWithValue("@CargoName", CargoName)
@@ -186,7 +186,7 @@ Public Class clsCargoGraphPoint
                 End If
 
                 cms.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                cms.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                cms.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
 
                 Try
                     cnn.Open()
@@ -224,6 +224,8 @@ Public Class clsCargoGraphPoint
                     ' Errors are shown to the user and not rethrown. The constructor still
                     ' completes, and the point carries partial or zero totals.
                     XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnn.Close()
                 End Try
 
             Case "Daily"
@@ -243,7 +245,7 @@ Public Class clsCargoGraphPoint
                 querystring = querystring & "'')"
 
                 Dim sql = "SELECT OperationKind, CargoUnit, Quantity, OperationPlace, IsDeleted FROM DRCargoOperation WHERE CargoName=@CargoName" &
-                        querystring & " AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) ORDER BY OperationDate ASC"
+                        querystring & " AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) ORDER BY OperationDate ASC"
                 'Create statement
                 Dim cms As New SqlCommand(sql, cnn)
                 cms.Parameters.AddWithValue("@CargoName", CargoName)
@@ -276,7 +278,7 @@ Public Class clsCargoGraphPoint
                 End If
 
                 cms.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                cms.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                cms.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
 
                 Try
                     cnn.Open()
@@ -304,6 +306,8 @@ Public Class clsCargoGraphPoint
                     cnn.Close()
                 Catch myerror As Exception
                     XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnn.Close()
                 End Try
 
             Case "Monthly"
@@ -323,7 +327,7 @@ Public Class clsCargoGraphPoint
                 querystring = querystring & "'')"
 
                 Dim sql = "SELECT OperationKind, CargoUnit, Quantity, OperationPlace, IsDeleted FROM DRCargoOperation WHERE CargoName=@CargoName" &
-                        querystring & " AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) ORDER BY OperationDate ASC"
+                        querystring & " AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) ORDER BY OperationDate ASC"
                 'Create statement
                 Dim cms As New SqlCommand(sql, cnn)
                 cms.Parameters.AddWithValue("@CargoName", CargoName)
@@ -354,7 +358,7 @@ Public Class clsCargoGraphPoint
                 End If
 
                 cms.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                cms.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                cms.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
 
                 Try
                     cnn.Open()
@@ -382,6 +386,8 @@ Public Class clsCargoGraphPoint
                     cnn.Close()
                 Catch myerror As Exception
                     XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnn.Close()
                 End Try
 
             Case "Quarterly"
@@ -401,7 +407,7 @@ Public Class clsCargoGraphPoint
                 querystring = querystring & "'')"
 
                 Dim sql = "SELECT OperationKind, CargoUnit, Quantity, OperationPlace, IsDeleted FROM DRCargoOperation WHERE CargoName=@CargoName" &
-                        querystring & " AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) ORDER BY OperationDate ASC"
+                        querystring & " AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) ORDER BY OperationDate ASC"
                 'Create statement
                 Dim cms As New SqlCommand(sql, cnn)
                 cms.Parameters.AddWithValue("@CargoName", CargoName)
@@ -446,7 +452,7 @@ Public Class clsCargoGraphPoint
                 End If
 
                 cms.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                cms.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                cms.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
 
                 Try
                     cnn.Open()
@@ -474,6 +480,8 @@ Public Class clsCargoGraphPoint
                     cnn.Close()
                 Catch myerror As Exception
                     XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnn.Close()
                 End Try
 
             Case "Yearly"
@@ -493,7 +501,7 @@ Public Class clsCargoGraphPoint
                 querystring = querystring & "'')"
 
                 Dim sql = "SELECT OperationKind, CargoUnit, Quantity, OperationPlace, IsDeleted FROM DRCargoOperation WHERE CargoName=@CargoName" &
-                        querystring & " AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) ORDER BY OperationDate ASC"
+                        querystring & " AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) ORDER BY OperationDate ASC"
                 'Create statement
                 Dim cms As New SqlCommand(sql, cnn)
                 cms.Parameters.AddWithValue("@CargoName", CargoName)
@@ -523,7 +531,7 @@ Public Class clsCargoGraphPoint
                 End If
 
                 cms.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                cms.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                cms.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
 
                 Try
                     cnn.Open()
@@ -551,6 +559,8 @@ Public Class clsCargoGraphPoint
                     cnn.Close()
                 Catch myerror As Exception
                     XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnn.Close()
                 End Try
 
             Case "By owner voyage number"
@@ -606,6 +616,8 @@ Public Class clsCargoGraphPoint
                     cnn.Close()
                 Catch myerror As Exception
                     XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnn.Close()
                 End Try
 
             Case "By charterer voyage number"
@@ -659,6 +671,8 @@ Public Class clsCargoGraphPoint
                     cnn.Close()
                 Catch myerror As Exception
                     XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnn.Close()
                 End Try
             Case "By master"
                 If _ConnectionString = "" Then
@@ -737,6 +751,8 @@ Public Class clsCargoGraphPoint
                     cnn.Close()
                 Catch myerror As Exception
                     XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnn.Close()
                 End Try
 
         End Select
