@@ -159,8 +159,8 @@ Public Class clsCargoGraphSerie
         Dim adoquery As String = "SELECT DISTINCT DateDREnd FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY DateDREnd ASC"
         Dim comando As New SqlCommand(adoquery, conecta)
         ' Moves the start back to midnight of the same day, so reports ending earlier that day are
-        ' included. For example, 14:35 becomes 00:00, but seconds are left as they were.
-        comando.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(-_DateInitial.Hour).AddMinutes(-_DateInitial.Minute))
+        ' included. For example, 14:35:20 becomes 00:00:00.
+        comando.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
         comando.Parameters.AddWithValue("@EndDate", _DateFinal)
 
         Try
@@ -189,10 +189,10 @@ Public Class clsCargoGraphSerie
         If _ConnectionString = "" Then Exit Sub
 
         Dim conecta As New SqlConnection(_ConnectionString)
-        ' Rows are ordered only by year. The order of months within a year is left to the server.
-        Dim adoquery As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(m, DateDREnd) as exMonth  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
+        ' Rows are ordered by year, then by month within each year.
+        Dim adoquery As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(m, DateDREnd) as exMonth  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC, exMonth ASC"
         Dim comando As New SqlCommand(adoquery, conecta)
-        comando.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(-_DateInitial.Hour).AddMinutes(-_DateInitial.Minute))
+        comando.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
         comando.Parameters.AddWithValue("@EndDate", _DateFinal)
 
         Try
@@ -219,9 +219,9 @@ Public Class clsCargoGraphSerie
         If _ConnectionString = "" Then Exit Sub
 
         Dim conecta As New SqlConnection(_ConnectionString)
-        Dim adoquery As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(q, DateDREnd) as exQuarter  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
+        Dim adoquery As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(q, DateDREnd) as exQuarter  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC, exQuarter ASC"
         Dim comando As New SqlCommand(adoquery, conecta)
-        comando.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(-_DateInitial.Hour).AddMinutes(-_DateInitial.Minute))
+        comando.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
         comando.Parameters.AddWithValue("@EndDate", _DateFinal)
 
         Try
@@ -263,7 +263,7 @@ Public Class clsCargoGraphSerie
         Dim conecta As New SqlConnection(_ConnectionString)
         Dim adoquery As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
         Dim comando As New SqlCommand(adoquery, conecta)
-        comando.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(-_DateInitial.Hour).AddMinutes(-_DateInitial.Minute))
+        comando.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
         comando.Parameters.AddWithValue("@EndDate", _DateFinal)
 
         Try
@@ -368,7 +368,7 @@ Public Class clsCargoGraphSerie
         ' The ascending DateDREnd order is what makes rows consecutive, so spans depend on it.
         Dim adoquery As String = "SELECT MasterName, DateDRBegin, DateDREnd, HourFrom, HourTo FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY DateDREnd ASC"
         Dim comando As New SqlCommand(adoquery, conecta)
-        comando.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(-_DateInitial.Hour).AddMinutes(-_DateInitial.Minute))
+        comando.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
         comando.Parameters.AddWithValue("@EndDate", _DateFinal)
 
         Try
@@ -410,9 +410,9 @@ Public Class clsCargoGraphSerie
                                     Catch ex As Exception
                                         ' Just a mather, value is already there
                                     End Try
-                                    ' contador is reset to 0 here even though a new span has just
+                                    ' contador is set to 1 here because a new span has just
                                     ' started.
-                                    contador = 0
+                                    contador = 1
                                     'capitán nuevo, encuentra fechas de inicio y final, reinicia contador y pasa a que compare el siguiente
                                     Mastah = registro("MasterName").ToString
                                     saBeginDate = CType(registro("DateDRBegin"), Date)
