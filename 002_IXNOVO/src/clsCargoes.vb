@@ -41,6 +41,8 @@ Public Class clsCargoes
                 Conn.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Conn.Close()
             End Try
         End If
     End Sub
