@@ -31,6 +31,8 @@ Partial Public Class clsConfigurator
 
                 ' Only the loading of the two lists is inside Try. Exceptions raised while
                 ' remapping or inside UpdateEditUnit are not caught here and leave the function.
+                ShipMAComponents = Nothing
+
                 Try
 
                     '    ****    Process MA Components    ****     '
@@ -57,7 +59,7 @@ Partial Public Class clsConfigurator
 
                 '   ********    Process MA Components    ********    '
 
-                For j = 0 To ShipMAComponents.Count - 1
+                For j = 0 To If(ShipMAComponents Is Nothing, -1, ShipMAComponents.Count - 1)
 
                     ' A component's title is read through its Unit object, while consumables
                     ' expose UnitTitle directly. The case list here and the one for consumables
@@ -629,7 +631,7 @@ Partial Public Class clsConfigurator
 
                 ' This must stay tied to the same i = 0 condition as the load above, because
                 ' ShipPOConsumables is assigned only on that pass.
-                If i = 0 Then
+                If i = 0 AndAlso ShipPOConsumables IsNot Nothing Then
                     '   ********    Process PO Consumables    ********    '
 
                     For j = 0 To ShipPOConsumables.Count - 1
