@@ -14,7 +14,8 @@ Partial Public Class clsConfigurator
 
     ''' <summary>
     ''' Applies every selected configuration set and returns one result per set. It never throws:
-    ''' any exception ends the run early and returns whatever results were already filled in.
+    ''' any exception ends the run early, marks the set that was running as DoneWithErrors, and
+    ''' returns whatever results were already filled in.
     ''' </summary>
     Public Function ApplyConfiguration() As structConfigurationResults
         Dim x As Integer
@@ -22,6 +23,7 @@ Partial Public Class clsConfigurator
         Dim z As Integer
         Dim i As Integer = 0
         Dim j As Integer = 0
+        Dim strCurrentSet As String = ""
 
         ' Every set starts as NothingToDo. A set that is not selected, or is never reached because
         ' of an exception, is reported that way.
@@ -49,7 +51,8 @@ Partial Public Class clsConfigurator
         Try
             For x = 0 To ConfigurationsToLoadSelectedCollection.Count - 1
                 If ConfigurationsToLoadSelectedCollection.ElementAt(x).Value = True Then
-                    Select Case ConfigurationsToLoadSelectedCollection.ElementAt(x).Key
+                    strCurrentSet = ConfigurationsToLoadSelectedCollection.ElementAt(x).Key
+                    Select Case strCurrentSet
                         Case "AccessDetails"
                             ' i and j count successes for the current set only, so they are reset
                             ' at the start of each Case.
@@ -137,8 +140,8 @@ Partial Public Class clsConfigurator
                             ' triggers the vessel database pass below.
                             If i + j = PortsToDeleteCollection.Count + PortsToLoadCollection.Count Then
                                 ' PortsResult is set to Done before the vessel pass. If
-                                ' ConvertPortsCodes throws, the Catch returns with Ports still
-                                ' reported as Done and later sets left as NothingToDo.
+                                ' ConvertPortsCodes throws, the Catch marks Ports as
+                                ' DoneWithErrors and later sets are left as NothingToDo.
                                 varConfigurationResults.PortsResult = enuConfigurationResults.Done
                                 'To convert the ports codes to port ids
                                 For k = 0 To frmZALVINIA.ZALVINIA.Vessels.Count - 1
@@ -336,8 +339,41 @@ Partial Public Class clsConfigurator
         Catch ex As Exception
 
             ' The results collected so far are returned. A set that was mid-run when the exception
-            ' hit has not had its result assigned yet, so it reads NothingToDo, except Ports after
-            ' its vessel pass has started. The exception itself is not passed on.
+            ' hit is marked DoneWithErrors. The exception itself is not passed on.
+            Select Case strCurrentSet
+                Case "AccessDetails"
+                    varConfigurationResults.AccessDetailsResult = enuConfigurationResults.DoneWithErrors
+                Case "DocumentsGroups"
+                    varConfigurationResults.DocumentsGroupsResult = enuConfigurationResults.DoneWithErrors
+                Case "DocumentsLocations"
+                    varConfigurationResults.DocumentsLocationsResult = enuConfigurationResults.DoneWithErrors
+                Case "TransfersLocations"
+                    varConfigurationResults.TransfersLocationsResult = enuConfigurationResults.DoneWithErrors
+                Case "Ports"
+                    varConfigurationResults.PortsResult = enuConfigurationResults.DoneWithErrors
+                Case "Positions"
+                    varConfigurationResults.PositionsResult = enuConfigurationResults.DoneWithErrors
+                Case "TasksGroups"
+                    varConfigurationResults.TasksGroupsResult = enuConfigurationResults.DoneWithErrors
+                Case "TasksLayouts"
+                    varConfigurationResults.TasksLayoutsResult = enuConfigurationResults.DoneWithErrors
+                Case "TasksScenarios"
+                    varConfigurationResults.TasksScenariosResult = enuConfigurationResults.DoneWithErrors
+                Case "GeneralDepartments"
+                    varConfigurationResults.GeneralDepartmentsResult = enuConfigurationResults.DoneWithErrors
+                Case "ComponentTypes"
+                    varConfigurationResults.ComponentTypesResult = enuConfigurationResults.DoneWithErrors
+                Case "Devices"
+                    varConfigurationResults.DevicesResult = enuConfigurationResults.DoneWithErrors
+                Case "AutomationCodes"
+                    varConfigurationResults.AutomationCodesResult = enuConfigurationResults.DoneWithErrors
+                Case "Units"
+                    varConfigurationResults.UnitsResult = enuConfigurationResults.DoneWithErrors
+                Case "Consumables"
+                    varConfigurationResults.ConsumablesResult = enuConfigurationResults.DoneWithErrors
+                Case "ConsumableGroups"
+                    varConfigurationResults.ConsumableGroupsResult = enuConfigurationResults.DoneWithErrors
+            End Select
             Return varConfigurationResults
 
         End Try
