@@ -42,12 +42,14 @@ Partial Public Class clsConfigurator
         ConsumablesToLoadCollection.Clear()
         ConsumableGroupsToLoadCollection.Clear()
 
+        Dim FS As FileStream = Nothing
+        Dim BR As BinaryReader = Nothing
         Try
-            ' This FileStream constructor opens for read and write, so a missing, locked or
-            ' read-only file throws here and the result is -1.
-            Dim FS As FileStream = New FileStream(_ConfigPathFileName, FileMode.Open)
+            ' The file is opened for reading only, so a missing or locked file throws here and
+            ' the result is -1.
+            FS = New FileStream(_ConfigPathFileName, FileMode.Open, FileAccess.Read)
             Dim GZS As GZipStream = New GZipStream(FS, CompressionMode.Decompress)
-            Dim BR As BinaryReader = New BinaryReader(GZS)
+            BR = New BinaryReader(GZS)
             ' The version is the first Int32 after decompression, ahead of any section. For
             ' example, a file starting with 7 is rejected by a build whose major version is 8.
             _ConfigVersion = BR.ReadInt32
@@ -1057,8 +1059,8 @@ Partial Public Class clsConfigurator
                         End If
                 End Select
             Next
-            ' Only the normal path and the version check close the reader. On the -1 path the loop
-            ' has already stopped.
+            ' The normal path and the version check close the reader here. On the -1 path the
+            ' outer Catch closes it.
             BR.Close()
             _ConfigurationInProgress = False
 
@@ -1072,6 +1074,11 @@ Partial Public Class clsConfigurator
         Catch ex As Exception
             ' Any exception not caught by the per-field Try blocks ends here. This includes open
             ' failures, a read at end of stream inside a record, and a failed stamp Add or lookup.
+            If BR IsNot Nothing Then
+                BR.Close()
+            ElseIf FS IsNot Nothing Then
+                FS.Close()
+            End If
             _ConfigurationInProgress = False
             LoadConfigurationFile = -1
         End Try
