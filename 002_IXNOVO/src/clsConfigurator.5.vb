@@ -39,7 +39,7 @@ Partial Public Class clsConfigurator
         Try
 
             'Create zipped file for configuration storage  
-            iStream = New System.IO.FileStream(_ConfigPathFileName, System.IO.FileMode.OpenOrCreate)
+            iStream = New System.IO.FileStream(_ConfigPathFileName, System.IO.FileMode.Create)
 
             ' The GZipStream wraps the FileStream, and the BinaryWriter wraps the GZipStream.
             ' Closing the writer at the end closes all three, so neither stream needs its own
@@ -711,6 +711,12 @@ Partial Public Class clsConfigurator
         Catch ex As Exception
             ' Any exception while opening, compressing or writing ends up here. The return value
             ' -1 does not say which section or field caused the failure.
+            If iStream IsNot Nothing Then
+                Try
+                    iStream.Close()
+                Catch
+                End Try
+            End If
             _ConfigurationInProgress = False
             GenerateConfigurationFile = -1
         End Try
