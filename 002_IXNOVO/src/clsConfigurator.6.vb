@@ -37,6 +37,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -65,6 +67,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -93,6 +97,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "procFillDocumentsLocationsToDeleteCollection", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -123,6 +129,8 @@ Partial Public Class clsConfigurator
                 ' The caption is the method name, which tells this failure apart from the fills
                 ' that show "Info".
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "procFillTransfersLocationsToDeleteCollection", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -151,6 +159,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -178,6 +188,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -205,6 +217,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -232,6 +246,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -260,6 +276,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -290,6 +308,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -318,6 +338,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -350,6 +372,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -379,6 +403,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
@@ -411,6 +437,8 @@ Partial Public Class clsConfigurator
                 myConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                myConnection.Close()
             End Try
         End If
     End Sub
