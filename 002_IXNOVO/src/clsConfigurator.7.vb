@@ -23,11 +23,12 @@ Partial Public Class clsConfigurator
         Dim SQLConn As New SqlConnection(NewCN)
         Dim SQLStr As String = "SELECT PON_ItemStamp FROM POConsumables WHERE PON_IsOriginalConsumable='True'"
         Dim aCommand As New SqlCommand(SQLStr, SQLConn)
+        Dim RS As SqlDataReader = Nothing
         Try
             SQLConn.Open()
             ' The first row is added only when Read succeeds, so an empty result leaves the
             ' collection as it was.
-            Dim RS As SqlDataReader = aCommand.ExecuteReader()
+            RS = aCommand.ExecuteReader()
             If RS.Read() Then
                 ' Keys must be unique: a repeated stamp makes Add throw, the catch below shows the
                 ' message, and rows after it are not added.
@@ -42,6 +43,9 @@ Partial Public Class clsConfigurator
             SQLConn.Close()
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "procFillConsumablesToDeleteCollection", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+        Finally
+            If RS IsNot Nothing Then RS.Close()
+            SQLConn.Close()
         End Try
     End Sub
 
@@ -53,9 +57,10 @@ Partial Public Class clsConfigurator
         ' Unlike the consumables query, there is no filter here: every group row is collected.
         Dim SQLStr As String = "SELECT POG_ItemStamp FROM POConsumablesGroups"
         Dim aCommand As New SqlCommand(SQLStr, SQLConn)
+        Dim RS As SqlDataReader = Nothing
         Try
             SQLConn.Open()
-            Dim RS As SqlDataReader = aCommand.ExecuteReader()
+            RS = aCommand.ExecuteReader()
             If RS.Read() Then
                 ' The False argument is passed to every group created here.
                 ConsumableGroupsToDeleteCollection.Add(RS("POG_ItemStamp").ToString, New clsPOConsumableGroup(RS("POG_ItemStamp").ToString, _VesselsConnectionString, False))
@@ -69,6 +74,9 @@ Partial Public Class clsConfigurator
             SQLConn.Close()
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "procFillConsumableGroupsToDeleteCollection", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+        Finally
+            If RS IsNot Nothing Then RS.Close()
+            SQLConn.Close()
         End Try
     End Sub
 #End Region
