@@ -246,7 +246,7 @@ Partial Public Class clsConfigurator
             Dim DBConnString As String = nDatabaseConnectionString
             Dim DBConn As New SqlConnection(DBConnString)
             Dim DBCmd As SqlCommand
-            Dim DBDtr As SqlDataReader
+            Dim DBDtr As SqlDataReader = Nothing
             Dim sSQLQuery As String = ""
 
             'Get PortsNames From  DRItems
@@ -269,9 +269,12 @@ Partial Public Class clsConfigurator
                 DBDtr.Close()
                 DBConn.Close()
             Catch ex As Exception
-                ' The error is shown and processing continues with whatever items were read before
-                ' the failure.
+                ' The error is shown and the function returns False without updating any item.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
+            Finally
+                If DBDtr IsNot Nothing Then DBDtr.Close()
+                DBConn.Close()
             End Try
 
             'On va modifier les CODE LOCODES des PORTS
