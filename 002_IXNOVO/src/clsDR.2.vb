@@ -367,6 +367,7 @@ Partial Public Class clsDR
                                 ' The second half gets the distance share after the split.
                                 ' Example: 200 with ratio 0.25 gives 150.
                                 LogB.Distance = LogA.Distance * (1 - SplitRatio)
+                                LogA.Distance = LogA.Distance * SplitRatio
                                 LogB.DraftAFT = LogA.DraftAFT
                                 LogB.DraftFWD = LogA.DraftFWD
                                 LogB.ExtraDataCE1 = LogA.ExtraDataCE1
@@ -416,6 +417,7 @@ Partial Public Class clsDR
                                 End If
                                 If LogA.HourLoadEnd >= SplitTime Then
                                     LogB.HourLoadEnd = LogA.HourLoadEnd
+                                    LogA.HourLoadEnd = ""
                                 End If
                                 If LogA.HourNOR >= SplitTime Then
                                     LogB.HourNOR = LogA.HourNOR
@@ -647,16 +649,16 @@ Partial Public Class clsDR
                                 ' The first half is saved with its reduced end time and reduced
                                 ' quantities.
                                 DRItems.DRItemsCollection.ElementAt(I).Value.UpdateEdit(False, "", True)
+                                ' The second half is inserted as a new row.
+                                LogB.UpdateNew(False, "")
                                 If Vessel.VesselStatus.DBMainVersion >= 4 Then
                                     Dim DRR As clsDRItem = DRItems.DRItemsCollection.ElementAt(I).Value
                                     Dim oEngineeringReportDetailItem As New cls_EngineeringReportDetailItem(DRR, DRHeader.Status)
 
                                     oEngineeringReportDetailItem.UpdateEdit(False, "")
 
-                                    ' The second half is inserted as a new row, and its
-                                    ' engineering detail is then built from it and the new
-                                    ' header's status.
-                                    LogB.UpdateNew(False, "")
+                                    ' The second half's engineering detail is then built from
+                                    ' it and the new header's status.
                                     oEngineeringReportDetailItem = New cls_EngineeringReportDetailItem(LogB, X.DRHeader.Status)
                                     oEngineeringReportDetailItem.UpdateNew(False, "")
                                 End If
