@@ -34,6 +34,7 @@ Partial Public Class clsDR
                 Reader.Close()
                 OpenConnection.Close()
             Catch ex As Exception
+                OpenConnection.Close()
                 Call DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                 Exit Sub
             End Try
@@ -60,6 +61,7 @@ Partial Public Class clsDR
                 Reader.Close()
                 OpenConnection.Close()
             Catch ex As Exception
+                OpenConnection.Close()
                 Call DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                 Exit Sub
             End Try
