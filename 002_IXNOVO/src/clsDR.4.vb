@@ -109,8 +109,8 @@ Partial Public Class clsDR
                 If i = 0 Then
                     ' For the first item the predecessor is the last live item of the previous
                     ' report. This applies only when the header Count is above 1 and that report
-                    ' has items.
-                    If DRHeader.Count > 1 And DRItemsLast.DRItemsCollection.Count > 0 Then
+                    ' has live items.
+                    If DRHeader.Count > 1 And DRItemsQueueLast.Count > 0 Then
                         If DRItemsLast.DRItemsCollection(DRItemsQueueLast.Last.Value).Type <> "Sea" Then
                             ' A time counts as empty when it is "" or the bare mask "  :". Times
                             ' the user has already entered are never overwritten.
@@ -156,10 +156,10 @@ Partial Public Class clsDR
             'Port: filling HourBerthed HourUnberthed
             If DRItems.DRItemsCollection(DRItemsQueue.ElementAt(i).Value).Type = "Port" Then
                 If i = 0 Then
-                    If DRHeader.Count > 1 And DRItemsLast.DRItemsCollection.Count > 0 Then
+                    If DRHeader.Count > 1 And DRItemsQueueLast.Count > 0 Then
                         If DRItemsLast.DRItemsCollection(DRItemsQueueLast.Last.Value).Type <> "Port" Then
                             If DRItems.DRItemsCollection(DRItemsQueue.ElementAt(i).Value).HourBerthed = "" Or DRItems.DRItemsCollection(DRItemsQueue.ElementAt(i).Value).HourBerthed = "  :" Then
-                                DRItems.DRItemsCollection(DRItemsQueue.ElementAt(i).Value).HourBerthed = DRItemsLast.DRItemsCollection(DRItemsQueueLast.Last.Value).HourBegin
+                                DRItems.DRItemsCollection(DRItemsQueue.ElementAt(i).Value).HourBerthed = DRItems.DRItemsCollection(DRItemsQueue.ElementAt(i).Value).HourBegin
                                 DRItems.DRItemsCollection(DRItemsQueue.ElementAt(i).Value).UpdateEdit()
                             End If
                         End If
