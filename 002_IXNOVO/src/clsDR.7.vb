@@ -166,6 +166,8 @@ Public Class clsDRCargoesOperations
                     ConnectionPort.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    ConnectionPort.Close()
                 End Try
             End If
         End If
@@ -212,6 +214,8 @@ Public Class clsDRCargoesOperations
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
+            Finally
+                ConnectionPort.Close()
             End Try
         End If
     End Sub
