@@ -72,6 +72,7 @@ Public Class clsDRCII
             ' Both values are divisors in the formulas below, so each must be nonzero. Otherwise
             ' the correction stays at 1.
             If Vessel.MRVDWT <> Nothing And Vessel.BlockCoefficient <> Nothing Then
+                _CapacityCorrectionIceClassCFactor = 1
                 Select Case Vessel.IceClass
                     Case "1A Super"
                         ' Example: MRVDWT 50000 and block coefficient 0.8 give (1.0151 + 0.004574)
@@ -122,6 +123,7 @@ Public Class clsDRCII
         _IceClassCFactor = 1.05
         If _ApplyIceClassCFactor = True Then
             If Vessel.MRVDWT <> Nothing And Vessel.BlockCoefficient <> Nothing Then
+                _CapacityCorrectionIceClassCFactor = 1
                 Select Case Vessel.IceClass
                     Case "1A Super"
                         _CapacityCorrectionIceClassCFactor = (1.0151 + 228.7 / Vessel.MRVDWT) * (0.8 / Vessel.BlockCoefficient)
@@ -176,6 +178,7 @@ Public Class clsDRCII
         _IceClassCFactor = 1.05
         If _ApplyIceClassCFactor = True Then
             If Vessel.MRVDWT <> Nothing And Vessel.BlockCoefficient <> Nothing Then
+                _CapacityCorrectionIceClassCFactor = 1
                 Select Case Vessel.IceClass
                     Case "1A Super"
                         _CapacityCorrectionIceClassCFactor = (1.0151 + 228.7 / Vessel.MRVDWT) * (0.8 / Vessel.BlockCoefficient)
@@ -289,6 +292,8 @@ Public Class clsDRCII
                 _Communicate &= "Date range database retreave failed. " & vbLf
                 _DateInitial = _DateCalculated
                 _DateFinal = _DateCalculated
+            Finally
+                Connection.Close()
             End Try
         Else
             _IsValidCII = False
@@ -373,6 +378,8 @@ Public Class clsDRCII
                 _IsValidCII = False
                 _Communicate &= "Distance gone database retreave failed. " & vbLf
                 _DistanceGone = 0
+            Finally
+                Connection.Close()
             End Try
         Else
             _IsValidCII = False
