@@ -149,6 +149,7 @@ Public Class clsDRCIIData
                     ' IsValidCIIData is set True only after every column was read, so an error
                     ' before that point leaves it False. Fields not yet assigned keep their type
                     ' defaults (0, False, Nothing).
+                    nSQLConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsDRCIIData_New_2", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
@@ -271,6 +272,7 @@ Public Class clsDRCIIData
                 ' After an error, IsValidCIIData stays False unless every column had already been
                 ' read, and the stamp may still be Nothing if the failure came before the first
                 ' row.
+                nSQLConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsDRCIIData_New_3", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -483,6 +485,7 @@ Public Class clsDRCIIData
             Catch ex As Exception
                 ' On an error, fields not yet read keep their values from before this call,
                 ' including IsValidCIIData.
+                nSQLConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsDRCIIData_Load", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -582,6 +585,7 @@ Public Class clsDRCIIData
                     Return nResult
                 End If
             Catch ex As Exception
+                nSQLConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsDRCIIData_UpdateNew", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -634,6 +638,7 @@ Public Class clsDRCIIData
                     Return -2
                 End If
             Catch ex As Exception
+                nSQLConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsDRCIIData_UpdateEdit", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -683,6 +688,7 @@ Public Class clsDRCIIData
                     Return -3
                 End If
             Catch ex As Exception
+                nSQLConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsDRCIIData_UpdateDelete", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
