@@ -253,7 +253,7 @@ Public Class clsDRCalendar
                             Case "F"
                                 Select Case RD("OperationKind").ToString
                                     Case "D" : .FuelsDeliveries &= RD("FuelName").ToString + ", "
-                                    Case "S" : .FuelsSurveys &= RD("FuelName").ToString + " kg, "
+                                    Case "S" : .FuelsSurveys &= RD("FuelName").ToString + ", "
                                 End Select
                             Case "O"
                                 Select Case RD("OperationKind").ToString
@@ -899,6 +899,7 @@ Public Class clsDRCalendar
                     Catch ex As Exception
                         CN.Close()
                         XtraMessageBox.Show(ex.Message.ToString, "clsDRCalendar_New_Fuels_DS", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit For
                     End Try
                 Next
                 CN.Close()
@@ -927,6 +928,7 @@ Public Class clsDRCalendar
                     Catch ex As Exception
                         CN.Close()
                         XtraMessageBox.Show(ex.Message.ToString, "clsDRCalendar_New_Oils_DS", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit For
                     End Try
                 Next
                 CN.Close()
@@ -981,6 +983,7 @@ Public Class clsDRCalendar
                         Catch ex As Exception
                             CN.Close()
                             XtraMessageBox.Show(ex.Message.ToString, "clsDRCalendar_New_Cargos_DL", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Exit For
                         End Try
                     End If
                 Next
@@ -992,6 +995,7 @@ Public Class clsDRCalendar
                 If DRCalendarItemList.Item(i).Type = "Manouvering" Then DRCalendarItemList.Item(i).Type = "Maneuvering"
             Next
         Catch ex As Exception
+            CN.Close()
             XtraMessageBox.Show(ex.Message.ToString, "clsDRCalendar_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -1016,12 +1020,12 @@ Public Class clsDRCalendar
 
         Dim iCounter As Integer = 0
 
-        ' With an empty list iCounter is -1, and the loops below do not run.
+        ' With fewer than 200 periods iCounter is -1, and the loops below do not run.
         If DRCalendarItemList.Count < 200 Then
-            iCounter = DRCalendarItemList.Count - 1
+            iCounter = -1
 
         Else
-            iCounter = DRCalendarItemList.Count - 200
+            iCounter = DRCalendarItemList.Count - 200 - 1
         End If
 
         If FilterType <> "F" Then
