@@ -165,12 +165,13 @@ Public Class clsDRCalendarItem
             ' The value must not be Nothing, because the length check below would throw.
             _HourBegin = value
 
-            ' Any five-character value is read as "hh:mm". Characters 0-1 are hours and 3-4 are
+            ' Any five-character value other than the "--:--" placeholder is read as "hh:mm".
+            ' Characters 0-1 are hours and 3-4 are
             ' minutes, and the separator is not checked. The pairs are converted implicitly, so
             ' non-numeric digits throw. Example: DateBegin at midnight with "08:15" gives 08:15
             ' that day. If DateBegin already has a time part, the hours and minutes are added on
             ' top of it.
-            If _HourBegin.Length = 5 Then
+            If _HourBegin.Length = 5 AndAlso _HourBegin <> "--:--" Then
                 _DateHourBegin = _DateBegin.AddHours(_HourBegin.Substring(0, 2)).AddMinutes(_HourBegin.Substring(3, 2))
             Else
                 ' Any other length, including an empty string, falls back to DateBegin with no
@@ -191,7 +192,7 @@ Public Class clsDRCalendarItem
 
             ' Same "hh:mm" rule as HourBegin, applied to DateEnd. Example: DateEnd at midnight
             ' with "23:40" gives 23:40 that day.
-            If _HourEnd.Length = 5 Then
+            If _HourEnd.Length = 5 AndAlso _HourEnd <> "--:--" Then
                 _DateHourEnd = _DateEnd.AddHours(_HourEnd.Substring(0, 2)).AddMinutes(_HourEnd.Substring(3, 2))
             Else
                 ' Any other length, including an empty string, falls back to DateEnd with no hour
@@ -932,7 +933,7 @@ Public Class clsDRCalendarItem
 
         ' BETWEEN includes both ends of the range. Deleted reports are skipped. Rows come in order
         ' of report end date, so the points are added in report order.
-        QPosition = "SELECT InitialLat, InitialLon, FinalLat, FinalLon, DateDRBegin, HourFrom, HourTo, Distance FROM DRHeaders WHERE Number BETWEEN @DRNumberFrom AND @DRNumberTo AND IsDeleted = 'False' ORDER BY DateDREnd ASC"
+        QPosition = "SELECT InitialLat, InitialLon, FinalLat, FinalLon, DateDRBegin, DateDREnd, HourFrom, HourTo, Distance FROM DRHeaders WHERE Number BETWEEN @DRNumberFrom AND @DRNumberTo AND IsDeleted = 'False' ORDER BY DateDREnd ASC"
         Dim QPConnection As SqlConnection = New SqlConnection(_ConnectionString)
         Dim QPCommand As SqlCommand = New SqlCommand(QPosition, QPConnection)
         ' NumberFrom and NumberTo are sent as strings. With their defaults of "", the range
@@ -949,7 +950,7 @@ Public Class clsDRCalendarItem
                 ' Distance. Summing Distance over the list therefore counts each report's run
                 ' once.
                 Position1 = New clsDRCalendarItemPosition(GetDateTime(QPReader("DateDRBegin"), QPReader("HourFrom").ToString), QPReader("InitialLat").ToString, QPReader("InitialLon").ToString, 0)
-                Position2 = New clsDRCalendarItemPosition(GetDateTime(QPReader("DateDRBegin"), QPReader("HourTo").ToString), QPReader("FinalLat").ToString, QPReader("FinalLon").ToString, QPReader("Distance"))
+                Position2 = New clsDRCalendarItemPosition(GetDateTime(QPReader("DateDREnd"), QPReader("HourTo").ToString), QPReader("FinalLat").ToString, QPReader("FinalLon").ToString, QPReader("Distance"))
 
                 ' Each point is checked on its own, so a report can add two points, one point or
                 ' none.
