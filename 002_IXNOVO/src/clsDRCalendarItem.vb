@@ -148,6 +148,8 @@ Public Class clsDRCalendarItemPosition
                     Else
                         nIsLatitudeOK = False
                     End If
+                ElseIf (i = 2 Or i = 3 Or i = 6 Or i = 7) AndAlso Not "0123456789".Contains(nLatitude.Substring(i, 1)) Then
+                    nIsLatitudeOK = False
                 End If
             Next
             If nIsLatitudeOK Then
@@ -188,6 +190,8 @@ Public Class clsDRCalendarItemPosition
                     Else
                         nIsLongitudeOK = False
                     End If
+                ElseIf (i = 2 Or i = 3 Or i = 4 Or i = 7 Or i = 8) AndAlso Not "0123456789".Contains(nLongitude.Substring(i, 1)) Then
+                    nIsLongitudeOK = False
                 End If
             Next
             If nIsLongitudeOK Then
@@ -203,7 +207,8 @@ Public Class clsDRCalendarItemPosition
                 ' At exactly 180 degrees, the four-character minutes field must be zero, so 180 is
                 ' reached only as a whole degree.
                 If CInt(nLongitude.Substring(2, 3)) = 180 Then
-                    If CSng(nLongitude.Substring(7, 4)) <> 0 Then
+                    Dim nMinutes As Single
+                    If Not Single.TryParse(nLongitude.Substring(7, 4), nMinutes) OrElse nMinutes <> 0 Then
                         nIsLongitudeOK = False
                     End If
                 End If
