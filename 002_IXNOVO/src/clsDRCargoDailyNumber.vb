@@ -101,6 +101,8 @@ Public Class clsDRCargosTotalsInTime
                 ' Errors are shown to the user and not rethrown, so the object is still built.
                 ' Ports added before the failure stay in the collection.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn.Close()
             End Try
 
 
@@ -150,6 +152,8 @@ Public Class clsDRCargosTotalsInTime
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn.Close()
             End Try
 
 
@@ -177,6 +181,8 @@ Public Class clsDRCargosTotalsInTime
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn.Close()
             End Try
 
 
@@ -235,6 +241,8 @@ Public Class clsDRCargosTotalsInTime
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn.Close()
             End Try
 
             'Get numbers for DR Number.
@@ -268,6 +276,8 @@ Public Class clsDRCargosTotalsInTime
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn.Close()
             End Try
 
         End If
