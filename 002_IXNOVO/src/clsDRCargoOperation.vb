@@ -174,10 +174,10 @@ Public Class clsDRCargoOperation
         _DRNumber = nDRNumber
         _OwnerVoyageNumber = ""
         _ChartererVoyageNumber = ""
-        ' Subtracting the time of day gives midnight today, and adding 12 hours gives noon. A call
+        ' Today's date is midnight today, and adding 12 hours gives noon. A call
         ' at 17:45 yields 12:00 of the same day. The same default is used wherever a date is
         ' missing.
-        _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay)
+        _OperationDate = Date.Today
         _OperationDate = _OperationDate.AddHours(12)
         _OperationKind = nOperation
         _ConnectionString = VesselConnectionString
@@ -236,6 +236,8 @@ Public Class clsDRCargoOperation
                 ' Errors are shown to the user and not rethrown. The constructor still finishes
                 ' and applies the defaults below.
                 Call XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                dbConn.Close()
             End Try
 
         End If
@@ -389,6 +391,8 @@ Public Class clsDRCargoOperation
                     ' On error the fields read so far keep their values and the rest stay unset.
                     ' The exception is not rethrown.
                     Call XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    dbConn.Close()
                 End Try
             End If
         Else
@@ -542,6 +546,8 @@ Public Class clsDRCargoOperation
                 Catch ex As Exception
                     ' On error, fields not yet read keep the values of the previously loaded row.
                     Call XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    dbConn.Close()
                 End Try
             End If
         Else
@@ -639,6 +645,8 @@ Public Class clsDRCargoOperation
                     End If
                 Catch ex As Exception
                     Call XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    dbConn.Close()
                 End Try
             End If
         Else
@@ -706,6 +714,8 @@ Public Class clsDRCargoOperation
                     End If
                 Catch ex As Exception
                     Call XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    dbConn.Close()
                 End Try
             End If
         Else
@@ -767,6 +777,8 @@ Public Class clsDRCargoOperation
                     End If
                 Catch ex As Exception
                     Call XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    dbConn.Close()
                 End Try
             End If
         Else
@@ -832,6 +844,8 @@ Public Class clsDRCargoOperation
                     End If
                 Catch ex As Exception
                     Call XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    dbConn.Close()
                 End Try
             End If
         Else
@@ -893,6 +907,8 @@ Public Class clsDRCargoOperation
                     End If
                 Catch ex As Exception
                     Call XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    dbConn.Close()
                 End Try
             End If
         Else
