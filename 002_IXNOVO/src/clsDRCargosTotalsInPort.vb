@@ -78,6 +78,7 @@ Public Class clsDRCargosTotalsInPort
                 DRSReader.Close()
                 DRSConnection.Close()
             Catch ex As Exception
+                DRSConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -106,6 +107,7 @@ Public Class clsDRCargosTotalsInPort
                     LoadedReader.Close()
                     DRSConnection.Close()
                 Catch ex As Exception
+                    DRSConnection.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Next
@@ -128,6 +130,7 @@ Public Class clsDRCargosTotalsInPort
                     LoadedReader.Close()
                     DRSConnection.Close()
                 Catch ex As Exception
+                    DRSConnection.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Next
@@ -177,6 +180,7 @@ Public Class clsDRCargosTotalsInPort
                 DRSReader.Close()
                 DRSConnection.Close()
             Catch ex As Exception
+                DRSConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -197,6 +201,7 @@ Public Class clsDRCargosTotalsInPort
                     LoadedReader.Close()
                     DRSConnection.Close()
                 Catch ex As Exception
+                    DRSConnection.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Next
@@ -218,6 +223,7 @@ Public Class clsDRCargosTotalsInPort
                     LoadedReader.Close()
                     DRSConnection.Close()
                 Catch ex As Exception
+                    DRSConnection.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Next
@@ -281,6 +287,7 @@ Public Class clsDRCargosTotalsInPort
                 DRSReader.Close()
                 DRSConnection.Close()
             Catch ex As Exception
+                DRSConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -309,6 +316,7 @@ Public Class clsDRCargosTotalsInPort
                     LoadedReader.Close()
                     DRSConnection.Close()
                 Catch ex As Exception
+                    DRSConnection.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Next
@@ -336,6 +344,7 @@ Public Class clsDRCargosTotalsInPort
                     LoadedReader.Close()
                     DRSConnection.Close()
                 Catch ex As Exception
+                    DRSConnection.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Next
