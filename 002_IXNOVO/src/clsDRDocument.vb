@@ -138,6 +138,8 @@ Public Class clsDRDocument
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cn_drdocument.Close()
                 End Try
             End If
         Else
@@ -195,6 +197,8 @@ Public Class clsDRDocument
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn_drdocument.Close()
             End Try
         Else
             Return -4
@@ -231,6 +235,8 @@ Public Class clsDRDocument
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn_drdocument.Close()
             End Try
         Else
             Return -4
@@ -269,6 +275,8 @@ Public Class clsDRDocument
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn_drdocument.Close()
             End Try
         Else
             Return -4
