@@ -56,9 +56,10 @@ Public Class clsDRDocuments
             Dim cn_drdocument As New SqlConnection(vs_ConnectionString)
             Dim cm_drdocument As New SqlCommand("SELECT * FROM DRDocuments WHERE DRItemItemStamp=@DRItemItemStamp AND IsDeleted='False'", cn_drdocument)
             cm_drdocument.Parameters.AddWithValue("@DRItemItemStamp", DRItemItemStamp)
+            Dim dr_drdocument As SqlDataReader = Nothing
             Try
                 cn_drdocument.Open()
-                Dim dr_drdocument As SqlDataReader = cm_drdocument.ExecuteReader
+                dr_drdocument = cm_drdocument.ExecuteReader
                 If dr_drdocument.Read Then
                     ' A repeated ItemStamp makes Add throw. The catch below then leaves the rows
                     ' read so far.
@@ -71,6 +72,9 @@ Public Class clsDRDocuments
                 cn_drdocument.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If dr_drdocument IsNot Nothing Then dr_drdocument.Close()
+                cn_drdocument.Close()
             End Try
         End If
     End Sub
@@ -87,9 +91,10 @@ Public Class clsDRDocuments
             Dim cn_drdocument As New SqlConnection(vs_ConnectionString)
             Dim cm_drdocument As New SqlCommand("SELECT * FROM DRDocuments WHERE DRItemItemStamp=@DRItemItemStamp AND IsDeleted='False'", cn_drdocument)
             cm_drdocument.Parameters.AddWithValue("@DRItemItemStamp", DRItemItemStamp)
+            Dim dr_drdocument As SqlDataReader = Nothing
             Try
                 cn_drdocument.Open()
-                Dim dr_drdocument As SqlDataReader = cm_drdocument.ExecuteReader
+                dr_drdocument = cm_drdocument.ExecuteReader
                 If dr_drdocument.Read Then
                     DRDocumentsCollection.Add(dr_drdocument("ItemStamp").ToString, New clsDRDocument(dr_drdocument("DRItemItemStamp").ToString, dr_drdocument("DocumentItemStamp").ToString, _ConnectionString))
                     Do While dr_drdocument.Read
@@ -100,6 +105,9 @@ Public Class clsDRDocuments
                 cn_drdocument.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If dr_drdocument IsNot Nothing Then dr_drdocument.Close()
+                cn_drdocument.Close()
             End Try
         End If
     End Sub
