@@ -167,6 +167,8 @@ Public Class clsDRETSPhaseInData
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString _
                         , "clsDRETSPhaseInData_New_2" _
                         , MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SqlConnectionPhaseIn.Close()
                 End Try
             Else
                 'error, no database name specified - use initialized values
@@ -252,6 +254,8 @@ Public Class clsDRETSPhaseInData
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString _
                         , "clsDRETSPhaseInData_New_3" _
                         , MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SqlConnectionPhaseIn.Close()
                 End Try
             Else
                 'error, no database name specified - use initialized values
@@ -334,6 +338,8 @@ Public Class clsDRETSPhaseInData
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString _
                         , "clsDRETSPhaseInData_Load" _
                         , MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SqlConnectionPhaseIn.Close()
                 End Try
             Else
                 'error, no database name specified - use initialized values
@@ -436,6 +442,8 @@ Public Class clsDRETSPhaseInData
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString _
                     , "clsDRETSPhaseInData_UpdateNew" _
                     , MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SqlConnectionPhaseIn.Close()
             End Try
         Else
             'error, no database name specified - return -4
@@ -491,6 +499,8 @@ Public Class clsDRETSPhaseInData
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString _
                     , "clsDRETSPhaseInData_UpdateEdit" _
                     , MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SqlConnectionPhaseIn.Close()
             End Try
         Else
             'error, no database name specified - return -4
@@ -544,6 +554,8 @@ Public Class clsDRETSPhaseInData
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString _
                     , "clsDRETSPhaseInData_UpdateDelete" _
                     , MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SqlConnectionPhaseIn.Close()
             End Try
         Else
             'error, no database name specified - return -4
