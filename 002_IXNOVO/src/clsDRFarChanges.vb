@@ -75,7 +75,7 @@ Public Class clsDRFarChanges
                         ' The join guarantees these first 11 characters match the report Number.
                         DRFarChangesItem.DailyReportNumber = QFarChangesReader("ElementNumber").ToString.Substring(0, 11)
                         DRFarChangesItem.DailyReportDate = QFarChangesReader("DateDREnd")
-                        DRFarChangesItem.ElementItemStamp = QFarChangesReader("ItemStamp").ToString
+                        DRFarChangesItem.ElementItemStamp = QFarChangesReader("ElementItemStamp").ToString
                         DRFarChangesItem.ElementNumber = QFarChangesReader("ElementNumber").ToString
                         DRFarChangesItem.ElementDescription = QFarChangesReader("ElementDescription").ToString
                         ' DateDiff by day counts calendar-day boundaries crossed, not 24-hour
@@ -95,6 +95,7 @@ Public Class clsDRFarChanges
                 QFarChangesReader.Close()
                 QFarChangesConnection.Close()
             Catch ex As Exception
+                QFarChangesConnection.Close()
                 ' Errors are shown and not raised, so the list keeps the rows read before the
                 ' failure.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
