@@ -523,6 +523,7 @@ Public Class clsDRFuelDelivery
                     ' failure keep their new values, and the caller cannot tell that the load
                     ' stopped part way.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    sqlCon.Close()
                 End Try
             End If
         Else
@@ -728,6 +729,7 @@ Public Class clsDRFuelDelivery
                     ' As in the constructor, the error is only displayed, and the instance may
                     ' hold a mix of old and newly read values.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    sqlCon.Close()
                 End Try
             End If
         Else
@@ -847,6 +849,7 @@ Public Class clsDRFuelDelivery
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    sqlCon.Close()
                 End Try
             End If
         Else
@@ -930,6 +933,7 @@ Public Class clsDRFuelDelivery
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    sqlCon.Close()
                 End Try
             End If
         Else
@@ -997,6 +1001,7 @@ Public Class clsDRFuelDelivery
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    sqlCon.Close()
                 End Try
             End If
         Else
@@ -1056,6 +1061,7 @@ Public Class clsDRFuelDelivery
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    sqlCon.Close()
                 End Try
             End If
         Else
@@ -1111,6 +1117,7 @@ Public Class clsDRFuelDelivery
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    sqlCon.Close()
                 End Try
             End If
         Else
