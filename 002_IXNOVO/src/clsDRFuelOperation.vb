@@ -476,6 +476,8 @@ Public Class clsDRFuelOperation
                     ' Any failure is only shown to the user and the object is still constructed.
                     ' Fields read before the failure keep the loaded values.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
@@ -666,6 +668,10 @@ Public Class clsDRFuelOperation
                     ' On failure the message is shown and fields read before the error keep their
                     ' new values, mixed with earlier ones.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ' OperationKind is cleared so no write method stores the mixed values.
+                    _OperationKind = ""
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
@@ -780,6 +786,8 @@ Public Class clsDRFuelOperation
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
@@ -850,6 +858,8 @@ Public Class clsDRFuelOperation
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
@@ -904,6 +914,8 @@ Public Class clsDRFuelOperation
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
@@ -956,6 +968,8 @@ Public Class clsDRFuelOperation
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
@@ -1005,6 +1019,8 @@ Public Class clsDRFuelOperation
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnection.Close()
                 End Try
             End If
         Else
