@@ -473,6 +473,8 @@ Public Class clsDRFuelSurvey
 
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    conn.Close()
+                    ResetToNewEntry()
                 End Try
             End If
         Else
@@ -661,6 +663,8 @@ Public Class clsDRFuelSurvey
 
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    conn.Close()
+                    ResetToNewEntry()
                 End Try
             End If
         Else
@@ -772,6 +776,9 @@ Public Class clsDRFuelSurvey
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cmd.Dispose()
+                    conn.Dispose()
                 End Try
             End If
         Else
@@ -859,6 +866,7 @@ Public Class clsDRFuelSurvey
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    conn.Close()
                 End Try
             End If
         Else
@@ -919,6 +927,7 @@ Public Class clsDRFuelSurvey
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    conn.Close()
                 End Try
             End If
         Else
@@ -949,12 +958,12 @@ Public Class clsDRFuelSurvey
                               "IsDeleted=@IsDeleted " &
                               "WHERE ItemStamp=@ItemStamp"
                         Dim cmdU As New SqlCommand(sql, conn)
-                        ' The in-memory flag is set before the parameter is built, so the instance
+                        ' The in-memory flag is set only after the update has run, so the instance
                         ' and the row agree once the update succeeds.
-                        _IsDeleted = True
                         cmdU.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                        cmdU.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                        cmdU.Parameters.AddWithValue("@IsDeleted", True)
                         Dim RecordsAffected As Integer = cmdU.ExecuteNonQuery()
+                        _IsDeleted = True
                         conn.Close()
                         If RecordsAffected = 1 Then
                             Dim ExportL As New clsExportLogger("_clsExFuelSurvey", _ItemStamp, "D", frmZALVINIA.ZALVINIA.DBSystem,
@@ -969,6 +978,7 @@ Public Class clsDRFuelSurvey
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    conn.Close()
                 End Try
             End If
         Else
@@ -999,12 +1009,12 @@ Public Class clsDRFuelSurvey
                               "IsDeleted=@IsDeleted " &
                               "WHERE ItemStamp=@ItemStamp"
                         Dim cmdU As New SqlCommand(sql, conn)
-                        ' The in-memory flag is cleared before the parameter is built, so the
+                        ' The in-memory flag is cleared only after the update has run, so the
                         ' instance and the row agree once the update succeeds.
-                        _IsDeleted = False
                         cmdU.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                        cmdU.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                        cmdU.Parameters.AddWithValue("@IsDeleted", False)
                         Dim RecordsAffected As Integer = cmdU.ExecuteNonQuery()
+                        _IsDeleted = False
                         conn.Close()
                         If RecordsAffected = 1 Then
                             Dim ExportL As New clsExportLogger("_clsExFuelSurvey", _ItemStamp, "U", frmZALVINIA.ZALVINIA.DBSystem,
@@ -1019,6 +1029,7 @@ Public Class clsDRFuelSurvey
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    conn.Close()
                 End Try
             End If
         Else
@@ -1035,6 +1046,31 @@ Public Class clsDRFuelSurvey
         Dim ExportL As New clsExportLogger("_clsExFuelSurvey", _ItemStamp, "N", frmZALVINIA.ZALVINIA.DBSystem,
                                            ConnectionString, "FS", "", "")
         ExportL.UpdateNewEntry(False)
+    End Sub
+
+    Private Sub ResetToNewEntry()
+        _DRItemItemStamp = ""
+        _DRNumber = ""
+        _DRItemType = ""
+        _OwnerVoyageNumber = ""
+        _ChartererVoyageNumber = ""
+        _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
+        _OperationKind = "S"
+        _UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
+        _FuelName = ""
+        _DeviceName = ""
+        _Quantity = 0
+        _RunHours = 0
+        _FuelIndex = 0
+        _Revolutions = 0
+        _Slip = 0
+        _PowerConsumption = 0
+        _DeliveryNote = ""
+        _DeliveryPlace = ""
+        _DelivererName = ""
+        _Comments = ""
+        _IsDeleted = False
+        _IsNew = True
     End Sub
 
 #End Region
