@@ -119,6 +119,8 @@ Public Class clsDRFuelTotal
                 connection.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                connection.Close()
             End Try
         End If
 
@@ -140,18 +142,18 @@ Public Class clsDRFuelTotal
                         Select Case sdr("OperationKind").ToString
                             Case "C"
                                 _QuantityConsumed += CSng(sdr("Quantity"))
-                                ' DeviceName must be at least two characters long, or Substring
-                                ' throws and the catch stops the whole period read at this row.
+                                ' A DeviceName shorter than two characters is padded, so it
+                                ' counts as Other.
                                 ' The comparisons are case-sensitive.
-                                If (sdr("DeviceName").ToString.Substring(0, 2) = "ME") Then
+                                If (sdr("DeviceName").ToString.PadRight(2).Substring(0, 2) = "ME") Then
                                     _QuantityConsumedMETotal += CSng(sdr("Quantity"))
                                 End If
                                 ' ME sea consumption is a subset of the ME total and is counted
                                 ' only for rows whose DRItemType is "Sea".
-                                If sdr("DRItemType").ToString = "Sea" AndAlso sdr("DeviceName").ToString.Substring(0, 2) = "ME" Then
+                                If sdr("DRItemType").ToString = "Sea" AndAlso sdr("DeviceName").ToString.PadRight(2).Substring(0, 2) = "ME" Then
                                     _QuantityConsumedMESea += CSng(sdr("Quantity"))
                                 End If
-                                If (sdr("DeviceName").ToString.Substring(0, 2) = "AE") Then
+                                If (sdr("DeviceName").ToString.PadRight(2).Substring(0, 2) = "AE") Then
                                     _QuantityConsumedAETotal += CSng(sdr("Quantity"))
                                 End If
                                 If (sdr("DeviceName").ToString = "Boiler") Then
@@ -160,7 +162,7 @@ Public Class clsDRFuelTotal
                                 ' "Other" takes every device that is not ME*, AE* or exactly
                                 ' "Boiler", so the four totals together add up to
                                 ' _QuantityConsumed.
-                                If (sdr("DeviceName").ToString.Substring(0, 2) <> "AE" And sdr("DeviceName").ToString.Substring(0, 2) <> "ME" And sdr("DeviceName").ToString <> "Boiler") Then
+                                If (sdr("DeviceName").ToString.PadRight(2).Substring(0, 2) <> "AE" And sdr("DeviceName").ToString.PadRight(2).Substring(0, 2) <> "ME" And sdr("DeviceName").ToString <> "Boiler") Then
                                     _QuantityConsumedOthetTotal += CSng(sdr("Quantity"))
                                 End If
                                 If sdr("Comments") IsNot DBNull.Value Then
@@ -214,6 +216,8 @@ Public Class clsDRFuelTotal
                 connection.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                connection.Close()
             End Try
         End If
 
