@@ -75,6 +75,8 @@ Public Class clsDRFuelsDeliveries
                 connection.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                connection.Dispose()
             End Try
         End If
     End Sub
@@ -111,6 +113,8 @@ Public Class clsDRFuelsDeliveries
                 connection.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                connection.Dispose()
             End Try
         End If
     End Sub
@@ -146,6 +150,8 @@ Public Class clsDRFuelsDeliveries
                 connection.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                connection.Dispose()
             End Try
         End If
     End Sub
