@@ -126,6 +126,8 @@ Public Class clsDRFuelsOperations
                 ' Any failure is shown to the user and swallowed. The constructor still returns,
                 ' keeping the entries added before the error.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Connection.Close()
             End Try
         End If
     End Sub
@@ -175,6 +177,8 @@ Public Class clsDRFuelsOperations
                 Connection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Connection.Close()
             End Try
         End If
 
