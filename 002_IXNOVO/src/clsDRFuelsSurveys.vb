@@ -72,6 +72,8 @@ Public Class clsDRFuelsSurveys
                 Connection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Connection.Close()
             End Try
         End If
 
@@ -118,6 +120,8 @@ Public Class clsDRFuelsSurveys
                 Connection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Connection.Close()
             End Try
         End If
 
@@ -159,6 +163,8 @@ Public Class clsDRFuelsSurveys
                 Connection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Connection.Close()
             End Try
         End If
 
