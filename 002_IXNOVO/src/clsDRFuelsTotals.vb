@@ -74,6 +74,8 @@ Public Class clsDRFuelsTotals
             Catch ex As Exception
                 ' Errors are shown and swallowed, and the list keeps the fuels added so far.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Connection.Close()
             End Try
         End If
     End Sub
