@@ -480,6 +480,7 @@ Public Class clsDRHeader
             If ConnectionString <> "" Then
                 Dim Con As New SqlClient.SqlConnection(ConString)
                 Dim Sql As String = "SELECT * FROM DRHeaders WHERE ItemStamp=@ItemStamp"
+                If Not LoadDeleted Then Sql &= " AND (IsDeleted IS NULL OR IsDeleted='False')"
                 Dim Com As New SqlClient.SqlCommand(Sql, Con)
                 Com.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
                 Try
@@ -660,8 +661,8 @@ Public Class clsDRHeader
                         ' under that stamp. The number is left empty and is not generated here.
                         _Number = ""
                         _ConnectionString = DatabaseConnectionString
-                        _ItemStampLast = funFixItemStampLast()
                         _Count = funFixCount()
+                        _ItemStampLast = funFixItemStampLast()
                         _Status = ""
                         _DateDRBegin = Date.Today
                         _DateDREnd = Date.Today
@@ -696,6 +697,7 @@ Public Class clsDRHeader
                     Con.Close()
 
                 Catch ex As Exception
+                    Con.Close()
                     ' Errors are shown to the user and not rethrown. Fields assigned before the
                     ' failure keep their new values, and the caller cannot tell a failed load from
                     ' a successful one.
@@ -710,8 +712,8 @@ Public Class clsDRHeader
             ' and of both not-found branches, so change all of them together.
             _Number = ""
             _ConnectionString = DatabaseConnectionString
-            _ItemStampLast = funFixItemStampLast()
             _Count = funFixCount()
+            _ItemStampLast = funFixItemStampLast()
             _Status = ""
             _DateDRBegin = Date.Today
             _DateDREnd = Date.Today
@@ -919,8 +921,8 @@ Public Class clsDRHeader
                         _ItemStamp = Guid.NewGuid.ToString
                         _Status = ""
                         _ConnectionString = DatabaseConnectionString
-                        _ItemStampLast = funFixItemStampLast()
                         _Count = funFixCount()
+                        _ItemStampLast = funFixItemStampLast()
                         _DateDRBegin = Date.Today
                         _DateDREnd = Date.Today
                         _HourFrom = ""
@@ -955,6 +957,7 @@ Public Class clsDRHeader
                     Con.Close()
 
                 Catch ex As Exception
+                    Con.Close()
                     ' Errors are shown and swallowed here as well; the caller receives no sign
                     ' that the load failed.
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -967,8 +970,8 @@ Public Class clsDRHeader
             _ItemStamp = Guid.NewGuid.ToString
             _Number = ""
             _ConnectionString = DatabaseConnectionString
-            _ItemStampLast = funFixItemStampLast()
             _Count = funFixCount()
+            _ItemStampLast = funFixItemStampLast()
             _Status = ""
             _DateDRBegin = Date.Today
             _DateDREnd = Date.Today
@@ -1073,6 +1076,7 @@ Public Class clsDRHeader
                 End If
 
             Catch ex As Exception
+                Con.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -1142,6 +1146,7 @@ Public Class clsDRHeader
                 End If
 
             Catch ex As Exception
+                Con.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else : Return -4      'no connectionstring was assigned
@@ -1194,6 +1199,7 @@ Public Class clsDRHeader
                 End If
 
             Catch ex As Exception
+                Con.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -1244,6 +1250,7 @@ Public Class clsDRHeader
                 End If
 
             Catch ex As Exception
+                Con.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -1294,7 +1301,6 @@ Public Class clsDRHeader
                 Con.Close()
 
             Catch ex As Exception
-                Con.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
