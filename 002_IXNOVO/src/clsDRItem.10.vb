@@ -85,6 +85,8 @@ Partial Public Class clsDRItem
                 End If
             Catch EX As Exception
                 XtraMessageBox.Show(EX.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SQLConnection.Close()
             End Try
         End If
 
@@ -459,9 +461,11 @@ Public Class clsDRItems
                 SQLResultSet.Close()
                 SQLConnection.Close()
             Catch EX As Exception
-                ' The reader and connection are closed only on success, and the error is shown and
+                ' The connection is closed on every path, and the error is shown and
                 ' not rethrown, so the caller gets a partly filled or empty collection.
                 XtraMessageBox.Show(EX.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SQLConnection.Close()
             End Try
         End If
     End Sub
@@ -499,6 +503,8 @@ Public Class clsDRItems
                 SQLConnection.Close()
             Catch EX As Exception
                 XtraMessageBox.Show(EX.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SQLConnection.Close()
             End Try
         End If
     End Sub
@@ -536,6 +542,8 @@ Public Class clsDRItems
                 SQLConnection.Close()
             Catch EX As Exception
                 XtraMessageBox.Show(EX.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SQLConnection.Close()
             End Try
         End If
     End Sub
