@@ -26,7 +26,7 @@ Partial Public Class clsDRItem
                 Dim MyCon As New SqlConnection(ConS)
                 Dim mySQLString As String = "SELECT * FROM DRItems WHERE ItemStamp=@ItemStamp"
                 Dim myCom As New SqlCommand(mySQLString, MyCon)
-                Dim myReader As SqlDataReader
+                Dim myReader As SqlDataReader = Nothing
 
                 ' The key goes in as a parameter rather than being joined into the SQL text, so
                 ' quotes or other characters in the stamp cannot change the query.
@@ -564,6 +564,9 @@ Partial Public Class clsDRItem
                     ' and not rethrown, so the caller gets an object with only the fields set
                     ' before the failure.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsDRItem_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    If myReader IsNot Nothing Then myReader.Close()
+                    MyCon.Close()
                 End Try
             End If
         Else
