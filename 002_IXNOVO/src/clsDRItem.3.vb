@@ -24,7 +24,7 @@ Partial Public Class clsDRItem
                 Dim SQLConnection As New SqlConnection(SQLConnectionString)
                 Dim SQLCommandString As String
                 Dim SQLCommand As SqlCommand
-                Dim SQLDataReader As SqlDataReader
+                Dim SQLDataReader As SqlDataReader = Nothing
 
                 SQLCommandString = "SELECT * FROM DRItems WHERE ItemStamp=@ItemStamp"
                 SQLCommand = New SqlCommand(SQLCommandString, SQLConnection)
@@ -287,15 +287,15 @@ Partial Public Class clsDRItem
 
                     End If
 
-                    Call SQLDataReader.Close()
-                    Call SQLConnection.Close()
-
                 Catch ex As Exception
                     ' Any failure lands here: opening the connection, reading or converting a
                     ' column, or building a sub-record object. A message box titled
                     ' "clsDRItem_New" is shown and the constructor still returns normally, with
                     ' the item only partly filled.
                     Call XtraMessageBox.Show(ex.Message.ToString, "clsDRItem_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    If SQLDataReader IsNot Nothing Then Call SQLDataReader.Close()
+                    Call SQLConnection.Close()
                 End Try
             End If
         Else
