@@ -597,6 +597,10 @@ Partial Public Class clsDRItem
                                                                MessageBoxButtons.OK,
                                                                MessageBoxIcon.Error)
 
+                Finally
+
+                    mySQLConnection.Close()
+
                 End Try
 
             End If
