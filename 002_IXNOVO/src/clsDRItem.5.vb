@@ -378,6 +378,7 @@ Partial Public Class clsDRItem
                 ' Any failure in the lookup, the insert, the export log or a child save ends up
                 ' here. The caller then receives 0 and cannot tell how far the save got. Work
                 ' completed before the failure is not rolled back.
+                Con.Dispose()
                 XtraMessageBox.Show(ex.Message.ToString, "clsDRItem_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
