@@ -55,6 +55,9 @@ Partial Public Class clsDRItem
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Finally
+                cm.Dispose()
+                cn.Dispose()
             End Try
 
         Else
@@ -142,6 +145,9 @@ Partial Public Class clsDRItem
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "clsDRItem_UpdateEditPort", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Finally
+                cm.Dispose()
+                cn.Dispose()
             End Try
 
         Else
