@@ -1108,6 +1108,8 @@ Partial Public Class clsDRItem
                 ' function then returns 0, the Integer default. A caller cannot tell this from an
                 ' update that matched no row.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsDRItem_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cnx.Close()
             End Try
 
         End If
