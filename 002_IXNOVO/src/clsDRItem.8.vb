@@ -288,6 +288,8 @@ Partial Public Class clsDRItem
                 ' with no Return, so the caller gets 0. By then this row may already be marked
                 ' deleted and logged, and nothing is rolled back.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SQLConn.Dispose()
             End Try
         Else
             Return -4
