@@ -275,6 +275,7 @@ Partial Public Class clsDRItem
                 Return -3
 
             Catch ex As Exception
+                cn.Close()
                 ' The error is shown in a message box instead of being rethrown, so callers see
                 ' only a return value of 0.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
