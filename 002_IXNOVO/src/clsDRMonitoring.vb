@@ -307,6 +307,7 @@ Public Class clsDRMonitoring : Implements IDisposable
                 End If
 
             Catch ex As Exception
+                clsConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Class Monitoring update New",
                                          MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -376,6 +377,7 @@ Public Class clsDRMonitoring : Implements IDisposable
                 End If
 
             Catch ex As Exception
+                clsConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Class Monitoring update Edit",
                                          MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -434,6 +436,7 @@ Public Class clsDRMonitoring : Implements IDisposable
                 End If
 
             Catch ex As Exception
+                clsConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Class Monitoring update Delete",
                                          MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -491,6 +494,7 @@ Public Class clsDRMonitoring : Implements IDisposable
                 End If
 
             Catch ex As Exception
+                clsConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Class Monitoring update Undelete",
                                          MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
