@@ -78,11 +78,12 @@ Public Class clsDRMonitoringList
             cmdSelect = New SqlClient.SqlCommand(SelectSQL, ConnectionVessel)
             cmdSelect.Parameters.AddWithValue("@DRM_DRNumber", DRNumber)
 
+            'Read the data from the database
+            Dim drDetails As SqlClient.SqlDataReader = Nothing
+
             Try
                 ConnectionVessel.Open()
 
-                'Read the data from the database
-                Dim drDetails As SqlClient.SqlDataReader
                 drDetails = cmdSelect.ExecuteReader
 
                 'Check if a record was actually returned
@@ -104,6 +105,9 @@ Public Class clsDRMonitoringList
             Catch ex As Exception
                 ' On failure the error is shown, and any items added before it stay in the list.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Class Monitoring list New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If drDetails IsNot Nothing Then drDetails.Close()
+                ConnectionVessel.Close()
             End Try
 
         End If
