@@ -727,6 +727,7 @@ Public Class clsDROilDelivery
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    VoySQLcnn.Close()
                 End Try
             End If
         Else
@@ -786,6 +787,7 @@ Public Class clsDROilDelivery
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    VoySQLcnn.Close()
                 End Try
             End If
         Else
@@ -837,6 +839,7 @@ Public Class clsDROilDelivery
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    VoySQLcnn.Close()
                 End Try
             End If
         Else
@@ -883,6 +886,7 @@ Public Class clsDROilDelivery
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    VoySQLcnn.Close()
                 End Try
             End If
         Else
@@ -926,6 +930,7 @@ Public Class clsDROilDelivery
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    VoySQLcnn.Close()
                 End Try
             End If
         Else
