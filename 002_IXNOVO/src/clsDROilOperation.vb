@@ -292,9 +292,14 @@ Public Class clsDROilOperation
                 mySQLReader_Select.Close()
                 ChartererDBConnection.Close()
             Catch ex As Exception
-                ' A lookup error only shows a message box. Construction still finishes and the
-                ' quantity, place and flag defaults below are still applied.
+                ' A lookup error shows a message box and leaves the oil fields empty. Construction
+                ' still finishes and the quantity, place and flag defaults below are still applied.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                _OilName = ""
+                _OilDescription = ""
+                _OilGroup = ""
+            Finally
+                ChartererDBConnection.Close()
             End Try
         End If
         _Quantity = 0
@@ -316,6 +321,26 @@ Public Class clsDROilOperation
     Public Sub New(ByVal ItemStamp As String, ByVal VesselConnectionString As String, Optional IsFromExport As Boolean = False)
         _ItemStamp = ItemStamp
         _ConnectionString = VesselConnectionString
+
+        If ItemStamp <> "" AndAlso _ConnectionString = "" Then
+            _DRItemItemStamp = ""
+            _DRNumber = ""
+            _DRItemType = ""
+            _OwnerVoyageNumber = ""
+            _ChartererVoyageNumber = ""
+            _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
+            _OperationKind = "C"
+            _UserSignature = ""
+            _OilName = ""
+            _OilGroup = ""
+            _OilDescription = ""
+            _Quantity = 0
+            _DeliveryPlace = ""
+            _DelivererName = ""
+            _Comments = ""
+            _IsDeleted = False
+            _IsNew = True
+        End If
 
         ' An empty ItemStamp is the only case where this constructor generates a new key.
         If ItemStamp <> "" Then
@@ -394,6 +419,8 @@ Public Class clsDROilOperation
                     VesselDBConnection.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VesselDBConnection.Close()
                 End Try
 
             End If
@@ -503,6 +530,8 @@ Public Class clsDROilOperation
                     VesselDBConnection.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VesselDBConnection.Close()
                 End Try
 
             End If
@@ -617,6 +646,8 @@ Public Class clsDROilOperation
 
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VesselDBConnection.Close()
                 End Try
 
             End If
@@ -700,6 +731,8 @@ Public Class clsDROilOperation
 
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VesselDBConnection.Close()
                 End Try
 
             End If
@@ -765,6 +798,8 @@ Public Class clsDROilOperation
 
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VesselDBConnection.Close()
                 End Try
 
             End If
@@ -824,6 +859,8 @@ Public Class clsDROilOperation
 
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VesselDBConnection.Close()
                 End Try
 
             End If
@@ -883,6 +920,8 @@ Public Class clsDROilOperation
 
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VesselDBConnection.Close()
                 End Try
 
             End If
