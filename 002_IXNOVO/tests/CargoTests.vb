@@ -1,0 +1,50 @@
+Imports Xunit
+
+''' <summary>The cargoes graph of the vessel window's graph report, made as the report dialog makes it: its points' totals
+''' by day.</summary>
+<Collection("System")>
+Public Class CargoTests
+    Private ReadOnly Db As TestDatabases
+
+    Public Sub New(databases As TestDatabases)
+        Db = databases
+    End Sub
+
+    ''' <summary>Stores a daily report's header and, for the cargo named, a loading at the time given.</summary>
+    Private Sub StoreReport(stamp As String, master As String, dateBegin As String, dateEnd As String, cargo As String, operationDate As String, quantity As String)
+        Db.Run("VSL001", "INSERT INTO DRHeaders (ItemStamp, DateDRBegin, DateDREnd, HourFrom, HourTo, MasterName, IsDeleted) " &
+            "VALUES (@ItemStamp, @DateDRBegin, @DateDREnd, '12:00', '12:00', @MasterName, 0)",
+            "@ItemStamp", stamp, "@DateDRBegin", dateBegin & " 00:00:00.000", "@DateDREnd", dateEnd & " 00:00:00.000", "@MasterName", master)
+        Db.Run("VSL001", "INSERT INTO DRCargoOperation (ItemStamp, OperationDate, OperationKind, CargoName, CargoUnit, Quantity, OperationPlace, IsDeleted) " &
+            "VALUES (@ItemStamp, @OperationDate, 'L', @CargoName, 't', CAST(@Quantity AS REAL), 'Gdynia', 0)",
+            "@ItemStamp", stamp & "-L", "@OperationDate", operationDate, "@CargoName", cargo, "@Quantity", quantity)
+    End Sub
+
+    ''' <summary>Takes the reports stored under the stamps beginning so away again, so that the other tests' jobs see the
+    ''' vessel's own reports alone.</summary>
+    Private Sub RemoveReports(stamps As String)
+        Db.Run("VSL001", "DELETE FROM DRCargoOperation WHERE ItemStamp LIKE @Stamps", "@Stamps", stamps & "%")
+        Db.Run("VSL001", "DELETE FROM DRHeaders WHERE ItemStamp LIKE @Stamps", "@Stamps", stamps & "%")
+    End Sub
+
+    ''' <summary>The graph's series of the one cargo, as Graph report > Cargoes makes it with the port Gdynia and no subrange
+    ''' or compare.</summary>
+    Private Function Serie(cargo As String, masters As List(Of String), dateFrom As Date, dateTo As Date, grouping As String) As clsCargoGraphSerie
+        Dim report As New clsCargosGraphReport(New List(Of String) From {cargo}, masters, New List(Of String) From {"Gdynia"}, False, True,
+            dateFrom, dateTo, "", "", "-none-", grouping, "-none-", Db.Vessel.DatabaseConnectionString)
+        Return report.CargosGraphSeries(cargo)
+    End Function
+
+    <Fact>
+    Public Sub DailyPointCountsTheLoadingsOfTheWholeDay()
+        ' A day's report; its loadings stated at its midnight (a date alone) and in its last minute.
+        Try
+            StoreReport("CT-D1", "Jan Kowalski", "2019-03-04", "2019-03-05", "Test wheat", "2019-03-05 00:00:00.000", "100")
+            StoreReport("CT-D2", "Jan Kowalski", "2019-03-05", "2019-03-05", "Test wheat", "2019-03-05 23:59:30.000", "20")
+            Dim points = Serie("Test wheat", New List(Of String), #3/1/2019#, #3/31/2019#, "Daily").CargoGraphPoints.Cast(Of clsCargoGraphPoint)()
+            Assert.Equal(120.0, points.Single(Function(p) p.X_Value = #3/5/2019#.ToShortDateString()).Y_ValueLoading)
+        Finally
+            RemoveReports("CT-D")
+        End Try
+    End Sub
+End Class
