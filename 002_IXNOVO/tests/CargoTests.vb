@@ -1,7 +1,9 @@
+Imports System.Globalization
+Imports System.Threading
 Imports Xunit
 
 ''' <summary>The cargoes graph of the vessel window's graph report, made as the report dialog makes it: its points' totals
-''' by day.</summary>
+''' by day and its masters' spans.</summary>
 <Collection("System")>
 Public Class CargoTests
     Private ReadOnly Db As TestDatabases
@@ -45,6 +47,26 @@ Public Class CargoTests
             Assert.Equal(120.0, points.Single(Function(p) p.X_Value = #3/5/2019#.ToShortDateString()).Y_ValueLoading)
         Finally
             RemoveReports("CT-D")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MasterWithOneReportKeepsHisSpan()
+        ' Three reports one after another: two picked masters with one report each, then a master not picked. Spans are
+        ' written in the program's culture (its start's, yyyy-MM-dd), whose date and time texts the points read back.
+        Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("sv-SE")
+        Try
+            StoreReport("CT-M1", "Jan Kowalski", "2019-06-01", "2019-06-02", "Test barley", "2019-06-01 18:00:00.000", "10")
+            StoreReport("CT-M2", "Piotr Nowak", "2019-06-02", "2019-06-03", "Test barley", "2019-06-02 18:00:00.000", "50")
+            StoreReport("CT-M3", "Adam Zielinski", "2019-06-03", "2019-06-04", "Test barley", "2019-06-03 18:00:00.000", "70")
+            Dim points = Serie("Test barley", New List(Of String) From {"Jan Kowalski", "Piotr Nowak"}, #6/1/2019#, #6/30/2019#, "By master").
+                CargoGraphPoints.Cast(Of clsCargoGraphPoint)().ToList()
+            Assert.Equal({"Jan Kowalski", "Piotr Nowak"}, points.Select(Function(p) p.X_Value.Split(ChrW(10))(0)))
+            Assert.Equal({10.0, 50.0}, points.Select(Function(p) p.Y_ValueLoading))
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+            RemoveReports("CT-M")
         End Try
     End Sub
 End Class
