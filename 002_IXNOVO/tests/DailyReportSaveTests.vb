@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>Daily reports saved as the vessel window saves them.</summary>
+''' <summary>Daily reports saved and split as the vessel window and its split dialog save and split them.</summary>
 <Collection("System")>
 Public Class DailyReportSaveTests
     Private ReadOnly Db As TestDatabases
@@ -31,6 +31,32 @@ Public Class DailyReportSaveTests
             ' Deleted, so that the jobs of other tests (the MRV logs' dates) see no report of this test.
             passage.UpdateDelete()
             header.UpdateDelete()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SplitSeaPassageSharesItsDistance()
+        ' A completed report with one sea passage of 200 miles from 08:00 to 16:00.
+        Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString) With {.IsCompleted = True}
+        Assert.Equal(1, header.UpdateNew())
+        Dim passage As New clsDRItem(header, "Sea") With {.HourBegin = "08:00", .HourEnd = "16:00", .Distance = 200}
+        Assert.Equal(1, passage.UpdateNew())
+
+        ' Split at 10:00 as the split dialog splits it, every choice left with the first report.
+        Dim report As New clsDR(header.ItemStamp, Db.Vessel.VesselPrefix, Db.Vessel.VesselStatus.IsTimetableVessel, Db.Vessel.DatabaseConnectionString, False, True)
+        Try
+            Assert.Equal(1, report.Split(report.DRHeader.DateDRBegin, "10:00", "A", "A", "A", "A", "A", "A", "A", Db.Vessel))
+
+            ' A quarter of the time, and of the distance, stays before the split; the rest goes to the new report.
+            Assert.Equal(50.0F, New clsDRItem(passage.ItemStamp, Db.Vessel.DatabaseConnectionString).Distance)
+            Assert.Equal({150.0F}, New clsDRItems(header.Number & "B", Db.Vessel.DatabaseConnectionString, False).DRItemsCollection.Values.Select(Function(i) i.Distance))
+        Finally
+            ' Both reports deleted, so that the jobs of other tests (the MRV logs' dates) see no report of this test, and
+            ' the engineering report rows that the split made removed, as the ETS report reads them.
+            Db.Run("VSL001", "DELETE FROM ERDetailItems WHERE ERD_ItemStamp=@ItemStamp OR ERD_DRNumber=@Number", "@ItemStamp", passage.ItemStamp, "@Number", header.Number & "B")
+            report.DRHeader.UpdateDelete()
+            report.DRHeader.LoadByNumber(header.Number & "B", Db.Vessel.DatabaseConnectionString)
+            report.DRHeader.UpdateDelete()
         End Try
     End Sub
 End Class
