@@ -1,0 +1,45 @@
+Imports Xunit
+
+''' <summary>The daily reports calendar's periods, as the calendar window reads them from the vessel database.</summary>
+<Collection("System")>
+Public Class DailyReportDataTests
+    Private ReadOnly Db As TestDatabases
+
+    Public Sub New(databases As TestDatabases)
+        Db = databases
+    End Sub
+
+    ''' <summary>A daily report of one sea element, in a year that no other test writes.</summary>
+    Private Sub AddReport(number As String, dateBegin As String, dateEnd As String)
+        Db.Run("VSL001", "INSERT INTO DRHeaders (ItemStamp, Number, Status, DateDRBegin, DateDREnd, HourFrom, HourTo, OwnerVoyageNumber, " &
+            "InitialLat, InitialLon, FinalLat, FinalLon, Distance) VALUES (@Number, @Number, 'On hire', @DateBegin, @DateEnd, '12:00', '12:00', " &
+            "'41/2011', 'N 54° 12.5''', 'E 018° 34.5''', 'N 55° 40.0''', 'E 012° 36.0''', 240)",
+            "@Number", number, "@DateBegin", dateBegin, "@DateEnd", dateEnd)
+        Db.Run("VSL001", "INSERT INTO DRItems (ItemStamp, OwnerNumber, Count, Type, DateBegin, DateEnd, HourBegin, HourEnd, PortName, Distance) " &
+            "VALUES (@Number, @Number, 1, 'Sea', @DateBegin, @DateEnd, '12:00', '12:00', @Number, 240)",
+            "@Number", number, "@DateBegin", dateBegin, "@DateEnd", dateEnd)
+    End Sub
+
+    Private Sub RemoveReport(number As String)
+        For Each table As String In {"DRFuelOperation WHERE DRNumber", "DROilOperation WHERE DRNumber", "DRItems WHERE OwnerNumber", "DRHeaders WHERE Number"}
+            Db.Run("VSL001", "DELETE FROM " & table & "=@Number", "@Number", number)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CalendarListsAnOilDeliveryOnceAfterTheRemainingDataIsRead()
+        Dim number As String = "00000/T41A"
+        AddReport(number, "2011-05-01 00:00:00.000", "2011-05-02 00:00:00.000")
+        Db.Run("VSL001", "INSERT INTO DROilOperation (ItemStamp, DRItemItemStamp, DRNumber, OperationDate, OperationKind, OilName, Quantity) " &
+            "VALUES ('T41A-O', @Number, @Number, '2011-05-01 18:00:00.000', 'D', 'T41 oil', 100)", "@Number", number)
+        Try
+            ' As the calendar window reads it: the periods first, then the rest of the data by its worker.
+            Dim calendar As New clsDRCalendar(Db.Vessel.DatabaseConnectionString, "N", False)
+            calendar.GetRemainingData()
+            Dim period As clsDRCalendarItem = calendar.DRCalendarItemList.Single(Function(p) p.NumberFrom = number)
+            Assert.Equal("T41 oil, ", period.OilsDeliveries)
+        Finally
+            RemoveReport(number)
+        End Try
+    End Sub
+End Class
