@@ -42,4 +42,20 @@ Public Class DailyReportDataTests
             RemoveReport(number)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub FuelFilterListsTheFirstSurveyOnceWithoutUnit()
+        ' The first row of the fuel operations' periods is this report's survey.
+        Dim number As String = "00000/T41C"
+        AddReport(number, "2011-07-01 00:00:00.000", "2011-07-02 00:00:00.000")
+        Db.Run("VSL001", "INSERT INTO DRFuelOperation (ItemStamp, DRItemItemStamp, DRNumber, OperationDate, OperationKind, FuelName, Quantity) " &
+            "VALUES ('T41C-F', @Number, @Number, '2011-07-01 18:00:00.000', 'S', 'MGO', 12)", "@Number", number)
+        Try
+            Dim calendar As New clsDRCalendar(Db.Vessel.DatabaseConnectionString, "F", False)
+            Dim period As clsDRCalendarItem = calendar.DRCalendarItemList.Single(Function(p) p.NumberFrom = number)
+            Assert.Equal("MGO, ", period.FuelsSurveys)
+        Finally
+            RemoveReport(number)
+        End Try
+    End Sub
 End Class
