@@ -58,4 +58,18 @@ Public Class DailyReportDataTests
             RemoveReport(number)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub NoonToNoonReportsEndPositionIsOnItsEndDate()
+        Dim number As String = "00000/T41B"
+        AddReport(number, "2011-06-01 00:00:00.000", "2011-06-02 00:00:00.000")
+        Try
+            ' As the calendar window's map reads a period's track.
+            Dim period As New clsDRCalendarItem(Db.Vessel.DatabaseConnectionString) With {.NumberFrom = number, .NumberTo = number}
+            period.GetPositions()
+            Assert.Equal({#6/1/2011 12:00:00 PM#, #6/2/2011 12:00:00 PM#}, period.PositionsList.Select(Function(p) p.DateHour).ToArray())
+        Finally
+            RemoveReport(number)
+        End Try
+    End Sub
 End Class
