@@ -1147,7 +1147,7 @@ Public Class clsUser
                     '
                     ReaderSqlComm.Close()
                     '
-                    insertString = "UPDATE Users SET ItemStamp=@NewItemStamp, FirstName=@FirstName, LastName=@LastName, UserSignature=@UserSignature, Position=@Position, Login=@Login, Password=@Password, AccessLevel=@AccessLevel, Verified=@Verified ,MailAddress=@MailAddress, RemindMePassword=@RemindMePassword, Suspended=@Suspended, DateModified=@DateModified, Department=@Department WHERE ItemStamp=@ItemStamp"
+                    insertString = "UPDATE Users SET ItemStamp=@NewItemStamp, FirstName=@FirstName, LastName=@LastName, UserSignature=@UserSignature, Position=@Position, Login=@Login, Password=@Password, AccessLevel=@AccessLevel, Verified=@Verified ,VerificationString=@VerificationString, MailAddress=@MailAddress, RemindMePassword=@RemindMePassword, Suspended=@Suspended, DateModified=@DateModified, Department=@Department WHERE ItemStamp=@ItemStamp"
                     Dim SqlComm2 As New SqlCommand(insertString, Sqlconn)
                     '
                     '-----------------
