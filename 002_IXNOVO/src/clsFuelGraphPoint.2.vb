@@ -57,12 +57,12 @@ Partial Public Class clsFuelGraphPoint
                 ' rounding after End Select still runs.
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
-                ' For fuel operations the window is half-open: OperationDate must be later than
-                ' @DateInitial and at most @DateFinal. An operation stamped exactly at the start
-                ' instant is left out. The DRHeaders and DRItems queries use BETWEEN and include
-                ' both ends, so the same instant can count for distance but not for fuel.
+                ' For fuel operations the window runs from @DateInitial, included, to one minute
+                ' after datDateFinal, left out, so an operation at midnight or in the last minute
+                ' of a whole day counts. The DRHeaders and DRItems queries use BETWEEN and include
+                ' both ends.
                 Dim Sql As String = "SELECT DRNumber, OperationDate, OperationKind, FuelName, Quantity, IsDeleted FROM DRFuelOperation " & _
-                    "WHERE FuelName=@FuelName AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) " & _
+                    "WHERE FuelName=@FuelName AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) " & _
                     "ORDER BY OperationDate ASC"
                 Dim Cmd As New SqlCommand(Sql, Conn)
                 Cmd.Parameters.AddWithValue("@FuelName", FuelName)
@@ -75,8 +75,8 @@ Partial Public Class clsFuelGraphPoint
                 If _DateFinal.ToBinary < datDateInitialFixed.ToBinary Then _DateFinal = datDateInitialFixed
                 datDateInitial = _DateInitial
                 ' A final date at exactly midnight is taken as a whole day and stretched to 23:59
-                ' of that day. A final date with a time part is used as given. Anything after
-                ' 23:59:00, up to the end of the day, stays outside the window.
+                ' of that day. A final date with a time part is used as given. The fuel query adds
+                ' the last minute, up to the end of the day.
                 If _DateFinal.Hour = 0 And _DateFinal.Minute = 0 Then
                     datDateFinal = _DateFinal.AddHours(23).AddMinutes(59)
                 Else
@@ -84,9 +84,9 @@ Partial Public Class clsFuelGraphPoint
                 End If
                 ' The clamped and stretched dates are kept in datDateInitial and datDateFinal
                 ' because the DRHeaders and DRItems queries further down reuse them. All three
-                ' queries must see the same window.
+                ' queries must see the same window; the fuel query adds only its last minute.
                 Cmd.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                Cmd.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                Cmd.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
                 ' Standard mode runs in three steps, and their order matters. First roundtrips are
                 ' picked by distance. Then those whose sea time is off are dropped. Only then are
                 ' fuel and items summed for the survivors.
@@ -329,7 +329,7 @@ Partial Public Class clsFuelGraphPoint
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
                 Dim Sql As String = "SELECT DRNumber, OperationDate, OperationKind, FuelName, Quantity, IsDeleted FROM DRFuelOperation " & _
-                    "WHERE FuelName=@FuelName AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) " & _
+                    "WHERE FuelName=@FuelName AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) " & _
                     "ORDER BY OperationDate ASC"
                 Dim Cmd As New SqlCommand(Sql, Conn)
                 Cmd.Parameters.AddWithValue("@FuelName", FuelName)
@@ -348,7 +348,7 @@ Partial Public Class clsFuelGraphPoint
                 If datDateInitial.ToBinary < _DateInitial.ToBinary Then datDateInitial = _DateInitial
                 If datDateFinal.ToBinary > _DateFinal.AddHours(23).AddMinutes(59).ToBinary Then datDateFinal = _DateFinal.AddHours(23).AddMinutes(59)
                 Cmd.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                Cmd.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                Cmd.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
                 ' Same three-step standard filter as in the first grouping: distance, then sea
                 ' time, then sums over the survivors.
                 If StandardRoundtripsOnly = True Then
@@ -522,7 +522,7 @@ Partial Public Class clsFuelGraphPoint
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
                 Dim Sql As String = "SELECT DRNumber, OperationDate, OperationKind, FuelName, Quantity, IsDeleted FROM DRFuelOperation " & _
-                    "WHERE FuelName=@FuelName AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) " & _
+                    "WHERE FuelName=@FuelName AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) " & _
                     "ORDER BY OperationDate ASC"
                 Dim Cmd As New SqlCommand(Sql, Conn)
                 Cmd.Parameters.AddWithValue("@FuelName", FuelName)
@@ -539,7 +539,7 @@ Partial Public Class clsFuelGraphPoint
                 If datDateInitial.ToBinary < _DateInitial.ToBinary Then datDateInitial = _DateInitial
                 If datDateFinal.ToBinary > _DateFinal.AddHours(23).AddMinutes(59).ToBinary Then datDateFinal = _DateFinal.AddHours(23).AddMinutes(59)
                 Cmd.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                Cmd.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                Cmd.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
                 ' Same three-step standard filter as in the first grouping: distance, then sea
                 ' time, then sums over the survivors.
                 If StandardRoundtripsOnly = True Then
@@ -713,7 +713,7 @@ Partial Public Class clsFuelGraphPoint
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
                 Dim Sql As String = "SELECT DRNumber, OperationDate, OperationKind, FuelName, Quantity, IsDeleted FROM DRFuelOperation " & _
-                    "WHERE FuelName=@FuelName AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) " & _
+                    "WHERE FuelName=@FuelName AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) " & _
                     "ORDER BY OperationDate ASC"
                 Dim Cmd As New SqlCommand(Sql, Conn)
                 Cmd.Parameters.AddWithValue("@FuelName", FuelName)
@@ -738,7 +738,7 @@ Partial Public Class clsFuelGraphPoint
                 If datDateInitial.ToBinary < _DateInitial.ToBinary Then datDateInitial = _DateInitial
                 If datDateFinal.ToBinary > _DateFinal.AddHours(23).AddMinutes(59).ToBinary Then datDateFinal = _DateFinal.AddHours(23).AddMinutes(59)
                 Cmd.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                Cmd.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                Cmd.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
                 ' Same three-step standard filter as in the first grouping: distance, then sea
                 ' time, then sums over the survivors.
                 If StandardRoundtripsOnly = True Then
@@ -912,7 +912,7 @@ Partial Public Class clsFuelGraphPoint
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
                 Dim Sql As String = "SELECT DRNumber, OperationDate, OperationKind, FuelName, Quantity, IsDeleted FROM DRFuelOperation " & _
-                    "WHERE FuelName=@FuelName AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) " & _
+                    "WHERE FuelName=@FuelName AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) " & _
                     "ORDER BY OperationDate ASC"
                 Dim Cmd As New SqlCommand(Sql, Conn)
                 Cmd.Parameters.AddWithValue("@FuelName", FuelName)
@@ -925,7 +925,7 @@ Partial Public Class clsFuelGraphPoint
                 If datDateInitial.ToBinary < _DateInitial.ToBinary Then datDateInitial = _DateInitial
                 If datDateFinal.ToBinary > _DateFinal.AddHours(23).AddMinutes(59).ToBinary Then datDateFinal = _DateFinal.AddHours(23).AddMinutes(59)
                 Cmd.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                Cmd.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                Cmd.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
                 ' Same three-step standard filter as in the first grouping: distance, then sea
                 ' time, then sums over the survivors.
                 If StandardRoundtripsOnly = True Then

@@ -114,13 +114,13 @@ Partial Public Class clsFuelGraphPoint
                 ' completes the list. The SQL therefore stays valid for any number of fuels. With
                 ' no fuels selected, the list holds only that literal.
                 strWhereFuels = strWhereFuels & "'')"
-                ' The lower bound is exclusive and the upper bound inclusive. An operation stamped
-                ' exactly at @DateInitial belongs to the previous point, and one exactly at
-                ' @DateFinal belongs to this point. The DRHeaders and DRItems queries below use
-                ' BETWEEN, which includes both ends.
+                ' The lower bound is included and the upper bound, one minute after the final
+                ' date, left out, so an operation at midnight or in the last minute of a whole day
+                ' counts. The DRHeaders and DRItems queries below use BETWEEN, which includes both
+                ' ends.
                 Dim cmdText As String = "SELECT DRNumber, OperationDate, OperationKind, FuelName, Quantity, IsDeleted " &
                     "FROM DRFuelOperation " &
-                    "WHERE" & strWhereFuels & " AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) " &
+                    "WHERE" & strWhereFuels & " AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) " &
                     "ORDER BY OperationDate ASC"
                 Dim cmdCommand As New SqlClient.SqlCommand(cmdText, cnFuelGraphPoint)
                 For intFuels = 0 To FuelsSelected.Count - 1
@@ -141,7 +141,7 @@ Partial Public Class clsFuelGraphPoint
                 datDateInitial = _DateInitial
                 ' A final date at exactly midnight (hour 0, minute 0) is read as a whole day and
                 ' widened to 23:59 of that day. A final date with any other time is used as given.
-                ' Seconds after 23:59:00 stay outside, so an operation at 23:59:30 is not counted.
+                ' The fuel query adds the last minute, so an operation at 23:59:30 is counted.
                 If _DateFinal.Hour = 0 And _DateFinal.Minute = 0 Then
                     datDateFinal = _DateFinal.AddHours(23).AddMinutes(59)
                 Else
@@ -151,7 +151,7 @@ Partial Public Class clsFuelGraphPoint
                 ' datDateInitial and datDateFinal are also bound by the header and DR item queries
                 ' below, so all three tables are read over the same window.
                 cmdCommand.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                cmdCommand.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                cmdCommand.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
 
                 'WITH COMPARISON WITH STANDARD ROUNDTRIP ONLY
                 If StandardRoundtripsOnly Then
@@ -484,10 +484,11 @@ Partial Public Class clsFuelGraphPoint
                 ' Same fuel list as in the other groupings: one placeholder per fuel, closed by an
                 ' empty literal.
                 strWhereFuels = strWhereFuels & "'')"
-                ' Same exclusive start and inclusive end on OperationDate as the other groupings.
+                ' Same included start and left-out end (one minute after the 23:59 final) on
+                ' OperationDate as the other whole-day groupings.
                 Dim cmdText As String = "SELECT DRNumber, OperationDate, OperationKind, FuelName, Quantity, IsDeleted " &
                     "FROM DRFuelOperation " &
-                    "WHERE" & strWhereFuels & " AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) " &
+                    "WHERE" & strWhereFuels & " AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) " &
                     "ORDER BY OperationDate ASC"
                 Dim cmdCommand As New SqlClient.SqlCommand(cmdText, cnFuelGraphPoint)
                 For intFuels = 0 To FuelsSelected.Count - 1
@@ -521,7 +522,7 @@ Partial Public Class clsFuelGraphPoint
 
                 ' These same two values are bound again by the header and DR item queries below.
                 cmdCommand.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                cmdCommand.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                cmdCommand.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
 
                 'WITH COMPARISON WITH STANDARD ROUNDTRIP ONLY
                 If StandardRoundtripsOnly Then
@@ -798,7 +799,7 @@ Partial Public Class clsFuelGraphPoint
                 strWhereFuels = strWhereFuels & "'')"
                 Dim cmdText As String = "SELECT DRNumber, OperationDate, OperationKind, FuelName, Quantity, IsDeleted " &
                     "FROM DRFuelOperation " &
-                    "WHERE" & strWhereFuels & " AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) " &
+                    "WHERE" & strWhereFuels & " AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) " &
                     "ORDER BY OperationDate ASC"
                 Dim cmdCommand As New SqlClient.SqlCommand(cmdText, cnFuelGraphPoint)
                 For intFuels = 0 To FuelsSelected.Count - 1
@@ -833,7 +834,7 @@ Partial Public Class clsFuelGraphPoint
 
                 ' The header and DR item queries below use the same window.
                 cmdCommand.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                cmdCommand.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                cmdCommand.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
 
                 'WITH COMPARISON WITH STANDARD ROUNDTRIP ONLY
                 If StandardRoundtripsOnly Then
@@ -1106,7 +1107,7 @@ Partial Public Class clsFuelGraphPoint
                 strWhereFuels = strWhereFuels & "'')"
                 Dim cmdText As String = "SELECT DRNumber, OperationDate, OperationKind, FuelName, Quantity, IsDeleted " &
                     "FROM DRFuelOperation " &
-                    "WHERE" & strWhereFuels & " AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) " &
+                    "WHERE" & strWhereFuels & " AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) " &
                     "ORDER BY OperationDate ASC"
                 Dim cmdCommand As New SqlClient.SqlCommand(cmdText, cnFuelGraphPoint)
                 For intFuels = 0 To FuelsSelected.Count - 1
@@ -1154,7 +1155,7 @@ Partial Public Class clsFuelGraphPoint
                 End If
 
                 cmdCommand.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                cmdCommand.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                cmdCommand.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
 
                 'WITH COMPARISON WITH STANDARD ROUNDTRIP ONLY
                 If StandardRoundtripsOnly Then
@@ -1424,7 +1425,7 @@ Partial Public Class clsFuelGraphPoint
                 strWhereFuels = strWhereFuels & "'')"
                 Dim cmdText As String = "SELECT DRNumber, OperationDate, OperationKind, FuelName, Quantity, IsDeleted " &
                     "FROM DRFuelOperation " &
-                    "WHERE" & strWhereFuels & " AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) " &
+                    "WHERE" & strWhereFuels & " AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) " &
                     "ORDER BY OperationDate ASC"
                 Dim cmdCommand As New SqlClient.SqlCommand(cmdText, cnFuelGraphPoint)
                 For intFuels = 0 To FuelsSelected.Count - 1
@@ -1454,7 +1455,7 @@ Partial Public Class clsFuelGraphPoint
 
 
                 cmdCommand.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                cmdCommand.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                cmdCommand.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
 
                 'WITH COMPARISON WITH STANDARD ROUNDTRIP ONLY
                 If StandardRoundtripsOnly Then

@@ -73,9 +73,10 @@ Public Class clsOilGraphPoint
                 ' also skips the query.
                 If Me.ConnectionString <> "" Then
                     Dim sqlConnection As New SqlClient.SqlConnection(ConnectionString)
-                    ' The lower bound is exclusive and the upper bound inclusive, so an operation
-                    ' stamped exactly at the window start is not counted in this point.
-                    Dim sql As String = "SELECT OperationDate, OperationKind, OilName, Quantity, IsDeleted FROM DROilOperation WHERE OilName=@OilName AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) ORDER BY OperationDate ASC"
+                    ' The lower bound is included and the upper bound, one minute after the final
+                    ' date, left out, so an operation at midnight or in the last minute of a whole
+                    ' day counts in this point.
+                    Dim sql As String = "SELECT OperationDate, OperationKind, OilName, Quantity, IsDeleted FROM DROilOperation WHERE OilName=@OilName AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) ORDER BY OperationDate ASC"
                     Dim sqlCommand As New SqlClient.SqlCommand(sql, sqlConnection)
                     sqlCommand.Parameters.AddWithValue("@OilName", OilName)
                     ' ToBinary stores the Kind in its top bits, so these comparisons follow the
@@ -91,16 +92,15 @@ Public Class clsOilGraphPoint
                     ' The clamped values are written back to DateInitial and DateFinal, so callers
                     ' read the bounds actually used.
                     datDateInitial = Me.DateInitial
-                    ' A date-only end is stretched to 23:59:00 of that day, so records later than
-                    ' that minute fall outside the window. An end that carries a time is used
-                    ' exactly.
+                    ' A date-only end is stretched to 23:59:00 of that day, and the query adds that
+                    ' last minute. An end that carries a time is used with one minute added.
                     If Me.DateFinal.Hour = 0 And Me.DateFinal.Minute = 0 Then
                         Me.datDateFinal = Me.DateFinal.AddHours(23).AddMinutes(59)
                     Else
                         Me.datDateFinal = Me.DateFinal
                     End If
                     sqlCommand.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                    sqlCommand.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                    sqlCommand.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
                     Try
                         sqlConnection.Open()
                         Dim sqlReader As SqlClient.SqlDataReader = sqlCommand.ExecuteReader
@@ -132,7 +132,7 @@ Public Class clsOilGraphPoint
             Case "Daily"
                 If Me.ConnectionString <> "" Then
                     Dim sqlConnection As New SqlClient.SqlConnection(ConnectionString)
-                    Dim sql As String = "SELECT OperationDate, OperationKind, OilName, Quantity, IsDeleted FROM DROilOperation WHERE OilName=@OilName AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) ORDER BY OperationDate ASC"
+                    Dim sql As String = "SELECT OperationDate, OperationKind, OilName, Quantity, IsDeleted FROM DROilOperation WHERE OilName=@OilName AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) ORDER BY OperationDate ASC"
                     Dim sqlCommand As New SqlClient.SqlCommand(sql, sqlConnection)
                     sqlCommand.Parameters.AddWithValue("@OilName", OilName)
                     ' CDate parses Subrange with the current culture, and the day runs from
@@ -155,7 +155,7 @@ Public Class clsOilGraphPoint
                         datDateFinal = Me.DateFinal.AddHours(23).AddMinutes(59)
                     End If
                     sqlCommand.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                    sqlCommand.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                    sqlCommand.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
                     Try
                         sqlConnection.Open()
                         Dim sqlReader As SqlClient.SqlDataReader = sqlCommand.ExecuteReader
@@ -181,7 +181,7 @@ Public Class clsOilGraphPoint
             Case "Monthly"
                 If Me.ConnectionString <> "" Then
                     Dim sqlConnection As New SqlClient.SqlConnection(ConnectionString)
-                    Dim sql As String = "SELECT OperationDate, OperationKind, OilName, Quantity, IsDeleted FROM DROilOperation WHERE OilName=@OilName AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) ORDER BY OperationDate ASC"
+                    Dim sql As String = "SELECT OperationDate, OperationKind, OilName, Quantity, IsDeleted FROM DROilOperation WHERE OilName=@OilName AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) ORDER BY OperationDate ASC"
                     Dim sqlCommand As New SqlClient.SqlCommand(sql, sqlConnection)
                     sqlCommand.Parameters.AddWithValue("@OilName", OilName)
                     ' Subrange holds a four-digit year, one separator character, then the month
@@ -202,7 +202,7 @@ Public Class clsOilGraphPoint
                         datDateFinal = Me.DateFinal.AddHours(23).AddMinutes(59)
                     End If
                     sqlCommand.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                    sqlCommand.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                    sqlCommand.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
                     Try
                         sqlConnection.Open()
                         Dim sqlReader As SqlClient.SqlDataReader = sqlCommand.ExecuteReader
@@ -228,7 +228,7 @@ Public Class clsOilGraphPoint
             Case "Quarterly"
                 If Me.ConnectionString <> "" Then
                     Dim sqlConnection As New SqlClient.SqlConnection(ConnectionString)
-                    Dim sql As String = "SELECT OperationDate, OperationKind, OilName, Quantity, IsDeleted FROM DROilOperation WHERE OilName=@OilName AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) ORDER BY OperationDate ASC"
+                    Dim sql As String = "SELECT OperationDate, OperationKind, OilName, Quantity, IsDeleted FROM DROilOperation WHERE OilName=@OilName AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) ORDER BY OperationDate ASC"
                     Dim sqlCommand As New SqlClient.SqlCommand(sql, sqlConnection)
                     sqlCommand.Parameters.AddWithValue("@OilName", OilName)
                     ' The text after the year and separator must be I, II, III or IV. Any other
@@ -263,7 +263,7 @@ Public Class clsOilGraphPoint
                         datDateFinal = Me.DateFinal.AddHours(23).AddMinutes(59)
                     End If
                     sqlCommand.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                    sqlCommand.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                    sqlCommand.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
                     Try
                         sqlConnection.Open()
                         Dim sqlReader As SqlClient.SqlDataReader = sqlCommand.ExecuteReader
@@ -289,7 +289,7 @@ Public Class clsOilGraphPoint
             Case "Yearly"
                 If Me.ConnectionString <> "" Then
                     Dim sqlConnection As New SqlClient.SqlConnection(ConnectionString)
-                    Dim sql As String = "SELECT OperationDate, OperationKind, OilName, Quantity, IsDeleted FROM DROilOperation WHERE OilName=@OilName AND IsDeleted='False' AND (OperationDate>@DateInitial) AND (OperationDate<=@DateFinal) ORDER BY OperationDate ASC"
+                    Dim sql As String = "SELECT OperationDate, OperationKind, OilName, Quantity, IsDeleted FROM DROilOperation WHERE OilName=@OilName AND IsDeleted='False' AND (OperationDate>=@DateInitial) AND (OperationDate<@DateFinal) ORDER BY OperationDate ASC"
                     Dim sqlCommand As New SqlClient.SqlCommand(sql, sqlConnection)
                     sqlCommand.Parameters.AddWithValue("@OilName", OilName)
                     ' The whole calendar year of the first four characters, before clamping.
@@ -308,7 +308,7 @@ Public Class clsOilGraphPoint
                         datDateFinal = Me.DateFinal.AddHours(23).AddMinutes(59)
                     End If
                     sqlCommand.Parameters.AddWithValue("@DateInitial", datDateInitial)
-                    sqlCommand.Parameters.AddWithValue("@DateFinal", datDateFinal)
+                    sqlCommand.Parameters.AddWithValue("@DateFinal", datDateFinal.AddMinutes(1))
                     Try
                         sqlConnection.Open()
                         Dim sqlReader As SqlClient.SqlDataReader = sqlCommand.ExecuteReader
