@@ -280,9 +280,9 @@ Public Class clsDRCII
                 DR = Command.ExecuteReader
                 While DR.Read
                     _DateInitial = DR.Item("MinDate")
-                    ' Hours and minutes are removed so the period starts at midnight of the first
-                    ' reported day (14:35 becomes 00:00). Seconds are left as they are.
-                    _DateInitial = _DateInitial.AddHours(-_DateInitial.Hour).AddMinutes(-_DateInitial.Minute)
+                    ' The time is removed so the period starts at midnight of the first reported
+                    ' day (14:35:20 becomes 00:00:00).
+                    _DateInitial = _DateInitial.Date
                     _DateFinal = DR.Item("MaxDate")
                 End While
                 DR.Close()

@@ -163,10 +163,9 @@ Public Class clsEEOIGraphSerie
 
             Dim SQLcmd As New SqlCommand(strSQL, SQLconn)
 
-            ' Only hours and minutes are cleared, so 14:35 becomes 00:00 on the same day and
-            ' earlier reports from that day fall inside the inclusive BETWEEN. Seconds and
-            ' milliseconds are kept.
-            SQLcmd.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(0 - _DateInitial.Hour).AddMinutes(0 - _DateInitial.Minute))
+            ' The time is cleared, so 14:35:20 becomes 00:00:00 on the same day and earlier
+            ' reports from that day fall inside the inclusive BETWEEN.
+            SQLcmd.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
 
             'And we use the date the DR was ended
             SQLcmd.Parameters.AddWithValue("@EndDate", _DateFinal)
@@ -215,7 +214,7 @@ Public Class clsEEOIGraphSerie
 
             Dim SQLcmd As New SqlCommand(strSQL, SQLconn)
 
-            SQLcmd.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(0 - _DateInitial.Hour).AddMinutes(0 - _DateInitial.Minute))
+            SQLcmd.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             ' And we use the date the DR was ended
             SQLcmd.Parameters.AddWithValue("@EndDate", _DateFinal)
 
@@ -257,7 +256,7 @@ Public Class clsEEOIGraphSerie
 
             Dim SQLcmd As New SqlCommand(strSQL, SQLconn)
 
-            SQLcmd.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(0 - _DateInitial.Hour).AddMinutes(0 - _DateInitial.Minute))
+            SQLcmd.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             ' And we use the date the DR was ended
             SQLcmd.Parameters.AddWithValue("@EndDate", _DateFinal)
 
@@ -310,7 +309,7 @@ Public Class clsEEOIGraphSerie
 
             Dim SQLcmd As New SqlCommand(strSQL, SQLconn)
 
-            SQLcmd.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(0 - _DateInitial.Hour).AddMinutes(0 - _DateInitial.Minute))
+            SQLcmd.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             ' And we use the date the DR was ended
             SQLcmd.Parameters.AddWithValue("@EndDate", _DateFinal)
 
@@ -429,7 +428,7 @@ Public Class clsEEOIGraphSerie
             Dim strSQL As String = "SELECT MasterName, DateDRBegin, DateDREnd, HourFrom, HourTo FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY DateDREnd ASC"
             Dim SQLcmd As New SqlCommand(strSQL, SQLconn)
 
-            SQLcmd.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(0 - _DateInitial.Hour).AddMinutes(0 - _DateInitial.Minute))
+            SQLcmd.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
 
             ' And we use the date the DR was ended
             SQLcmd.Parameters.AddWithValue("@EndDate", _DateFinal)

@@ -661,10 +661,9 @@ Public Class clsFuelGraphSerie
             Dim strSql As String = "SELECT DISTINCT DateDREnd FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY DateDREnd ASC"
 
             myCommand = New SqlClient.SqlCommand(strSql, myConnection)
-            ' The start is moved back to midnight by subtracting hours and minutes, so 14:30
-            ' becomes 00:00 of the same day; seconds and milliseconds are kept. The end is used as
-            ' given, and BETWEEN includes both ends.
-            myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(-(_DateInitial.Hour)).AddMinutes(-(_DateInitial.Minute)))
+            ' The start is moved back to midnight, so 14:30:20 becomes 00:00:00 of the same day.
+            ' The end is used as given, and BETWEEN includes both ends.
+            myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             myCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
 
             Try
@@ -705,7 +704,7 @@ Public Class clsFuelGraphSerie
                                     " FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
 
             myCommand = New SqlClient.SqlCommand(strSql, myConnection)
-            myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(-(_DateInitial.Hour)).AddMinutes(-(_DateInitial.Minute)))
+            myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             myCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
 
             Try
@@ -742,7 +741,7 @@ Public Class clsFuelGraphSerie
                                     " FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
 
             myCommand = New SqlClient.SqlCommand(strSql, myConnection)
-            myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(-(_DateInitial.Hour)).AddMinutes(-(_DateInitial.Minute)))
+            myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             myCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
 
             Try
@@ -787,7 +786,7 @@ Public Class clsFuelGraphSerie
                                     " FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
 
             myCommand = New SqlClient.SqlCommand(strSql, myConnection)
-            myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(-(_DateInitial.Hour)).AddMinutes(-(_DateInitial.Minute)))
+            myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             myCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
 
             Try
@@ -901,7 +900,7 @@ Public Class clsFuelGraphSerie
             Dim strSql As String = "SELECT MasterName, DateDRBegin, DateDREnd, HourFrom, HourTo FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY DateDREnd ASC"
 
             myCommand = New SqlClient.SqlCommand(strSql, myConnection)
-            myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(-(_DateInitial.Hour)).AddMinutes(-(_DateInitial.Minute)))
+            myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             myCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
 
             Try

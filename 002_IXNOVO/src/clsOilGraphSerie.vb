@@ -199,10 +199,9 @@ Public Class clsOilGraphSerie
         If _ConnectionString <> "" Then
             strSQL = "SELECT DISTINCT DateDREnd FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY DateDREnd ASC"
             sqlCommand = New SqlClient.SqlCommand(strSQL, sqlConnection)
-            ' Only hours and minutes are removed from the start bound, so 14:35 becomes midnight
-            ' of the same day, while seconds and milliseconds stay. The end bound is used as
-            ' given, and BETWEEN includes both ends.
-            sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(0 - _DateInitial.Hour).AddMinutes(0 - _DateInitial.Minute))
+            ' The start bound is moved back to midnight, so 14:35:20 becomes 00:00:00 of the same
+            ' day. The end bound is used as given, and BETWEEN includes both ends.
+            sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             sqlCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
             Try
                 'Openning SQL connection
@@ -238,7 +237,7 @@ Public Class clsOilGraphSerie
             ' order the server returns them.
             strSQL = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(m, DateDREnd) as exMonth  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
             sqlCommand = New SqlClient.SqlCommand(strSQL, sqlConnection)
-            sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(0 - _DateInitial.Hour).AddMinutes(0 - _DateInitial.Minute))
+            sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             sqlCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
             Try
                 'Openning SQL connection
@@ -268,7 +267,7 @@ Public Class clsOilGraphSerie
         If _ConnectionString <> "" Then
             strSQL = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(q, DateDREnd) as exQuarter  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
             sqlCommand = New SqlClient.SqlCommand(strSQL, sqlConnection)
-            sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(0 - _DateInitial.Hour).AddMinutes(0 - _DateInitial.Minute))
+            sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             sqlCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
             Try
                 'Openning SQL connection
@@ -310,7 +309,7 @@ Public Class clsOilGraphSerie
         If _ConnectionString <> "" Then
             strSQL = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
             sqlCommand = New SqlClient.SqlCommand(strSQL, sqlConnection)
-            sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(0 - _DateInitial.Hour).AddMinutes(0 - _DateInitial.Minute))
+            sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             sqlCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
             Try
                 'Openning SQL connection
@@ -408,7 +407,7 @@ Public Class clsOilGraphSerie
         If _ConnectionString <> "" Then
             strSQL = "SELECT MasterName, DateDRBegin, DateDREnd, HourFrom, HourTo FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY DateDREnd ASC"
             sqlCommand = New SqlClient.SqlCommand(strSQL, sqlConnection)
-            sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.AddHours(0 - _DateInitial.Hour).AddMinutes(0 - _DateInitial.Minute))
+            sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             sqlCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
             Try
                 tmpDateStartMaster = Nothing
