@@ -210,7 +210,7 @@ Public Class clsEEOIGraphSerie
             Dim SQLconn As New SqlConnection(_ConnectionString)
             ' DISTINCT on year and month gives one key per month that has at least one non-deleted
             ' report ending in the range.
-            Dim strSQL As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(m, DateDREnd) as exMonth  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
+            Dim strSQL As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(m, DateDREnd) as exMonth  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC, exMonth ASC"
 
             Dim SQLcmd As New SqlCommand(strSQL, SQLconn)
 
@@ -225,9 +225,8 @@ Public Class clsEEOIGraphSerie
 
                 While reader.Read()
                     If reader(("exYear")) IsNot DBNull.Value AndAlso reader(("exMonth")) IsNot DBNull.Value Then
-                        ' Months are not zero-padded, so July 2023 gives "2023-7". Only the year
-                        ' is sorted, so the order of months within a year is whatever the server
-                        ' returns.
+                        ' Months are not zero-padded, so July 2023 gives "2023-7". Rows come
+                        ' sorted by year, then by month within each year.
                         EEOISubrangesGrouped.Add(reader(("exYear")).ToString & "-" & reader(("exMonth")).ToString)
                     End If
 
@@ -252,7 +251,7 @@ Public Class clsEEOIGraphSerie
         If _ConnectionString <> "" Then
 
             Dim SQLconn As New SqlConnection(_ConnectionString)
-            Dim strSQL As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(q, DateDREnd) as exQuarter  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
+            Dim strSQL As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(q, DateDREnd) as exQuarter  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC, exQuarter ASC"
 
             Dim SQLcmd As New SqlCommand(strSQL, SQLconn)
 

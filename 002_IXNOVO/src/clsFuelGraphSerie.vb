@@ -701,7 +701,7 @@ Public Class clsFuelGraphSerie
             Dim myReader As SqlClient.SqlDataReader
 
             Dim strSql As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(m, DateDREnd) as exMonth " & _
-                                    " FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
+                                    " FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC, exMonth ASC"
 
             myCommand = New SqlClient.SqlCommand(strSql, myConnection)
             myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
@@ -738,7 +738,7 @@ Public Class clsFuelGraphSerie
             Dim myReader As SqlClient.SqlDataReader
 
             Dim strSql As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(q, DateDREnd) as exQuarter " & _
-                                    " FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
+                                    " FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC, exQuarter ASC"
 
             myCommand = New SqlClient.SqlCommand(strSql, myConnection)
             myCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)

@@ -233,9 +233,8 @@ Public Class clsOilGraphSerie
         OilSubrangesGrouped.Clear()
         If _ConnectionString <> "" Then
             ' Labels are the year and month joined by an underscore with no padding, such as
-            ' 2023_7. The query orders by year only, so months within a year come in whatever
-            ' order the server returns them.
-            strSQL = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(m, DateDREnd) as exMonth  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
+            ' 2023_7. The query orders by year, then by month within each year.
+            strSQL = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(m, DateDREnd) as exMonth  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC, exMonth ASC"
             sqlCommand = New SqlClient.SqlCommand(strSQL, sqlConnection)
             sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             sqlCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
@@ -265,7 +264,7 @@ Public Class clsOilGraphSerie
 
         OilSubrangesGrouped.Clear()
         If _ConnectionString <> "" Then
-            strSQL = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(q, DateDREnd) as exQuarter  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC"
+            strSQL = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, DATEPART(q, DateDREnd) as exQuarter  FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY exYear ASC, exQuarter ASC"
             sqlCommand = New SqlClient.SqlCommand(strSQL, sqlConnection)
             sqlCommand.Parameters.AddWithValue("@BeginDate", _DateInitial.Date)
             sqlCommand.Parameters.AddWithValue("@EndDate", _DateFinal)
