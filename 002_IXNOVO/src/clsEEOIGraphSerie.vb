@@ -478,11 +478,9 @@ Public Class clsEEOIGraphSerie
                                         Catch ex As Exception
                                             'We catch the error here
                                         End Try
-                                        ' The reset to zero happens after the new master's first
-                                        ' row is already taken. That master's next row brings the
-                                        ' counter back to 1 and extends the period rather than
-                                        ' reopening it.
-                                        intContinuousMasterLoops = 0
+                                        ' The counter is set to 1 because the new master's first
+                                        ' row is already taken and his period has begun.
+                                        intContinuousMasterLoops = 1
 
                                         'We change it again for next dr of a different master
                                         masterName = reader(("MasterName")).ToString

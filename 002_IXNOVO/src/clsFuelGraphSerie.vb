@@ -933,7 +933,7 @@ Public Class clsFuelGraphSerie
                                             FuelSubrangesGrouped.Add(x)
                                         Catch ErrExp2 As Exception
                                         End Try
-                                        Rows = 0
+                                        Rows = 1
                                         masterlast = myReader("MasterName").ToString
                                         datbeginsub = CDate(myReader("DateDRBegin")).AddHours(CInt(myReader("HourFrom").ToString.Substring(0, 2))).AddMinutes(CInt(myReader("HourFrom").ToString.Substring(3, 2)))
                                         datendsub = CDate(myReader("DateDREnd")).AddHours(CInt(myReader("HourTo").ToString.Substring(0, 2))).AddMinutes(CInt(myReader("HourTo").ToString.Substring(3, 2)))

@@ -454,7 +454,7 @@ Public Class clsOilGraphSerie
                                         Catch ex As Exception
 
                                         End Try
-                                        tmpCountWIP = 0
+                                        tmpCountWIP = 1
                                         tmpStringWIPMaster = SqlRead.Item("MasterName").ToString
                                         tmpDateStartMaster = CDate(SqlRead.Item("DateDRBegin"))
                                         tmpDateStartMaster = tmpDateStartMaster.AddHours(CInt(SqlRead.Item("HourFrom").ToString.Substring(0, 2)))
