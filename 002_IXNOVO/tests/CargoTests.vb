@@ -3,7 +3,7 @@ Imports System.Threading
 Imports Xunit
 
 ''' <summary>The cargoes graph of the vessel window's graph report, made as the report dialog makes it: its points' totals
-''' by day and its masters' spans.</summary>
+''' by day and its masters' spans; and the fuels graph's totals by day.</summary>
 <Collection("System")>
 Public Class CargoTests
     Private ReadOnly Db As TestDatabases
@@ -22,10 +22,21 @@ Public Class CargoTests
             "@ItemStamp", stamp & "-L", "@OperationDate", operationDate, "@CargoName", cargo, "@Quantity", quantity)
     End Sub
 
+    ''' <summary>Stores a daily report's header and, for the fuel named, a consumption at the time given.</summary>
+    Private Sub StoreConsumption(stamp As String, dateBegin As String, dateEnd As String, fuel As String, operationDate As String, quantity As String)
+        Db.Run("VSL001", "INSERT INTO DRHeaders (ItemStamp, DateDRBegin, DateDREnd, HourFrom, HourTo, MasterName, IsDeleted) " &
+            "VALUES (@ItemStamp, @DateDRBegin, @DateDREnd, '12:00', '12:00', 'Jan Kowalski', 0)",
+            "@ItemStamp", stamp, "@DateDRBegin", dateBegin & " 00:00:00.000", "@DateDREnd", dateEnd & " 00:00:00.000")
+        Db.Run("VSL001", "INSERT INTO DRFuelOperation (ItemStamp, OperationDate, OperationKind, FuelName, Quantity, IsDeleted) " &
+            "VALUES (@ItemStamp, @OperationDate, 'C', @FuelName, CAST(@Quantity AS REAL), 0)",
+            "@ItemStamp", stamp & "-C", "@OperationDate", operationDate, "@FuelName", fuel, "@Quantity", quantity)
+    End Sub
+
     ''' <summary>Takes the reports stored under the stamps beginning so away again, so that the other tests' jobs see the
     ''' vessel's own reports alone.</summary>
     Private Sub RemoveReports(stamps As String)
         Db.Run("VSL001", "DELETE FROM DRCargoOperation WHERE ItemStamp LIKE @Stamps", "@Stamps", stamps & "%")
+        Db.Run("VSL001", "DELETE FROM DRFuelOperation WHERE ItemStamp LIKE @Stamps", "@Stamps", stamps & "%")
         Db.Run("VSL001", "DELETE FROM DRHeaders WHERE ItemStamp LIKE @Stamps", "@Stamps", stamps & "%")
     End Sub
 
@@ -47,6 +58,22 @@ Public Class CargoTests
             Assert.Equal(120.0, points.Single(Function(p) p.X_Value = #3/5/2019#.ToShortDateString()).Y_ValueLoading)
         Finally
             RemoveReports("CT-D")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FuelDailyPointCountsTheConsumptionOfTheWholeDay()
+        ' Graph report > Fuels by day, no subrange, compare or standard roundtrips: a day's consumptions stated at its
+        ' midnight (a date alone) and in its last minute.
+        Try
+            StoreConsumption("CT-F1", "2019-04-04", "2019-04-05", "Test gasoil", "2019-04-05 00:00:00.000", "100")
+            StoreConsumption("CT-F2", "2019-04-05", "2019-04-05", "Test gasoil", "2019-04-05 23:59:30.000", "20")
+            Dim report As New clsFuelsGraphReport(New List(Of String) From {"Test gasoil"}, New List(Of String), True, False,
+                #4/1/2019#, #4/30/2019#, "", "", "-none-", "Daily", "-none-", False, False, False, 0, 0, 0, 0, Db.Vessel.DatabaseConnectionString)
+            Dim points = report.FuelsGraphSeries("Test gasoil").FuelGraphPoints.Cast(Of clsFuelGraphPoint)()
+            Assert.Equal(120.0, points.Single(Function(p) p.X_Value = #4/5/2019#.ToShortDateString()).Y_ValueConsumption)
+        Finally
+            RemoveReports("CT-F")
         End Try
     End Sub
 
