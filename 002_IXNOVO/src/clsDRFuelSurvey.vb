@@ -444,28 +444,7 @@ Public Class clsDRFuelSurvey
                         ' IsNew becomes False only here, after a row was actually read.
                         _IsNew = False
                     Else
-                        _DRItemItemStamp = ""
-                        _DRNumber = ""
-                        _DRItemType = ""
-                        _OwnerVoyageNumber = ""
-                        _ChartererVoyageNumber = ""
-                        _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-                        _OperationKind = "S"
-                        _UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
-                        _FuelName = ""
-                        _DeviceName = ""
-                        _Quantity = 0
-                        _RunHours = 0
-                        _FuelIndex = 0
-                        _Revolutions = 0
-                        _Slip = 0
-                        _PowerConsumption = 0
-                        _DeliveryNote = ""
-                        _DeliveryPlace = ""
-                        _DelivererName = ""
-                        _Comments = ""
-                        _IsDeleted = False
-                        _IsNew = True
+                        ResetToNewEntry()
                         _ConnectionString = VesselConnectionString
                     End If
                     dr.Close()
@@ -480,28 +459,7 @@ Public Class clsDRFuelSurvey
         Else
             ' No stamp was given, so this becomes a new, unsaved entry with its own GUID.
             _ItemStamp = Guid.NewGuid.ToString
-            _DRItemItemStamp = ""
-            _DRNumber = ""
-            _DRItemType = ""
-            _OwnerVoyageNumber = ""
-            _ChartererVoyageNumber = ""
-            _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-            _OperationKind = "S"
-            _UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
-            _FuelName = ""
-            _DeviceName = ""
-            _Quantity = 0
-            _RunHours = 0
-            _FuelIndex = 0
-            _Revolutions = 0
-            _Slip = 0
-            _PowerConsumption = 0
-            _DeliveryNote = ""
-            _DeliveryPlace = ""
-            _DelivererName = ""
-            _Comments = ""
-            _IsDeleted = False
-            _IsNew = True
+            ResetToNewEntry()
             _ConnectionString = VesselConnectionString
         End If
     End Sub
@@ -634,28 +592,7 @@ Public Class clsDRFuelSurvey
                         End If
                         _IsNew = False
                     Else
-                        _DRItemItemStamp = ""
-                        _DRNumber = ""
-                        _DRItemType = ""
-                        _OwnerVoyageNumber = ""
-                        _ChartererVoyageNumber = ""
-                        _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-                        _OperationKind = "S"
-                        _UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
-                        _FuelName = ""
-                        _DeviceName = ""
-                        _Quantity = 0
-                        _RunHours = 0
-                        _FuelIndex = 0
-                        _Revolutions = 0
-                        _Slip = 0
-                        _PowerConsumption = 0
-                        _DeliveryNote = ""
-                        _DeliveryPlace = ""
-                        _DelivererName = ""
-                        _Comments = ""
-                        _IsDeleted = False
-                        _IsNew = True
+                        ResetToNewEntry()
                         _ConnectionString = VesselConnectionString
                     End If
                     dr.Close()
@@ -669,28 +606,7 @@ Public Class clsDRFuelSurvey
             End If
         Else
             _ItemStamp = Guid.NewGuid.ToString
-            _DRItemItemStamp = ""
-            _DRNumber = ""
-            _DRItemType = ""
-            _OwnerVoyageNumber = ""
-            _ChartererVoyageNumber = ""
-            _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-            _OperationKind = "S"
-            _UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
-            _FuelName = ""
-            _DeviceName = ""
-            _Quantity = 0
-            _RunHours = 0
-            _FuelIndex = 0
-            _Revolutions = 0
-            _Slip = 0
-            _PowerConsumption = 0
-            _DeliveryNote = ""
-            _DeliveryPlace = ""
-            _DelivererName = ""
-            _Comments = ""
-            _IsDeleted = False
-            _IsNew = True
+            ResetToNewEntry()
             _ConnectionString = VesselConnectionString
         End If
     End Sub
@@ -1048,6 +964,9 @@ Public Class clsDRFuelSurvey
         ExportL.UpdateNewEntry(False)
     End Sub
 
+    ''' <summary>
+    ''' The fields of a new, unsaved entry. The stamp and the connection string are left as they are.
+    ''' </summary>
     Private Sub ResetToNewEntry()
         _DRItemItemStamp = ""
         _DRNumber = ""

@@ -323,23 +323,7 @@ Public Class clsDROilOperation
         _ConnectionString = VesselConnectionString
 
         If ItemStamp <> "" AndAlso _ConnectionString = "" Then
-            _DRItemItemStamp = ""
-            _DRNumber = ""
-            _DRItemType = ""
-            _OwnerVoyageNumber = ""
-            _ChartererVoyageNumber = ""
-            _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-            _OperationKind = "C"
-            _UserSignature = ""
-            _OilName = ""
-            _OilGroup = ""
-            _OilDescription = ""
-            _Quantity = 0
-            _DeliveryPlace = ""
-            _DelivererName = ""
-            _Comments = ""
-            _IsDeleted = False
-            _IsNew = True
+            ResetToNewEntry()
         End If
 
         ' An empty ItemStamp is the only case where this constructor generates a new key.
@@ -391,27 +375,7 @@ Public Class clsDROilOperation
                     Else
                         ' No row for this stamp: every field is reset to the new-entry defaults
                         ' but the given stamp is kept.
-                        _DRItemItemStamp = ""
-                        _DRNumber = ""
-                        _DRItemType = ""
-
-                        _OwnerVoyageNumber = ""
-                        _ChartererVoyageNumber = ""
-                        _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-                        _OperationKind = "C"
-                        _UserSignature = ""
-
-                        _OilName = ""
-                        _OilGroup = ""
-                        _OilDescription = ""
-                        _Quantity = 0
-
-                        _DeliveryPlace = ""
-                        _DelivererName = ""
-                        _Comments = ""
-                        _IsDeleted = False
-
-                        _IsNew = True
+                        ResetToNewEntry()
                         _ConnectionString = VesselConnectionString
                     End If
 
@@ -427,28 +391,7 @@ Public Class clsDROilOperation
 
         Else
             _ItemStamp = System.Guid.NewGuid.ToString
-            _DRItemItemStamp = ""
-            _DRNumber = ""
-            _DRItemType = ""
-
-            _OwnerVoyageNumber = ""
-            _ChartererVoyageNumber = ""
-            _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-
-            _OperationKind = "C"
-            _UserSignature = ""
-
-            _OilName = ""
-            _OilGroup = ""
-            _OilDescription = ""
-            _Quantity = 0
-
-            _DeliveryPlace = ""
-            _DelivererName = ""
-            _Comments = ""
-            _IsDeleted = False
-
-            _IsNew = True
+            ResetToNewEntry()
             _ConnectionString = VesselConnectionString
         End If
 
@@ -502,27 +445,7 @@ Public Class clsDROilOperation
                         _IsNew = False
 
                     Else
-                        _DRItemItemStamp = ""
-                        _DRNumber = ""
-                        _DRItemType = ""
-
-                        _OwnerVoyageNumber = ""
-                        _ChartererVoyageNumber = ""
-                        _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-                        _OperationKind = "C"
-                        _UserSignature = ""
-
-                        _OilName = ""
-                        _OilGroup = ""
-                        _OilDescription = ""
-                        _Quantity = 0
-
-                        _DeliveryPlace = ""
-                        _DelivererName = ""
-                        _Comments = ""
-                        _IsDeleted = False
-
-                        _IsNew = True
+                        ResetToNewEntry()
                         _ConnectionString = VesselConnectionString
                     End If
 
@@ -538,28 +461,7 @@ Public Class clsDROilOperation
 
         Else
             _ItemStamp = System.Guid.NewGuid.ToString
-            _DRItemItemStamp = ""
-            _DRNumber = ""
-            _DRItemType = ""
-
-            _OwnerVoyageNumber = ""
-            _ChartererVoyageNumber = ""
-            _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-
-            _OperationKind = "C"
-            _UserSignature = ""
-
-            _OilName = ""
-            _OilGroup = ""
-            _OilDescription = ""
-            _Quantity = 0
-
-            _DeliveryPlace = ""
-            _DelivererName = ""
-            _Comments = ""
-            _IsDeleted = False
-
-            _IsNew = True
+            ResetToNewEntry()
             _ConnectionString = VesselConnectionString
         End If
 
@@ -942,6 +844,30 @@ Public Class clsDROilOperation
         'Log the New Oil Operation to be exported
         Dim clsLogger As New clsExportLogger("_clsExOilOperation", _ItemStamp, "N", frmZALVINIA.ZALVINIA.DBSystem, ConnectionString, "OC", "", "")
         clsLogger.UpdateNewEntry(False)
+    End Sub
+
+
+    ''' <summary>
+    ''' The fields of a new, unsaved entry. The stamp and the connection string are left as they are.
+    ''' </summary>
+    Private Sub ResetToNewEntry()
+        _DRItemItemStamp = ""
+        _DRNumber = ""
+        _DRItemType = ""
+        _OwnerVoyageNumber = ""
+        _ChartererVoyageNumber = ""
+        _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
+        _OperationKind = "C"
+        _UserSignature = ""
+        _OilName = ""
+        _OilGroup = ""
+        _OilDescription = ""
+        _Quantity = 0
+        _DeliveryPlace = ""
+        _DelivererName = ""
+        _Comments = ""
+        _IsDeleted = False
+        _IsNew = True
     End Sub
 
 
