@@ -286,6 +286,8 @@ Public Class clsDROilSurvey
                 sqlConn.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Close()
             End Try
         End If
         _Quantity = 0.00
@@ -431,6 +433,8 @@ Public Class clsDROilSurvey
                     sqlConn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConn.Close()
                 End Try
             End If
         Else
@@ -580,6 +584,8 @@ Public Class clsDROilSurvey
                     sqlConn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConn.Close()
                 End Try
             End If
         Else
@@ -645,6 +651,8 @@ Public Class clsDROilSurvey
                 sqlConn.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Close()
             End Try
         End If
     End Sub
@@ -717,6 +725,8 @@ Public Class clsDROilSurvey
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConn.Close()
                 End Try
             End If
         Else
@@ -778,6 +788,8 @@ Public Class clsDROilSurvey
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConn.Close()
                 End Try
             End If
         Else
@@ -827,6 +839,8 @@ Public Class clsDROilSurvey
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConn.Close()
                 End Try
             End If
         Else
@@ -873,6 +887,8 @@ Public Class clsDROilSurvey
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConn.Close()
                 End Try
             End If
         Else
@@ -916,6 +932,8 @@ Public Class clsDROilSurvey
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConn.Close()
                 End Try
             End If
         Else
