@@ -70,6 +70,8 @@ Public Class clsDROilTotal
             Catch ex As Exception
                 ' Errors are shown, not thrown. Opening stock may then hold a partial sum.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                VesselConn.Dispose()
             End Try
         End If
         '
@@ -133,6 +135,8 @@ Public Class clsDROilTotal
                 VesselConn.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                VesselConn.Dispose()
             End Try
         End If
         '
