@@ -40,6 +40,7 @@ Public Class clsDROilsDeliveries
         If _ConnectionString <> "" Then
             Dim cn As New SqlConnection(_ConnectionString)
             Dim str As String = ""
+            Dim rst As SqlDataReader = Nothing
 
             Select Case LoadDeleted
                 Case True
@@ -52,7 +53,7 @@ Public Class clsDROilsDeliveries
             cmd.Parameters.AddWithValue("@DRItemItemStamp", _DRItemItemStamp)
             Try
                 cn.Open()
-                Dim rst As SqlDataReader = cmd.ExecuteReader
+                rst = cmd.ExecuteReader
                 If rst.Read Then
                     ' Keyed by ItemStamp, so the list is ordered by stamp text, not by date. A
                     ' repeated stamp makes Add throw.
@@ -67,6 +68,9 @@ Public Class clsDROilsDeliveries
                 ' Errors are shown to the user, not rethrown. Rows added before the failure stay
                 ' in the list.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If rst IsNot Nothing Then rst.Close()
+                cn.Close()
             End Try
         End If
 
@@ -81,6 +85,7 @@ Public Class clsDROilsDeliveries
         If _ConnectionString <> "" Then
             Dim cn As New SqlConnection(_ConnectionString)
             Dim str As String = ""
+            Dim rst As SqlDataReader = Nothing
             ' BETWEEN includes both DateBegin and DateEnd.
             str = "SELECT * FROM DROilOperation WHERE OperationDate BETWEEN @DateBegin AND @DateEnd AND OperationKind='D' AND IsDeleted='False' ORDER BY OilName, OperationDate ASC"
             Dim cmd As New SqlCommand(str, cn)
@@ -88,7 +93,7 @@ Public Class clsDROilsDeliveries
             cmd.Parameters.AddWithValue("@DateEnd", DateEnd)
             Try
                 cn.Open()
-                Dim rst As SqlDataReader = cmd.ExecuteReader
+                rst = cmd.ExecuteReader
                 Dim counter As Integer = 0
                 If rst.Read Then
                     counter += 1
@@ -105,6 +110,9 @@ Public Class clsDROilsDeliveries
                 cn.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If rst IsNot Nothing Then rst.Close()
+                cn.Close()
             End Try
         End If
 
@@ -119,11 +127,12 @@ Public Class clsDROilsDeliveries
         If _ConnectionString <> "" Then
             Dim cn As New SqlConnection(_ConnectionString)
             Dim str As String = "SELECT * FROM DROilOperation WHERE DRItemItemStamp=@DRItemItemStamp AND OperationKind='D' AND IsDeleted='False'"
+            Dim rst As SqlDataReader = Nothing
             Dim cmd As New SqlCommand(str, cn)
             cmd.Parameters.AddWithValue("@DRItemItemStamp", _DRItemItemStamp)
             Try
                 cn.Open()
-                Dim rst As SqlDataReader = cmd.ExecuteReader
+                rst = cmd.ExecuteReader
                 Dim counter As Integer = 0
                 If rst.Read Then
                     counter += 1
@@ -139,6 +148,9 @@ Public Class clsDROilsDeliveries
                 cn.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If rst IsNot Nothing Then rst.Close()
+                cn.Close()
             End Try
         End If
     End Sub
