@@ -35,13 +35,15 @@ Public Class clsDROilsOperations
 	Sub New(DRItemItemStamp As String, DRNumber As String, DRItemType As String, VesselConnectionString As String)
 		OilsOperations.Clear()
 		_ConnectionString = VesselConnectionString
+		_DRItemItemStamp = DRItemItemStamp
 		If _ConnectionString <> "" Then
 			Dim cn As New SqlConnection(_ConnectionString)
 			Dim str As String = "SELECT * FROM Oils WHERE Refers = 'True' AND IsDeleted = 'False'"
 			Dim cmd As New SqlCommand(str, cn)
+			Dim rst As SqlDataReader = Nothing
 			Try
 				cn.Open()
-				Dim rst As SqlDataReader = cmd.ExecuteReader
+				rst = cmd.ExecuteReader
 				If rst.Read Then
 					' A repeated OilName in Oils makes Add throw. The message is shown and the
 					' oils read so far are kept.
@@ -54,6 +56,9 @@ Public Class clsDROilsOperations
 				cn.Close()
 			Catch ex As Exception
 				XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Finally
+				If rst IsNot Nothing Then rst.Close()
+				cn.Dispose()
 			End Try
 		End If
 	End Sub
@@ -77,9 +82,10 @@ Public Class clsDROilsOperations
 
 			Dim cmd As New SqlCommand(str, cn)
 			cmd.Parameters.AddWithValue("@DRItemItemStamp", _DRItemItemStamp)
+			Dim rst As SqlDataReader = Nothing
 			Try
 				cn.Open()
-				Dim rst As SqlDataReader = cmd.ExecuteReader
+				rst = cmd.ExecuteReader
 				If rst.Read Then
 					' Keyed by OilName, so a report entry is expected to hold at most one
 					' consumption per oil. A second one makes Add throw, and the remaining rows
@@ -93,6 +99,9 @@ Public Class clsDROilsOperations
 				cn.Close()
 			Catch ex As Exception
 				XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Finally
+				If rst IsNot Nothing Then rst.Close()
+				cn.Dispose()
 			End Try
 		End If
 	End Sub
@@ -116,9 +125,10 @@ Public Class clsDROilsOperations
 			End Select
 			Dim cmd As New SqlCommand(str, cn)
 			cmd.Parameters.AddWithValue("@OilName", OilName)
+			Dim rst As SqlDataReader = Nothing
 			Try
 				cn.Open()
-				Dim rst As SqlDataReader = cmd.ExecuteReader
+				rst = cmd.ExecuteReader
 				If rst.Read Then
 					OilsOperations.Add(rst.Item("ItemStamp").ToString, New clsDROilOperation(rst.Item("ItemStamp").ToString, _ConnectionString, False))
 					Do While rst.Read
@@ -129,6 +139,9 @@ Public Class clsDROilsOperations
 				cn.Close()
 			Catch ex As Exception
 				XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Finally
+				If rst IsNot Nothing Then rst.Close()
+				cn.Dispose()
 			End Try
 		End If
 	End Sub
