@@ -47,9 +47,10 @@ Public Class clsDROilsSurveys
 
             Dim cmd As New SqlClient.SqlCommand(sql, conn)
             cmd.Parameters.AddWithValue("@DRItemItemStamp", _DRItemItemStamp)
+            Dim reader As SqlClient.SqlDataReader = Nothing
             Try
                 conn.Open()
-                Dim reader = cmd.ExecuteReader
+                reader = cmd.ExecuteReader
                 If reader.Read Then
                     OilsSurveys.Add(reader("ItemStamp").ToString, New clsDROilSurvey(reader("ItemStamp").ToString, _ConnectionString, False))
                     While reader.Read
@@ -62,6 +63,9 @@ Public Class clsDROilsSurveys
                 ' Errors are only shown; the constructor returns with the rows read before the
                 ' failure.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If reader IsNot Nothing Then reader.Close()
+                conn.Close()
             End Try
         End If
     End Sub
@@ -83,9 +87,10 @@ Public Class clsDROilsSurveys
             Dim cmd As New SqlClient.SqlCommand(sql, conn)
             cmd.Parameters.AddWithValue("@DateBegin", DateBegin)
             cmd.Parameters.AddWithValue("@DateEnd", DateEnd)
+            Dim reader As SqlClient.SqlDataReader = Nothing
             Try
                 conn.Open()
-                Dim reader = cmd.ExecuteReader
+                reader = cmd.ExecuteReader
                 ' The counter starts at 0 and is raised before each Add, so the first row gets the
                 ' key built from 1.
                 Dim indx_ As Integer = 0
@@ -104,6 +109,9 @@ Public Class clsDROilsSurveys
                 conn.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If reader IsNot Nothing Then reader.Close()
+                conn.Close()
             End Try
         End If
     End Sub
@@ -125,9 +133,10 @@ Public Class clsDROilsSurveys
             Dim sql As String = "SELECT * FROM DROilOperation WHERE DRItemItemStamp=@DRItemItemStamp AND OperationKind='S' AND IsDeleted='False' ORDER BY OilName"
             Dim cmd As New SqlClient.SqlCommand(sql, conn)
             cmd.Parameters.AddWithValue("@DRItemItemStamp", _DRItemItemStamp)
+            Dim reader As SqlClient.SqlDataReader = Nothing
             Try
                 conn.Open()
-                Dim reader = cmd.ExecuteReader
+                reader = cmd.ExecuteReader
                 Dim indx_ As Integer = 0
                 If reader.Read Then
                     indx_ += 1
@@ -141,6 +150,9 @@ Public Class clsDROilsSurveys
                 conn.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If reader IsNot Nothing Then reader.Close()
+                conn.Close()
             End Try
         End If
     End Sub
