@@ -63,6 +63,8 @@ Public Class clsDROilsTotals
 				cn.Close()
 			Catch ex As Exception
 				XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Finally
+				cn.Close()
 			End Try
 		End If
 	End Sub
