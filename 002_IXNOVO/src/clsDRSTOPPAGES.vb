@@ -78,9 +78,10 @@ Public Class clsDRStoppages : Implements IDisposable
 
             ' Database errors are shown to the user and not rethrown. The caller gets whatever
             ' rows were added before the failure.
+            Dim rdr As SqlDataReader = Nothing
             Try
                 DBConn.Open()
-                Dim rdr As SqlDataReader = DBCmd.ExecuteReader()
+                rdr = DBCmd.ExecuteReader()
                 If rdr.Read Then
                     ' Add throws on a repeated item stamp. That ends the load at that row through
                     ' the Catch, and earlier rows remain.
@@ -96,6 +97,9 @@ Public Class clsDRStoppages : Implements IDisposable
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Finally
+                If rdr IsNot Nothing Then rdr.Close()
+                DBConn.Close()
             End Try
         End If
     End Sub
@@ -121,9 +125,10 @@ Public Class clsDRStoppages : Implements IDisposable
 
             DBCmd.Parameters.AddWithValue("@DRS_DateBegin", DateBegin)
             DBCmd.Parameters.AddWithValue("@DRS_DateEnd", DateEnd)
+            Dim rdr As SqlDataReader = Nothing
             Try
                 DBConn.Open()
-                Dim rdr As SqlDataReader = DBCmd.ExecuteReader()
+                rdr = DBCmd.ExecuteReader()
                 If rdr.Read Then
                     DRStoppages.Add(rdr("DRS_ItemStamp").ToString, New clsDRStoppage(rdr("DRS_ItemStamp").ToString, _ConnectionString, False))
                     Do While rdr.Read
@@ -136,6 +141,9 @@ Public Class clsDRStoppages : Implements IDisposable
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Finally
+                If rdr IsNot Nothing Then rdr.Close()
+                DBConn.Close()
             End Try
         End If
 
@@ -174,9 +182,10 @@ Public Class clsDRStoppages : Implements IDisposable
 
             DBCmd.Parameters.AddWithValue("@DRS_DRItemItemStamp", _DRItemItemStamp)
 
+            Dim rdr As SqlDataReader = Nothing
             Try
                 DBConn.Open()
-                Dim rdr As SqlDataReader = DBCmd.ExecuteReader()
+                rdr = DBCmd.ExecuteReader()
                 If rdr.Read Then
                     DRStoppages.Add(rdr("DRS_ItemStamp").ToString, New clsDRStoppage(rdr("DRS_ItemStamp").ToString, _ConnectionString, False))
 
@@ -190,6 +199,9 @@ Public Class clsDRStoppages : Implements IDisposable
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            Finally
+                If rdr IsNot Nothing Then rdr.Close()
+                DBConn.Close()
             End Try
         End If
     End Sub
