@@ -291,8 +291,10 @@ Public Class clsDRStoppage
                         _ConnectionString = VesselConnectionString
                     End If
                 Catch ex As Exception
-                    ' Errors are shown to the user and not rethrown, so the object is returned
-                    ' with whatever fields were read before the failure.
+                    ' Errors are shown to the user and not rethrown. The object is returned with
+                    ' whatever fields were read before the failure, marked new, so that a save
+                    ' finds the stored row and does not overwrite it.
+                    _IsNew = True
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Finally
                     nVesselConnection.Close()
@@ -411,6 +413,7 @@ Public Class clsDRStoppage
                         _ConnectionString = VesselConnectionString
                     End If
                 Catch ex As Exception
+                    _IsNew = True
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Finally
                     nVesselConnection.Close()
@@ -497,6 +500,8 @@ Public Class clsDRStoppage
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    nVesselConnection.Close()
                 End Try
             End If
         Else
@@ -552,6 +557,8 @@ Public Class clsDRStoppage
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    nVesselConnection.Close()
                 End Try
             End If
         Else
@@ -603,6 +610,8 @@ Public Class clsDRStoppage
 					End If
 				Catch ex As Exception
 					DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+				Finally
+					nVesselConnection.Close()
 				End Try
 			End If
 		Else
@@ -651,6 +660,8 @@ Public Class clsDRStoppage
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    nVesselConnection.Close()
                 End Try
             End If
         Else
@@ -696,6 +707,8 @@ Public Class clsDRStoppage
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    nVesselConnection.Close()
                 End Try
             End If
         Else
