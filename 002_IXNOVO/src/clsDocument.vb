@@ -55,12 +55,13 @@ Public Class clsDocument
 
 #Region "NEW INSTANCE"
     ''' <summary>
-    ''' Creates a new, unsaved document with a fresh GUID. GenerationDateTime is not set here and
-    ''' keeps the Date default until assigned.
+    ''' Creates a new, unsaved document with a fresh GUID. GenerationDateTime is set to the current
+    ''' date and time.
     ''' </summary>
     Public Sub New(nDocumentName As String, nUserName As String, VesselConnectionString As String)
 
         Me._ItemStamp = System.Guid.NewGuid.ToString
+        Me._GenerationDateTime = Date.Now
         Me._VersionNumber = "Ver. 01"
         Me._VersionDate = Date.Now
         ' The '*' run marks where funNewVersion writes the version count.
@@ -305,6 +306,8 @@ Public Class clsDocument
                     ' Errors are shown in a message box rather than raised, so the caller gets an
                     ' object holding whatever fields were read before the failure.
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConn.Dispose()
                 End Try
             End If
 
@@ -679,6 +682,8 @@ Public Class clsDocument
 
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConn.Dispose()
                 End Try
             End If
 
@@ -762,6 +767,8 @@ Public Class clsDocument
                 Me._LatestVersionItemStamp = Me.FindLastVersionItemStamp()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Dispose()
             End Try
         End If
 
@@ -847,6 +854,8 @@ Public Class clsDocument
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Dispose()
             End Try
         Else
             Return -4           ' CONNECTION STRING is not defined !
