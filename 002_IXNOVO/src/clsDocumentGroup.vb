@@ -116,6 +116,8 @@ Public Class clsDocumentGroup
                     sqlConnectionSuppliers.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnectionSuppliers.Close()
                 End Try
             End If
         Else
@@ -170,6 +172,8 @@ Public Class clsDocumentGroup
                     sqlConnectionSuppliers.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnectionSuppliers.Close()
                 End Try
             End If
         Else
@@ -221,6 +225,8 @@ Public Class clsDocumentGroup
                 ' After an exception the message is shown and the function ends with no Return, so
                 ' the caller receives 0, the same value as a statement that changed no rows.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConnectionSuppliers.Close()
             End Try
         Else
             Return -4
@@ -260,6 +266,8 @@ Public Class clsDocumentGroup
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConnectionSuppliers.Close()
             End Try
         Else
             Return -4
@@ -292,6 +300,8 @@ Public Class clsDocumentGroup
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConnectionSuppliers.Close()
             End Try
         Else
             Return -4
@@ -307,6 +317,7 @@ Public Class clsDocumentGroup
         Dim regKey As RegistryKey
         regKey = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ConnectionStrings")
         ConnectionString = funUnCode(CStr(regKey.GetValue("CS_VESSELSDB", "")))
+        regKey.Close()
     End Sub
 
     ''' <summary>
