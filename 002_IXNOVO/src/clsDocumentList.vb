@@ -48,9 +48,10 @@ Public Class clsDocumentList
             End Select
             VesselCommand = New SqlClient.SqlCommand("SELECT ItemStamp FROM Documents" & Condition & " ORDER BY DocumentName ASC", VesselConnection)
             VesselCommand.Parameters.AddWithValue("@IsDeleted", LoadDeleted)
+            Dim Reader As SqlClient.SqlDataReader = Nothing
             Try
                 VesselConnection.Open()
-                Dim Reader As SqlClient.SqlDataReader = VesselCommand.ExecuteReader
+                Reader = VesselCommand.ExecuteReader
                 If Reader.Read Then
                     Me.Add(New clsDocument(Reader.Item("ItemStamp").ToString, VesselConnectionString, False))
                     Do While Reader.Read
@@ -63,6 +64,9 @@ Public Class clsDocumentList
                 ' A failure is only reported in a message box, and rows added before it stay in
                 ' the list.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Class Documents list New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If Reader IsNot Nothing Then Reader.Close()
+                VesselConnection.Close()
             End Try
         End If
     End Sub
@@ -252,9 +256,9 @@ Public Class clsDocumentList
             For I = 0 To SelectedUsers.Count - 1
                 VesselCommand.Parameters.AddWithValue("@Incharged" & I.ToString, SelectedUsers(I).ToString)
             Next
+            Dim VesselReader As SqlClient.SqlDataReader = Nothing
             Try
                 VesselConnection.Open()
-                Dim VesselReader As SqlClient.SqlDataReader
                 VesselReader = VesselCommand.ExecuteReader
                 If VesselReader.Read Then
                     ItemStamp = VesselReader.Item("ItemStamp").ToString
@@ -268,6 +272,9 @@ Public Class clsDocumentList
                 VesselConnection.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Class Documents list New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If VesselReader IsNot Nothing Then VesselReader.Close()
+                VesselConnection.Close()
             End Try
         End If
     End Sub
