@@ -116,6 +116,8 @@ Public Class clsDocumentLocation
                     sqlConnectionSuppliers.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnectionSuppliers.Close()
                 End Try
             End If
         Else
@@ -170,6 +172,8 @@ Public Class clsDocumentLocation
                     sqlConnectionSuppliers.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    sqlConnectionSuppliers.Close()
                 End Try
             End If
         Else
@@ -222,6 +226,8 @@ Public Class clsDocumentLocation
                 ' the caller gets 0, which cannot be told apart from a statement that changed no
                 ' rows.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConnectionSuppliers.Close()
             End Try
         Else
             Return -4
@@ -261,6 +267,8 @@ Public Class clsDocumentLocation
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConnectionSuppliers.Close()
             End Try
         Else
             Return -4
@@ -293,6 +301,8 @@ Public Class clsDocumentLocation
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConnectionSuppliers.Close()
             End Try
         Else
             Return -4
@@ -308,6 +318,7 @@ Public Class clsDocumentLocation
         Dim regKey As RegistryKey
         regKey = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ConnectionStrings")
         ConnectionString = funUnCode(CStr(regKey.GetValue("CS_VESSELSDB", "")))
+        regKey.Close()
     End Sub
 
     ''' <summary>
