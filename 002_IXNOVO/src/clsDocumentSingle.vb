@@ -204,10 +204,10 @@ Public Class clsDocumentSingle
                     iReader.Close()
                     scn.Close()
 
-                Catch ex As Exception
-                    ' A failed read only shows a message. Fields already assigned before the
-                    ' failure keep those values, and the rest keep their defaults.
-                    DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                Finally
+                    ' A failed read is not caught here: it goes on to the caller, which shows its
+                    ' message.
+                    scn.Close()
                 End Try
 
             End If
@@ -361,6 +361,8 @@ Public Class clsDocumentSingle
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                Finally
+                    scn.Close()
                 End Try
 
             End If
@@ -460,6 +462,8 @@ Public Class clsDocumentSingle
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Finally
+                scn.Close()
             End Try
         Else
             Return -4
@@ -551,6 +555,8 @@ Public Class clsDocumentSingle
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Finally
+                scn.Close()
             End Try
         Else
             Return -4
@@ -590,14 +596,13 @@ Public Class clsDocumentSingle
 
                     Dim icm As SqlCommand = New SqlCommand(sSql, scn)
 
-                    ' The field is set before it is bound, so the parameter and the object both
-                    ' carry True.
-                    _IsDeleted = True
-
+                    ' The parameter carries True, and the object is marked only once the update
+                    ' has run.
                     icm.Parameters.AddWithValue("@ItemStamp", _ItemStamp)
-                    icm.Parameters.AddWithValue("@IsDeleted", _IsDeleted)
+                    icm.Parameters.AddWithValue("@IsDeleted", True)
 
                     Dim iUpdateCount As Integer = icm.ExecuteNonQuery
+                    _IsDeleted = True
 
                     scn.Close()
 
@@ -615,6 +620,8 @@ Public Class clsDocumentSingle
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Finally
+                scn.Close()
             End Try
         Else
             Return -4
