@@ -113,9 +113,10 @@ Public Class clsECODataColection
                 If TableMatrix(tempInteger).ColumnAddressCSV <> "" Then
                     If IsNumeric(TableMatrix(tempInteger).ColumnAddressCSV) Then
                         ' The header text at the mapped position must match ColumnTitleCSV
-                        ' exactly. Each failure overwrites ErrorMessage, so only the last mismatch
-                        ' is reported.
-                        If TableMatrix(tempInteger).ColumnTitleCSV <> TableHeader.GetValue(CInt(TableMatrix(tempInteger).ColumnAddressCSV)).ToString() Then
+                        ' exactly, except for a boiler counter mapped to 100 or more (not logged).
+                        ' Each failure overwrites ErrorMessage, so only the last mismatch is
+                        ' reported.
+                        If Not ((TableMatrix(tempInteger).ValueDescription = "Boiler counter Unit 1 [kg]" OrElse TableMatrix(tempInteger).ValueDescription = "Boiler counter Unit 2 [kg]") AndAlso CInt(TableMatrix(tempInteger).ColumnAddressCSV) >= 100) AndAlso TableMatrix(tempInteger).ColumnTitleCSV <> TableHeader.GetValue(CInt(TableMatrix(tempInteger).ColumnAddressCSV)).ToString() Then
                             ErrorMessage = "Invalid CSV column location: VOY: " & TableMatrix(tempInteger).ColumnTitleCSV & " > " & TableHeader.GetValue(CInt(TableMatrix(tempInteger).ColumnAddressCSV)).ToString()
                             IsDataValid = False
                         End If
@@ -133,9 +134,9 @@ Public Class clsECODataColection
                 For tempInteger = 0 To TableMatrix.Count - 1
 
                     If TableMatrix.ElementAt(tempInteger).ValueDescription = "Date [LT]" And IsNumeric(TableMatrix.ElementAt(tempInteger).ColumnAddressCSV) Then
-                        ' Only TableRows(1), the second data row, is compared with the report
+                        ' Only TableRows(0), the first data row, is compared with the report
                         ' date. Rows from other dates are not checked.
-                        If nDRDate <> StringToDate(TryCast(TableRows(1), Array).GetValue(CInt(TableMatrix.ElementAt(tempInteger).ColumnAddressCSV)).ToString()) Then
+                        If nDRDate <> StringToDate(TryCast(TableRows(0), Array).GetValue(CInt(TableMatrix.ElementAt(tempInteger).ColumnAddressCSV)).ToString()) Then
                             ErrorMessage = "Improper file date"
                             IsDataValid = False
                         End If
@@ -710,7 +711,7 @@ Public Class clsECODataColection
         Else
 
             ' A count mismatch only sets the result to False and the message. Processing continues
-            ' with the steps below.
+            ' with the steps below, and Step 4 stops at the last final range.
             tempBoolean = False
             ErrorMessage = "Daily Report items collection count different than economizer collection count"
 
@@ -722,6 +723,7 @@ Public Class clsECODataColection
 
             ' The i-th fuel-operation set is paired with the i-th final range. DRItemsQueue must
             ' therefore list items in the same order as the final ranges.
+            If i >= Me.ECORangeItemListFinal.Count Then Exit For
             With CType(Me.DRItemsFuelOperations(i), clsDRFuelsOperations)
 
                 ' CountFrom and CountTo are inclusive indexes into ECODataItemList.
@@ -1018,9 +1020,9 @@ Public Class clsECODataColection
                     If ECODataItemList(j).SG1powerKW > 0 Or ECODataItemList(j).SG2powerKW > 0 Then
                         With nDailyReport.DRItems.DRItemsCollection(tempStringItemStampDRItemFuelsOperations)
                             ' SG1 and SG2 kW are summed per sample. The sample count goes up once
-                            ' per sample, even when both SGs run.
+                            ' per SG delivering power, so twice when both SGs run.
                             .ExtraDataCE2 += CSng(ECODataItemList(j).SG1powerKW + ECODataItemList(j).SG2powerKW)
-                            tempItemCountSG = tempItemCountSG + 1
+                            tempItemCountSG = tempItemCountSG + If(ECODataItemList(j).SG1powerKW > 0, 1, 0) + If(ECODataItemList(j).SG2powerKW > 0, 1, 0)
                         End With
                     End If
 
@@ -1111,7 +1113,7 @@ Public Class clsECODataColection
 
                                                 tempAlternativeConsumptionValues = TableMatrix.ElementAt(t).AlternativeSesonalConsumption.Split(GetChar(";", 1))
 
-                                                If tempAlternativeConsumptionValues.GetLength(0) <> 0 Then
+                                                If tempAlternativeConsumptionValues.GetLength(0) > (tempDate2.Date.Month - 1) \ 3 Then
 
                                                     ' Months 1 to 3 use the first value, 4 to 6 the
                                                     ' second, 7 to 9 the third and 10 to 12 the fourth.
@@ -1316,9 +1318,9 @@ Public Class clsECODataColection
 
                 ' Finish SG power consumption over running time
                 If tempItemCountSG <> 0 Then
-                    ' Average SG kW times the SG hours in ExtraDataCE1, which still holds seconds
-                    ' here. Step 5 converts it afterwards, so this line must stay before that
-                    ' conversion.
+                    ' Average kW per running SG times the SG hours in ExtraDataCE1 (both SGs'
+                    ' hours), which still holds seconds here. Step 5 converts it afterwards, so
+                    ' this line must stay before that conversion.
                     nDailyReport.DRItems.DRItemsCollection(tempStringItemStampDRItemFuelsOperations).ExtraDataCE2 = nDailyReport.DRItems.DRItemsCollection(tempStringItemStampDRItemFuelsOperations).ExtraDataCE2 / tempItemCountSG * CSng(Math.Round(nDailyReport.DRItems.DRItemsCollection(tempStringItemStampDRItemFuelsOperations).ExtraDataCE1 / 3600, nVessel.EconomizerTimeDecimalRound))
                 End If
 
