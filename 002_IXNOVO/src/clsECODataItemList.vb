@@ -29,9 +29,9 @@ Public Class clsECODataItemList
     Private Sub clsECODataItemList_ListChanged(sender As Object, e As ListChangedEventArgs) Handles Me.ListChanged
         If e.ListChangedType = ListChangedType.ItemAdded Then
             ' Runs after the add, so Count already includes the new item: adding the first item
-            ' sets its Count to 2. clsECODataItem raises no change events, so this assignment does
+            ' sets its Count to 1. clsECODataItem raises no change events, so this assignment does
             ' not re-enter the handler.
-            Item(Count - 1).Count = Count + 1
+            Item(Count - 1).Count = Count
         End If
     End Sub
 End Class
