@@ -255,6 +255,7 @@ Public Class clsECODataMatrixItem
                     result = -1 ' Esiste già!
                 End If
             Catch ex As Exception
+                Connection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsECODataMatrixItem-UpdateNew", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             End Try
         Else
@@ -303,6 +304,7 @@ Public Class clsECODataMatrixItem
                     result = -2 ' Non esiste!
                 End If
             Catch ex As Exception
+                Connection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsECODataMatrixItem-UpdateEdit", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             End Try
         Else
