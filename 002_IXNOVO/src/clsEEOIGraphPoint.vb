@@ -348,9 +348,10 @@ Public Class clsEEOIGraphPoint
                             ' With a null DateEnd the carried start time is not moved.
                             If sqlReader("DateEnd") IsNot DBNull.Value Then
                                 ' When a report names the same port as both current and next, the
-                                ' next leg starts one minute after this report's end. Otherwise it
-                                ' starts at that end, so consecutive legs share the boundary time.
-                                If Port = NextPort Then
+                                ' next leg starts one minute after this report's end, unless that
+                                ' end is the window end. Otherwise it starts at that end, so
+                                ' consecutive legs share the boundary time.
+                                If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
                                     PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
                                 Else
                                     PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
@@ -2119,6 +2120,7 @@ Public Class clsEEOIGraphPoint
                         sqlReader.Close()
                         sqlConnection_.Close()
                     Catch ex As Exception
+                        sqlConnection_.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Case "CVN"
@@ -2149,6 +2151,7 @@ Public Class clsEEOIGraphPoint
                         sqlReader.Close()
                         sqlConnection_.Close()
                     Catch ex As Exception
+                        sqlConnection_.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
             End Select
