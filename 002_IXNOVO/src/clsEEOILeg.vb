@@ -213,6 +213,7 @@ Public Class clsEEOILeg
             cnn.Close()
         Catch ex As System.Exception
             cnn.Close()
+            Throw
         End Try
 
 
@@ -233,9 +234,8 @@ Public Class clsEEOILeg
 
                 dr = cmd.ExecuteReader()
 
-                ' SUM gives NULL when no rows match, and CDbl then throws. The Catch means that
-                ' fuel adds nothing.
-                If dr.Read() Then
+                ' SUM gives NULL when no rows match, and then that fuel adds nothing.
+                If dr.Read() AndAlso dr("FuelConsumed") IsNot DBNull.Value Then
                     Dim FuelConsumed As Double = CDbl(dr("FuelConsumed"))
                     Dim CF As Double = Vessel.VesselFuels.FuelsCollection(FuelsUsed(F)).CF
                     Dim FuelName As String = FuelsUsed(F)
@@ -249,6 +249,7 @@ Public Class clsEEOILeg
 
             Catch ex As System.Exception
                 cnn.Close()
+                Throw
             End Try
 
         Next
