@@ -229,10 +229,10 @@ Public Class clsEREngineDetailExpImp
 
     ''' <summary>
     ''' Deletes the row with this stamp. Returns the rows deleted, -3 if no row matches, and -4 when
-    ''' VesselsConnectionString is empty. After an error message it returns 0.
+    ''' ConnectionString is empty. After an error message it returns 0.
     ''' </summary>
     Public Function UpdateDelete(Optional IsFromExport As Boolean = False, Optional SyncFileName As String = "") As Integer
-        If VesselsConnectionString <> "" Then
+        If ConnectionString <> "" Then
             Dim Connection As New SqlConnection(ConnectionString)
             Dim Command As New SqlCommand("SELECT * FROM ERItems WHERE ERI_ItemStamp=@ERI_ItemStamp", Connection)
             Command.Parameters.AddWithValue("@ERI_ItemStamp", Me.ItemStamp)
@@ -253,6 +253,7 @@ Public Class clsEREngineDetailExpImp
                     Return -3
                 End If
             Catch ex As Exception
+                Connection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
