@@ -515,11 +515,11 @@ Public Class clsEREngineExpImp
 
     ''' <summary>
     ''' Returns the number of rows deleted when a row with this stamp exists. It returns -3 when no
-    ''' row matches and -4 when VesselsConnectionString is empty. After an error is shown in the
+    ''' row matches and -4 when ConnectionString is empty. After an error is shown in the
     ''' message box, it returns 0.
     ''' </summary>
     Public Function UpdateDelete(Optional IsFromExport As Boolean = False, Optional SyncFileName As String = "") As Integer
-        If _VesselsConnectionString <> "" Then
+        If _ConnectionString <> "" Then
             Dim myConnectionString As String = _ConnectionString
             Dim myConnection As New SqlConnection(myConnectionString)
             Dim mySQL As String = "SELECT * FROM EREngines WHERE ERE_ItemStamp=@ERE_ItemStamp"
@@ -546,6 +546,7 @@ Public Class clsEREngineExpImp
                     Return -3
                 End If
             Catch ex As Exception
+                myConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
