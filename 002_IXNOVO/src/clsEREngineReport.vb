@@ -109,6 +109,7 @@ Public Class clsEREngineReport
                 _NumberMEngines = MEngines.Count
                 _NumberAEngines = AEngines.Count
             Catch ex As Exception
+                Connection.Close()
                 IsValid = False
             End Try
         End If
