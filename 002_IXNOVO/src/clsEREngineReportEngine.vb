@@ -38,7 +38,8 @@ Public Class clsEREngineReportEngine
     Public Property VesselsConnectionString As String
 
     ''' <summary>
-    ''' Stays Nothing until an FB or TB item is loaded or GenerateStructure creates it.
+    ''' Stays Nothing until an FB or TB item is loaded or GenerateStructure creates it. VerifyStructure
+    ''' also creates the FB item when IsFlyWheelBearing is set and none was loaded.
     ''' </summary>
     Public FlyWheelBearing As clsEREngineReportItem
     Public ThrustBearing As clsEREngineReportItem
@@ -212,6 +213,7 @@ Public Class clsEREngineReportEngine
                         ' active result sets are enabled.
                         sqlRead.Close()
                     Catch ex As Exception
+                        If sqlRead IsNot Nothing Then sqlRead.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -563,13 +565,14 @@ Public Class clsEREngineReportEngine
     End Sub
 
     ''' <summary>
-    ''' Brings the single-item lists in line with the configured counts after a change. Existing
-    ''' items are kept, and entries are trimmed or appended only at the end.
+    ''' Brings the lists in line with the configured counts after a change, turbochargers and air
+    ''' coolers at two entries per unit. Existing items are kept, and entries are trimmed or
+    ''' appended only at the end.
     ''' </summary>
     Public Sub VerifyStructure(ByVal Vessel As clsVessel)
 
         ' verify components/Dictionaries
-        If Not Me.IsFlyWheelBearing Then
+        If Me.IsFlyWheelBearing AndAlso Me.FlyWheelBearing Is Nothing Then
             Me.FlyWheelBearing = New clsEREngineReportItem(Me.EngineName, "FB", 1, Me.EngineCylinderCountType, Me.ConnectionString, Me.VesselsConnectionString, Vessel.VesselStatus.DBLanguage, 1)
         End If
         If Me.NumberCylinderCovers < Me.CylinderCovers.Count Then
@@ -679,18 +682,18 @@ Public Class clsEREngineReportEngine
 
         Dim cnt As Integer = 0
         cnt = 0
-        If Me.NumberTurbochargers < Me.Turbochargers.Count Then
-            For j As Integer = Me.Turbochargers.Count To Me.NumberTurbochargers + 1 Step -1
+        If Me.NumberTurbochargers * 2 < Me.Turbochargers.Count Then
+            For j As Integer = Me.Turbochargers.Count \ 2 To Me.NumberTurbochargers + 1 Step -1
                 For i As Integer = 2 To 1 Step -1
-                    cnt = Me.Turbochargers.Count + i
+                    cnt = (j - 1) * 2 + i
                     Call Me.Turbochargers.Remove(cnt)
                 Next
             Next
         End If
-        If Me.NumberTurbochargers > Me.Turbochargers.Count Then
-            For j As Integer = Me.Turbochargers.Count + 1 To Me.NumberTurbochargers
+        If Me.NumberTurbochargers * 2 > Me.Turbochargers.Count Then
+            For j As Integer = Me.Turbochargers.Count \ 2 + 1 To Me.NumberTurbochargers
                 For i As Integer = 1 To 2
-                    cnt = Me.Turbochargers.Count + 1 + i
+                    cnt = (j - 1) * 2 + i
                     Dim clsERI_TC As New clsEREngineReportItem(Me.EngineName, "TC", j, Me.EngineCylinderCountType, Me.ConnectionString, Me.VesselsConnectionString, Vessel.VesselStatus.DBLanguage, i)
                     Call Me.Turbochargers.Add(cnt, clsERI_TC)
                 Next
@@ -698,18 +701,18 @@ Public Class clsEREngineReportEngine
         End If
 
         cnt = 0
-        If Me.NumberAirCoolers < Me.AirCoolers.Count Then
-            For j As Integer = Me.AirCoolers.Count To Me.NumberAirCoolers + 1 Step -1
+        If Me.NumberAirCoolers * 2 < Me.AirCoolers.Count Then
+            For j As Integer = Me.AirCoolers.Count \ 2 To Me.NumberAirCoolers + 1 Step -1
                 For i As Integer = 2 To 1 Step -1
-                    cnt = Me.AirCoolers.Count + i
+                    cnt = (j - 1) * 2 + i
                     Call Me.AirCoolers.Remove(cnt)
                 Next
             Next
         End If
-        If Me.NumberAirCoolers > Me.AirCoolers.Count Then
-            For j As Integer = Me.AirCoolers.Count + 1 To Me.NumberAirCoolers
+        If Me.NumberAirCoolers * 2 > Me.AirCoolers.Count Then
+            For j As Integer = Me.AirCoolers.Count \ 2 + 1 To Me.NumberAirCoolers
                 For i As Integer = 1 To 2
-                    cnt = Me.AirCoolers.Count + 1 + i
+                    cnt = (j - 1) * 2 + i
                     Dim clsERI_AC As New clsEREngineReportItem(Me.EngineName, "AC", j, Me.EngineCylinderCountType, Me.ConnectionString, Me.VesselsConnectionString, Vessel.VesselStatus.DBLanguage, i)
                     Call Me.AirCoolers.Add(cnt, clsERI_AC)
                 Next
