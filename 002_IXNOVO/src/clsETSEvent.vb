@@ -369,7 +369,7 @@ Public Class clsETSEvent
     ''' lookup show a dialog with the same title.
     ''' </summary>
     Public Sub GetPortsLastNextData()
-        If Vessel.VesselsConnectionString <> "" Then
+        If Vessel.VesselsConnectionString <> "" AndAlso _PortCodeLast <> "" Then
             Dim tmpConnectionstring = Vessel.VesselsConnectionString
 
             Dim nVesselsConnection As New SqlConnection(tmpConnectionstring)
