@@ -466,7 +466,7 @@ Public Class clsETSReport
     ''' <summary>
     ''' This finds the prefix of the first port entry after the given event, searching its own
     ''' report and later ones in ascending date order. It returns "" when there is no connection
-    ''' string, no match, or any exception.
+    ''' string, no match, or a failed query, which shows a dialog.
     ''' </summary>
     Private Function funGetNextPortCode(ByRef nETSEvents As clsETSEventList, ByVal nPosition As Integer) As String
         Dim aReturnValue As String = ""
@@ -498,13 +498,15 @@ Public Class clsETSReport
                 aSQLConnectionDB.Close()
             Catch ex As Exception
                 aSQLConnectionDB.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsETSReport_funGetNextPortCode", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
         Return aReturnValue
     End Function
     ''' <summary>
     ''' This finds the prefix of the nearest port entry before the given event, searching newest
-    ''' first. It returns "" when there is no connection string, no match, or any exception.
+    ''' first. It returns "" when there is no connection string, no match, or a failed query,
+    ''' which shows a dialog.
     ''' </summary>
     Private Function funGetLastPortCode(ByRef nETSEvents As clsETSEventList, ByVal nPosition As Integer) As String
         Dim aReturnValue As String = ""
@@ -535,6 +537,7 @@ Public Class clsETSReport
                 aSQLConnectionDB.Close()
             Catch ex As Exception
                 aSQLConnectionDB.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsETSReport_funGetLastPortCode", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
         Return aReturnValue
