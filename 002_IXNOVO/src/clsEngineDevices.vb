@@ -73,6 +73,8 @@ Public Class clsEngineDevices : Implements IDisposable
                 ' Errors are shown to the user, not rethrown, so the caller gets an object with
                 ' default or partly loaded values.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                connDatabase.Close()
             End Try
         End If
 
@@ -117,6 +119,8 @@ Public Class clsEngineDevices : Implements IDisposable
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                connDatabase.Close()
             End Try
         End If
     End Sub
@@ -179,6 +183,8 @@ Public Class clsEngineDevices : Implements IDisposable
                 ' After a caught exception the function reaches its end and returns the Integer
                 ' default 0, the same value as "no rows affected".
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                connDatabase.Close()
             End Try
         Else
             ' ************** [ Connectionstring Error ]  ***************
