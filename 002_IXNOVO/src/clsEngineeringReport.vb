@@ -203,8 +203,8 @@ Public Class clsEngineeringReport
             End With
         Next intCounter
 
-        ' Fuel index and slip fall back to zero when no ME sea hours were reported.
-        If CDbl(dblTotalHoursSeaME) <> 0.0R Then
+        ' Fuel index and slip fall back to zero when no CPP sea run hours were reported.
+        If CDbl(dblTotalRevolutionHours) <> 0.0R Then
             EngineeringReportResults.FuelIndexSea = dblTotalFuelIndexMulthipleHoursSea / dblTotalRevolutionHours
             EngineeringReportResults.SlipSea = (dblTotalSlipMulthipleHoursSea / dblTotalRevolutionHours)
         Else
@@ -320,6 +320,8 @@ Public Class clsEngineeringReport
                 cn.Close()
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cn.Close()
             End Try
         End If
 
