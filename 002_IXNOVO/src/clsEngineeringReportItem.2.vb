@@ -234,7 +234,7 @@ Partial Public Class clsEngineeringReportItem
                         ' _CPPRunHoursSea or to the weather values.
                         Case "Manouvering"
                             BoolManouvering = True
-                            _TotalDistanceManouvering = DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.Distance
+                            _TotalDistanceManouvering += DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.Distance
                             If DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.ExtraDataCE1 <> 0 Then
                                 _SGRunHours += DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.ExtraDataCE1
                             End If
@@ -326,7 +326,7 @@ Partial Public Class clsEngineeringReportItem
                         ' weather.
                         Case "Anchor"
                             BoolAnchor = True
-                            _TotalDistanceAnchor = DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.Distance
+                            _TotalDistanceAnchor += DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.Distance
                             If DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.ExtraDataCE1 <> 0 Then
                                 _SGRunHours += DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.ExtraDataCE1
                             End If
@@ -416,7 +416,7 @@ Partial Public Class clsEngineeringReportItem
                         ' into _TotalHoursPortME and the per-engine totals only.
                         Case "Port"
                             BoolPort = True
-                            _TotalDistancePort = DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.Distance
+                            _TotalDistancePort += DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.Distance
                             If DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.ExtraDataCE1 <> 0 Then
                                 _SGRunHours += DRConsolidated.DRItems.DRItemsCollection.ElementAt(i).Value.ExtraDataCE1
                             End If
