@@ -317,6 +317,8 @@ Public Class clsExportLogger
                     ' The error is only shown, and the constructor still returns normally, so the
                     ' object keeps whatever fields were set before the failure.
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                Finally
+                    SqlConn.Dispose()
                 End Try
             End If
         Else
@@ -422,6 +424,8 @@ Public Class clsExportLogger
                     SqlConn.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                Finally
+                    SqlConn.Dispose()
                 End Try
             End If
         Else
@@ -487,6 +491,8 @@ Public Class clsExportLogger
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            Finally
+                SqlConn.Dispose()
             End Try
         Else
             Return -4
@@ -533,6 +539,8 @@ Public Class clsExportLogger
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            Finally
+                SqlConn.Dispose()
             End Try
         Else
             Return -4
@@ -569,6 +577,8 @@ Public Class clsExportLogger
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            Finally
+                SqlConn.Dispose()
             End Try
         Else
             Return -4
