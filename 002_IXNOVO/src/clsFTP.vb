@@ -102,13 +102,11 @@ Public Class clsFTP
             Debug.WriteLine("Stan: " & response.StatusDescription)
             Debug.WriteLine("Rozmiar pliku: " & response.ContentLength)
 
-            ' FileMode.Create replaces any existing destination file.
-            Dim destinationFileStream = New FileStream(DestinationPathFile, FileMode.Create)
+            ' FileMode.Create replaces any existing destination file; FileMode.CreateNew fails if it exists.
+            Dim destinationFileStream = New FileStream(DestinationPathFile, If(Owervrite, FileMode.Create, FileMode.CreateNew))
             destinationStream = New BinaryWriter(destinationFileStream)
             Dim responseStream = response.GetResponseStream()
-            reader = New StreamReader(responseStream, Encoding.Unicode, True)
-
-            destinationStream.Write(reader.ReadToEnd())
+            responseStream.CopyTo(destinationStream.BaseStream)
 
             ' Finally runs after this Return as well and repeats these closes.
             If reader IsNot Nothing Then reader.Close()
@@ -145,12 +143,14 @@ Public Class clsFTP
                 ' Opening the request stream starts the transfer; closing it below ends the
                 ' upload.
                 Dim requestStream As Stream = request.GetRequestStream()
-                requestStream.Write(fileContents, 0, fileContents.Length)
-
-                If requestStream IsNot Nothing Then
-                    requestStream.Close()
-                    requestStream.Dispose()
-                End If
+                Try
+                    requestStream.Write(fileContents, 0, fileContents.Length)
+                Finally
+                    If requestStream IsNot Nothing Then
+                        requestStream.Close()
+                        requestStream.Dispose()
+                    End If
+                End Try
                 Return 1
             Catch ex As Exception
                 XtraMessageBox.Show("Cannot upload ! File name or URI address - invalid.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
