@@ -124,6 +124,8 @@ Public Class clsFuel
                     MyConnection.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    MyConnection.Close()
                 End Try
             End If
         Else
@@ -208,6 +210,8 @@ Public Class clsFuel
                     MyConnection.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    MyConnection.Close()
                 End Try
             End If
         Else
@@ -295,6 +299,8 @@ Public Class clsFuel
                     MyConnection.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    MyConnection.Close()
                 End Try
             End If
         Else
@@ -360,6 +366,8 @@ Public Class clsFuel
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                MyConnection.Close()
             End Try
         Else
             Return -4
@@ -413,6 +421,8 @@ Public Class clsFuel
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                MyConnection.Close()
             End Try
         Else
             Return -4
@@ -456,6 +466,8 @@ Public Class clsFuel
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                MyConnection.Close()
             End Try
         Else
             Return -4
