@@ -946,6 +946,8 @@ Public Class clsDocument
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Dispose()
             End Try
         Else
             Return -4           ' CONNECTION STRING is not defined !
@@ -1026,6 +1028,8 @@ Public Class clsDocument
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Dispose()
             End Try
         Else
             Return -4           ' CONNECTION STRING is not defined !
@@ -1109,6 +1113,8 @@ Public Class clsDocument
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Dispose()
             End Try
         Else
             Return -4           ' CONNECTION STRING is not defined !
