@@ -1071,15 +1071,14 @@ Public Class clsDocument
 
                     sqlCmd = New SqlCommand(sqlSTR, sqlConn)
 
-                    ' The flag is set on the object before the update runs, so it stays True in
-                    ' memory even if the update fails.
-                    Me._IsDeleted = True
-
+                    ' The parameter carries True, and the object is marked only once the update
+                    ' has run.
                     sqlCmd.Parameters.AddWithValue("@ItemStamp", Me._ItemStamp)
-                    sqlCmd.Parameters.AddWithValue("@IsDeleted", Me._IsDeleted)
+                    sqlCmd.Parameters.AddWithValue("@IsDeleted", True)
 
 
                     RowEffected = sqlCmd.ExecuteNonQuery()
+                    Me._IsDeleted = True
                     sqlConn.Close()
 
                     '---------------------------------------------------------------------------------
