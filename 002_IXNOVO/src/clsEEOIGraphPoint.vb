@@ -595,8 +595,8 @@ Public Class clsEEOIGraphPoint
                             End If
                             If sqlReader("DateEnd") IsNot DBNull.Value Then
                                 ' Staying in the same port moves the next leg's start on by one
-                                ' minute.
-                                If Port = NextPort Then
+                                ' minute, unless this report ends at the window end.
+                                If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
                                     PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
                                 Else
                                     PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
@@ -836,8 +836,9 @@ Public Class clsEEOIGraphPoint
                             End If
                             If sqlReader("DateEnd") IsNot DBNull.Value Then
                                 ' When the port is the same as the next port, the following leg
-                                ' starts one minute later.
-                                If Port = NextPort Then
+                                ' starts one minute later, unless this report ends at the window
+                                ' end.
+                                If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
                                     PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
                                 Else
                                     PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
@@ -1080,8 +1081,9 @@ Public Class clsEEOIGraphPoint
                             End If
                             If sqlReader("DateEnd") IsNot DBNull.Value Then
                                 ' When the port is the same as the next port, the following leg
-                                ' starts one minute later.
-                                If Port = NextPort Then
+                                ' starts one minute later, unless this report ends at the window
+                                ' end.
+                                If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
                                     PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
                                 Else
                                     PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
@@ -1315,8 +1317,9 @@ Public Class clsEEOIGraphPoint
                             End If
                             If sqlReader("DateEnd") IsNot DBNull.Value Then
                                 ' When the port is the same as the next port, the following leg
-                                ' starts one minute later.
-                                If Port = NextPort Then
+                                ' starts one minute later, unless this report ends at the window
+                                ' end.
+                                If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
                                     PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
                                 Else
                                     PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
@@ -1543,8 +1546,8 @@ Public Class clsEEOIGraphPoint
                         End If
                         If sqlReader("DateEnd") IsNot DBNull.Value Then
                             ' When the port is the same as the next port, the following leg starts
-                            ' one minute later.
-                            If Port = NextPort Then
+                            ' one minute later, unless this report ends at the window end.
+                            If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
                                 PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
                             Else
                                 PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
@@ -1766,8 +1769,8 @@ Public Class clsEEOIGraphPoint
                         End If
                         If sqlReader("DateEnd") IsNot DBNull.Value Then
                             ' When the port is the same as the next port, the following leg starts
-                            ' one minute later.
-                            If Port = NextPort Then
+                            ' one minute later, unless this report ends at the window end.
+                            If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
                                 PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
                             Else
                                 PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
@@ -2000,8 +2003,8 @@ Public Class clsEEOIGraphPoint
                         End If
                         If sqlReader("DateEnd") IsNot DBNull.Value Then
                             ' When the port is the same as the next port, the following leg starts
-                            ' one minute later.
-                            If Port = NextPort Then
+                            ' one minute later, unless this report ends at the window end.
+                            If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
                                 PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
                             Else
                                 PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
