@@ -315,11 +315,11 @@ Public Class clsETSEvent
     End Sub
     ''' <summary>
     ''' Refreshes the current port from the database using PortCode only, so PortCode must be set
-    ''' first. If no row matches, PortName, PortCode and IsEUPort keep their previous values. Errors
-    ''' show a dialog instead of being raised.
+    ''' first. If PortCode is empty or no row matches, PortName, PortCode and IsEUPort keep their
+    ''' previous values. Errors show a dialog instead of being raised.
     ''' </summary>
     Public Sub GetPortData()
-        If Vessel.VesselsConnectionString <> "" Then
+        If Vessel.VesselsConnectionString <> "" AndAlso _PortCode <> "" Then
             Dim tmpConnectionstring = Vessel.VesselsConnectionString
 
             Dim nVesselsConnection As New SqlConnection(tmpConnectionstring)
@@ -365,8 +365,8 @@ Public Class clsETSEvent
     End Sub
     ''' <summary>
     ''' Looks up the previous port, then the next port, by PortCodeLast and PortCodeNext. Set both
-    ''' codes first. Each lookup leaves its fields unchanged when no row matches. Errors in either
-    ''' lookup show a dialog with the same title.
+    ''' codes first. A lookup whose code is empty is skipped, and each lookup leaves its fields
+    ''' unchanged when no row matches. Errors in either lookup show a dialog with the same title.
     ''' </summary>
     Public Sub GetPortsLastNextData()
         If Vessel.VesselsConnectionString <> "" AndAlso _PortCodeLast <> "" Then
@@ -415,7 +415,7 @@ Public Class clsETSEvent
 
         ' The next-port lookup uses its own connection and runs even if the previous-port lookup
         ' failed. A single call can therefore show two dialogs.
-        If Vessel.VesselsConnectionString <> "" Then
+        If Vessel.VesselsConnectionString <> "" AndAlso _PortCodeNext <> "" Then
             Dim tmpConnectionstring = Vessel.VesselsConnectionString
 
             Dim nVesselsConnection As New SqlConnection(tmpConnectionstring)
