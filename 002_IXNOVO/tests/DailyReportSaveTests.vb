@@ -1,6 +1,7 @@
 Imports Xunit
 
-''' <summary>Daily reports saved and split as the vessel window and its split dialog save and split them.</summary>
+''' <summary>Daily reports saved and split as the vessel window and its split dialog save and split them, and read as the
+''' engineering report reads them.</summary>
 <Collection("System")>
 Public Class DailyReportSaveTests
     Private ReadOnly Db As TestDatabases
@@ -57,6 +58,23 @@ Public Class DailyReportSaveTests
             report.DRHeader.UpdateDelete()
             report.DRHeader.LoadByNumber(header.Number & "B", Db.Vessel.DatabaseConnectionString)
             report.DRHeader.UpdateDelete()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EngineeringReportAddsTheDistancesOfEveryManoeuvringElement()
+        ' A report with two manoeuvring elements, of 10 and 15 miles.
+        Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString)
+        Assert.Equal(1, header.UpdateNew())
+        Try
+            Assert.Equal(1, New clsDRItem(header, "Manouvering") With {.HourBegin = "06:00", .HourEnd = "07:00", .Distance = 10}.UpdateNew())
+            Assert.Equal(1, New clsDRItem(header, "Manouvering") With {.HourBegin = "07:00", .HourEnd = "08:00", .Distance = 15}.UpdateNew())
+
+            ' As the engineering report reads each report of its range.
+            Dim row As New clsEngineeringReportItem(header.ItemStamp, Db.Vessel.VesselPrefix, Db.Vessel.VesselStatus.IsTimetableVessel, Db.Vessel.DatabaseConnectionString)
+            Assert.Equal(25.0, row.TotalDistanceManouvering)
+        Finally
+            header.UpdateDelete()
         End Try
     End Sub
 End Class
