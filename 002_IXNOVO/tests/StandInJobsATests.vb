@@ -11,8 +11,8 @@ Imports Xunit
 ''' editors' settings are initialised (the port dialog, the automation and megatest reports), the trends dialog's check
 ''' list, the documents manager's grid on a data set's table, the transactions log's operation icons, the parts
 ''' list printout, a part clicked in the components manager and taken out of stock, a new part's number beside
-''' its spin button, a part's label printed from the location clicked on the paper layout, and the engine report's
-''' figures and bars. Each window is opened as its menu opens it.
+''' its spin button, a part's label printed from the location clicked on the paper layout, the engine report's
+''' figures and bars, and an engine's items after its counts are edited. Each window is opened as its menu opens it.
 ''' </summary>
 <Collection("System")>
 Public Class StandInJobsATests
@@ -201,6 +201,29 @@ Public Class StandInJobsATests
             Dim firstBar As Control = pads(0).Controls.Find("pbarPercentGone", True).Single()
             Assert.True(pads(0).Left + firstBar.Right <= pads(1).Left, $"bar ends at {pads(0).Left + firstBar.Right}, next pad at {pads(1).Left}")
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub EngineReportEditedEngineGetsItsItems()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim configured As New clsEREngineReport(0, 1, cs, vcs, Db.Vessel)
+        With configured.MEngines("ME1")
+            .EngineType = "In-line slow revolution" : .EngineCylinderCountType = "1,2,3,4,5,6..." : .NumberTurbochargers = 3
+            .GenerateStructure(Db.Vessel)
+        End With
+        Assert.Equal(1, configured.Update())
+        ' Edited as the configurator edits it: the flywheel bearing turned on, three turbochargers lowered to one and the
+        ' air coolers raised from none to two, then verified and saved.
+        Dim edited As New clsEREngineReport(cs, vcs, Db.Vessel)
+        With edited.MEngines("ME1")
+            .IsFlyWheelBearing = True : .NumberTurbochargers = 1 : .NumberAirCoolers = 2
+        End With
+        edited.VerifyStructure(Db.Vessel)
+        Assert.Equal(1, edited.Update())
+        Dim saved As clsEREngineReportEngine = New clsEREngineReport(cs, vcs, Db.Vessel).MEngines("ME1")
+        Assert.Equal("ME1FB01", saved.FlyWheelBearing?.ItemCode)
+        Assert.Equal({"ME1TC01PJ01", "ME1TC01PJ02"}, saved.Turbochargers.Values.Select(Function(i) i.ItemCode))
+        Assert.Equal({"ME1AC01PJ01", "ME1AC01PJ02", "ME1AC02PJ01", "ME1AC02PJ02"}, saved.AirCoolers.Values.Select(Function(i) i.ItemCode))
     End Sub
 
     ''' <summary>A component under the subgroup 211 and a part of it with three in stock, numbered as the manager numbers them.</summary>
