@@ -1197,7 +1197,7 @@ Public Class clsECODataColection
 
                                                 tempAlternativeConsumptionValues = TableMatrix.ElementAt(t).AlternativeSesonalConsumption.Split(GetChar(";", 1))
 
-                                                If tempAlternativeConsumptionValues.GetLength(0) <> 0 Then
+                                                If tempAlternativeConsumptionValues.GetLength(0) > (tempDate2.Date.Month - 1) \ 3 Then
 
                                                     Select Case tempDate2.Date.Month
 
@@ -1270,7 +1270,7 @@ Public Class clsECODataColection
 
                                                 tempAlternativeConsumptionValues = TableMatrix.ElementAt(t).AlternativeSesonalConsumption.Split(GetChar(";", 1))
 
-                                                If tempAlternativeConsumptionValues.GetLength(0) <> 0 Then
+                                                If tempAlternativeConsumptionValues.GetLength(0) > (tempDate2.Date.Month - 1) \ 3 Then
 
                                                     Select Case tempDate2.Date.Month
                                                         Case 1, 2, 3
@@ -1463,7 +1463,7 @@ Public Class clsECODataColection
 
                                 tempAlternativeConsumptionValues = TableMatrix.ElementAt(t).AlternativeSesonalConsumption.Split(GetChar(";", 1))
 
-                                If tempAlternativeConsumptionValues.GetLength(0) <> 0 Then
+                                If tempAlternativeConsumptionValues.GetLength(0) > (tempDate2.Date.Month - 1) \ 3 Then
 
                                     Select Case tempDate2.Date.Month
 
@@ -1574,7 +1574,7 @@ Public Class clsECODataColection
 
                                 tempAlternativeConsumptionValues = TableMatrix.ElementAt(t).AlternativeSesonalConsumption.Split(GetChar(";", 1))
 
-                                If tempAlternativeConsumptionValues.GetLength(0) <> 0 Then
+                                If tempAlternativeConsumptionValues.GetLength(0) > (tempDate2.Date.Month - 1) \ 3 Then
 
                                     Select Case tempDate2.Date.Month
 
