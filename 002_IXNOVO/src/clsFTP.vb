@@ -87,7 +87,6 @@ Public Class clsFTP
     ' Download file from FTP server
     Public Function DownloadFile(RequestPathFileURI As String, DestinationPathFile As String, Owervrite As Boolean) As Integer
         Dim response As FtpWebResponse = Nothing
-        Dim reader As StreamReader = Nothing
         Dim destinationStream As BinaryWriter = Nothing
         ' ValidateUri already shows its own message, so callers need no message for -1.
         Dim uri As Uri = ValidateUri(RequestPathFileURI)
@@ -109,7 +108,6 @@ Public Class clsFTP
             responseStream.CopyTo(destinationStream.BaseStream)
 
             ' Finally runs after this Return as well and repeats these closes.
-            If reader IsNot Nothing Then reader.Close()
             If response IsNot Nothing Then response.Close()
             If destinationStream IsNot Nothing Then destinationStream.Close()
 
@@ -119,7 +117,6 @@ Public Class clsFTP
             XtraMessageBox.Show("Cannot download ! File name or URI address - invalid.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Return 0
         Finally
-            If reader IsNot Nothing Then reader.Close()
             If response IsNot Nothing Then response.Close()
             If destinationStream IsNot Nothing Then destinationStream.Close()
         End Try
