@@ -160,8 +160,8 @@ Partial Public Class clsFuelGraphPoint
                     ' StandardTime is set, it then drops the numbers whose sea hours fail against
                     ' StandardTime and StandardTimePercent. Only the numbers left feed the fuel
                     ' totals, distance and weather.
+                    Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                     Try
-                        Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                         ' A header is picked by DateDRBegin alone. Its fuel operations are still
                         ' cut separately by the fuel query's own OperationDate window.
                         Dim strSQLFuelGraphPointRoundtrip As String = "SELECT Number, Distance " &
@@ -195,6 +195,7 @@ Partial Public Class clsFuelGraphPoint
                     Catch ex As Exception
                         ' After a failure the list holds whatever was read before the error, and
                         ' the steps below still run on it.
+                        cnFuelGraphPointRoundtrip.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -213,10 +214,10 @@ Partial Public Class clsFuelGraphPoint
                             Dim sldRoundtripsIncorrectHours As New SortedList(Of String, String)
                             'Use roundtrips total for add the time
                             For intRoundtripTotalIndex As Integer = 0 To sldSortedRoundtripsTotal.Count - 1
+                                ' A separate connection is opened and closed for each
+                                ' roundtrip.
+                                Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                 Try
-                                    ' A separate connection is opened and closed for each
-                                    ' roundtrip.
-                                    Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                     Dim strSQLSeaHours As String = "SELECT OwnerNumber, HourBegin, HourEnd " &
                                         "FROM DRItems " &
                                         "WHERE OwnerNumber=@DailyReport " &
@@ -251,6 +252,7 @@ Partial Public Class clsFuelGraphPoint
                                 Catch ex As Exception
                                     ' If this report's query fails, the report is not marked as
                                     ' failing and stays among the standard roundtrips.
+                                    cnSeaHours.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -304,6 +306,7 @@ Partial Public Class clsFuelGraphPoint
                         cnFuelGraphPoint.Close()
 
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
