@@ -54,6 +54,7 @@ Public Class clsFuels
                 MyReader.Close()
                 MyConnection.Close()
             Catch ex As Exception
+                MyConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
