@@ -280,9 +280,11 @@ Public Class clsFuelsGraphReport
                     End If
                     readerOwnerVoyageNumber.Close()
                 Catch ex As Exception
-                    ' The error is shown and construction continues. The dates keep whatever they
-                    ' held when the exception occurred.
+                    ' The error is shown and passed on to the caller, so no series is built on a
+                    ' half-read range.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    connection.Close()
+                    Throw
                 End Try
             Case "Charterer voyage numbers"
                 Try
