@@ -44,6 +44,8 @@ Public Class clsGTranslator
             ' rather than the string.
             translate = "To many translations"
             IsTranslated = False
+        Finally
+            client.Dispose()
         End Try
         Return translate
     End Function
@@ -57,6 +59,7 @@ Public Class clsGTranslator
             Dim finalresult As String = ""
             Dim index = 0
             Dim indexstring As String = ""
+            IsTranslated = False
             ' Past the last sentence SelectToken gives Nothing, so the next call throws and ends
             ' the loop; at most 1001 sentences are read.
             Do
@@ -73,6 +76,8 @@ Public Class clsGTranslator
         Catch ex As Exception
             translate = "To many translations"
             IsTranslated = False
+        Finally
+            client.Dispose()
         End Try
         Return translate
     End Function
