@@ -165,6 +165,7 @@ Public Class clsHydrostatic
                     SqlDataReader1.Close()
                     SqlConnection1.Close()
                 Catch ex As Exception
+                    SqlConnection1.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "clsHydrostatic", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -219,6 +220,7 @@ Public Class clsHydrostatic
                     Return rowsAffected
                 End If
             Catch ex As Exception
+                SqlConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsHydrostatic", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -266,6 +268,7 @@ Public Class clsHydrostatic
                     Return -2
                 End If
             Catch ex As Exception
+                SqlConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsHydrostatic", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -305,6 +308,7 @@ Public Class clsHydrostatic
                     Return -3
                 End If
             Catch ex As Exception
+                SqlConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsHydrostatic", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
