@@ -64,7 +64,7 @@ Public Class clsHydrostaticList
     ''' Linear interpolation of V between the last row with draft at or below nDraft and the first
     ''' row above it. Example: rows at draft 2.0 with V 100 and 3.0 with V 160 give 100 + 60 * 0.5 /
     ''' 1.0 = 130 at draft 2.5. Below the first row, HMin and vMin stay 0, so the line runs from
-    ''' draft 0 and V 0.
+    ''' draft 0 and V 0. Above the last row, the line through the last two rows goes on.
     ''' </summary>
     Public Function GetV(nDraft As Single) As Single
         Dim vMax As Single
@@ -84,6 +84,12 @@ Public Class clsHydrostaticList
                         Exit For
                     End If
                 Next
+                If HMax = 0 AndAlso Me.Count > 1 Then
+                    vMin = Me(Me.Count - 2).V
+                    HMin = Me(Me.Count - 2).Draft
+                    vMax = Me(Me.Count - 1).V
+                    HMax = Me(Me.Count - 1).Draft
+                End If
 
                 If HMin <> HMax Then
                     Return vMin + (((vMax - vMin) * (nDraft - HMin)) / (HMax - HMin))
