@@ -29,6 +29,7 @@ Public Class clsInfoPanelEvent
         RegistryCheck()
         Dim RegKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ConnectionStrings")
         _ConnectionString = funUnCode(CStr(RegKey.GetValue("CS_VESSELSDB", "")))
+        RegKey.Close()
     End Sub
 
     Public Sub New()
@@ -649,14 +650,20 @@ Public Class clsInfoPanelEvent
 
     Public Sub MarkAsReaded(UserFirstName As String, UserLastName As String, UserSignature As String)
         ' Nothing is appended or saved when IsReaded already returns True for this first and last
-        ' name.
-        If IsReaded(UserFirstName, UserLastName) = False Then
+        ' name, or when the signature is already one of the ReadedBy entries.
+        If IsReaded(UserFirstName, UserLastName) = False AndAlso Array.IndexOf((_ReadedBy & "").Split("+"c), UserSignature) < 0 Then
             ' Each mark appends "+" and then the signature, so the first mark leaves a leading
             ' separator. For example, "" becomes "+S1", and a second user turns it into "+S1+S2".
             ' UpdateEdit then writes every column from this object, not just ReadedBy.
+            Dim oldReadedBy As String = _ReadedBy
             _ReadedBy = _ReadedBy & "+" & UserSignature
+            If UpdateEdit() > 0 Then
+                _IsReadedByMe = True
+            Else
+                _ReadedBy = oldReadedBy
+            End If
+        Else
             _IsReadedByMe = True
-            UpdateEdit()
         End If
     End Sub
 
