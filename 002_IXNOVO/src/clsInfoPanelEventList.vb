@@ -713,7 +713,7 @@ Public Class clsInfoPanelEventList
             ' Matching is by ItemStamp. Returns 1 when a match is found and 0 otherwise, and
             ' HashCode is rebuilt either way.
             If InfoPanelEvent.ItemStamp = Me(i).ItemStamp Then
-                Me.Remove(InfoPanelEvent)
+                Me.RemoveAt(i)
                 relInt = 1
                 Exit For
             End If
