@@ -183,6 +183,7 @@ Public Class clsLevelAccessDetails
         Dim OpenRegKey As Microsoft.Win32.RegistryKey = RegData.OpenSubKey("Software\ZALVINIA\ConnectionStrings")
         ' An absent value name gives "" as the default, and that is what is passed to funUnCode.
         _ConnectionString = funUnCode(OpenRegKey.GetValue("CS_VESSELSDB", ""))
+        OpenRegKey.Close()
     End Sub
 
     ''' <summary>
@@ -335,6 +336,8 @@ Public Class clsLevelAccessDetails
                     ' On failure the object is still constructed, keeping any fields already set
                     ' before the exception.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    CONN.Close()
                 End Try
             End If
         Else
@@ -481,6 +484,8 @@ Public Class clsLevelAccessDetails
                     CONN.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    CONN.Close()
                 End Try
             End If
         Else
@@ -563,6 +568,8 @@ Public Class clsLevelAccessDetails
                 ' Integer default. Callers therefore see 0 for an error, n for rows changed, or -1
                 ' or -4.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                CONN.Close()
             End Try
         Else
             Return -4   'connection string is empty
@@ -621,6 +628,8 @@ Public Class clsLevelAccessDetails
                 ' After a caught exception the function returns 0, the Integer default, as
                 ' distinct from -2 and -4.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                CONN.Close()
             End Try
         Else
             Return -4   'connection string is empty
@@ -666,6 +675,8 @@ Public Class clsLevelAccessDetails
                 ' After a caught exception the function returns 0, the Integer default, as
                 ' distinct from -3 and -4.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                CONN.Close()
             End Try
         Else
             Return -4   'connection string is empty
