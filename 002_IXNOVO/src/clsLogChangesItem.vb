@@ -219,6 +219,7 @@ Public Class clsLogChangesItem
                     VesselReader.Close()
                     VesselSQLConnection.Close()
                 Catch ex As Exception
+                    VesselSQLConnection.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return
                 End Try
@@ -319,6 +320,16 @@ Public Class clsLogChangesItem
                     VesselReader.Close()
                     VesselSQLConnection.Close()
                 Catch ex As Exception
+                    VesselSQLConnection.Close()
+                    _ElementItemStamp = ""
+                    _ElementNumber = ""
+                    _ElementDescription = ""
+                    _LogDateTime = Date.Now
+                    _LogUserName = ""
+                    _LogUserPosition = ""
+                    _FromValue = ""
+                    _ToValue = ""
+                    _LogPicture = "0"
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return
                 End Try
@@ -401,6 +412,7 @@ Public Class clsLogChangesItem
                 ' entry is made.
                 Return -1
             Catch ex As Exception
+                VesselSQLConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return 0
             End Try
@@ -464,6 +476,7 @@ Public Class clsLogChangesItem
                 ' entry is made.
                 Return -2
             Catch ex As Exception
+                VesselSQLConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return 0
             End Try
