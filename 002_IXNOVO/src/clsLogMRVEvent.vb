@@ -223,9 +223,10 @@ Public Class clsLogMRVEvent
     ''' <summary>
     ''' Fills every field of the record from LogDRIEvents, EngineeringReportDetailItemList and the
     ''' daily reports in the database. Each problem is appended to ErrorsList as one line ending in
-    ''' Chr(10), and processing carries on. Anchoring, distance, consumptions, ROB and survey totals
+    ''' Chr(10), and processing carries on. Anchoring, distance, consumptions and survey totals
     ''' are added onto the current field values, so running this twice on one instance counts them
-    ''' twice. The copy constructor keeps its source's ROB, which this method then adds to.
+    ''' twice. ROB is recomputed from the daily reports, replacing any value kept by the copy
+    ''' constructor.
     ''' </summary>
     Public Sub GenerateLogData(ByVal MassReportedType As String)
 
@@ -411,6 +412,7 @@ Public Class clsLogMRVEvent
         ' and a missing entry counts as 0. Otherwise the last earlier port report supplies the
         ' number.
         If LogDRIEvents.ElementAt(LogDRIEvents.Count - 1).EventDNV = "Departure" Then
+            Passengers = 0
             Try
                 Passengers += DRItemEnd.CargoLoadingOperation.CargosOperations("Passengers").Quantity
             Catch ex As Exception
@@ -485,6 +487,10 @@ Public Class clsLogMRVEvent
         Dim nDateTimeBegin As Date = DRItemBegin.DateBegin.AddHours(DRItemBegin.HourBegin.Substring(0, 2)).AddMinutes(DRItemBegin.HourBegin.Substring(3, 2))
         Dim nDateTimeEnd As Date = DRItemEnd.DateEnd.AddHours(DRItemEnd.HourEnd.Substring(0, 2)).AddMinutes(DRItemEnd.HourEnd.Substring(3, 2))
         Dim DRFuelsTotals As New clsDRFuelsTotals(nDateTimeBegin, nDateTimeEnd, Vessel.DatabaseConnectionString)
+
+        HFOROB = 0
+        LFOROB = 0
+        MGOROB = 0
 
         For i = 0 To DRFuelsTotals.FuelsReports.Count - 1
             Dim kvp As KeyValuePair(Of String, clsDRFuelTotal)
@@ -690,6 +696,8 @@ Public Class clsLogMRVEvent
                 ' values found so far.
                 XtraMessageBox.Show(ex.Message.ToString, "clsLogMRVEvent GetLastPortPassengersOnBoard",
                         MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Close()
             End Try
             ' Runs even when no port was found or the query failed, and then loads the report with
             ' an empty stamp. Failures reading either quantity are ignored, so a missing entry
@@ -756,6 +764,8 @@ Public Class clsLogMRVEvent
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "clsLogMRVEvent GetLastPortCargoOnBoard",
                         MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Close()
             End Try
         End If
         Return _CargoMt
@@ -808,6 +818,8 @@ Public Class clsLogMRVEvent
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "clsLogMRVEvent GetLastPortDWTCarried",
                         MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Close()
             End Try
         End If
         Return _DWT
@@ -863,6 +875,8 @@ Public Class clsLogMRVEvent
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "clsLogMRVEvent GetLastPortCode",
                         MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Close()
             End Try
         End If
         Return _PortDRItemStamp
@@ -916,6 +930,8 @@ Public Class clsLogMRVEvent
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "clsLogMRVEvent GetNextPortCode",
                         MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConn.Close()
             End Try
         End If
         Return _PortDRItemStamp
