@@ -301,6 +301,7 @@ Implements IDisposable
                     EventTypeLast = .EventType
                     EventDNVLast = .EventDNV
                     DRNumberLast = .DRNumber
+                    RemarksLast = .Remarks
                     .EventCount = EventCount
                 End If
 
@@ -326,7 +327,7 @@ Implements IDisposable
             ElseIf EventCountInLoop = LogDRIEvents.Item(n).EventCount Then
                 LogMRVEvent.LogDRIEvents.Add(LogDRIEvents(n))
                 LogMRVEvent.EngineeringReportDetailItemList.Add(EngineeringReport.EngineeringReportDetailItems(n))
-                If n = LogDRIEvents.Count - 2 Then
+                If n = nEngineeringReportDetailItemsCount - 1 Then
                     ' EventsListCount is the index the event receives in LogMRVEventList.
                     LogMRVEvent.EventsListCount = LogMRVEventList.Count
                     LogMRVEventList.Add(LogMRVEvent)
@@ -695,17 +696,17 @@ Implements IDisposable
 
         ' Rebuilds the list, inserting a Beginofoffhire marker after the last commercial event
         ' before a noncommercial one, and an Endofoffhire marker after the last noncommercial
-        ' event before a commercial one. Events with any other remarks are dropped. Copying stops
-        ' before the last two events. The counter cap bounds the loop.
+        ' event before a commercial one. Events with any other remarks are dropped. The last event
+        ' gets no marker after it. The counter cap bounds the loop.
         Do
-            If ux = 0 Then
+            If ux = 0 AndAlso LogMRVEventList.Count > 0 Then
                 LogOfChanges.Add(LogMRVEventList.Item(ux))
-            ElseIf ux >= LogMRVEventList.Count - 2 Then
+            ElseIf ux >= LogMRVEventList.Count Then
                 Exit Do
             Else
                 Select Case LogMRVEventList.Item(ux).Remarks
                     Case "Commercial voyage"
-                        If LogMRVEventList.Item(ux + 1).Remarks = "Noncommercial voyage" Then
+                        If ux < LogMRVEventList.Count - 1 AndAlso LogMRVEventList.Item(ux + 1).Remarks = "Noncommercial voyage" Then
                             Dim LogMRVEventBeginOfOffHire As clsLogMRVEvent = New clsLogMRVEvent(LogMRVEventList.Item(ux), "Beginofoffhire")
                             LogMRVEventBeginOfOffHire.EventTitle = "Beginofoffhire"
                             LogMRVEventBeginOfOffHire.GenerateLogEntry()
@@ -715,7 +716,7 @@ Implements IDisposable
                             LogOfChanges.Add(LogMRVEventList.Item(ux))
                         End If
                     Case "Noncommercial voyage"
-                        If LogMRVEventList.Item(ux + 1).Remarks = "Commercial voyage" Then
+                        If ux < LogMRVEventList.Count - 1 AndAlso LogMRVEventList.Item(ux + 1).Remarks = "Commercial voyage" Then
                             Dim LogMRVEventBeginOfOffHire As clsLogMRVEvent = New clsLogMRVEvent(LogMRVEventList.Item(ux), "Endofoffhire")
                             LogMRVEventBeginOfOffHire.EventTitle = "Endofoffhire"
                             LogMRVEventBeginOfOffHire.GenerateLogEntry()
@@ -804,6 +805,11 @@ Implements IDisposable
 
         DeltaLatitude = LatitudeB - LatitudeA
         DeltaLongitude = LongitudeB - LongitudeA
+        If DeltaLongitude > 10800 Then
+            DeltaLongitude -= 21600
+        ElseIf DeltaLongitude < -10800 Then
+            DeltaLongitude += 21600
+        End If
 
         ' Meridional parts of latitude A in minutes of arc. The log term is the spherical Mercator
         ' value and the sine terms correct for the earth's flattening. Despite its name, dphi is
@@ -822,13 +828,13 @@ Implements IDisposable
             q = Math.PI / 2
         End If
 
-        ' Mercator sailing: distance = |dLat / cos(course)|. The cosine is used as a Boolean, so
-        ' any nonzero value counts as True. Example: 10°00'N to 11°00'N on one meridian gives dLat
+        ' Mercator sailing: distance = |dLat / cos(course)|. On one parallel the distance is the
+        ' departure, dLong times cos(latitude). Example: 10°00'N to 11°00'N on one meridian gives dLat
         ' 60, course 0 and 60 NM.
-        If Math.Cos(q) Then
+        If dep <> 0 Then
             Distance = Math.Abs(DeltaLatitude / Math.Cos(q))
         Else
-            Distance = dep
+            Distance = Math.Abs(DeltaLongitude * Math.Cos(LatitudeA / 60 * Math.PI / 180))
         End If
 
         Return Distance
