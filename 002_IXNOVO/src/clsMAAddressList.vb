@@ -145,8 +145,8 @@ Public Class clsMAAddressList : Inherits BindingList(Of clsMAAddress) : Implemen
 
     ''' <summary>
     ''' True only when a row with this stamp exists, deleted rows included, since the query has no
-    ''' IsDeleted filter. An empty connection string or a database error returns False without a
-    ''' message, so a failure reads the same as a new item.
+    ''' IsDeleted filter. An empty connection string returns False. A database error is passed on
+    ''' to the caller.
     ''' </summary>
     Public Function IsItemStamp(ByVal ItemStamp As String, ByVal DatabaseConnectionString As String) As Boolean
         'existing MAAddress: YES/NO?
@@ -176,6 +176,7 @@ Public Class clsMAAddressList : Inherits BindingList(Of clsMAAddress) : Implemen
                 SQLConnection.Close()
             Catch ex As Exception
                 SQLConnection.Close()
+                Throw
             End Try
         End If
         Return YesNo
