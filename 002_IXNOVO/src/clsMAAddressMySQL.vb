@@ -226,6 +226,8 @@ Public Class clsMAAddressMySQL
                     ' The error is shown and the constructor returns normally. Fields read before
                     ' the failure keep their new values, and the rest stay at their type defaults.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    Conn.Close()
                 End Try
 
             End If
@@ -497,6 +499,8 @@ Public Class clsMAAddressMySQL
                 ' Execution then leaves the function without a Return, which gives the Integer
                 ' default 0. The caller sees the same value as when no row was affected.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Conn.Close()
             End Try
         Else
             Return -4 'No External Connection String Specified!
@@ -581,6 +585,8 @@ Public Class clsMAAddressMySQL
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Conn.Close()
             End Try
         Else
             Return -4
@@ -632,6 +638,8 @@ Public Class clsMAAddressMySQL
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Conn.Close()
             End Try
         Else
             Return -4
@@ -674,6 +682,8 @@ Public Class clsMAAddressMySQL
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Conn.Close()
             End Try
         Else
             Return -4
@@ -723,6 +733,8 @@ Public Class clsMAAddressMySQL
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Conn.Close()
             End Try
         Else
             Return -4
