@@ -295,6 +295,7 @@ Public Class clsMAAdvancedReport
                     SQLread1.Close()
                     SQLcon1.Close()
                 Catch ex As Exception
+                    SQLcon1.Close()
                     ' After an error the fields keep whatever was assigned before the failure, and
                     ' the object may be partly loaded.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReport_New_2", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -391,6 +392,7 @@ Public Class clsMAAdvancedReport
                     SQLread1.Close()
                     SQLcon1.Close()
                 Catch ex As Exception
+                    SQLcon1.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReport_LoadByItemStamp", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -488,6 +490,7 @@ Public Class clsMAAdvancedReport
                     SQLread1.Close()
                     SQLcon1.Close()
                 Catch ex As Exception
+                    SQLcon1.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReport_LoadByName", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -654,6 +657,7 @@ Public Class clsMAAdvancedReport
                 End If
 
             Catch ex As Exception
+                SQLcon.Close()
                 ' After an exception the message is shown and no Return runs, so the function
                 ' gives 0, the Integer default, not one of the negative codes.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReport_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -734,6 +738,7 @@ Public Class clsMAAdvancedReport
                     Return -2
                 End If
             Catch ex As Exception
+                SQLcon1.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReport_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -793,6 +798,7 @@ Public Class clsMAAdvancedReport
                     Return -3
                 End If
             Catch ex As Exception
+                SQLcon1.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReport_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
