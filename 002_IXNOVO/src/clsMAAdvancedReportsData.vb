@@ -315,6 +315,8 @@ Public Class clsMAAdvancedReportsData
                     ' carries on. Fields read before the failing column keep their loaded values
                     ' and the rest keep their earlier values.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReportsData_New_2", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    AddNewConn.Close()
                 End Try
 
             End If
@@ -670,6 +672,8 @@ Public Class clsMAAdvancedReportsData
                 AddNewCommand.Parameters.AddWithValue("@ARD_ControlName", _ControlName)
                 AddNewCommand.Parameters.AddWithValue("@ARD_LogReportItemStamp", _LogReportItemStamp)
 
+                _ItemStamp = ""
+
                 Try
                     AddNewConn.Open()
 
@@ -871,6 +875,8 @@ Public Class clsMAAdvancedReportsData
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReportsData_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                AddNewConn.Close()
             End Try
 
         Else
@@ -952,6 +958,8 @@ Public Class clsMAAdvancedReportsData
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReportsData_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                AddNewConn.Close()
             End Try
 
         Else
@@ -1025,6 +1033,8 @@ Public Class clsMAAdvancedReportsData
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReportsData_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                AddNewConn.Close()
             End Try
 
         Else
