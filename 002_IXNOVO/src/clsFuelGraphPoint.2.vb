@@ -92,8 +92,8 @@ Partial Public Class clsFuelGraphPoint
                 ' fuel and items summed for the survivors.
                 If StandardRoundtripsOnly = True Then
                     'Si considerano solo le Roundtrips Standard
+                    Dim Con As New SqlConnection(_ConnectionString)
                     Try
-                        Dim Con As New SqlConnection(_ConnectionString)
                         ' A roundtrip enters the standard set by its DateDRBegin alone. Its fuel
                         ' operations and items are then checked against the window by their own
                         ' OperationDate and DateEnd. A roundtrip that starts near the end of the
@@ -116,6 +116,7 @@ Partial Public Class clsFuelGraphPoint
                         Rdr1.Close()
                         Con.Close()
                     Catch ex As Exception
+                        Con.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     ' A StandardTime of zero switches the sea-time check off, leaving distance as
@@ -133,8 +134,8 @@ Partial Public Class clsFuelGraphPoint
                                 ' Each roundtrip gets its own connection and query. If that query
                                 ' fails, the message is shown and the roundtrip is never added to
                                 ' SLOutput2, so it stays in the standard set unchecked.
+                                Dim Con2 As New SqlConnection(_ConnectionString)
                                 Try
-                                    Dim Con2 As New SqlConnection(_ConnectionString)
                                     ' Only items of Type 'Sea' count toward a roundtrip's time.
                                     ' The weather hours further down take every item with a
                                     ' non-zero distance, whatever its type.
@@ -159,6 +160,7 @@ Partial Public Class clsFuelGraphPoint
                                     Rdr2.Close()
                                     Con2.Close()
                                 Catch ex As Exception
+                                    Con2.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -325,6 +327,7 @@ Partial Public Class clsFuelGraphPoint
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
+                Conn.Close()
             Case "Daily"
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
@@ -353,8 +356,8 @@ Partial Public Class clsFuelGraphPoint
                 ' time, then sums over the survivors.
                 If StandardRoundtripsOnly = True Then
                     'Si considerano solo le Roundtrips Standard
+                    Dim Con As New SqlConnection(_ConnectionString)
                     Try
-                        Dim Con As New SqlConnection(_ConnectionString)
                         Dim Sql1 As String = "SELECT Number, Distance FROM DRHeaders WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
                         Dim Cmd1 As New SqlCommand(Sql1, Con)
                         Cmd1.Parameters.AddWithValue("@DateInitial", datDateInitial)
@@ -368,14 +371,15 @@ Partial Public Class clsFuelGraphPoint
                         Rdr1.Close()
                         Con.Close()
                     Catch ex As Exception
+                        Con.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     If _StandardTime <> 0 Then
                         If SLOutput.Count <> 0 Then
                             Dim SLOutput2 As New SortedList(Of String, String)
                             For i As Integer = 0 To SLOutput.Count - 1
+                                Dim Con2 As New SqlConnection(_ConnectionString)
                                 Try
-                                    Dim Con2 As New SqlConnection(_ConnectionString)
                                     Dim Sql3 As String = "SELECT OwnerNumber, HourBegin, HourEnd FROM DRItems WHERE OwnerNumber=@DailyReport AND Type='Sea' AND IsDeleted='False'"
                                     Dim Cmd3 As New SqlCommand(Sql3, Con2)
                                     Cmd3.Parameters.AddWithValue("@DailyReport", SLOutput.ElementAt(i).Key)
@@ -393,6 +397,7 @@ Partial Public Class clsFuelGraphPoint
                                     Rdr2.Close()
                                     Con2.Close()
                                 Catch ex As Exception
+                                    Con2.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -518,6 +523,7 @@ Partial Public Class clsFuelGraphPoint
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
+                Conn.Close()
             Case "Monthly"
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
@@ -544,8 +550,8 @@ Partial Public Class clsFuelGraphPoint
                 ' time, then sums over the survivors.
                 If StandardRoundtripsOnly = True Then
                     'Si considerano solo le Roundtrips Standard
+                    Dim Con As New SqlConnection(_ConnectionString)
                     Try
-                        Dim Con As New SqlConnection(_ConnectionString)
                         Dim Sql1 As String = "SELECT Number, Distance FROM DRHeaders WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
                         Dim Cmd1 As New SqlCommand(Sql1, Con)
                         Cmd1.Parameters.AddWithValue("@DateInitial", datDateInitial)
@@ -559,14 +565,15 @@ Partial Public Class clsFuelGraphPoint
                         Rdr1.Close()
                         Con.Close()
                     Catch ex As Exception
+                        Con.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     If _StandardTime <> 0 Then
                         If SLOutput.Count <> 0 Then
                             Dim SLOutput2 As New SortedList(Of String, String)
                             For i As Integer = 0 To SLOutput.Count - 1
+                                Dim Con2 As New SqlConnection(_ConnectionString)
                                 Try
-                                    Dim Con2 As New SqlConnection(_ConnectionString)
                                     Dim Sql3 As String = "SELECT OwnerNumber, HourBegin, HourEnd FROM DRItems WHERE OwnerNumber=@DailyReport AND Type='Sea' AND IsDeleted='False'"
                                     Dim Cmd3 As New SqlCommand(Sql3, Con2)
                                     Cmd3.Parameters.AddWithValue("@DailyReport", SLOutput.ElementAt(i).Key)
@@ -584,6 +591,7 @@ Partial Public Class clsFuelGraphPoint
                                     Rdr2.Close()
                                     Con2.Close()
                                 Catch ex As Exception
+                                    Con2.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -709,6 +717,7 @@ Partial Public Class clsFuelGraphPoint
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
+                Conn.Close()
             Case "Quarterly"
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
@@ -743,8 +752,8 @@ Partial Public Class clsFuelGraphPoint
                 ' time, then sums over the survivors.
                 If StandardRoundtripsOnly = True Then
                     'Si considerano solo le Roundtrips Standard
+                    Dim Con As New SqlConnection(_ConnectionString)
                     Try
-                        Dim Con As New SqlConnection(_ConnectionString)
                         Dim Sql1 As String = "SELECT Number, Distance FROM DRHeaders WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
                         Dim Cmd1 As New SqlCommand(Sql1, Con)
                         Cmd1.Parameters.AddWithValue("@DateInitial", datDateInitial)
@@ -758,14 +767,15 @@ Partial Public Class clsFuelGraphPoint
                         Rdr1.Close()
                         Con.Close()
                     Catch ex As Exception
+                        Con.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     If _StandardTime <> 0 Then
                         If SLOutput.Count <> 0 Then
                             Dim SLOutput2 As New SortedList(Of String, String)
                             For i As Integer = 0 To SLOutput.Count - 1
+                                Dim Con2 As New SqlConnection(_ConnectionString)
                                 Try
-                                    Dim Con2 As New SqlConnection(_ConnectionString)
                                     Dim Sql3 As String = "SELECT OwnerNumber, HourBegin, HourEnd FROM DRItems WHERE OwnerNumber=@DailyReport AND Type='Sea' AND IsDeleted='False'"
                                     Dim Cmd3 As New SqlCommand(Sql3, Con2)
                                     Cmd3.Parameters.AddWithValue("@DailyReport", SLOutput.ElementAt(i).Key)
@@ -783,6 +793,7 @@ Partial Public Class clsFuelGraphPoint
                                     Rdr2.Close()
                                     Con2.Close()
                                 Catch ex As Exception
+                                    Con2.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -908,6 +919,7 @@ Partial Public Class clsFuelGraphPoint
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
+                Conn.Close()
             Case "Yearly"
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
@@ -930,8 +942,8 @@ Partial Public Class clsFuelGraphPoint
                 ' time, then sums over the survivors.
                 If StandardRoundtripsOnly = True Then
                     'Si considerano solo le Roundtrips Standard
+                    Dim Con As New SqlConnection(_ConnectionString)
                     Try
-                        Dim Con As New SqlConnection(_ConnectionString)
                         Dim Sql1 As String = "SELECT Number, Distance FROM DRHeaders WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
                         Dim Cmd1 As New SqlCommand(Sql1, Con)
                         Cmd1.Parameters.AddWithValue("@DateInitial", datDateInitial)
@@ -945,14 +957,15 @@ Partial Public Class clsFuelGraphPoint
                         Rdr1.Close()
                         Con.Close()
                     Catch ex As Exception
+                        Con.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     If _StandardTime <> 0 Then
                         If SLOutput.Count <> 0 Then
                             Dim SLOutput2 As New SortedList(Of String, String)
                             For i As Integer = 0 To SLOutput.Count - 1
+                                Dim Con2 As New SqlConnection(_ConnectionString)
                                 Try
-                                    Dim Con2 As New SqlConnection(_ConnectionString)
                                     Dim Sql3 As String = "SELECT OwnerNumber, HourBegin, HourEnd FROM DRItems WHERE OwnerNumber=@DailyReport AND Type='Sea' AND IsDeleted='False'"
                                     Dim Cmd3 As New SqlCommand(Sql3, Con2)
                                     Cmd3.Parameters.AddWithValue("@DailyReport", SLOutput.ElementAt(i).Key)
@@ -970,6 +983,7 @@ Partial Public Class clsFuelGraphPoint
                                     Rdr2.Close()
                                     Con2.Close()
                                 Catch ex As Exception
+                                    Con2.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -1095,6 +1109,7 @@ Partial Public Class clsFuelGraphPoint
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
+                Conn.Close()
             Case "By owner voyage number"
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
@@ -1123,8 +1138,8 @@ Partial Public Class clsFuelGraphPoint
                 End Select
                 If StandardRoundtripsOnly = True Then
                     'Si considerano solo le Roundtrips Standard
+                    Dim Con As New SqlConnection(_ConnectionString)
                     Try
-                        Dim Con As New SqlConnection(_ConnectionString)
                         Dim Sql1 As String = "SELECT Number, Distance FROM DRHeaders WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
                         Dim Cmd1 As New SqlCommand(Sql1, Con)
                         Cmd1.Parameters.AddWithValue("@DateInitial", datDateInitial)
@@ -1138,14 +1153,15 @@ Partial Public Class clsFuelGraphPoint
                         Rdr1.Close()
                         Con.Close()
                     Catch ex As Exception
+                        Con.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     If _StandardTime <> 0 Then
                         If SLOutput.Count <> 0 Then
                             Dim SLOutput2 As New SortedList(Of String, String)
                             For i As Integer = 0 To SLOutput.Count - 1
+                                Dim Con2 As New SqlConnection(_ConnectionString)
                                 Try
-                                    Dim Con2 As New SqlConnection(_ConnectionString)
                                     Dim Sql3 As String = "SELECT OwnerNumber, HourBegin, HourEnd FROM DRItems WHERE OwnerNumber=@DailyReport AND Type='Sea' AND IsDeleted='False'"
                                     Dim Cmd3 As New SqlCommand(Sql3, Con2)
                                     Cmd3.Parameters.AddWithValue("@DailyReport", SLOutput.ElementAt(i).Key)
@@ -1163,6 +1179,7 @@ Partial Public Class clsFuelGraphPoint
                                     Rdr2.Close()
                                     Con2.Close()
                                 Catch ex As Exception
+                                    Con2.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -1325,6 +1342,7 @@ Partial Public Class clsFuelGraphPoint
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
+                Conn.Close()
             Case "By charterer voyage number"
                 If _ConnectionString = "" Then Exit Select
                 Dim Conn As New SqlConnection(_ConnectionString)
@@ -1349,8 +1367,8 @@ Partial Public Class clsFuelGraphPoint
                 End Select
                 If StandardRoundtripsOnly = True Then
                     'Si considerano solo le Roundtrips Standard
+                    Dim Con As New SqlConnection(_ConnectionString)
                     Try
-                        Dim Con As New SqlConnection(_ConnectionString)
                         Dim Sql1 As String = "SELECT Number, Distance FROM DRHeaders WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
                         Dim Cmd1 As New SqlCommand(Sql1, Con)
                         Cmd1.Parameters.AddWithValue("@DateInitial", datDateInitial)
@@ -1364,14 +1382,15 @@ Partial Public Class clsFuelGraphPoint
                         Rdr1.Close()
                         Con.Close()
                     Catch ex As Exception
+                        Con.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     If _StandardTime <> 0 Then
                         If SLOutput.Count <> 0 Then
                             Dim SLOutput2 As New SortedList(Of String, String)
                             For i As Integer = 0 To SLOutput.Count - 1
+                                Dim Con2 As New SqlConnection(_ConnectionString)
                                 Try
-                                    Dim Con2 As New SqlConnection(_ConnectionString)
                                     Dim Sql3 As String = "SELECT OwnerNumber, HourBegin, HourEnd FROM DRItems WHERE OwnerNumber=@DailyReport AND Type='Sea' AND IsDeleted='False'"
                                     Dim Cmd3 As New SqlCommand(Sql3, Con2)
                                     Cmd3.Parameters.AddWithValue("@DailyReport", SLOutput.ElementAt(i).Key)
@@ -1389,6 +1408,7 @@ Partial Public Class clsFuelGraphPoint
                                     Rdr2.Close()
                                     Con2.Close()
                                 Catch ex As Exception
+                                    Con2.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -1545,6 +1565,7 @@ Partial Public Class clsFuelGraphPoint
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
+                Conn.Close()
             Case "By master"
                 ' This grouping wraps its body in If rather than using Exit Select. With no
                 ' connection string the point stays at zero, as in the other groupings.
@@ -1574,8 +1595,8 @@ Partial Public Class clsFuelGraphPoint
                     ' time, then sums over the survivors.
                     If StandardRoundtripsOnly = True Then
                         'Si considerano solo le Roundtrips Standard
+                        Dim Con As New SqlConnection(_ConnectionString)
                         Try
-                            Dim Con As New SqlConnection(_ConnectionString)
                             Dim Sql1 As String = "SELECT Number, Distance FROM DRHeaders WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
                             Dim Cmd1 As New SqlCommand(Sql1, Con)
                             Cmd1.Parameters.AddWithValue("@DateInitial", datDateInitial)
@@ -1589,14 +1610,15 @@ Partial Public Class clsFuelGraphPoint
                             Rdr1.Close()
                             Con.Close()
                         Catch ex As Exception
+                            Con.Close()
                             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                         If _StandardTime <> 0 Then
                             If SLOutput.Count <> 0 Then
                                 Dim SLOutput2 As New SortedList(Of String, String)
                                 For i As Integer = 0 To SLOutput.Count - 1
+                                    Dim Con2 As New SqlConnection(_ConnectionString)
                                     Try
-                                        Dim Con2 As New SqlConnection(_ConnectionString)
                                         Dim Sql3 As String = "SELECT OwnerNumber, HourBegin, HourEnd FROM DRItems WHERE OwnerNumber=@DailyReport AND Type='Sea' AND IsDeleted='False'"
                                         Dim Cmd3 As New SqlCommand(Sql3, Con2)
                                         Cmd3.Parameters.AddWithValue("@DailyReport", SLOutput.ElementAt(i).Key)
@@ -1614,6 +1636,7 @@ Partial Public Class clsFuelGraphPoint
                                         Rdr2.Close()
                                         Con2.Close()
                                     Catch ex As Exception
+                                        Con2.Close()
                                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                     End Try
                                 Next
@@ -1740,6 +1763,7 @@ Partial Public Class clsFuelGraphPoint
                             End Try
                         End If
                     End If
+                    Conn.Close()
                 End If
         End Select
         ' An empty subrange, which the voyage groupings accept, becomes a single space so the
