@@ -337,6 +337,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelConsumption.Close()
                         cnFuelGraphPoint.Close()
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -531,8 +532,8 @@ Partial Public Class clsFuelGraphPoint
                 If StandardRoundtripsOnly Then
                     ' Same standard-roundtrip selection as the ungrouped case, over this day's
                     ' window.
+                    Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                     Try
-                        Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                         Dim strSQLFuelGraphPointRoundtrip As String = "SELECT Number, Distance " &
                             "FROM DRHeaders " &
                             "WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
@@ -557,6 +558,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelGraphPointRoundtrip.Close()
                         cnFuelGraphPointRoundtrip.Close()
                     Catch ex As Exception
+                        cnFuelGraphPointRoundtrip.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -568,8 +570,8 @@ Partial Public Class clsFuelGraphPoint
                             Dim sldRoundtripsIncorrectHours As New SortedList(Of String, String)
                             'Use roundtrips total for add the time
                             For intRoundtripTotalIndex As Integer = 0 To sldSortedRoundtripsTotal.Count - 1
+                                Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                 Try
-                                    Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                     Dim strSQLSeaHours As String = "SELECT OwnerNumber, HourBegin, HourEnd " &
                                         "FROM DRItems " &
                                         "WHERE OwnerNumber=@DailyReport " &
@@ -600,6 +602,7 @@ Partial Public Class clsFuelGraphPoint
                                     cnSeaHours.Close()
                                 Catch ex As Exception
                                     ' A report whose query fails stays in the kept list.
+                                    cnSeaHours.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -643,6 +646,7 @@ Partial Public Class clsFuelGraphPoint
                         cnFuelGraphPoint.Close()
 
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
@@ -672,6 +676,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelConsumption.Close()
                         cnFuelGraphPoint.Close()
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -843,8 +848,8 @@ Partial Public Class clsFuelGraphPoint
                 If StandardRoundtripsOnly Then
                     ' Same distance-then-time selection of standard roundtrips as the other
                     ' groupings.
+                    Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                     Try
-                        Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                         Dim strSQLFuelGraphPointRoundtrip As String = "SELECT Number, Distance " &
                             "FROM DRHeaders " &
                             "WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
@@ -868,6 +873,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelGraphPointRoundtrip.Close()
                         cnFuelGraphPointRoundtrip.Close()
                     Catch ex As Exception
+                        cnFuelGraphPointRoundtrip.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -878,8 +884,8 @@ Partial Public Class clsFuelGraphPoint
                             Dim sldRoundtripsIncorrectHours As New SortedList(Of String, String)
                             'Use roundtrips total for add the time
                             For intRoundtripTotalIndex As Integer = 0 To sldSortedRoundtripsTotal.Count - 1
+                                Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                 Try
-                                    Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                     Dim strSQLSeaHours As String = "SELECT OwnerNumber, HourBegin, HourEnd " &
                                         "FROM DRItems " &
                                         "WHERE OwnerNumber=@DailyReport " &
@@ -907,6 +913,7 @@ Partial Public Class clsFuelGraphPoint
                                     drdSeaHours.Close()
                                     cnSeaHours.Close()
                                 Catch ex As Exception
+                                    cnSeaHours.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -951,6 +958,7 @@ Partial Public Class clsFuelGraphPoint
                         cnFuelGraphPoint.Close()
 
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
@@ -980,6 +988,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelConsumption.Close()
                         cnFuelGraphPoint.Close()
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -1163,8 +1172,8 @@ Partial Public Class clsFuelGraphPoint
                 'WITH COMPARISON WITH STANDARD ROUNDTRIP ONLY
                 If StandardRoundtripsOnly Then
                     ' Same standard-roundtrip selection over the quarter window.
+                    Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                     Try
-                        Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                         Dim strSQLFuelGraphPointRoundtrip As String = "SELECT Number, Distance " &
                             "FROM DRHeaders " &
                             "WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
@@ -1187,6 +1196,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelGraphPointRoundtrip.Close()
                         cnFuelGraphPointRoundtrip.Close()
                     Catch ex As Exception
+                        cnFuelGraphPointRoundtrip.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -1197,8 +1207,8 @@ Partial Public Class clsFuelGraphPoint
                             Dim sldRoundtripsIncorrectHours As New SortedList(Of String, String)
                             'Use roundtrips total for add the time
                             For intRoundtripTotalIndex As Integer = 0 To sldSortedRoundtripsTotal.Count - 1
+                                Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                 Try
-                                    Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                     Dim strSQLSeaHours As String = "SELECT OwnerNumber, HourBegin, HourEnd " &
                                         "FROM DRItems " &
                                         "WHERE OwnerNumber=@DailyReport " &
@@ -1226,6 +1236,7 @@ Partial Public Class clsFuelGraphPoint
                                     drdSeaHours.Close()
                                     cnSeaHours.Close()
                                 Catch ex As Exception
+                                    cnSeaHours.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -1270,6 +1281,7 @@ Partial Public Class clsFuelGraphPoint
                         cnFuelGraphPoint.Close()
 
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
@@ -1298,6 +1310,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelConsumption.Close()
                         cnFuelGraphPoint.Close()
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -1463,8 +1476,8 @@ Partial Public Class clsFuelGraphPoint
                 'WITH COMPARISON WITH STANDARD ROUNDTRIP ONLY
                 If StandardRoundtripsOnly Then
                     ' Same standard-roundtrip selection over the year window.
+                    Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                     Try
-                        Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                         Dim strSQLFuelGraphPointRoundtrip As String = "SELECT Number, Distance " &
                             "FROM DRHeaders " &
                             "WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
@@ -1487,6 +1500,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelGraphPointRoundtrip.Close()
                         cnFuelGraphPointRoundtrip.Close()
                     Catch ex As Exception
+                        cnFuelGraphPointRoundtrip.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -1497,8 +1511,8 @@ Partial Public Class clsFuelGraphPoint
                             Dim sldRoundtripsIncorrectHours As New SortedList(Of String, String)
                             'Use roundtrips total for add the time
                             For intRoundtripTotalIndex As Integer = 0 To sldSortedRoundtripsTotal.Count - 1
+                                Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                 Try
-                                    Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                     Dim strSQLSeaHours As String = "SELECT OwnerNumber, HourBegin, HourEnd " &
                                         "FROM DRItems " &
                                         "WHERE OwnerNumber=@DailyReport " &
@@ -1526,6 +1540,7 @@ Partial Public Class clsFuelGraphPoint
                                     drdSeaHours.Close()
                                     cnSeaHours.Close()
                                 Catch ex As Exception
+                                    cnSeaHours.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -1569,6 +1584,7 @@ Partial Public Class clsFuelGraphPoint
                         cnFuelGraphPoint.Close()
 
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -1596,6 +1612,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelConsumption.Close()
                         cnFuelGraphPoint.Close()
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -1761,8 +1778,8 @@ Partial Public Class clsFuelGraphPoint
                 ' The standard-roundtrip selection here reads headers of all voyages in the
                 ' window.
                 If StandardRoundtripsOnly Then
+                    Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                     Try
-                        Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                         Dim strSQLFuelGraphPointRoundtrip As String = "SELECT Number, Distance " &
                             "FROM DRHeaders " &
                             "WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
@@ -1790,6 +1807,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelGraphPointRoundtrip.Close()
                         cnFuelGraphPointRoundtrip.Close()
                     Catch ex As Exception
+                        cnFuelGraphPointRoundtrip.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -1801,8 +1819,8 @@ Partial Public Class clsFuelGraphPoint
                             Dim sldRoundtripsIncorrectHours As New SortedList(Of String, String)
                             'Use roundtrips total for add the time
                             For intRoundtripTotalIndex As Integer = 0 To sldSortedRoundtripsTotal.Count - 1
+                                Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                 Try
-                                    Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                     Dim strSQLSeaHours As String = "SELECT OwnerNumber, HourBegin, HourEnd " &
                                         "FROM DRItems " &
                                         "WHERE OwnerNumber=@DailyReport " &
@@ -1830,6 +1848,7 @@ Partial Public Class clsFuelGraphPoint
                                     drdSeaHours.Close()
                                     cnSeaHours.Close()
                                 Catch ex As Exception
+                                    cnSeaHours.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -1874,6 +1893,7 @@ Partial Public Class clsFuelGraphPoint
                         cnFuelGraphPoint.Close()
 
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
@@ -1911,6 +1931,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelConsumption.Close()
                         cnFuelGraphPoint.Close()
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -2112,8 +2133,8 @@ Partial Public Class clsFuelGraphPoint
                 End Select
 
                 If StandardRoundtripsOnly Then
+                    Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                     Try
-                        Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                         Dim strSQLFuelGraphPointRoundtrip As String = "SELECT Number, Distance " &
                             "FROM DRHeaders " &
                             "WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
@@ -2137,6 +2158,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelGraphPointRoundtrip.Close()
                         cnFuelGraphPointRoundtrip.Close()
                     Catch ex As Exception
+                        cnFuelGraphPointRoundtrip.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -2147,8 +2169,8 @@ Partial Public Class clsFuelGraphPoint
                             Dim sldRoundtripsIncorrectHours As New SortedList(Of String, String)
                             'Use roundtrips total for add the time
                             For intRoundtripTotalIndex As Integer = 0 To sldSortedRoundtripsTotal.Count - 1
+                                Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                 Try
-                                    Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                     Dim strSQLSeaHours As String = "SELECT OwnerNumber, HourBegin, HourEnd " &
                                         "FROM DRItems " &
                                         "WHERE OwnerNumber=@DailyReport " &
@@ -2176,6 +2198,7 @@ Partial Public Class clsFuelGraphPoint
                                     drdSeaHours.Close()
                                     cnSeaHours.Close()
                                 Catch ex As Exception
+                                    cnSeaHours.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -2220,6 +2243,7 @@ Partial Public Class clsFuelGraphPoint
                         cnFuelGraphPoint.Close()
 
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
@@ -2252,6 +2276,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelConsumption.Close()
                         cnFuelGraphPoint.Close()
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -2463,8 +2488,8 @@ Partial Public Class clsFuelGraphPoint
                 'WITH COMPARISON WITH STANDARD ROUNDTRIP ONLY
                 If StandardRoundtripsOnly Then
                     ' Same standard-roundtrip selection over the master's period.
+                    Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                     Try
-                        Dim cnFuelGraphPointRoundtrip As New SqlClient.SqlConnection(_ConnectionString)
                         Dim strSQLFuelGraphPointRoundtrip As String = "SELECT Number, Distance " &
                                 "FROM DRHeaders " &
                                 "WHERE DateDRBegin BETWEEN @DateInitial AND @DateFinal AND IsDeleted='False'"
@@ -2487,6 +2512,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelGraphPointRoundtrip.Close()
                         cnFuelGraphPointRoundtrip.Close()
                     Catch ex As Exception
+                        cnFuelGraphPointRoundtrip.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -2497,8 +2523,8 @@ Partial Public Class clsFuelGraphPoint
                             Dim sldRoundtripsIncorrectHours As New SortedList(Of String, String)
                             'Use roundtrips total for add the time
                             For intRoundtripTotalIndex As Integer = 0 To sldSortedRoundtripsTotal.Count - 1
+                                Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                 Try
-                                    Dim cnSeaHours As New SqlClient.SqlConnection(_ConnectionString)
                                     Dim strSQLSeaHours As String = "SELECT OwnerNumber, HourBegin, HourEnd " &
                                             "FROM DRItems " &
                                             "WHERE OwnerNumber=@DailyReport " &
@@ -2526,6 +2552,7 @@ Partial Public Class clsFuelGraphPoint
                                     drdSeaHours.Close()
                                     cnSeaHours.Close()
                                 Catch ex As Exception
+                                    cnSeaHours.Close()
                                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             Next
@@ -2569,6 +2596,7 @@ Partial Public Class clsFuelGraphPoint
                         cnFuelGraphPoint.Close()
 
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
@@ -2597,6 +2625,7 @@ Partial Public Class clsFuelGraphPoint
                         drdFuelConsumption.Close()
                         cnFuelGraphPoint.Close()
                     Catch ex As Exception
+                        cnFuelGraphPoint.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
