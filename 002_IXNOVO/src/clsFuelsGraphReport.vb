@@ -316,6 +316,8 @@ Public Class clsFuelsGraphReport
                     readerChartererVoyageNumber.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    connection.Close()
+                    Throw
                 End Try
             Case "Months"
                 ' The subrange text is read with the year in characters 0-3 and the month from
@@ -348,8 +350,8 @@ Public Class clsFuelsGraphReport
                     _DateFinal = datDateInitialFixed
                 End If
         End Select
-        ' This also runs after a caught error and for the branches that never open the connection.
-        ' Closing an unopened SqlConnection does nothing.
+        ' This also runs for the branches that never open the connection. Closing an unopened
+        ' SqlConnection does nothing.
         connection.Close()
     End Sub
 #Region "IDisposable Support"
