@@ -96,7 +96,7 @@ Public Class clsCargosGraphReport : Implements IDisposable
                                     ' HourFrom is read as "HH?mm": characters 0-1 are hours
                                     ' and 3-4 are minutes, so "07:30" on the begin date adds 7
                                     ' h 30 min. A value shorter than five characters throws,
-                                    ' and the Catch below shows the message instead.
+                                    ' and the Catch below shows the message and passes it on.
                                     _DateInitial = CDate(readerStatus("DateDRBegin")).AddHours(readerStatus("HourFrom").ToString.Substring(0, 2)).AddMinutes(readerStatus("HourFrom").ToString.Substring(3, 2))
                                     intQueroAsignar = intQueroAsignar + 1
                                 End If
@@ -117,6 +117,8 @@ Public Class clsCargosGraphReport : Implements IDisposable
                         readerStatus.Close()
                     Catch ex As Exception
                         XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                        sqlConnection1.Close()
+                        Throw
                     End Try
 
                 Case "Charterer voyage numbers"
@@ -144,6 +146,8 @@ Public Class clsCargosGraphReport : Implements IDisposable
                         readerStatus.Close()
                     Catch ex As Exception
                         XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                        sqlConnection1.Close()
+                        Throw
                     End Try
 
                 Case "Months"
@@ -178,8 +182,7 @@ Public Class clsCargosGraphReport : Implements IDisposable
                     End If
             End Select
 
-            ' This is reached even after a caught error. Closing a connection that was never
-            ' opened (Months, Years, -none-) does nothing.
+            ' Closing a connection that was never opened (Months, Years, -none-) does nothing.
             sqlConnection1.Close()
         End If
     End Sub

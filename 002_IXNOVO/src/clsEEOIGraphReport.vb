@@ -94,9 +94,11 @@ Public Class clsEEOIGraphReport
                     If DateFinal.ToBinary < datDateInitialFixed.ToBinary Then DateFinal = datDateInitialFixed
                     dtrVoyages.Close()
                 Catch ex As Exception
-                    ' Errors are only shown to the user. The range keeps whatever values were
-                    ' assigned before the failure.
+                    ' The error is shown and passed on to the caller, so no series is built on a
+                    ' half-read range.
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ConnectionDB.Close()
+                    Throw
                 End Try
             Case "Charterer voyage numbers"
                 Try
@@ -119,6 +121,8 @@ Public Class clsEEOIGraphReport
                     dtrVoyages.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ConnectionDB.Close()
+                    Throw
                 End Try
             Case "Months"
                 ' The subrange text is read as a four-digit year, one separator character at index

@@ -254,9 +254,11 @@ Subrange_Owner_Voyage_Numbers:
                 myReader.Close()
 
             Catch ex As Exception
-                ' The error is shown and not rethrown. The dates keep whatever was set before the
-                ' failure, and the series are still built.
+                ' The error is shown and passed on to the caller, so no series is built on a
+                ' half-read range.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                mySqlConnection.Close()
+                Throw
             End Try
 
             GoTo Subrange_Finished
@@ -291,6 +293,8 @@ Subrange_Charterer_Voyage_Numbers:
 
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                mySqlConnection.Close()
+                Throw
             End Try
 
             GoTo Subrange_Finished
