@@ -125,6 +125,7 @@ Public Class clsOilGraphPoint
                         sqlReader.Close()
                         sqlConnection.Close()
                     Catch ex As Exception
+                        sqlConnection.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -175,6 +176,7 @@ Public Class clsOilGraphPoint
                         sqlReader.Close()
                         sqlConnection.Close()
                     Catch ex As Exception
+                        sqlConnection.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -222,6 +224,7 @@ Public Class clsOilGraphPoint
                         sqlReader.Close()
                         sqlConnection.Close()
                     Catch ex As Exception
+                        sqlConnection.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -283,6 +286,7 @@ Public Class clsOilGraphPoint
                         sqlReader.Close()
                         sqlConnection.Close()
                     Catch ex As Exception
+                        sqlConnection.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -328,6 +332,7 @@ Public Class clsOilGraphPoint
                         sqlReader.Close()
                         sqlConnection.Close()
                     Catch ex As Exception
+                        sqlConnection.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -364,6 +369,7 @@ Public Class clsOilGraphPoint
                         sqlReader.Close()
                         sqlConnection.Close()
                     Catch ex As Exception
+                        sqlConnection.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -395,6 +401,7 @@ Public Class clsOilGraphPoint
                         sqlReader.Close()
                         sqlConnection.Close()
                     Catch ex As Exception
+                        sqlConnection.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -443,6 +450,7 @@ Public Class clsOilGraphPoint
                         sqlReader.Close()
                         sqlConnection.Close()
                     Catch ex As Exception
+                        sqlConnection.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
