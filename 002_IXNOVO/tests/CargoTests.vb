@@ -3,7 +3,7 @@ Imports System.Threading
 Imports Xunit
 
 ''' <summary>The cargoes graph of the vessel window's graph report, made as the report dialog makes it: its points' totals
-''' by day and its masters' spans; and the fuels graph's totals by day.</summary>
+''' by day and its masters' spans; and the fuels graph's totals by day and its masters' spans.</summary>
 <Collection("System")>
 Public Class CargoTests
     Private ReadOnly Db As TestDatabases
@@ -23,10 +23,11 @@ Public Class CargoTests
     End Sub
 
     ''' <summary>Stores a daily report's header and, for the fuel named, a consumption at the time given.</summary>
-    Private Sub StoreConsumption(stamp As String, dateBegin As String, dateEnd As String, fuel As String, operationDate As String, quantity As String)
+    Private Sub StoreConsumption(stamp As String, dateBegin As String, dateEnd As String, fuel As String, operationDate As String, quantity As String,
+                                 Optional master As String = "Jan Kowalski")
         Db.Run("VSL001", "INSERT INTO DRHeaders (ItemStamp, DateDRBegin, DateDREnd, HourFrom, HourTo, MasterName, IsDeleted) " &
-            "VALUES (@ItemStamp, @DateDRBegin, @DateDREnd, '12:00', '12:00', 'Jan Kowalski', 0)",
-            "@ItemStamp", stamp, "@DateDRBegin", dateBegin & " 00:00:00.000", "@DateDREnd", dateEnd & " 00:00:00.000")
+            "VALUES (@ItemStamp, @DateDRBegin, @DateDREnd, '12:00', '12:00', @MasterName, 0)",
+            "@ItemStamp", stamp, "@DateDRBegin", dateBegin & " 00:00:00.000", "@DateDREnd", dateEnd & " 00:00:00.000", "@MasterName", master)
         Db.Run("VSL001", "INSERT INTO DRFuelOperation (ItemStamp, OperationDate, OperationKind, FuelName, Quantity, IsDeleted) " &
             "VALUES (@ItemStamp, @OperationDate, 'C', @FuelName, CAST(@Quantity AS REAL), 0)",
             "@ItemStamp", stamp & "-C", "@OperationDate", operationDate, "@FuelName", fuel, "@Quantity", quantity)
@@ -94,6 +95,26 @@ Public Class CargoTests
         Finally
             Thread.CurrentThread.CurrentCulture = culture
             RemoveReports("CT-M")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FuelMastersOneAfterAnotherKeepTheirSpans()
+        ' Graph report > Fuels by master: three picked masters, one report each, one after another.
+        Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("sv-SE")
+        Try
+            StoreConsumption("CT-FM1", "2019-07-01", "2019-07-02", "Test gasoil", "2019-07-01 18:00:00.000", "10", "Jan Kowalski")
+            StoreConsumption("CT-FM2", "2019-07-02", "2019-07-03", "Test gasoil", "2019-07-02 18:00:00.000", "50", "Piotr Nowak")
+            StoreConsumption("CT-FM3", "2019-07-03", "2019-07-04", "Test gasoil", "2019-07-03 18:00:00.000", "70", "Adam Zielinski")
+            Dim report As New clsFuelsGraphReport(New List(Of String) From {"Test gasoil"}, New List(Of String) From {"Jan Kowalski", "Piotr Nowak", "Adam Zielinski"},
+                True, False, #7/1/2019#, #7/31/2019#, "", "", "-none-", "By master", "-none-", False, False, False, 0, 0, 0, 0, Db.Vessel.DatabaseConnectionString)
+            Dim points = report.FuelsGraphSeries("Test gasoil").FuelGraphPoints.Cast(Of clsFuelGraphPoint)().ToList()
+            Assert.Equal({"Jan Kowalski", "Piotr Nowak", "Adam Zielinski"}, points.Select(Function(p) p.X_Value.Split(ChrW(10))(0)))
+            Assert.Equal({10.0, 50.0, 70.0}, points.Select(Function(p) p.Y_ValueConsumption))
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+            RemoveReports("CT-FM")
         End Try
     End Sub
 End Class
