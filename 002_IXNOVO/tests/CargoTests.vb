@@ -3,7 +3,8 @@ Imports System.Threading
 Imports Xunit
 
 ''' <summary>The cargoes graph of the vessel window's graph report, made as the report dialog makes it: its points' totals
-''' by day and its masters' spans; and the fuels graph's totals by day and its masters' spans.</summary>
+''' by day and its masters' spans; and the fuels graph's totals by day, its masters' spans, and its voyage subrange
+''' refused when a report's hours cannot be read.</summary>
 <Collection("System")>
 Public Class CargoTests
     Private ReadOnly Db As TestDatabases
@@ -115,6 +116,22 @@ Public Class CargoTests
         Finally
             Thread.CurrentThread.CurrentCulture = culture
             RemoveReports("CT-FM")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FuelVoyageSubrangeWithoutReportHoursMakesNoGraph()
+        ' Graph report > Fuels narrowed to an owner voyage whose report was saved without its hours: the report is not
+        ' made, so that the dialog says the graph could not be shown, in place of a graph over a half-read range.
+        Try
+            Db.Run("VSL001", "INSERT INTO DRHeaders (ItemStamp, DateDRBegin, DateDREnd, HourFrom, HourTo, OwnerVoyageNumber, MasterName, IsDeleted) " &
+                "VALUES ('CT-FV1', '2019-08-05 00:00:00.000', '2019-08-06 00:00:00.000', '', '', 'CT-V1', 'Jan Kowalski', 0)")
+            Assert.ThrowsAny(Of Exception)(
+                Function() New clsFuelsGraphReport(New List(Of String) From {"Test gasoil"}, New List(Of String), True, False,
+                    #8/1/2019#, #8/31/2019#, "CT-V1", "CT-V1", "Owner voyage numbers", "Daily", "-none-", False, False, False, 0, 0, 0, 0,
+                    Db.Vessel.DatabaseConnectionString))
+        Finally
+            RemoveReports("CT-FV")
         End Try
     End Sub
 End Class
