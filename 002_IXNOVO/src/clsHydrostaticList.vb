@@ -124,6 +124,12 @@ Public Class clsHydrostaticList
                         Exit For
                     End If
                 Next
+                If HMax = 0 AndAlso Me.Count > 1 Then
+                    dMin = Me(Me.Count - 2).D
+                    HMin = Me(Me.Count - 2).Draft
+                    dMax = Me(Me.Count - 1).D
+                    HMax = Me(Me.Count - 1).Draft
+                End If
 
                 If HMin <> HMax Then
                     Return dMin + (((dMax - dMin) * (nDraft - HMin)) / (HMax - HMin))
@@ -159,6 +165,12 @@ Public Class clsHydrostaticList
                         Exit For
                     End If
                 Next
+                If HMax = 0 AndAlso Me.Count > 1 Then
+                    densMin = Me(Me.Count - 2).Density
+                    HMin = Me(Me.Count - 2).Draft
+                    densMax = Me(Me.Count - 1).Density
+                    HMax = Me(Me.Count - 1).Draft
+                End If
 
                 If HMin <> HMax Then
                     Return densMin + (((densMax - densMin) * (nDraft - HMin)) / (HMax - HMin))
