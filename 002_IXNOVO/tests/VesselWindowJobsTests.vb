@@ -4,10 +4,10 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
-''' columns from the options, a fuel delivery picked, one edited and deleted in an element, the operating report printed
-''' from its preview, the MRV logs exported and the ETS report's emission rows, its preview in front and exported whole;
-''' the fuels and oils operations' selection report previewed and printed; and the automation list printed from its
-''' preview with its lines whole.</summary>
+''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at a
+''' draft above the hydrostatic table, the operating report printed from its preview, the MRV logs exported and the ETS
+''' report's emission rows, its preview in front and exported whole; the fuels and oils operations' selection report
+''' previewed and printed; and the automation list printed from its preview with its lines whole.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -346,6 +346,24 @@ Public Class VesselWindowJobsTests
         End Using
         Assert.Equal({"dlgFuelDeliveryNewEdit", "XtraMessageBoxForm", "XtraMessageBoxForm"}, opened)
         Assert.True(New clsDRFuelDelivery(delivery.ItemStamp, Db.Vessel.DatabaseConnectionString).IsDeleted)
+    End Sub
+
+    <Fact>
+    Public Sub DWTCarriedAboveTheHydrostaticTableGoesOnFromItsLastRows()
+        ' A hydrostatic table of two rows, at drafts 8 and 10 m, saved as the hydrostatics manager saves them.
+        Assert.Equal(1, New clsHydrostatic(Db.Vessel.DatabaseConnectionString) With {.Draft = 8, .V = 10000, .D = 10250}.UpdateNew())
+        Assert.Equal(1, New clsHydrostatic(Db.Vessel.DatabaseConnectionString) With {.Draft = 10, .V = 13000, .D = 13325}.UpdateNew())
+        Try
+            ' An element's DWT carried opened, as its button opens it, at a mean draft of 11 m in sea water.
+            Using dialog As New dlgDRDWTCarried(Db.Vessel.VesselIMONo, Date.Today, Date.Today, "00:00", "12:00", 1.025F, 11, 5000, "")
+                dialog.Show()
+                ' The table's line goes on past its last row: 1500 m3 and 1537.5 t a metre.
+                Assert.Equal(14500.0, CDbl(dialog.Controls.Find("lblBuoyancy", True).Single().Text), 1)
+                Assert.Equal(14862.5, CDbl(dialog.Controls.Find("lblDisplacement", True).Single().Text), 1)
+            End Using
+        Finally
+            Db.Run("VSL001", "DELETE FROM Hydrostatics")
+        End Try
     End Sub
 
     <Fact>
