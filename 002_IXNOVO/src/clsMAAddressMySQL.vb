@@ -405,6 +405,8 @@ Public Class clsMAAddressMySQL
                     ' failure hold new values, and the rest keep the values they had before the
                     ' call.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    Conn.Close()
                 End Try
             End If
         Else
