@@ -1010,6 +1010,7 @@ Public Class clsMAAddress : Implements IDisposable
                     Return -1
                 End If
             Catch ex As Exception
+                SourceCon.Close()
                 ' After a caught exception there is no Return, so the function yields 0. Callers
                 ' cannot tell this from "no rows written" by the value alone.
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1084,6 +1085,7 @@ Public Class clsMAAddress : Implements IDisposable
                     Return -2
                 End If
             Catch ex As Exception
+                SourceCon.Close()
                 ' As in UpdateNew, an exception ends the function with the default return value of
                 ' 0.
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1131,6 +1133,7 @@ Public Class clsMAAddress : Implements IDisposable
                     Return -3
                 End If
             Catch ex As Exception
+                SourceCon.Close()
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1260,6 +1263,7 @@ Public Class clsMAAddress : Implements IDisposable
                 SourceReader.Close()
                 SourceCon.Close()
             Catch ex As Exception
+                SourceCon.Close()
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -1315,6 +1319,7 @@ Public Class clsMAAddress : Implements IDisposable
                     End If
                     SourceCon.Close()
                 Catch ex As Exception
+                    SourceCon.Close()
                     XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
