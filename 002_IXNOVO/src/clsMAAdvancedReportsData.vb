@@ -471,6 +471,8 @@ Public Class clsMAAdvancedReportsData
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReportsData_New_3", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    AddNewConn.Close()
                 End Try
 
             End If
@@ -621,6 +623,8 @@ Public Class clsMAAdvancedReportsData
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReportsData_LoadByItemStamp", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    AddNewConn.Close()
                 End Try
 
             End If
@@ -770,6 +774,8 @@ Public Class clsMAAdvancedReportsData
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAAdvancedReportsData_LoadByControlName", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    AddNewConn.Close()
                 End Try
 
             End If
