@@ -146,6 +146,8 @@ Public Class frmAccessDetails
                 End With
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cnn.Close()
             End Try
         End If
 
