@@ -163,6 +163,7 @@ Public Class dlgLogChangesView
             mySqlConnectionChanges.Close()
 
         Catch ex As Exception
+            mySqlConnectionChanges.Close()
             ' Errors go to a message box, and rows read before the failure stay in the grid.
             XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -288,6 +289,7 @@ Public Class dlgLogChangesView
             cmbUsers.Text = "All users"
 
         Catch ex As Exception
+            mySqlConnectionChanges.Close()
             XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
