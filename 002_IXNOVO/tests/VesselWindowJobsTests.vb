@@ -5,9 +5,10 @@ Imports Xunit
 
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at a
-''' draft above the hydrostatic table, the operating report printed from its preview, the MRV logs exported and the ETS
-''' report's emission rows, its preview in front and exported whole; the fuels and oils operations' selection report
-''' previewed and printed; and the automation list printed from its preview with its lines whole.</summary>
+''' draft above the hydrostatic table, the operating report printed from its preview, the MRV logs exported, the MRV
+''' events log's last event of its month and the ETS report's emission rows, its preview in front and exported whole;
+''' the fuels and oils operations' selection report previewed and printed; and the automation list printed from its
+''' preview with its lines whole.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -189,6 +190,46 @@ Public Class VesselWindowJobsTests
         Dim log As String = Directory.GetFiles(desktop, "*_" & Db.Vessel.VesselPrefix & "_br.csv").Single()
         Assert.Equal({"BDN_Number,Bunker_Delivery_Date,IMO,Fuel_Type,Mass", "BDN-7," & Date.Today.ToShortDateString() & "," & Db.Vessel.VesselIMONo & ",MGO,25.000"},
                      File.ReadAllLines(log).Select(Function(line) line.Trim(""""c)))
+    End Sub
+
+    ''' <summary>A daily report of one day on hire, 00:00 to 23:59, ending at the position given, with one sea element, or
+    ''' two split at noon, of the distances given; saved as the vessel window saves it, the engineering report's rows with
+    ''' it. Its number goes to the list, for RemoveReports.</summary>
+    Private Sub AddSeaReport(numbers As List(Of String), day As Date, finalLat As String, finalLon As String, ParamArray distances As Single())
+        Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString) With {
+            .DateDRBegin = day, .DateDREnd = day, .HourFrom = "00:00", .HourTo = "23:59", .Status = "On hire", .FinalLat = finalLat, .FinalLon = finalLon}
+        Assert.Equal(1, header.UpdateNew())
+        numbers.Add(header.Number)
+        For n As Integer = 0 To distances.Length - 1
+            Dim element As New clsDRItem(header, "Sea") With {.HourBegin = If(n = 0, "00:00", "12:00"), .HourEnd = If(n = distances.Length - 1, "23:59", "12:00"), .Distance = distances(n)}
+            Assert.Equal(1, element.UpdateNew())
+            Assert.Equal(1, New cls_EngineeringReportDetailItem(element, header.Status).UpdateNew())
+        Next
+    End Sub
+
+    ''' <summary>Takes the reports of the numbers away again, so that the other tests' jobs (the MRV logs' dates) see none
+    ''' of them.</summary>
+    Private Sub RemoveReports(numbers As List(Of String))
+        For Each number As String In numbers
+            For Each table As String In {"ERDetailItems WHERE ERD_DRNumber", "DRItems WHERE OwnerNumber", "DRHeaders WHERE Number"}
+                Db.Run("VSL001", "DELETE FROM " & table & "=@Number", "@Number", number)
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub MRVEventsLogListsTheLastEventOfItsMonth()
+        ' A day at sea, then a last day at sea in two elements.
+        Dim numbers As New List(Of String)
+        Try
+            AddSeaReport(numbers, #5/10/2013#, "N 10° 00.0'", "W 020° 00.0'", 200)
+            AddSeaReport(numbers, #5/11/2013#, "N 10° 00.0'", "W 016° 40.0'", 100, 100)
+            ' As Preview log extract builds it, for the month up to the vessel's last report.
+            Dim log As New clsLogMRVEventsReport(#5/1/2013#, #5/11/2013#, "Cargo carried", Db.Vessel)
+            Assert.Equal({#5/10/2013#, #5/11/2013#}, log.LogMRVEventList.Select(Function(e) e.DateEvent))
+        Finally
+            RemoveReports(numbers)
+        End Try
     End Sub
 
     <Fact>
