@@ -4,11 +4,11 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
-''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at a
-''' draft above the hydrostatic table, the operating report printed from its preview, the MRV logs exported, the MRV
-''' events log's last event of its month and the ETS report's emission rows, its preview in front and exported whole;
-''' the fuels and oils operations' selection report previewed and printed; and the automation list printed from its
-''' preview with its lines whole.</summary>
+''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at
+''' a draft above the hydrostatic table, the operating report printed from its preview, the MRV logs exported, the MRV
+''' events log's last event of its month and its month without reports, and the ETS report's emission rows, its preview
+''' in front and exported whole; the fuels and oils operations' selection report previewed and printed; and the
+''' automation list printed from its preview with its lines whole.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -230,6 +230,13 @@ Public Class VesselWindowJobsTests
         Finally
             RemoveReports(numbers)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub MRVEventsLogOfAMonthWithoutReportsIsEmpty()
+        ' As Preview log extract builds it for a month in which the vessel made no report.
+        Dim log As New clsLogMRVEventsReport(#7/1/2012#, #7/31/2012#, "Cargo carried", Db.Vessel)
+        Assert.Empty(log.LogMRVEventList)
     End Sub
 
     <Fact>
