@@ -6,9 +6,10 @@ Imports Xunit
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at
 ''' a draft above the hydrostatic table, the operating report printed from its preview, the MRV logs exported, the MRV
-''' events log's last event of its month and its month without reports, and the ETS report's emission rows, its preview
-''' in front and exported whole; the fuels and oils operations' selection report previewed and printed; and the
-''' automation list printed from its preview with its lines whole.</summary>
+''' events log's last event of its month, its month without reports and its check of the distance between positions
+''' across the date line and along a parallel, and the ETS report's emission rows, its preview in front and exported
+''' whole; the fuels and oils operations' selection report previewed and printed; and the automation list printed from
+''' its preview with its lines whole.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -237,6 +238,23 @@ Public Class VesselWindowJobsTests
         ' As Preview log extract builds it for a month in which the vessel made no report.
         Dim log As New clsLogMRVEventsReport(#7/1/2012#, #7/31/2012#, "Cargo carried", Db.Vessel)
         Assert.Empty(log.LogMRVEventList)
+    End Sub
+
+    <Fact>
+    Public Sub MRVEventsLogChecksTheDistanceBetweenPositionsAcrossTheDateLineAndAlongAParallel()
+        ' A day across the 180th meridian, 66 miles between its positions, logged as 70; then a day along the parallel of
+        ' 10°30'N, 590 miles between its positions, logged as 200.
+        Dim numbers As New List(Of String)
+        Try
+            AddSeaReport(numbers, #6/10/2014#, "N 10° 00.0'", "E 179° 30.0'", 200)
+            AddSeaReport(numbers, #6/11/2014#, "N 10° 30.0'", "W 179° 30.0'", 70)
+            AddSeaReport(numbers, #6/12/2014#, "N 10° 30.0'", "W 169° 30.0'", 200)
+            Dim log As New clsLogMRVEventsReport(#6/1/2014#, #6/30/2014#, "Cargo carried", Db.Vessel)
+            ' Only the day along the parallel is shorter than the distance between its positions.
+            Assert.Equal({"Event " & #6/12/2014#.ToShortDateString()}, log.ErrorsLog.Split(ChrW(10)).Where(Function(line) line.Contains("than minimum distance")).Select(Function(line) line.Substring(0, line.IndexOf(" ", 6))))
+        Finally
+            RemoveReports(numbers)
+        End Try
     End Sub
 
     <Fact>
