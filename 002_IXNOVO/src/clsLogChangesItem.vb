@@ -205,15 +205,7 @@ Public Class clsLogChangesItem
                             _LogPicture = VesselReader.Item("LogPicture").ToString
                         End If
                     Else
-                        _ElementItemStamp = ""
-                        _ElementNumber = ""
-                        _ElementDescription = ""
-                        _LogDateTime = Date.Now
-                        _LogUserName = ""
-                        _LogUserPosition = ""
-                        _FromValue = ""
-                        _ToValue = ""
-                        _LogPicture = "0"
+                        ResetElementFields()
                         _ConnectionString = VesselConnectionString
                     End If
                     VesselReader.Close()
@@ -226,15 +218,7 @@ Public Class clsLogChangesItem
             End If
         Else
             _ItemStamp = Guid.NewGuid.ToString
-            _ElementItemStamp = ""
-            _ElementNumber = ""
-            _ElementDescription = ""
-            _LogDateTime = Date.Now
-            _LogUserName = ""
-            _LogUserPosition = ""
-            _FromValue = ""
-            _ToValue = ""
-            _LogPicture = "0"
+            ResetElementFields()
             _ConnectionString = VesselConnectionString
         End If
     End Sub
@@ -306,47 +290,38 @@ Public Class clsLogChangesItem
                             _LogPicture = VesselReader.Item("LogPicture").ToString
                         End If
                     Else
-                        _ElementItemStamp = ""
-                        _ElementNumber = ""
-                        _ElementDescription = ""
-                        _LogDateTime = Date.Now
-                        _LogUserName = ""
-                        _LogUserPosition = ""
-                        _FromValue = ""
-                        _ToValue = ""
-                        _LogPicture = "0"
+                        ResetElementFields()
                         _ConnectionString = VesselConnectionString
                     End If
                     VesselReader.Close()
                     VesselSQLConnection.Close()
                 Catch ex As Exception
                     VesselSQLConnection.Close()
-                    _ElementItemStamp = ""
-                    _ElementNumber = ""
-                    _ElementDescription = ""
-                    _LogDateTime = Date.Now
-                    _LogUserName = ""
-                    _LogUserPosition = ""
-                    _FromValue = ""
-                    _ToValue = ""
-                    _LogPicture = "0"
+                    ResetElementFields()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return
                 End Try
             End If
         Else
             _ItemStamp = Guid.NewGuid.ToString
-            _ElementItemStamp = ""
-            _ElementNumber = ""
-            _ElementDescription = ""
-            _LogDateTime = Date.Now
-            _LogUserName = ""
-            _LogUserPosition = ""
-            _FromValue = ""
-            _ToValue = ""
-            _LogPicture = "0"
+            ResetElementFields()
             _ConnectionString = VesselConnectionString
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Clears every field of the record but its stamp and connection string, as for a stamp with no row.
+    ''' </summary>
+    Private Sub ResetElementFields()
+        _ElementItemStamp = ""
+        _ElementNumber = ""
+        _ElementDescription = ""
+        _LogDateTime = Date.Now
+        _LogUserName = ""
+        _LogUserPosition = ""
+        _FromValue = ""
+        _ToValue = ""
+        _LogPicture = "0"
     End Sub
 
     ''' <summary>
