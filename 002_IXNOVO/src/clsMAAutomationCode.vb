@@ -118,6 +118,7 @@ Public Class clsMAAutomationCode
                 Catch ex As System.Exception
                     ' On failure the fields read so far are kept and the error is shown; no
                     ' exception reaches the caller.
+                    clsConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -176,6 +177,7 @@ Public Class clsMAAutomationCode
 
                     clsConnection.Close()
                 Catch ex As System.Exception
+                    clsConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -276,6 +278,7 @@ Public Class clsMAAutomationCode
                     End If
                 End If
             Catch ex As System.Exception
+                clsConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -320,6 +323,7 @@ Public Class clsMAAutomationCode
                     Return -2   ' Update edited failed
                 End If
             Catch ex As System.Exception
+                clsConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -363,6 +367,7 @@ Public Class clsMAAutomationCode
                     Return -3   ' Update delete failed
                 End If
             Catch ex As System.Exception
+                clsConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -405,6 +410,7 @@ Public Class clsMAAutomationCode
                     Return -3   ' Update undelete failed
                 End If
             Catch ex As System.Exception
+                clsConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
