@@ -249,14 +249,15 @@ Partial Public Class clsMAComponent
                         DrawingDefault = New clsMADrawing(_ConnectionString)
                         Drawings = New clsMADrawingList()
                     End If
-                    ' The reader is closed before its connection. Both closes run only when no
-                    ' exception was raised above.
+                    ' The reader is closed before its connection. After an exception the Catch
+                    ' closes the connection.
                     myReader.Close()
                     myConnection.Close()
                 Catch exc As Exception
                     ' Errors are shown in a message box and not rethrown, so the constructor still
                     ' returns. Fields assigned before the failure keep their values, and the child
                     ' objects may not have been created.
+                    myConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(exc.Message.ToString, "clsMAComponent_New", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
