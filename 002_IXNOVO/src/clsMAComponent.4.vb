@@ -261,6 +261,7 @@ d70000007468656d652f7468656d652f7468656d654d616e616765722e786d6c504b010214001400
                     ' column, ends in this dialog and is not rethrown. The caller still gets an
                     ' object, filled only up to the step that failed. _IsFound stays False unless
                     ' the failure came after it was set.
+                    connection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Try
@@ -271,6 +272,8 @@ d70000007468656d652f7468656d652f7468656d654d616e616765722e786d6c504b010214001400
 
             ' For an empty number the database is never queried, and a blank new component with a
             ' fresh GUID stamp is built directly.
+            _ConnectionString = VesselConnectionString
+            _VesselsConnectionString = VesselsConnectionString
             _ItemStamp = System.Guid.NewGuid.ToString
             _IsDeleted = False
             _IsLocked = False
