@@ -205,6 +205,7 @@ d70000007468656d652f7468656d652f7468656d654d616e616765722e786d6c504b010214001400
 					' caller gets no error back. That covers opening the connection, running the
 					' query, converting a column and loading a child object. Fields assigned
 					' before the failure keep their new values, and the rest keep their old ones.
+					SqlCon.Close()
 					XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
 				End Try
 			End If
