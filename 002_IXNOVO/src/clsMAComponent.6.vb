@@ -226,6 +226,8 @@ Partial Public Class clsMAComponent
                     ' succeeded.
                     XtraMessageBox.Show(MyException.Message.ToString(), "Info", MessageBoxButtons.OK,
                                         MessageBoxIcon.Error)
+                Finally
+                    SQLConnection.Close()
                 End Try
 
             End If
