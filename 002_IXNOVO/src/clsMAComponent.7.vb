@@ -32,13 +32,13 @@ Partial Public Class clsMAComponent
                 ' Raises the last numeric segment until the database has no such number, e.g.
                 ' "4.2.7" taken gives "4.2.8", then "4.2.9". The number must end in a numeric
                 ' segment after a separator; otherwise the next candidate is "".
-                Do Until IsFreeNumber(_ComponentNumber) = True
+                Do Until _ComponentNumber = "" OrElse funGetComponentNumberCount(_IsPart) > 9999 OrElse IsFreeNumber(_ComponentNumber) = True
                     _ComponentNumber = funSetNewComponentNumber(_ComponentNumber, _IsPart)
                 Loop
 
                 ' The limit is checked after the search, so a number like "4.2.10000" is already
                 ' in _ComponentNumber when "ComponentNumberOverload" is returned.
-                If funGetComponentNumberCount(_IsPart) <= 9999 Then
+                If _ComponentNumber <> "" AndAlso funGetComponentNumberCount(_IsPart) <= 9999 Then
                     outResult = "ComponentNumberSet"
                 Else
                     outResult = "ComponentNumberOverload"
@@ -144,7 +144,11 @@ Partial Public Class clsMAComponent
                 Case 2
                     result = _ComponentNumber.Substring(0, 1)
                 Case 3
-                    result = _ComponentNumber.Substring(0, 2)
+                    If _ComponentNumber.Substring(1, 1) = "." Or _ComponentNumber.Substring(1, 1) = "-" Then
+                        result = _ComponentNumber.Substring(0, 1)
+                    Else
+                        result = _ComponentNumber.Substring(0, 2)
+                    End If
                 Case Else
             End Select
             Return result
@@ -455,6 +459,7 @@ Partial Public Class clsMAComponent
                 Reader.Close()
                 SQLconnection.Close()
             Catch ex As Exception
+                SQLconnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -481,6 +486,7 @@ Partial Public Class clsMAComponent
                 Reader.Close()
                 SQLconnection.Close()
             Catch ex As Exception
+                SQLconnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -688,6 +694,7 @@ Partial Public Class clsMAComponent
 
             Catch ex As Exception
 
+                SQLconnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
