@@ -316,6 +316,7 @@ Partial Public Class clsMAComponent
                 End If
 
             Catch ex As Exception
+                conn.Close()
                 ' After an exception the message is shown and the function falls through, so the
                 ' caller receives 0. That is the same value as an update that touched no rows.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -346,14 +347,13 @@ Partial Public Class clsMAComponent
                     strStm = "UPDATE MAComponents SET MAC_IsDeleted=@MAC_IsDeleted WHERE MAC_ItemStamp=@MAC_ItemStamp"
                     Dim cmdUpdate As New SqlCommand(strStm, conn)
 
-                    ' The flag is set on the object before the UPDATE runs, so it reads as deleted
-                    ' even if the UPDATE then throws.
-                    _IsDeleted = True
-
+                    ' The flag is set on the object only after the UPDATE has run, so it does not
+                    ' read as deleted if the UPDATE throws.
                     cmdUpdate.Parameters.AddWithValue("@MAC_ItemStamp", _ItemStamp)
-                    cmdUpdate.Parameters.AddWithValue("@MAC_IsDeleted", _IsDeleted)
+                    cmdUpdate.Parameters.AddWithValue("@MAC_IsDeleted", True)
 
                     Dim i As Integer = cmdUpdate.ExecuteNonQuery
+                    _IsDeleted = True
 
                     conn.Close()
 
@@ -377,6 +377,7 @@ Partial Public Class clsMAComponent
                 End If
 
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
         Else
@@ -403,8 +404,7 @@ Partial Public Class clsMAComponent
                     strStm = "UPDATE MAComponents SET MAC_IsDeleted=@MAC_IsDeleted WHERE MAC_ItemStamp=@MAC_ItemStamp"
                     Dim cmdUpdate As New SqlCommand(strStm, conn)
 
-                    ' The object is marked as not deleted before the write, just as UpdateDelete
-                    ' marks it deleted.
+                    ' The object is marked as not deleted before the write.
                     _IsDeleted = False
 
                     cmdUpdate.Parameters.AddWithValue("@MAC_ItemStamp", _ItemStamp)
@@ -434,6 +434,7 @@ Partial Public Class clsMAComponent
                 End If
 
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
         Else
@@ -478,6 +479,7 @@ Partial Public Class clsMAComponent
                 End If
 
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End Try
         Else
@@ -517,6 +519,7 @@ Partial Public Class clsMAComponent
                     Return -3
                 End If
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End Try
         Else
@@ -570,6 +573,7 @@ Partial Public Class clsMAComponent
                 End If
 
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End Try
         Else
@@ -614,6 +618,7 @@ Partial Public Class clsMAComponent
                 End If
 
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End Try
         Else
