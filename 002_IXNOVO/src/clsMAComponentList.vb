@@ -387,7 +387,8 @@ Public Class clsMAComponentList
     End Sub
 
     ''' <summary>
-    ''' Loads every non-deleted part, with counts and sub-objects always loaded.
+    ''' Loads every non-deleted part, or every non-deleted row when PartsOnly is False, with counts
+    ''' and sub-objects always loaded.
     ''' </summary>
     Public Sub New(ByVal VesselConnectionString As String, ByVal relVesselsConnectionString As String, ByVal PartsOnly As Boolean, ByVal Language As String)
         Dim ConStr As String = VesselConnectionString
@@ -397,6 +398,8 @@ Public Class clsMAComponentList
             Dim sqlQuery As String = ""
             If PartsOnly Then
                 sqlQuery = "SELECT * FROM MAComponents WHERE MAC_IsDeleted='False' AND MAC_IsPart='True' ORDER BY MAC_ComponentTreeNumber"
+            Else
+                sqlQuery = "SELECT * FROM MAComponents WHERE MAC_IsDeleted='False' ORDER BY MAC_ComponentTreeNumber"
             End If
             Dim SqlCmd As New SqlCommand(sqlQuery, SC)
             '
@@ -587,9 +590,9 @@ Public Class clsMAComponentList
             Dim SC As New SqlConnection(ConStr)
             Dim sqlQuery As String = ""
             Dim sqlQuery2 As String = ""
-            ' A number of up to three characters is matched directly as a single component.
+            ' A number with no dot is matched directly as a single component.
             ' RootNumbers stays empty on this path.
-            If ComponentTopRootNumber.Length <= 3 Then
+            If ComponentTopRootNumber.IndexOf(".") < 0 Then
                 sqlQuery = "SELECT * FROM MAComponents WHERE MAC_ComponentNumber=@MAC_ComponentNumber AND MAC_IsPart='False' AND MAC_IsDeleted='False' ORDER BY MAC_ComponentTreeNumber ASC"
             Else
                 Dim FirstR As Boolean = True
@@ -622,7 +625,7 @@ Public Class clsMAComponentList
                 sqlQuery = sqlQuery & sqlQuery2 & ") ORDER BY MAC_ComponentTreeNumber ASC"
             End If
             Dim SqlCmd As New SqlCommand(sqlQuery, SC)
-            If ComponentTopRootNumber.Length <= 3 Then
+            If ComponentTopRootNumber.IndexOf(".") < 0 Then
                 SqlCmd.Parameters.AddWithValue("@MAC_ComponentNumber", ComponentTopRootNumber)
             Else
                 For i = 0 To RootNumbers.Count - 1
@@ -1137,6 +1140,7 @@ Public Class clsMAComponentList
                 SC.Close()
             Catch ex As Exception
                 SC.Close()
+                Return ""
             End Try
         End If
         '
@@ -1193,6 +1197,7 @@ Public Class clsMAComponentList
                 SC.Close()
             Catch ex As Exception
                 SC.Close()
+                Return ""
             End Try
         End If
         '
