@@ -132,6 +132,7 @@ Public Class clsMAComponentType
                     SqlDataReader.Close()
                     SqlConnection.Close()
                 Catch ex As Exception
+                    SqlConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
                                                                MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
@@ -201,6 +202,7 @@ Public Class clsMAComponentType
                     SqlDataReader.Close()
                     SqlConnection.Close()
                 Catch ex As Exception
+                    SqlConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
                                                                MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
@@ -310,6 +312,7 @@ Public Class clsMAComponentType
                     Return -1  '   Ήδη υπάρχει
                 End If
             Catch ex As Exception
+                SqlConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
                                                            MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -370,6 +373,7 @@ Public Class clsMAComponentType
                     Return -2  '   Δεν υπάρχει
                 End If
             Catch ex As Exception
+                SqlConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
                                                            MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -420,6 +424,7 @@ Public Class clsMAComponentType
                     Return -3  '   Δεν υπάρχει
                 End If
             Catch ex As Exception
+                SqlConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
                                                            MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
