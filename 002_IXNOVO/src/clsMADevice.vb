@@ -130,6 +130,7 @@ Public Class clsMADevice
                     ' On a database error the message is shown and the constructor still finishes,
                     ' possibly with only some fields filled.
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    SQLConnection.Close()
                 End Try
             End If
         Else
@@ -195,6 +196,7 @@ Public Class clsMADevice
                     SQLConnection.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    SQLConnection.Close()
                 End Try
             End If
         Else
@@ -212,7 +214,7 @@ Public Class clsMADevice
     Public Sub LoadByName(DeviceName As String)
         ' The search is by title, and the current key is replaced by the key of the first matching
         ' row. Without an ORDER BY, which row comes first is not fixed when titles repeat.
-        If ItemStamp <> "" Then
+        If DeviceName <> "" Then
             _DeviceTitle = DeviceName
 
             If VesselsConnectionString <> "" Then
@@ -257,6 +259,7 @@ Public Class clsMADevice
                     SQLConnection.Close()
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    SQLConnection.Close()
                 End Try
             End If
         Else
@@ -352,6 +355,7 @@ Public Class clsMADevice
 
                     Return ReturnValue
                 Else
+                    _ItemStamp = SQLDataReader("MAV_ItemStamp").ToString
                     ' The reader and connection are closed first because UpdateUnDelete opens its
                     ' own connection.
                     SQLDataReader.Close()
@@ -371,6 +375,7 @@ Public Class clsMADevice
                 ' After the message the function returns 0, the default Integer, which is the
                 ' error value the summary describes.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                SQLConnection.Close()
             End Try
         Else
             Return -4
@@ -416,6 +421,7 @@ Public Class clsMADevice
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                SQLConnection.Close()
             End Try
         Else
             Return -4
@@ -463,6 +469,7 @@ Public Class clsMADevice
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                SQLConnection.Close()
             End Try
         Else
             Return -4
@@ -510,6 +517,7 @@ Public Class clsMADevice
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                SQLConnection.Close()
             End Try
         Else
             Return -4
