@@ -154,6 +154,7 @@ Public Class clsMADrawing
                     dr.Close()
                     conn.Close()
                 Catch ex As Exception
+                    conn.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "clsMADrawing_New_2", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -209,6 +210,7 @@ Public Class clsMADrawing
                     dr.Close()
                     conn.Close()
                 Catch ex As Exception
+                    conn.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -267,6 +269,7 @@ Public Class clsMADrawing
                     dr.Close()
                     conn.Close()
                 Catch ex As Exception
+                    conn.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -367,6 +370,7 @@ Public Class clsMADrawing
                 End If
 
             Catch ex As Exception
+                conn.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -421,6 +425,7 @@ Public Class clsMADrawing
                 End If
 
             Catch ex As Exception
+                conn.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -465,6 +470,7 @@ Public Class clsMADrawing
                 End If
 
             Catch ex As Exception
+                conn.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
