@@ -111,8 +111,8 @@ Public Class clsMADrawingList
     End Sub
     ''' <summary>
     ''' Asks the database, not this list, whether a drawing that is not deleted has exactly this
-    ''' title. An empty connection string, no match, or any error gives False. Errors are swallowed
-    ''' with no message.
+    ''' title. An empty connection string, no match, or any error gives False. An error is shown in
+    ''' a message box after the connection is closed.
     ''' </summary>
     Public Function IsDrawing(ByVal DrawingName As String, ByVal relVesselConnectionString As String) As Boolean
         Dim DatabaseConnectionString As String = relVesselConnectionString
@@ -139,6 +139,7 @@ Public Class clsMADrawingList
             Catch ex As Exception
                 'Errors
                 DatabaseConnection.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMADrawingList", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
