@@ -146,6 +146,7 @@ Public Class clsMAGeneralDepartment
                 Catch ex As Exception
                     ' On a database error the message is shown and construction continues. Fields
                     ' read before the failure keep their values.
+                    Conn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
@@ -215,6 +216,7 @@ Public Class clsMAGeneralDepartment
                     DR.Close()
                     Conn.Close()
                 Catch ex As Exception
+                    Conn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
@@ -309,6 +311,7 @@ Public Class clsMAGeneralDepartment
                     iValue = -1
                 End If
             Catch ex As Exception
+                Conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -365,6 +368,7 @@ Public Class clsMAGeneralDepartment
                     iValue = -2
                 End If
             Catch ex As Exception
+                Conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -409,6 +413,7 @@ Public Class clsMAGeneralDepartment
                     iValue = -3
                 End If
             Catch ex As Exception
+                Conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
