@@ -1138,6 +1138,7 @@ Public Class clsMAJob
                             procGetComponentDataByItemStamp()
                             GetLayoutDataByItemStamp(_LayoutItemStamp)
                             procGetLastReportData()
+                            procGetAdvancedReportDataByItemStamp()
                             SetDueDatesHours()
                         Else
                             procGetComponentDataByItemStamp()
@@ -1552,7 +1553,6 @@ Public Class clsMAJob
                     command.Parameters.AddWithValue("@MAJ_IsReported", _IsReported)
                     command.Parameters.AddWithValue("@MAJ_IsCriticalEquipment", _IsCriticalEquipment)
                     command.Parameters.AddWithValue("@MAJ_IsConfirmRequired", _IsConfirmRequired)
-                    command.Parameters.AddWithValue("@MAJ_Count", _Count)
                     ' The first two characters of the current number are kept as the
                     ' type-and-department prefix. The count is taken again just before the insert,
                     ' so the stored number uses MAX(MAJ_Count)+1 as of this moment, not the count
@@ -1560,6 +1560,7 @@ Public Class clsMAJob
                     ' Substring throw; the Catch shows the message and nothing is inserted.
                     Dim Jobcount As String = _JobNumber.Substring(0, 2)
                     procSetJobNumber(Jobcount)
+                    command.Parameters.AddWithValue("@MAJ_Count", _Count)
                     command.Parameters.AddWithValue("@MAJ_JobNumber", _JobNumber)
                     command.Parameters.AddWithValue("@MAJ_JobTitle", _JobTitle)
                     command.Parameters.AddWithValue("@MAJ_JobType", _JobType)
