@@ -407,14 +407,14 @@ Public Class clsMAJobLayout
         Else
             _ItemStamp = System.Guid.NewGuid.ToString
             _IsDeleted = False
-            _Count = 0
+            _Count = 1000
             _LayoutCodeName = ""
             _LayoutTitle = ""
             _Description = ""
             _Department = ""
             _Incharged = ""
             _PeriodType = ""
-            _Period = 1000
+            _Period = 0
             _RunHoursAlert = 95
             _AdvancedReportItemStamp = ""
             _APNCode = ""
@@ -540,11 +540,10 @@ Public Class clsMAJobLayout
                         With New SqlClient.SqlCommand(SQLString, SqlConn)
                             .Parameters.AddWithValue("@MAY_ItemStamp", _ItemStamp)
                             .Parameters.AddWithValue("@MAY_IsDeleted", _IsDeleted)
-                            .Parameters.AddWithValue("@MAY_Count", _Count)
 
                             ' SetJobLayoutNumberByJobTypeLetter replaces _Count and
-                            ' _LayoutCodeName at this point. That happens after @MAY_Count is
-                            ' bound and before @MAY_LayoutCodeName is bound, and after the
+                            ' _LayoutCodeName at this point. That happens before @MAY_Count and
+                            ' @MAY_LayoutCodeName are bound, and after the
                             ' existence check on the old code name. The first character of the
                             ' current code name picks the range: A and M draw from 0 to 999, any
                             ' other letter from 1000 to 9999. An empty code name makes Substring
@@ -558,6 +557,7 @@ Public Class clsMAJobLayout
                                     SetJobLayoutNumberByJobTypeLetter(_LayoutCodeName.Substring(0, 1), 1000, 9999)
                             End Select
 
+                            .Parameters.AddWithValue("@MAY_Count", _Count)
                             .Parameters.AddWithValue("@MAY_LayoutCodeName", _LayoutCodeName)
                             .Parameters.AddWithValue("@MAY_LayoutTitle", _LayoutTitle)
                             .Parameters.AddWithValue("@MAY_Description", _Description)
@@ -594,6 +594,8 @@ Public Class clsMAJobLayout
                     End If
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SqlConn.Dispose()
                 End Try
             End With
         Else
