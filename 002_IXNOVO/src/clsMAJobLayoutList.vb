@@ -85,6 +85,7 @@ Public Class clsMAGeneralDepartmentList
                 VesselsConnection.Close()
             Catch ex As Exception
                 VesselsConnection.Close()
+                XtraMessageBox.Show(ex.Message.ToString, "clsMAGeneralDepartmentList", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
         Return bIsGeneralDepartment
