@@ -142,9 +142,10 @@ Public Class clsMAJobList
 				cnSQL.Close()
 
 			Catch ex As Exception
-				' A failed component query ends quietly with no components, so no jobs load and no
-				' message is shown.
+				' A failed component query shows a message and ends with no components, so no jobs
+				' load.
 				cnSQL.Close()
+				DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAJobList", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End Try
 
 			If MAComponentsList.Count <> 0 Then
@@ -702,7 +703,7 @@ Public Class clsMAJobList
 			Select Case I ' Overdue - Planned Date From; Today - Equal to Date Next Day; Planned Date To-Equal to Date Last Day
 				Case 0 ' Overdue - 0, Today - 0, Planned - 0
 					DateFrom = Date.Today.AddYears(-100)
-					DateTo = Date.Today.AddDays(-100)
+					DateTo = Date.Today.AddYears(100)
 					strDueDatePart = " AND MAJ_DueDate BETWEEN @DateFrom AND @DateTo"
 				Case 1 ' Overdue - 1, Today - 0, Planned - 0 - Overdue Jobs only which are before Today
 					DateFrom = Date.Today.AddYears(-100)
