@@ -63,9 +63,10 @@ Public Class clsMALocationList
                 Reader.Close()
                 Connection.Close()
             Catch ex As Exception
-                ' Failures are swallowed without a message and the result is False, the same as
-                ' for an empty connection string.
+                ' A failure is shown in a message box, so a failed check is not taken silently as
+                ' an unused title.
                 Connection.Close()
+                XtraMessageBox.Show(ex.Message.ToString(), "clsMALocationList", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
         Return Exist
