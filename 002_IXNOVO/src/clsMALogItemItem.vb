@@ -344,6 +344,8 @@ Public Class clsMALogItemItem
                     ' Errors are shown to the user and not rethrown. Fields assigned before the
                     ' failure keep their values.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VeCon.Close()
                 End Try
             End If
         Else
@@ -481,6 +483,8 @@ Public Class clsMALogItemItem
 
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    VeCon.Close()
                 End Try
             End If
         Else
@@ -560,6 +564,8 @@ Public Class clsMALogItemItem
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                VeCon.Close()
             End Try
         Else
             UpdateNew = -4
@@ -620,6 +626,8 @@ Public Class clsMALogItemItem
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                VeCon.Close()
             End Try
         Else
             UpdateEdit = -4
