@@ -136,7 +136,7 @@ Public Class clsMALogItemItemList
     Public Sub New(ByVal ValueType As ArrayList, ByVal DateFrom As Date, ByVal DateTo As Date, ByVal SelectedPositions As ArrayList, ByVal DatabaseConnectionString As String)
         If DatabaseConnectionString <> "" Then
             Dim Connection As New SqlConnection(DatabaseConnectionString)
-            Dim Query As String = "SELECT * FROM MALogItems WHERE MAI_DateTime BETWEEN @DateFrom AND @DateTo"
+            Dim Query As String = "SELECT * FROM MALogItems WHERE MAI_DateTime >= @DateFrom AND MAI_DateTime < @DateTo"
             Dim ValueTypeString As String = ""
             Dim SelectedPositionsString As String = ""
             Dim FirstCommand As Boolean = True
@@ -177,11 +177,11 @@ Public Class clsMALogItemItemList
             Query += " ORDER BY MAI_ItemNumber ASC, MAI_DateTime DESC"
             Dim Command As New SqlCommand(Query, Connection)
             Command.Parameters.AddWithValue("@DateFrom", DateFrom)
-            ' BETWEEN is inclusive at both ends. Moving the upper bound one day forward includes
-            ' all entries on the DateTo day. If DateTo is day D at midnight, the bound is midnight
-            ' of D+1, so an entry at D 17:30 is included. An entry stamped exactly at midnight of
-            ' D+1 is included as well. If DateTo carries a time of day, the bound is that same
-            ' time on the next day.
+            ' The lower bound is inclusive and the upper bound is exclusive. Moving the upper bound
+            ' one day forward includes all entries on the DateTo day. If DateTo is day D at midnight,
+            ' the bound is midnight of D+1, so an entry at D 17:30 is included. An entry stamped
+            ' exactly at midnight of D+1 is not included. If DateTo carries a time of day, the
+            ' bound is that same time on the next day.
             Command.Parameters.AddWithValue("@DateTo", DateTo.AddDays(1))
             For i As Integer = 0 To ValueType.Count - 1
                 ' Each value is bound as text under the same index used when the query was built.
