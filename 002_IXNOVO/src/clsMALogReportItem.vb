@@ -1068,6 +1068,8 @@ Public Class clsMALogReportItem
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "clsMALogReportItem_LoadLastReport", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                thisConnection.Close()
             End Try
         Else
             ' Without a connection string, the object becomes a blank report with a new stamp.
@@ -1451,6 +1453,7 @@ Public Class clsMALogReportItem
                                     Catch
                                         xlBook.saved = True                                                                                                       '328 Close to log is not own servise. 
                                         xlBook.close()
+                                        Throw
                                     End Try
                                 Catch
                                     xlSheet = Nothing
@@ -1762,20 +1765,23 @@ Public Class clsMALogReportItem
                                     Dim thisAdvancedReportsData As New clsMAAdvancedReportsData(thisTrendsList(i).TrendPointCell, _ItemStamp, Vessel.DatabaseConnectionString)
 
                                     If thisAdvancedReportsData.DataType <> "" And thisAdvancedReportsData.DataType <> "String" And thisAdvancedReportsData.DataType <> "Date" Then
-                                        ' Unlike the file branch, the trend row here is found by
-                                        ' the report's current _DateTime, not by the date it was
-                                        ' stored with.
-                                        Dim thisTrendsReport As New clsMATrendsReport(thisMAJob.ItemStamp, thisTrendsList(i).ItemStamp, _DateTime, Vessel.DatabaseConnectionString)
+                                        ' As in the file branch, the trend row here is found by
+                                        ' the date the report was stored with, and then given
+                                        ' the report's current _DateTime.
+                                        Dim thisTrendsReport As New clsMATrendsReport(thisMAJob.ItemStamp, thisTrendsList(i).ItemStamp, thisOriginalMALogReportItem.DateTime, Vessel.DatabaseConnectionString)
+                                        Dim DateChanged As Boolean = thisTrendsReport.TrendDate <> _DateTime
+                                        thisTrendsReport.TrendDate = _DateTime
 
                                         Select Case thisAdvancedReportsData.DataType
                                             Case "Integer"
 
                                                 ' A trend row is rewritten only when its stored
-                                                ' value differs from the form value, so saving
-                                                ' without changes leaves the trend rows and their
-                                                ' exports alone. The stored value is cast with CInt
-                                                ' before the Integer comparison.
-                                                If CInt(thisTrendsReport.TrendValue) = thisAdvancedReportsData.ARInteger Then
+                                                ' value differs from the form value or the report's
+                                                ' date changed, so saving without changes leaves the
+                                                ' trend rows and their exports alone. The stored
+                                                ' value is cast with CInt before the Integer
+                                                ' comparison.
+                                                If CInt(thisTrendsReport.TrendValue) = thisAdvancedReportsData.ARInteger And Not DateChanged Then
                                                 Else
                                                     thisTrendsReport.TrendValue = thisAdvancedReportsData.ARInteger
                                                     thisTrendsReport.UpdateEdit(NotToExport, "")
@@ -1783,7 +1789,7 @@ Public Class clsMALogReportItem
 
                                             Case "Single"
 
-                                                If thisTrendsReport.TrendValue = thisAdvancedReportsData.ARSingle Then
+                                                If thisTrendsReport.TrendValue = thisAdvancedReportsData.ARSingle And Not DateChanged Then
                                                 Else
                                                     thisTrendsReport.TrendValue = thisAdvancedReportsData.ARSingle
                                                     thisTrendsReport.UpdateEdit(NotToExport, "")
@@ -1795,7 +1801,7 @@ Public Class clsMALogReportItem
                                                 ' before the comparison. A difference that lies only
                                                 ' beyond Single precision is therefore treated as
                                                 ' equal, and the row is left as it is.
-                                                If thisTrendsReport.TrendValue = CSng(thisAdvancedReportsData.ARDouble) Then
+                                                If thisTrendsReport.TrendValue = CSng(thisAdvancedReportsData.ARDouble) And Not DateChanged Then
                                                 Else
                                                     thisTrendsReport.TrendValue = thisAdvancedReportsData.ARDouble
                                                     thisTrendsReport.UpdateEdit(NotToExport, "")
@@ -1803,7 +1809,7 @@ Public Class clsMALogReportItem
 
                                             Case "Bit"
 
-                                                If thisTrendsReport.TrendValue = thisAdvancedReportsData.ARBit Then
+                                                If thisTrendsReport.TrendValue = thisAdvancedReportsData.ARBit And Not DateChanged Then
                                                 Else
                                                     thisTrendsReport.TrendValue = thisAdvancedReportsData.ARBit
                                                     thisTrendsReport.UpdateEdit(NotToExport, "")
