@@ -907,17 +907,16 @@ Public Class clsMALogReportItemList
                         MyConnection.Open()
                         Dim MyReader As SqlDataReader = MyCommand.ExecuteReader
                         While MyReader.Read
-                            ' SortedList.Add throws on a repeated key, so a component number
-                            ' returned twice ends the read. The catch below only closes the
-                            ' connection, shows no message, and keeps the numbers gathered so far.
-                            If Not MyReader("MAC_ComponentNumber") Is System.DBNull.Value Then ComponentNumbers.Add(MyReader("MAC_ComponentNumber").ToString, MyReader("MAC_ComponentNumber").ToString)
+                            ' A component number returned twice is stored only once.
+                            If Not MyReader("MAC_ComponentNumber") Is System.DBNull.Value AndAlso Not ComponentNumbers.ContainsKey(MyReader("MAC_ComponentNumber").ToString) Then ComponentNumbers.Add(MyReader("MAC_ComponentNumber").ToString, MyReader("MAC_ComponentNumber").ToString)
                         End While
                         MyReader.Close
                         MyConnection.Close
                     Catch ex As Exception
-                        ' Failures of the device lookup are not reported. Filtering then goes on
-                        ' with whatever component numbers were read.
+                        ' A failed device lookup shows a message and loads no reports.
                         MyConnection.Close()
+                        DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMALogReportItemList_New_8", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End Try
                     Dim F1 As Boolean = True
                     ' When no component matches the device, DeviceCriteriaString stays empty. The
@@ -1042,12 +1041,14 @@ Public Class clsMALogReportItemList
                         MyConnection.Open()
                         Dim MyReader As SqlDataReader = MyCommand.ExecuteReader
                         While MyReader.Read
-                            If Not MyReader("MAC_ComponentNumber") Is System.DBNull.Value Then ComponentNumbers.Add(MyReader("MAC_ComponentNumber").ToString, MyReader("MAC_ComponentNumber").ToString)
+                            If Not MyReader("MAC_ComponentNumber") Is System.DBNull.Value AndAlso Not ComponentNumbers.ContainsKey(MyReader("MAC_ComponentNumber").ToString) Then ComponentNumbers.Add(MyReader("MAC_ComponentNumber").ToString, MyReader("MAC_ComponentNumber").ToString)
                         End While
                         MyReader.Close
                         MyConnection.Close
                     Catch ex As Exception
                         MyConnection.Close()
+                        DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMALogReportItemList_New_8", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End Try
                     Dim F1 As Boolean = True
                     If ComponentNumbers.Count Then
@@ -1526,8 +1527,8 @@ Public Class clsMALogReportItemList
 
     ''' <summary>
     ''' Returns the MAR_ItemStamp of every report with StringToFind anywhere in one of seven text
-    ''' columns, newest first. The list itself is not changed. An empty connection string or a
-    ''' failed query gives an empty or partial ArrayList and shows no message.
+    ''' columns, newest first. The list itself is not changed. An empty connection string gives an
+    ''' empty ArrayList. A failed query shows a message, and the ArrayList may be empty or partial.
     ''' </summary>
     Public Function Find(ByVal StringToFind As String, ByVal VesselConnectionString As String) As ArrayList
         Dim myArray As New ArrayList
@@ -1555,6 +1556,7 @@ Public Class clsMALogReportItemList
                 myConnection.Close()
             Catch ex As Exception
                 myConnection.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMALogReportItemList_Find", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
         Return myArray
