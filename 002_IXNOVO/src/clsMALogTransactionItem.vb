@@ -331,6 +331,8 @@ Public class clsMALogTransactionItem
                     ' Errors are shown to the user and not rethrown. Fields assigned before the
                     ' failure keep their values, and the rest stay at their type defaults.
                     DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SQLcn.Close()
                 End Try
             End If
         Else
@@ -636,6 +638,8 @@ Public class clsMALogTransactionItem
                 End If
             Catch Ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SQLcn.Close()
             End Try
         Else
             Return -4
@@ -768,6 +772,8 @@ Public class clsMALogTransactionItem
                 End If
             Catch Ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SQLcn.Close()
             End Try
         Else
             Return -4
