@@ -183,6 +183,7 @@ Public Class clsMALogTransactionItemList
                 sqlConnection.Close()
             Catch ex As Exception
                 sqlConnection.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMALogTransactionItemList", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             End Try
             Dim vConsumed As Integer = 0
             strSQL = "SELECT SUM(MAT_Quantity) as ConsumedQuantity FROM MALogTransactions WHERE MAT_ComponentNumber=@MAT_ComponentNumber AND MAT_Operation='C' AND MAT_DateTime<@MAT_DateTime"
@@ -204,6 +205,7 @@ Public Class clsMALogTransactionItemList
                 sqlConnection.Close()
             Catch ex As Exception
                 sqlConnection.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMALogTransactionItemList", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             End Try
             ' The opening balance is not filtered by SelectedUsers, unlike the range rows.
             ' Example: 50 delivered and 12 consumed before DateFrom gives 38.
@@ -325,6 +327,7 @@ Public Class clsMALogTransactionItemList
                 sqlConnection.Close()
             Catch ex As Exception
                 sqlConnection.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMALogTransactionItemList", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             End Try
         End If
         Return myArray
