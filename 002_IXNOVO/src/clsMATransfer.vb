@@ -263,6 +263,8 @@ Public Class clsMATransfer
                         Else
                             Me.DateModified = reader("TRA_DateModified")
                         End If
+                        reader.Close()
+                        sqlConnection.Close()
                         ' 2. Unit
                         Dim Unit As New clsMAUnit(True, Me.UnitItemStamp, Me.VesselsConnectionString)
                         ' UnitName is set only for "Polish" or "English"; for any other language
@@ -285,6 +287,8 @@ Public Class clsMATransfer
                         MeGhost = New clsMATransfer(Me.TransferItemItemStamp, frmZALVINIA.ZALVINIA.SystemLanguage, Me.VesselsConnectionString, Me.ConnectionStringVessel, Me.LocationVesselNameFrom, True)
                         MeGhost.LoadByItemStamp(Me.ItemStamp)
                     Else
+                        reader.Close()
+                        sqlConnection.Close()
                         Me.IsDeleted = False
                         Me.Status = "Active"
                         Me.TransferItemType = ""
@@ -370,6 +374,7 @@ Public Class clsMATransfer
             Me.DateModified = Date.Now
             Me.DateModified = Me.DateModified.AddMilliseconds(-Me.DateModified.Millisecond)
             Me.VesselsConnectionString = VesselsConnectionString
+            Me.ConnectionStringVessel = ConnectionStringVessel
             GetDataPart(Me.TransferItemItemStamp, frmZALVINIA.ZALVINIA.SystemLanguage)
             MeGhost = New clsMATransfer(Me.TransferItemItemStamp, frmZALVINIA.ZALVINIA.SystemLanguage, Me.VesselsConnectionString, Me.ConnectionStringVessel, Me.LocationVesselNameFrom, True)
         End If
@@ -498,6 +503,8 @@ Public Class clsMATransfer
                         Else
                             Me.DateModified = reader("TRA_DateModified")
                         End If
+                        reader.Close()
+                        sqlConnection.Close()
                         ' 2. Unit
                         Dim Unit As New clsMAUnit(True, Me.UnitItemStamp, Me.VesselsConnectionString)
                         Select Case frmZALVINIA.ZALVINIA.SystemLanguage
@@ -510,6 +517,8 @@ Public Class clsMATransfer
                         GetDataPart(Me.TransferItemItemStamp, frmZALVINIA.ZALVINIA.SystemLanguage)
                         MeGhost = New clsMATransfer(Me.TransferItemItemStamp, frmZALVINIA.ZALVINIA.SystemLanguage, Me.VesselsConnectionString, Me.ConnectionStringVessel, Me.LocationVesselNameFrom, True)
                     Else
+                        reader.Close()
+                        sqlConnection.Close()
                         Me.IsDeleted = False
                         Me.Status = "Active"
                         Me.TransferItemType = ""
@@ -724,6 +733,7 @@ Public Class clsMATransfer
                 End If
 
             Catch ex As Exception
+                sqlConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsMATransfer_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -821,6 +831,7 @@ Public Class clsMATransfer
                         Dim LogItem As New clsMALogItemItem(Me.ItemStamp, "Transfer", Me.TransferItemNumber, Me.TransferItemName, "Edit", "Status", MeGhost.Status, Me.Status, frmZALVINIA.ZALVINIA.DongleNumber, Me.ConnectionStringVessel)
                         LogItem.UpdateNew(False, "")
                     End If
+                    MeGhost.LoadByItemStamp(Me.ItemStamp)
                     Return i
                 Else
                     reader.Close()
@@ -829,6 +840,7 @@ Public Class clsMATransfer
                 End If
 
             Catch ex As Exception
+                sqlConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsMATransfer_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -879,6 +891,7 @@ Public Class clsMATransfer
                 End If
 
             Catch ex As Exception
+                sqlConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "MATransfers_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
