@@ -46,14 +46,19 @@ Public Class clsMATransferList
                 stocktransferConnection.Open()
                 Dim rdr As SqlDataReader = stocktransferCommand.ExecuteReader()
                 If rdr.Read() Then
-                    ' SUM over no matching rows yields NULL. Converting it to Integer then throws,
-                    ' and the Catch leaves Transferred at 0.
-                    Transferred = rdr.Item("Transferred")
+                    ' SUM over no matching rows yields NULL, which leaves Transferred at 0.
+                    If Not IsDBNull(rdr.Item("Transferred")) Then
+                        Transferred = rdr.Item("Transferred")
+                    End If
                     rdr.Close()
                     stocktransferConnection.Close()
                 End If
             Catch ex As Exception
                 stocktransferConnection.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString,
+                    "clsMATransferList_New_1",
+                    MessageBoxButtons.OK,
+                    MessageBoxIcon.Error)
             End Try
         End If
 
