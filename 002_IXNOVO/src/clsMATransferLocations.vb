@@ -324,6 +324,7 @@ Public Class clsMATransferLocation
                     Return -1
                 End If
             Catch ex As Exception
+                cnVSL.Close()
                 ' After an error the message is shown and the function ends with no explicit
                 ' Return, so the caller gets 0, the same as an insert that touched no rows.
                 Global.DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATransferLocation_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -365,6 +366,7 @@ Public Class clsMATransferLocation
                     Return -2
                 End If
             Catch ex As Exception
+                cnVSL.Close()
                 Global.DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATransferLocation_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -388,14 +390,13 @@ Public Class clsMATransferLocation
                 If drVSL.Read = True Then
                     drVSL.Close()
                     cmVSL = New SqlClient.SqlCommand("UPDATE MATransferLocations SET TRL_IsDeleted=@TRL_IsDeleted, TRL_DateModified=@TRL_DateModified WHERE TRL_ItemStamp=@TRL_ItemStamp", cnVSL)
-                    ' The in-memory flag is set before the UPDATE runs, so it reads True even if
-                    ' the UPDATE then throws.
-                    _IsDeleted = True
+                    ' The in-memory flag is set only after the UPDATE has run.
                     cmVSL.Parameters.AddWithValue("@TRL_ItemStamp", _ItemStamp)
-                    cmVSL.Parameters.AddWithValue("@TRL_IsDeleted", _IsDeleted)
+                    cmVSL.Parameters.AddWithValue("@TRL_IsDeleted", True)
                     _DateModified = _DateModified.AddMilliseconds(-_DateModified.Millisecond)
                     cmVSL.Parameters.AddWithValue("@TRL_DateModified", _DateModified)
                     Dim ReturnedCode As Integer = cmVSL.ExecuteNonQuery
+                    _IsDeleted = True
                     cnVSL.Close()
                     Return ReturnedCode
                 Else
@@ -403,6 +404,7 @@ Public Class clsMATransferLocation
                     Return -3
                 End If
             Catch ex As Exception
+                cnVSL.Close()
                 Global.DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATransferLocation_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -434,6 +436,7 @@ Public Class clsMATransferLocation
                     Return -3
                 End If
             Catch ex As Exception
+                cnVSL.Close()
                 Global.DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATransferLocations_UpdateRemove", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
