@@ -210,6 +210,7 @@ Public Class clsMATrends
                     SQLReadeR.Close()
                     DatabaseConnection.Close()
                 Catch Ex As Exception
+                    DatabaseConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -446,6 +447,7 @@ Public Class clsMATrends
                     Return -1
                 End If
             Catch Ex As Exception
+                DatabaseConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -496,6 +498,7 @@ Public Class clsMATrends
                     Return -2
                 End If
             Catch Ex As Exception
+                DatabaseConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
