@@ -210,6 +210,8 @@ Public Class clsMATrendsReport
                     conn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATrendsReports_New_2", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    conn.Close()
                 End Try
             End If
         Else
@@ -420,6 +422,8 @@ Public Class clsMATrendsReport
                     conn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATrendsReports_GetTrendDataByItemStamp", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    conn.Close()
                 End Try
             End If
         Else
@@ -482,6 +486,8 @@ Public Class clsMATrendsReport
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATrendsReports_UpdateNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                conn.Close()
             End Try
         Else
             Return -4
@@ -530,6 +536,8 @@ Public Class clsMATrendsReport
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATrendsReports_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                conn.Close()
             End Try
         Else
             Return -4
@@ -576,6 +584,8 @@ Public Class clsMATrendsReport
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATrendsReports_UpdateDelete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                conn.Close()
             End Try
         Else
             Return -4
