@@ -180,6 +180,7 @@ Public Class clsMAUnit
                     sqlConnection.Close()
 
                 Catch ex As Exception
+                    sqlConnection.Close()
                     ' The error is shown and swallowed, so the object can be left partly loaded.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
@@ -270,6 +271,7 @@ Public Class clsMAUnit
                     sqlConnection.Close()
 
                 Catch ex As Exception
+                    sqlConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -352,6 +354,7 @@ Public Class clsMAUnit
                     sqlConnection.Close()
 
                 Catch ex As Exception
+                    sqlConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -434,6 +437,7 @@ Public Class clsMAUnit
                     sqlConnection.Close()
 
                 Catch ex As Exception
+                    sqlConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -514,6 +518,7 @@ Public Class clsMAUnit
                     sqlConnection.Close()
 
                 Catch ex As Exception
+                    sqlConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -719,8 +724,8 @@ Public Class clsMAUnit
 
     'Update methods - bNewEntry, Edit, Delete, Remove
     Public Function UpdateNew(ByVal IsFTPSynchronization As Boolean, Optional ByVal IsFromExport As Boolean = False, Optional ByVal SyncFileName As String = "") As Integer
-        ' Return codes are the INSERT row count on success and -1 when the title is already active
-        ' and the undelete changed a count other than one. They are -4 without a vessels
+        ' Return codes are the INSERT row count on success and -1 when the title is already
+        ' active. They are -4 without a vessels
         ' connection string and 0 after a caught exception, because the function then ends without
         ' a Return.
         If _VesselsConnectionString <> "" Then
@@ -772,17 +777,12 @@ Public Class clsMAUnit
                 Else
                     sqlReader.Close()
                     sqlConnection.Close()
-                    ' No row is inserted and no "N" log entry is written on this path. Instead the
-                    ' rows with this title are reactivated, with IsFromExport False and no sync
-                    ' file name. Any affected count other than 1 is reported as -1.
-                    Dim intResult As Integer = UpdateUnDelete(IsFTPSynchronization, False)
-                    If intResult = 1 Then
-                        Return 1
-                    Else
-                        Return -1
-                    End If
+                    ' An active unit already has this title, so no row is inserted and no log
+                    ' entry is written.
+                    Return -1
                 End If
             Catch ex As Exception
+                sqlConnection.Close()
                 ' Errors are shown to the user and not rethrown, and the caller receives 0.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -835,6 +835,7 @@ Public Class clsMAUnit
                     Return -2
                 End If
             Catch ex As Exception
+                sqlConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -862,7 +863,7 @@ Public Class clsMAUnit
 
                     sqlCommand = New SqlCommand("UPDATE MAUnits SET MAU_IsDeleted=@MAU_IsDeleted, MAU_DateModified=@MAU_DateModified WHERE MAU_ItemStamp=@MAU_ItemStamp", sqlConnection)
                     ' The object's flag and date change before the UPDATE runs, so they stay
-                    ' changed if it throws. DateModified becomes the current time here, unlike the
+                    ' changed if it throws. DateModified becomes the current time here, as on the
                     ' undelete path.
                     _IsDeleted = True
                     _DateModified = DateTime.Now
@@ -888,6 +889,7 @@ Public Class clsMAUnit
                     Return -3
                 End If
             Catch ex As Exception
+                sqlConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -928,6 +930,7 @@ Public Class clsMAUnit
                     Return -3
                 End If
             Catch ex As Exception
+                sqlConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -952,16 +955,15 @@ Public Class clsMAUnit
                 If sqlReader.Read = True Then
                     sqlReader.Close()
 
-                    ' This matches on title, not stamp, so every row sharing the title is marked
-                    ' active again, including rows with other stamps. The number of rows changed
-                    ' is returned.
-                    sqlCommand = New SqlCommand("UPDATE MAUnits SET MAU_IsDeleted=@MAU_IsDeleted, MAU_DateModified=@MAU_DateModified WHERE MAU_UnitTitle=@MAU_UnitTitle", sqlConnection)
+                    ' This matches on stamp, so only this unit is marked active again. The number
+                    ' of rows changed is returned.
+                    sqlCommand = New SqlCommand("UPDATE MAUnits SET MAU_IsDeleted=@MAU_IsDeleted, MAU_DateModified=@MAU_DateModified WHERE MAU_ItemStamp=@MAU_ItemStamp", sqlConnection)
                     _IsDeleted = False
 
-                    sqlCommand.Parameters.AddWithValue("@MAU_UnitTitle", _UnitTitle)
+                    sqlCommand.Parameters.AddWithValue("@MAU_ItemStamp", _ItemStamp)
                     sqlCommand.Parameters.AddWithValue("@MAU_IsDeleted", _IsDeleted)
-                    ' _DateModified is not set to the current time here. The value already in the
-                    ' object, minus its milliseconds, is written.
+                    ' DateModified becomes the current time, minus its milliseconds.
+                    _DateModified = DateTime.Now
                     _DateModified = _DateModified.AddMilliseconds(-_DateModified.Millisecond) : sqlCommand.Parameters.AddWithValue("@MAU_DateModified", _DateModified)
 
                     Dim intResult As Integer = sqlCommand.ExecuteNonQuery
@@ -981,6 +983,7 @@ Public Class clsMAUnit
                     Return -3
                 End If
             Catch ex As Exception
+                sqlConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
