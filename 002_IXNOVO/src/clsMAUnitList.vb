@@ -60,8 +60,7 @@ Public Class clsMAUnitList : Inherits System.ComponentModel.BindingList(Of clsMA
 
     ''' <summary>
     ''' Checks the database, not the loaded items, for a non-deleted unit with this title. An empty
-    ''' connection string or any database error returns False with no message, so a failure looks
-    ''' the same as no match.
+    ''' connection string returns False; a database error is passed on to the caller.
     ''' </summary>
     Public Function IsUnit(ByVal UnitName As String, ByVal VesselsConnectionString As String) As Boolean
         Dim bResult As Boolean = False
@@ -86,6 +85,7 @@ Public Class clsMAUnitList : Inherits System.ComponentModel.BindingList(Of clsMA
                     DBConnection.Close()
                 Catch ex As Exception
                     DBConnection.Close()
+                    Throw
                 End Try
         End Select
         Return bResult
