@@ -426,6 +426,7 @@ Public Class clsMAUnitMySQL
 
                 End If
             Catch ex As Exception
+                MysqlConn.Close()
                 ' The function returns 0 after this message, so 0 means a database error rather
                 ' than a count.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
