@@ -11,8 +11,8 @@ Public Class clsMAUnitMySQLList : Inherits System.ComponentModel.BindingList(Of 
     Public Sub New(ByVal VoyagerExternalDataConnectionString As String)
         If VoyagerExternalDataConnectionString <> "" Then
             Dim gVsExDaCnMsql As New MySql.Data.MySqlClient.MySqlConnection(VoyagerExternalDataConnectionString)
-            ' There is no MAU_IsDeleted filter. Soft-deleted units are loaded too, so every lookup
-            ' below can match a deleted unit.
+            ' There is no MAU_IsDeleted filter. Soft-deleted units are loaded too, with their flag, so
+            ' that the units' rebuild copies them; the name lookups below skip them.
             Dim gVsExDaSqlStringMsql As String = "SELECT * FROM maunits ORDER BY MAU_UnitTitle ASC"
             Dim gVsExDaSqlCommandMsql As New MySql.Data.MySqlClient.MySqlCommand(gVsExDaSqlStringMsql, gVsExDaCnMsql)
             Try
@@ -46,7 +46,7 @@ Public Class clsMAUnitMySQLList : Inherits System.ComponentModel.BindingList(Of 
     Public Function IsUnit(ByVal UnitName As String) As Boolean
         Dim bResult As Boolean = False
         For i As Integer = 0 To Me.Count - 1
-            If Me.Item(i).UnitTitle = UnitName Then
+            If Me.Item(i).UnitTitle = UnitName And Not Me.Item(i).IsDeleted Then
                 bResult = True
                 Exit For
             End If
@@ -61,7 +61,7 @@ Public Class clsMAUnitMySQLList : Inherits System.ComponentModel.BindingList(Of 
     Public Function GetItemStampByName(ByVal UnitName As String) As String
         Dim sResult As String = ""
         For i As Integer = 0 To Me.Count - 1
-            If Me.Item(i).UnitTitle = UnitName Then
+            If Me.Item(i).UnitTitle = UnitName And Not Me.Item(i).IsDeleted Then
                 sResult = Me.Item(i).ItemStamp
                 Exit For
             End If
