@@ -397,8 +397,8 @@ Public Class clsMRVLogEvent
 
     ''' <summary>
     ''' Builds the record in LogRecordMatrix order. Text fields such as VoyageFrom, VoyageTo,
-    ''' EventTitle, TimeEvent and Remarks are written without quoting, so a comma inside one of them
-    ''' shifts every later column.
+    ''' EventTitle, TimeEvent and Remarks are quoted when they hold a comma, so every later column
+    ''' stays in place.
     ''' </summary>
     Sub GenerateLogEntry()
         ' Replace(",", ".") turns a decimal comma from the current culture into a point, so
@@ -407,10 +407,10 @@ Public Class clsMRVLogEvent
         ' to two digits (5.5 becomes "05.50").
         _LogRecord = _IMO.ToString _
             & "," & _DateEvent.ToShortDateString _
-            & "," & _TimeEvent _
-            & "," & _VoyageFrom _
-            & "," & _VoyageTo _
-            & "," & _EventTitle _
+            & "," & CsvField(_TimeEvent) _
+            & "," & CsvField(_VoyageFrom) _
+            & "," & CsvField(_VoyageTo) _
+            & "," & CsvField(_EventTitle) _
             & "," & _TimeSincePreviousReport.ToString.Replace(",", ".") _
             & "," & _TimeAnchoring.ToString.Replace(",", ".") _
             & "," & _Distance.ToString.Replace(",", ".") _
@@ -435,7 +435,13 @@ Public Class clsMRVLogEvent
             & "," & _HFOROB.ToString("F3").Replace(",", ".") _
             & "," & _LFOROB.ToString("F3").Replace(",", ".") _
             & "," & _MGOROB.ToString("F3").Replace(",", ".") _
-            & "," & Remarks
+            & "," & CsvField(Remarks)
     End Sub
+
+    Private Shared Function CsvField(value As String) As String
+        If value Is Nothing Then Return ""
+        If Not value.Contains(",") Then Return value
+        Return """" & value.Replace("""", """""") & """"
+    End Function
 
 End Class
