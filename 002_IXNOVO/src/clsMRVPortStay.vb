@@ -91,7 +91,7 @@ Public Class clsMRVPortStay
         _ArrivalTimeUTC = ArrivalDateTimeLocal.ToShortTimeString()
 
         Dim DepartureDateTimeLocal As DateTime = funGetDateTime(DRItemPortDepartureData.DateEnd, DRItemPortDepartureData.HourUnberthed, DRItemPortDepartureData.TimeZone)
-        _DepartureDate = DepartureDateTimeLocal
+        _DepartureDate = DepartureDateTimeLocal.Date
         _DepartureTimeUTC = DepartureDateTimeLocal.ToShortTimeString()
 
         ' Both ends are shifted by their own report's zone, so a change of zone does not skew the
