@@ -444,7 +444,7 @@ Public Class clsMRVVoyageLeg
                 ' Here the time since the previous report is the absolute gap between the end of
                 ' the first item and the end of the last, so the first item's own duration is left
                 ' out. Example: first ends 12:00 and last ends 18:00, giving 6 h.
-                .TimeSincePreviousReport = (funGetDateTime(DRItemLast.DateEnd, DRItemLast.HourEnd, DRItemLast.TimeZone) - funGetDateTime(DRItemFirst.DateEnd, DRItemFirst.HourEnd, DRItemLast.TimeZone)).Duration().TotalHours
+                .TimeSincePreviousReport = (funGetDateTime(DRItemLast.DateEnd, DRItemLast.HourEnd, DRItemLast.TimeZone) - funGetDateTime(DRItemFirst.DateEnd, DRItemFirst.HourEnd, DRItemFirst.TimeZone)).Duration().TotalHours
 
                 ' TimeAnchoring, the consumptions and the ROB fields are added to, not assigned.
                 ' This method does not zero them, so they build on whatever MRVLogEvent already
