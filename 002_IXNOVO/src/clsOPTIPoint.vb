@@ -264,9 +264,8 @@ Public Class clsOPTIPoint
                SqlConnection1.Open()
                Dim myReader2 As SqlDataReader = cmd2.ExecuteReader()
                Do While myReader2.Read()
-                  ' SUM over no matching rows returns NULL. In that case no entry is added to any
-                  ' of the three lists, so their indices match FuelTypesMEArr only when every fuel
-                  ' type had rows.
+                  ' SUM over no matching rows returns NULL. In that case a zero entry is added to
+                  ' each of the three lists, so their indices keep matching FuelTypesMEArr.
                   If Not myReader2.Item("SumFuel") Is DBNull.Value Then
                      Me.FuelsConsumedMEArr.Add(CSng(myReader2.Item("SumFuel")))
                      If CSng(myReader2.Item("SumFuel")) <> 0 Then
@@ -276,6 +275,10 @@ Public Class clsOPTIPoint
                      End If
                      ' Zero placeholders keep the survey lists the same length as
                      ' FuelsConsumedMEArr.
+                     Me.FuelSurveysArr.Add(0)
+                     Me.FuelSurveyFactorsArr.Add(0)
+                  Else
+                     Me.FuelsConsumedMEArr.Add(CSng(0))
                      Me.FuelSurveysArr.Add(0)
                      Me.FuelSurveyFactorsArr.Add(0)
                   End If
