@@ -149,6 +149,7 @@ Public Class clsOPTIPoints
                     sqlReader.Close()
                     sqlDBConnection.Close()
                 Catch ex As Exception
+                    sqlDBConnection.Close()
                     ' After an error the message is shown and the survey step still runs for this
                     ' vessel.
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -172,7 +173,7 @@ Public Class clsOPTIPoints
                         XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     sqlDBConnection.Close()
-                    Dim sqlCommandFuelSurveyDates As New SqlCommand("SELECT DISTINCT OperationDate FROM DRFuelOperation WHERE OperationKind='S' AND IsDeleted='False' AND FuelName=@FuelName", sqlDBConnection)
+                    Dim sqlCommandFuelSurveyDates As New SqlCommand("SELECT DISTINCT OperationDate FROM DRFuelOperation WHERE OperationKind='S' AND IsDeleted='False' AND FuelName=@FuelName ORDER BY OperationDate ASC", sqlDBConnection)
                     sqlCommandFuelSurveyDates.Parameters.AddWithValue("@FuelName", arrFuelTypesME(i).ToString)
                     Try
                         sqlDBConnection.Open()
@@ -221,11 +222,13 @@ Public Class clsOPTIPoints
                             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                         sqlDBConnection.Close()
-                        ' The window excludes its start date and includes its end date.
+                        ' The window excludes its start date, except for the first window, and
+                        ' includes its end date.
                         Dim sqlCommandFuelConsumptionMEQty As New SqlCommand("SELECT SUM(Quantity) AS SumConsumed FROM DRFuelOperation WHERE OperationKind='C' AND IsDeleted='False' AND FuelName=@FuelName AND (OperationDate>@OperationDateFrom) AND (OperationDate<=@OperationDateTo)", sqlDBConnection)
                         sqlCommandFuelConsumptionMEQty.Parameters.AddWithValue("@FuelName", arrFuelTypesME(i).ToString)
                         If j = 0 Then
                             SurveyDateFrom = TmpFuelSurveyDateFrom
+                            sqlCommandFuelConsumptionMEQty.CommandText = sqlCommandFuelConsumptionMEQty.CommandText.Replace("OperationDate>@OperationDateFrom", "OperationDate>=@OperationDateFrom")
                             sqlCommandFuelConsumptionMEQty.Parameters.AddWithValue("@OperationDateFrom", SurveyDateFrom)
                         Else
                             SurveyDateFrom = arrFuelSurveyDates(j - 1)
@@ -332,9 +335,9 @@ Public Class clsOPTIPoints
         Loop
         RangeMidDraft = Math.Round(RangeMidDraft - 0.05, 2)
         arrMidDrafts.Add(RangeMidDraft)
-        ' Edges grow by DraftAverageRange until one reaches the maximum. For example, a start of
+        ' Edges grow by DraftAverageRange until one passes the maximum. For example, a start of
         ' 7.60 with a range of 0.10 and a maximum of 7.95 gives 7.60, 7.70, 7.80, 7.90 and 8.00.
-        Do Until RangeMidDraft >= maxTm
+        Do Until RangeMidDraft > maxTm
             RangeMidDraft = Math.Round(RangeMidDraft + DraftAverageRange, 2)
             arrMidDrafts.Add(RangeMidDraft)
         Loop
@@ -347,7 +350,7 @@ Public Class clsOPTIPoints
         Loop
         RangeTrim = Math.Round(RangeTrim - 0.05, 2)
         arrTrims.Add(RangeTrim)
-        Do Until RangeTrim >= maxTrim
+        Do Until RangeTrim > maxTrim
             RangeTrim = Math.Round(RangeTrim + TrimAverageRange, 2)
             arrTrims.Add(RangeTrim)
         Loop
