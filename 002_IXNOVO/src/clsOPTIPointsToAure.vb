@@ -164,8 +164,8 @@ Public Class clsOPTIPointsToAverage
                 Ct_xx += (CType(PointsToAverage.Item(i), clsOPTIPointSingle).WeatherFactor - _STAT_WeatherFactorAverage) ^ 2
 
             Next
-            _STAT_b = 0.0 : _STAT_a = 0.0
-            ' Ct_xx is zero when every point has the same weather factor. a and b then stay 0.
+            _STAT_b = 0.0 : _STAT_a = _STAT_FuelSurveyCorrectionME1NMAverage
+            ' Ct_xx is zero when every point has the same weather factor. b then stays 0 and a is the mean fuel.
             If Ct_xx <> 0.0 Then
                 _STAT_b = Ct_xy / Ct_xx
                 _STAT_a = _STAT_FuelSurveyCorrectionME1NMAverage - _STAT_b * _STAT_WeatherFactorAverage
@@ -213,7 +213,7 @@ Public Class clsOPTIPointsToAverage
                 For i = 0 To PointsToAverage.Count - 1
                     ' When the RMS is 0 (all points lie on the line), nothing exceeds the
                     ' threshold and every point is kept.
-                    If Math.Abs(CType(PointsToAverage.Item(i), clsOPTIPointSingle).FuelSurveyCorrectionME1NM - Math.Abs(_STAT_a + _STAT_b * CType(PointsToAverage.Item(i), clsOPTIPointSingle).WeatherFactor)) > Ct_RMS * Ct_TPval Then
+                    If Math.Abs(CType(PointsToAverage.Item(i), clsOPTIPointSingle).FuelSurveyCorrectionME1NM - (_STAT_a + _STAT_b * CType(PointsToAverage.Item(i), clsOPTIPointSingle).WeatherFactor)) > Ct_RMS * Ct_TPval Then
 
                         CType(PointsToAverage.Item(i), clsOPTIPointSingle).IsEnclosedToCalculation = False
                         Ct_NumberOfPoints -= 1
