@@ -157,6 +157,8 @@ Public Class clsOPTISettings
                 sqlCon.Close()
 
             Catch ex As Exception
+                sqlCon.Close()
+                _IsEmpty = True
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -273,6 +275,7 @@ Public Class clsOPTISettings
                 End If
 
             Catch Ex As Exception
+                sqlCon.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
