@@ -131,6 +131,8 @@ Public Class clsOPTITm
                 Catch ex As Exception
                     Dim mymessage As String = ex.Message.ToString
                     XtraMessageBox.Show(mymessage, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    connection.Close()
                 End Try
             Else
                 _ItemStamp = Guid.NewGuid.ToString
@@ -203,6 +205,8 @@ Public Class clsOPTITm
                 ' the caller gets 0.
                 Dim mymessage As String = ex.Message.ToString
                 XtraMessageBox.Show(mymessage, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                connection.Close()
             End Try
         Else
             Return -4
