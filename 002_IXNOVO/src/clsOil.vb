@@ -164,6 +164,8 @@ Public Class clsOil
                     ' keep their previous values or stay Nothing.
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return
+                Finally
+                    VesselSQLConnection.Dispose()
                 End Try
             End If
         Else
@@ -236,6 +238,8 @@ Public Class clsOil
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return
+                Finally
+                    VesselSQLConnection.Dispose()
                 End Try
             End If
         Else
@@ -298,6 +302,8 @@ Public Class clsOil
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return 0
+            Finally
+                VesselSQLConnection.Dispose()
             End Try
         Else
             Return -4
@@ -350,6 +356,8 @@ Public Class clsOil
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return 0
+            Finally
+                VesselSQLConnection.Dispose()
             End Try
         Else
             Return -4
@@ -404,6 +412,8 @@ Public Class clsOil
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return 0
+            Finally
+                VesselSQLConnection.Dispose()
             End Try
         Else
             Return -4
