@@ -40,6 +40,8 @@ Public Class clsOils
                 conn.Close()
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                conn.Dispose()
             End Try
         End If
 
