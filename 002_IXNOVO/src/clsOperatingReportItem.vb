@@ -118,6 +118,7 @@ Public Class clsOperatingReportItem
                     SQLConnect.Close()
 
                 Catch ex As Exception
+                    SQLConnect.Close()
                     ' Shows the failure and carries on with the next query. The later totals then
                     ' run against whatever cargos were loaded before the error.
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
@@ -338,7 +339,9 @@ Public Class clsOperatingReportItem
 
                     Dim RecordSet As SqlDataReader = SQLCommand.ExecuteReader
                     While RecordSet.Read
-                        Me.CargosCollection.Add(RecordSet("CargoName").ToString, New clsDRCargoUnitQuantity(0, ""))
+                        If Not Me.CargosCollection.ContainsKey(RecordSet("CargoName").ToString) Then
+                            Me.CargosCollection.Add(RecordSet("CargoName").ToString, New clsDRCargoUnitQuantity(0, ""))
+                        End If
                     End While
 
                     RecordSet.Close()
@@ -442,7 +445,9 @@ Public Class clsOperatingReportItem
 
                     Dim RecordSet As SqlDataReader = SQLCommand.ExecuteReader
                     While RecordSet.Read
-                        Me.CargosCollection.Add(RecordSet("CargoName").ToString, New clsDRCargoUnitQuantity(0, ""))
+                        If Not Me.CargosCollection.ContainsKey(RecordSet("CargoName").ToString) Then
+                            Me.CargosCollection.Add(RecordSet("CargoName").ToString, New clsDRCargoUnitQuantity(0, ""))
+                        End If
                     End While
 
                     RecordSet.Close()
