@@ -549,6 +549,7 @@ Public Class clsPOConsumable : Implements IDisposable
                 ' stays unchanged.
                 Return -1
             Catch ex As Exception
+                VDatabaseConnection.Close()
                 ' After the message, the function falls off its end and returns 0. That value is
                 ' outside the documented codes.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -774,6 +775,7 @@ Public Class clsPOConsumable : Implements IDisposable
                     ' The connection is closed here as well, because the error may occur after it
                     ' was opened.
                     Me._ConsumableNumber = "" ' wystąpił błąd
+                    XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
                 Me._ConsumableNumber = "" 'nie podano bazy danych
