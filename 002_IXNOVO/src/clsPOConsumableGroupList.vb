@@ -70,6 +70,7 @@ Public Class clsPOConsumableGroupList
                 oC.Close()
             Catch ex As Exception
                 oC.Close()
+                Throw
             End Try
         End If
 
