@@ -244,6 +244,8 @@ Public Class clsPOCurrency
                     cnVessel.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnVessel.Close()
                 End Try
             End If
         Else
@@ -351,6 +353,8 @@ Public Class clsPOCurrency
                     cnVessel.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    cnVessel.Close()
                 End Try
             End If
         Else
@@ -419,6 +423,8 @@ Public Class clsPOCurrency
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cnVessel.Close()
             End Try
         Else
             Return -4
@@ -468,6 +474,8 @@ Public Class clsPOCurrency
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cnVessel.Close()
             End Try
         Else
             Return -4
@@ -509,6 +517,8 @@ Public Class clsPOCurrency
                 End If
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                cnVessel.Close()
             End Try
         Else
             Return -4
