@@ -187,6 +187,8 @@ Public Class clsPort
                     ' An error is only shown to the user and is not rethrown. Fields read before
                     ' the failure keep their values.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPort New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    aSQLConn.Close()
                 End Try
             End If
         Else
@@ -210,6 +212,7 @@ Public Class clsPort
     ''' </summary>
     Public Sub LoadByItemStamp(ByVal ItemStamp As String)
         If Not ItemStamp = "" Then
+            Dim aOld As clsPort = CType(Me.MemberwiseClone(), clsPort)
             _ItemStamp = ItemStamp
             If Not _ConnectionString = "" Then
                 Dim aConn As String = _ConnectionString
@@ -265,6 +268,15 @@ Public Class clsPort
                     aSQLConn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPort LoadByItemStamp", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    _ItemStamp = aOld._ItemStamp
+                    _PortNameCommon = aOld._PortNameCommon
+                    _PortCountryCommon = aOld._PortCountryCommon
+                    _PrefixCommon = aOld._PrefixCommon
+                    _IsEUPortCommon = aOld._IsEUPortCommon
+                    _IsEUPortToDateCommon = aOld._IsEUPortToDateCommon
+                    _EUPortToDateCommon = aOld._EUPortToDateCommon
+                Finally
+                    aSQLConn.Close()
                 End Try
             End If
         Else
@@ -340,6 +352,8 @@ Public Class clsPort
                     aSQLConn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPort LoadByName", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    aSQLConn.Close()
                 End Try
             End If
         Else
@@ -415,6 +429,8 @@ Public Class clsPort
                     aSQLConn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPort LoadByCode", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    aSQLConn.Close()
                 End Try
             End If
         Else
@@ -504,6 +520,8 @@ Public Class clsPort
                 UpdateNew = aResult
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                aSQLConn.Close()
             End Try
         Else
             aResult = -4
@@ -555,6 +573,8 @@ Public Class clsPort
                 UpdateEdit = aResult
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                aSQLConn.Close()
             End Try
         Else
             aResult = -4
@@ -598,6 +618,8 @@ Public Class clsPort
                 UpdateDelete = aResult
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                aSQLConn.Close()
             End Try
         Else
             aResult = -4
