@@ -400,6 +400,7 @@ Public Class clsPortLocal
                     Return -1   'Record already exists
                 End If
             Catch ex As Exception
+                ZALVINIAConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPortLocal", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -456,6 +457,7 @@ Public Class clsPortLocal
                     Return -2   'Record doesn't exist for update
                 End If
             Catch ex As Exception
+                ZALVINIAConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPortLocal", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -502,6 +504,7 @@ Public Class clsPortLocal
                     Return -3   'Record doesn't exist for delete
                 End If
             Catch ex As Exception
+                ZALVINIAConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPortLocal", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
