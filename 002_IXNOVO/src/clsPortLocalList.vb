@@ -31,6 +31,7 @@ Public Class clsPortLocalList
                 ZALVINIAConnection.Close()
             Catch ex As Exception
                 ZALVINIAConnection.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPortLocalList", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
