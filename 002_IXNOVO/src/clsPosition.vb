@@ -78,6 +78,7 @@ Public Class clsPosition : Implements IDisposable
         ' The key is opened read-only, and only the CS_VESSELSDB value is read from it.
         reg = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ConnectionStrings")
         ConnectionString = funUnCode(CStr(reg.GetValue("CS_VESSELSDB", "")))
+        reg.Close()
     End Sub
 
     ''' <summary>
@@ -123,6 +124,8 @@ Public Class clsPosition : Implements IDisposable
             MyConnection.Close()
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            MyConnection.Close()
         End Try
     End Sub
 
@@ -163,6 +166,8 @@ Public Class clsPosition : Implements IDisposable
             MyConnection.Close()
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            MyConnection.Close()
         End Try
     End Sub
 
@@ -206,6 +211,8 @@ Public Class clsPosition : Implements IDisposable
             MyConnection.Close()
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "clsPosition_LoadByPosition", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            MyConnection.Close()
         End Try
     End Sub
 
@@ -251,6 +258,8 @@ Public Class clsPosition : Implements IDisposable
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            MyConnection.Close()
         End Try
         Return Result
     End Function
@@ -291,6 +300,8 @@ Public Class clsPosition : Implements IDisposable
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            MyConnection.Close()
         End Try
         Return Result
     End Function
@@ -325,6 +336,8 @@ Public Class clsPosition : Implements IDisposable
             End If
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            MyConnection.Close()
         End Try
         Return Result
     End Function
