@@ -146,6 +146,7 @@ Public Class clsPOConsumableGroup : Implements IDisposable
                     vConnVessels.Close()
 
                 Catch ex As Exception
+                    vConnVessels.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
@@ -227,6 +228,7 @@ Public Class clsPOConsumableGroup : Implements IDisposable
 
                 Catch ex As Exception
 
+                    vConnVessels.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Try
@@ -285,6 +287,7 @@ Public Class clsPOConsumableGroup : Implements IDisposable
 
             Catch ex As Exception
                 vConnVessels.Close()
+                Return True
             End Try
 
         Else
@@ -351,6 +354,7 @@ Public Class clsPOConsumableGroup : Implements IDisposable
                 End If
 
             Catch ex As Exception
+                vConnVessels.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -413,6 +417,7 @@ Public Class clsPOConsumableGroup : Implements IDisposable
                 End If
 
             Catch ex As Exception
+                vConnVessels.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -471,6 +476,7 @@ Public Class clsPOConsumableGroup : Implements IDisposable
                 End If
 
             Catch ex As Exception
+                vConnVessels.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -807,8 +813,9 @@ Public Class clsPOConsumableList : Inherits BindingList(Of clsPOConsumable) : Im
                     vConnVessels.Close()
 
                 Catch ex As Exception
-                    ' A query error is swallowed here and the result reads as False.
+                    ' On a query error the number is treated as taken, so the result reads as True.
                     vConnVessels.Close()
+                    vIsConsumable = True
 
                 End Try
 
