@@ -96,6 +96,7 @@ Public Class clsRCCounter
                 SQLReader.Close()
                 SQLConnect.Close()
             Catch ex As Exception
+                SQLConnect.Close()
                 ' After an error the fields not yet set keep their type defaults: Nothing,
                 ' #1/1/0001# and 0.
                 XtraMessageBox.Show(ex.Message.ToString, "clsRCCounter", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -202,6 +203,7 @@ Public Class clsRCCounter
                 SQLReader.Close()
                 SQLConnect.Close()
             Catch ex As Exception
+                SQLConnect.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsRCCounter", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -248,6 +250,7 @@ Public Class clsRCCounter
                     Return -2
                 End If
             Catch ex As Exception
+                SQLConnect.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsRCCounter", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
