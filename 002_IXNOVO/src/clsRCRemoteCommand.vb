@@ -267,6 +267,8 @@ Public Class clsRCRemoteCommand
                 ' After an error the fields not yet read stay at their type defaults (Nothing or
                 ' 0), not the defaults used below.
                 XtraMessageBox.Show(ex.Message.ToString, "clsRCRemoteCommands", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                sqlConnect.Close()
             End Try
         Else
             _ItemStamp = Guid.NewGuid.ToString
@@ -317,6 +319,8 @@ Public Class clsRCRemoteCommand
 
             Catch ex As Exception
                 CommandCount = 0
+            Finally
+                sqlConnect.Close()
             End Try
 
         Else
@@ -352,6 +356,8 @@ Public Class clsRCRemoteCommand
                 sqlConnnect.Close()
             Catch ex As Exception
                 Answer = True
+            Finally
+                sqlConnnect.Close()
             End Try
         Else
             Answer = True
@@ -406,6 +412,8 @@ Public Class clsRCRemoteCommand
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "clsRCCounter", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SQLConnect.Close()
             End Try
         Else
             Return -4
@@ -455,6 +463,8 @@ Public Class clsRCRemoteCommand
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "clsRCCounter", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                SQLConnect.Close()
             End Try
         Else
             Return -4
