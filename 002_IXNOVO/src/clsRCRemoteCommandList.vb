@@ -25,7 +25,7 @@ Public Class clsRCRemoteCommandList
             ' False lists commands for stations whose station field lacks this dongle. True lists
             ' commands sent to the server with an empty station field.
             If SeverOnly = False Then
-                SQLString = "SELECT * FROM RCRemoteCommands WHERE RCR_CommandDBSystem<>@RCR_CommandDBSystem AND RCR_CommandName=@RCR_CommandName AND RCR_CommandReceiver<>'Server' AND RCR_CommandStation NOT LIKE @RCR_CommandStation ORDER BY RCR_CommandNumber ASC"
+                SQLString = "SELECT * FROM RCRemoteCommands WHERE RCR_CommandDBSystem<>@RCR_CommandDBSystem AND RCR_CommandName=@RCR_CommandName AND RCR_CommandReceiver<>'Server' AND ('#' + RCR_CommandStation) NOT LIKE @RCR_CommandStation ORDER BY RCR_CommandNumber ASC"
             Else
                 SQLString = "SELECT * FROM RCRemoteCommands WHERE RCR_CommandDBSystem<>@RCR_CommandDBSystem AND RCR_CommandName=@RCR_CommandName AND RCR_CommandReceiver='Server' AND RCR_CommandStation='' ORDER BY RCR_CommandNumber ASC"
 
@@ -33,9 +33,9 @@ Public Class clsRCRemoteCommandList
             SQLCommand = New SqlCommand(SQLString, SQLConnect)
             SQLCommand.Parameters.AddWithValue("@RCR_CommandDBSystem", frmZALVINIA.ZALVINIA.DBSystem)
             SQLCommand.Parameters.AddWithValue("@RCR_CommandName", nCommandName)
-            ' The '#' ends the number in the pattern. A dongle of 12 gives "%12#%", which excludes
-            ' "12#" but not "123#".
-            SQLCommand.Parameters.AddWithValue("@RCR_CommandStation", "%" & frmZALVINIA.ZALVINIA.DongleNumber & "#%")
+            ' A '#' is put before the field and around the number in the pattern. A dongle of 12 gives
+            ' "%#12#%", which excludes "12#" but not "112#" or "123#".
+            SQLCommand.Parameters.AddWithValue("@RCR_CommandStation", "%#" & frmZALVINIA.ZALVINIA.DongleNumber & "#%")
 
             Try
                 SQLConnect.Open()
@@ -59,7 +59,7 @@ Public Class clsRCRemoteCommandList
     End Sub
 
     ''' <summary>
-    ''' Same as the station query above, but for every command name.
+    ''' Same as the station query above, but for every command name. A load error is shown in a message box.
     ''' </summary>
     Public Sub New(nConnectionString As String)
         MyBase.New()
@@ -70,11 +70,11 @@ Public Class clsRCRemoteCommandList
             Dim SQLCommand As SqlCommand
             Dim SQLReader As SqlDataReader
 
-            SQLString = "SELECT * FROM RCRemoteCommands WHERE RCR_CommandDBSystem<>@RCR_CommandDBSystem AND RCR_CommandReceiver<>'Server' AND RCR_CommandStation NOT LIKE @RCR_CommandStation ORDER BY RCR_CommandNumber ASC"
+            SQLString = "SELECT * FROM RCRemoteCommands WHERE RCR_CommandDBSystem<>@RCR_CommandDBSystem AND RCR_CommandReceiver<>'Server' AND ('#' + RCR_CommandStation) NOT LIKE @RCR_CommandStation ORDER BY RCR_CommandNumber ASC"
 
             SQLCommand = New SqlCommand(SQLString, SQLConnect)
             SQLCommand.Parameters.AddWithValue("@RCR_CommandDBSystem", frmZALVINIA.ZALVINIA.DBSystem)
-            SQLCommand.Parameters.AddWithValue("@RCR_CommandStation", "%" & frmZALVINIA.ZALVINIA.DongleNumber & "#%")
+            SQLCommand.Parameters.AddWithValue("@RCR_CommandStation", "%#" & frmZALVINIA.ZALVINIA.DongleNumber & "#%")
 
             Try
                 SQLConnect.Open()
@@ -88,6 +88,7 @@ Public Class clsRCRemoteCommandList
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
+                XtraMessageBox.Show(ex.Message.ToString, "clsRCRemoteCommandList", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
 
