@@ -963,7 +963,7 @@ Public Class clsRORequisitionOrderHeaderList
                             relSqlStringWhere2 = " WHERE ROH_IsDeleted='False' AND ROH_IsUrgent='True'"
                     End Select
 
-                    WhereFlag = True
+                    WhereFlag = (relSqlStringWhere2 <> "")
                 Else
                     Select Case Priority
                         Case "Not urgent"
@@ -1235,8 +1235,8 @@ Public Class clsRORequisitionOrderHeaderList
     End Sub
     ''' <summary>
     ''' Returns order numbers, not headers, of open orders where StringToFind occurs in any listed
-    ''' field of a non-deleted, non-canceled item. Errors are swallowed, so a failure returns the
-    ''' numbers read so far, possibly none.
+    ''' field of a non-deleted, non-canceled item. Errors are shown in a message box, and a failure
+    ''' returns the numbers read so far, possibly none.
     ''' </summary>
     Public Function Find(ByVal StringToFind As String, ByVal VesselConnectionString As String) As ArrayList
 
@@ -1273,7 +1273,7 @@ Public Class clsRORequisitionOrderHeaderList
                 relConnection.Close()
             Catch ex As Exception
                 relConnection.Close()
-
+                XtraMessageBox.Show(ex.Message.ToString, "clsRORequisitionOrderHeaderList_Find", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         End If
@@ -1309,7 +1309,7 @@ Public Class clsRORequisitionOrderHeaderList
             relConnection.Close()
         Catch ex As Exception
             relConnection.Close()
-
+            XtraMessageBox.Show(ex.Message.ToString, "clsRORequisitionOrderHeaderList_GetForRequisitionOrderOrders", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         Return RequisitionOrderForRequisitionOrderOrdersList
@@ -1497,6 +1497,7 @@ Public Class clsRORequisitionOrderHeaderList
                 TechnicalDescriptionCardString = TempComponent.Remarks
             End If
         End If
+        tempRichTextBox.Dispose()
         Return TechnicalDescriptionCardString
     End Function
 
