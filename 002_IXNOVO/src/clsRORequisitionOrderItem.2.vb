@@ -337,6 +337,7 @@ Public Class clsRORequisitionOrderItems : Implements IDisposable
                 MyReader.Close()
                 MyConnection.Close()
             Catch ex As Exception
+                MyConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -379,7 +380,9 @@ Public Class clsRORequisitionOrderItems : Implements IDisposable
                 MyReader.Close()
                 MyConnection.Close()
             Catch ex As Exception
+                MyConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Throw
             End Try
 
         End If
