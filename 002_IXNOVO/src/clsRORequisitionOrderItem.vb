@@ -577,10 +577,10 @@ Public Class clsRORequisitionOrderItem
             _IsNew = True
             _IsSplited = False
             _IsCanceled = False
-            _RequisitionOrderNumber = RequisitionOrderNumber
+            _RequisitionOrderNumber = ""
             _Count = Count
-            _ComponentNumber = ComponentNumber
-            _ComponentTitle = ComponentTitle
+            _ComponentNumber = ""
+            _ComponentTitle = ""
             _CodeNumber = ""
             _CatalogNumber = ""
             _OwnerNumber = ""
@@ -875,6 +875,7 @@ Public Class clsRORequisitionOrderItem
                     Return -1
                 End If
             Catch ex As Exception
+                MyConnection_Check.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -947,6 +948,7 @@ Public Class clsRORequisitionOrderItem
                     Return -2
                 End If
             Catch ex As Exception
+                MyConnection_Check.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1003,6 +1005,7 @@ Public Class clsRORequisitionOrderItem
                     Return -3
                 End If
             Catch ex As Exception
+                MyConnection_Check.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1035,6 +1038,9 @@ Public Class clsRORequisitionOrderItem
         ' order RequisitionOrderNumberSplitTo.
         Select Case SplitToNewRequisitionOrder
             Case True
+                If _OrderItemStatus <> "Not received" And _OrderItemStatus <> "Partly received" Then
+                    Return ReturnStatus
+                End If
                 ' Append Items to new RO
                 ' Create new RO and append items values to new RO
                 Dim roh As New clsRORequisitionOrderHeader(relVessel, RequisitionOrderSplitFrom.ComponentNumber, RequisitionOrderSplitFrom.Language, False)
@@ -1125,7 +1131,7 @@ Public Class clsRORequisitionOrderItem
                                 ReturnStatus = "ErrSplitItemToNewRO"
                             End If
                         ' Completed and canceled items, and a status of Nothing, are not
-                        ' split. The head created above stays in place and "" is returned.
+                        ' split. No head is created for them and "" is returned.
                         Case Else
                     End Select
                 Else
@@ -1227,11 +1233,18 @@ Public Class clsRORequisitionOrderItem
                                 roi.SplitTo = _SplitTo & rohTo.RequisitionOrderNumber & "#"
                                 roi.UnitPrice = _UnitPrice
                                 roi.UnitTitle = _UnitTitle
-                                ' Only the new target item is written in this branch.
+                                ' The new target item is written first, then this item is completed.
                                 i = roi.UpdateNew(False)
                                 If i = 1 Then
                                     ' Success to update new Item in target RO
-                                    ReturnStatus = "SplitPartlyReceived"
+                                    CompleteOrderItem()
+                                    i = UpdateEdit(False)
+                                    If i = 1 Then
+                                        ReturnStatus = "SplitPartlyReceived"
+                                    Else
+                                        ' Messageboxes should be called by invoking methods
+                                        ReturnStatus = "ErrSplitItemToEditRO"
+                                    End If
                                 Else
                                     ' Messageboxes should be called by invoking methods
                                     ReturnStatus = "ErrSplitItemToEditRO"
@@ -1388,6 +1401,7 @@ Public Class clsRORequisitionOrderItem
                 reader.Close()
                 MyConnection_Check.Close()
             Catch ex As Exception
+                MyConnection_Check.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1436,6 +1450,7 @@ Public Class clsRORequisitionOrderItem
                 reader.Close()
                 MyConnection_Check.Close()
             Catch ex As Exception
+                MyConnection_Check.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1571,13 +1586,13 @@ Public Class clsRORequisitionOrderItem
         Return rc
     End Function
     ''' <summary>
-    ''' True only for an item not deleted, not canceled and with a non-zero expected quantity.
-    ''' Deleted or canceled items reach End Function and get the default False. Completed items
-    ''' whose expected quantity was set to what they received still pass.
+    ''' True only for an item not deleted, not canceled, not completed and with a non-zero
+    ''' expected quantity. Deleted or canceled items reach End Function and get the default
+    ''' False. Completed items do not pass.
     ''' </summary>
     Public Function CanBeReceived() As Boolean
         If _IsDeleted = False And _IsCanceled = False Then
-            If _QuantityExpected <> 0 Then
+            If _QuantityExpected <> 0 And _OrderItemStatus <> "Completed" Then
                 Return True
             Else
                 Return False
