@@ -265,10 +265,10 @@ Public Class clsServersConfiguration
       ' There is no WHERE clause, so whichever row the server returns first is loaded.
       Dim sSQL As String = "SELECT * FROM ServersConfiguration"
       Dim mySqlCmd As New SqlCommand(sSQL, mySqlConn)
+      Dim mySqlRd As SqlDataReader = Nothing
       Try
         mySqlConn.Open()
 
-        Dim mySqlRd As SqlDataReader
         mySqlRd = mySqlCmd.ExecuteReader
         If mySqlRd.Read = True Then
           ' Servidor VesselsDB
@@ -395,6 +395,9 @@ Public Class clsServersConfiguration
         End If
       Catch ex As Exception
 
+      Finally
+        If mySqlRd IsNot Nothing Then mySqlRd.Close()
+        mySqlConn.Close()
       End Try
 
     End If
@@ -407,7 +410,7 @@ Public Class clsServersConfiguration
 
   ''' <summary>
   ''' Inserts a new configuration row. Returns -4 without a connection string, otherwise the rows
-  ''' affected. There is no Try here, so connection or SQL errors reach the caller.
+  ''' affected. There is no Catch here, so connection or SQL errors reach the caller.
   ''' </summary>
   Public Function UpdateNew() As Integer
     If _VesselsConnectionString = "" Then
@@ -462,9 +465,13 @@ Public Class clsServersConfiguration
     mySqlCmd.Parameters.AddWithValue("@SCN_MySQLPortNumber", _MySQLPortNumber)
     mySqlCmd.Parameters.AddWithValue("@SCN_MySQLDatabaseName", _MySQLDatabaseName)
 
-    mySqlConn.Open()
-    Dim Result As Integer = mySqlCmd.ExecuteNonQuery
-    mySqlConn.Close()
+    Dim Result As Integer
+    Try
+      mySqlConn.Open()
+      Result = mySqlCmd.ExecuteNonQuery
+    Finally
+      mySqlConn.Close()
+    End Try
 
     Return Result
   End Function
@@ -552,22 +559,27 @@ Public Class clsServersConfiguration
       End If
     Catch ex As Exception
       XtraMessageBox.Show(ex.Message.ToString, "clsServersConfiguration_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+    Finally
+      mySqlConn.Close()
     End Try
 
   End Function
 
   ''' <summary>
   ''' Builds a SQL Server connection string with a SQL login; the database part is added only when
-  ''' given. Example: ("HOST", "usr", "pw", "DB") gives "Server=HOST;uid=usr;pwd=pw;Database=DB".
-  ''' Values are joined without quoting, so a ';' inside one splits it into another keyword.
+  ''' given. Example: ("HOST", "usr", "pw", "DB") gives "Data Source=HOST;User ID=usr;Password=pw;Initial Catalog=DB".
+  ''' Values are quoted by the builder when needed, so a ';' inside one stays part of that value.
   ''' </summary>
   Public Function TestInternalConnectionMSSQL(ServerName As String, UserId As String, Password As String, Optional Database As String = "", Optional TestNow As Boolean = False) As String
     Dim ConnectionString As String = ""
-    If Database = "" Then
-      ConnectionString = "Server=" & ServerName & ";uid=" & UserId & ";pwd=" & Password
-    Else
-      ConnectionString = "Server=" & ServerName & ";uid=" & UserId & ";pwd=" & Password & ";Database=" & Database
+    Dim csb As New SqlConnectionStringBuilder()
+    csb.DataSource = ServerName
+    csb.UserID = UserId
+    csb.Password = Password
+    If Database <> "" Then
+      csb.InitialCatalog = Database
     End If
+    ConnectionString = csb.ConnectionString
 
     ' Only with TestNow is a connection opened. A failed Open returns "", so a non-empty result
     ' means the server accepted the login. Without TestNow the string is returned unchecked.
@@ -589,13 +601,14 @@ Public Class clsServersConfiguration
 
   ''' <summary>
   ''' Reads the three server keys. A value that is missing takes the default given to GetValue. The
-  ''' SQL key is opened, not created: if it is absent, OpenSubKey returns Nothing, the first
-  ''' GetValue throws and the catch shows a message with all fields unchanged.
+  ''' SQL key is created when absent, like the FTP and MySQL keys, so a first run reads the
+  ''' defaults.
   ''' </summary>
   Public Sub LoadDataServersFromRegistry()
     ' Obtiene los datos del servidor para iniciar la sesión
+    Dim regKey As RegistryKey = Nothing
     Try
-      Dim regKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ServerSQL")
+      regKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerSQL")
       _MsSQLServerName = CStr(regKey.GetValue("ServerName", ""))
       _MsSQLServerLogin = CStr(regKey.GetValue("Login", ""))
       ' Length tells the two forms apart. Below 255 characters the value is used as plain text;
@@ -607,6 +620,7 @@ Public Class clsServersConfiguration
         _MsSQLServerPassword = funUnCode(CStr(regKey.GetValue("Password", "")))
       End If
       _MsSQLVesselsDatabaseName = CStr(regKey.GetValue("Vessels", ""))
+      regKey.Close()
 
       ' Servidor FTP
       regKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerFTP")
@@ -621,6 +635,7 @@ Public Class clsServersConfiguration
       ' the constructors and ClearData.
       _FTPUsersRoot = CStr(regKey.GetValue("UsersRoot", "/USERS/"))
       _FTPUpgradeRoot = CStr(regKey.GetValue("UpgradeRoot", "/UPGRADE/"))
+      regKey.Close()
 
       ' Servidor MySQL
       regKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerMySQL")
@@ -647,6 +662,8 @@ Public Class clsServersConfiguration
 
     Catch ex As Exception
       XtraMessageBox.Show(ex.Message.ToString, "clsServersConfiguration_LoadDataServersFromRegistry", MessageBoxButtons.OK, MessageBoxIcon.Error)
+    Finally
+      If regKey IsNot Nothing Then regKey.Close()
     End Try
   End Sub
 
@@ -656,15 +673,17 @@ Public Class clsServersConfiguration
   ''' </summary>
   Public Sub SaveDataServersToRegistry()
     ' Guarda los datos del servidor para iniciar la sesión
+    Dim regKey As RegistryKey = Nothing
     Try
       ' Servidor SQL
-      Dim regKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerSQL")
+      regKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerSQL")
       regKey.SetValue("ServerName", _MsSQLServerName)
       regKey.SetValue("Login", _MsSQLServerLogin)
       ' Written through funCode. Load decodes it only when the stored text is 255 characters or
       ' longer.
       regKey.SetValue("Password", funCode(_MsSQLServerPassword))
       regKey.SetValue("Vessels", _MsSQLVesselsDatabaseName)
+      regKey.Close()
 
       ' Servidor FTP
       regKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerFTP")
@@ -673,6 +692,7 @@ Public Class clsServersConfiguration
       regKey.SetValue("Password", funCode(_FTPSeverPassword))
       regKey.SetValue("UsersRoot", _FTPUsersRoot)
       regKey.SetValue("UpgradeRoot", _FTPUpgradeRoot)
+      regKey.Close()
 
       ' Servidor MySQL
       regKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerMySQL")
@@ -686,6 +706,8 @@ Public Class clsServersConfiguration
 
     Catch ex As Exception
       XtraMessageBox.Show(ex.Message.ToString, "clsServersConfiguration_SaveDataServersToRegistry", MessageBoxButtons.OK, MessageBoxIcon.Error)
+    Finally
+      If regKey IsNot Nothing Then regKey.Close()
     End Try
   End Sub
 
