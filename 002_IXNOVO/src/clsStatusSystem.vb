@@ -123,7 +123,7 @@ Public Class clsStatusSystem
 
                     ' STS_DBSystem is only read from version 1.3 on. Below that, this constructor
                     ' leaves DBSystem as Nothing.
-                    If StrToSng(Me._DBVersion) >= 1.3 Then
+                    If StrToSng(Me._DBVersion) >= 1.3F Then
                         If VesselReader("STS_DBSystem") Is DBNull.Value Then
                             Me._DBSystem = "Ship"
                         Else
@@ -166,6 +166,8 @@ Public Class clsStatusSystem
                 ' After an error the fields keep whatever was assigned before it, which may still
                 ' be Nothing.
                 DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString(), "clsStatusSystem_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                MyVesselDb.Close()
             End Try
         Else
             Me._ItemStamp = "DBVessels"
@@ -209,7 +211,7 @@ Public Class clsStatusSystem
                     End If
 
                     ' Only from 1.3 on does the row carry STS_DBSystem.
-                    If StrToSng(Me._DBVersion) >= 1.3 Then
+                    If StrToSng(Me._DBVersion) >= 1.3F Then
                         If VesselReader("STS_DBSystem") Is DBNull.Value Then
                             Me._DBSystem = "Ship"
                         Else
@@ -245,6 +247,8 @@ Public Class clsStatusSystem
 
             Catch Ex As System.Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString(), "clsStatusSystem_New", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                MyVesselDb.Close()
             End Try
         Else
             Me._ItemStamp = "DBVessels"
@@ -277,9 +281,13 @@ Public Class clsStatusSystem
             VesselDBCommand.Parameters.AddWithValue("@STS_OwnerName", Me._OwnerName)
             VesselDBCommand.Parameters.AddWithValue("@STS_OwnerLogoByte", Me._OwnerLogoByte)
 
-            MyVesselDB.Open()
-            Dim Result As Integer = VesselDBCommand.ExecuteNonQuery()
-            MyVesselDB.Close()
+            Dim Result As Integer
+            Try
+                MyVesselDB.Open()
+                Result = VesselDBCommand.ExecuteNonQuery()
+            Finally
+                MyVesselDB.Close()
+            End Try
 
             Return Result
         End If
@@ -339,6 +347,8 @@ Public Class clsStatusSystem
                 End If
             Catch Ex As System.Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString(), "clsStatusSystem_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                MyShipDb.Close()
             End Try
         Else
             Return -4
