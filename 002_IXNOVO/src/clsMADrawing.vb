@@ -300,7 +300,7 @@ Public Class clsMADrawing
 
     ''' <summary>
     ''' Uses the connection string passed in, not this object's, and returns True only if a drawing
-    ''' with this title is not soft-deleted. Any database error is swallowed and gives False.
+    ''' with this title is not soft-deleted. A database error is shown and gives False.
     ''' </summary>
     Public Function IsDrawing(ByVal DrawingName As String, relVesselConnectionString As String) As Boolean
         Dim nConnectionString As String = relVesselConnectionString
@@ -320,6 +320,7 @@ Public Class clsMADrawing
                 nSQLConnection.Close()
             Catch ex As Exception
                 nSQLConnection.Close()
+                XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
         Return nResult
