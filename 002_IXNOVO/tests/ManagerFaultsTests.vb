@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
-''' a new vessel database, a job made from a layout, a job's report dialog laid out whole, a job reported with its Internal
+''' a new vessel database, a deleted device added again by its title, a job made from a layout, a job's report dialog laid out whole, a job reported with its Internal
 ''' advanced report, task group numbers, the options' saved default currency, a task saved, reopened and reported, its
 ''' printout, the main window's status bar set by its server check; a user's and the new events' printouts printed from
 ''' their preview.</summary>
@@ -93,6 +93,20 @@ Public Class ManagerFaultsTests
             Assert.Equal(made(1), component.ComponentNumber)
             Assert.Equal(1, component.UpdateNew())
         Next
+    End Sub
+
+    <Fact>
+    Public Sub DeletedDeviceAddedAgainIsItsRestoredRow()
+        Dim vcs As String = Db.Vessel.VesselsConnectionString
+        Dim device As New clsMADevice(vcs) With {.DeviceTitle = "Ballast pump", .DeviceDescription = "Aft"}
+        Assert.Equal(1, device.UpdateNew())
+        Assert.Equal(1, device.UpdateDelete())
+        ' Added again under its title, as the devices manager's New saves it: the deleted row comes back, and the manager
+        ' selects and edits the device by its key.
+        Dim again As New clsMADevice(vcs) With {.DeviceTitle = "Ballast pump", .DeviceDescription = "Forward"}
+        Assert.Equal(1, again.UpdateNew())
+        Assert.Equal(device.ItemStamp, again.ItemStamp)
+        Assert.Equal(1, again.UpdateEdit())
     End Sub
 
     <Fact>
