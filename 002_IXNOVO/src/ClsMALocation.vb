@@ -304,8 +304,8 @@ Public Class clsMALocation : Implements IDisposable
 
     ''' <summary>
     ''' Uses only the connection string passed in, not the instance one; the local ConnectionString
-    ''' hides the property. Only rows not soft-deleted count. Any error is swallowed and gives
-    ''' False.
+    ''' hides the property. Only rows not soft-deleted count. Any error is shown in a message box
+    ''' and gives False.
     ''' </summary>
     Public Function IsLocation(LocationName As String, DatabaseConnectionString As String) As Boolean
 
@@ -328,6 +328,7 @@ Public Class clsMALocation : Implements IDisposable
                 conn.Close()
             Catch ex As Exception
                 conn.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
         Return Result
