@@ -443,6 +443,8 @@ Public class clsMALogTransactionItem
                     SQLcn.Close()
                 Catch Ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SQLcn.Close()
                 End Try
             End If
         Else
@@ -543,6 +545,8 @@ Public class clsMALogTransactionItem
                     ' As in the constructors, an error leaves this instance partly reloaded, with
                     ' fields read before the failure updated and the rest unchanged.
                     DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    SQLcn.Close()
                 End Try
             End If
         Else
