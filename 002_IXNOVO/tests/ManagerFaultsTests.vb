@@ -4,9 +4,10 @@ Imports Xunit
 
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
 ''' a new vessel database, a deleted device added again by its title, a job made from a layout, a job's report dialog laid out whole, a job reported with its Internal
-''' advanced report, task group numbers, the options' saved default currency, a task saved, reopened and reported, its
-''' printout, the main window's status bar set by its server check; a user's and the new events' printouts printed from
-''' their preview.</summary>
+''' advanced report, a job loaded by its number with its own advanced report, new jobs and layouts numbered after ones
+''' saved meanwhile, the reminder's jobs with no time ticked, task group numbers, the options' saved default currency, a
+''' task saved, reopened and reported, its printout, the main window's status bar set by its server check; a user's and the
+''' new events' printouts printed from their preview.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -210,6 +211,66 @@ Public Class ManagerFaultsTests
         Dim saved As New clsMAAdvancedReportsDataList(job.GetLastReportItemStamp(), cs)
         Assert.Equal(32, saved.Count)
         Assert.Equal({"7", "7"}, {saved(saved.GetDataIndex("ENGPressure01Field")).ARSingle.ToString(), saved(saved.GetDataIndex("MeasurePlaceField")).ARString})
+    End Sub
+
+    <Fact>
+    Public Sub JobLoadedByNumberTakesItsOwnAdvancedReport()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Assert.Equal(1, New clsMAAdvancedReport(cs) With {.AdvancedReportTitle = "Stern tube oil samples", .AdvancedReportType = "File",
+            .AdvancedReportFile = "Stern tube oil samples.xlsx"}.UpdateNew())
+        Dim job As New clsMAJob(New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage), cs, vcs) With {.JobTitle = "Stern tube oil sampling"}
+        job.SetJobNumber("", "Checking", False)
+        job.GetAdvancedReportDataByTitle("Stern tube oil samples")
+        Assert.Equal(1, job.UpdateNew())
+        ' A job without a layout, loaded by its number as the report dialog loads the job of a planned job's report.
+        Dim loaded As New clsMAJob(cs, vcs, True, True)
+        loaded.LoadByNumber(job.JobNumber, True)
+        Assert.Equal({"Stern tube oil samples", "File"}, {loaded.AdvancedReportTitle, loaded.AdvancedReportType})
+    End Sub
+
+    <Fact>
+    Public Sub NewJobIsNumberedAfterAJobSavedMeanwhile()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim component As New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage)
+        ' Two new jobs numbered before either is saved, a checking and an overhaul; each takes the next number when saved.
+        Dim checking As New clsMAJob(component, cs, vcs) With {.JobTitle = "Fuel pump check"}
+        checking.SetJobNumber("", "Checking", False)
+        Dim overhaul As New clsMAJob(component, cs, vcs) With {.JobTitle = "Fuel pump overhaul"}
+        overhaul.SetJobNumber("", "Overhaul", False)
+        Assert.Equal(1, checking.UpdateNew())
+        Assert.Equal(1, overhaul.UpdateNew())
+        ' The next overhaul takes a number after both and is saved.
+        Dim nextOverhaul As New clsMAJob(component, cs, vcs) With {.JobTitle = "Fuel valve overhaul"}
+        nextOverhaul.SetJobNumber("", "Overhaul", False)
+        Assert.Equal(1, nextOverhaul.UpdateNew())
+        Assert.NotEqual(overhaul.JobNumber, nextOverhaul.JobNumber)
+    End Sub
+
+    <Fact>
+    Public Sub NewLayoutIsNumberedAfterALayoutSavedMeanwhile()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        ' Two new layouts made before either is saved; each takes the next number of its letter when saved.
+        Dim layouts = {"Boiler inspection", "Hatch cover inspection"}.Select(
+            Function(t) New clsMAJobLayout(cs) With {.LayoutCodeName = "I", .LayoutTitle = t, .Department = "Deck", .PeriodType = "M", .Period = 6}).ToArray()
+        Assert.Equal(1, layouts(0).UpdateNew())
+        Assert.Equal(1, layouts(1).UpdateNew())
+        ' A layout made after both takes a number of its own.
+        Dim nextLayout As New clsMAJobLayout(cs) With {.LayoutCodeName = "I", .LayoutTitle = "Windlass brake inspection", .Department = "Deck", .PeriodType = "M", .Period = 6}
+        Assert.Equal(1, nextLayout.UpdateNew())
+        Assert.Equal(3, {layouts(0).LayoutCodeName, layouts(1).LayoutCodeName, nextLayout.LayoutCodeName}.Distinct().Count())
+    End Sub
+
+    <Fact>
+    Public Sub ReminderWithNoTimeTickedListsJobsDueLater()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim job As New clsMAJob(New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage), cs, vcs) With {.JobTitle = "Lifeboat davit check"}
+        job.SetJobNumber("", "Checking", False)
+        job.DueDate = Date.Today.AddMonths(2)
+        Assert.Equal(1, job.UpdateNew())
+        ' The reminder's filter with Overdue, Today and Planned all unticked, all positions, job types and devices.
+        Dim jobs As New clsMAJobList(False, False, False, False, "Days", 0, Date.Today, New ArrayList, New ArrayList, New ArrayList, New ArrayList, "", "",
+            Db.Vessel.VesselStatus.DBLanguage, cs, vcs)
+        Assert.Contains(job.JobNumber, jobs.Select(Function(j) j.JobNumber))
     End Sub
 
     <Fact>
