@@ -2,11 +2,12 @@ Imports System.Windows.Forms
 Imports DevExpress.XtraEditors
 Imports Xunit
 
-''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components on
-''' a new vessel database, a deleted device added again by its title, a job made from a layout, a job's report dialog laid out whole, a job reported with its Internal
-''' advanced report, a job loaded by its number with its own advanced report, new jobs and layouts numbered after ones
-''' saved meanwhile, the reminder's jobs with no time ticked, task group numbers, the options' saved default currency, a
-''' task saved, reopened and reported, its printout, the main window's status bar set by its server check; a user's and the
+''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components
+''' on a new vessel database, a deleted device added again by its title, a job made from a layout, a job's report dialog
+''' laid out whole, a job reported with its Internal advanced report and its report moved to another date with its trend
+''' row, a job loaded by its number with its own advanced report, new jobs and layouts numbered after ones saved
+''' meanwhile, the reminder's jobs with no time ticked, task group numbers, the options' saved default currency, a task
+''' saved, reopened and reported, its printout, the main window's status bar set by its server check; a user's and the
 ''' new events' printouts printed from their preview.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
@@ -226,6 +227,32 @@ Public Class ManagerFaultsTests
         Dim loaded As New clsMAJob(cs, vcs, True, True)
         loaded.LoadByNumber(job.JobNumber, True)
         Assert.Equal({"Stern tube oil samples", "File"}, {loaded.AdvancedReportTitle, loaded.AdvancedReportType})
+    End Sub
+
+    <Fact>
+    Public Sub InternalReportMovedToAnotherDateTakesItsTrendRowWithIt()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        ' An Internal advanced report with a trend on one of its fields, and a job that it belongs to.
+        Dim advanced As New clsMAAdvancedReport(cs) With {.AdvancedReportTitle = "Purifier measures", .AdvancedReportType = "Internal",
+            .AdvancedReportFile = "Purifier measures.repx", .AdvancedReportXml = "<Report />"}
+        Assert.Equal(1, advanced.UpdateNew())
+        Dim trend As New clsMATrends(cs) With {.AdvancedReportItemStamp = advanced.ItemStamp, .IsInternal = True, .TrendTitle = "Bowl pressure",
+            .TrendPointCell = "PressureField", .TrendUnitTitle = "bar"}
+        Assert.Equal(1, trend.UpdateNew())
+        Dim job As New clsMAJob(New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage), cs, vcs) With {.JobTitle = "Purifier measures"}
+        job.SetJobNumber("", "Checking", False)
+        job.GetAdvancedReportDataByTitle("Purifier measures")
+        Assert.Equal(1, job.UpdateNew())
+        ' Its report with the field filled in, saved as the report dialog saves it: the field's data, then the report.
+        Dim report As New clsMALogReportItem(Db.Vessel) With {.JobNumber = job.JobNumber, .JobTitle = job.JobTitle, .ComponentNumber = "111",
+            .ReportSource = "Planned job", .DateTime = New Date(2026, 3, 2, 10, 0, 0), .AdvancedReportType = "Internal", .AdvancedReportXml = "<Report />"}
+        Assert.Equal(1, New clsMAAdvancedReportsData(cs) With {.LogReportItemStamp = report.ItemStamp, .ControlName = "PressureField", .DataType = "Single",
+            .ARSingle = 7}.UpdateNew())
+        Assert.Equal(1, report.UpdateNew())
+        ' The report edited to the day before, its figures as they were: the trend row moves with it.
+        report.DateTime = New Date(2026, 3, 1, 10, 0, 0)
+        Assert.Equal(1, report.UpdateEdit())
+        Assert.Equal({1, 0}, {New clsMATrendsReportsList(job.ItemStamp, report.DateTime, cs).Count, New clsMATrendsReportsList(job.ItemStamp, New Date(2026, 3, 2, 10, 0, 0), cs).Count})
     End Sub
 
     <Fact>
