@@ -1405,8 +1405,8 @@ Public Class clsMAJobList
 	''' <summary>
 	''' This is a substring search over job number, title, survey and critical equipment numbers,
 	''' department, in-charge, device, description and notes. It queries MAJobs through
-	''' VesselConnectionString and returns job numbers only. A failure returns what was collected so
-	''' far, without a message.
+	''' VesselConnectionString and returns job numbers only. A failure shows a message and returns
+	''' what was collected so far.
 	''' </summary>
 	Public Function Find(ByVal StringToFind As String, ByVal VesselConnectionString As String) As ArrayList
 		Dim strFound As New ArrayList
@@ -1430,6 +1430,7 @@ Public Class clsMAJobList
 				cnSQL.Close()
 			Catch ex As Exception
 				cnSQL.Close()
+				DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMAJobList", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End Try
 		End If
 		Return strFound
