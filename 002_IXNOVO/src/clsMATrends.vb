@@ -308,6 +308,7 @@ Public Class clsMATrends
                     SQLReadeR.Close()
                     DatabaseConnection.Close()
                 Catch Ex As Exception
+                    DatabaseConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -357,6 +358,7 @@ Public Class clsMATrends
                     End If
                     DatabaseConnection.Close()
                 Catch Ex As Exception
+                    DatabaseConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -557,6 +559,7 @@ Public Class clsMATrends
                     Return -3
                 End If
             Catch Ex As Exception
+                DatabaseConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(Ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
