@@ -293,6 +293,8 @@ Public Class clsMATrendsReport
                     conn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATrendsReports_LoadByItemStamp", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    conn.Close()
                 End Try
             End If
         Else
@@ -378,6 +380,8 @@ Public Class clsMATrendsReport
                     conn.Close()
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsMATrendsReports_LoadByItemStamp", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Finally
+                    conn.Close()
                 End Try
             End If
         Else
