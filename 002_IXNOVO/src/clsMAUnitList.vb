@@ -113,6 +113,7 @@ Public Class clsMAUnitList : Inherits System.ComponentModel.BindingList(Of clsMA
                     DBConnection.Close()
                 Catch ex As Exception
                     DBConnection.Close()
+                    Throw
                 End Try
         End Select
         Return bResult
