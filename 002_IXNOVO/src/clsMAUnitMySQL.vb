@@ -146,6 +146,7 @@ Public Class clsMAUnitMySQL
                     reader.Close()
                     MysqlConn.Close()
                 Catch ex As Exception
+                    MysqlConn.Close()
                     ' The constructor does not throw on a database error. Fields assigned before
                     ' the failure keep their values.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -217,6 +218,7 @@ Public Class clsMAUnitMySQL
                     reader.Close()
                     MysqlConn.Close()
                 Catch ex As Exception
+                    MysqlConn.Close()
                     ' Fields assigned before the failure keep their values, so the object can hold
                     ' a mix of old and loaded data.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -290,6 +292,7 @@ Public Class clsMAUnitMySQL
                     reader.Close()
                     MysqlConn.Close()
                 Catch ex As Exception
+                    MysqlConn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -361,6 +364,7 @@ Public Class clsMAUnitMySQL
                     reader.Close()
                     MysqlConn.Close()
                 Catch ex As Exception
+                    MysqlConn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -475,6 +479,7 @@ Public Class clsMAUnitMySQL
                 Return -2
 
             Catch ex As Exception
+                MysqlConn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -522,6 +527,7 @@ Public Class clsMAUnitMySQL
                 ' No row with this stamp, so nothing is marked deleted.
                 Return -3
             Catch ex As Exception
+                MysqlConn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -562,6 +568,7 @@ Public Class clsMAUnitMySQL
                 ' No row with this stamp, so nothing is removed.
                 Return -3
             Catch ex As Exception
+                MysqlConn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -608,6 +615,7 @@ Public Class clsMAUnitMySQL
                 ' No row with this title, so nothing is restored.
                 Return -3
             Catch ex As Exception
+                MysqlConn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
