@@ -421,14 +421,7 @@ Public Class clsMAUnitMySQL
                 MysqlConn.Close()
 
                 ' A non-deleted row with this title already exists, so nothing is inserted.
-                ' UpdateUnDelete clears the flag on every row with this title, and the result is 1
-                ' only if exactly one row changed, otherwise -1.
-                If UpdateUnDelete() = 1 Then
-                    Return 1
-                Else
-                    Return -1
-
-                End If
+                Return -1
             Catch ex As Exception
                 MysqlConn.Close()
                 ' The function returns 0 after this message, so 0 means a database error rather
@@ -582,8 +575,8 @@ Public Class clsMAUnitMySQL
             Dim MysqlConn As MySqlConnection
             MysqlConn = New MySqlConnection(_VoyagerExternalDataConnectionString)
             Dim sql As String
-            ' Matches by title, not by stamp, so every row with this title is restored, including
-            ' rows with other stamps. The return value is the number of rows changed.
+            ' The lookup matches by title; the restore matches by stamp, so only this unit is
+            ' restored. The return value is the number of rows changed.
             sql = "SELECT * FROM maunits WHERE MAU_UnitTitle=@MAU_UnitTitle"
             Dim command As MySqlCommand
             command = New MySqlCommand(sql, MysqlConn)
@@ -594,11 +587,11 @@ Public Class clsMAUnitMySQL
                 Dim reader As MySqlDataReader = command.ExecuteReader()
                 If reader.Read Then
                     reader.Close()
-                    sql = "UPDATE maunits SET MAU_IsDeleted=@MAU_IsDeleted, MAU_DateModified=@MAU_DateModified WHERE MAU_UnitTitle=@MAU_UnitTitle"
+                    sql = "UPDATE maunits SET MAU_IsDeleted=@MAU_IsDeleted, MAU_DateModified=@MAU_DateModified WHERE MAU_ItemStamp=@MAU_ItemStamp"
                     command = New MySqlCommand(sql, MysqlConn)
-                    ' Set before the write so the object matches the restored rows.
+                    ' Set before the write so the object matches the restored row.
                     _IsDeleted = False
-                    command.Parameters.AddWithValue("@MAU_UnitTitle", _UnitTitle)
+                    command.Parameters.AddWithValue("@MAU_ItemStamp", _ItemStamp)
                     command.Parameters.AddWithValue("@MAU_IsDeleted", _IsDeleted)
                     ' DateModified is written as the object holds it. This method does not refresh
                     ' it.
