@@ -78,4 +78,22 @@ Public Class DatabaseTests
         Assert.Equal(1, found.UpdateDelete())
         Assert.True(New clsUserMySQL(user.ItemStamp, cs).IsDeleted)
     End Sub
+
+    <Fact>
+    Public Sub NewUnitWhoseLocalTitleAnActiveUnitHasIsNotAdded()
+        ' As the units dialog saves a new unit on an English database: its English title is free, its local title taken.
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Assert.Equal(1, New clsMAUnit(cs, Db.Vessel.VesselsConnectionString) With {.UnitTitle = "kg", .UnitTitleEng = "kilogram"}.UpdateNew(False))
+        Assert.Equal(-1, New clsMAUnit(cs, Db.Vessel.VesselsConnectionString) With {.UnitTitle = "kg", .UnitTitleEng = "kilo"}.UpdateNew(False))
+    End Sub
+
+    <Fact>
+    Public Sub CentralUnitDeletedThereIsNotFoundByItsTitle()
+        ' The central units on MariaDB, read as the running system's rebuild of the vessel's units reads them.
+        Dim cs As String = Db.System.VoyagerdataConnectionString
+        Assert.Equal(1, New clsMAUnitMySQL(cs) With {.UnitTitle = "gal", .IsDeleted = True}.UpdateNew())
+        Dim units As New clsMAUnitMySQLList(cs)
+        Assert.False(units.IsUnit("gal"))
+        Assert.Equal("", units.GetItemStampByName("gal"))
+    End Sub
 End Class
