@@ -305,7 +305,7 @@ Public Class clsMRVVoyageLeg
         Me._PortOfDepartureName = Me.DRItemPortFromEndDRItem.PortName
         Me._PortOfDepartureCode = Me.DRItemPortFromEndDRItem.PortCode
         Dim DateDepartureComposed As Date = funGetDateTime(Me.DRItemPortFromEndDRItem.DateEnd, Me.DRItemPortFromEndDRItem.HourUnberthed, Me.DRItemPortFromEndDRItem.TimeZone)
-        Me._DepartureDate = DateDepartureComposed
+        Me._DepartureDate = DateDepartureComposed.Date
         ' ToShortTimeString follows the current culture, so the stored text can read "14:30" on
         ' one machine and "2:30 PM" on another.
         Me._DepartureTimeUTC = DateDepartureComposed.ToShortTimeString()
@@ -595,7 +595,7 @@ Public Class clsMRVVoyageLeg
         ' arrival item's begin date.
         Me._PortOfDepartureIsEUPort = PortOfDepartureClass.GetIsEUPort(Me.DRItemPortFromEndDRItem.DateEnd)
         Dim DateDepartureComposed As Date = funGetDateTime(Me.DRItemPortFromEndDRItem.DateEnd, Me.DRItemPortFromEndDRItem.HourUnberthed, Me.DRItemPortFromEndDRItem.TimeZone)
-        Me._DepartureDate = DateDepartureComposed
+        Me._DepartureDate = DateDepartureComposed.Date
         Me._DepartureTimeUTC = DateDepartureComposed.ToShortTimeString()
 
         Me._PortOfArrivalName = Me.DRItemPortTo.PortName
