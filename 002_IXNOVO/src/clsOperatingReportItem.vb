@@ -147,6 +147,7 @@ Public Class clsOperatingReportItem
                     SQLConnect.Close()
 
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -171,6 +172,7 @@ Public Class clsOperatingReportItem
                     SQLConnect.Close()
 
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -203,6 +205,7 @@ Public Class clsOperatingReportItem
                         SQLConnect.Close()
 
                     Catch ex As Exception
+                        SQLConnect.Close()
                         XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                     End Try
                 Next
@@ -237,6 +240,7 @@ Public Class clsOperatingReportItem
                     SQLConnect.Close()
 
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -261,6 +265,7 @@ Public Class clsOperatingReportItem
                     SQLConnect.Close()
 
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -287,6 +292,7 @@ Public Class clsOperatingReportItem
                     SQLConnect.Close()
 
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -314,6 +320,7 @@ Public Class clsOperatingReportItem
                         SQLConnect.Close()
 
                     Catch ex As Exception
+                        SQLConnect.Close()
                         XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                     End Try
                 Next
@@ -347,6 +354,7 @@ Public Class clsOperatingReportItem
                     RecordSet.Close()
                     SQLConnect.Close()
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -371,6 +379,7 @@ Public Class clsOperatingReportItem
                     SQLConnect.Close()
 
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -395,6 +404,7 @@ Public Class clsOperatingReportItem
                     SQLConnect.Close()
 
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -423,6 +433,7 @@ Public Class clsOperatingReportItem
                         SQLConnect.Close()
 
                     Catch ex As Exception
+                        SQLConnect.Close()
                         XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                     End Try
                 Next
@@ -453,6 +464,7 @@ Public Class clsOperatingReportItem
                     RecordSet.Close()
                     SQLConnect.Close()
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -477,6 +489,7 @@ Public Class clsOperatingReportItem
                     SQLConnect.Close()
 
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -501,6 +514,7 @@ Public Class clsOperatingReportItem
                     SQLConnect.Close()
 
                 Catch ex As Exception
+                    SQLConnect.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 End Try
 
@@ -530,6 +544,7 @@ Public Class clsOperatingReportItem
                         SQLConnect.Close()
 
                     Catch ex As Exception
+                        SQLConnect.Close()
                         XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                     End Try
                 Next
