@@ -619,6 +619,7 @@ Public Class clsPOConsumable : Implements IDisposable
                 VDatabaseConnection.Close()
                 Return -2
             Catch ex As Exception
+                VDatabaseConnection.Close()
                 ' On an error the function returns 0 after the message.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -666,6 +667,7 @@ Public Class clsPOConsumable : Implements IDisposable
                 VDatabaseConnection.Close()
                 Return -2
             Catch ex As Exception
+                VDatabaseConnection.Close()
                 ' On an error the function returns 0 after the message.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -709,6 +711,7 @@ Public Class clsPOConsumable : Implements IDisposable
                 VDatabaseConnection.Close()
                 Return -3
             Catch ex As Exception
+                VDatabaseConnection.Close()
                 ' On an error the function returns 0 after the message.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
