@@ -842,6 +842,7 @@ Public Class clsPOConsumable : Implements IDisposable
                 Catch ex As Exception
                     VDatabaseConnection.Close()
                     Me._ConsumableNumber = "" ' wystąpił błąd
+                    XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
                 Me._ConsumableNumber = "" 'nie podano bazy danych
