@@ -78,7 +78,8 @@ Public Class clsPOConsumableGroupList
     End Function
 
     ''' <summary>
-    ''' Exact match on the group number. Any database error returns False, the same as not found.
+    ''' Exact match on the group number. A database error is passed on to the caller, so that it is not
+    ''' taken for not found.
     ''' </summary>
     Public Function IsConsumableGroup(ByVal ConsumableGroupNumber As String, ByVal VesselsConnectionString As String) As Boolean
         Dim sC As String = VesselsConnectionString
@@ -103,6 +104,7 @@ Public Class clsPOConsumableGroupList
 
             Catch ex As Exception
                 oC.Close()
+                Throw
             End Try
         End If
 
