@@ -8,7 +8,9 @@ Imports Xunit
 ''' row, a job loaded by its number with its own advanced report, new jobs and layouts numbered after ones saved
 ''' meanwhile, the reminder's jobs with no time ticked, task group numbers, the options' saved default currency, a task
 ''' saved, reopened and reported, its printout, the main window's status bar set by its server check; a user's and the
-''' new events' printouts printed from their preview.</summary>
+''' new events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
+''' types, its passages at the largest mean draft averaged, and its averaged fuel of passages at one weather
+''' factor.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -603,5 +605,39 @@ Public Class ManagerFaultsTests
         Finally
             main.EventsSideList.Clear()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub OptimizerPassageKeepsItsFuelsInTheOrderOfItsFuelTypes()
+        ' A passage whose main engine burnt MGO alone, its fuel types HFO and MGO, as the optimizer makes it.
+        Try
+            Db.Run("VSL001", "INSERT INTO DRFuelOperation (ItemStamp, OperationDate, OperationKind, FuelName, DeviceName, Quantity, IsDeleted) " &
+                "VALUES ('MF-OPTI', '2011-03-01 12:00:00.000', 'C', 'MGO', 'ME1', 25, 0)")
+            Dim passage As New clsOPTIPoint(Db.Vessel.VesselName, New ArrayList From {"HFO", "MGO"}, #3/1/2011#, #3/2/2011#, 240, 20, 0, 7.6, 7.6, Db.Vessel.DatabaseConnectionString)
+            Assert.Equal({0.0F, 25.0F}, passage.FuelsConsumedMEArr.Cast(Of Single))
+        Finally
+            Db.Run("VSL001", "DELETE FROM DRFuelOperation WHERE ItemStamp='MF-OPTI'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OptimizerAveragesThePassagesAtTheLargestMeanDraft()
+        ' Passages at mean drafts of 7.62 and 7.90, averaged in bands of 0.10 from 7.60, so 7.90 falls on a band's edge.
+        Dim optimizer As New clsOPTIPoints(New ArrayList, 6, "0", "0", False, Date.Today, Date.Today)
+        For Each draft As Single In {7.62F, 7.9F}
+            optimizer.OPTIPoints.Add(New clsOPTIPoint(Db.Vessel.VesselName, New ArrayList, #3/1/2011#, #3/2/2011#, 240, 20, 0, draft, draft, ""))
+        Next
+        optimizer.CalculateOptimizationRezult("10", "10")
+        Assert.Equal({7.6F, 7.9F}, optimizer.AveragedPoints.Cast(Of clsOPTIPointSingle).Select(Function(p) p.TmRangeFrom))
+    End Sub
+
+    <Fact>
+    Public Sub OptimizerAveragesPassagesAtOneWeatherFactorToTheirMeanFuel()
+        ' Three passages of one draft band at the same weather factor, burning 10, 12 and 14 a mile.
+        Dim band As New clsOPTIPointsToAverage(7.6, 7.6, 7.7, 0)
+        For Each fuel As Single In {10, 12, 14}
+            band.PointsToAverage.Add(New clsOPTIPointSingle(7.62, 7.6, 7.6, 7.7, 0, 1.5, fuel))
+        Next
+        Assert.Equal(12.0F, band.AveragePoints().FuelSurveyCorrectionME1NM)
     End Sub
 End Class

@@ -5,11 +5,11 @@ Imports Xunit
 
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at
-''' a draft above the hydrostatic table, the operating report printed from its preview, the MRV logs exported, the MRV
-''' events log's last event of its month, its month without reports and its check of the distance between positions
-''' across the date line and along a parallel, and the ETS report's emission rows, its preview in front and exported
-''' whole; the fuels and oils operations' selection report previewed and printed; and the automation list printed from
-''' its preview with its lines whole.</summary>
+''' a draft above the hydrostatic table, the operating report printed from its preview, its cargoes of a report number
+''' range and an owner voyage range together, the MRV logs exported, the MRV events log's last event of its month, its
+''' month without reports and its check of the distance between positions across the date line and along a parallel, and
+''' the ETS report's emission rows, its preview in front and exported whole; the fuels and oils operations' selection
+''' report previewed and printed; and the automation list printed from its preview with its lines whole.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -105,6 +105,24 @@ Public Class VesselWindowJobsTests
             Assert.True(Threading.SpinWait.SpinUntil(Function() Directory.GetFiles(printed, "*.pdf").Length > 0, 30000))
         Finally
             Process.GetProcessById(server).Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OperatingReportTakesTheCargoesOfBothItsRanges()
+        ' Loadings in Gdynia on one owner voyage: cement on report 0901, steel on report 0902.
+        Try
+            For Each loading As String() In {({"OR-1", "VSL001/0901/2011", "Cement", "100"}), ({"OR-2", "VSL001/0902/2011", "Steel", "40"})}
+                Db.Run("VSL001", "INSERT INTO DRCargoOperation (ItemStamp, DRNumber, OwnerVoyageNumber, OperationDate, OperationKind, CargoName, CargoUnit, Quantity, OperationPlace, IsDeleted) " &
+                    "VALUES (@ItemStamp, @DRNumber, 'OV-0901', '2011-03-01 12:00:00.000', 'L', @CargoName, 't', CAST(@Quantity AS REAL), 'Gdynia', 0)",
+                    "@ItemStamp", loading(0), "@DRNumber", loading(1), "@CargoName", loading(2), "@Quantity", loading(3))
+            Next
+            ' As the operating report makes a port's loadings for report 0901 and the owner voyage OV-0901.
+            Dim port As New clsOperatingReportItem("Gdynia", "L", #3/1/2011#, #3/1/2011#, "VSL001/0901/2011", "VSL001/0901/2011", "OV-0901", "OV-0901", "", "", False, Db.Vessel.DatabaseConnectionString)
+            Assert.Equal({"Cement", "Steel"}, port.CargosCollection.Keys)
+            Assert.Equal(40.0F, port.CargosCollection("Steel").Quantity)
+        Finally
+            Db.Run("VSL001", "DELETE FROM DRCargoOperation WHERE ItemStamp LIKE 'OR-%'")
         End Try
     End Sub
 
