@@ -11,8 +11,8 @@ Public Class clsRCRemoteCommandList
 
 
     ''' <summary>
-    ''' An empty name or connection string leaves the list empty. Errors are swallowed, so the list
-    ''' keeps the rows read before the failure.
+    ''' An empty name or connection string leaves the list empty. An error is shown in a message box,
+    ''' and the list keeps the rows read before the failure.
     ''' </summary>
     Public Sub New(nCommandName As String, SeverOnly As Boolean, nConnectionString As String)
         MyBase.New()
@@ -51,6 +51,7 @@ Public Class clsRCRemoteCommandList
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
+                XtraMessageBox.Show(ex.Message.ToString, "clsRCRemoteCommandList", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
 
