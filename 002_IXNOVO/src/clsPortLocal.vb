@@ -171,6 +171,7 @@ Public Class clsPortLocal
                     TSSSQLDataReader.Close()
                     ZALVINIAConnection.Close()
                 Catch ex As Exception
+                    ZALVINIAConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPortLocal", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -252,6 +253,7 @@ Public Class clsPortLocal
                     TSSSQLDataReader.Close()
                     ZALVINIAConnection.Close()
                 Catch ex As Exception
+                    ZALVINIAConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPortLocal", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -334,6 +336,7 @@ Public Class clsPortLocal
                     TSSSQLDataReader.Close()
                     ZALVINIAConnection.Close()
                 Catch ex As Exception
+                    ZALVINIAConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "clsPortLocal", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
