@@ -2,7 +2,7 @@
 ' only what SQLite lacks and the program's SQL uses: GETDATE(), DATEPART, 'True'/'False' for bit columns,
 ' DELETE without FROM, (MAX) type sizes, a 0 default of a date column, several columns in one ALTER TABLE ... ADD,
 ' ALTER COLUMN (SQLite keeps no column types, so only the column's presence is checked), number parameters compared
-' with a text column as numbers.
+' with a text column as numbers, '+' joining a text literal to a column.
 Imports System.Collections.Generic
 Imports System.Linq
 Imports System.Text
@@ -22,6 +22,7 @@ Namespace Global.System.Data.SqlClient
         Private ReadOnly AlterAdd As New Regex("^\s*ALTER\s+TABLE\s+(\S+)\s+ADD\s+(?!CONSTRAINT\b)(.*?)\s*;?\s*$", Opt)
         Private ReadOnly AlterColumn As New Regex("^\s*ALTER\s+TABLE\s+(\S+)\s+ALTER\s+COLUMN\s+(\S+)", Opt)
         Private ReadOnly LiteralOrName As New Regex("'[^']*'|@\w+", Opt)
+        Private ReadOnly LiteralPlus As New Regex("('[^']*')\s*\+(?=\s*[A-Za-z_\[])", Opt)
         Private ReadOnly NowExpr As New Regex("\(strftime\('%Y-%m-%d %H:%M:%f','now','localtime'\)\)")
         Friend ReadOnly Backup As New Regex("^\s*BACKUP\s+DATABASE\s+(@\w+|\[[^\]]+\]|\w+)\s+TO\s+DISK\s*=\s*(@\w+|'[^']*')", Opt)
 
@@ -33,6 +34,8 @@ Namespace Global.System.Data.SqlClient
             s = MaxSize.Replace(s, "")
             s = DateZero.Replace(s, "$1$2 DEFAULT '1900-01-01 00:00:00.000'")
             s = DeleteNoFrom.Replace(s, "$1 FROM ")
+            ' SQLite adds with '+' and joins text with '||'.
+            s = LiteralPlus.Replace(s, "$1 ||")
 
             Dim m As Match = AlterColumn.Match(s)
             If m.Success Then Return {"SELECT " & m.Groups(2).Value & " FROM " & m.Groups(1).Value & " LIMIT 0"}
