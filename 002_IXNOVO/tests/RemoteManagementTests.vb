@@ -3,7 +3,8 @@ Imports System.Reflection
 Imports DevExpress.XtraEditors
 Imports Xunit
 
-''' <summary>Remote management: a command made and saved in the office's installation, loaded and carried out in the ship's.</summary>
+''' <summary>Remote management: a command made and saved in the office's installation, loaded and carried out in the ship's; the
+''' ship's list of the office's commands for its station.</summary>
 <Collection("System")>
 Public Class RemoteManagementTests
     Private ReadOnly Db As TestDatabases
@@ -53,5 +54,25 @@ Public Class RemoteManagementTests
         InInstallation("Ship", Sub(ship) WithFile(ship, "procLoadConfiguration", file))
         Assert.Equal("Executed", New clsRCRemoteCommand(stamp, Db.Vessel.DatabaseConnectionString).CommandStation)
         Assert.Equal(7, New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection).VesselStatus.LastUpdateGenerated)
+    End Sub
+
+    <Fact>
+    Public Sub CommandCarriedOutByAnotherStationOnlyIsListedForThisStation()
+        ' Two office commands for all stations: one carried out by station 112 alone, one by this station, 12.
+        Dim stamps As New List(Of String)
+        For Each station As String In {"112#", "12#"}
+            Dim command As New clsRCRemoteCommand(Db.Vessel.DatabaseConnectionString) With {.CommandDBSystem = "Office", .CommandName = "Update configuration on all stations", .CommandReceiver = "Stations", .CommandStation = station}
+            Assert.Equal(1, command.UpdateNew())
+            stamps.Add(command.ItemStamp)
+        Next
+        Dim dongle As String = Db.System.DongleNumber
+        Db.System.DongleNumber = "12"
+        Try
+            ' The list that the ship's remote commands timer carries out.
+            Dim listed As List(Of String) = New clsRCRemoteCommandList(Db.Vessel.DatabaseConnectionString).Select(Function(c) c.ItemStamp).Where(Function(s) stamps.Contains(s)).ToList()
+            Assert.Equal({stamps(0)}, listed)
+        Finally
+            Db.System.DongleNumber = dongle
+        End Try
     End Sub
 End Class
