@@ -1,7 +1,8 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>Requisition and work orders, stored and changed as their dialogs store and change them, and a work order's picture shown.</summary>
+''' <summary>Requisition and work orders, stored and changed as their dialogs store and change them, a partly received item split
+''' into another order, and a work order's picture shown.</summary>
 <Collection("System")>
 Public Class OrderTests
     Private ReadOnly Db As TestDatabases
@@ -39,6 +40,28 @@ Public Class OrderTests
         Assert.Equal(20, loaded.RequisitionOrderItems(0).QuantityOrdered)
         ' The next order of the year takes the next number.
         Assert.Equal(order.Count + 1, New clsRORequisitionOrderHeader(Db.Vessel, "Consumables", "English").Count)
+    End Sub
+
+    <Fact>
+    Public Sub PartlyReceivedItemSplitIntoAnotherOrderIsCompletedAtWhatArrived()
+        Dim source As New clsRORequisitionOrderHeader(Db.Vessel, "Consumables", "English") With {.RequisitionOrderTitle = "Engine stores"}
+        Assert.Equal(1, source.OrderItem(Line(source, "Gasket", 10)))
+        Assert.Equal(1, source.UpdateNew())
+        Dim target As New clsRORequisitionOrderHeader(Db.Vessel, "Consumables", "English") With {.RequisitionOrderTitle = "Engine stores 2"}
+        Assert.Equal(1, target.OrderItem(Line(target, "Filter", 2)))
+        Assert.Equal(1, target.UpdateNew())
+        ' 4 of the 10 arrive (Receive item), then the item is split into the other order (Split item, OK).
+        Dim loaded As New clsRORequisitionOrderHeader(Db.Vessel, source.ItemStamp, True, False)
+        Dim item As clsRORequisitionOrderItem = loaded.RequisitionOrderItems(0)
+        Assert.Equal(1, item.ReceiveItem(4, "Chandler", "INV-1", "Port", "", Date.Today))
+        Assert.Equal("SplitPartlyReceived", item.SplitPurchaseOrderItem(loaded, target.RequisitionOrderNumber, False, Db.Vessel))
+
+        ' The 6 still missing are expected in the other order only.
+        Dim stored As New clsRORequisitionOrderItem(item.ItemStamp, Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselsConnectionString)
+        Assert.Equal({4, 4}, {stored.QuantityExpected, stored.QuantityReceived})
+        Assert.Equal("Completed", stored.OrderItemStatus)
+        Dim added As clsRORequisitionOrderItem = New clsRORequisitionOrderHeader(Db.Vessel, target.ItemStamp, True, False).RequisitionOrderItems.Cast(Of clsRORequisitionOrderItem).Single(Function(i) i.ComponentTitle = "Gasket")
+        Assert.Equal(6, added.QuantityExpected)
     End Sub
 
     <Fact>
