@@ -62,6 +62,15 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub SystemStatusAtVersionOnePointThreeReadsItsInstallation()
+        ' A system database left at version 1.3, the first that stores the installation.
+        Db.Run("STATUS13", "CREATE TABLE Status (STS_ItemStamp nvarchar(50), STS_DBVersion nvarchar(10), STS_DBSystem nvarchar(10), STS_OwnerName nvarchar(250), STS_OwnerLogoByte varbinary); " &
+            "INSERT INTO Status VALUES ('DBVessels', '1.3', 'Office', '', NULL)")
+        Dim status As New clsStatusSystem(TestDatabases.SystemConnectionString.Replace("IXNOVO", "STATUS13"))
+        Assert.Equal("Office", status.DBSystem)
+    End Sub
+
+    <Fact>
     Public Sub WebUserIsSavedFoundByLoginAndDeleted()
         ' The web users database on MariaDB, through MySql.Data, at the address the registry gives the running system.
         Dim cs As String = Db.System.VoyagerdataConnectionString
