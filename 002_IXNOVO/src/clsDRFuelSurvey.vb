@@ -251,32 +251,7 @@ Public Class clsDRFuelSurvey
     ''' </summary>
     Sub New(VesselConnectionString As String)
         _ItemStamp = Guid.NewGuid.ToString
-        _DRItemItemStamp = ""
-        _DRNumber = ""
-        _DRItemType = ""
-        _OwnerVoyageNumber = ""
-        _ChartererVoyageNumber = ""
-        ' Subtracting the time of day gives midnight, and adding 12 hours gives noon of the
-        ' current day. For example, at 08:45 the result is 00:00 + 12:00 = 12:00 the same day, and
-        ' at 23:10 it is still 12:00 the same day.
-        _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-        _OperationKind = "S"
-        ' The signature comes from the user logged in when the instance is created.
-        _UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
-        _FuelName = ""
-        _DeviceName = ""
-        _Quantity = 0
-        _RunHours = 0
-        _FuelIndex = 0
-        _Revolutions = 0
-        _Slip = 0
-        _PowerConsumption = 0
-        _DeliveryNote = ""
-        _DeliveryPlace = ""
-        _DelivererName = ""
-        _Comments = ""
-        _IsDeleted = False
-        _IsNew = True
+        ResetToNewEntry()
         _ConnectionString = VesselConnectionString
     End Sub
     ''' <summary>
@@ -284,28 +259,10 @@ Public Class clsDRFuelSurvey
     ''' </summary>
     Sub New(DRItemItemStamp As String, DRNumber As String, DRItemType As String, VesselConnectionString As String)
         _ItemStamp = Guid.NewGuid.ToString
+        ResetToNewEntry()
         _DRItemItemStamp = DRItemItemStamp
         _DRNumber = DRNumber
         _DRItemType = DRItemType
-        _OwnerVoyageNumber = ""
-        _ChartererVoyageNumber = ""
-        _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-        _OperationKind = "S"
-        _UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
-        _FuelName = ""
-        _DeviceName = ""
-        _Quantity = 0
-        _RunHours = 0
-        _FuelIndex = 0
-        _Revolutions = 0
-        _Slip = 0
-        _PowerConsumption = 0
-        _DeliveryNote = ""
-        _DeliveryPlace = ""
-        _DelivererName = ""
-        _Comments = ""
-        _IsDeleted = False
-        _IsNew = True
         _ConnectionString = VesselConnectionString
     End Sub
 
@@ -973,8 +930,12 @@ Public Class clsDRFuelSurvey
         _DRItemType = ""
         _OwnerVoyageNumber = ""
         _ChartererVoyageNumber = ""
+        ' Subtracting the time of day gives midnight, and adding 12 hours gives noon of the
+        ' current day. For example, at 08:45 the result is 00:00 + 12:00 = 12:00 the same day, and
+        ' at 23:10 it is still 12:00 the same day.
         _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
         _OperationKind = "S"
+        ' The signature comes from the user logged in when the entry is reset.
         _UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
         _FuelName = ""
         _DeviceName = ""

@@ -224,26 +224,7 @@ Public Class clsDROilOperation
     ''' </summary>
     Public Sub New(ByVal VesselConnectionString As String)
         _ItemStamp = System.Guid.NewGuid.ToString
-        _DRItemItemStamp = ""
-        _DRNumber = ""
-        _DRItemType = ""
-        _OwnerVoyageNumber = ""
-        _ChartererVoyageNumber = ""
-        ' Removing the time of day and adding 12 hours gives today at noon. For example, a call at
-        ' 17:30 or at 00:05 both give 12:00 of the same day. Every default OperationDate in this
-        ' class uses the same expression.
-        _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
-        _OperationKind = "C"
-        _UserSignature = ""
-        _OilName = ""
-        _OilGroup = ""
-        _OilDescription = ""
-        _Quantity = 0
-        _DeliveryPlace = ""
-        _DelivererName = ""
-        _Comments = ""
-        _IsDeleted = False
-        _IsNew = True
+        ResetToNewEntry()
         _ConnectionString = VesselConnectionString
 
     End Sub
@@ -856,6 +837,9 @@ Public Class clsDROilOperation
         _DRItemType = ""
         _OwnerVoyageNumber = ""
         _ChartererVoyageNumber = ""
+        ' Removing the time of day and adding 12 hours gives today at noon. For example, a call at
+        ' 17:30 or at 00:05 both give 12:00 of the same day. Every default OperationDate in this
+        ' class uses the same expression.
         _OperationDate = Date.Now.Add(-Date.Now.TimeOfDay).AddHours(12)
         _OperationKind = "C"
         _UserSignature = ""

@@ -117,17 +117,7 @@ Public Class clsLogChangesItem
         ' A new record gets a fresh GUID string as its key, so UpdateNew inserts rather than finds
         ' an existing row.
         _ItemStamp = Guid.NewGuid.ToString
-        _ElementItemStamp = ""
-        _ElementNumber = ""
-        _ElementDescription = ""
-        _LogDateTime = Date.Now
-        _LogUserName = ""
-        _LogUserPosition = ""
-        _FromValue = ""
-        _ToValue = ""
-        ' New records start with LogPicture "0". A loaded row whose LogPicture is null gets an
-        ' empty string instead, so callers should not assume "0".
-        _LogPicture = "0"
+        ResetElementFields()
         _ConnectionString = VesselConnectionString
     End Sub
     ''' <summary>
@@ -321,6 +311,8 @@ Public Class clsLogChangesItem
         _LogUserPosition = ""
         _FromValue = ""
         _ToValue = ""
+        ' New records start with LogPicture "0". A loaded row whose LogPicture is null gets an
+        ' empty string instead, so callers should not assume "0".
         _LogPicture = "0"
     End Sub
 
