@@ -782,19 +782,8 @@ Public Class dlgAdvancedReportNewEdit
                                 If .UpdateNew(False, "") <> 1 Then
                                     XtraMessageBox.Show("Advanced report not added.", "Advanced report", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 Else
-                                    Dim nfo As System.IO.FileInfo
-
                                     If .AdvancedReportType = "File" Then
-                                        ' The staged file is copied to index 6 with overwrite and
-                                        ' then deleted, so it ends up in one place only.
-                                        nfo = New System.IO.FileInfo(Vessel.VesselPaths.VesselPathCollection(5).Path & .AdvancedReportFile)
-
-                                        If nfo.Exists Then
-                                            nfo.CopyTo(Vessel.VesselPaths.VesselPathCollection(6).Path & .AdvancedReportFile, True)
-                                            nfo.Delete()
-                                        Else
-                                            XtraMessageBox.Show("Advanced report not found in \temp location.", "Advanced report", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        End If
+                                        MoveStagedReportFile(.AdvancedReportFile)
                                     End If
 
                                     ' The saved ItemStamp is recorded as the selected key of the
@@ -832,13 +821,7 @@ Public Class dlgAdvancedReportNewEdit
                                 ' The file is moved only when its name differs from the one
                                 ' already stored in index 6.
                                 If .AdvancedReportType = "File" And .AdvancedReportFile <> .AdvancedReportFileGhost Then
-                                    Dim nfo As New System.IO.FileInfo(Vessel.VesselPaths.VesselPathCollection(5).Path & .AdvancedReportFile)
-                                    If nfo.Exists Then
-                                        nfo.CopyTo(Vessel.VesselPaths.VesselPathCollection(6).Path & .AdvancedReportFile, True)
-                                        nfo.Delete()
-                                    Else
-                                        XtraMessageBox.Show("Advanced report not found in \temp location.", "Advanced report", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                    End If
+                                    MoveStagedReportFile(.AdvancedReportFile)
                                 End If
 
                                 frmZALVINIA.ZALVINIA.Frames("ADVREP" & Vessel.ItemStamp).ItemSelectedKeys("gridAR").ItemKey = .ItemStamp
@@ -1056,6 +1039,20 @@ Public Class dlgAdvancedReportNewEdit
 
     Private Sub ViewTrend_Click(sender As Object, e As EventArgs) Handles ViewTrend.Click
         Call procViewTrend()
+    End Sub
+
+    ''' <summary>
+    ''' The staged file is copied to index 6 with overwrite and then deleted, so it ends up in one
+    ''' place only. A file missing from index 5 is reported.
+    ''' </summary>
+    Private Sub MoveStagedReportFile(ReportFile As String)
+        Dim nfo As New System.IO.FileInfo(Vessel.VesselPaths.VesselPathCollection(5).Path & ReportFile)
+        If nfo.Exists Then
+            nfo.CopyTo(Vessel.VesselPaths.VesselPathCollection(6).Path & ReportFile, True)
+            nfo.Delete()
+        Else
+            XtraMessageBox.Show("Advanced report not found in \temp location.", "Advanced report", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
     End Sub
 
     ''' <summary>
