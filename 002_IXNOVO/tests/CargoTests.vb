@@ -13,11 +13,16 @@ Public Class CargoTests
         Db = databases
     End Sub
 
-    ''' <summary>Stores a daily report's header and, for the cargo named, a loading at the time given.</summary>
-    Private Sub StoreReport(stamp As String, master As String, dateBegin As String, dateEnd As String, cargo As String, operationDate As String, quantity As String)
+    ''' <summary>Stores a daily report's header, its master's name on it.</summary>
+    Private Sub StoreHeader(stamp As String, master As String, dateBegin As String, dateEnd As String)
         Db.Run("VSL001", "INSERT INTO DRHeaders (ItemStamp, DateDRBegin, DateDREnd, HourFrom, HourTo, MasterName, IsDeleted) " &
             "VALUES (@ItemStamp, @DateDRBegin, @DateDREnd, '12:00', '12:00', @MasterName, 0)",
             "@ItemStamp", stamp, "@DateDRBegin", dateBegin & " 00:00:00.000", "@DateDREnd", dateEnd & " 00:00:00.000", "@MasterName", master)
+    End Sub
+
+    ''' <summary>Stores a daily report's header and, for the cargo named, a loading at the time given.</summary>
+    Private Sub StoreReport(stamp As String, master As String, dateBegin As String, dateEnd As String, cargo As String, operationDate As String, quantity As String)
+        StoreHeader(stamp, master, dateBegin, dateEnd)
         Db.Run("VSL001", "INSERT INTO DRCargoOperation (ItemStamp, OperationDate, OperationKind, CargoName, CargoUnit, Quantity, OperationPlace, IsDeleted) " &
             "VALUES (@ItemStamp, @OperationDate, 'L', @CargoName, 't', CAST(@Quantity AS REAL), 'Gdynia', 0)",
             "@ItemStamp", stamp & "-L", "@OperationDate", operationDate, "@CargoName", cargo, "@Quantity", quantity)
@@ -26,9 +31,7 @@ Public Class CargoTests
     ''' <summary>Stores a daily report's header and, for the fuel named, a consumption at the time given.</summary>
     Private Sub StoreConsumption(stamp As String, dateBegin As String, dateEnd As String, fuel As String, operationDate As String, quantity As String,
                                  Optional master As String = "Jan Kowalski")
-        Db.Run("VSL001", "INSERT INTO DRHeaders (ItemStamp, DateDRBegin, DateDREnd, HourFrom, HourTo, MasterName, IsDeleted) " &
-            "VALUES (@ItemStamp, @DateDRBegin, @DateDREnd, '12:00', '12:00', @MasterName, 0)",
-            "@ItemStamp", stamp, "@DateDRBegin", dateBegin & " 00:00:00.000", "@DateDREnd", dateEnd & " 00:00:00.000", "@MasterName", master)
+        StoreHeader(stamp, master, dateBegin, dateEnd)
         Db.Run("VSL001", "INSERT INTO DRFuelOperation (ItemStamp, OperationDate, OperationKind, FuelName, Quantity, IsDeleted) " &
             "VALUES (@ItemStamp, @OperationDate, 'C', @FuelName, CAST(@Quantity AS REAL), 0)",
             "@ItemStamp", stamp & "-C", "@OperationDate", operationDate, "@FuelName", fuel, "@Quantity", quantity)
