@@ -344,6 +344,7 @@ Public Class clsStatusVessel
                     Reader.Close()
                     Connection.Close()
                 Catch ex As Exception
+                    Connection.Close()
                     XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -732,6 +733,7 @@ Public Class clsStatusVessel
                     Reader.Close()
                     Connection.Close()
                 Catch ex As Exception
+                    Connection.Close()
                     XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -1090,6 +1092,7 @@ Public Class clsStatusVessel
                     Reader.Close()
                     Connection.Close()
                 Catch ex As Exception
+                    Connection.Close()
                     XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -1214,6 +1217,8 @@ Public Class clsStatusVessel
                     Result = -2
                 End If
             Catch ex As Exception
+                Connection.Close()
+                Result = -3
                 XtraMessageBox.Show(ex.Message.ToString(), "clsStatusVessel_UpdateEdit", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1258,7 +1263,7 @@ Public Class clsStatusVessel
                     message.IsBodyHtml = False
                     Dim Vessel_Report As New repMaintenanceSummary(Vessel, frmZALVINIA.ZALVINIA.User, SuperintendentType)
                     Vessel_Report.CreateDocument()
-                    PdfFileName = Vessel.VesselPrefix & "-Maintenance summary " & SuperintendentType & " " & Vessel_Report.InitialDate.ToShortDateString() & " to " & Vessel_Report.FinalDate.ToShortDateString() & ".pdf"
+                    PdfFileName = Vessel.VesselPrefix & "-Maintenance summary " & SuperintendentType & " " & Vessel_Report.InitialDate.ToShortDateString().Replace("/", "-") & " to " & Vessel_Report.FinalDate.ToShortDateString().Replace("/", "-") & ".pdf"
                     Vessel_Report.ExportToPdf(Vessel.VesselPaths.VesselPathCollection(5).Path & PdfFileName, Nothing)
                     'message's subject
                     message.Subject = Vessel.VesselName & " - Maintenance summary " & SuperintendentType & " " & Vessel_Report.InitialDate.ToShortDateString() & " to " & Vessel_Report.FinalDate.ToShortDateString()
@@ -1277,6 +1282,9 @@ Public Class clsStatusVessel
                         Result = 0
                     Catch ex As Exception
                         Result = -3
+                    Finally
+                        message.Dispose()
+                        transmitter.Dispose()
                     End Try
                 Else
                     'error - can't get vessel address email
