@@ -194,7 +194,7 @@ Partial Public Class clsSynchronizer
         End If
 
         '#########################################################################################
-        If Me._ConnectionString <> "" Then
+        If Me._ConnectionString <> "" AndAlso ArchiveFilesList.Count <> 0 Then
 
             Dim Connection As New SqlClient.SqlConnection(Me._ConnectionString)
             Dim CommandString As String = ""
@@ -459,6 +459,7 @@ Partial Public Class clsSynchronizer
                 Connection.Close()
 
             Catch ex As Exception
+                Connection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -587,6 +588,7 @@ Partial Public Class clsSynchronizer
                 End If
 
             Catch ex As Exception
+                Connection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return False
 
@@ -660,6 +662,7 @@ Partial Public Class clsSynchronizer
                 End If
 
             Catch ex As Exception
+                Connection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return False
 
