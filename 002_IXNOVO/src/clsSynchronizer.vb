@@ -274,6 +274,8 @@ Partial Public Class clsSynchronizer
 
         zipFileList.Items.Clear()
 
+        If frmZALVINIA.zipCompressor.FileCount = 0 Then Exit Sub
+
         For i As UInt16 = 0 To frmZALVINIA.zipCompressor.FileCount - 1
             Dim litmX As ListViewItem = zipFileList.Items.Add(frmZALVINIA.zipCompressor.GetFileName(i))
 
@@ -306,7 +308,7 @@ Partial Public Class clsSynchronizer
                     Return 0
                 End If
 
-                Dim SyncFileLogStream As FileStream
+                Dim SyncFileLogStream As FileStream = Nothing
 
                 ' Both names are cleared first. A DBSystem other than "Ship" or "Office" therefore
                 ' leaves the name empty, and the method returns -1.
@@ -332,7 +334,7 @@ Partial Public Class clsSynchronizer
 
                     Try
 
-                        SyncFileLogStream = New FileStream(_SyncTempFilePath & _SyncLogName, FileMode.OpenOrCreate)
+                        SyncFileLogStream = New FileStream(_SyncTempFilePath & _SyncLogName, FileMode.Create)
                         Dim SyncBinaryFileLogWriter As New BinaryWriter(SyncFileLogStream)
 
                         ' BinaryWriter writes each string with a length prefix, so the reader must
@@ -444,6 +446,7 @@ Partial Public Class clsSynchronizer
                             Return -1
                         End Try
                     Catch ex As Exception
+                        If SyncFileLogStream IsNot Nothing Then SyncFileLogStream.Close()
                         Return -1
                     End Try
                 Else
