@@ -84,6 +84,7 @@ Public Class clsTADocument
                         Me.Document = New clsDocument(Me.DocumentItemStamp, Me.ConnectionString, False)
                     End If
                 Catch ex As Exception
+                    con.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -102,8 +103,10 @@ Public Class clsTADocument
     ''' The linked document is released before this object.
     ''' </summary>
     Public Sub DisposeMe()
-        Me.Document.DisposeMe()
-        Me.Document.Dispose()
+        If Me.Document IsNot Nothing Then
+            Me.Document.DisposeMe()
+            Me.Document.Dispose()
+        End If
 
         Me.Dispose()
     End Sub
@@ -153,6 +156,7 @@ Public Class clsTADocument
                     Return -1
                 End If
             Catch ex As Exception
+                con.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -199,6 +203,7 @@ Public Class clsTADocument
                     Return -2
                 End If
             Catch ex As Exception
+                con.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -225,12 +230,12 @@ Public Class clsTADocument
 
                     StrSql = "UPDATE TADocuments SET TAD_IsDeleted=@TAD_IsDeleted WHERE TAD_ItemStamp=@TAD_ItemStamp"
                     Dim cmdUpdate As New SqlClient.SqlCommand(StrSql, con)
-                    ' The flag is set before it is bound, so the stored value and the object state
-                    ' agree.
-                    Me._IsDeleted = True
+                    ' The flag is set only after the update has run, so the stored value and the
+                    ' object state agree.
                     cmdUpdate.Parameters.AddWithValue("@TAD_ItemStamp", Me._ItemStamp)
-                    cmdUpdate.Parameters.AddWithValue("@TAD_IsDeleted", Me._IsDeleted)
+                    cmdUpdate.Parameters.AddWithValue("@TAD_IsDeleted", True)
                     Dim iResult As Integer = cmdUpdate.ExecuteNonQuery()
+                    Me._IsDeleted = True
                     con.Close()
 
                     Me._IsNew = False
@@ -246,6 +251,7 @@ Public Class clsTADocument
                     Return -3
                 End If
             Catch ex As Exception
+                con.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
