@@ -39,12 +39,14 @@ Public Class clsTADocuments
                 con.Close()
 
             Catch ex As Exception
+                con.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
     Public Sub Load(TaskItemStamp As String, VesselConnectionString As String)
         Me.ConnectionString = VesselConnectionString
+        Me.TaskItemStamp = TaskItemStamp
         TADocumentsCollection.Clear()
         If Me.ConnectionString <> "" Then
             Dim ConnectionString As String = Me.ConnectionString
@@ -58,12 +60,11 @@ Public Class clsTADocuments
                 con.Open()
                 Dim drMain As SqlClient.SqlDataReader = cmd.ExecuteReader
                 If drMain.Read Then
-                    ' Unlike the constructor, entries here come from the new-link constructor.
-                    ' Each one gets a fresh GUID and IsNew True while being keyed by the stored
-                    ' stamp.
-                    TADocumentsCollection.Add(drMain.Item("TAD_ItemStamp").ToString, New clsTADocument(drMain.Item("TAD_TaskItemStamp").ToString, drMain.Item("TAD_DocumentItemStamp").ToString, Me.ConnectionString))
+                    ' As in the constructor, each entry reloads its own stored row and document
+                    ' and is keyed by the stored stamp.
+                    TADocumentsCollection.Add(drMain.Item("TAD_ItemStamp").ToString, New clsTADocument(drMain.Item("TAD_ItemStamp").ToString, Me.ConnectionString, False))
                     Do While drMain.Read = True
-                        TADocumentsCollection.Add(drMain.Item("TAD_ItemStamp").ToString, New clsTADocument(drMain.Item("TAD_TaskItemStamp").ToString, drMain.Item("TAD_DocumentItemStamp").ToString, Me.ConnectionString))
+                        TADocumentsCollection.Add(drMain.Item("TAD_ItemStamp").ToString, New clsTADocument(drMain.Item("TAD_ItemStamp").ToString, Me.ConnectionString, False))
                     Loop
                 End If
                 drMain.Close()
