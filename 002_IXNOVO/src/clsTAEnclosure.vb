@@ -150,6 +150,7 @@ Public Class clsTAEnclosure : Implements IDisposable
                     MyConnection.Close()
 
                 Catch ex As Exception
+                    MyConnection.Close()
                     XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
@@ -274,6 +275,17 @@ Public Class clsTAEnclosure : Implements IDisposable
 
                 Catch ex As Exception
                     XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    _TANumber = "ERRO00-TA-0000"
+                    _IsNew = True
+                    _IsEditable = True
+                    _IsDeleted = False
+                    _Title = ""
+                    _EnclosurePath = ""
+                    _EnclosureFile = ""
+                    _OpenerPosition = OpenerPosition
+                    _OwnerPosition = ""
+                    FixOwnerPositionDisplayed(_OwnerPosition)
+                    _EnclosureFileGhost = ""
                 End Try
             Else
                 _TANumber = "ERRO00-TA-0000"
@@ -349,6 +361,7 @@ Public Class clsTAEnclosure : Implements IDisposable
                     MyConnection.Close()
 
                 Catch ex As Exception
+                    MyConnection.Close()
                     ' If the lookup fails, the displayed name keeps its previous value.
                     XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
@@ -367,6 +380,7 @@ Public Class clsTAEnclosure : Implements IDisposable
     Public Function UpdateNew(Optional ByVal IsFromExport As Boolean = False, Optional SyncFileName As String = "") As Integer
         If ConnectionString <> "" Then
             Dim MyConnection As SqlConnection = New SqlConnection(ConnectionString)
+            Dim myResult As Integer = 0
             Dim MyCommand As SqlCommand
             Dim MyReader As SqlDataReader
             Dim MySQL As String
@@ -394,7 +408,6 @@ Public Class clsTAEnclosure : Implements IDisposable
                     MyCommand.Parameters.AddWithValue("@Title", Title)
                     MyCommand.Parameters.AddWithValue("@EnclosureFile", EnclosureFile)
                     MyCommand.Parameters.AddWithValue("@OwnerPosition", OwnerPosition)
-                    Dim myResult As Integer
                     myResult = MyCommand.ExecuteNonQuery()
                     MyConnection.Close()
 
@@ -410,7 +423,9 @@ Public Class clsTAEnclosure : Implements IDisposable
                     Return -1
                 End If
             Catch ex As Exception
+                MyConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return myResult
             End Try
         Else
             Return -4
@@ -425,6 +440,7 @@ Public Class clsTAEnclosure : Implements IDisposable
     Public Function UpdateEdit(Optional ByVal IsFromExport As Boolean = False, Optional SyncFileName As String = "") As Integer
         If ConnectionString <> "" Then
             Dim MyConnection As SqlConnection = New SqlConnection(ConnectionString)
+            Dim myResult As Integer = 0
             Dim MyCommand As SqlCommand
             Dim MyReader As SqlDataReader
             Dim MySQL As String
@@ -449,7 +465,6 @@ Public Class clsTAEnclosure : Implements IDisposable
                     MyCommand.Parameters.AddWithValue("@Title", Title)
                     MyCommand.Parameters.AddWithValue("@EnclosureFile", EnclosureFile)
                     MyCommand.Parameters.AddWithValue("@OwnerPosition", OwnerPosition)
-                    Dim myResult As Integer
                     myResult = MyCommand.ExecuteNonQuery()
                     MyConnection.Close()
 
@@ -476,6 +491,7 @@ Public Class clsTAEnclosure : Implements IDisposable
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return myResult
             End Try
         Else
             Return -4
@@ -489,6 +505,8 @@ Public Class clsTAEnclosure : Implements IDisposable
     Public Function UpdateDelete(Optional ByVal IsFromExport As Boolean = False, Optional SyncFileName As String = "") As Integer
         If ConnectionString <> "" Then
             Dim MyConnection As SqlConnection = New SqlConnection(ConnectionString)
+            Dim myResult As Integer = 0
+            Dim PreviousIsDeleted As Boolean = _IsDeleted
             Dim MyCommand As SqlCommand
             Dim MyReader As SqlDataReader
             Dim MySQL As String
@@ -511,7 +529,6 @@ Public Class clsTAEnclosure : Implements IDisposable
                     _IsDeleted = True
                     MyCommand.Parameters.AddWithValue("@ItemStamp", ItemStamp)
                     MyCommand.Parameters.AddWithValue("@IsDeleted", IsDeleted)
-                    Dim myResult As Integer
                     myResult = MyCommand.ExecuteNonQuery()
                     MyConnection.Close()
 
@@ -528,6 +545,8 @@ Public Class clsTAEnclosure : Implements IDisposable
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                If myResult = 0 Then _IsDeleted = PreviousIsDeleted
+                Return myResult
             End Try
         Else
             Return -4
