@@ -66,6 +66,7 @@ Public Class clsTAEnclosures : Implements IDisposable
                 MyConnection.Close()
 
             Catch ex As Exception
+                MyConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
