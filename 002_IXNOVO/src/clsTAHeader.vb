@@ -578,6 +578,14 @@ Public Class clsTAHeader
                         'Child class variables
                         _EnclosersPath = Vessel.VesselPaths.VesselPathCollection(2).Path
 
+                        'Child classes declarations
+                        TAItems = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
+                        TAItemsGhosts = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
+                        TAEnclosers = New clsTAEnclosures(_TANumber, _ConnectionString)
+                        TAEnclosersGhosts = New clsTAEnclosures(_TANumber, _ConnectionString)
+                        TADocuments = New clsTADocuments(_ItemStamp, _ConnectionString)
+                        TADocumentsGhosts = New clsTADocuments(_ItemStamp, _ConnectionString)
+
                         'Fixing SequencesTotal and initial data
                         procFixSequencesTotal()
 
@@ -589,6 +597,7 @@ Public Class clsTAHeader
 
 
                 Catch ex As Exception
+                    conTA.Close()
 
                     'Errors moved to superior level
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -631,6 +640,14 @@ Public Class clsTAHeader
 
                 'Child class variables
                 _EnclosersPath = Vessel.VesselPaths.VesselPathCollection(2).Path
+
+                'Child classes declarations
+                TAItems = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
+                TAItemsGhosts = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
+                TAEnclosers = New clsTAEnclosures(_TANumber, _ConnectionString)
+                TAEnclosersGhosts = New clsTAEnclosures(_TANumber, _ConnectionString)
+                TADocuments = New clsTADocuments(_ItemStamp, _ConnectionString)
+                TADocumentsGhosts = New clsTADocuments(_ItemStamp, _ConnectionString)
 
                 'Fixing SequencesTotal and initial data
                 procFixSequencesTotal()
@@ -837,6 +854,14 @@ Public Class clsTAHeader
                         'Child class variables
                         _EnclosersPath = Vessel.VesselPaths.VesselPathCollection(2).Path
 
+                        'Child classes declarations
+                        TAItems = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
+                        TAItemsGhosts = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
+                        TAEnclosers = New clsTAEnclosures(_TANumber, _ConnectionString)
+                        TAEnclosersGhosts = New clsTAEnclosures(_TANumber, _ConnectionString)
+                        TADocuments = New clsTADocuments(_ItemStamp, _ConnectionString)
+                        TADocumentsGhosts = New clsTADocuments(_ItemStamp, _ConnectionString)
+
                         'Fixing SequencesTotal and initial data
                         procFixSequencesTotal()
 
@@ -888,6 +913,14 @@ Public Class clsTAHeader
 
                 'Child class variables
                 _EnclosersPath = Vessel.VesselPaths.VesselPathCollection(2).Path
+
+                'Child classes declarations
+                TAItems = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
+                TAItemsGhosts = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
+                TAEnclosers = New clsTAEnclosures(_TANumber, _ConnectionString)
+                TAEnclosersGhosts = New clsTAEnclosures(_TANumber, _ConnectionString)
+                TADocuments = New clsTADocuments(_ItemStamp, _ConnectionString)
+                TADocumentsGhosts = New clsTADocuments(_ItemStamp, _ConnectionString)
 
                 'Fixing SequencesTotal and initial data
                 procFixSequencesTotal()
@@ -1505,11 +1538,9 @@ Public Class clsTAHeader
 
                 'Invoking ordinary save procedure
                 If nDBSystem = "Office" Then
-                    Update(nDBSystem, True, "OFO")
-                    ForwardResult = 1
+                    ForwardResult = If(Update(nDBSystem, True, "OFO") = 1, 1, -4)
                 Else
-                    Update(nDBSystem, True, "SFO")
-                    ForwardResult = 1
+                    ForwardResult = If(Update(nDBSystem, True, "SFO") = 1, 1, -4)
                 End If
 
             End If
@@ -2108,6 +2139,8 @@ Public Class clsTAHeader
                 Mail.Body = MailContent
 
                 smtp.Send(Mail)
+                Mail.Dispose()
+                smtp.Dispose()
 
                 Return 1
 
@@ -2151,7 +2184,7 @@ Public Class clsTAHeader
                     procFixInvolved()
 
                     'Adding a new header object
-                    Me.UpdateNew(False, "")
+                    If Me.UpdateNew(False, "") = 0 Then Return 0
 
                     'Fixing IsNew property
                     _IsNew = False
@@ -2569,7 +2602,7 @@ Public Class clsTAHeader
                             ''''''''''''''''''''''''''''''''
 
                             'Updating header object
-                            Me.UpdateEdit(False, "", SupportData)
+                            If Me.UpdateEdit(False, "", SupportData) = 0 Then Return 0
 
                             'In EditMode only items missing (empty) in database are added
                             For i = 0 To TAItems.TAItemsCollection.Count - 1
@@ -3040,6 +3073,11 @@ Public Class clsTAHeader
             Catch ex As Exception
 
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+            Finally
+
+                'Closing connection in every case
+                conTA.Close()
 
             End Try
         End If
