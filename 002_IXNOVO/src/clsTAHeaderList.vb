@@ -183,8 +183,9 @@ Public Class clsTAHeaderList
                 drMain.Close()
                 con.Close()
             Catch ex As Exception
-                ' Errors are not shown. The list keeps whatever was added before the failure.
+                ' The connection is closed and the error is shown.
                 con.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
