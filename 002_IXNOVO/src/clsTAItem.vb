@@ -397,6 +397,7 @@ Public Class clsTAItem
                 Catch ex As Exception
                     ' A database error shows the message and is not rethrown, so the caller is
                     ' not told. Fields not yet read keep their defaults (Nothing, 0, False).
+                    nSqlConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
@@ -589,6 +590,7 @@ Public Class clsTAItem
                     nSqlDataReader.Close()
                     nSqlConnection.Close()
                 Catch ex As Exception
+                    nSqlConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
@@ -804,6 +806,7 @@ Public Class clsTAItem
                     Return (-1)
                 End If
             Catch ex As Exception
+                nSqlConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -860,6 +863,7 @@ Public Class clsTAItem
                     Return (-2)
                 End If
             Catch ex As Exception
+                nSqlConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -907,6 +911,7 @@ Public Class clsTAItem
                     Return (-3)
                 End If
             Catch ex As Exception
+                nSqlConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
