@@ -120,6 +120,7 @@ Public Class clsTAItems
             Catch ex As Exception
                 ' Errors are shown in a message box and not rethrown. The collection keeps the
                 ' rows added before the failure.
+                SqlConn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
