@@ -76,6 +76,7 @@ Public Class clsTaskGroup
         ' RegistryCheck runs first for that reason.
         RegKey = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ConnectionStrings")
         ConnectionString = funUnCode(RegKey.GetValue("CS_VESSELSDB", ""))
+        RegKey.Close()
 
     End Sub
     ''' <summary>
@@ -127,6 +128,7 @@ Public Class clsTaskGroup
                     DataReader.Close()
                     SqlConn.Close()
                 Catch ex As Exception
+                    SqlConn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -182,6 +184,7 @@ Public Class clsTaskGroup
                     DataReader.Close()
                     SqlConn.Close()
                 Catch ex As Exception
+                    SqlConn.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -228,6 +231,7 @@ Public Class clsTaskGroup
                     Return -1
                 End If
             Catch ex As Exception
+                SqlConn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -265,6 +269,7 @@ Public Class clsTaskGroup
                     Return -2
                 End If
             Catch ex As Exception
+                SqlConn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -299,6 +304,7 @@ Public Class clsTaskGroup
                     Return -3
                 End If
             Catch ex As Exception
+                SqlConn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
