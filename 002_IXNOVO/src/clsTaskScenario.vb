@@ -92,6 +92,7 @@ Public Class clsTaskScenario
                     SQLRead.Close()
                     SQLCon.Close()
                 Catch ex As Exception
+                    SQLCon.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -162,6 +163,7 @@ Public Class clsTaskScenario
                     SQLRead.Close()
                     SQLCon.Close()
                 Catch ex As Exception
+                    SQLCon.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -226,6 +228,7 @@ Public Class clsTaskScenario
                     SQLRead.Close()
                     SQLCon.Close()
                 Catch ex As Exception
+                    SQLCon.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -278,6 +281,7 @@ Public Class clsTaskScenario
                     Return -1
                 End If
             Catch ex As Exception
+                SQLCon.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -319,6 +323,7 @@ Public Class clsTaskScenario
                     Return -2
                 End If
             Catch ex As Exception
+                SQLCon.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -356,6 +361,7 @@ Public Class clsTaskScenario
                     Return -3
                 End If
             Catch ex As Exception
+                SQLCon.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -411,6 +417,8 @@ Public Class clsTaskScenario
                     ' the display text is left empty.
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return ""
+                Finally
+                    SQLCon.Close()
                 End Try
             Else
                 Return ""
