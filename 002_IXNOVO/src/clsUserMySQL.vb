@@ -405,6 +405,7 @@ Public Class clsUserMySQL
                 oSqlConnection.Close()
 
                 XtraMessageBox.Show(ex.Message.ToString(), "User network new", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return -5
 
             End Try
 
@@ -495,6 +496,7 @@ Public Class clsUserMySQL
                 oSqlConnection.Close()
 
                 XtraMessageBox.Show(ex.Message.ToString(), "User network edit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return -5
 
             End Try
 
@@ -530,11 +532,11 @@ Public Class clsUserMySQL
                     ' -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- 
                     Dim oSqlCommand2 As New MySqlCommand(sSql, oSqlConnection)
                     oSqlCommand2.Parameters.AddWithValue("@VOU_ItemStamp", _ItemStamp)
-                    _IsDeleted = True
-                    oSqlCommand2.Parameters.AddWithValue("@VOU_IsDeleted", _IsDeleted)
+                    oSqlCommand2.Parameters.AddWithValue("@VOU_IsDeleted", True)
                     ' -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- -- 
                     Dim ReturnValue As Integer
                     ReturnValue = oSqlCommand2.ExecuteNonQuery()
+                    _IsDeleted = True
 
                     oSqlConnection.Close()
                     Return ReturnValue
@@ -552,6 +554,7 @@ Public Class clsUserMySQL
                 oSqlConnection.Close()
 
                 XtraMessageBox.Show(ex.Message.ToString(), "User network edit", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return -5
 
             End Try
 
@@ -604,6 +607,7 @@ Public Class clsUserMySQL
                 oSqlConnection.Close()
 
                 XtraMessageBox.Show(ex.Message.ToString(), "User network delete", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return -5
 
             End Try
 
