@@ -89,10 +89,11 @@ Public Class clsUserMySQLList
                 MyVoyagerData.Close()
             Catch ex As Exception
                 ' Rows added before the failure remain, so after an error the list may be partial
-                ' or empty.
+                ' or empty; the error is shown.
                 MyVoyagerData.Close()
                 ' en cas d'erreur
                 ' Ne rien inserer sinon erreur car le format n'est plus le meme
+                XtraMessageBox.Show(ex.Message.ToString, "clsUserMySQLList", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
