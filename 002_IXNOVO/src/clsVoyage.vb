@@ -247,6 +247,7 @@ Public Class clsVoyage : Implements IDisposable
                     MyReaderToVoyage.Close()
                     MyConnectionToVoyage.Close()
                 Catch ex As Exception
+                    MyConnectionToVoyage.Close()
                     ' The error is shown to the user and not rethrown, so the caller cannot tell a
                     ' failed load from a found or missing row.
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
@@ -400,8 +401,9 @@ Public Class clsVoyage : Implements IDisposable
                     MyConnectionToVoyage.Open()
                     Dim MyReaderToVoyage As SqlDataReader = MySqlCommandToVoyage.ExecuteReader
                     If MyReaderToVoyage.Read Then
-                        ' The row's ItemStamp column is not copied. _ItemStamp keeps the value it
-                        ' held before this call, and UpdateEdit and UpdateDelete act on that key.
+                        ' The row's ItemStamp column is copied, so UpdateEdit and UpdateDelete act
+                        ' on the key of the row that was found.
+                        _ItemStamp = MyReaderToVoyage("ItemStamp").ToString
                         If MyReaderToVoyage("VoyageNo") Is DBNull.Value Then
                             _VoyageNo = ""
                         Else
@@ -543,6 +545,7 @@ Public Class clsVoyage : Implements IDisposable
                     UpdateNew = -1
                 End If
             Catch ex As Exception
+                MyConnectionToVoyage.Close()
                 ' The error is shown and not rethrown, and the result stays at the Integer default
                 ' of 0. If the failure comes after the insert, for example in the logger, the row
                 ' is already written but 0 is still returned.
@@ -599,6 +602,7 @@ Public Class clsVoyage : Implements IDisposable
                     UpdateEdit = -2
                 End If
             Catch ex As Exception
+                MyConnectionToVoyage.Close()
                 ' As in UpdateNew, a shown error returns 0, even when the update itself already
                 ' ran.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
@@ -646,6 +650,7 @@ Public Class clsVoyage : Implements IDisposable
                     UpdateDelete = -3
                 End If
             Catch ex As Exception
+                MyConnectionToVoyage.Close()
                 ' A shown error returns 0, as in the other save methods.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
                                                            MessageBoxButtons.OK, MessageBoxIcon.Error)
