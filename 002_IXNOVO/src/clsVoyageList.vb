@@ -27,9 +27,11 @@ Public Class clsVoyageList
                 VesselReader.Close()
                 MyVesselDB.Close()
             Catch ex As Exception
-                ' Errors are swallowed without a message. The list keeps the voyages read before
-                ' the failure, or stays empty if Open failed.
+                ' The connection is closed and the error is shown. The list keeps the voyages read
+                ' before the failure, or stays empty if Open failed.
                 MyVesselDB.Close()
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
+                                                           MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
