@@ -114,6 +114,7 @@ Public Class clsWOWorkOrderGroup : Implements IDisposable
                     reader.Close()
                     sqlConn.Close()
                 Catch myerror As Exception
+                    sqlConn.Close()
                     XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -168,6 +169,7 @@ Public Class clsWOWorkOrderGroup : Implements IDisposable
                     reader.Close()
                     sqlConn.Close()
                 Catch myerror As Exception
+                    sqlConn.Close()
                     XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -258,6 +260,7 @@ Public Class clsWOWorkOrderGroup : Implements IDisposable
                     Return -1
                 End If
             Catch myerror As Exception
+                sqlConn.Close()
                 ' After the message the function has no Return, so it gives the Integer default 0,
                 ' which the codes above read as an exception.
                 XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -306,6 +309,7 @@ Public Class clsWOWorkOrderGroup : Implements IDisposable
                     Return -2
                 End If
             Catch myerror As Exception
+                sqlConn.Close()
                 XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -351,6 +355,7 @@ Public Class clsWOWorkOrderGroup : Implements IDisposable
                     Return -3
                 End If
             Catch myerror As Exception
+                sqlConn.Close()
                 XtraMessageBox.Show(myerror.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
