@@ -1680,6 +1680,7 @@ Public Class clsWOWorkOrderHeader
             _ContractorType = "Service" '--> Service
             _CreatedBySingature = frmZALVINIA.ZALVINIA.User.UserSignature
             _ApproverdBySingature = "" '--> Approver
+            _ReadedByTechnicalManagerSingature = "" '--> Readed by Technical Manager
             _DateIssue = Date.Today '--> Issue date
             _DateDueBegin = Date.Today '--> Begin
             _DateDueEnd = Date.Today '--> end
@@ -2030,9 +2031,10 @@ Public Class clsWOWorkOrderHeader
                         End If
 
                     Else
-                        ' Unlike the constructors, this not-found branch does not assign a new
-                        ' _ItemStamp. The previous stamp stays, so a later UpdateEdit or
-                        ' UpdateDelete would act on the earlier row.
+                        ' As in the constructors, this not-found branch assigns a new
+                        ' _ItemStamp, so a later UpdateEdit or UpdateDelete does not act on the
+                        ' earlier row.
+                        _ItemStamp = Guid.NewGuid.ToString
                         _IsDeleted = False
                         _IsUrgent = False
                         _IsReaded = False
@@ -2512,7 +2514,7 @@ Public Class clsWOWorkOrderHeader
                             lLogItem.UpdateNew()
                         End If
                         If excWOWorkOrderHeader.StatusGeneral <> StatusGeneral And StatusGeneral = "Filed" Then
-                            Dim lLogItem As New clsMALogItemItem(_ItemStamp, "Work order", _WorkOrderNumber, _WorkOrderTitle, "Edit", "Order canceled",
+                            Dim lLogItem As New clsMALogItemItem(_ItemStamp, "Work order", _WorkOrderNumber, _WorkOrderTitle, "Edit", "Order filed",
                                                                  "", Date.Today.ToShortDateString, frmZALVINIA.ZALVINIA.DongleNumber, ConnectionString)
                             lLogItem.UpdateNew()
                         End If
@@ -2586,6 +2588,7 @@ Public Class clsWOWorkOrderHeader
                 ' Reached only when the stamp was not found.
                 Return -3
             Catch ex As Exception
+                connection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -2645,7 +2648,6 @@ Public Class clsWOWorkOrderHeader
                     ' object holds unsaved edits.
                     sqlQuery = "UPDATE WOHeaders SET WOH_StatusGeneral=@WOH_StatusGeneral WHERE WOH_ItemStamp=@WOH_ItemStamp"
                     Dim commandDelete As New SqlCommand(sqlQuery, connection)
-                    _IsDeleted = True
                     commandDelete.Parameters.AddWithValue("@WOH_ItemStamp", _ItemStamp)
                     ' The in-memory status changes before the write, so on failure the object
                     ' already reads "Sent".
@@ -2675,6 +2677,7 @@ Public Class clsWOWorkOrderHeader
                 connection.Close()
                 Return -3
             Catch ex As Exception
+                connection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -2724,6 +2727,7 @@ Public Class clsWOWorkOrderHeader
                 readerGroup.Close()
                 vConnection.Close()
             Catch ex As Exception
+                vConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info",
                                         MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -2820,6 +2824,7 @@ Public Class clsWOWorkOrderHeader
                     connection.Close()
                     Return -3
                 Catch ex As Exception
+                    connection.Close()
                     XtraMessageBox.Show(ex.Message.ToString, "Info",
                                         MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
@@ -2888,6 +2893,7 @@ Public Class clsWOWorkOrderHeader
                         ' before returning.
                         Return -3
                     Catch ex As Exception
+                        connection.Close()
                         XtraMessageBox.Show(ex.Message.ToString, "Info",
                                             MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
@@ -2961,6 +2967,7 @@ Public Class clsWOWorkOrderHeader
                 reader.Close()
                 connection.Close()
             Catch ex As Exception
+                connection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -3298,6 +3305,7 @@ Public Class clsWOWorkOrderHeader
                 connection.Close()
                 Return -3
             Catch ex As Exception
+                connection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsExWOWorkOrderHeader_SetApproved",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -3349,6 +3357,7 @@ Public Class clsWOWorkOrderHeader
                 connection.Close()
                 Return -3
             Catch ex As Exception
+                connection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsExWOWorkOrderHeader_SetNotApproved",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -3392,7 +3401,7 @@ Public Class clsWOWorkOrderHeader
                              ConnectionString, "Monit", "", "")
                     LogIt.UpdateNewEntry(False)
                     'LogItem
-                    Dim lLogItem As New clsMALogItemItem(_ItemStamp, "Requisition order", _WorkOrderNumber, _WorkOrderTitle, "Edit", "Monit sent by",
+                    Dim lLogItem As New clsMALogItemItem(_ItemStamp, "Work order", _WorkOrderNumber, _WorkOrderTitle, "Edit", "Monit sent by",
                                                                  "", MonitBySignature, frmZALVINIA.ZALVINIA.DongleNumber, ConnectionString)
                     lLogItem.UpdateNew()
                     Return returnValue
@@ -3401,6 +3410,7 @@ Public Class clsWOWorkOrderHeader
                 connection.Close()
                 Return -3
             Catch ex As Exception
+                connection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsExWOWorkOrderHeader_SetMonit",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -3445,7 +3455,7 @@ Public Class clsWOWorkOrderHeader
                              ConnectionString, "", "", "")
                     LogIt.UpdateNewEntry(False)
                     'LogItem
-                    Dim lLogItem As New clsMALogItemItem(_ItemStamp, "Requisition order", _WorkOrderNumber, _WorkOrderTitle, "Edit", "Cancel monit by",
+                    Dim lLogItem As New clsMALogItemItem(_ItemStamp, "Work order", _WorkOrderNumber, _WorkOrderTitle, "Edit", "Cancel monit by",
                                                                  "", NotMonitBySignature, frmZALVINIA.ZALVINIA.DongleNumber, ConnectionString)
                     lLogItem.UpdateNew()
                     Return returnValue
@@ -3454,6 +3464,7 @@ Public Class clsWOWorkOrderHeader
                 connection.Close()
                 Return -3
             Catch ex As Exception
+                connection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "clsExWOWorkOrderHeader_SetNotMonit",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
