@@ -195,9 +195,9 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: MALocations - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableMALocationsVESSEL.Close()
-            ' A throw whose message matches leaves the flag at 0, so an existing table counts the
+            ' A throw reporting an existing object leaves the flag at 0, so an existing table counts the
             ' same as a step that was never needed.
-            If ex.Message <> "There is already an object named 'MALocations' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesMALocationsVESSEL = -1
                 strLogReport &= "Database: MALocations - NOT created - Error" & vbLf
             End If
@@ -219,7 +219,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: MAAddresses - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableMAAddressesVESSEL.Close()
-            If ex.Message <> "There is already an object named 'MAAddresses' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesMAAddressesVESSEL = -1
                 strLogReport &= "Database: MAAddresses - NOT created - Error" & vbLf
             End If
@@ -240,7 +240,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: MAAdvancedReports - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableMAAdvancedReportsVESSEL.Close()
-            If ex.Message <> "There is already an object named 'MAAdvancedReports' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesMAAdvancedReportsVESSEL = -1
                 strLogReport &= "Database: MAAdvancedReports - NOT created - Error" & vbLf
             End If
@@ -269,7 +269,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: MAComponents - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableMAComponentsVESSEL.Close()
-            If ex.Message <> "There is already an object named 'MAComponents' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesMAComponentsVESSEL = -1
                 strLogReport &= "Database: MAComponents - NOT created - Error" & vbLf
             End If
@@ -292,7 +292,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: MALogItems - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableMALogItemsVESSEL.Close()
-            If ex.Message <> "There is already an object named 'MALogItems' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesMALogItemsVESSEL = -1
                 strLogReport &= "Database: MALogItems - NOT created - Error" & vbLf
             End If
@@ -317,7 +317,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: MALogReports - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableMALogReportsVESSEL.Close()
-            If ex.Message <> "There is already an object named 'MALogReports' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesMALogReportsVESSEL = -1
                 strLogReport &= "Database: MALogReports - NOT created - Error" & vbLf
             End If
@@ -341,7 +341,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: MALogTransactions - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableMALogTransactionsVESSEL.Close()
-            If ex.Message <> "There is already an object named 'MALogTransactions' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesMALogTransactionsVESSEL = -1
                 strLogReport &= "Database: MALogTransactions - NOT created - Error" & vbLf
             End If
@@ -366,7 +366,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: MALayouts - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableMALayoutsVESSEL.Close()
-            If ex.Message <> "There is already an object named 'MALayouts' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesMALayoutsVESSEL = -1
                 strLogReport &= "Database: MALayouts - NOT created - Error" & vbLf
             End If
@@ -394,7 +394,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: MAJobs - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableMAJobsVESSEL.Close()
-            If ex.Message <> "There is already an object named 'MAJobs' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesMAJobsVESSEL = -1
                 strLogReport &= "Database: MAJobs - NOT created - Error" & vbLf
             End If
@@ -423,7 +423,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: ROHeaders - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableROHeadersVESSEL.Close()
-            If ex.Message <> "There is already an object named 'ROHeaders' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesROHeadersVESSEL = -1
                 strLogReport &= "Database: ROHeaders - NOT created - Error" & vbLf
             End If
@@ -448,7 +448,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: ROItems - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableROItemsVESSEL.Close()
-            If ex.Message <> "There is already an object named 'ROItems' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesROItemsVESSEL = -1
                 strLogReport &= "Database: ROItems - NOT created - Error" & vbLf
             End If
@@ -469,7 +469,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: WOWorkOrderGroups - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableWOWorkOrderGroupsVESSEL.Close()
-            If ex.Message <> "There is already an object named 'WOWorkOrderGroups' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesWOWorkOrderGroupsVESSEL = -1
                 strLogReport &= "Database: WOWorkOrderGroups - NOT created - Error" & vbLf
             End If
@@ -500,7 +500,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: WOHeaders - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableWOHeadersVESSEL.Close()
-            If ex.Message <> "There is already an object named 'WOHeaders' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesWOHeadersVESSEL = -1
                 strLogReport &= "Database: WOHeaders - NOT created - Error" & vbLf
             End If
@@ -521,7 +521,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: WOItems - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableWOItemsVESSEL.Close()
-            If ex.Message <> "There is already an object named 'WOItems' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesWOItemsVESSEL = -1
                 strLogReport &= "Database: WOItems - NOT created - Error" & vbLf
             End If
@@ -542,7 +542,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: MADrawings - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableMADrawings.Close()
-            If ex.Message <> "There is already an object named 'MADrawings' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesMADrawings = -1
                 strLogReport &= "Database: MADrawings - NOT created - Error" & vbLf
             End If
@@ -567,7 +567,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: EREngines - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableEREngines.Close()
-            If ex.Message <> "There is already an object named 'EREngines' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesEREngines = -1
                 strLogReport &= "Database: EREngines - NOT created - Error" & vbLf
             End If
@@ -589,7 +589,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: ERItems - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableERItems.Close()
-            If ex.Message <> "There is already an object named 'ERItems' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesERItems = -1
                 strLogReport &= "Database: ERItems - NOT created - Error" & vbLf
             End If
@@ -643,7 +643,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: ERReportItems - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableERReportItems.Close()
-            If ex.Message <> "There is already an object named 'ERReportItems' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesERReportItems = -1
                 strLogReport &= "Database: ERReportItems - NOT created - Error" & vbLf
             End If
@@ -698,7 +698,7 @@ Partial Public Class clsZALVINIA
             strLogReport &= "Database: ERDetailItems - created - OK" & vbLf
         Catch ex As Exception
             nSQLVESSELAddTableERDetailItems.Close()
-            If ex.Message <> "There is already an object named 'ERDetailItems' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesERDetailItems = -1
                 strLogReport &= "Database: ERDetailItems - NOT created - Error" & vbLf
             End If
@@ -722,7 +722,7 @@ Partial Public Class clsZALVINIA
             DatabasesDRMonitoring = 1
         Catch ex As Exception
             nSQLVESSELAddTableDRMonitoring.Close()
-            If ex.Message <> "There is already an object named 'DRMonitoring' in the database." Then
+            If Not funIsSqlError(ex, 2714) Then
                 DatabasesDRMonitoring = -1
                 strLogReport &= "Database: DRMonitoring - NOT created - Error" & vbLf
             End If
@@ -751,7 +751,7 @@ Partial Public Class clsZALVINIA
             ' Only a duplicate Status_IsStandardRevolutions is recognised as already upgraded. A
             ' database that has the other three columns but lacks this one fails here with a
             ' different message.
-            If ex.Message <> "Column names in each table must be unique. Column name 'Status_IsStandardRevolutions' in table 'Status' is specified more than once." Then
+            If Not (funIsSqlError(ex, 2705) AndAlso ex.Message.Contains("Status_IsStandardRevolutions")) Then
                 DatabasesStatus = -1
                 strLogReport &= "Database: Status - NOT upgraded to 4.1 - Error" & vbLf
             End If
@@ -764,6 +764,14 @@ Partial Public Class clsZALVINIA
             DatabasesMALogTransactionsVESSEL + DatabasesMALayoutsVESSEL + DatabasesMAJobsVESSEL +
             DatabasesROHeadersVESSEL + DatabasesROItemsVESSEL + DatabasesWOWorkOrderGroupsVESSEL + DatabasesWOHeadersVESSEL + DatabasesWOItemsVESSEL +
             DatabasesMADrawings + DatabasesEREngines + DatabasesERItems + DatabasesERReportItems + DatabasesERDetailItems + DatabasesDRMonitoring + DatabasesStatus
+        ' A failed step must not be offset by a created one, so any -1 moves the total away from 0.
+        If Array.IndexOf(New Integer() {DatabasesMALocationsVESSEL, DatabasesMAAddressesVESSEL, DatabasesMAAdvancedReportsVESSEL,
+            DatabasesMAComponentsVESSEL, DatabasesMALogItemsVESSEL, DatabasesMALogReportsVESSEL,
+            DatabasesMALogTransactionsVESSEL, DatabasesMALayoutsVESSEL, DatabasesMAJobsVESSEL,
+            DatabasesROHeadersVESSEL, DatabasesROItemsVESSEL, DatabasesWOWorkOrderGroupsVESSEL, DatabasesWOHeadersVESSEL, DatabasesWOItemsVESSEL,
+            DatabasesMADrawings, DatabasesEREngines, DatabasesERItems, DatabasesERReportItems, DatabasesERDetailItems, DatabasesDRMonitoring, DatabasesStatus}, -1) >= 0 Then
+            DatabasesTest = -1
+        End If
 
         ' Only the exact totals 0 and 21 return True. A run where some tables were created and the
         ' rest already existed gives a total in between and returns False. For example, 5 created
@@ -787,6 +795,11 @@ Partial Public Class clsZALVINIA
         ' Only the Boolean is returned. The text gathered in strLogReport stays inside this
         ' method.
         Return returnValue
+    End Function
+
+    Private Shared Function funIsSqlError(ByVal ex As Exception, ByVal nNumber As Integer) As Boolean
+        Dim sqlEx As SqlException = TryCast(ex, SqlException)
+        Return sqlEx IsNot Nothing AndAlso sqlEx.Number = nNumber
     End Function
 
 #End Region
