@@ -19,8 +19,7 @@ Partial Public Class clsZALVINIA
 
     ''' <summary>
     ''' Empties the engineering report tables, then rebuilds them from every daily report in the
-    ''' vessel database. A failed delete is silently ignored, and the rebuild still runs on whatever
-    ''' rows remain.
+    ''' vessel database. A failed delete stops the conversion and the function returns False.
     ''' </summary>
     Private Function funConvertDailyReportsFrom31To40(
                                      ByVal nVesselName As String,
@@ -51,12 +50,12 @@ Partial Public Class clsZALVINIA
         Catch ex As Exception
 
             mConnection.Close()
+            Return False
 
         End Try
 
 
-        ' Each delete uses its own connection, so a failure in the first delete does not prevent
-        ' the second.
+        ' Each delete uses its own connection.
         Dim mConnection1 As New SqlConnection(mConnectionString)
 
         mCommand = "DELETE FROM ERDetailItems"
@@ -73,6 +72,7 @@ Partial Public Class clsZALVINIA
         Catch ex As Exception
 
             mConnection1.Close()
+            Return False
 
         End Try
 
@@ -133,6 +133,8 @@ Partial Public Class clsZALVINIA
 
             mSqlDataReader.Close()
             mSqlConnection.Close()
+
+            funConvertDailyReportsFrom31To40 = True
 
         Catch ex As Exception
 
@@ -284,6 +286,8 @@ Partial Public Class clsZALVINIA
 
             Catch ex As Exception
 
+                mConnection.Close()
+
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 funConvertDatabaseFrom29To30 = False
@@ -356,8 +360,8 @@ Partial Public Class clsZALVINIA
 
                 While nSqlDataReader1.Read
 
-                    ' nCoalCF is not reset for each row. A fuel name outside this list keeps the
-                    ' value from the previous row, or 0 if it is the first row read.
+                    ' nCoalCF starts from the row's own factor, so a fuel name outside this list keeps it.
+                    nCoalCF = nSqlDataReader1("Fuels_CoalCoeficient")
                     Select Case nSqlDataReader1("FuelName").ToString
 
                         Case "HSFO 380"
