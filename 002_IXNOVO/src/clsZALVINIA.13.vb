@@ -22,6 +22,7 @@ Partial Public Class clsZALVINIA
         Dim sSQLItems As String = String.Empty
         Dim sSQLUpdate As String = String.Empty
         Dim iCount As Integer = 0
+        Dim bConverted As Boolean = True
 
         ' An empty connection string returns False without touching the database.
         If nVesselConnectionString <> "" Then
@@ -69,11 +70,13 @@ Partial Public Class clsZALVINIA
                                 iCount += 1
                                 cnnVesselUpdate.Close()
                             Catch ex As Exception
+                                bConverted = False
                                 cnnVesselUpdate.Close()
                             End Try
                         End If
                         cnnVesselItems.Close()
                     Catch ex As Exception
+                        bConverted = False
                         cnnVesselItems.Close()
                     End Try
                     Dim cnnVessel1 As New SqlConnection(sSQLVesselConnectionString)
@@ -97,22 +100,24 @@ Partial Public Class clsZALVINIA
                                 cmdVesselUpdate.ExecuteNonQuery()
                                 cnnVesselUpdate.Close()
                             Catch ex As Exception
+                                bConverted = False
                                 cnnVesselUpdate.Close()
                             End Try
                         End If
                         cnnVessel1.Close()
                     Catch ex As Exception
+                        bConverted = False
                         cnnVessel1.Close()
                     End Try
                 Loop
                 nfrmInfoConvertInfo.Close()
                 cnnVessel.Close()
             Catch ex As Exception
+                bConverted = False
                 cnnVessel.Close()
             End Try
-            ' Returns True whenever a connection string was given, even if reads or updates failed
-            ' and were swallowed.
-            Return True
+            ' Returns False if any read or update failed, otherwise True.
+            Return bConverted
         Else
             Return False
         End If
@@ -145,15 +150,15 @@ Partial Public Class clsZALVINIA
                 cnnVesselH.Open()
                 Dim drVesselR As SqlDataReader = cmdVesselH.ExecuteReader()
                 Do While drVesselR.Read()
+                    Dim cnnVessel As New SqlConnection(sSQLVesselHeaders)
                     Try
                         sngDistance = StrToSng(drVesselR("Distance").ToString)
-                        ' SortedList.Add throws on a duplicate ItemStamp. The empty Catch then
+                        ' SortedList.Add throws on a duplicate ItemStamp. The Catch then
                         ' skips this row, so it is neither saved nor zeroed.
                         listHVesselDistance.Add(drVesselR("ItemStamp").ToString, sngDistance)
                         ' Runs only after Add succeeded, so a row is zeroed only if its value is
                         ' held for the restore.
                         sSQLUpdate = "UPDATE DRHeaders SET Distance='0' WHERE ItemStamp=@ItemStamp"
-                        Dim cnnVessel As New SqlConnection(sSQLVesselHeaders)
                         cnnVessel.Open()
                         Dim cmdVessel As New SqlCommand(sSQLUpdate, cnnVessel)
                         cmdVessel.Parameters.AddWithValue("@ItemStamp", drVesselR("ItemStamp").ToString)
@@ -161,7 +166,7 @@ Partial Public Class clsZALVINIA
                         iCount += 1
                         cnnVessel.Close()
                     Catch ex As Exception
-
+                        cnnVessel.Close()
                     End Try
                 Loop
                 cnnVesselH.Close()
@@ -188,24 +193,28 @@ Partial Public Class clsZALVINIA
             ' real type.
             sSQLHeaders = "SELECT ItemStamp, Distance FROM DRHeaders"
             Dim cmdVesselHSAV As New SqlCommand(sSQLHeaders, cnnVesselHSAV)
+            ' One connection object for the row updates, reopened for each row and closed on both paths.
+            Dim cnnVesselHUpdate As New SqlConnection(sSQLVesselHeaders)
             Try
                 cnnVesselHSAV.Open()
                 Dim drVesselR As SqlDataReader = cmdVesselHSAV.ExecuteReader()
                 Do While drVesselR.Read()
+                    ' A row not saved in the first pass was not zeroed either, so it keeps its value.
+                    If Not listHVesselDistance.ContainsKey(drVesselR("ItemStamp").ToString) Then Continue Do
                     sSQLUpdate = "UPDATE DRHeaders SET Distance=@Distance WHERE ItemStamp=@ItemStamp"
-                    Dim cnnVessel As New SqlConnection(sSQLVesselHeaders)
-                    cnnVessel.Open()
-                    Dim cmdVessel As New SqlCommand(sSQLUpdate, cnnVessel)
-                    ' Item throws KeyNotFoundException for an ItemStamp not saved in the first
-                    ' pass. The outer Catch then ends the whole restore loop, not just this row.
+                    cnnVesselHUpdate.Open()
+                    Dim cmdVessel As New SqlCommand(sSQLUpdate, cnnVesselHUpdate)
+                    ' Rows whose ItemStamp was not saved in the first pass were skipped above.
                     cmdVessel.Parameters.AddWithValue("@Distance", listHVesselDistance.Item(drVesselR("ItemStamp").ToString))
                     cmdVessel.Parameters.AddWithValue("@ItemStamp", drVesselR("ItemStamp").ToString)
                     cmdVessel.ExecuteNonQuery()
                     iCount += 1
-                    cnnVessel.Close()
+                    cnnVesselHUpdate.Close()
                 Loop
+                cnnVesselHSAV.Close()
             Catch ex As Exception
-
+                cnnVesselHUpdate.Close()
+                cnnVesselHSAV.Close()
             End Try
 
             ' One list per converted column, each keyed by DRItems.ItemStamp. They carry the
@@ -229,9 +238,9 @@ Partial Public Class clsZALVINIA
                 cnnVesselI.Open()
                 Dim drVesselI As SqlDataReader = cmdVesselI.ExecuteReader()
                 Do While drVesselI.Read()
+                    Dim cnnVessel As New SqlConnection(sSQLVesselHeaders)
                     Try
                         sSQLUpdate = "UPDATE DRItems SET Distance=@Distance, GarbageDischarged=@GarbageDischarged, FWSupplied=@FWSupplied, FWOnBoard=@FWOnBoard, FreeDWT=@FreeDWT, FreeVolume=@FreeVolume, DraftAFT=@DraftAFT, DraftFWD=@DraftFWD, ExtraDataCE1=@ExtraDataCE1, ExtraDataCE2=@ExtraDataCE2 WHERE ItemStamp=@ItemStamp"
-                        Dim cnnVessel As New SqlConnection(sSQLVesselHeaders)
                         cnnVessel.Open()
                         Dim cmdVessel As New SqlCommand(sSQLUpdate, cnnVessel)
 
@@ -283,7 +292,7 @@ Partial Public Class clsZALVINIA
                         iCount += 1
                         cnnVessel.Close()
                     Catch ex As Exception
-
+                        cnnVessel.Close()
                     End Try
                 Loop
                 ' Shown after the zeroing pass and before any DRItems ALTER, and it blocks until
@@ -330,16 +339,17 @@ Partial Public Class clsZALVINIA
             Dim cnnVesselSAV As New SqlConnection(sSQLVesselHeaders)
             Dim sSQLSAV As String = "SELECT ItemStamp, Distance, GarbageDischarged, FWSupplied, FWOnBoard, FreeDWT, FreeVolume, DraftAFT, DraftFWD, ExtraDataCE1, ExtraDataCE2 FROM DRItems"
             Dim cmdVesselSAV As New SqlCommand(sSQLSAV, cnnVesselSAV)
+            Dim cnnVesselIUpdate As New SqlConnection(sSQLVesselHeaders)
             Try
                 cnnVesselSAV.Open()
                 Dim drVesselI As SqlDataReader = cmdVesselSAV.ExecuteReader()
                 Do While drVesselI.Read()
+                    ' A stamp in the last list was added to every list; a row missing from it was not zeroed.
+                    If Not listIVesselExtraDataCE2.ContainsKey(drVesselI("ItemStamp").ToString) Then Continue Do
                     sSQLUpdate = "UPDATE DRItems SET Distance=@Distance, GarbageDischarged=@GarbageDischarged, FWSupplied=@FWSupplied, FWOnBoard=@FWOnBoard, FreeDWT=@FreeDWT, FreeVolume=@FreeVolume, DraftAFT=@DraftAFT, DraftFWD=@DraftFWD, ExtraDataCE1=@ExtraDataCE1, ExtraDataCE2=@ExtraDataCE2 WHERE ItemStamp=@ItemStamp"
-                    Dim cnnVessel As New SqlConnection(sSQLVesselHeaders)
-                    cnnVessel.Open()
-                    Dim cmdVessel As New SqlCommand(sSQLUpdate, cnnVessel)
-                    ' Same rule as the header restore: one ItemStamp missing from the lists ends
-                    ' the loop through the outer Catch, and the later rows keep 0.
+                    cnnVesselIUpdate.Open()
+                    Dim cmdVessel As New SqlCommand(sSQLUpdate, cnnVesselIUpdate)
+                    ' Same rule as the header restore: rows missing from the lists were skipped above.
                     cmdVessel.Parameters.AddWithValue("@Distance", listIVesselDistance.Item(drVesselI("ItemStamp").ToString))
                     cmdVessel.Parameters.AddWithValue("@GarbageDischarged", listIVesselGarbageDischarged.Item(drVesselI("ItemStamp").ToString))
                     cmdVessel.Parameters.AddWithValue("@FWSupplied", listIVesselFWSupplied.Item(drVesselI("ItemStamp").ToString))
@@ -353,10 +363,12 @@ Partial Public Class clsZALVINIA
                     cmdVessel.Parameters.AddWithValue("@ItemStamp", drVesselI("ItemStamp").ToString)
                     cmdVessel.ExecuteNonQuery()
                     iCount += 1
-                    cnnVessel.Close()
+                    cnnVesselIUpdate.Close()
                 Loop
+                cnnVesselSAV.Close()
             Catch ex As Exception
-
+                cnnVesselIUpdate.Close()
+                cnnVesselSAV.Close()
             End Try
 
             Return True
@@ -378,15 +390,18 @@ Partial Public Class clsZALVINIA
         _DBSystem = CStr(nRegistryKey.GetValue("SystemVersion", "Ship"))
         _SystemLanguage = CStr(nRegistryKey.GetValue("SystemLanguage", "Polish"))
         _IsTestMode = CBool(nRegistryKey.GetValue("IsTestMode", False))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\View")
         _SaveWindowsPositions = CBool(nRegistryKey.GetValue("GeneralSaveFramesPositions", True))
         _ViewLastReportColumn = CBool(nRegistryKey.GetValue("ViewLastReportColumnInComponentManager", False))
         _ViewPeriodColumn = CBool(nRegistryKey.GetValue("ViewPeriodColumnInComponentManager", False))
         _DisplayInactiveJobs = CBool(nRegistryKey.GetValue("MADisplayInactiveJobs", False))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Updates")
         _CheckForUpdates = CBool(nRegistryKey.GetValue("CheckUpdatesOnStartup", True))
+        nRegistryKey.Close()
 
         ' OpenSubKey does not create the key and returns Nothing for a missing one. The keys read
         ' this way must already exist before GetValue is called.
@@ -396,10 +411,12 @@ Partial Public Class clsZALVINIA
         ' Only the password goes through funUnCode here. The server name and login are used as
         ' stored.
         _MsSQLPassword = funUnCode(CStr(nRegistryKey.GetValue("Password", "")))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ExpiryRange")
         _ExpiryRangeFrom = CInt(nRegistryKey.GetValue("ExpiryRangeFrom", 0))
         _ExpiryRangeTo = CInt(nRegistryKey.GetValue("ExpiryRangeTo", 0))
+        nRegistryKey.Close()
 
 
         nRegistryKey = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\Directories")
@@ -409,9 +426,11 @@ Partial Public Class clsZALVINIA
         _HelpFilesLocation = CStr(nRegistryKey.GetValue("HelpFilesLocation", "Local server"))
         _HelpFilesViewer = CStr(nRegistryKey.GetValue("HelpFilesViewer", "Help viewer"))
         _HelpLanguage = CStr(nRegistryKey.GetValue("HelpLanguage", "English"))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ConnectionStrings")
         _VesselsConnectionString = funUnCode(CStr(nRegistryKey.GetValue("CS_VESSELSDB", "")))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Synchronization")
         _Autosynchronization = CBool(nRegistryKey.GetValue("Autosynchronization", False))
@@ -421,6 +440,7 @@ Partial Public Class clsZALVINIA
         _AutosynchronizationPeriod = CInt(nRegistryKey.GetValue("AutosynchronizationPeriod", 1))
         _DocumentEnclosureMaxSize = CInt(nRegistryKey.GetValue("DocumentEnclosureMaxSize", 150))
         _DrawingMaxSize = CInt(nRegistryKey.GetValue("DrawingMaxSize", 150))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\EventsNotification")
         _NotificationDocument = CBool(nRegistryKey.GetValue("Document", False))
@@ -430,19 +450,24 @@ Partial Public Class clsZALVINIA
         _NotificationWorkOrder = CBool(nRegistryKey.GetValue("WorkOrder", True))
         _NotificationJobToReport = CBool(nRegistryKey.GetValue("JobToReport", True))
         _NotificationTransferToReport = CBool(nRegistryKey.GetValue("TransferToReport", True))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Edition")
         _ValidityEdit = funUnCode(CStr(nRegistryKey.GetValue("ValidityEdit", "")))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\MachineName")
         _DongleNumber = funUnCode(CStr(nRegistryKey.GetValue("DongleNumber", "")))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Orders")
         _DefaultCurrency = CStr(nRegistryKey.GetValue("DefaultCurrency", "USD"))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\CII")
         _ExcludeOffHire = CBool(nRegistryKey.GetValue("ExcludeOffHire", False))
         _ApplyIceClassCFactor = CBool(nRegistryKey.GetValue("ApplyIceClassCFactor", False))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ServerFTP")
         ' Every FTP and MySQL value goes through funUnCode, the defaults included.
@@ -451,6 +476,7 @@ Partial Public Class clsZALVINIA
         _FTPPassword = funUnCode(CStr(nRegistryKey.GetValue("Password", "")))
         _UsersRoot = funUnCode(CStr(nRegistryKey.GetValue("UsersRoot", "/USERS/")))
         _UpgradeRoot = funUnCode(CStr(nRegistryKey.GetValue("UpgradeRoot", "/UPGRADE/")))
+        nRegistryKey.Close()
 
         nRegistryKey = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ServerMySQL")
         _MySQLServer = funUnCode(CStr(nRegistryKey.GetValue("ServerName", "")))
@@ -459,6 +485,7 @@ Partial Public Class clsZALVINIA
         _MySQLPort = funUnCode(CStr(nRegistryKey.GetValue("Port", "3306")))
         _MySQLTimeOut = funUnCode(CStr(nRegistryKey.GetValue("TimeOut", "30")))
         _MySQLUsersDatabase = funUnCode(CStr(nRegistryKey.GetValue("Users", "vousers")))
+        nRegistryKey.Close()
 
         ' Example: server db1, login u, password p, timeout 30, port 3306, database vousers give
         ' "Server=db1;uid=u;pwd=p;charset=utf8;connectiontimeout=30;port=3306;database=vousers".
