@@ -90,13 +90,14 @@ Partial Public Class clsZALVINIA
                     stat = cmd3.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    stat = -1
+                    ' 2705: the column is there already (Column names in each table must be unique).
+                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2705 Then stat = -1
                     sqlc.Close()
                 End Try
-                ' For DDL statements ExecuteNonQuery returns -1, and the Catch also sets -1.
-                ' So stat is -1 both when the column was added and when the ALTER failed, for
-                ' example because IsDeleted already exists, and the step advances either way.
-                ' The same holds for the -1 checks in the 1.2, 1.4 and 1.5 steps.
+                ' For DDL statements ExecuteNonQuery returns -1. After a failed ALTER, the Catch
+                ' sets -1 only when IsDeleted already exists, so the step advances once the
+                ' column is present. In the 1.2, 1.4 and 1.5 steps the Catch sets -1 on any
+                ' error, so those steps advance either way.
                 If stat = -1 Then
                     ' UpdateNew is called only in this step. Every later step writes the
                     ' version with UpdateEdit alone and relies on the row written here.
@@ -384,6 +385,7 @@ Partial Public Class clsZALVINIA
                     Next i
 
                 Catch Ex As Exception
+                    sqlc.Close()
                     XtraMessageBox.Show(Ex.Message.ToString, "Common database conversion 1.4 to 1.5", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
@@ -436,12 +438,14 @@ Partial Public Class clsZALVINIA
                         _HelpDirectoryLocal = Vessels.Item(dataReader("ItemStamp").ToString).VesselPaths.VesselPathCollection(1).Path
                         Dim regKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Directories")
                         Call regKey.SetValue("HelpDirectory", _HelpDirectoryLocal)
+                        regKey.Close()
                     End If
                 Loop
                 dataReader.Close()
                 sqlc.Close()
 
             Catch Ex As Exception
+                sqlc.Close()
 
                 ' An error here stops loading at that row. Vessels then holds only the rows
                 ' read so far, and the per-vessel upgrades below run over those alone.
