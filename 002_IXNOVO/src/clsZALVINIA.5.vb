@@ -60,12 +60,12 @@ Partial Public Class clsZALVINIA
             Dim relOilOperation As KeyValuePair(Of String, clsDROilOperation) = relOilOpBowthrBio46.OilsOperations.ElementAt(intCounter)
             Dim reITem As New cls_EngineeringReportDetailItem(relOilOperation.Value.DRItemItemStamp, relVessel.DatabaseConnectionString)
             relOilOperation = relOilOpBowthrBio46.OilsOperations.ElementAt(intCounter)
-            reITem.OLGEARML068 = relOilOperation.Value.Quantity
+            reITem.OLBOWTHBIO046 = relOilOperation.Value.Quantity
             reITem.UpdateEdit(True, "")
             relOilOperation = relOilOpBowthrBio46.OilsOperations.ElementAt(intCounter)
             Dim reReport As New _
                 cls_EngineeringReportReportItem(relOilOperation.Value.DRNumber, relVessel.DatabaseConnectionString, True)
-            reReport.OLGEARML068 += relOilOpBowthrBio46.OilsOperations.ElementAt(intCounter).Value.Quantity
+            reReport.OLBOWTHBIO046 += relOilOpBowthrBio46.OilsOperations.ElementAt(intCounter).Value.Quantity
             reReport.UpdateEdit(True, "")
         Next
     End Function
