@@ -34,8 +34,8 @@ Partial Public Class clsZALVINIA : Implements IDisposable
         MAUnitList = New clsMAUnitList
 
         ' The result starts at 1 and is only overwritten by a failing stage: -10 for the unit
-        ' lists, -20 for the component and consumable lists, -30 for the rebuild. Later stages
-        ' still run after a failure, so the last failing stage decides the code returned.
+        ' lists, -20 for the component and consumable lists, -30 for the rebuild. A failure while
+        ' loading the lists returns its code at once, before any unit is changed.
         intResult = 1
 
         strTmp = ""
@@ -57,6 +57,7 @@ Partial Public Class clsZALVINIA : Implements IDisposable
 
         Catch exception
             intResult = -10
+            Return intResult
         End Try
 
         Try
@@ -69,6 +70,7 @@ Partial Public Class clsZALVINIA : Implements IDisposable
         Catch exception
             ' This code is set if either the component list or the consumable list fails to load.
             intResult = -20
+            Return intResult
         End Try
 
         ' Components and consumables are re-pointed at central item stamps before the local unit
