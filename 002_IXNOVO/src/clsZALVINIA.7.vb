@@ -63,6 +63,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
 
             Catch ex As Exception
+                sqlConnection1.Close()
                 ' The error is shown to the user and not rethrown, so the caller gets the
                 ' count of items updated before the failure.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -663,6 +664,7 @@ Partial Public Class clsZALVINIA
         rkApp.SetValue("HelpFilesLocation", "On-line")
         rkApp.SetValue("HelpFilesViewer", "Help viewer")
         rkApp.SetValue("HelpLanguage", "Polish")
+        rkApp.Close()
 
         ' The fields are set to the same values as the registry, so the running instance uses
         ' them without reading the registry again.
