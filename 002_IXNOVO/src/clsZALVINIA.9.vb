@@ -71,8 +71,11 @@ Partial Public Class clsZALVINIA
                 connection.Close()
             Catch ex As Exception
                 connection.Close()
-                ' Any error here counts the step as done, not only a column that already exists.
-                ExecuteAllCodes -= 1
+                ' Only a column that already exists counts the step as done.
+                If ex.Message = "Column names in each table must be unique. Column name 'MAU_UnitTitleEng' in table 'MAUnits' is specified more than once." OrElse
+                    ex.Message = "Column names in each table must be unique. Column name 'MAU_DateModified' in table 'MAUnits' is specified more than once." Then
+                    ExecuteAllCodes -= 1
+                End If
             End Try
 
         End If
@@ -90,7 +93,9 @@ Partial Public Class clsZALVINIA
                 connection.Close()
             Catch ex As Exception
                 connection.Close()
-                ExecuteAllCodes -= 1
+                If ex.Message = "Column names in each table must be unique. Column name 'MAA_DateModified' in table 'MAAddresses' is specified more than once." Then
+                    ExecuteAllCodes -= 1
+                End If
             End Try
 
         End If
@@ -108,7 +113,9 @@ Partial Public Class clsZALVINIA
                 connection.Close()
             Catch ex As Exception
                 connection.Close()
-                ExecuteAllCodes -= 1
+                If ex.Message = "Column names in each table must be unique. Column name 'ERI_AlterNumber' in table 'ERItems' is specified more than once." Then
+                    ExecuteAllCodes -= 1
+                End If
             End Try
 
         End If
@@ -126,7 +133,9 @@ Partial Public Class clsZALVINIA
                 connection.Close()
             Catch ex As Exception
                 connection.Close()
-                ExecuteAllCodes -= 1
+                If ex.Message = "Column names in each table must be unique. Column name 'DRI_PortPrefix' in table 'DRItems' is specified more than once." Then
+                    ExecuteAllCodes -= 1
+                End If
             End Try
 
         End If
@@ -199,7 +208,7 @@ Partial Public Class clsZALVINIA
             connection = New SqlConnection(text)
 
             ' ALTER COLUMN to NOT NULL fails if the column already holds NULLs. That error, like
-            ' any other here, still counts the step as done.
+            ' any other here, leaves the total short.
             text = "ALTER TABLE DRHeaders ALTER COLUMN Status nvarchar(30) NOT NULL"
             command = New SqlCommand(text, connection)
             Try
@@ -208,7 +217,6 @@ Partial Public Class clsZALVINIA
                 connection.Close()
             Catch ex As Exception
                 connection.Close()
-                ExecuteAllCodes -= 1
             End Try
 
         End If
@@ -226,7 +234,6 @@ Partial Public Class clsZALVINIA
                 connection.Close()
             Catch ex As Exception
                 connection.Close()
-                ExecuteAllCodes -= 1
             End Try
 
         End If
@@ -244,7 +251,6 @@ Partial Public Class clsZALVINIA
                 connection.Close()
             Catch ex As Exception
                 connection.Close()
-                ExecuteAllCodes -= 1
             End Try
 
         End If
