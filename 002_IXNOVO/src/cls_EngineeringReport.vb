@@ -276,7 +276,7 @@ Public Class cls_EngineeringReport : Implements IDisposable
             EngineeringReportConsumptions.MECylinderOilConsumption += OilsTotals.OilsReports.ElementAt(Cnt).Value.QuantityConsumedCylinder
             EngineeringReportConsumptions.MECirculatOilConsumption += OilsTotals.OilsReports.ElementAt(Cnt).Value.QuantityConsumedCirculat
         Next
-        If TotalPeriodHoursME Then
+        If TotalPeriodHoursCPPRunSea Then
             EngineeringReportResults.FuelIndexSea = TotalFuelIndex / TotalPeriodHoursCPPRunSea
             EngineeringReportResults.SlipSea = TotalSlip / TotalPeriodHoursCPPRunSea
         Else
