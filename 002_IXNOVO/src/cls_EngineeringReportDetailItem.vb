@@ -197,6 +197,10 @@ Public Class cls_EngineeringReportDetailItem
     ''' empty, so a caller must set it before saving.
     ''' </summary>
     Public Property ConnectionString As String
+    ''' <summary>
+    ''' Set when the loading constructor fails part-way through the row.
+    ''' </summary>
+    Private _IsPartlyLoaded As Boolean
 
 #Region " Disposable part - code from Microsoft - DO NOT CHANGE "
     Private disposedValue As Boolean = False        ' To detect redundant calls
@@ -1203,9 +1207,11 @@ Public Class cls_EngineeringReportDetailItem
                 VSQLConnection.Close()
             Catch ex As Exception
                 ' Errors are shown to the user and not rethrown. The caller still gets an object,
-                ' and it may be only partly loaded. The stamp and connection string are already
-                ' set at this point, and fields not yet read keep their type defaults (Nothing for
-                ' strings, not "").
+                ' and it may be only partly loaded. UpdateEdit then returns -4 so as not to
+                ' overwrite the stored row, and fields not yet read keep their type defaults
+                ' (Nothing for strings, not "").
+                _IsPartlyLoaded = True
+                VSQLConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1575,6 +1581,7 @@ Public Class cls_EngineeringReportDetailItem
                     Return -1
                 End If
             Catch ex As Exception
+                VConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1618,6 +1625,7 @@ Public Class cls_EngineeringReportDetailItem
                     Return -2
                 End If
             Catch ex As Exception
+                VConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1626,11 +1634,11 @@ Public Class cls_EngineeringReportDetailItem
     End Function
     ''' <summary>
     ''' Rewrites every figure of an existing row from this object. Returns the rows affected, -2 if
-    ''' the stamp is not found, or -4 without a connection string. After an exception it shows the
-    ''' message and returns 0.
+    ''' the stamp is not found, or -4 without a connection string or after a failed load. After an
+    ''' exception it shows the message and returns 0.
     ''' </summary>
     Public Function UpdateEdit(Optional ByVal IsFromExport As Boolean = False, Optional SyncFileName As String = "") As Integer
-        If _ConnectionString <> "" Then
+        If _ConnectionString <> "" And Not _IsPartlyLoaded Then
             Dim VConnection As New SqlConnection(_ConnectionString)
             Dim Sqlstring As String = "SELECT ERD_ItemStamp FROM ERDetailItems WHERE ERD_ItemStamp=@ERD_ItemStamp"
             Dim VSQLCommand As New SqlCommand(Sqlstring, VConnection)
@@ -1816,6 +1824,7 @@ Public Class cls_EngineeringReportDetailItem
                     Return -2
                 End If
             Catch ex As Exception
+                VConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1867,6 +1876,7 @@ Public Class cls_EngineeringReportDetailItem
                     Return -3
                 End If
             Catch ex As Exception
+                VConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -1919,6 +1929,7 @@ Public Class cls_EngineeringReportDetailItem
                     Return -3
                 End If
             Catch ex As Exception
+                VConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
