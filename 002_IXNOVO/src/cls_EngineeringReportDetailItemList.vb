@@ -227,6 +227,7 @@ Public Class cls_EngineeringReportDetailItemList
         Catch ex As Exception
             connection.Close()
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "cls_EngineeringReportDetailItemList", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
     End Sub
 
