@@ -128,6 +128,7 @@ Public Class cls_EngineeringReportPort
                 reader.Close()
                 connection.Close()
             Catch ex As Exception
+                connection.Close()
                 ' A failure is only shown. Fields not yet reached keep their type defaults:
                 ' Nothing for the name, Date's default value for the end date, and 0 for the
                 ' drafts.
