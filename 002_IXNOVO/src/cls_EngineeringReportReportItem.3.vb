@@ -764,6 +764,7 @@ Partial Public Class cls_EngineeringReportReportItem
                 VesselDBConnection.Close()
 
             Catch ex As Exception
+                VesselDBConnection.Close()
                 ' The message box needs a Windows Forms context, so this constructor expects to
                 ' run where a dialog can be shown. Only the exception message is displayed, with
                 ' "Info" as caption and an error icon.
