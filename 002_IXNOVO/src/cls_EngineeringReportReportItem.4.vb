@@ -810,6 +810,7 @@ Partial Public Class cls_EngineeringReportReportItem
                 myDataReader.Close()
                 VesselConnection.Close()
             Catch ex As Exception
+                VesselConnection.Close()
                 ' Any exception from opening, reading or converting is reported only as its
                 ' message text. Nothing is rethrown, so a caller can tell a failed load only from
                 ' the field values. The dialog is modal and is shown from whatever thread runs
