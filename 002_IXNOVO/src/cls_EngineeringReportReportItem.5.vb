@@ -192,6 +192,7 @@ Partial Public Class cls_EngineeringReportReportItem
             Catch ex As Exception
                 ' Errors are shown to the user rather than rethrown, so callers see them only as a
                 ' return of 0.
+                SqlConnectionOpenZALVINIA.Close()
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
