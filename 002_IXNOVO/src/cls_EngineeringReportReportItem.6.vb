@@ -268,6 +268,7 @@ Partial Public Class cls_EngineeringReportReportItem
             Catch ex As Exception
                 ' After the message box there is no Return, so the caller receives 0, the default
                 ' Integer. Any failure from connecting through logging lands here.
+                sqlConnection1.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             End Try
         Else
@@ -319,6 +320,7 @@ Partial Public Class cls_EngineeringReportReportItem
             Catch ex As Exception
                 ' No Return follows, so the caller gets 0, and the logger is never reached when
                 ' the update failed.
+                sqlConnection1.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             End Try
         Else
@@ -367,6 +369,7 @@ Partial Public Class cls_EngineeringReportReportItem
                 End If
             Catch ex As Exception
                 ' No Return follows, so the caller gets 0, and no log entry is written.
+                sqlConnection1.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
             End Try
         Else
