@@ -336,8 +336,10 @@ Partial Public Class ctrlDRHeader
             ' The owner caption is always "Master", whatever the header holds.
             tlpanlblOwner.Text = "Master"
 
+            Me.DRIsLoadingData = True
             dtpDRDateBegin.Value = .DateDRBegin
             dtpDRDateEnd.Value = .DateDREnd
+            Me.DRIsLoadingData = False
             lblOwnerVoyageNo.Text = .OwnerVoyageNumber
             lblChartererVoyageNo.Text = .ChartererVoyageNumber
 
@@ -794,6 +796,7 @@ Partial Public Class ctrlDRHeader
                 Case 1
                     Dim x As New dlgMRVCargoDWTInfo("HireStatus")
                     x.ShowDialog()
+                    x.Dispose()
             End Select
         End With
 
@@ -863,6 +866,7 @@ Partial Public Class ctrlDRHeader
         New_Edited_Voyage.VoyageEdited.LoadByItemStamp("", Me._DRDatabaseConnectionString)
         New_Edited_Voyage.VoyageEdited.VoyageOwner = "Owner"
         New_Edited_Voyage.ShowDialog()
+        New_Edited_Voyage.Dispose()
         Call procRefreshListsVoyages()
         Me.cmbOwnerVoyageNo.Text = OwnerText
         Me.cmbChartererVoyageNo.Text = ChartererText
@@ -875,6 +879,7 @@ Partial Public Class ctrlDRHeader
         New_Edited_Voyage.VoyageEdited.LoadByItemStamp("", Me._DRDatabaseConnectionString)
         New_Edited_Voyage.VoyageEdited.VoyageOwner = "Charterer"
         New_Edited_Voyage.ShowDialog()
+        New_Edited_Voyage.Dispose()
         Call procRefreshListsVoyages()
         Me.cmbOwnerVoyageNo.Text = OwnerText
         Me.cmbChartererVoyageNo.Text = ChartererText
