@@ -314,6 +314,7 @@ Partial Public Class ctrlDRHeader
             CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
             ValidateControls = False
         End If
+        txtFinalLat.Focus()
         cbtHelp.Focus()
         If funIsInvalidField(txtFinalLat) Then
             clsNewMonitoringItem = New clsDRMonitoring(1112,
@@ -325,6 +326,7 @@ Partial Public Class ctrlDRHeader
             CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
             ValidateControls = False
         End If
+        txtFinalLon.Focus()
         cbtHelp.Focus()
         If funIsInvalidField(txtFinalLon) Then
             clsNewMonitoringItem = New clsDRMonitoring(1113,
