@@ -514,6 +514,7 @@ Partial Public Class ctrlDRHeader
 
     Private Sub txtFinalLon_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFinalLon.TextChanged
         lblFinalLon.Text = txtFinalLon.Text
+        procSetUncompleted()
     End Sub
 
     ''' <summary>
