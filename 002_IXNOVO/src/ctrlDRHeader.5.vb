@@ -367,7 +367,7 @@ Partial Public Class ctrlDRHeader
         ' At 96 DPI nothing is rescaled and panBody is not moved. At any other DPI, each size is
         ' multiplied by 100 / DpiX. For example, a 10 pt font at 120 DPI becomes 10 * 100 / 120 =
         ' 8.33 pt.
-        If g.DpiX = 96 Then Exit Sub
+        If g.DpiX = 96 Then g.Dispose() : Exit Sub
 
         ' A new Font is built for each control with only the family, the scaled size and the given
         ' style. Fonts created without a style argument come out Regular, so any earlier bold or
@@ -397,6 +397,8 @@ Partial Public Class ctrlDRHeader
 
         ' The 4-pixel shift of panBody also happens only when DPI is not 96.
         Me.panBody.Top = Me.panBody.Top + 4
+
+        g.Dispose()
 
     End Sub
 
@@ -451,7 +453,7 @@ Partial Public Class ctrlDRHeader
 
 
                     ' Any exception raised during loading or applying the data is caught here, and
-                    ' no message is shown.
+                    ' its message is shown.
                     Try
 
                         strPathName = dlgLoadEconomizerCSV.FileName
@@ -488,7 +490,7 @@ Partial Public Class ctrlDRHeader
                         End Select
 
                     Catch ex As Exception
-
+                        XtraMessageBox.Show("Data import not completed sucessfully. " + ex.Message, "Economizer import", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
                 Case "DAT data file"
