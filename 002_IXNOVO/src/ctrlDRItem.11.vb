@@ -430,7 +430,7 @@ Partial Public Class ctrlDRItem
                                 Next
                             End If
                         Else
-                            If CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.OwnerVoyageNumber <> "-none-" Then
+                            If CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.ChartererVoyageNumber <> "-none-" Then
                                 ' Outside the "-none-" case the day number must be exactly 1. Any
                                 ' other value raises 2208.
                                 If CType(txtMAChartererVoyageDayNo.Text, Double) <> 1 Then
