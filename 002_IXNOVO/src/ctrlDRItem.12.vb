@@ -113,7 +113,7 @@ Partial Public Class ctrlDRItem
                             If provErrEntry.GetError(txtCOCurrentTextBox) = "Discharging completed hour – later than element end hour" Then provErrEntry.SetError(txtCOCurrentTextBox, "")
                         End If
                     End If
-                    If IsHourFormat(txtCOCurrentTextBox.Text) And IsHourFormat(lblMAToUTC.Text) Then
+                    If IsHourFormat(txtCOCurrentTextBox.Text) And IsHourFormat(txtCODisComeHour.Text) Then
                         ' "<=" makes equal hours an issue: commenced 08:00 and completed 08:00
                         ' records 1413.
                         If HourToSingle(txtCOCurrentTextBox.Text) <= HourToSingle(txtCODisComeHour.Text) Then
@@ -226,7 +226,7 @@ Partial Public Class ctrlDRItem
                             If provErrEntry.GetError(txtCOCurrentTextBox) = "Loading completed hour – later than element end hour" Then provErrEntry.SetError(txtCOCurrentTextBox, "")
                         End If
                     End If
-                    If IsHourFormat(txtCOCurrentTextBox.Text) And IsHourFormat(lblMAToUTC.Text) Then
+                    If IsHourFormat(txtCOCurrentTextBox.Text) And IsHourFormat(txtCOLoadComeHour.Text) Then
                         ' "<=" makes equal hours an issue: loading commenced 14:00 and completed
                         ' 14:00 records 1418.
                         If HourToSingle(txtCOCurrentTextBox.Text) <= HourToSingle(txtCOLoadComeHour.Text) Then
