@@ -30,7 +30,7 @@ Partial Public Class ctrlDRItem
             TryCast(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
         End If
 
-        If _DRItemIsEdited Then
+        If _DRItemIsEdited AndAlso cmb.Text <> "" Then
             ' With more than one header, queue 1 is compared with the last item of DRItemsLast,
             ' and later queues with the preceding item of the current report. With exactly one
             ' header, queue 1 has nothing to compare with, so any 2201 for it is only cleared.
@@ -266,7 +266,7 @@ Partial Public Class ctrlDRItem
                 If Me._DRIType = "Sea" Or Me._DRIType = "Manouvering" Then
                     ' A sea state of "0" or empty with wind force 3 or more raises 1219 and marks
                     ' the field required. Wind force 2 with sea state 0 clears the alert.
-                    If (cmb.Text = "0" Or cmb.Text = "") And CType(Me.cmbMAWindForce.Text, Integer) >= 3 Then
+                    If (cmb.Text = "0" Or cmb.Text = "") AndAlso Me.cmbMAWindForce.Text <> "" AndAlso CType(Me.cmbMAWindForce.Text, Integer) >= 3 Then
                         Dim _newMI As New clsDRMonitoring(1219, TryCast(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Kapitan", _DRDatabaseConnectionString)
                         TryCast(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(_newMI)
                         TryCast(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
