@@ -1237,10 +1237,10 @@ Partial Public Class ctrlDRItem
                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1341, Me.DRItemQueue)
                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
                             End If
-                            ' Distance is compared as text. Only the exact string "0" counts as no
-                            ' distance. An empty box, or "0.0", counts as distance, so with no ME
-                            ' entries 1342 is raised.
-                            If ME_Power = 0 And Me.txtMADistance.Text <> "0" Then
+                            ' Distance is compared as a number. An empty box, or a zero such as
+                            ' "0.0", counts as no distance, so 1342 is raised only when a distance
+                            ' is entered with no ME entries.
+                            If ME_Power = 0 And (Me.txtMADistance.Text.Trim <> "" AndAlso Not (IsNumeric(Me.txtMADistance.Text) AndAlso CDbl(Me.txtMADistance.Text) = 0)) Then
                                 Dim monitoring As New clsDRMonitoring(1342, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
@@ -1250,7 +1250,7 @@ Partial Public Class ctrlDRItem
                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
                             End If
 
-                        ' Manouvering uses the same power and distance rules as Sea but exempts
+                        ' Manouvering uses the same power rules as Sea, has its own distance rule, and exempts
                         ' off-hire shipyard reports. In that case, 1341 and 1342 are removed
                         ' instead of raised.
                         Case "Manouvering"
@@ -1268,7 +1268,7 @@ Partial Public Class ctrlDRItem
                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1341, Me.DRItemQueue)
                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
                             End If
-                            ' The distance test uses the same text comparison as at sea, with the
+                            ' The distance test compares the text exactly with "0", with the
                             ' off-hire exemption added.
                             If ME_Power = 0 And Me.txtMADistance.Text <> "0" Then
                                 If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
