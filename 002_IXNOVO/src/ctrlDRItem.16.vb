@@ -41,7 +41,7 @@ Partial Public Class ctrlDRItem
                         ' count is 1. IsNumeric is checked first, so a blank or text value in
                         ' column 1 never reaches CDbl.
                         If IsNumeric(dbgItemOilConsumption.Rows(r).Cells(1).Value) AndAlso (CDbl(dbgItemOilConsumption.Rows(r).Cells(1).Value) = 0 _
-                        And dbgItemOilConsumption.Rows(r).Cells(3).Value.ToString <> "") Then
+                        AndAlso Convert.ToString(dbgItemOilConsumption.Rows(r).Cells(3).Value) <> "") Then
                             totErrors += 1
                         End If
                     Next
@@ -83,7 +83,7 @@ Partial Public Class ctrlDRItem
             If dbgItemOilConsumption.Rows.Count <> 0 Then
 
                 For r = 0 To dbgItemOilConsumption.Rows.Count - 1
-                    dbgItemOilConsumption.Rows(r).Cells(2).Selected = True
+                    dbgItemOilConsumption.Rows(r).Cells(1).Selected = True
                 Next
                 dbgItemOilConsumption.Rows(0).Cells(2).Selected = True
 
@@ -592,6 +592,7 @@ Partial Public Class ctrlDRItem
             ' ShowDialog is modal, so the refresh flag below is read only after the dialog has
             ' closed.
             DialogNewDocument.ShowDialog()
+            DialogNewDocument.Dispose()
 
             ' The item's documents are reloaded from the database only when the dialog flagged a
             ' change. The grid is then rebuilt from the reloaded list.
@@ -640,6 +641,7 @@ Partial Public Class ctrlDRItem
             DialogEditDocument.DocumentEdited.Load(DocumentItemStamp, MyVessel.Vessel.DatabaseConnectionString)
 
             DialogEditDocument.ShowDialog()
+            DialogEditDocument.Dispose()
 
             If frmZALVINIA.ZALVINIA.Frames("DR" & MyVessel.Vessel.ItemStamp).ItemSelectedKeys("dbgDocuments").MustRefresh Then
                 '----------
@@ -686,6 +688,7 @@ Partial Public Class ctrlDRItem
             DialogViewDocument.DocumentEdited.Load(DocumentItemStamp, MyVessel.Vessel.DatabaseConnectionString)
 
             DialogViewDocument.ShowDialog()
+            DialogViewDocument.Dispose()
 
             If frmZALVINIA.ZALVINIA.Frames("DR" & MyVessel.Vessel.ItemStamp).ItemSelectedKeys("dbgDocuments").MustRefresh Then
                 '----------
