@@ -28,6 +28,7 @@ Partial Public Class ctrlDRItem
                 .flagDateInitial = CDate(lblMADateBegin.Text).AddHours(CDbl(lblMAFromUTC.Text.Substring(0, 2))).AddMinutes(CDbl(lblMAFromUTC.Text.Substring(3, 2)))
                 .flagDateFinal = CDate(lblMADateEnd.Text).AddHours(CDbl(lblMAToUTC.Text.Substring(0, 2))).AddMinutes(CDbl(lblMAToUTC.Text.Substring(3, 2)))
                 .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             XtraMessageBox.Show("Can't open delivery windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -99,6 +100,7 @@ Partial Public Class ctrlDRItem
                 ' short hour text throws and is caught below.
                 .flagDRStoppageDateTime = CDate(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).DateEnd).AddHours(CDbl(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).HourEnd.Substring(0, 2))).AddMinutes(CDbl(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).HourEnd.Substring(3, 2)))
                 .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             XtraMessageBox.Show("Can't open stoppage window.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -386,11 +388,13 @@ Partial Public Class ctrlDRItem
     Private Sub cbtCargoOnBoardInfo_Click(sender As Object, e As EventArgs) Handles cbtCargoOnBoardInfo.Click
         Dim frmMRVCargoDWTInfo As New dlgMRVCargoDWTInfo("CargoOnBoard")
         frmMRVCargoDWTInfo.ShowDialog()
+        frmMRVCargoDWTInfo.Dispose()
     End Sub
 
     Private Sub cbtDWTCarriedInfo_Click(sender As Object, e As EventArgs) Handles cbtDWTCarriedInfo.Click
         Dim frmMRVCargoDWTInfo As New dlgMRVCargoDWTInfo("DWTCarried")
         frmMRVCargoDWTInfo.ShowDialog()
+        frmMRVCargoDWTInfo.Dispose()
     End Sub
 
     Private Sub cbtFuelOnDeparture_Click(sender As Object, e As EventArgs) Handles cbtFuelOnDeparture.Click
@@ -405,6 +409,7 @@ Partial Public Class ctrlDRItem
             ' both dates, the report number and the unberthed label.
             Dim frmDRFuelTotals As New dlgDRFuelTotals(DRVesselIMONo, CDate(lblMADateBegin.Text), CDate(lblMADateEnd.Text), lblMAFromUTC.Text, lblMAToUTC.Text, tlpanlblDRNumber.Text, lblMAUnberthed.Text)
             frmDRFuelTotals.ShowDialog()
+            frmDRFuelTotals.Dispose()
         Else
             XtraMessageBox.Show("From(LT) or To(LT) hour not set. Can't open report window.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
