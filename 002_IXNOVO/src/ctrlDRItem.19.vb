@@ -6,14 +6,15 @@ Partial Public Class ctrlDRItem
 
     Private Sub cbtDWTCarriedCheck_Click(sender As Object, e As EventArgs) Handles cbtDWTCarriedCheck.Click
         ' Each failing check overwrites this code, so when several inputs are missing only the
-        ' last failing check in order (hydrostatic, then drafts, then density, then hours) is
-        ' reported.
+        ' last failing check in order (hydrostatic, then drafts, then density, then cargo on
+        ' board, then hours) is reported.
         Dim _errorFound As Integer = 0
 
         Dim _alHydrostaticList As New clsHydrostaticList(_DRDatabaseConnectionString)
 
         If funValidateTxtHourNoEmpty(lblMAFromUTC.Text) = False Then _errorFound = -1   'Hours From (LT)
         If funValidateTxtHourNoEmpty(lblMAToUTC.Text) = False Then _errorFound = -1     'Hours To (LT)
+        If IsNumeric(lblCOTotalCargoOnBoard.Text) = False Then _errorFound = -5         'Total cargo on board
         If IsNumeric(lblCOWaterDensity.Text) = False Then _errorFound = -2              'Water density
         If IsNumeric(lblCODraftAFT.Text) = False Or IsNumeric(lblCODraftFWD.Text) = False Then _errorFound = -3   'Draft Fwd / Draft Aft
         ' The hydrostatic list is loaded on every click, even when an earlier check has already
@@ -39,6 +40,8 @@ Partial Public Class ctrlDRItem
                     XtraMessageBox.Show("Draft FWD or draft AFT not set. Can't open DWT carried window.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Case -4
                     XtraMessageBox.Show("Hydrostatic data not availble. Can't open DWT carried window.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Case -5
+                    XtraMessageBox.Show("Total cargo on board not set. Can't open DWT carried window.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Select
         End If
 
