@@ -370,7 +370,7 @@ Partial Public Class ctrlDRItem
             Dim sqlConnection As New SqlConnection(sqlConnString)
             Dim sqlString As String = "SELECT PRT_PortName FROM Ports ORDER BY PRT_PortName"
             Dim sqlCommand As New SqlCommand(sqlString, sqlConnection)
-            Dim dr As SqlDataReader
+            Dim dr As SqlDataReader = Nothing
             Try
                 sqlConnection.Open()
                 dr = sqlCommand.ExecuteReader()
@@ -394,6 +394,8 @@ Partial Public Class ctrlDRItem
                 ' Any database error is shown to the user and not rethrown. The local-port list
                 ' below is still rebuilt.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                If dr IsNot Nothing Then dr.Close()
+                sqlConnection.Close()
             End Try
         End If
 
