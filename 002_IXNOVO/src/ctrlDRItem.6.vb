@@ -204,6 +204,7 @@ Partial Public Class ctrlDRItem
         ' Must be set before any editor is filled and cleared only at the end. While it is True,
         ' procSetUncompletedMA/CE/CO do nothing.
         Me.DRIsLoadingData = True
+        Try
         AccessLevel = My.Forms.frmZALVINIA.ZALVINIA.User.AccessLevel
 
         ' Above level 5 both the MA and the CO groups are copied, whatever the login.
@@ -341,9 +342,11 @@ Partial Public Class ctrlDRItem
             End Select
         End If
 
-        ' Reached only when every copy above succeeds. A conversion that throws leaves
-        ' DRIsLoadingData True.
-        Me.DRIsLoadingData = False
+        Finally
+            ' Runs whether or not every copy above succeeds, so DRIsLoadingData is always
+            ' cleared.
+            Me.DRIsLoadingData = False
+        End Try
 
     End Sub
 
