@@ -87,6 +87,7 @@ Partial Public Class ctrlDRItem
 				panItemBodyCE.Top += 3
 			Case Else
 		End Select
+		DRGraphics.Dispose()
 		' A Position1 of -1 means no saved position. The designer value is then kept and copied
 		' back into the final positions.
 		SplittersPostionsInitial = GetFormSize(MyOwnerForm, False)
