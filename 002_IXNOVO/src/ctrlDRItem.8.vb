@@ -14,11 +14,20 @@ Partial Public Class ctrlDRItem
 
     Private Sub cmbMAPortsLocal_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMAPortsLocal.EditValueChanged
         Try
-            ' GetDataSourceRowByDisplayValue is searched by the text shown in the editor. If no
-            ' row matches, TryCast gives Nothing and reading PortNameLocal throws. The empty Catch
-            ' then leaves both labels unchanged and skips procSetUncompletedMA.
-            lblMAPorts.Text = TryCast(cmbMAPortsLocal.Properties.GetDataSourceRowByDisplayValue(CObj(cmbMAPortsLocal.EditValue).ToString), clsPortLocal).PortNameLocal
-            lblMAPortCode.Text = TryCast(cmbMAPortsLocal.Properties.GetDataSourceRowByDisplayValue(CObj(cmbMAPortsLocal.EditValue).ToString), clsPortLocal).PortPrefixLocal
+            ' GetDataSourceRowByDisplayValue is searched by the text shown in the editor. If the
+            ' editor is empty, both labels are cleared. A port name that no row matches, such as a
+            ' saved port copied in from the label, leaves both labels unchanged.
+            Dim portRow As clsPortLocal = Nothing
+            If cmbMAPortsLocal.EditValue IsNot Nothing Then
+                portRow = TryCast(cmbMAPortsLocal.Properties.GetDataSourceRowByDisplayValue(CObj(cmbMAPortsLocal.EditValue).ToString), clsPortLocal)
+            End If
+            If portRow IsNot Nothing Then
+                lblMAPorts.Text = portRow.PortNameLocal
+                lblMAPortCode.Text = portRow.PortPrefixLocal
+            ElseIf cmbMAPortsLocal.EditValue Is Nothing OrElse CObj(cmbMAPortsLocal.EditValue).ToString = "" Then
+                lblMAPorts.Text = ""
+                lblMAPortCode.Text = ""
+            End If
             ' Any change to a field in the MA section marks that section incomplete again, even a
             ' change to a value already entered.
             procSetUncompletedMA()
@@ -517,7 +526,7 @@ Partial Public Class ctrlDRItem
         End If
 
         If dtpMADateEnd.Value <> CType(ParentForm, frmVessel).DailyReport.DRHeader.DateDREnd Then
-            provErrEntry.SetError(dtpMADateBegin, "Date end different than daily report date end")
+            provErrEntry.SetError(dtpMADateEnd, "Date end different than daily report date end")
             Dim monItem As New clsDRMonitoring(1203, CType(ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Kapitan", _DRDatabaseConnectionString)
             CType(ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monItem)
             CType(ParentForm, frmVessel).GetMonitoringData(False, True)
