@@ -350,7 +350,7 @@ Partial Public Class ctrlDRItem
         txtCOTotalCargoOnBoard.Focus()
         cbtHelp.Focus()
         If funIsInvalidField(txtCOTotalCargoOnBoard) Then Return False
-        If funIsInvalidField(txtCOTotalCargoOnBoard) Then Return False
+        If funIsInvalidMessage(txtCOTotalCargoOnBoard) Then Return False
         'DWT carried
         txtCODWTCarried.Focus()
         cbtHelp.Focus()
