@@ -186,6 +186,7 @@ Public Class ctrlEngineReport
             lblEdit3.Font = New System.Drawing.Font(lblEdit3.Font.FontFamily, lblEdit3.Font.Size * 100 / gr.DpiX)
             lblEdit4.Font = New System.Drawing.Font(lblEdit4.Font.FontFamily, lblEdit4.Font.Size * 100 / gr.DpiX)
         End If
+        gr.Dispose()
 
         ' This runs before procLoadHotSpots, so only the four edit labels are hidden here. The
         ' loaded hotspots keep whatever edit state they start with.
