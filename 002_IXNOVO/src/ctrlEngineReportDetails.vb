@@ -107,6 +107,7 @@ Public Class ctrlEngineReportDetails
             LabelControl10.Font = New Font(LabelControl10.Font.FontFamily, LabelControl10.Font.Size * 100 / g.DpiX)
             LabelControl5.Font = New Font(LabelControl5.Font.FontFamily, LabelControl5.Font.Size * 100 / g.DpiX)
         End If
+        g.Dispose()
 
         With EngineReportItem
 
