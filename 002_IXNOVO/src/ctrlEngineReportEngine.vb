@@ -113,6 +113,8 @@ Public Class ctrlEngineReportEngine
 
         End If
 
+        g.Dispose()
+
         ' Values are loaded on Load, not in the constructor, so the font rescaling above has
         ' already been applied when they are shown.
         Call procGetEngineView()
