@@ -160,6 +160,7 @@ Public Class ctrlEngineReportHotSpot
             popmnuHS.Font = New Font(popmnuHS.Font.FontFamily, popmnuHS.Font.Size * 96 / dev.DpiX)
             cbtHotSpot.Font = New Font(cbtHotSpot.Font.FontFamily, cbtHotSpot.Font.Size * 100 / dev.DpiX)
         End If
+        dev.Dispose()
 
         '******************************************************************************
 
@@ -438,9 +439,9 @@ Public Class ctrlEngineReportHotSpot
 
         Dim ctrlEngineReportDetails As New ctrlEngineReportDetails(EngineReportItem, Me, Vessel)
 
-        ctrlEngineReportDetails.BringToFront()
-
         CType(_Owner, frmEngineReport).tabpanBase.Controls.Add(ctrlEngineReportDetails)
+
+        ctrlEngineReportDetails.BringToFront()
 
     End Sub
 
