@@ -106,6 +106,7 @@ Public Class ctrlEngineReportItemPad
             Me.lblRemainRunHours.Font = New Font(Me.lblRemainRunHours.Font.FontFamily, Me.lblRemainRunHours.Font.Size * 100 / gfxAutoScale.DpiX, FontStyle.Bold)
 
         End If
+        gfxAutoScale.Dispose()
 
         With EngineReportItem
 
@@ -364,8 +365,8 @@ Public Class ctrlEngineReportItemPad
 
             Dim newHSDetails As ctrlEngineReportDetails
             newHSDetails = New ctrlEngineReportDetails(Me.EngineReportItem, Me, Me.Vessel)
-            newHSDetails.BringToFront()
             TryCast(Me._Owner, frmEngineReport).scrBaseEngineDetails.Controls.Add(newHSDetails)
+            newHSDetails.BringToFront()
             ' Marking the tile selected darkens lblNo as the visible selection cue.
             Me.IsSelected = True
 
