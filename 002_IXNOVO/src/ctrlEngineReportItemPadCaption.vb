@@ -77,6 +77,7 @@ Public Class ctrlEngineReportItemPadCaption
             lblNo.Font = New System.Drawing.Font(lblNo.Font.FontFamily, lblNo.Font.Size * 100 / g.DpiX)
             lblRemainRunHours.Font = New System.Drawing.Font(lblRemainRunHours.Font.FontFamily, lblRemainRunHours.Font.Size * 100 / g.DpiX)
         End If
+        g.Dispose()
 
     End Sub
 
