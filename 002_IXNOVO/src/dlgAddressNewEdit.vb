@@ -84,6 +84,8 @@ Public Class dlgAddressNewEdit
 
         End If
 
+        g.Dispose()
+
         modCom.GetFormSize(Me, True)
 
         procGetAddressData()
@@ -462,8 +464,8 @@ Public Class dlgAddressNewEdit
 
                     Select Case flagOpenMode
                         Case "New"
-                            ' A return of 1 counts as success. Any other value shows the message,
-                            ' but the dialog still closes below.
+                            ' A return of 1 counts as success. Any other value shows the message
+                            ' and keeps the dialog open.
                             If .UpdateNew(True, False, "") = 1 Then
                                 ' The saved stamp becomes the selected key of "gridA" in this
                                 ' vessel's "ADDRESS" frame, and RefreshData receives that key.
@@ -479,6 +481,7 @@ Public Class dlgAddressNewEdit
                                 End Select
                             Else
                                 XtraMessageBox.Show("Address not added.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                Exit Sub
                             End If
 
                         Case "Edit"
@@ -491,11 +494,12 @@ Public Class dlgAddressNewEdit
                                 End Select
                             Else
                                 XtraMessageBox.Show("Address not updated.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                Exit Sub
                             End If
                     End Select
 
                 End With
-                ' Setting this makes FormClosing show SplashUpdated, even after a failed save.
+                ' Setting this makes FormClosing show SplashUpdated.
                 flagCanClose = True
 
                 Me.Close()
@@ -515,5 +519,6 @@ Public Class dlgAddressNewEdit
         ' Opened modally with this form as its owner.
         Dim frm As New dlgAddressNumberChange(AddressEdited, Vessel)
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 End Class
