@@ -44,6 +44,7 @@ Public Class dlgAdvancedReporInternalEdit
         Dim oGraphics As Drawing.Graphics = CreateGraphics()
         Dim fltDPI As Single
         fltDPI = oGraphics.DpiX
+        oGraphics.Dispose()
 
         ' Fonts are divided by DPI over 100 to undo system scaling, e.g. at 120 DPI a size 9 font
         ' becomes 9 * 100 / 120 = 7.5.
