@@ -134,6 +134,8 @@ Public Class dlgAdvancedReportEnclose
 
         End If
 
+        formGraphics.Dispose()
+
         GetFormSize(Me, True)
 
         procSetUpButtons()
