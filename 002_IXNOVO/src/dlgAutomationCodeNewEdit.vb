@@ -53,6 +53,8 @@ Public Class dlgAutomationCodeNewEdit
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
 
+        g.Dispose()
+
         GetFormSize(Me, True)
 
         procGetAutomationCodeData()
@@ -269,9 +271,11 @@ Public Class dlgAutomationCodeNewEdit
                             End Select
                         Else
                             DevExpress.XtraEditors.XtraMessageBox.Show("Automation code not added.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                            Exit Sub
                         End If
                     Else
                         DevExpress.XtraEditors.XtraMessageBox.Show("Automation code already exists.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                        Exit Sub
                     End If
                 Case "Edit"
                     If .UpdateEdit(False, "") = 1 Then
@@ -283,12 +287,13 @@ Public Class dlgAutomationCodeNewEdit
                         End Select
                     Else
                         DevExpress.XtraEditors.XtraMessageBox.Show("Automation code not updated.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                        Exit Sub
                     End If
             End Select
         End With
 
-        ' Also reached after the "already exists" and "not added/updated" messages, so the dialog
-        ' closes in those cases too.
+        ' Not reached after the "already exists" and "not added/updated" messages, so the dialog
+        ' stays open in those cases.
         flagCanClose = True
         Me.Close()
     End Sub
