@@ -66,6 +66,7 @@ Public Class dlgCIIDataNewEdit
             txtVectorD4.Font = New Font(txtVectorD4.Font.FontFamily, txtVectorD4.Font.Size * 100 / grf.DpiX)
             FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        grf.Dispose()
         ' Data is shown before read-only states are applied. flagCanClose is reset so the next
         ' close without saving skips the splash.
         procRefreshData()
