@@ -289,6 +289,7 @@ Public Class clsUser
                         Sqlconn.Close()
                         '
                     Catch ex As Exception
+                        Sqlconn.Close()
                         '
                         XtraMessageBox.Show(ex.Message.ToString, "Info",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -474,6 +475,7 @@ Public Class clsUser
                         Sqlconn.Close()
                         '
                     Catch ex As Exception
+                        Sqlconn.Close()
                         '
                         XtraMessageBox.Show(ex.Message.ToString, "",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -779,6 +781,7 @@ Public Class clsUser
                     Sqlconn.Close()
                     '
                 Catch ex As Exception
+                    Sqlconn.Close()
                     '
                     XtraMessageBox.Show(ex.Message.ToString, "",
                                      MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -982,6 +985,7 @@ Public Class clsUser
                     Sqlconn.Close()
                     '
                 Catch ex As Exception
+                    Sqlconn.Close()
                     '
                     XtraMessageBox.Show(ex.Message.ToString, "User",
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1109,6 +1113,7 @@ Public Class clsUser
                 End If
                 '
             Catch ex As Exception
+                Sqlconn.Close()
                 '
                 XtraMessageBox.Show(ex.Message.ToString, "Info",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1193,6 +1198,7 @@ Public Class clsUser
                 End If
                 '
             Catch ex As Exception
+                Sqlconn.Close()
                 '
                 XtraMessageBox.Show(ex.Message.ToString, "Info",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1254,6 +1260,7 @@ Public Class clsUser
                 End If
                 '
             Catch ex As Exception
+                Sqlconn.Close()
                 '
                 XtraMessageBox.Show(ex.Message.ToString, "Info",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1316,6 +1323,7 @@ Public Class clsUser
                 End If
                 '
             Catch ex As Exception
+                Sqlconn.Close()
                 '
                 XtraMessageBox.Show(ex.Message.ToString, "Info",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1401,6 +1409,7 @@ Public Class clsUser
                     Sqlconn.Close()
                     '
                 Catch ex As Exception
+                    Sqlconn.Close()
                     '
                     XtraMessageBox.Show(ex.Message.ToString, "Info",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
