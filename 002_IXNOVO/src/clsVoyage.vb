@@ -359,6 +359,7 @@ Public Class clsVoyage : Implements IDisposable
                     MyReaderToVoyage.Close()
                     MyConnectionToVoyage.Close()
                 Catch ex As Exception
+                    MyConnectionToVoyage.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
                                                                MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
@@ -472,6 +473,7 @@ Public Class clsVoyage : Implements IDisposable
                     MyReaderToVoyage.Close()
                     MyConnectionToVoyage.Close()
                 Catch ex As Exception
+                    MyConnectionToVoyage.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info",
                                                                MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
