@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>Requisition and work orders, stored and changed as their dialogs store and change them, a partly received item split
-''' into another order, and a work order's picture shown.</summary>
+''' into another order, a work order's picture shown, and a work order filed by its report logged as filed.</summary>
 <Collection("System")>
 Public Class OrderTests
     Private ReadOnly Db As TestDatabases
@@ -85,6 +85,19 @@ Public Class OrderTests
             approve.Checked = False
             Assert.False(New clsWOWorkOrderHeader(Db.Vessel, order.ItemStamp, True, False).IsApproved)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderReportedCompleteIsLoggedAsFiled()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim order As New clsWOWorkOrderHeader(Db.Vessel, "4.2.1", "English") With {.WorkOrderTitle = "Cooler cleaning"}
+        Assert.Equal(1, order.UpdateNew())
+        ' As the job report dialog files the work order that a report completes.
+        Dim reported As New clsWOWorkOrderHeader(Db.Vessel, order.ItemStamp, True, False) With {.PercentCompleted = 100, .StatusCompletion = "Completed", .StatusGeneral = "Filed"}
+        Assert.Equal(1, reported.UpdateEdit(False, ""))
+        Dim logged = New clsMALogItemItemList(order.ItemStamp, Db.Vessel.DatabaseConnectionString).Select(Function(i) i.ValueType)
+        Assert.Contains("Order filed", logged)
+        Assert.DoesNotContain("Order canceled", logged)
     End Sub
 
     <Fact>
