@@ -10,7 +10,7 @@ Imports Xunit
 ''' saved, reopened and reported, its printout, the main window's status bar set by its server check; a user's and the
 ''' new events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
 ''' types, its passages at the largest mean draft averaged, and its averaged fuel of passages at one weather
-''' factor.</summary>
+''' factor; the maintenance summary exported for its mail where dates are written with slashes.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -639,5 +639,21 @@ Public Class ManagerFaultsTests
             band.PointsToAverage.Add(New clsOPTIPointSingle(7.62, 7.6, 7.6, 7.7, 0, 1.5, fuel))
         Next
         Assert.Equal(12.0F, band.AveragePoints().FuelSurveyCorrectionME1NM)
+    End Sub
+
+    <Fact>
+    Public Sub MaintenanceSummaryIsExportedWhereDatesHaveSlashes()
+        ' The technical summary as the synchronization sends it, in a culture whose short dates read 3/14/2025.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim folder As String = Db.Vessel.VesselPaths.VesselPathCollection(5).Path, mail As String = Db.Vessel.VesselStatus.TechSuperintendentMail
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Db.Vessel.VesselStatus.TechSuperintendentMail = "technical@localhost"
+        Try
+            Db.Vessel.VesselStatus.SendEmailSummary("Technical", Db.Vessel)
+            Assert.Single(IO.Directory.GetFiles(folder, "VSL001-Maintenance summary Technical *.pdf"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            Db.Vessel.VesselStatus.TechSuperintendentMail = mail
+        End Try
     End Sub
 End Class
