@@ -71,6 +71,7 @@ Public Class clsTADocuments
                 con.Close()
 
             Catch ex As Exception
+                con.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
