@@ -274,6 +274,7 @@ Public Class clsTAEnclosure : Implements IDisposable
                     MyConnection.Close()
 
                 Catch ex As Exception
+                    MyConnection.Close()
                     XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     _TANumber = "ERRO00-TA-0000"
                     _IsNew = True
@@ -490,6 +491,7 @@ Public Class clsTAEnclosure : Implements IDisposable
                     Return -2
                 End If
             Catch ex As Exception
+                MyConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return myResult
             End Try
@@ -544,6 +546,7 @@ Public Class clsTAEnclosure : Implements IDisposable
                     Return -3
                 End If
             Catch ex As Exception
+                MyConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 If myResult = 0 Then _IsDeleted = PreviousIsDeleted
                 Return myResult
