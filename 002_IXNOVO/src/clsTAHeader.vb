@@ -872,6 +872,7 @@ Public Class clsTAHeader
                     conTA.Close()
 
                 Catch ex As Exception
+                    conTA.Close()
 
                     'Errors moved to superior level
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1129,6 +1130,7 @@ Public Class clsTAHeader
 
 
                 Catch ex As Exception
+                    conTA.Close()
 
                     'Errors moved to superior level
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -2837,6 +2839,7 @@ Public Class clsTAHeader
 
                 End If
             Catch ex As Exception
+                conTA.Close()
 
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
@@ -2916,6 +2919,7 @@ Public Class clsTAHeader
 
                 End If
             Catch ex As Exception
+                conTA.Close()
 
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
@@ -2981,6 +2985,7 @@ Public Class clsTAHeader
 
                 End If
             Catch ex As Exception
+                conTA.Close()
 
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
@@ -3150,6 +3155,7 @@ Public Class clsTAHeader
                     conTA.Close()
 
                 Catch ex As Exception
+                    conTA.Close()
 
                     'Errors moved to superior level
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -3218,6 +3224,7 @@ Public Class clsTAHeader
                     conTA.Close()
 
                 Catch ex As Exception
+                    conTA.Close()
 
                     'Errors moved to superior level
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -3286,6 +3293,7 @@ Public Class clsTAHeader
                     conTA.Close()
 
                 Catch ex As Exception
+                    conTA.Close()
 
                     'Errors moved to superior level
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -3423,6 +3431,7 @@ Public Class clsTAHeader
                     rdrTA.Close()
                     conTA.Close()
                 Catch ex As Exception
+                    conTA.Close()
 
                     'Errors moved to superior level
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -3510,6 +3519,7 @@ Public Class clsTAHeader
                     conTA.Close()
 
                 Catch ex As Exception
+                    conTA.Close()
 
                     'Errors moved to superior level
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
