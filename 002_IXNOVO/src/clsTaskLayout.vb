@@ -34,6 +34,7 @@ Public Class clsTaskLayout
         Call RegistryCheck()
         RegKey = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ConnectionStrings")
         ConnectionString = funUnCode(RegKey.GetValue("CS_VESSELSDB", ""))
+        RegKey.Close()
 
     End Sub
     ''' <summary>

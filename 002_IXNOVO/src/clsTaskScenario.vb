@@ -21,6 +21,7 @@ Public Class clsTaskScenario
         ' The CS_VESSELSDB value under the current user hive is passed through funUnCode before it
         ' becomes the connection string.
         ConnectionString = funUnCode(CStr(ProgId.GetValue("CS_VESSELSDB", "")))
+        ProgId.Close()
     End Sub
 #End Region
 
