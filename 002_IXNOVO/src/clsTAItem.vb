@@ -682,6 +682,7 @@ Public Class clsTAItem
                     nSqlDataReader.Close()
                     nSqlConnection.Close()
                 Catch ex As Exception
+                    nSqlConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
@@ -732,6 +733,7 @@ Public Class clsTAItem
                     nSqlDataReader.Close()
                     nSqlConnection.Close()
                 Catch ex As Exception
+                    nSqlConnection.Close()
                     DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
