@@ -7,10 +7,11 @@ Imports Xunit
 ''' laid out whole, a job reported with its Internal advanced report and its report moved to another date with its trend
 ''' row, a job loaded by its number with its own advanced report, new jobs and layouts numbered after ones saved
 ''' meanwhile, the reminder's jobs with no time ticked, task group numbers, the options' saved default currency, a task
-''' saved, reopened and reported, its printout, the main window's status bar set by its server check; a user's and the
-''' new events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
-''' types, its passages at the largest mean draft averaged, and its averaged fuel of passages at one weather
-''' factor; the maintenance summary exported for its mail where dates are written with slashes.</summary>
+''' saved, reopened and reported, its printout, a task of a stamp not stored given a document, the main window's status
+''' bar set by its server check; a user's and the new events' printouts printed from their preview; the optimizer's
+''' passage keeping its fuels in the order of its fuel types, its passages at the largest mean draft averaged, and its
+''' averaged fuel of passages at one weather factor; the maintenance summary exported for its mail where dates are
+''' written with slashes.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -493,6 +494,14 @@ Public Class ManagerFaultsTests
         End Using
         Dim saved As New clsTAHeader(Db.Vessel, task.ItemStamp, path, cs, vcs)
         Assert.Equal({"Completed", "Completed", "Hatch covers tight"}, {saved.Status, saved.TAItems.TAItemsCollection(1).Status, saved.TAItems.TAItemsCollection(1).Comments})
+    End Sub
+
+    <Fact>
+    Public Sub TaskOfAStampNotStoredTakesADocument()
+        ' Opened by a stamp that no stored task has, the task takes a document as the task's document dialog adds it.
+        Dim task As New clsTAHeader(Db.Vessel, Guid.NewGuid.ToString, Db.Vessel.VesselPaths.VesselPathCollection(2).Path, Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselsConnectionString)
+        Dim link As String = task.NewDocument("")
+        Assert.Equal(task.ItemStamp, task.TADocuments.TADocumentsCollection(link).TaskItemStamp)
     End Sub
 
     <Fact>
