@@ -1686,11 +1686,9 @@ Public Class clsTAHeader
 
                                 'Invoking ordinary save procedure
                                 If nDBSystem = "Office" Then
-                                    Update(nDBSystem, True, "OBR")
-                                    BackToRealizationResult = 1
+                                    BackToRealizationResult = If(Update(nDBSystem, True, "OBR") = 1, 1, -1)
                                 Else
-                                    Update(nDBSystem, True, "SBR")
-                                    BackToRealizationResult = 1
+                                    BackToRealizationResult = If(Update(nDBSystem, True, "SBR") = 1, 1, -1)
                                 End If
 
                             Case 3
@@ -1810,11 +1808,9 @@ Public Class clsTAHeader
 
                                 'Invoking ordinary save procedure
                                 If nDBSystem = "Office" Then
-                                    Update(nDBSystem, True, "OBR")
-                                    BackToRealizationResult = 1
+                                    BackToRealizationResult = If(Update(nDBSystem, True, "OBR") = 1, 1, -1)
                                 Else
-                                    Update(nDBSystem, True, "SBR")
-                                    BackToRealizationResult = 1
+                                    BackToRealizationResult = If(Update(nDBSystem, True, "SBR") = 1, 1, -1)
                                 End If
 
                             Case Else
@@ -2032,11 +2028,9 @@ Public Class clsTAHeader
 
                     'Invoking ordinary save procedure
                     If nDBSystem = "Office" Then
-                        Update(nDBSystem, True, "OBO")
-                        BackToOwnerResult = 1
+                        BackToOwnerResult = If(Update(nDBSystem, True, "OBO") = 1, 1, -1)
                     Else
-                        Update(nDBSystem, True, "SBO")
-                        BackToOwnerResult = 1
+                        BackToOwnerResult = If(Update(nDBSystem, True, "SBO") = 1, 1, -1)
                     End If
 
                 End If
