@@ -1,6 +1,7 @@
 Imports Xunit
 
-''' <summary>The program's SQL Server databases (here through the SqlClient stand-in) read and written by its own classes.</summary>
+''' <summary>The program's SQL Server databases (here through the SqlClient stand-in) read and written by its own classes,
+''' and the vessel database conversions of the options (2.0 to 2.5, 2.8 to 2.9) on a database of their own.</summary>
 <Collection("System")>
 Public Class DatabaseTests
     Private ReadOnly Db As TestDatabases
@@ -104,5 +105,24 @@ Public Class DatabaseTests
         Dim units As New clsMAUnitMySQLList(cs)
         Assert.False(units.IsUnit("gal"))
         Assert.Equal("", units.GetItemStampByName("gal"))
+    End Sub
+
+    <Fact>
+    Public Sub ConversionFrom20To25OfADatabaseThatCannotBeOpenedFails()
+        ' The options raise a vessel's database version to 2.5 only when its conversion succeeds.
+        Dim convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom20To25", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.False(CBool(convert.Invoke(Db.System, {"Training Vessel", TestDatabases.VesselConnectionString.Replace("VSL001", "MISSING25")})))
+    End Sub
+
+    <Fact>
+    Public Sub ConversionFrom28To29KeepsTheCarbonFactorOfAFuelOutsideItsList()
+        ' The start's fuels MGO, which the conversion knows, and 01LS 080, read after it, which it does not know.
+        Db.Run("FUELS28", "CREATE TABLE Fuels (ItemStamp nvarchar(255), FuelName nvarchar(255), MERefers bit DEFAULT 0, AERefers bit DEFAULT 0, " &
+            "BoilerRefers bit DEFAULT 0, IncineratorRefers bit DEFAULT 0, OtherRefers bit DEFAULT 0, Fuels_CoalCoeficient real NOT NULL DEFAULT '0'); " &
+            "INSERT INTO Fuels (ItemStamp, FuelName, Fuels_CoalCoeficient) VALUES ('F0007', 'MGO', 3.206), ('F0008', '01LS 080', 3.151)")
+        Dim cs As String = TestDatabases.VesselConnectionString.Replace("VSL001", "FUELS28")
+        Dim convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom28To29", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        convert.Invoke(Db.System, {"Training Vessel", cs})
+        Assert.Equal(3.151F, New clsFuel("F0008", cs).CF)
     End Sub
 End Class
