@@ -96,8 +96,7 @@ Partial Public Class clsZALVINIA
                 End Try
                 ' For DDL statements ExecuteNonQuery returns -1. After a failed ALTER, the Catch
                 ' sets -1 only when IsDeleted already exists, so the step advances once the
-                ' column is present. In the 1.2, 1.4 and 1.5 steps the Catch sets -1 on any
-                ' error, so those steps advance either way.
+                ' column is present. The 1.2, 1.4 and 1.5 steps do the same for their columns.
                 If stat = -1 Then
                     ' UpdateNew is called only in this step. Every later step writes the
                     ' version with UpdateEdit alone and relies on the row written here.
@@ -223,7 +222,7 @@ Partial Public Class clsZALVINIA
                     statMATL = cmdCreateTableMATransferLocations.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    statMATL = -1
+                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2714 Then statMATL = -1
                     sqlc.Close()
                 End Try
 
@@ -235,13 +234,13 @@ Partial Public Class clsZALVINIA
                     statMATran = cmdCreateTableMATransfers.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    statMATran = -1
+                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2714 Then statMATran = -1
                     sqlc.Close()
                 End Try
 
-                ' Each status is -1 after a successful CREATE TABLE and also after a failed
-                ' one. So a sum of -2 covers both tables created, both already present, or any
-                ' mix of the two.
+                ' Each status is -1 after a successful CREATE TABLE and after one that failed
+                ' because the table is there already (2714). So a sum of -2 covers both tables
+                ' created, both already present, or any mix of the two.
                 If statMATL + statMATran = -2 Then
                     StatusSystem.DBVersion = "1.2"
                     StatusSystem.UpdateEdit()
@@ -262,7 +261,7 @@ Partial Public Class clsZALVINIA
                     stat = cmd4.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    stat = -1
+                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2705 Then stat = -1
                     sqlc.Close()
                 End Try
                 If stat = -1 Then
@@ -336,7 +335,7 @@ Partial Public Class clsZALVINIA
                     stat4 = cmd4.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    stat4 = -1
+                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2705 Then stat4 = -1
                     sqlc.Close()
                 End Try
 
@@ -349,7 +348,7 @@ Partial Public Class clsZALVINIA
                     stat5 = cmd5.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    stat5 = -1
+                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2705 Then stat5 = -1
                     sqlc.Close()
                 End Try
                 If stat4 = -1 And stat5 = -1 Then
@@ -404,7 +403,7 @@ Partial Public Class clsZALVINIA
                     statA = cmdA.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    statA = -1
+                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2705 Then statA = -1
                     sqlc.Close()
                 End Try
 
