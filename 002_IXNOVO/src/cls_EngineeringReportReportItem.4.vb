@@ -20,8 +20,8 @@ Partial Public Class cls_EngineeringReportReportItem
         ' empty-item branch below. Plain And evaluates both comparisons, which is harmless here
         ' because neither has side effects.
         If DailyReportNumber <> "" And VesselConnectionString <> "" Then
-            ' These are set before the query, but the no-row branch resets both to "". Only a
-            ' found row keeps the number and connection string that were passed in.
+            ' These are set before the query, but the no-row branch resets both to "", and a
+            ' failed load resets the connection string. Only a row read whole keeps both.
             _ConnectionString = VesselConnectionString
             _DRNumber = DailyReportNumber
 
@@ -812,9 +812,10 @@ Partial Public Class cls_EngineeringReportReportItem
             Catch ex As Exception
                 VesselConnection.Close()
                 ' Any exception from opening, reading or converting is reported only as its
-                ' message text. Nothing is rethrown, so a caller can tell a failed load only from
-                ' the field values. The dialog is modal and is shown from whatever thread runs
-                ' this constructor.
+                ' message text. Nothing is rethrown. The connection string is cleared, so that
+                ' UpdateEdit returns -4 instead of writing the partly loaded fields over the row.
+                ' The dialog is modal and is shown from whatever thread runs this constructor.
+                _ConnectionString = ""
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
