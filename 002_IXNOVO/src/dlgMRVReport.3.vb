@@ -379,8 +379,9 @@ Partial Public Class dlgMRVReport
                 PrintTool.ShowRibbonPreview()
         End Select
 
-        ' This check runs after every result of the events log, independent of the Select above.
-        If MRVEventsLogReport.SurveysLog <> "" Then
+        ' This check runs after every result of the events log, independent of the Select above,
+        ' once a log has been built.
+        If MRVEventsLogReport IsNot Nothing AndAlso MRVEventsLogReport.SurveysLog <> "" Then
             Dim fs As System.IO.FileStream =
 System.IO.File.Create(strPath + "\" + Today.Year.ToString("0000") + Today.Month.ToString("00") + Today.Day.ToString("00") + "_" + datDateBegin.Month.ToString("D2") + "-" + datDateEnd.Month.ToString("D2") + "_" + Vessel.VesselPrefix + "_Surveys_log.txt")
             Dim info As Byte() = New System.Text.UTF8Encoding(True).GetBytes(MRVEventsLogReport.SurveysLog)
