@@ -1250,7 +1250,7 @@ Partial Public Class ctrlDRItem
                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
                             End If
 
-                        ' Manouvering uses the same power rules as Sea, has its own distance rule, and exempts
+                        ' Manouvering uses the same power and distance rules as Sea but exempts
                         ' off-hire shipyard reports. In that case, 1341 and 1342 are removed
                         ' instead of raised.
                         Case "Manouvering"
@@ -1268,9 +1268,9 @@ Partial Public Class ctrlDRItem
                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1341, Me.DRItemQueue)
                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
                             End If
-                            ' The distance test compares the text exactly with "0", with the
+                            ' The distance test uses the same numeric comparison as at sea, with the
                             ' off-hire exemption added.
-                            If ME_Power = 0 And Me.txtMADistance.Text <> "0" Then
+                            If ME_Power = 0 And (Me.txtMADistance.Text.Trim <> "" AndAlso Not (IsNumeric(Me.txtMADistance.Text) AndAlso CDbl(Me.txtMADistance.Text) = 0)) Then
                                 If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                     Dim monitoring As New clsDRMonitoring(1342, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                     CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
