@@ -576,6 +576,7 @@ Partial Public Class ctrlDRHeader
         Dim dlg As New dlgVoyageView
         dlg.VoyageEdited.LoadByNumber(Me.lblOwnerVoyageNo.Text, "Owner", DRDatabaseConnectionString)
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 
     ''' <summary>
@@ -585,6 +586,7 @@ Partial Public Class ctrlDRHeader
         Dim dlg As New dlgVoyageView
         dlg.VoyageEdited.LoadByNumber(Me.lblChartererVoyageNo.Text, "Charterer", DRDatabaseConnectionString)
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 
     Private Sub txtDailyDistance_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDailyDistance.KeyPress

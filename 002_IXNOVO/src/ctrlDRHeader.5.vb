@@ -85,6 +85,7 @@ Partial Public Class ctrlDRHeader
                     ' stamp.
                     frmDRReportEngineTotals.RunHourTotals = TryCast(Me.ParentForm, frmVessel).DailyReport.DRRunHourTotals
                     frmDRReportEngineTotals.ShowDialog()
+                    frmDRReportEngineTotals.Dispose()
 
                 Case Else
 
@@ -145,6 +146,7 @@ Partial Public Class ctrlDRHeader
                     frmDRReportOperateTotals.flgVesselItemStamp = MyVessel.Vessel.ItemStamp
 
                     frmDRReportOperateTotals.ShowDialog()
+                    frmDRReportOperateTotals.Dispose()
 
 
                 Case Else

@@ -61,6 +61,7 @@ Partial Public Class ctrlDRItem
                     ' The list is refreshed after ShowDialog returns, whatever the dialog result,
                     ' so a cancelled dialog still triggers a reload.
                     DeliveryWin.ShowDialog()
+                    DeliveryWin.Dispose()
                     ' The item is looked up by DRItemItemStamp. If the refresh throws, the user
                     ' sees "Can't open delivery window" even though the dialog already ran.
                     procRefreshTableDeliveries(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
@@ -114,6 +115,7 @@ Partial Public Class ctrlDRItem
                     DeliveryWin.flagDateFinal = MyDate.AddMinutes(CDbl(lblMAToUTC.Text.Substring(3, 2)))
 
                     DeliveryWin.ShowDialog()
+                    DeliveryWin.Dispose()
                     procRefreshTableDeliveries(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
                 Catch ex As Exception
                     XtraMessageBox.Show("Can't open survey window.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -167,6 +169,7 @@ Partial Public Class ctrlDRItem
                     ItemWin.flagPortName = MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).PortName
                     ItemWin.flagDRNumber = MyVessel.DailyReport.DRHeader.Number
                     ItemWin.ShowDialog()
+                    ItemWin.Dispose()
                     ' Stoppages have their own refresh, unlike deliveries and surveys, which share
                     ' procRefreshTableDeliveries.
                     procRefreshTableStoppages(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
@@ -221,6 +224,7 @@ Partial Public Class ctrlDRItem
                     DeliveryWin.flagDateFinal = MyDate.AddMinutes(CDbl(lblMAToUTC.Text.Substring(3, 2)))
 
                     DeliveryWin.ShowDialog()
+                    DeliveryWin.Dispose()
                     procRefreshTableDeliveries(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
                 Catch ex As Exception
                     XtraMessageBox.Show("Can't open delivery windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -267,6 +271,7 @@ Partial Public Class ctrlDRItem
                     DeliveryWin.flagDateFinal = MyDate.AddMinutes(CDbl(lblMAToUTC.Text.Substring(3, 2)))
 
                     DeliveryWin.ShowDialog()
+                    DeliveryWin.Dispose()
                     procRefreshTableDeliveries(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
                 Catch ex As Exception
                     XtraMessageBox.Show("Can't open delivery windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -318,6 +323,7 @@ Partial Public Class ctrlDRItem
                     SurveyWin.flagDateFinal = MyDate.AddMinutes(CDbl(lblMAToUTC.Text.Substring(3, 2)))
 
                     SurveyWin.ShowDialog()
+                    SurveyWin.Dispose()
                     procRefreshTableDeliveries(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
                 Catch ex As Exception
                     XtraMessageBox.Show("Can't open survey windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -367,6 +373,7 @@ Partial Public Class ctrlDRItem
                     SurveyWin.flagDateFinal = MyDate.AddMinutes(CDbl(lblMAToUTC.Text.Substring(3, 2)))
 
                     SurveyWin.ShowDialog()
+                    SurveyWin.Dispose()
                     procRefreshTableDeliveries(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
                 Catch ex As Exception
                     XtraMessageBox.Show("Can't open survey windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -418,6 +425,7 @@ Partial Public Class ctrlDRItem
                     ItemWin.flagPortName = MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp).PortName
                     ItemWin.flagDRNumber = MyVessel.DailyReport.DRHeader.Number
                     ItemWin.ShowDialog()
+                    ItemWin.Dispose()
                     procRefreshTableStoppages(MyVessel.DailyReport.DRItems.DRItemsCollection(DRItemItemStamp))
                 Catch ex As Exception
                     XtraMessageBox.Show("Can't open stoppage windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)

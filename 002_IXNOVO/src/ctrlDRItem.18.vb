@@ -45,6 +45,7 @@ Partial Public Class ctrlDRItem
                 .flagDateInitial = CDate(lblMADateBegin.Text).AddHours(CDbl(lblMAFromUTC.Text.Substring(0, 2))).AddMinutes(CDbl(lblMAFromUTC.Text.Substring(3, 2)))
                 .flagDateFinal = CDate(lblMADateEnd.Text).AddHours(CDbl(lblMAToUTC.Text.Substring(0, 2))).AddMinutes(CDbl(lblMAToUTC.Text.Substring(3, 2)))
                 .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             XtraMessageBox.Show("Can't open delivery windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -62,6 +63,7 @@ Partial Public Class ctrlDRItem
                 .flagDateInitial = CDate(lblMADateBegin.Text).AddHours(CDbl(lblMAFromUTC.Text.Substring(0, 2))).AddMinutes(CDbl(lblMAFromUTC.Text.Substring(3, 2)))
                 .flagDateFinal = CDate(lblMADateEnd.Text).AddHours(CDbl(lblMAToUTC.Text.Substring(0, 2))).AddMinutes(CDbl(lblMAToUTC.Text.Substring(3, 2)))
                 .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             XtraMessageBox.Show("Can't open survey windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -79,6 +81,7 @@ Partial Public Class ctrlDRItem
                 .flagDateInitial = CDate(lblMADateBegin.Text).AddHours(CDbl(lblMAFromUTC.Text.Substring(0, 2))).AddMinutes(CDbl(lblMAFromUTC.Text.Substring(3, 2)))
                 .flagDateFinal = CDate(lblMADateEnd.Text).AddHours(CDbl(lblMAToUTC.Text.Substring(0, 2))).AddMinutes(CDbl(lblMAToUTC.Text.Substring(3, 2)))
                 .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             XtraMessageBox.Show("Can't open survey windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -29,6 +29,7 @@ Partial Public Class ctrlDRItem
                                                         CSng(lblCOWaterDensity.Text), ((CSng(lblCODraftAFT.Text) + CSng(lblCODraftFWD.Text)) / 2),
                                                         CSng(lblCOTotalCargoOnBoard.Text), lblMAPorts.Text)
             DRDWTCarriedForm.ShowDialog()
+            DRDWTCarriedForm.Dispose()
         Else
             ' Only one message is shown per click, for the code left in _errorFound.
             Select Case _errorFound
@@ -60,6 +61,7 @@ Partial Public Class ctrlDRItem
         If _Ok Then
             Dim DRFuelTotalsForm As New dlgDRFuelTotals(DRVesselIMONo, CDate(lblMADateBegin.Text), CDate(lblMADateBegin.Text), lblMAFromUTC.Text, lblMAFromUTC.Text, tlpanlblDRNumber.Text, lblMAUnberthed.Text)
             DRFuelTotalsForm.ShowDialog()
+            DRFuelTotalsForm.Dispose()
         Else
             XtraMessageBox.Show("From(LT) or To(LT) hour not set. Can't open report window.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
