@@ -5,7 +5,8 @@ Imports Xunit
 
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at
-''' a draft above the hydrostatic table, the operating report printed from its preview, its cargoes of a report number
+''' a draft above the hydrostatic table, its DWT carried check without cargo on board, an element's port cleared, a
+''' completed report's header made for editing, the operating report printed from its preview, its cargoes of a report number
 ''' range and an owner voyage range together, the MRV logs exported, the MRV events log's last event of its month, its
 ''' month without reports and its check of the distance between positions across the date line and along a parallel, and
 ''' the ETS report's emission rows, its preview in front and exported whole; the fuels and oils operations' selection
@@ -444,6 +445,52 @@ Public Class VesselWindowJobsTests
                 ' The table's line goes on past its last row: 1500 m3 and 1537.5 t a metre.
                 Assert.Equal(14500.0, CDbl(dialog.Controls.Find("lblBuoyancy", True).Single().Text), 1)
                 Assert.Equal(14862.5, CDbl(dialog.Controls.Find("lblDisplacement", True).Single().Text), 1)
+            End Using
+        Finally
+            Db.Run("VSL001", "DELETE FROM Hydrostatics")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CompletedReportShownForEditStaysCompleted()
+        ' A completed report of today, its header made for editing and filled as the vessel window makes it.
+        Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString) With {.IsCompleted = True, .IsEdited = True}
+        Using form As New Form
+            Dim panel As New ctrlDRHeader(Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselIMONo, header)
+            form.Controls.Add(panel)
+            panel.RefreshData(header)
+            Assert.True(CType(panel.Controls.Find("tlpanchkCompleted", True).Single(), CheckBox).Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ElementPortClearedLeavesNoPort()
+        ' A port stay element's port picked, then cleared, as the user does in its list.
+        Dim item As New clsDRItem(New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString), "Port")
+        Using form As New Form
+            Dim panel As New ctrlDRItem(Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselIMONo, item, False, form)
+            panel.RefreshData(item, False)
+            Dim ports As LookUpEdit = panel.Controls.Find("cmbMAPortsLocal", True).Single()
+            ports.EditValue = "-none-"
+            ports.EditValue = Nothing
+            Assert.Equal("", panel.Controls.Find("lblMAPorts", True).Single().Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DWTCarriedCheckWithoutCargoOnBoardAnswers()
+        Assert.Equal(1, New clsHydrostatic(Db.Vessel.DatabaseConnectionString) With {.Draft = 8, .V = 10000, .D = 10250}.UpdateNew())
+        Dim item As New clsDRItem(New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString), "Port")
+        Try
+            ' An element with its hours, density and drafts but no cargo on board; its DWT carried check clicked.
+            Using form As New Form
+                Dim panel As New ctrlDRItem(Db.Vessel.DatabaseConnectionString, Db.Vessel.VesselIMONo, item, False, form)
+                panel.RefreshData(item, False)
+                For Each pair As String() In {({"lblMAFromUTC", "00:00"}), ({"lblMAToUTC", "12:00"}), ({"lblCOWaterDensity", "1"}),
+                                              ({"lblCODraftAFT", "8"}), ({"lblCODraftFWD", "8"}), ({"lblCOTotalCargoOnBoard", ""})}
+                    panel.Controls.Find(pair(0), True).Single().Text = pair(1)
+                Next
+                Assert.Null(Record.Exception(Sub() CType(panel.Controls.Find("cbtDWTCarriedCheck", True).Single(), SimpleButton).PerformClick()))
             End Using
         Finally
             Db.Run("VSL001", "DELETE FROM Hydrostatics")
