@@ -11,7 +11,7 @@ Imports Xunit
 ''' bar set by its server check; a user's and the new events' printouts printed from their preview; the optimizer's
 ''' passage keeping its fuels in the order of its fuel types, its passages at the largest mean draft averaged, and its
 ''' averaged fuel of passages at one weather factor; the maintenance summary exported for its mail where dates are
-''' written with slashes.</summary>
+''' written with slashes; the address and automation code dialogs kept open when their save is refused.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -664,5 +664,36 @@ Public Class ManagerFaultsTests
             Threading.Thread.CurrentThread.CurrentCulture = culture
             Db.Vessel.VesselStatus.TechSuperintendentMail = mail
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub AddressDialogStaysOpenWhenItsNumberWasTakenMeanwhile()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        ' Two New address dialogs, open side by side, predict the same number; the other one is saved first.
+        Dim address As New clsMAAddress(cs) With {.IsAgent = True, .AddressTitle = "South Agency", .AddressLine = "Quay 2"}
+        Assert.Equal(1, New clsMAAddress(cs) With {.IsAgent = True, .AddressTitle = "North Agency", .AddressLine = "Quay 1"}.UpdateNew(False))
+        Assert.True(Db.System.ManageFrame("Open", "ADDRDLG" & Db.Vessel.ItemStamp, 2, "New"))
+        Using dialog As New dlgAddressNewEdit(address, Db.Vessel, "New", "AddressesManager")
+            dialog.Show()
+            ' OK: "Address not added", and the entry stays for a new number.
+            CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+            Assert.True(dialog.Visible)
+            CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AutomationCodeDialogStaysOpenOnACodeThatExists()
+        Dim vcs As String = Db.System.VesselsConnectionString
+        Assert.Equal(1, New clsMAAutomationCode(vcs) With {.AutomationCode = "FLS-01"}.UpdateNew())
+        ' Automation codes > New, the same code typed, OK: "Automation code already exists", and the entry stays to change.
+        Assert.True(Db.System.ManageFrame("Open", "AUTODLG", 2, "New"))
+        Using dialog As New dlgAutomationCodeNewEdit(New clsMAAutomationCode(vcs), vcs, "New", "AutomationCodesManager")
+            dialog.Show()
+            dialog.Controls.Find("txtAutomationCode", True).Single().Text = "FLS-01"
+            CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+            Assert.True(dialog.Visible)
+            CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+        End Using
     End Sub
 End Class
