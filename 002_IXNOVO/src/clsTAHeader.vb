@@ -368,12 +368,7 @@ Public Class clsTAHeader
         procFixLayoutDetailsByNumber()
 
         'Declarations of child classes
-        TAItems = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
-        TAItemsGhosts = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
-        TAEnclosers = New clsTAEnclosures(_TANumber, _ConnectionString)
-        TAEnclosersGhosts = New clsTAEnclosures(_TANumber, _ConnectionString)
-        TADocuments = New clsTADocuments(_ItemStamp, _ConnectionString)
-        TADocumentsGhosts = New clsTADocuments(_ItemStamp, _ConnectionString)
+        procDeclareChildClasses()
 
         'Relations with parent class(es)
         TAVessel = Vessel
@@ -579,12 +574,7 @@ Public Class clsTAHeader
                         _EnclosersPath = Vessel.VesselPaths.VesselPathCollection(2).Path
 
                         'Child classes declarations
-                        TAItems = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
-                        TAItemsGhosts = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
-                        TAEnclosers = New clsTAEnclosures(_TANumber, _ConnectionString)
-                        TAEnclosersGhosts = New clsTAEnclosures(_TANumber, _ConnectionString)
-                        TADocuments = New clsTADocuments(_ItemStamp, _ConnectionString)
-                        TADocumentsGhosts = New clsTADocuments(_ItemStamp, _ConnectionString)
+                        procDeclareChildClasses()
 
                         'Fixing SequencesTotal and initial data
                         procFixSequencesTotal()
@@ -642,12 +632,7 @@ Public Class clsTAHeader
                 _EnclosersPath = Vessel.VesselPaths.VesselPathCollection(2).Path
 
                 'Child classes declarations
-                TAItems = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
-                TAItemsGhosts = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
-                TAEnclosers = New clsTAEnclosures(_TANumber, _ConnectionString)
-                TAEnclosersGhosts = New clsTAEnclosures(_TANumber, _ConnectionString)
-                TADocuments = New clsTADocuments(_ItemStamp, _ConnectionString)
-                TADocumentsGhosts = New clsTADocuments(_ItemStamp, _ConnectionString)
+                procDeclareChildClasses()
 
                 'Fixing SequencesTotal and initial data
                 procFixSequencesTotal()
@@ -855,12 +840,7 @@ Public Class clsTAHeader
                         _EnclosersPath = Vessel.VesselPaths.VesselPathCollection(2).Path
 
                         'Child classes declarations
-                        TAItems = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
-                        TAItemsGhosts = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
-                        TAEnclosers = New clsTAEnclosures(_TANumber, _ConnectionString)
-                        TAEnclosersGhosts = New clsTAEnclosures(_TANumber, _ConnectionString)
-                        TADocuments = New clsTADocuments(_ItemStamp, _ConnectionString)
-                        TADocumentsGhosts = New clsTADocuments(_ItemStamp, _ConnectionString)
+                        procDeclareChildClasses()
 
                         'Fixing SequencesTotal and initial data
                         procFixSequencesTotal()
@@ -916,12 +896,7 @@ Public Class clsTAHeader
                 _EnclosersPath = Vessel.VesselPaths.VesselPathCollection(2).Path
 
                 'Child classes declarations
-                TAItems = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
-                TAItemsGhosts = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
-                TAEnclosers = New clsTAEnclosures(_TANumber, _ConnectionString)
-                TAEnclosersGhosts = New clsTAEnclosures(_TANumber, _ConnectionString)
-                TADocuments = New clsTADocuments(_ItemStamp, _ConnectionString)
-                TADocumentsGhosts = New clsTADocuments(_ItemStamp, _ConnectionString)
+                procDeclareChildClasses()
 
                 'Fixing SequencesTotal and initial data
                 procFixSequencesTotal()
@@ -1175,6 +1150,16 @@ Public Class clsTAHeader
 
 
         End If
+
+    End Sub
+    Private Sub procDeclareChildClasses()
+
+        TAItems = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
+        TAItemsGhosts = New clsTAItems(_TANumber, _LayoutString, _OpenerPosition, _OpenerSignature, _ConnectionString, _VesselsConnectionString)
+        TAEnclosers = New clsTAEnclosures(_TANumber, _ConnectionString)
+        TAEnclosersGhosts = New clsTAEnclosures(_TANumber, _ConnectionString)
+        TADocuments = New clsTADocuments(_ItemStamp, _ConnectionString)
+        TADocumentsGhosts = New clsTADocuments(_ItemStamp, _ConnectionString)
 
     End Sub
     Public Sub ChangeLayoutByNumber(nLayoutNumber As String)
