@@ -91,7 +91,7 @@ Partial Public Class clsZALVINIA
                     sqlc.Close()
                 Catch ex As Exception
                     ' 2705: the column is there already (Column names in each table must be unique).
-                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2705 Then stat = -1
+                    If funIsSqlError(ex, 2705) Then stat = -1
                     sqlc.Close()
                 End Try
                 ' For DDL statements ExecuteNonQuery returns -1. After a failed ALTER, the Catch
@@ -222,7 +222,7 @@ Partial Public Class clsZALVINIA
                     statMATL = cmdCreateTableMATransferLocations.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2714 Then statMATL = -1
+                    If funIsSqlError(ex, 2714) Then statMATL = -1
                     sqlc.Close()
                 End Try
 
@@ -234,7 +234,7 @@ Partial Public Class clsZALVINIA
                     statMATran = cmdCreateTableMATransfers.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2714 Then statMATran = -1
+                    If funIsSqlError(ex, 2714) Then statMATran = -1
                     sqlc.Close()
                 End Try
 
@@ -261,7 +261,7 @@ Partial Public Class clsZALVINIA
                     stat = cmd4.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2705 Then stat = -1
+                    If funIsSqlError(ex, 2705) Then stat = -1
                     sqlc.Close()
                 End Try
                 If stat = -1 Then
@@ -335,7 +335,7 @@ Partial Public Class clsZALVINIA
                     stat4 = cmd4.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2705 Then stat4 = -1
+                    If funIsSqlError(ex, 2705) Then stat4 = -1
                     sqlc.Close()
                 End Try
 
@@ -348,7 +348,7 @@ Partial Public Class clsZALVINIA
                     stat5 = cmd5.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2705 Then stat5 = -1
+                    If funIsSqlError(ex, 2705) Then stat5 = -1
                     sqlc.Close()
                 End Try
                 If stat4 = -1 And stat5 = -1 Then
@@ -403,7 +403,7 @@ Partial Public Class clsZALVINIA
                     statA = cmdA.ExecuteNonQuery()
                     sqlc.Close()
                 Catch ex As Exception
-                    If TypeOf ex Is SqlException AndAlso CType(ex, SqlException).Number = 2705 Then statA = -1
+                    If funIsSqlError(ex, 2705) Then statA = -1
                     sqlc.Close()
                 End Try
 
