@@ -232,7 +232,9 @@ Public Class dlgCIISimulation
     Private Sub txtDistance_EditValueChanged(sender As Object, e As EventArgs) Handles txtDistance.EditValueChanged
         If Not flagLoadingData Then
 
-            CIISimulationFuelList.SimulationDistanceGone = CType(txtDistance.EditValue, Single)
+            Dim distanceGone As Single
+            If Not Single.TryParse(Convert.ToString(txtDistance.EditValue), distanceGone) Then Exit Sub
+            CIISimulationFuelList.SimulationDistanceGone = distanceGone
 
             'Refresh CII data
             Call RefreshCIIData(Date.Now.Year)
@@ -256,8 +258,8 @@ Public Class dlgCIISimulation
     End Sub
 
     Private Sub memeditCIISimulationComments_Closed(sender As Object, e As ClosedEventArgs) Handles memeditCIISimulationComments.Closed
-        ' The text is stored only when the memo popup closes, and only on the CIIAttained instance
-        ' current at that moment.
+        ' The text is stored when the memo popup closes, on the CIIAttained instance current at
+        ' that moment, and again before printing.
         Me.CIIAttained.SymulationComments = Me.memeditCIISimulationComments.Text
     End Sub
 
@@ -340,6 +342,7 @@ Public Class dlgCIISimulation
         Cursor.Current = Cursors.WaitCursor
 
         'Report CII Simulation
+        Me.CIIAttained.SymulationComments = Me.memeditCIISimulationComments.Text
         Dim rep As repCIISimulation = New repCIISimulation(Vessel, CIIAttained, CIISimulationFuelList, gaugeCIIBase, lblCIIBeforeSymulation.Text)
 
         'We return to normal cursor
