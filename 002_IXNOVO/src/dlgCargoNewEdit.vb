@@ -47,6 +47,7 @@ Public Class dlgCargoNewEdit
             Me.LabelControl3.Font = New Font(Me.LabelControl3.Font.FontFamily, Me.LabelControl3.Font.Size * 100 / formGraphics.DpiX)
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        formGraphics.Dispose()
 
         ' Reset on every load, so the next close only sets the flag unless a save has set it
         ' first.
@@ -71,7 +72,7 @@ Public Class dlgCargoNewEdit
         Call procValidateTxtNoEmptyDX(txtCargoUnit, e.Cancel)
     End Sub
 
-    Private Sub procValidateTxtNoEmptyDX(myTextBox As DevExpress.XtraEditors.TextEdit, cancel_event As Boolean)
+    Private Sub procValidateTxtNoEmptyDX(myTextBox As DevExpress.XtraEditors.TextEdit, ByRef cancel_event As Boolean)
         ' Only a zero length counts as empty. Text made of spaces passes.
         If myTextBox.Text.Length = 0 Then cancel_event = True
         If cancel_event Then
