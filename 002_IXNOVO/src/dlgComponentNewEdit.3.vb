@@ -70,6 +70,8 @@ Partial Public Class dlgComponentNewEdit
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
 
+        graphics.Dispose()
+
         GetFormSize(Me, True) 'it must be after re-fonting and before getting data
 
         ' All selection lists are filled before procGetComponentData runs.
