@@ -300,6 +300,7 @@ Partial Public Class dlgComponentNewEdit
             VesselDBCon.Close()
         Catch ex As Exception
             ' On an error the list may be left part-filled, because it is cleared before reading.
+            VesselDBCon.Close()
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -322,6 +323,7 @@ Partial Public Class dlgComponentNewEdit
             VesselDBDataReader.Close()
             VesselDBCon.Close()
         Catch ex As Exception
+            VesselDBCon.Close()
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -344,6 +346,7 @@ Partial Public Class dlgComponentNewEdit
             VesselDBDataReader.Close()
             VesselDBCon.Close()
         Catch ex As Exception
+            VesselDBCon.Close()
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -379,6 +382,7 @@ Partial Public Class dlgComponentNewEdit
             VesselDBDataReader.Close()
             VesselDBCon.Close()
         Catch ex As Exception
+            VesselDBCon.Close()
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -401,6 +405,7 @@ Partial Public Class dlgComponentNewEdit
             VesselDBDataReader.Close()
             VesselDBCon.Close()
         Catch ex As Exception
+            VesselDBCon.Close()
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -479,10 +484,9 @@ Partial Public Class dlgComponentNewEdit
             ' as typed.
             richTechnicalDescription.RtfText = .Remarks
             If richTechnicalDescription.Text.Length = 0 Then
-                ' The length check keeps Substring from failing on short values. A plain value
-                ' under 5 characters therefore stays empty in the editor.
-                If .Remarks.Length >= 5 Then
-                    If .Remarks.Substring(0, 5) <> "{\rtf" Then
+                ' The length check skips empty values; any other plain value is shown as typed.
+                If .Remarks.Length > 0 Then
+                    If Not .Remarks.StartsWith("{\rtf", StringComparison.Ordinal) Then
                         richTechnicalDescription.Text = .Remarks
                     End If
                 End If
@@ -492,8 +496,8 @@ Partial Public Class dlgComponentNewEdit
             cmbComponentType.Text = .ComponentType
             richNotes.RtfText = .Notes
             If richNotes.Text.Length = 0 Then
-                If .Notes.Length >= 5 Then
-                    If .Notes.Substring(0, 5) <> "{\rtf" Then
+                If .Notes.Length > 0 Then
+                    If Not .Notes.StartsWith("{\rtf", StringComparison.Ordinal) Then
                         richNotes.Text = .Notes
                     End If
                 End If
