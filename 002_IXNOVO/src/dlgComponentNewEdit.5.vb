@@ -572,7 +572,7 @@ Partial Public Class dlgComponentNewEdit
             procValidateMemoNoEmptyDX(memoComponentTitleUni, e.Cancel)
         Else
 
-            ' Validating content of description only if new component to be added by non admin user
+            ' Validating content of description for new component depends on user access level, edited component needs non-empty title
             If flagOpenMode = "New" Then
                 ' Users with access level below 9 must keep the owner's title and ", " as the
                 ' start. Level 9 and above only need a non-empty title.
@@ -581,6 +581,8 @@ Partial Public Class dlgComponentNewEdit
                 Else
                     procValidateMemoNoEmptyDX(memoComponentTitleUni, e.Cancel)
                 End If
+            ElseIf flagOpenMode = "Edit" Then
+                procValidateMemoNoEmptyDX(memoComponentTitleUni, e.Cancel)
             End If
         End If
     End Sub
