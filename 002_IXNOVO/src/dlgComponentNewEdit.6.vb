@@ -19,6 +19,7 @@ Partial Public Class dlgComponentNewEdit
                     If ComponentEditedGhost.IsSpareComponent = False Then
                         XtraMessageBox.Show("Component already has spare component.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ComponentEdited.IsSpareComponent = False
+                        chkIsSpareComponent.Checked = False
                         Select Case flagOpenMode
                             Case "New"
                                 spinComponentNumberSufix.Value = funGetComponentNumberSufix(ComponentEdited.ComponentNumber, ComponentEdited.IsPart)
@@ -238,9 +239,9 @@ Partial Public Class dlgComponentNewEdit
         End If
     End Sub
     Private Sub picDrawing_DoubleClick(sender As Object, e As EventArgs) Handles picDrawing.DoubleClick
-        If ComponentEdited.DrawingDefault.DrawingFileName <> "" Then
-            ' Opens the file with the shell's default application. An empty file name does
-            ' nothing, but the file's existence is not checked here.
+        If ComponentEdited.DrawingDefault.DrawingFileName <> "" AndAlso File.Exists(Vessel.VesselPaths.VesselPathCollection(2).Path + ComponentEdited.DrawingDefault.DrawingFileName) Then
+            ' Opens the file with the shell's default application. An empty file name or a
+            ' missing file does nothing.
             Process.Start(Vessel.VesselPaths.VesselPathCollection(2).Path + ComponentEdited.DrawingDefault.DrawingFileName)
         End If
     End Sub
