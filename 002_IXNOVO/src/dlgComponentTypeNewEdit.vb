@@ -68,6 +68,7 @@ Public Class dlgComponentTypeNewEdit
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        graphics.Dispose()
 
         '----- set form size
         Call GetFormSize(Me, True)
