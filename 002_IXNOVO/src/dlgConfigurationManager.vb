@@ -64,6 +64,7 @@ Public Class dlgConfigurationManager
             Me.cbtCancel.Font = New Font(Me.cbtCancel.Font.FontFamily, Me.cbtCancel.Font.Size * 100 / g.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -574,7 +575,7 @@ Public Class dlgConfigurationManager
                 VoyagerConfigurator.ConfigPathFileName = configFileName
                 ReturnedValue = VoyagerConfigurator.GenerateConfigurationFile
                 For IndexRow = 0 To dbgConfigurationToSave.Rows.Count - 1
-                    If CBool(dbgConfigurationToSave.Rows(IndexRow).Cells("IsTableSelected").Value) Then
+                    If ReturnedValue = 1 AndAlso CBool(dbgConfigurationToSave.Rows(IndexRow).Cells("IsTableSelected").Value) Then
                         dbgConfigurationToSave.Rows(IndexRow).Cells("TableConfigured").Value = Me.imlConfigurationStatus.Images(2)
                     End If
                 Next
