@@ -67,6 +67,7 @@ Public Class dlgConsumableGroupNewEdit
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        formGraphics.Dispose()
 
         ' Set current form size for DPI
         ' *****************************
