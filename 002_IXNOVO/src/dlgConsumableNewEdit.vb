@@ -102,6 +102,7 @@ Public Class dlgConsumableNewEdit
             LabelControl7.Font = (New Font(LabelControl7.Font.FontFamily, LabelControl7.Font.Size * 100 / flaftg.DpiX))
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        flaftg.Dispose()
         modCom.GetFormSize(Me, True)
         ' Order matters. The lists are filled before procGetConsumableData writes the object's
         ' Text values into them, and procSetUpButtons runs after because it reads
@@ -244,7 +245,7 @@ Public Class dlgConsumableNewEdit
                     End If
                     If chkIsOrderingReasonRequired.Properties.ReadOnly Then
                         chkIsOrderingReasonRequired.Properties.ReadOnly =
-                            Not modCom.GetAccessGranted("dlgConsumableNewEdit", "chkIsOriginal",
+                            Not modCom.GetAccessGranted("dlgConsumableNewEdit", "chkIsOrderingReasonRequired",
                                                         frmZALVINIA.ZALVINIA.User.AccessLevel,
                                                         frmZALVINIA.ZALVINIA.VesselsConnectionString)
                     End If
@@ -339,6 +340,7 @@ Public Class dlgConsumableNewEdit
                 sReader.Close()
                 sConnection.Close()
             Catch ex As Exception
+                sConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK,
                                     MessageBoxIcon.Error)
             End Try
@@ -371,6 +373,7 @@ Public Class dlgConsumableNewEdit
                 sReader.Close()
                 sConnection.Close()
             Catch ex As Exception
+                sConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK,
                                     MessageBoxIcon.Error)
             End Try
@@ -394,7 +397,8 @@ Public Class dlgConsumableNewEdit
                 ' flagLoadingData is False here, so writing Text into the group number combo can
                 ' raise that combo's own SelectedIndexChanged handler. The same applies in the
                 ' other direction from the number handler.
-                procGetConsumableData()
+                txtConsumableNumber.Text = .ConsumableNumber
+                procGetConsumableGroupData()
                 procSetUpButtons()
             End With
         End If
@@ -637,6 +641,7 @@ Public Class dlgConsumableNewEdit
                             If .UpdateNew(flgLanguage, True, "", "") <> 1 Then
                                 XtraMessageBox.Show("Consumable not added. Number already exists.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Else
+                                flagCanClose = True
                                 Select Case flagOpenFrom
                                     Case "ConsumablesManager"
                                         ' The saved ItemStamp is stored as the selected key of
@@ -663,6 +668,7 @@ Public Class dlgConsumableNewEdit
                             If .UpdateEdit(flgLanguage, True, "", "") <> 1 Then
                                 XtraMessageBox.Show("Consumable not updated.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Else
+                                flagCanClose = True
                                 Select Case flagOpenFrom
                                     Case "ConsumablesManager"
                                         frmZALVINIA.ZALVINIA.Frames("ConsumablesManager").ItemSelectedKeys("gridC").ItemKey = _
@@ -675,10 +681,9 @@ Public Class dlgConsumableNewEdit
                             End If
                     End Select
                 End With
-                ' flagCanClose is set whatever the update returned, so the dialog closes after a
-                ' failed save too. FormClosing then shows SplashUpdated.
-                flagCanClose = True
-                Me.Close()
+                ' flagCanClose is set only when the update returned 1, so a failed save keeps the
+                ' dialog open. FormClosing then shows SplashUpdated after a successful save.
+                If flagCanClose Then Me.Close()
             Else
                 ' Leaving flagCanClose False makes a later close, such as Cancel, skip the update
                 ' confirmation.
