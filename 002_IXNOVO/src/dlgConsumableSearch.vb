@@ -45,6 +45,7 @@ Public Class dlgConsumableSearch
             colRemarks.AppearanceCell.Font = New System.Drawing.Font(colRemarks.AppearanceCell.Font.FontFamily(), colRemarks.AppearanceCell.Font.Size * 100 / dgfx.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        dgfx.Dispose()
 
         procGetData()
         procSetUpButtons()
