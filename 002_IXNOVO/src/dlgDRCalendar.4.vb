@@ -108,6 +108,8 @@ Partial Public Class dlgDRCalendar
                 Me.colCargoDischargedCV.AppearanceCell.Font = New Font(Me.colCargoDischargedCV.AppearanceCell.Font.FontFamily, Me.colCargoDischargedCV.AppearanceCell.Font.Size * 100 / g.DpiX, FontStyle.Bold)
             End If
 
+            g.Dispose()
+
             ' The vessel must be loaded before the refresh, because procRefreshData reads
             ' Vessel.VesselStatus.IsTimetableVessel.
             Vessel.LoadByItemStamp(flgVesselItemStamp)
