@@ -37,9 +37,9 @@ Partial Public Class dlgDRCalendar
     Private Sub agviewMain_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles agviewMain.FocusedRowChanged
         Try
             ' GetDataSourceRowIndex maps the view's row handle to the list index, so sorting or
-            ' grouping does not pick the wrong item. With no valid row the lookup throws, the
-            ' empty Catch swallows it, and SelectedRow and the button states keep their previous
-            ' values.
+            ' grouping does not pick the wrong item. With no valid row the lookup throws, and the
+            ' Catch clears SelectedRow and disables the report buttons. The stamp keeps the last
+            ' row, which the details view is positioned on when it is shown.
             SelectedRow = DRCalendar.DRCalendarItemList(agviewMain.GetDataSourceRowIndex(e.FocusedRowHandle))
             strSelectedItemStampMV = SelectedRow.DRCalendarItemStamp
             If SelectedRow.PortName <> "" Then
@@ -86,6 +86,13 @@ Partial Public Class dlgDRCalendar
                 mnuOperatingReport.Enabled = False
             End If
         Catch ex As Exception
+            SelectedRow = Nothing
+            cbtPortFullReport.Enabled = False
+            cbtPortPartlyReport.Enabled = False
+            cbtOperatingReport.Enabled = False
+            mnuPortFullReport.Enabled = False
+            mnuPortPartlyReport.Enabled = False
+            mnuOperatingReport.Enabled = False
         End Try
     End Sub
     Private Sub agviewMain_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles agviewMain.RowCellClick
@@ -218,6 +225,13 @@ Partial Public Class dlgDRCalendar
 
             End If
         Catch ex As Exception
+            SelectedRow = Nothing
+            cbtPortFullReport.Enabled = False
+            cbtPortPartlyReport.Enabled = False
+            cbtOperatingReport.Enabled = False
+            mnuPortFullReport.Enabled = False
+            mnuPortPartlyReport.Enabled = False
+            mnuOperatingReport.Enabled = False
         End Try
 
     End Sub
@@ -295,6 +309,12 @@ Partial Public Class dlgDRCalendar
                 mnuPortFullReport.Enabled = True
                 mnuOperatingReport.Enabled = True
         End Select
+        ' The reload may leave a group row focused, with no row selected to report on.
+        If SelectedRow Is Nothing Then
+            cbtPortFullReport.Enabled = False
+            cbtPortPartlyReport.Enabled = False
+            cbtOperatingReport.Enabled = False
+        End If
     End Sub
 
     Private Sub cbtOperatingReport_Click(sender As Object, e As EventArgs) Handles cbtOperatingReport.Click
