@@ -71,6 +71,7 @@ Public Class dlgDRDWTCarried
 
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        formGraphic.Dispose()
 
         ' Must run before procRefreshData, which takes the connection string and the empty weight
         ' from the loaded vessel.
