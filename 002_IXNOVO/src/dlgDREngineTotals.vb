@@ -88,6 +88,8 @@ Public Class dlgDREngineTotals
 
         End If
 
+        GraphLoad.Dispose()
+
         ' The vessel must be loaded here, because the report preview and the workbook export both
         ' read its name, prefix and paths.
         Vessel.LoadByItemStamp(flgVesselItemStamp)
@@ -234,6 +236,8 @@ Public Class dlgDREngineTotals
         ' The grid is bound directly to the caller's RunHourTotals, replacing the designer binding
         ' source. If the field was never set, the grid shows no rows.
         gridRunHours.DataSource = RunHourTotals
+
+        GraphFinal.Dispose()
 
         flagLoadingData = False
 
