@@ -62,6 +62,7 @@ Partial Public Class dlgDREngineeringReport
             'Set fixed borders.
             FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        graphics.Dispose()
 
         '190926 data reporting format change
         'Hide the label
