@@ -96,6 +96,7 @@ Public Class dlgDRFarChanges
             Me.colLogPicture.AppearanceCell.Font = New Font(Me.colLogPicture.AppearanceCell.Font.FontFamily, Me.colLogPicture.AppearanceCell.Font.Size * 100 / g.DpiX)
 
         End If
+        g.Dispose()
 
         Vessel.LoadByItemStamp(flgVesselItemStamp)
 
