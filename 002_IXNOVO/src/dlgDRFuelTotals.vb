@@ -80,6 +80,8 @@ Public Class dlgDRFuelTotals
             FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
 
+        CurrGraphicsScale.Dispose()
+
         ' This runs before procRefreshData, which reads Vessel.DatabaseConnectionString.
         Call Vessel.LoadByIMONumber(flgVesselIMONo)
         Call procRefreshData()
@@ -140,6 +142,7 @@ Public Class dlgDRFuelTotals
             dbgFuelTotal.Rows(c).Cells("FinalTotalFuel").Style.BackColor = Color.WhiteSmoke
         End If
 
+        CurrGraphicsScale.Dispose()
         flagLoadingData = False
     End Sub
 
