@@ -158,6 +158,7 @@ Partial Public Class dlgDRGraphReport
             Me.LabelControl5.Font = New Font(LabelControl5.Font.FontFamily, (LabelControl5.Font.Size * 100 / lbl.DpiX))
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        lbl.Dispose()
 
         ' The vessel must be loaded before the title is set and before procRefreshData, because
         ' every query uses its connection string.
@@ -283,13 +284,12 @@ Partial Public Class dlgDRGraphReport
         cmbSubrangeTo.Enabled = True
         If Vessel.DatabaseConnectionString <> "" Then
             Dim sqlCnnLocal As SqlClient.SqlConnection = New SqlClient.SqlConnection(Vessel.DatabaseConnectionString)
-            ' Results are ordered by year only, so months within one year appear in the order the
-            ' server returns them.
+            ' Results are ordered by year and then by month, newest first.
             Dim QueryString As String = "SELECT DISTINCT DATEPART(yyyy, DateDREnd) as exYear, " & _
                                         "DATEPART(m, DateDREnd) as exMonth " & _
                                         " FROM DRHeaders " & _
                                         "WHERE DateDREnd BETWEEN @BeginDate AND @EndDate " & _
-                                        "AND IsDeleted='False' ORDER BY exYear DESC"
+                                        "AND IsDeleted='False' ORDER BY exYear DESC, exMonth DESC"
             Dim sqlCmd As SqlClient.SqlCommand = New SqlClient.SqlCommand(QueryString, sqlCnnLocal)
             ' Only the date part of each picker is sent, so both BETWEEN bounds are at midnight of
             ' the chosen days.
