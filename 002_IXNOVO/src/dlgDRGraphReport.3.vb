@@ -32,8 +32,8 @@ Partial Public Class dlgDRGraphReport
             Dim Connection As New SqlConnection(DatabaseConnectionString)
             Dim sqlCommand As String
             Dim sqlCommand2 As String
-            ' No day is added to @EndDate here, unlike the fuel, oil and cargo lists. The upper
-            ' bound is midnight at the start of the final date.
+            ' One day is added to @EndDate here, as in the fuel, oil and cargo lists, so the whole
+            ' final date is included.
             sqlCommand = "SELECT DISTINCT OwnerVoyageNumber FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY OwnerVoyageNumber DESC"
             sqlCommand2 = "SELECT DISTINCT ChartererVoyageNumber FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate AND IsDeleted='False' ORDER BY ChartererVoyageNumber DESC"
 
@@ -41,10 +41,10 @@ Partial Public Class dlgDRGraphReport
             ' executed.
             Dim Command As New SqlCommand(sqlCommand, Connection)
             Command.Parameters.AddWithValue("@BeginDate", dtpInitialDate.DateTime.Date)
-            Command.Parameters.AddWithValue("@EndDate", dtpFinalDate.DateTime.Date)
+            Command.Parameters.AddWithValue("@EndDate", dtpFinalDate.DateTime.Date.AddDays(1))
             Dim Command2 As New SqlCommand(sqlCommand2, Connection)
             Command2.Parameters.AddWithValue("@BeginDate", dtpInitialDate.DateTime.Date)
-            Command2.Parameters.AddWithValue("@EndDate", dtpFinalDate.DateTime.Date)
+            Command2.Parameters.AddWithValue("@EndDate", dtpFinalDate.DateTime.Date.AddDays(1))
 
             Select Case flagSubrangeResult
                 Case "Owner voyage numbers"
@@ -368,6 +368,7 @@ Partial Public Class dlgDRGraphReport
                 Connection.Close()
 
             Catch ex As Exception
+                Connection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
