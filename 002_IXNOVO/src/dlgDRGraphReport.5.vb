@@ -197,6 +197,8 @@ Partial Public Class dlgDRGraphReport
             cmbOperationsC.Enabled = False
 
             provErrEntry.SetError(radgroupDataSource, "")
+            cmbFuels.ErrorText = ""
+            cmbOperationsFO.ErrorText = ""
             cmbOils.ErrorText = ""
             cmbCargos.ErrorText = ""
             cmbOperationsC.ErrorText = ""
