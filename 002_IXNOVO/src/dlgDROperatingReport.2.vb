@@ -31,6 +31,7 @@ Partial Public Class dlgDROperatingReport
             Me.cmbToDRNumber.Font = New Font(Me.cmbToDRNumber.Font.FontFamily, Me.cmbToDRNumber.Font.Size * 100 / Graphic.DpiX)
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        Graphic.Dispose()
 
         ' The vessel has to be loaded before the caption line, which reads VesselName from it.
         Vessel.LoadByItemStamp(flgVesselItemStamp)
