@@ -321,6 +321,7 @@ Partial Public Class dlgDROperatingReport
 
             Catch expError As Exception
 
+                sqlconOperatingReport.Close()
                 XtraMessageBox.Show(expError.Message.ToString, "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
 
             End Try
@@ -440,6 +441,7 @@ Partial Public Class dlgDROperatingReport
 
             Catch expError As Exception
 
+                sqlconOperatingReport.Close()
                 XtraMessageBox.Show(expError.Message.ToString, "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 Return lstDportructures
 
@@ -559,6 +561,7 @@ Partial Public Class dlgDROperatingReport
 
             Catch expError As Exception
 
+                sqlconOwnerVoyageNumber.Close()
                 XtraMessageBox.Show(expError.Message.ToString, "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 Return lstDportructures
 
@@ -676,6 +679,7 @@ Partial Public Class dlgDROperatingReport
 
             Catch expError As Exception
 
+                sqlconChartererVoyageNumber.Close()
                 XtraMessageBox.Show(expError.Message.ToString, "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                 Return lstDportructures
 
@@ -695,7 +699,7 @@ Partial Public Class dlgDROperatingReport
 
             ' Offers only reports whose end date falls inside the editors' range, highest numbers
             ' first.
-            Dim strSelectDRNumbers As String = "SELECT DISTINCT Number FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate ORDER BY Number DESC"
+            Dim strSelectDRNumbers As String = "SELECT DISTINCT Number FROM DRHeaders WHERE IsDeleted='False' AND DateDREnd BETWEEN @BeginDate AND @EndDate ORDER BY Number DESC"
             Dim sqlcomOperatingReport As New SqlClient.SqlCommand(strSelectDRNumbers, sqlconOperatingReport)
 
             ' The time part of both editor values is dropped, so both bounds fall at midnight.
