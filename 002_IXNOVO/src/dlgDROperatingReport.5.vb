@@ -392,9 +392,9 @@ Partial Public Class dlgDROperatingReport
             ' remaining total cells unwritten, and the export carries on with the import section.
             Try
                 For j = 0 To OperatingReport.OperatingReportItemsExport.ElementAt(0).Value.CargosCollection.Count - 1
-                    ' Single keeps about seven significant digits, so large totals are rounded
-                    ' before they reach the sheet.
-                    Dim ldblPortCargoSubTotal As Single = 0
+                    ' Decimal adds each port's quantity as its cell shows it, exactly, so large
+                    ' totals keep all their digits and no binary fraction reaches the sheet.
+                    Dim ldblPortCargoSubTotal As Decimal = 0
                     Dim blnIsPortCargoSubTotal As Boolean = False
 
                     For k = 0 To OperatingReport.OperatingReportItemsExport.Count - 1
@@ -402,7 +402,7 @@ Partial Public Class dlgDROperatingReport
                         ' example, 120, a flagged entry and 30 give 150. When every port flags a
                         ' cargo, its total cell is bordered and bold but gets no value.
                         If Not OperatingReport.OperatingReportItemsExport.ElementAt(k).Value.CargosCollection.ElementAt(j).Value.IsZeroQuantitySum Then
-                            ldblPortCargoSubTotal = ldblPortCargoSubTotal + OperatingReport.OperatingReportItemsExport.ElementAt(k).Value.CargosCollection.ElementAt(j).Value.Quantity
+                            ldblPortCargoSubTotal = ldblPortCargoSubTotal + CDec(OperatingReport.OperatingReportItemsExport.ElementAt(k).Value.CargosCollection.ElementAt(j).Value.Quantity)
                             blnIsPortCargoSubTotal = True
                         End If
                     Next
@@ -714,13 +714,13 @@ Partial Public Class dlgDROperatingReport
             cntCX = 6
             Try
                 For j = 0 To OperatingReport.OperatingReportItemsImport.ElementAt(0).Value.CargosCollection.Count - 1
-                    Dim ldblPortCargoSubTotal As Single = 0
+                    Dim ldblPortCargoSubTotal As Decimal = 0
                     Dim blnIsPortCargoSubTotal As Boolean = False
                     For k = 0 To OperatingReport.OperatingReportItemsImport.Count - 1
                         ' Same rule as the export totals: flagged quantities are skipped, and a
                         ' cargo flagged in every port leaves its total cell without a value.
                         If Not OperatingReport.OperatingReportItemsImport.ElementAt(k).Value.CargosCollection.ElementAt(j).Value.IsZeroQuantitySum Then
-                            ldblPortCargoSubTotal = ldblPortCargoSubTotal + OperatingReport.OperatingReportItemsImport.ElementAt(k).Value.CargosCollection.ElementAt(j).Value.Quantity
+                            ldblPortCargoSubTotal = ldblPortCargoSubTotal + CDec(OperatingReport.OperatingReportItemsImport.ElementAt(k).Value.CargosCollection.ElementAt(j).Value.Quantity)
                             blnIsPortCargoSubTotal = True
                         End If
                     Next
