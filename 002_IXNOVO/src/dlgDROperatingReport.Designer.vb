@@ -390,7 +390,7 @@ Partial Class dlgDROperatingReport
         Me.radgroupCargo.Name = "radgroupCargo"
         Me.radgroupCargo.Properties.ColumnIndent = 2
         Me.radgroupCargo.Properties.GlyphAlignment = DevExpress.Utils.HorzAlignment.[Default]
-        Me.radgroupCargo.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(CType(False, Object), "Loaded cargo", True, Nothing, "radLoadedCargo"), New DevExpress.XtraEditors.Controls.RadioGroupItem(CType(False, Object), "Discharged cargo", True, Nothing, "radDischargedCargo")})
+        Me.radgroupCargo.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(CType(False, Object), "Loaded cargo", True, Nothing, "radLoadedCargo"), New DevExpress.XtraEditors.Controls.RadioGroupItem(CType(True, Object), "Discharged cargo", True, Nothing, "radDischargedCargo")})
         Me.radgroupCargo.Size = New System.Drawing.Size(294, 47)
         Me.radgroupCargo.TabIndex = 0
         '
