@@ -337,6 +337,18 @@ Public Class dlgDRSplit
 
         lblOldDRDateTimeRange1.Text = ""
         lblNewDRDateTimeRange1.Text = ""
+        lblOldDRDateTimeRange2.Text = ""
+        lblNewDRDateTimeRange2.Text = ""
+        lblOldDRDateTimeRange3.Text = ""
+        lblNewDRDateTimeRange3.Text = ""
+        lblOldDRDateTimeRange4.Text = ""
+        lblNewDRDateTimeRange4.Text = ""
+        lblOldDRDateTimeRange5.Text = ""
+        lblNewDRDateTimeRange5.Text = ""
+        lblOldDRDateTimeRange6.Text = ""
+        lblNewDRDateTimeRange6.Text = ""
+        lblOldDRDateTimeRange7.Text = ""
+        lblNewDRDateTimeRange7.Text = ""
 
         ' Items are searched only when the text passes IsHourFormat. Otherwise all groups are
         ' disabled and all found flags cleared.
@@ -659,6 +671,7 @@ Public Class dlgDRSplit
             lblNewDRDateTimeRange7.Font = New Font(lblNewDRDateTimeRange7.Font.FontFamily, lblNewDRDateTimeRange7.Font.Size * 100 / g.DpiX)
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
 
     End Sub
 
