@@ -92,6 +92,8 @@ Public Class dlgDRStoppageNewEdit
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
 
+        g.Dispose()
+
         ' Zainicjowanie zmienne informujacej czy forma juz mozna zamknac
         flagCanClose = False
 
@@ -456,6 +458,13 @@ Public Class dlgDRStoppageNewEdit
 
         ' Test wpisanej godziny
         procValidateTxtHourDX(txtHourTo, e.Cancel)
+
+    End Sub
+
+    Private Sub txtStoppageDescription_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtStoppageDescription.Validating
+
+        ' Sprawdzenie poprawności danych
+        procValidateMemoNoEmptyDX(txtStoppageDescription, e.Cancel)
 
     End Sub
 
