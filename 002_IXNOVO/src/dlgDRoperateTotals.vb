@@ -65,6 +65,7 @@ Public Class dlgDROperateTotals
             ' The border is fixed in both branches, so the user cannot resize the dialog.
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
 
         ' Must run before any export or report, because those read the vessel name, prefix and
         ' paths.
@@ -547,7 +548,7 @@ Public Class dlgDROperateTotals
 
                     ' Sets the starting row for the next port's column.
                     Try
-                        Counter1 = 12 + CargosTotalsInTime.CargosOperationsInPortsCollection.ElementAt(0).Value.CargosLadedCollection.Count + 3
+                        Counter1 = 12 + CargosTotalsInTime.CargosOperationsInPortsCollection.ElementAt(0).Value.CargosDischargedCollection.Count + 3
                     Catch ex As Exception
                         Counter1 = 15
                     End Try
