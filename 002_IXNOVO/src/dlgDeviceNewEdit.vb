@@ -57,6 +57,7 @@ Public Class dlgDeviceNewEdit
             LabelControl2.Font = New Font(LabelControl2.Font.FontFamily, LabelControl2.Font.Size * 100 / dpi.DpiX)
             FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        dpi.Dispose()
         GetFormSize(Me, True)
         procGetDeviceData()
         procSetUpButtons()
@@ -259,9 +260,11 @@ Public Class dlgDeviceNewEdit
                                     End Select
                                 Else
                                     XtraMessageBox.Show("Device not added.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    Exit Sub
                                 End If
                             Else
                                 XtraMessageBox.Show("Device already exists.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                Exit Sub
                             End If
                         Case "Edit"
                             If .UpdateEdit(False, "") = 1 Then
@@ -274,6 +277,7 @@ Public Class dlgDeviceNewEdit
                                 End Select
                             Else
                                 XtraMessageBox.Show("Device not updated.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                Exit Sub
                             End If
                     End Select
                 End With
