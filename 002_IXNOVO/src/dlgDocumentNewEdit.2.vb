@@ -92,6 +92,8 @@ Partial Public Class dlgDocumentNewEdit
 
         End If
 
+        g.Dispose()
+
         ' The saved size is restored after the fonts are set, and SaveFormSize stores it again on
         ' close.
         Call GetFormSize(Me, True)
@@ -252,6 +254,8 @@ Partial Public Class dlgDocumentNewEdit
 
                     If dbgDocumentVersions.Rows.Count > 0 Then
                         frmZALVINIA.ZALVINIA.Frames.Item("DODLG" & flagOwnerVesselItemStamp).ItemSelectedKeys.Item("dbgDocumentVersions").ItemKey = dbgDocumentVersions.Rows.Item(0).Cells(0).Value.ToString
+                        dbgDocumentVersions.Rows.Item(0).Selected = True
+                        Exit For
                     End If
                 End If
 
