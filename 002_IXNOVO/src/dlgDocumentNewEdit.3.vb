@@ -309,6 +309,7 @@ Partial Public Class dlgDocumentNewEdit
 
         Catch ex As Exception
 
+            conn.Close()
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -352,6 +353,7 @@ Partial Public Class dlgDocumentNewEdit
 
         Catch ex As Exception
 
+            conn.Close()
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -432,6 +434,7 @@ Partial Public Class dlgDocumentNewEdit
 
         Catch ex As Exception
 
+            conn.Close()
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -481,6 +484,8 @@ Partial Public Class dlgDocumentNewEdit
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             Return ""
+        Finally
+            conn.Close()
         End Try
 
     End Function
