@@ -277,10 +277,10 @@ Partial Public Class dlgDocumentNewEdit
                             dlgSaveEnclosed.FileName = "File name"
                             dlgSaveEnclosed.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
                             If dlgSaveEnclosed.ShowDialog = Windows.Forms.DialogResult.OK Then
-                                ' CopyTo without the overwrite flag throws if the chosen target
-                                ' already exists. Like every other error here, that ends in the
+                                ' CopyTo overwrites the chosen target, as the save dialog has
+                                ' already confirmed that. Any error here ends in the
                                 ' "No file enclosed !" message.
-                                oFileInfo.CopyTo(dlgSaveEnclosed.FileName)
+                                oFileInfo.CopyTo(dlgSaveEnclosed.FileName, True)
                                 XtraMessageBox.Show("File saved as: " & dlgSaveEnclosed.FileName, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If
                         Case Else
@@ -290,7 +290,7 @@ Partial Public Class dlgDocumentNewEdit
                             dlgSaveEnclosed.DefaultExt = oFileInfo.Extension
                             dlgSaveEnclosed.FileName = "File name"
                             If dlgSaveEnclosed.ShowDialog = Windows.Forms.DialogResult.OK Then
-                                oFileInfo.CopyTo(dlgSaveEnclosed.FileName)
+                                oFileInfo.CopyTo(dlgSaveEnclosed.FileName, True)
                                 XtraMessageBox.Show("File saved as: " & dlgSaveEnclosed.FileName, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If
                     End Select
@@ -454,9 +454,8 @@ Partial Public Class dlgDocumentNewEdit
 
         If XtraMessageBox.Show("Delete selected version ?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             With DocumentEdited
-                ' IsDeleted is set before the database call. If UpdateDelete fails, the flag stays
-                ' set and the version stays in the collection, so the loop in cbtOK_Click calls
-                ' UpdateDelete on it again.
+                ' IsDeleted is set before the database call. If UpdateDelete fails, the flag is
+                ' cleared again and the version stays in the collection.
                 .DocumentsVersionsCollection.Item(frmZALVINIA.ZALVINIA.Frames("DODLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgDocumentVersions").ItemKey).IsDeleted = True
                 If Not .DocumentsVersionsCollection.Item(frmZALVINIA.ZALVINIA.Frames("DODLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgDocumentVersions").ItemKey).IsNew Then
                     flagUpdate = .DocumentsVersionsCollection.Item(frmZALVINIA.ZALVINIA.Frames("DODLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgDocumentVersions").ItemKey).UpdateDelete(False, "")
@@ -497,6 +496,7 @@ Partial Public Class dlgDocumentNewEdit
                     procRefreshData()
                     procSetUpButtons(frmZALVINIA.ZALVINIA.Frames("DODLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgDocumentVersions").ItemKey)
                 Else
+                    .DocumentsVersionsCollection.Item(frmZALVINIA.ZALVINIA.Frames("DODLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgDocumentVersions").ItemKey).IsDeleted = False
                     XtraMessageBox.Show("Version not deleted.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End With
