@@ -115,6 +115,8 @@ Public Class dlgDocumentVersionNewEdit
 
         End If
 
+        mygraphics.Dispose()
+
         ' Reset before loading, so the first close of this showing takes the branch without
         ' SplashUpdated unless an OK path has set the flag.
         flagCanClose = False
@@ -231,9 +233,8 @@ Public Class dlgDocumentVersionNewEdit
 
                 Case True
 
-                    ' The extension match is exact, so ".PDF" takes the image branch. There the
-                    ' picture load fails and the catch shows the placeholder.
-                    Select Case myNewFile.Extension
+                    ' The extension is matched without regard to case.
+                    Select Case myNewFile.Extension.ToLowerInvariant()
 
                         Case ".pdf"
 
@@ -529,6 +530,8 @@ Public Class dlgDocumentVersionNewEdit
 
                                 Case 1
 
+                                    mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).VersionNumber = txtDocumentVersionNumber.Text
+
                                     ' The document header mirrors the new version.
                                     ' ModifiedDateTime takes the version date, not the current
                                     ' time.
@@ -541,14 +544,17 @@ Public Class dlgDocumentVersionNewEdit
                                     MyOwnerDocument.ExpiryDate = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).ExpiryDate
 
                                     ' MyOwnerFormNewEditDelete is set only when flagOpenFrom is
-                                    ' "NewEditDelete". With any other value these lines throw
-                                    ' NullReferenceException.
-                                    MyOwnerFormNewEditDelete.txtDocumentVersionNumber.Text = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).VersionNumber
-                                    MyOwnerFormNewEditDelete.dtpDocumentVersionDate.DateTime = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).VersionDate
-                                    MyOwnerFormNewEditDelete.chkIsExpiryDate.Checked = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).IsExpiryDate
-                                    MyOwnerFormNewEditDelete.dtpExpiryDate.DateTime = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).ExpiryDate
+                                    ' "NewEditDelete". With any other value these lines are skipped.
+                                    If MyOwnerFormNewEditDelete IsNot Nothing Then
 
-                                    MyOwnerFormNewEditDelete.lblDocumentLastModified.Text = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).AddedBy & " on: " & mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).VersionDate.ToLongDateString
+                                        MyOwnerFormNewEditDelete.txtDocumentVersionNumber.Text = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).VersionNumber
+                                        MyOwnerFormNewEditDelete.dtpDocumentVersionDate.DateTime = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).VersionDate
+                                        MyOwnerFormNewEditDelete.chkIsExpiryDate.Checked = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).IsExpiryDate
+                                        MyOwnerFormNewEditDelete.dtpExpiryDate.DateTime = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).ExpiryDate
+
+                                        MyOwnerFormNewEditDelete.lblDocumentLastModified.Text = mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).AddedBy & " on: " & mySelectedDocument.DocumentsVersionsCollection(myAddNewVersionResult.VersionItemStamp).VersionDate.ToLongDateString
+
+                                    End If
 
                                     ' Set before Close so FormClosing shows SplashUpdated.
                                     flagCanClose = True
@@ -575,30 +581,33 @@ Public Class dlgDocumentVersionNewEdit
 
                             With .DocumentsVersionsCollection(flagDocumentVersionItemStamp)
 
-                                ' The fields are written into the version before EncloseFile runs.
-                                ' They stay changed even when CopyResult is False and the dialog
-                                ' remains open.
-                                .VersionNumber = txtDocumentVersionNumber.Text
-                                .VersionDate = dtpDocumentVersionDate.DateTime.Date
-
-                                .IsExpiryDate = chkIsExpiryDate.Checked
-                                .ExpiryDate = dtpExpiryDate.DateTime.Date
-
-                                .DocumentDescription = txtDocumentVersionDescription.Text
-
-                                ' EncloseFile returns the stored file name, its full path and its
-                                ' folder. All three are saved on the version.
+                                ' EncloseFile runs first. The fields are written into the version
+                                ' only when CopyResult is True.
                                 myEncloseFileResult = mySelectedDocument.EncloseFile(flagEnclosedFilePath, flagDocumentsPath, .VersionCount)
 
-                                .DocumentFile = myEncloseFileResult.EncloseFileName
-                                .DocumentFilePath = myEncloseFileResult.EncloseFilePath
-                                .DocumentPath = myEncloseFileResult.EnclosePath
+                                If myEncloseFileResult.CopyResult = True Then
+
+                                    .VersionNumber = txtDocumentVersionNumber.Text
+                                    .VersionDate = dtpDocumentVersionDate.DateTime.Date
+
+                                    .IsExpiryDate = chkIsExpiryDate.Checked
+                                    .ExpiryDate = dtpExpiryDate.DateTime.Date
+
+                                    .DocumentDescription = txtDocumentVersionDescription.Text
+
+                                    ' EncloseFile returns the stored file name, its full path and its
+                                    ' folder. All three are saved on the version.
+                                    .DocumentFile = myEncloseFileResult.EncloseFileName
+                                    .DocumentFilePath = myEncloseFileResult.EncloseFilePath
+                                    .DocumentPath = myEncloseFileResult.EnclosePath
+
+                                End If
 
                             End With
 
-                            ' Only edits to the latest version are copied to the document header
-                            ' and the owner form.
-                            If flagIsLatestVersion = True Then
+                            ' Only saved edits to the latest version are copied to the document
+                            ' header and the owner form.
+                            If flagIsLatestVersion = True AndAlso myEncloseFileResult.CopyResult = True Then
 
                                 MyOwnerDocument.VersionNumber = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).VersionNumber
                                 MyOwnerDocument.VersionDate = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).VersionDate
@@ -608,12 +617,16 @@ Public Class dlgDocumentVersionNewEdit
                                 MyOwnerDocument.IsExpiryDate = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).IsExpiryDate
                                 MyOwnerDocument.ExpiryDate = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).ExpiryDate
 
-                                MyOwnerFormNewEditDelete.txtDocumentVersionNumber.Text = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).VersionNumber
-                                MyOwnerFormNewEditDelete.dtpDocumentVersionDate.DateTime = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).VersionDate
-                                MyOwnerFormNewEditDelete.chkIsExpiryDate.Checked = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).IsExpiryDate
-                                MyOwnerFormNewEditDelete.dtpExpiryDate.DateTime = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).ExpiryDate
+                                If MyOwnerFormNewEditDelete IsNot Nothing Then
 
-                                MyOwnerFormNewEditDelete.lblDocumentLastModified.Text = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).AddedBy & " on: " & mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).VersionDate.ToLongDateString
+                                    MyOwnerFormNewEditDelete.txtDocumentVersionNumber.Text = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).VersionNumber
+                                    MyOwnerFormNewEditDelete.dtpDocumentVersionDate.DateTime = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).VersionDate
+                                    MyOwnerFormNewEditDelete.chkIsExpiryDate.Checked = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).IsExpiryDate
+                                    MyOwnerFormNewEditDelete.dtpExpiryDate.DateTime = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).ExpiryDate
+
+                                    MyOwnerFormNewEditDelete.lblDocumentLastModified.Text = mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).AddedBy & " on: " & mySelectedDocument.DocumentsVersionsCollection(flagDocumentVersionItemStamp).VersionDate.ToLongDateString
+
+                                End If
 
                             End If
 
