@@ -48,6 +48,7 @@ Public Class dlgDocumentsGroupNewEdit
         Else
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
 
 
         ' Reset on every load so that a Cancel close skips the SplashUpdated dialog.
