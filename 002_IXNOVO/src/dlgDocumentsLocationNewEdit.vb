@@ -55,6 +55,7 @@ Public Class dlgDocumentsLocationNewEdit
 
                 Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
             End If
+            .Dispose()
         End With
 
         ' Reset here so that closing without saving, including Cancel, skips the update splash.
@@ -102,6 +103,7 @@ Public Class dlgDocumentsLocationNewEdit
             Conn.Close()
         Catch ex As Exception
             ' Any failure is only reported, so the list may be partly filled or left empty.
+            Conn.Close()
             XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
