@@ -63,6 +63,7 @@ Public Class dlgDrawingNewEdit
             Me.LabelControl3.Font = New Font(Me.LabelControl3.Font.FontFamily, (Me.LabelControl3.Font.Size * 100 / grD.DpiX))
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        grD.Dispose()
         ' Restores the size saved by SaveFormSize when the form closes.
         GetFormSize(Me, True)
         procGetDrawingData()
@@ -286,7 +287,7 @@ Public Class dlgDrawingNewEdit
                                 XtraMessageBox.Show("Drawing saved as: " & dlgSaveEnclosed.FileName, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If
                         Case Else
-                            XtraMessageBox.Show("Drawing: " & dlgSaveEnclosed.FileName & " not found.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            XtraMessageBox.Show("Drawing: " & .DrawingFileName & " not found.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End Select
                 Catch ex As Exception
                     XtraMessageBox.Show("No drawing saved!", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
