@@ -62,6 +62,7 @@ Public Class dlgETSPhaseInNewEdit
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        graph.Dispose()
 
         procRefreshData()
         procSetUpButtons()
@@ -169,6 +170,11 @@ Public Class dlgETSPhaseInNewEdit
         myCmb = CType(sender, ComboBoxEdit)
 
         Call procValidateCmbNoEmptyDX(myCmb, e.Cancel)
+
+        Dim yearValue As Integer
+        If Me.provErrEntry.GetError(myCmb).Length = 0 AndAlso Not Integer.TryParse(myCmb.Text, yearValue) Then
+            Me.provErrEntry.SetError(myCmb, "Numeric values only !")
+        End If
     End Sub
 
     Private Sub txtETSPhaseInScope_Validating(sender As Object, e As CancelEventArgs) Handles txtETSPhaseInScope.Validating
