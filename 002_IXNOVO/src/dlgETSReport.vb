@@ -367,11 +367,11 @@ Public Class dlgETSReport
             chkACChartererVoyageNo.Font = New System.Drawing.Font(chkACChartererVoyageNo.Font.FontFamily, chkACChartererVoyageNo.Font.Size * 100 / Graphics.DpiX)
             txtmemHeader.Font = New System.Drawing.Font(txtmemHeader.Font.FontFamily, txtmemHeader.Font.Size * 100 / Graphics.DpiX)
             txtmemRemarks.Font = New System.Drawing.Font(txtmemRemarks.Font.FontFamily, txtmemRemarks.Font.Size * 100 / Graphics.DpiX)
-            lblHeader.Font = New System.Drawing.Font(lblHeader.Font.FontFamily, lblHeader.Font.Size * 100 / Graphics.DpiX)
             lblRemarks.Font = New System.Drawing.Font(lblRemarks.Font.FontFamily, lblRemarks.Font.Size * 100 / Graphics.DpiX)
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
 
         End If
+        Graphics.Dispose()
 
         ' The title names the vessel, since the report covers that vessel only.
         Me.Text = "ETS report wizard" & " - " & Vessel.VesselName
