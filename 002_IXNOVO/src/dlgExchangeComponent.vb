@@ -66,6 +66,7 @@ Public Class dlgExchangeComponent
             txtOLDComponentNumber.Font = New Font(txtOLDComponentNumber.Font.FontFamily, txtOLDComponentNumber.Font.Size * 100 / graP.DpiX)
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        graP.Dispose()
 
         ' Restores the saved size and location after the fonts are rescaled.
         Call modCom.GetFormSize(Me, True)
