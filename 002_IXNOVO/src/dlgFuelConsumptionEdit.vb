@@ -64,6 +64,7 @@ Public Class dlgFuelConsumptionEdit
 
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
 
         ' The flag is reset on every load, so a previous OK does not carry over.
         flagCanClose = False
@@ -103,10 +104,9 @@ Public Class dlgFuelConsumptionEdit
             Me.dtpDeliveryDate.DateTime = .OperationDate
             Me.lblDeliveredBy.Text = .UserSignature
             Me.cmbFuel.Text = .FuelName
-            ' FormatNumber rounds to one decimal in the current culture, and cbtOK reads the text
-            ' back with CSng. A stored 12.34 shows as "12.3", so saving without touching it writes
-            ' 12.3 and logs a quantity change against the ghost.
-            Me.txtQuantity.Text = FormatNumber(.Quantity, 1).ToString
+            ' The value is shown in full in the current culture, and cbtOK reads the text back
+            ' with CSng, so saving without touching it keeps the stored quantity.
+            Me.txtQuantity.Text = .Quantity.ToString("R")
             Me.txtComments.Text = .Comments
 
             Me.dtpDeliveryDate.Select()
@@ -266,7 +266,7 @@ Public Class dlgFuelConsumptionEdit
                     .OperationDate = Me.dtpDeliveryDate.DateTime
                     .UserSignature = frmZALVINIA.ZALVINIA.User.UserSignature
                     .FuelName = cmbFuel.Text
-                    ' CSng parses with the current culture, the same culture FormatNumber used to
+                    ' CSng parses with the current culture, the same culture ToString used to
                     ' display the value.
                     .Quantity = CSng(txtQuantity.Text)
                     .Comments = txtComments.Text
@@ -279,8 +279,10 @@ Public Class dlgFuelConsumptionEdit
                     'update edit:
                     If .UpdateEdit(False, "") <> 1 Then
                         ' Any result other than 1 counts as not saved. No change log or report
-                        ' update is written, and the dialog still closes below.
+                        ' update is written, and the dialog closes without the splash.
                         XtraMessageBox.Show("Consumption not updated.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Me.Close()
+                        Exit Sub
                     Else
                         ' Report recording
 
