@@ -59,6 +59,7 @@ Public Class dlgGeneralDepartmentNewEdit
             Me.txtRemarks.Font = New System.Drawing.Font(Me.txtRemarks.Font.FontFamily, (Me.txtRemarks.Font.Size * 100 / g.DpiX))
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
         modCom.GetFormSize(Me, True)
         procGetGeneralDepartmentData()
         procSetUpButtons()
