@@ -66,6 +66,7 @@ Public Class dlgHydrostaticNewEdit
 
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        formGraphics.Dispose()
         ' Reset after any earlier close so a later Cancel shows no splash.
         flagCanClose = False
         Call procRefreshData()
