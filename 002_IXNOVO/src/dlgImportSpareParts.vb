@@ -36,6 +36,7 @@ Public Class dlgImportSpareParts
 
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
     End Sub
     Private Sub cbtOK_Click(sender As Object, e As EventArgs) Handles cbtOK.Click
         ' With no sheet name, nothing happens and no message is shown.
@@ -43,9 +44,16 @@ Public Class dlgImportSpareParts
 
         Dim xlApp As Object
         Dim xlWorkBook, xlWorkSheet As Object
-        ' These conversions run outside the Try, so empty or non-numeric row fields throw here.
-        Dim FromRow As Integer = CInt(txtFromRow.Text)
-        Dim ToRow As Integer = CInt(txtToRow.Text)
+        ' Empty or non-numeric row fields show a message and stop here.
+        Dim FromRow As Integer
+        Dim ToRow As Integer
+        Try
+            FromRow = CInt(txtFromRow.Text)
+            ToRow = CInt(txtToRow.Text)
+        Catch exRow As Exception
+            XtraMessageBox.Show("Invalid row number: " & exRow.Message)
+            Exit Sub
+        End Try
         Dim MinIntPartNumber As Integer = 0
         Dim MinStringPartNumber As String = ""
         Dim CountSparePartsCreated As Integer = 0
@@ -126,10 +134,13 @@ Public Class dlgImportSpareParts
             ' Marking the workbook as saved stops Close from asking to save.
             xlWorkBook.saved = True
             xlWorkBook.close()
+            xlWorkSheet = Nothing
+            xlWorkBook = Nothing
             xlApp.Quit()
             xlApp = Nothing
             ' Lets the late-bound COM references be released so the Excel process can end.
             GC.Collect()
+            GC.WaitForPendingFinalizers()
         Catch ex As Exception
             xlWorkSheet = Nothing
             xlWorkBook = Nothing
@@ -139,6 +150,9 @@ Public Class dlgImportSpareParts
             End Try
             xlApp = Nothing
             GC.Collect()
+            GC.WaitForPendingFinalizers()
+            XtraMessageBox.Show("Import stopped with an error: " & ex.Message & vbCrLf & "Spare parts added: " & CountSparePartsCreated.ToString)
+            Exit Sub
         End Try
         XtraMessageBox.Show("Spare parts added: " & CountSparePartsCreated.ToString)
     End Sub
@@ -198,9 +212,9 @@ Public Class dlgImportSpareParts
                 Case 1
                     rtnValue = "-1"
                 Case 2
-                    rtnValue = SparePartNumber.Substring(0, 1)
+                    rtnValue = SparePartNumber.Substring(1, 1)
                 Case 3
-                    rtnValue = SparePartNumber.Substring(0, 2)
+                    rtnValue = SparePartNumber.Substring(2, 1)
             End Select
         End If
         Return rtnValue
