@@ -53,6 +53,7 @@ Public Class dlgJobComponentChange
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
 
+        objGraphics.Dispose()
         Call GetFormSize(Me, True)
         Me.txtOLDComponentNumber.Text = JobComponentEdited.ComponentNumber
     End Sub
