@@ -91,6 +91,7 @@ Partial Public Class dlgJobLayoutNewEdit
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
 
         End If
+        formGraphics.Dispose()
 
         'przywrócenie ustawień rozmiaru
         GetFormSize(Me, True)
@@ -335,9 +336,9 @@ Partial Public Class dlgJobLayoutNewEdit
                             ' duplicate code number.
                             Result = .UpdateNew(False, "")
                             ' The advanced report and trends are written only when the layout was
-                            ' read from a file. The report is written only when the layout points
+                            ' read from a file and saved. The report is written only when the layout points
                             ' to one.
-                            If flagIsLayoutFromFile Then
+                            If flagIsLayoutFromFile AndAlso Result = 1 Then
                                 If .AdvancedReportItemStamp <> "" Then
                                     AdvancedReportEdited.UpdateNew(False, "")
                                 End If
@@ -493,6 +494,7 @@ Partial Public Class dlgJobLayoutNewEdit
                 VesselsDatabaseReader.Close()
                 VesselsDatabaseConnector.Close()
             Catch ex As Exception
+                VesselsDatabaseConnector.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -535,6 +537,7 @@ Partial Public Class dlgJobLayoutNewEdit
                 VesselsDatabaseReader.Close()
                 VesselsDatabaseConnector.Close()
             Catch ex As Exception
+                VesselsDatabaseConnector.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
