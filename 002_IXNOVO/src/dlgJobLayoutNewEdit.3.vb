@@ -87,7 +87,7 @@ Partial Public Class dlgJobLayoutNewEdit
 
             Case "H"
                 cmbDueWindowType.Text = "Hours"
-                spinDueWindow.Properties.AdvancedModeOptions.Label = "Window period value (-)"
+                spinDueWindow.Properties.AdvancedModeOptions.Label = "Window period value (hours)"
             Case "D"
                 cmbDueWindowType.Text = "Days"
                 spinDueWindow.Properties.AdvancedModeOptions.Label = "Window period value (days)"
