@@ -377,6 +377,8 @@ Partial Public Class dlgJobLayoutNewEdit
                     Else
                         cmbAPNCode.Enabled = False
                     End If
+                Else
+                    cmbAPNCode.Enabled = False
                 End If
 
 
