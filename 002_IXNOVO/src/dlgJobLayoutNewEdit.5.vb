@@ -383,7 +383,7 @@ Partial Public Class dlgJobLayoutNewEdit
         If dlgSaveLayout.ShowDialog = DialogResult.OK Then
             Dim SaveLayoutFileName As String = dlgSaveLayout.FileName
             If flagOpenFrom = "JobLayoutsManager" Then
-                dlgSaveLayout.CustomPlaces.Add(dlgSaveLayout.FileName)
+                dlgSaveLayout.CustomPlaces.Add(System.IO.Path.GetDirectoryName(dlgSaveLayout.FileName))
                 ' The chosen path is kept in the owner and used as the starting folder for the
                 ' next save or load.
                 CType(Me.Owner, frmLayoutsManager).LastSaveLoadFolder = dlgSaveLayout.CustomPlaces.Last.Path
@@ -401,7 +401,7 @@ Partial Public Class dlgJobLayoutNewEdit
         If dlgLoadLayout.ShowDialog = DialogResult.OK Then
             Dim LoadLayoutFileName As String = dlgLoadLayout.FileName
             If flagOpenFrom = "JobLayoutsManager" Then
-                dlgLoadLayout.CustomPlaces.Add(dlgLoadLayout.FileName)
+                dlgLoadLayout.CustomPlaces.Add(System.IO.Path.GetDirectoryName(dlgLoadLayout.FileName))
                 CType(Me.Owner, frmLayoutsManager).LastSaveLoadFolder = dlgLoadLayout.CustomPlaces.Last.Path
             End If
             procLoadLayout(LoadLayoutFileName)
@@ -433,15 +433,15 @@ Partial Public Class dlgJobLayoutNewEdit
     Private Sub procSaveLayout(ByVal nPathFileNameZipped As String)
 
         'Gzip file
-        Dim myCryptedFile As System.IO.FileStream
-        Dim myGzipFile As System.IO.Compression.GZipStream
+        Dim myCryptedFile As System.IO.FileStream = Nothing
+        Dim myGzipFile As System.IO.Compression.GZipStream = Nothing
 
         Dim sFileNameComp As String = Vessel.VesselPaths.VesselPathCollection(5).Path & JobLayoutEdited.LayoutCodeName & ".vla"
         Dim fleLayout As System.IO.FileInfo
         Dim sFilePathZipped As String = nPathFileNameZipped
         Dim AdvancedReportFileName As String = ""
 
-        Dim nBin As System.IO.BinaryWriter
+        Dim nBin As System.IO.BinaryWriter = Nothing
 
         ' An empty target path writes nothing and only shows a message.
         If sFilePathZipped <> "" Then
@@ -450,7 +450,7 @@ Partial Public Class dlgJobLayoutNewEdit
 
                 ' This temporary .vla file sits in vessel path 5 and is named after the code name.
                 ' It is packed into the archive and then deleted.
-                myCryptedFile = New System.IO.FileStream(sFileNameComp, IO.FileMode.OpenOrCreate)
+                myCryptedFile = New System.IO.FileStream(sFileNameComp, IO.FileMode.Create)
                 myGzipFile = New System.IO.Compression.GZipStream(myCryptedFile, System.IO.Compression.CompressionMode.Compress)
 
                 nBin = New System.IO.BinaryWriter(myGzipFile)
@@ -568,6 +568,7 @@ Partial Public Class dlgJobLayoutNewEdit
                         Catch ex As Exception
 
                             .Close()
+                            Throw
 
                         End Try
 
@@ -593,6 +594,13 @@ Partial Public Class dlgJobLayoutNewEdit
             Catch ex As Exception
 
                 ' Any failure while writing the temporary file ends up here.
+                If nBin IsNot Nothing Then
+                    nBin.Close()
+                ElseIf myGzipFile IsNot Nothing Then
+                    myGzipFile.Close()
+                ElseIf myCryptedFile IsNot Nothing Then
+                    myCryptedFile.Close()
+                End If
                 XtraMessageBox.Show(ex.Message, "Improper file name.", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
