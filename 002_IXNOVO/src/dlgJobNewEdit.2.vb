@@ -128,6 +128,8 @@ Partial Public Class dlgJobNewEdit
 
         End If
 
+        localGraphicAuxiliary.Dispose()
+
         ' Restores the size stored by SaveFormSize when the form last closed. It runs after the
         ' fonts are scaled.
         modCom.GetFormSize(Me, True)
