@@ -72,6 +72,7 @@ Partial Public Class dlgJobNewEdit
                 cnConnection2.Close()
 
             Catch ex As Exception
+                cnConnection2.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
