@@ -122,6 +122,7 @@ Partial Public Class dlgJobNewEdit
         Else
             cmbLayoutNumber.Text = ""
             cmbLayoutTitle.Text = ""
+            cmbAdvancedReportTitle.Text = ""
             cmbDepartment.Text = ""
             cmbJobType.Text = "-"
             cmbIncharged.Text = ""
