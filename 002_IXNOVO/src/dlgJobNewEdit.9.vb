@@ -316,23 +316,27 @@ Partial Public Class dlgJobNewEdit
     ''' The dialog works on the job being edited in this form.
     ''' </summary>
     Private Sub cbtChangeComponent_Click(sender As Object, e As EventArgs) Handles cbtChangeComponent.Click
-        Dim dlg As New dlgJobComponentChange(JobEdited, Vessel)
-        dlg.ShowDialog(Me)
+        Using dlg As New dlgJobComponentChange(JobEdited, Vessel)
+            dlg.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub cbtTrendAdvancedReports_Click(sender As Object, e As EventArgs) Handles cbtTrendAdvancedReports.Click
         ' Both trend buttons open the same dialog; the last argument chooses which set of trends
         ' it shows.
-        Dim dlg As New dlgTrendsSelect(JobEdited, Vessel.DatabaseConnectionString, Vessel.ItemStamp, "AdvancedReportTrends")
-        dlg.ShowDialog(Me)
+        Using dlg As New dlgTrendsSelect(JobEdited, Vessel.DatabaseConnectionString, Vessel.ItemStamp, "AdvancedReportTrends")
+            dlg.ShowDialog(Me)
+        End Using
     End Sub
     Private Sub cbtTrendReportsValues_Click(sender As Object, e As EventArgs) Handles cbtTrendReportsValues.Click
-        Dim dlg As New dlgTrendsSelect(JobEdited, Vessel.DatabaseConnectionString, Vessel.ItemStamp, "ReportValuesTrends")
-        dlg.ShowDialog(Me)
+        Using dlg As New dlgTrendsSelect(JobEdited, Vessel.DatabaseConnectionString, Vessel.ItemStamp, "ReportValuesTrends")
+            dlg.ShowDialog(Me)
+        End Using
     End Sub
     Private Sub cbtReportExclusions_Click(sender As Object, e As EventArgs) Handles cbtReportExclusions.Click
-        Dim dlg As New dlgJobReportingExclusions(JobEdited, Vessel)
-        dlg.ShowDialog(Me)
+        Using dlg As New dlgJobReportingExclusions(JobEdited, Vessel)
+            dlg.ShowDialog(Me)
+        End Using
     End Sub
 #End Region
 
@@ -341,8 +345,9 @@ Partial Public Class dlgJobNewEdit
         ' Button 0 translates the title and button 1 the description.
         Select Case e.Button.Properties.VisibleIndex
             Case Is = 0
-                Dim dlg As New dlgTranslator(txtJobTitle.Text, "Replace")
-                dlg.ShowDialog(Me)
+                Using dlg As New dlgTranslator(txtJobTitle.Text, "Replace")
+                    dlg.ShowDialog(Me)
+                End Using
                 ' The translation result is read from shared state on frmZALVINIA.ZALVINIA and then
                 ' reset, so a later translation never picks up an old result.
                 If frmZALVINIA.ZALVINIA.IsTranslated Then
@@ -354,8 +359,9 @@ Partial Public Class dlgJobNewEdit
                 ' A job built on a layout takes its description from the layout, so the
                 ' description is only translated here when LayoutItemStamp is empty.
                 If JobEdited.LayoutItemStamp = "" Then
-                    Dim dlg As New dlgTranslator(txtDescription.Text, "Append")
-                    dlg.ShowDialog(Me)
+                    Using dlg As New dlgTranslator(txtDescription.Text, "Append")
+                        dlg.ShowDialog(Me)
+                    End Using
                     If frmZALVINIA.ZALVINIA.IsTranslated Then
                         txtDescription.Text = frmZALVINIA.ZALVINIA.TranslationResult
                         frmZALVINIA.ZALVINIA.IsTranslated = False
