@@ -9,6 +9,7 @@ Partial Public Class dlgJobReportNewEdit
         Dim gfx As System.Drawing.Graphics = CreateGraphics()
         ' Only the horizontal DPI is read, and the same value scales every font.
         Dim dpi As Single = gfx.DpiX
+        gfx.Dispose()
 
         ' The check is an exact match on 96, so any other value, higher or lower, goes through the
         ' font shrinking.
