@@ -233,6 +233,7 @@ Partial Public Class dlgJobReportNewEdit
                                                 Dim NEWRepSub As New clsMALogReportItem(Vessel)
                                                 Dim job As New clsMAJob(Vessel.DatabaseConnectionString, Vessel.VesselsConnectionString, True, True)
                                                 job.LoadByNumber(WorkOrderReported.WorkOrderJobSourceList(j).ToString, True)
+                                                Dim flagSubUpdated As Integer = 0
                                                 With NEWRepSub
                                                     .JobNumber = WorkOrderReported.WorkOrderJobSourceList(j).ToString
                                                     ' The related report's title is prefixed with the
@@ -276,16 +277,16 @@ Partial Public Class dlgJobReportNewEdit
                                                     ' Substring(0, 1) throws on an empty string. APNCode
                                                     ' is copied only for numbers starting with "A" or
                                                     ' "M". Other prefixes keep the new item's default.
-                                                    Select Case JobReportNewEdit.JobNumber.Substring(0, 1)
+                                                    Select Case .JobNumber.Substring(0, 1)
                                                         Case "A"
                                                             .APNCode = JobReportNewEdit.APNCode
                                                         Case "M"
                                                             .APNCode = JobReportNewEdit.APNCode
                                                     End Select
 
-                                                    .UpdateNew(False, "")
+                                                    flagSubUpdated = .UpdateNew(False, "")
                                                 End With
-                                                If flagUpdated > 0 Then frmZALVINIA.SetDeleteEvent(job.ItemStamp)
+                                                If flagSubUpdated > 0 Then frmZALVINIA.SetDeleteEvent(job.ItemStamp)
                                             Next
                                         End If
                                     End If
