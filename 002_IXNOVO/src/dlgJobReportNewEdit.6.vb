@@ -116,7 +116,7 @@ Partial Public Class dlgJobReportNewEdit
                                 Case "No0"      'This is a number that must not be 0
                                     ' The rule is checked on the converted value, so "0.4" becomes
                                     ' 0 and is rejected as zero. Negative numbers pass this rule.
-                                    If CType(CurrentFieldFromReportDesignerPanel.Text, Integer) = 0 Then
+                                    If Not IsNumeric(CurrentFieldFromReportDesignerPanel.Text) OrElse CType(CurrentFieldFromReportDesignerPanel.Text, Integer) = 0 Then
                                         strMessage &= vbCrLf & "Advanced report field " & CurrentFieldFromReportDesignerPanel.Name & " cannot be 0"
                                         boolAllGood = False
                                     Else
@@ -146,7 +146,7 @@ Partial Public Class dlgJobReportNewEdit
                                 Case "Ab0"      'This is a number that must be greater than 0
                                     ' Zero and every negative value are rejected. "0.5" rounds to
                                     ' 0 under Integer conversion and is rejected too.
-                                    If CType(CurrentFieldFromReportDesignerPanel.Text, Integer) <= 0 Then
+                                    If Not IsNumeric(CurrentFieldFromReportDesignerPanel.Text) OrElse CType(CurrentFieldFromReportDesignerPanel.Text, Integer) <= 0 Then
                                         strMessage &= vbCrLf & "Advanced report field " & CurrentFieldFromReportDesignerPanel.Name & " must be greater than 0"
                                         boolAllGood = False
                                     Else
@@ -209,7 +209,7 @@ Partial Public Class dlgJobReportNewEdit
                                 Case "No0"      'This is a number that must not be 0
                                     ' Only an exact zero after conversion is rejected. "0.0000001"
                                     ' passes.
-                                    If CType(CurrentFieldFromReportDesignerPanel.Text, Single) = 0 Then
+                                    If Not IsNumeric(CurrentFieldFromReportDesignerPanel.Text) OrElse CType(CurrentFieldFromReportDesignerPanel.Text, Single) = 0 Then
                                         strMessage &= vbCrLf & "Advanced report field " & CurrentFieldFromReportDesignerPanel.Name & " cannot be 0"
                                         boolAllGood = False
                                     Else
@@ -233,7 +233,7 @@ Partial Public Class dlgJobReportNewEdit
                                     End If
                                 Case "Ab0"      'This is a number that must be greater than 0
                                     ' Any value above 0 passes, however small.
-                                    If CType(CurrentFieldFromReportDesignerPanel.Text, Single) <= 0 Then
+                                    If Not IsNumeric(CurrentFieldFromReportDesignerPanel.Text) OrElse CType(CurrentFieldFromReportDesignerPanel.Text, Single) <= 0 Then
                                         strMessage &= vbCrLf & "Advanced report field " & CurrentFieldFromReportDesignerPanel.Name & " must be greater than 0"
                                         boolAllGood = False
                                     Else
@@ -290,7 +290,7 @@ Partial Public Class dlgJobReportNewEdit
                             Select Case CurrentFieldFromReportDesignerPanel.Bookmark
                                 Case "No0"      'This is a number that must not be 0
                                     ' As with Single, only an exact zero fails "No0".
-                                    If CType(CurrentFieldFromReportDesignerPanel.Text, Double) = 0 Then
+                                    If Not IsNumeric(CurrentFieldFromReportDesignerPanel.Text) OrElse CType(CurrentFieldFromReportDesignerPanel.Text, Double) = 0 Then
                                         strMessage &= vbCrLf & "Advanced report field " & CurrentFieldFromReportDesignerPanel.Name & " cannot be 0"
                                         boolAllGood = False
                                     Else
@@ -314,7 +314,7 @@ Partial Public Class dlgJobReportNewEdit
                                     End If
                                 Case "Ab0"      'This is a number that must be greater than 0
                                     ' "Ab0" rejects zero and all negatives.
-                                    If CType(CurrentFieldFromReportDesignerPanel.Text, Double) <= 0 Then
+                                    If Not IsNumeric(CurrentFieldFromReportDesignerPanel.Text) OrElse CType(CurrentFieldFromReportDesignerPanel.Text, Double) <= 0 Then
                                         strMessage &= vbCrLf & "Advanced report field " & CurrentFieldFromReportDesignerPanel.Name & " must be greater than 0"
                                         boolAllGood = False
                                     Else
@@ -512,7 +512,7 @@ Partial Public Class dlgJobReportNewEdit
                                             Case "No0"      'This is a number that must not be 0
                                                 ' "0.4" converts to 0 and is rejected, as at band
                                                 ' level.
-                                                If CType(CC.Text, Integer) = 0 Then
+                                                If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Integer) = 0 Then
                                                     strMessage &= vbCrLf & "Advanced report field " & CC.Name & " cannot be 0"
                                                     boolAllGood = False
                                                 Else
@@ -536,7 +536,7 @@ Partial Public Class dlgJobReportNewEdit
                                                 End If
                                             Case "Ab0"      'This is a number that must be greater than 0
                                                 ' Zero and negative values are rejected.
-                                                If CType(CC.Text, Integer) <= 0 Then
+                                                If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Integer) <= 0 Then
                                                     strMessage &= vbCrLf & "Advanced report field " & CC.Name & " must be greater than 0"
                                                     boolAllGood = False
                                                 Else
@@ -590,7 +590,7 @@ Partial Public Class dlgJobReportNewEdit
                                     Else
                                         Select Case CC.Bookmark
                                             Case "No0"      'This is a number that must not be 0
-                                                If CType(CC.Text, Single) = 0 Then
+                                                If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Single) = 0 Then
                                                     strMessage &= vbCrLf & "Advanced report field " & CC.Name & " cannot be 0"
                                                     boolAllGood = False
                                                 Else
@@ -613,7 +613,7 @@ Partial Public Class dlgJobReportNewEdit
                                                     End Try
                                                 End If
                                             Case "Ab0"      'This is a number that must be greater than 0
-                                                If CType(CC.Text, Single) <= 0 Then
+                                                If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Single) <= 0 Then
                                                     strMessage &= vbCrLf & "Advanced report field " & CC.Name & " must be greater than 0"
                                                     boolAllGood = False
                                                 Else
@@ -667,7 +667,7 @@ Partial Public Class dlgJobReportNewEdit
                                     Else      'This field has a bookmark so validate it
                                         Select Case CC.Bookmark
                                             Case "No0"      'This is a number that must not be 0
-                                                If CType(CC.Text, Double) = 0 Then
+                                                If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Double) = 0 Then
                                                     strMessage &= vbCrLf & "Advanced report field " & CC.Name & " cannot be 0"
                                                     boolAllGood = False
                                                 Else
@@ -690,7 +690,7 @@ Partial Public Class dlgJobReportNewEdit
                                                     End Try
                                                 End If
                                             Case "Ab0"      'This is a number that must be greater than 0
-                                                If CType(CC.Text, Double) <= 0 Then
+                                                If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Double) <= 0 Then
                                                     strMessage &= vbCrLf & "Advanced report field " & CC.Name & " must be greater than 0"
                                                     boolAllGood = False
                                                 Else
@@ -891,7 +891,7 @@ Partial Public Class dlgJobReportNewEdit
                                         Else      'We have a bookmark so we will validate the field
                                             Select Case CC.Bookmark
                                                 Case "No0"      'This is a number that must not be 0
-                                                    If CType(CC.Text, Integer) = 0 Then
+                                                    If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Integer) = 0 Then
                                                         strMessage &= vbCrLf & "Advanced report field " & CC.Name & " cannot be 0"
                                                         boolAllGood = False
                                                     Else
@@ -914,7 +914,7 @@ Partial Public Class dlgJobReportNewEdit
                                                         End Try
                                                     End If
                                                 Case "Ab0"      'This is a number that must be greater than 0
-                                                    If CType(CC.Text, Integer) <= 0 Then
+                                                    If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Integer) <= 0 Then
                                                         strMessage &= vbCrLf & "Advanced report field " & CC.Name & " must be greater than 0"
                                                         boolAllGood = False
                                                     Else
@@ -966,7 +966,7 @@ Partial Public Class dlgJobReportNewEdit
                                         Else
                                             Select Case CC.Bookmark
                                                 Case "No0"      'This is a number that must not be 0
-                                                    If CType(CC.Text, Single) = 0 Then
+                                                    If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Single) = 0 Then
                                                         strMessage &= vbCrLf & "Advanced report field " & CC.Name & " cannot be 0"
                                                         boolAllGood = False
                                                     Else
@@ -989,7 +989,7 @@ Partial Public Class dlgJobReportNewEdit
                                                         End Try
                                                     End If
                                                 Case "Ab0"      'This is a number that must be greater than 0
-                                                    If CType(CC.Text, Single) <= 0 Then
+                                                    If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Single) <= 0 Then
                                                         strMessage &= vbCrLf & "Advanced report field " & CC.Name & " must be greater than 0"
                                                         boolAllGood = False
                                                     Else
@@ -1041,7 +1041,7 @@ Partial Public Class dlgJobReportNewEdit
                                         Else      'This field has a bookmark so validate it
                                             Select Case CC.Bookmark
                                                 Case "No0"      'This is a number that must not be 0
-                                                    If CType(CC.Text, Double) = 0 Then
+                                                    If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Double) = 0 Then
                                                         strMessage &= vbCrLf & "Advanced report field " & CC.Name & " cannot be 0"
                                                         boolAllGood = False
                                                     Else
@@ -1064,7 +1064,7 @@ Partial Public Class dlgJobReportNewEdit
                                                         End Try
                                                     End If
                                                 Case "Ab0"      'This is a number that must be greater than 0
-                                                    If CType(CC.Text, Double) <= 0 Then
+                                                    If Not IsNumeric(CC.Text) OrElse CType(CC.Text, Double) <= 0 Then
                                                         strMessage &= vbCrLf & "Advanced report field " & CC.Name & " must be greater than 0"
                                                         boolAllGood = False
                                                     Else
@@ -1246,7 +1246,7 @@ Partial Public Class dlgJobReportNewEdit
                                                     Else      'We have a bookmark so we will validate the field
                                                         Select Case InnerCC.Bookmark
                                                             Case "No0"      'This is a number that must not be 0
-                                                                If CType(InnerCC.Text, Integer) = 0 Then
+                                                                If Not IsNumeric(InnerCC.Text) OrElse CType(InnerCC.Text, Integer) = 0 Then
                                                                     strMessage &= vbCrLf & "Advanced report field " & InnerCC.Name & " cannot be 0"
                                                                     boolAllGood = False
                                                                 Else
@@ -1269,7 +1269,7 @@ Partial Public Class dlgJobReportNewEdit
                                                                     End Try
                                                                 End If
                                                             Case "Ab0"      'This is a number that must be greater than 0
-                                                                If CType(InnerCC.Text, Integer) <= 0 Then
+                                                                If Not IsNumeric(InnerCC.Text) OrElse CType(InnerCC.Text, Integer) <= 0 Then
                                                                     strMessage &= vbCrLf & "Advanced report field " & InnerCC.Name & " must be greater than 0"
                                                                     boolAllGood = False
                                                                 Else
@@ -1321,7 +1321,7 @@ Partial Public Class dlgJobReportNewEdit
                                                     Else
                                                         Select Case InnerCC.Bookmark
                                                             Case "No0"      'This is a number that must not be 0
-                                                                If CType(InnerCC.Text, Single) = 0 Then
+                                                                If Not IsNumeric(InnerCC.Text) OrElse CType(InnerCC.Text, Single) = 0 Then
                                                                     strMessage &= vbCrLf & "Advanced report field " & InnerCC.Name & " cannot be 0"
                                                                     boolAllGood = False
                                                                 Else
@@ -1344,7 +1344,7 @@ Partial Public Class dlgJobReportNewEdit
                                                                     End Try
                                                                 End If
                                                             Case "Ab0"      'This is a number that must be greater than 0
-                                                                If CType(InnerCC.Text, Single) <= 0 Then
+                                                                If Not IsNumeric(InnerCC.Text) OrElse CType(InnerCC.Text, Single) <= 0 Then
                                                                     strMessage &= vbCrLf & "Advanced report field " & InnerCC.Name & " must be greater than 0"
                                                                     boolAllGood = False
                                                                 Else
@@ -1396,7 +1396,7 @@ Partial Public Class dlgJobReportNewEdit
                                                     Else      'This field has a bookmark so validate it
                                                         Select Case InnerCC.Bookmark
                                                             Case "No0"      'This is a number that must not be 0
-                                                                If CType(InnerCC.Text, Double) = 0 Then
+                                                                If Not IsNumeric(InnerCC.Text) OrElse CType(InnerCC.Text, Double) = 0 Then
                                                                     strMessage &= vbCrLf & "Advanced report field " & InnerCC.Name & " cannot be 0"
                                                                     boolAllGood = False
                                                                 Else
@@ -1419,7 +1419,7 @@ Partial Public Class dlgJobReportNewEdit
                                                                     End Try
                                                                 End If
                                                             Case "Ab0"      'This is a number that must be greater than 0
-                                                                If CType(InnerCC.Text, Double) <= 0 Then
+                                                                If Not IsNumeric(InnerCC.Text) OrElse CType(InnerCC.Text, Double) <= 0 Then
                                                                     strMessage &= vbCrLf & "Advanced report field " & InnerCC.Name & " must be greater than 0"
                                                                     boolAllGood = False
                                                                 Else
