@@ -12,7 +12,7 @@ Partial Public Class dlgJobReportNewEdit
     Private Sub procSetUpView()
         Dim minmumSize As Size = New Size
         Dim reportSize As Size = New Size
-        Me.CreateGraphics()
+        Me.CreateGraphics().Dispose()
 
         ' The dialog is fixed by default. Only internal planned-job reports become resizable.
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
