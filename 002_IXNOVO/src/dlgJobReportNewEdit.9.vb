@@ -192,16 +192,20 @@ Partial Public Class dlgJobReportNewEdit
                 If JobReported.AdvancedReportItemStamp <> "" Then
                     Dim dlgAR As New dlgAdvancedReportEnclose(JobReported.AdvancedReportItemStamp, Vessel)
                     dlgAR.ShowDialog(Me)
+                    dlgAR.Dispose()
                 Else
                     Dim dlgAR As New dlgAdvancedReportEnclose(Vessel)
                     dlgAR.ShowDialog(Me)
+                    dlgAR.Dispose()
                 End If
             Case "Unplanned job"
                 Dim dlgAR As New dlgAdvancedReportEnclose(Vessel)
                 dlgAR.ShowDialog(Me)
+                dlgAR.Dispose()
             Case "Work order"
                 Dim dlgAR As New dlgAdvancedReportEnclose(Vessel)
                 dlgAR.ShowDialog(Me)
+                dlgAR.Dispose()
         End Select
     End Sub
     Private Sub cbtViewAdvancedReport_Click(sender As Object, e As EventArgs) Handles cbtViewAdvancedReport.Click
@@ -464,6 +468,7 @@ Partial Public Class dlgJobReportNewEdit
     Private Sub cbtChangeComponent_Click(sender As Object, e As EventArgs) Handles cbtChangeComponent.Click
         Dim dlgRC As New dlgReportComponentChange(JobReportNewEdit, Vessel)
         dlgRC.ShowDialog(Me)
+        dlgRC.Dispose()
     End Sub
 
     Private Sub cbtPrintAdvancedReport_Click(sender As Object, e As EventArgs) Handles cbtPrintAdvancedReport.Click
