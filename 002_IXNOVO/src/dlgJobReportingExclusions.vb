@@ -59,6 +59,7 @@ Public Class dlgJobReportingExclusions
             FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
 
         End If
+        Graphic.Dispose()
 
         ' Restores the saved size before the data is loaded. It is saved again in the Closed
         ' handler.
