@@ -54,6 +54,7 @@ Public Class dlgLocationNewEdit
             Me.txtRemarks.Font = New Font(Me.txtRemarks.Font.FontFamily, Me.txtRemarks.Font.Size * 100 / msMonitorSize.DpiX)
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        msMonitorSize.Dispose()
         ' The combo lists are filled before procGetLocationData sets their text, and the caption
         ' is built after the record is loaded.
         Call GetFormSize(Me, True)
@@ -273,6 +274,7 @@ Public Class dlgLocationNewEdit
                             ' DatabaseConnectionString rather than VesselsConnectionString.
                             If .IsLocation(.LocationTitle, Vessel.DatabaseConnectionString) = True Then
                                 XtraMessageBox.Show("Location already exists.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                Exit Sub
                             Else
                                 If .UpdateNew(False, "") = 1 Then
                                     ' The new ItemStamp becomes the selected key of the LOCATI
@@ -288,6 +290,7 @@ Public Class dlgLocationNewEdit
                                     End Select
                                 Else
                                     XtraMessageBox.Show("Location not added.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    Exit Sub
                                 End If
                             End If
                         Case "Edit"
@@ -300,6 +303,7 @@ Public Class dlgLocationNewEdit
                                 End Select
                             Else
                                 XtraMessageBox.Show("Location not updated.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                Exit Sub
                             End If
                     End Select
                 End With
