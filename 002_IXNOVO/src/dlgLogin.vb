@@ -103,6 +103,8 @@ Public Class dlgLogin
 
         End If
 
+        grphForm.Dispose()
+
         Call procRefreshDataUsers()
 
         Me.txtPasswordDX.Text = ""
@@ -139,7 +141,7 @@ Public Class dlgLogin
         ' EditValue holds the ItemStamp (ValueMember) and Text holds the UserSignature
         ' (DisplayMember). Both stay empty until a user is picked, and procLoginUser sends them as
         ' they are.
-        Me.strUserItemStamp = Me.cmbUsers.EditValue.ToString
+        Me.strUserItemStamp = Convert.ToString(Me.cmbUsers.EditValue)
         Me.strUserSignature = Me.cmbUsers.Text
         ' Reminder controls are hidden on every user change, so one user's reminder is not left on
         ' screen for another.
