@@ -46,6 +46,7 @@ Public Class dlgMRVCargoDWTInfo
         ' At 96 DPI the designer fonts are kept and the form gets a tool-window border.
         If v.DpiX = 96 Then
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+            v.Dispose()
             Exit Sub
         End If
         ' Fonts are scaled by 100/DpiX, so they shrink as DPI rises: at 120 DPI, 8.25 pt becomes
@@ -58,6 +59,7 @@ Public Class dlgMRVCargoDWTInfo
         cbtPrintFile.Font = New System.Drawing.Font(cbtPrintFile.Font.FontFamily, cbtPrintFile.Font.Size * 100 / v.DpiX)
 
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        v.Dispose()
     End Sub
 
 
@@ -115,12 +117,12 @@ Public Class dlgMRVCargoDWTInfo
             End Select
 
         Catch ex As Exception
-
+            XtraMessageBox.Show("Can't load file.", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     ''' <summary>
-    ''' Same modes as the English loader, with a PL suffix; load errors are ignored silently.
+    ''' Same modes as the English loader, with a PL suffix; load errors are reported to the user.
     ''' </summary>
     Private Sub cbtLoadPL_Click(sender As System.Object, e As System.EventArgs) Handles cbtLoadPL.Click
         Try
@@ -135,7 +137,7 @@ Public Class dlgMRVCargoDWTInfo
             End Select
 
         Catch ex As Exception
-
+            XtraMessageBox.Show("Can't load file.", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
