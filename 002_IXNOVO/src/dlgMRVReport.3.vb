@@ -39,6 +39,7 @@ Partial Public Class dlgMRVReport
             LabelControl5.Font = New System.Drawing.Font(LabelControl5.Font.FontFamily, LabelControl5.Font.Size * 100 / MyG.DpiX)
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        MyG.Dispose()
         ' Vessel must be assigned before the form loads, because Load, procRefreshDates and every
         ' report path dereference it.
         Me.Text = "MRV report wizard - " & Vessel.VesselName
@@ -267,9 +268,9 @@ Partial Public Class dlgMRVReport
     Private Function funGenerateMRVBunkerLog() As Integer
         funGenerateMRVBunkerLog = 0
         Dim datStartDate As Date = datDateBegin.AddHours(0).AddMinutes(0)
-        ' The end is extended by 24 h 59 min past midnight of the end date. An end date at 00:00
-        ' therefore includes deliveries up to 00:59 of the following day.
-        Dim datEndDate As Date = datDateEnd.AddHours(24).AddMinutes(59)
+        ' The end is extended by 23 h 59 min past midnight of the end date. An end date at 00:00
+        ' therefore includes deliveries up to 23:59 of that day.
+        Dim datEndDate As Date = datDateEnd.AddHours(23).AddMinutes(59)
         Try
             MRVBunkerLogReport = New clsMRVBunkerEventList
             Dim clsDRFuelDeliveries As New clsDRFuelsDeliveries(datStartDate, datEndDate, Vessel.DatabaseConnectionString)
