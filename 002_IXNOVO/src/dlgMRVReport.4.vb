@@ -122,6 +122,7 @@ Partial Public Class dlgMRVReport
             Next
 
             ' Format 6 is Excel's CSV file format.
+            objApp.DisplayAlerts = False
             objBook.saveas(nMRVBunkerLogPathFile, 6)
 
             ' Dropping the COM references and forcing a collection lets the Excel process exit
@@ -242,6 +243,7 @@ Partial Public Class dlgMRVReport
         Dim ind_event As Integer
         Try
             objApp = CreateObject("Excel.Application")
+            objApp.DisplayAlerts = False
             objBook = objApp.Workbooks.Add
             objSheets = objBook.Worksheets("Arkusz1") ' Polish language
             objSheets.Name = Date.Today.Year.ToString("0000") & Date.Today.Month.ToString("00") & Date.Today.Day.ToString("00") & "_" &
