@@ -29,7 +29,7 @@ Partial Public Class dlgMRVReport
 
         Try
             xlApp = CreateObject("Excel.Application")
-            xlWrkBk = xlApp.Workbooks.Open(nMRVEventsLogReportPathFile, , True)
+            xlWrkBk = xlApp.Workbooks.Open(nMRVEventsLogReportPathFile)
             ' A workbook without a sheet named LOGTABLE throws here and falls through to the
             ' failure path.
             xlWrkSht = xlWrkBk.Worksheets("LOGTABLE")
@@ -113,12 +113,20 @@ Partial Public Class dlgMRVReport
             ' Dropping the references and forcing a collection lets the COM wrappers be released,
             ' so the Excel process can exit after Quit.
             xlWrkSht = Nothing
+            xlWrkBk.Save()
+            xlWrkBk.Close(False)
+            xlWrkBk = Nothing
             xlApp.Quit()
             xlApp = Nothing
             GC.Collect()
             Return 1
         Catch ex As Exception
             xlWrkSht = Nothing
+            Try
+                xlWrkBk.Close(False)
+            Catch ex2 As Exception
+            End Try
+            xlWrkBk = Nothing
             ' CreateObject may have failed and left xlApp as Nothing, so Quit gets its own guard
             ' to keep the failure return reachable.
             Try
