@@ -23,7 +23,7 @@ Partial Public Class dlgMRVReport
             ' Excel is late bound through Object and CreateObject, so no interop assembly is
             ' referenced. Every member call below is resolved at run time.
             xlApp = CreateObject("Excel.Application")
-            xlWorkBook = xlApp.Workbooks.Open(nMRVEventsListPathFile, , True)
+            xlWorkBook = xlApp.Workbooks.Open(nMRVEventsListPathFile)
             ' If the workbook has no sheet named DRIEVENTS this throws, and the Catch returns 0
             ' before any row is written.
             xlWorkSheet = xlWorkBook.Worksheets("DRIEVENTS")
@@ -70,6 +70,8 @@ Partial Public Class dlgMRVReport
 
             Next
 
+            xlWorkBook.Save()
+
             ' References are dropped and GC.Collect is called after Quit, so the released COM
             ' wrappers can be collected and the Excel process can end.
             xlWorkSheet = Nothing
@@ -115,7 +117,7 @@ Partial Public Class dlgMRVReport
         Try
 
             xlApp = CreateObject("Excel.Application")
-            xlWorkBook = xlApp.Workbooks.Open(nMRVEventsListPathFile, , True)
+            xlWorkBook = xlApp.Workbooks.Open(nMRVEventsListPathFile)
             xlWorkSheet = xlWorkBook.Worksheets("EVENTS")
 
             ' Same row layout as the DRI export: item i is written to row i + 2. An empty
@@ -171,6 +173,8 @@ Partial Public Class dlgMRVReport
                 xlWorkSheet.Range(CellName).Value = MRVReport.MRVEventsList(i).EventCount
 
             Next
+
+            xlWorkBook.Save()
 
             xlWorkSheet = Nothing
 
