@@ -215,6 +215,7 @@ Partial Class dlgMRVReport
         Me.gboxAdditionalSelector.Location = New System.Drawing.Point(4, 192)
         Me.gboxAdditionalSelector.Margin = New System.Windows.Forms.Padding(4)
         Me.gboxAdditionalSelector.Name = "gboxAdditionalSelector"
+        Me.TablePanel2.SetRow(Me.gboxAdditionalSelector, 1)
         Me.gboxAdditionalSelector.Size = New System.Drawing.Size(556, 149)
         Me.gboxAdditionalSelector.TabIndex = 2
         Me.gboxAdditionalSelector.Text = "Additional data"
@@ -251,6 +252,7 @@ Partial Class dlgMRVReport
         Me.cbtExportEventsList.Location = New System.Drawing.Point(3, 38)
         Me.cbtExportEventsList.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.cbtExportEventsList.Name = "cbtExportEventsList"
+        Me.TablePanel1.SetRow(Me.cbtExportEventsList, 1)
         Me.cbtExportEventsList.Size = New System.Drawing.Size(143, 28)
         Me.cbtExportEventsList.TabIndex = 6
         Me.cbtExportEventsList.Text = "Export events"
@@ -267,6 +269,7 @@ Partial Class dlgMRVReport
         Me.cbtPreviewLogExtract.ImageOptions.ImageIndex = 2
         Me.cbtPreviewLogExtract.Location = New System.Drawing.Point(152, 3)
         Me.cbtPreviewLogExtract.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.TablePanel1.SetColumn(Me.cbtPreviewLogExtract, 1)
         Me.cbtPreviewLogExtract.Name = "cbtPreviewLogExtract"
         Me.cbtPreviewLogExtract.Size = New System.Drawing.Size(143, 28)
         Me.cbtPreviewLogExtract.TabIndex = 3
@@ -279,7 +282,9 @@ Partial Class dlgMRVReport
         Me.cbtExportLogExtract.ImageOptions.ImageIndex = 2
         Me.cbtExportLogExtract.Location = New System.Drawing.Point(152, 38)
         Me.cbtExportLogExtract.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.TablePanel1.SetColumn(Me.cbtExportLogExtract, 1)
         Me.cbtExportLogExtract.Name = "cbtExportLogExtract"
+        Me.TablePanel1.SetRow(Me.cbtExportLogExtract, 1)
         Me.cbtExportLogExtract.Size = New System.Drawing.Size(143, 28)
         Me.cbtExportLogExtract.TabIndex = 4
         Me.cbtExportLogExtract.Text = "Export MRV log"
