@@ -63,6 +63,7 @@ Public Class dlgNotesRtf
             cbtCancel.Font = New Font(cbtCancel.Font.FontFamily, cbtCancel.Font.Size * 100 / graphic1.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        graphic1.Dispose()
 
         GetFormSize(Me, True)
 
