@@ -31,15 +31,16 @@ Public Class dlgOilNewEdit
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         Else
             ' Non-100 percent scaling.
-            Me.Font = New Font(Me.Font.FontFamily, Me.Font.Size * 100 / oGraphics.DpiX)
-            Me.lblHeader.Font = New Font(Me.lblHeader.Font.FontFamily, Me.lblHeader.Font.Size * 100 / oGraphics.DpiX, FontStyle.Bold)
-            Me.cbtOK.Font = New Font(Me.cbtOK.Font.FontFamily, Me.cbtOK.Font.Size * 100 / oGraphics.DpiX)
-            Me.cbtCancel.Font = New Font(Me.cbtCancel.Font.FontFamily, Me.cbtCancel.Font.Size * 100 / oGraphics.DpiX)
-            Me.cmbOilGroups.Font = New Font(Me.cmbOilGroups.Font.FontFamily, Me.cmbOilGroups.Font.Size * 100 / oGraphics.DpiX)
-            Me.txtOilName.Font = New Font(Me.txtOilName.Font.FontFamily, Me.txtOilName.Font.Size * 100 / oGraphics.DpiX)
-            Me.txtOilDescription.Font = New Font(Me.txtOilDescription.Font.FontFamily, Me.txtOilDescription.Font.Size * 100 / oGraphics.DpiX)
+            Me.Font = New Font(Me.Font.FontFamily, Me.Font.Size * 96 / oGraphics.DpiX)
+            Me.lblHeader.Font = New Font(Me.lblHeader.Font.FontFamily, Me.lblHeader.Font.Size * 96 / oGraphics.DpiX, FontStyle.Bold)
+            Me.cbtOK.Font = New Font(Me.cbtOK.Font.FontFamily, Me.cbtOK.Font.Size * 96 / oGraphics.DpiX)
+            Me.cbtCancel.Font = New Font(Me.cbtCancel.Font.FontFamily, Me.cbtCancel.Font.Size * 96 / oGraphics.DpiX)
+            Me.cmbOilGroups.Font = New Font(Me.cmbOilGroups.Font.FontFamily, Me.cmbOilGroups.Font.Size * 96 / oGraphics.DpiX)
+            Me.txtOilName.Font = New Font(Me.txtOilName.Font.FontFamily, Me.txtOilName.Font.Size * 96 / oGraphics.DpiX)
+            Me.txtOilDescription.Font = New Font(Me.txtOilDescription.Font.FontFamily, Me.txtOilDescription.Font.Size * 96 / oGraphics.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        oGraphics.Dispose()
         ' Reset on every load so that a save from an earlier showing cannot trigger the splash.
         flagCanClose = False
         procRefreshData()
