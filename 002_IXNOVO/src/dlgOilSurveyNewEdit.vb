@@ -112,6 +112,7 @@ Public Class dlgOilSurveyNewEdit
 
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        myGraphics.Dispose()
 
         ' Reset on every load so a reused dialog shows the splash only after its own OK.
         flagCanClose = False 'locks the Form forced close
@@ -312,6 +313,7 @@ Public Class dlgOilSurveyNewEdit
             Catch ex As Exception
                 ' If the query fails, the message is shown and loading continues. If Open fails,
                 ' the combo keeps its earlier items.
+                _connectionDB.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
