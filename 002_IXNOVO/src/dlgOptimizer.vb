@@ -329,6 +329,8 @@ Public Class dlgOptimizer
 
         End If
 
+        formGraphics.Dispose()
+
         ' Cleared so that closing before any save asks for confirmation.
         flagCanClose = False
 
@@ -450,14 +452,14 @@ Handles cbtSaveData.Click
                 For j = 0 To OPTITmsConnectionStrings.Count - 1
                     ' Success is judged by counting returns. Each connection string must add
                     ' exactly 1 from each UpdateNew call, so three vessels need i = 6. With no
-                    ' connection strings, 0 = 0 still reports success.
+                    ' connection strings, nothing is saved and success is not reported.
                     i += OPTISettings.UpdateNew(OPTITmsConnectionStrings.Item(j).ToString, False)
                     i += OPTITms.UpdateNew(OPTITmsConnectionStrings.Item(j).ToString)
                 Next
 
                 'Prepare result message
 
-                If i = OPTITmsConnectionStrings.Count * 2 Then
+                If OPTITmsConnectionStrings.Count <> 0 And i = OPTITmsConnectionStrings.Count * 2 Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Data successfully saved", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     flagCanClose = True
                 Else
@@ -818,7 +820,7 @@ Handles cbtPrintTable.Click
 
                         Try
 
-                            Dim fs As New System.IO.FileStream(FileName, System.IO.FileMode.OpenOrCreate)
+                            Dim fs As New System.IO.FileStream(FileName, System.IO.FileMode.Create)
                             ' The export is a GZip-compressed BinaryWriter stream. Each
                             ' Write(String) is length-prefixed UTF-8, and numbers and booleans are
                             ' written in binary using the overload matching the property's type. A
