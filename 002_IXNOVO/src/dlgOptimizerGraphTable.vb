@@ -166,9 +166,9 @@ Public Class dlgOptimizerGraphTable
 
         Dim OptimizationCommentsLength As Integer
         OptimizationCommentsLength = rtfOptimizationComments.RtfText.Length
-        ' RTF markup longer than 30000 characters is replaced by its plain text, which drops the
+        ' RTF markup of 30000 characters or more is replaced by its plain text, which drops the
         ' formatting.
-        If OptimizationCommentsLength > 30000 Then
+        If OptimizationCommentsLength >= 30000 Then
             CType(Owner, dlgOptimizer).OPTISettings.Comments = rtfOptimizationComments.Text
         ElseIf OptimizationCommentsLength < 30000 Then
             CType(Owner, dlgOptimizer).OPTISettings.Comments = rtfOptimizationComments.RtfText
@@ -204,6 +204,7 @@ Public Class dlgOptimizerGraphTable
             Me.colComments.AppearanceCell.Font = New System.Drawing.Font(Me.colComments.AppearanceCell.Font.FontFamily, _
                 Me.colComments.AppearanceCell.Font.Size * 100 / g.DpiX, System.Drawing.FontStyle.Bold)
         End If
+        g.Dispose()
     End Sub
 
 End Class
