@@ -147,15 +147,14 @@ Public Class dlgOptimizerSelectDraft
         If (dlgLoadConfiguration.ShowDialog() = DialogResult.OK) Then
             FileName = dlgLoadConfiguration.FileName
             If FileName <> "" Then
+                Dim FileStream As System.IO.FileStream = Nothing
+                Dim DecompressionStream As System.IO.Compression.GZipStream = Nothing
+                Dim BinaryReader As System.IO.BinaryReader = Nothing
                 Try
                     ' The in-memory objects are replaced before reading. After a failed import,
-                    ' the trim and report buttons work on these new objects, not the ones loaded
-                    ' in the constructor.
+                    ' they are loaded again from the vessel database.
                     OPTISettings = New clsOPTISettings
                     OPTITms = New clsOPTITms
-                    Dim FileStream As System.IO.FileStream
-                    Dim DecompressionStream As System.IO.Compression.GZipStream
-                    Dim BinaryReader As System.IO.BinaryReader
                     FileStream = New System.IO.FileStream(FileName, System.IO.FileMode.Open)
                     DecompressionStream = New GZipStream(FileStream, CompressionMode.Decompress)
                     BinaryReader = New System.IO.BinaryReader(DecompressionStream)
@@ -184,8 +183,8 @@ Public Class dlgOptimizerSelectDraft
                     For LoopCounter = 1 To 10000000
                         Try
                             cInputParBlock = BinaryReader.ReadString
-                        Catch ex As Exception
-                            ' A failed read, e.g. at the end of the stream, is treated like the
+                        Catch ex As EndOfStreamException
+                            ' Reaching the end of the stream is treated like the
                             ' four-character end marker and stops the loop.
                             cInputParBlock = cParBlock1Delimiter
                         End Try
@@ -372,10 +371,17 @@ Public Class dlgOptimizerSelectDraft
                     Else
                         XtraMessageBox.Show("Optimization data NOT imported.", "",
                                             MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                        OPTISettings = New clsOPTISettings(ConnectionString)
+                        OPTITms = New clsOPTITms(ConnectionString)
                     End If
                 Catch exception As Exception
+                    If BinaryReader IsNot Nothing Then BinaryReader.Close()
+                    If DecompressionStream IsNot Nothing Then DecompressionStream.Close()
+                    If FileStream IsNot Nothing Then FileStream.Close()
                     XtraMessageBox.Show("Optimization data import error.", "",
                                         MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                    OPTISettings = New clsOPTISettings(ConnectionString)
+                    OPTITms = New clsOPTITms(ConnectionString)
                 End Try
             End If
         End If
@@ -451,6 +457,7 @@ Public Class dlgOptimizerSelectDraft
             ' cannot resize the dialog.
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
     End Sub
 
 #End Region
