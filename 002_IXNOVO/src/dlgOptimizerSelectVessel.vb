@@ -8,7 +8,7 @@ Public Class dlgOptimizerSelectVessel
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Vessels = Vessels
+        Me.Vessels = Vessels
         flagOpenMode = OpenMode
 
         For i = 0 To Vessels.Count - 1
@@ -28,6 +28,7 @@ Public Class dlgOptimizerSelectVessel
             cmbVessels.Font = New Font(Me.cmbVessels.Font.FontFamily, Me.cmbVessels.Font.Size * 100 / grfx.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        grfx.Dispose()
 
     End Sub
 
