@@ -138,6 +138,8 @@ Partial Public Class dlgOptions
             FormBorderStyle = FormBorderStyle.FixedDialog
         End If
 
+        g.Dispose()
+
         ' The flag is reset on every Load, so a value left from an earlier showing of this same
         ' instance does not carry over into the new session.
         flagCanClose = False
