@@ -90,6 +90,7 @@ Partial Public Class dlgOptions
                                         ' vessel. It is closed again before the next vessel's
                                         ' prompt appears.
                                         SplashScreenManager.ShowForm(Me, GetType(WaitFTop))
+                                        Try
 
                                         Dim clsStdJobLayout As New clsMAJobLayoutList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString)
                                         Dim clsStdJobList As New clsMAJobList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString, True)
@@ -120,7 +121,9 @@ Partial Public Class dlgOptions
                                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.DBLanguage = cmbSystemLanguage.Text
                                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.UpdateEdit()
 
+                                        Finally
                                         SplashScreenManager.CloseForm()
+                                        End Try
 
                                     End If
                                 End If
@@ -212,7 +215,7 @@ Partial Public Class dlgOptions
                         If frmZALVINIA.ZALVINIA.SystemLanguage <> cmbSystemLanguage.Text Then
 
                             ' The per-vessel prompt and the stamping of DBLanguage work as in the
-                            ' branch above. Only the job layout and job list are converted here.
+                            ' branch above, including the log report items.
                             For i As Integer = 0 To frmZALVINIA.ZALVINIA.Vessels.Count - 1
 
                                 If frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.DBLanguage <> cmbSystemLanguage.Text Then
@@ -222,6 +225,7 @@ Partial Public Class dlgOptions
 
                                         Dim clsStdJobLayout As New clsMAJobLayoutList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString)
                                         Dim clsStdJobList As New clsMAJobList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString, True)
+                                        Dim clsStdLogReportItems As New clsMALogReportItemList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value, True)
 
                                         Select Case cmbSystemLanguage.Text
 
@@ -229,11 +233,13 @@ Partial Public Class dlgOptions
 
                                                 clsStdJobLayout.ConvertInchargedToPOL(frmZALVINIA.ZALVINIA.VesselsConnectionString)
                                                 clsStdJobList.ConvertInchargedToPOL(frmZALVINIA.ZALVINIA.VesselsConnectionString)
+                                                clsStdLogReportItems.ConvertInchargedToPOL(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString)
 
                                             Case "English"
 
                                                 clsStdJobLayout.ConvertInchargedToENG(frmZALVINIA.ZALVINIA.VesselsConnectionString)
                                                 clsStdJobList.ConvertInchargedToENG(frmZALVINIA.ZALVINIA.VesselsConnectionString)
+                                                clsStdLogReportItems.ConvertInchargedToENG(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString)
 
                                         End Select
 
