@@ -63,8 +63,8 @@ Partial Public Class dlgOptions
 
                 ' The root text is joined directly to "_test.txt", so it must end with a path
                 ' separator. The check passes only if _test.txt exists in that folder. The file is
-                ' downloaded to C:\_test.txt.
-                If .Get(txtFTPUsersRoot.Text & "_test.txt", "C:\_test.txt", 0) Then
+                ' downloaded to the user's temporary folder.
+                If .Get(txtFTPUsersRoot.Text & "_test.txt", Path.Combine(Path.GetTempPath(), "_test.txt"), 0) Then
                     XtraMessageBox.Show("Connected successfully.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
                     XtraMessageBox.Show("FTP server users root connection error.", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -409,12 +409,11 @@ Partial Public Class dlgOptions
                     If Vessel.VoyagerPOP3Server <> "" Then
 
                         Dim Client As New OpenPop.Pop3.Pop3Client()
-                        ' POP3 on port 110 without SSL. Connect sits outside the inner Try, so an
-                        ' unreachable server throws to the outer Catch and ends the run for every
-                        ' vessel, with no report.
-                        Client.Connect(Vessel.VoyagerPOP3Server, 110, False)
+                        ' POP3 on port 110 without SSL. Connect sits inside the inner Try, so an
+                        ' unreachable server is reported as a failed row for this vessel only.
 
                         Try
+                            Client.Connect(Vessel.VoyagerPOP3Server, 110, False)
                             Client.Authenticate(Vessel.VoyagerMailLogin, Vessel.VoyagerMailPassword)
                             test = New clsTestResult("Vessel mail server receiving", Vessel.VoyagerPOP3Server, True, "")
                             result.Add(test)
@@ -444,6 +443,8 @@ Partial Public Class dlgOptions
 
                         End If
 
+                        Client.Dispose()
+
                     Else
                         test = New clsTestResult("Vessel mail receiving server", Vessel.VoyagerPOP3Server, False, "Mailbox server not defined")
                         result.Add(test)
@@ -461,8 +462,7 @@ Partial Public Class dlgOptions
 
                         SmtpClient.EnableSsl = False
                         ' The MailAddress constructor throws on an empty or malformed address. It
-                        ' sits outside the Try, so a bad vessel address ends the whole run, like
-                        ' an unreachable POP3 server does.
+                        ' sits outside the Try, so a bad vessel address ends the whole run.
                         Dim vesselAddress = New MailAddress(Vessel.VoyagerMailAddress)
 
                         Dim MailMessage = New MailMessage()
@@ -480,6 +480,9 @@ Partial Public Class dlgOptions
                             test = New clsTestResult("Vessel mailbox test message sending", Vessel.VoyagerMailAddress, False, "Test message sending error")
                             result.Add(test)
                         End Try
+
+                        MailMessage.Dispose()
+                        SmtpClient.Dispose()
 
                     Else
                         test = New clsTestResult("Vessel mail sending server", Vessel.VoyagerSMTPServer, False, "Mailbox server not defined")
@@ -544,6 +547,7 @@ Partial Public Class dlgOptions
 
         Catch ex As Exception
             SplashScreenManager.CloseForm()
+            XtraMessageBox.Show(ex.Message, "Options", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         ' Reached after both success and failure, because the Catch does not rethrow.
