@@ -126,7 +126,7 @@ Partial Public Class dlgOptions
     Private Sub procSaveConfigurationToFile(ByVal nFileName As String)
 
         Try
-            Dim fsStream As New FileStream(nFileName, FileMode.OpenOrCreate)
+            Dim fsStream As New FileStream(nFileName, FileMode.Create)
             Dim zipStream As New GZipStream(fsStream, CompressionMode.Compress)
             Dim configurationWriter As New BinaryWriter(zipStream)
 
