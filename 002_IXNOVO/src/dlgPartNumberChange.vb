@@ -64,6 +64,7 @@ Public Class dlgPartNumberChange
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        DPIgr.Dispose()
 
         GetFormSize(Me, True)
 
