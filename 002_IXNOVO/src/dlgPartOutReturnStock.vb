@@ -104,6 +104,8 @@ Public Class dlgPartOutReturnStock
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
 
+        g.Dispose()
+
         ' Runs after the font changes, so the saved size is applied to the rescaled layout.
         modCom.GetFormSize(Me, True)
 
