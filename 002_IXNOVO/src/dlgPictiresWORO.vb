@@ -95,6 +95,7 @@ Public Class dlgPictiresWORO
 
             FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        gr.Dispose()
 
         ' Size is restored before the lists are filled.
         GetFormSize(Me, True)
@@ -179,12 +180,10 @@ Public Class dlgPictiresWORO
         If lstimgPictures.SelectedIndex <> -1 Then
             flagSelectedPictureName = lstimgPictures.SelectedValue.ToString
             Try
-                Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathDocs & flagSelectedPictureName)
-                picPicturePreview.Image = img
+                procShowPreview(tempPathDocs & flagSelectedPictureName)
             Catch et As Exception
                 Try
-                    Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathTemp & flagSelectedPictureName)
-                    picPicturePreview.Image = img
+                    procShowPreview(tempPathTemp & flagSelectedPictureName)
                 Catch ex As Exception
 
                 End Try
@@ -201,12 +200,10 @@ Public Class dlgPictiresWORO
             If lstimgPictures.SelectedIndex <> -1 Then
                 flagSelectedPictureName = lstimgPictures.SelectedValue.ToString
                 Try
-                    Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathDocs & flagSelectedPictureName)
-                    picPicturePreview.Image = img
+                    procShowPreview(tempPathDocs & flagSelectedPictureName)
                 Catch et As Exception
                     Try
-                        Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathTemp & flagSelectedPictureName)
-                        picPicturePreview.Image = img
+                        procShowPreview(tempPathTemp & flagSelectedPictureName)
                     Catch ex As Exception
 
                     End Try
@@ -225,12 +222,10 @@ Public Class dlgPictiresWORO
             ' The selected index is used directly as an index into DrawingsList.
             flagSelectedPictureName = DrawingsList.Item(chklstDrawings.SelectedIndex()).DrawingFileName
             Try
-                Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathDocs & flagSelectedPictureName)
-                picPicturePreview.Image = img
+                procShowPreview(tempPathDocs & flagSelectedPictureName)
             Catch et As Exception
                 Try
-                    Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathTemp & flagSelectedPictureName)
-                    picPicturePreview.Image = img
+                    procShowPreview(tempPathTemp & flagSelectedPictureName)
                 Catch ex As Exception
 
                 End Try
@@ -247,12 +242,10 @@ Public Class dlgPictiresWORO
             If chklstDrawings.SelectedIndex() <> -1 Then
                 flagSelectedPictureName = DrawingsList.Item(chklstDrawings.SelectedIndex()).DrawingFileName
                 Try
-                    Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathDocs & flagSelectedPictureName)
-                    picPicturePreview.Image = img
+                    procShowPreview(tempPathDocs & flagSelectedPictureName)
                 Catch et As Exception
                     Try
-                        Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathTemp & flagSelectedPictureName)
-                        picPicturePreview.Image = img
+                        procShowPreview(tempPathTemp & flagSelectedPictureName)
                     Catch ex As Exception
 
                     End Try
@@ -287,11 +280,17 @@ Public Class dlgPictiresWORO
                         ' file of that name.
                         fiEncloseFile.CopyTo(tempPathTemp & CopyFileName, True)
 
-                        Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathTemp & CopyFileName)
+                        Dim img As System.Drawing.Image = funcLoadImage(tempPathTemp & CopyFileName)
                         imlPictures.AddImage(img)
                         lstimgPictures.Items.Add(CopyFileName, imlPictures.Images.Count - 1)
                     Catch ex As Exception
-
+                        If CopyFileName <> "" Then
+                            Try
+                                System.IO.File.Delete(tempPathTemp & CopyFileName)
+                            Catch exDelete As Exception
+                            End Try
+                        End If
+                        XtraMessageBox.Show("Picture not enclosed", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End Try
                 Else
                     XtraMessageBox.Show("Picture size abowe " & frmZALVINIA.ZALVINIA.DrawingMaxSize & " kB. Picture not enclosed", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -315,6 +314,7 @@ Public Class dlgPictiresWORO
     Private Sub cbtOK_Click(sender As Object, e As EventArgs) Handles cbtOK.Click
         Select Case flagOpenFrom
             Case "WorkOrderNewEdit"
+                Dim DrawingsBefore As String = WorkOrderEdited.Drawings
                 With WorkOrderEdited
                     ' Drawings is rebuilt with "#" after every name: checked drawings in list
                     ' order, then pictures. Two checked drawings A and B and picture P give
@@ -346,6 +346,11 @@ Public Class dlgPictiresWORO
                                 fiFilePictureSource.CopyTo(tempPathDocs & lstimgPictures.Items(iCounterPictures).Value.ToString(), True)
                             End If
                         Catch ex As Exception
+                            XtraMessageBox.Show("Picture " & lstimgPictures.Items(iCounterPictures).Value.ToString() & " not copied", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            ' The order keeps the pictures it had, so it lists none whose file was not copied.
+                            WorkOrderEdited.Drawings = DrawingsBefore
+                            WorkOrderEdited.DrawingsList = ParseStringToArray(DrawingsBefore, "#")
+                            Exit Sub
                         End Try
                     Next
                 End If
@@ -358,6 +363,18 @@ Public Class dlgPictiresWORO
 
     Private Sub cbtCancel_Click(sender As Object, e As EventArgs) Handles cbtCancel.Click
         Me.Close()
+    End Sub
+
+    Private Function funcLoadImage(ByVal relPath As String) As System.Drawing.Image
+        Using imgFile As System.Drawing.Image = System.Drawing.Image.FromFile(relPath)
+            Return New System.Drawing.Bitmap(imgFile)
+        End Using
+    End Function
+
+    Private Sub procShowPreview(ByVal relPath As String)
+        Dim imgOld As System.Drawing.Image = picPicturePreview.Image
+        picPicturePreview.Image = funcLoadImage(relPath)
+        If imgOld IsNot Nothing Then imgOld.Dispose()
     End Sub
 
 End Class
