@@ -71,6 +71,8 @@ Public Class dlgPortNewEdit
 
         End If
 
+        xGraphics.Dispose()
+
         Me.flagCanClose = False
 
         procRefreshData()
