@@ -40,6 +40,7 @@ Public Class dlgPositionNewEdit
             Me.txtPrefix.Font = New Font(Me.txtPrefix.Font.FontFamily, Me.txtPrefix.Font.Size * 100 / MyGraphics.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        MyGraphics.Dispose()
         flagCanClose = False
 
         procRefreshData()
