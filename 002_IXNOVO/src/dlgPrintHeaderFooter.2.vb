@@ -124,10 +124,12 @@ Partial Public Class dlgPrintHeaderFooter
 
                         .PrintableComponentLinkPrintoutParts.RtfReportHeader = rtfHeader.RtfText
                         .PrintableComponentLinkPrintoutParts.RtfReportFooter = rtfFooter.RtfText
-                        ' Landscape is only ever switched on here, never back to portrait. Once
-                        ' set on this link, it stays for later printouts from the same owner.
+                        ' Landscape follows the description column on every printout, so the
+                        ' link returns to portrait when the column is hidden.
                         If (.chkDescriptionShow.Checked = True) Then
                             .PrintableComponentLinkPrintoutParts.Landscape = True
+                        Else
+                            .PrintableComponentLinkPrintoutParts.Landscape = False
                         End If
                         .PrintableComponentLinkPrintoutParts.CreateDocument()
                         .PrintableComponentLinkPrintoutParts.PrintingSystem.Document.AutoFitToPagesWidth = 1
@@ -152,6 +154,8 @@ Partial Public Class dlgPrintHeaderFooter
                         .PrintableComponentLinkPrintoutParts.RtfReportFooter = rtfFooter.RtfText
                         If (.chkDescriptionShow.Checked = True) Then
                             .PrintableComponentLinkPrintoutParts.Landscape = True
+                        Else
+                            .PrintableComponentLinkPrintoutParts.Landscape = False
                         End If
                         .PrintableComponentLinkPrintoutParts.CreateDocument()
                         .PrintableComponentLinkPrintoutParts.PrintingSystem.Document.AutoFitToPagesWidth = 1
@@ -224,6 +228,7 @@ Partial Public Class dlgPrintHeaderFooter
         ' paths, so every exit leaves a fixed dialog.
         If graphics_Renamed.DpiX = 96 Then
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
+            graphics_Renamed.Dispose()
             Exit Sub
         End If
         ' At 96 DPI the method already returned. At any other DPI each font is resized to Size *
@@ -235,6 +240,7 @@ Partial Public Class dlgPrintHeaderFooter
         Me.ClipboardBar1.Appearance.Font = New Font(Me.ClipboardBar1.Appearance.Font.FontFamily, Me.ClipboardBar1.Appearance.Font.Size * 100.0F / graphics_Renamed.DpiX)
         Me.cbtOK.Font = New Font(Me.cbtOK.Font.FontFamily, Me.cbtOK.Font.Size * 100.0F / graphics_Renamed.DpiX)
         Me.cbtCancel.Font = New Font(Me.cbtCancel.Font.FontFamily, Me.cbtCancel.Font.Size * 100.0F / graphics_Renamed.DpiX)
+        graphics_Renamed.Dispose()
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
     End Sub
 End Class
