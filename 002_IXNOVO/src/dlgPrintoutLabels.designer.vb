@@ -358,7 +358,7 @@ Partial Class dlgPrintoutLabels
         Me.cmbLabelsPaperLayout.Name = "cmbLabelsPaperLayout"
         Me.cmbLabelsPaperLayout.Properties.AdvancedModeOptions.Label = "Lagels paper layout"
         Me.cmbLabelsPaperLayout.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Clear)})
-        Me.cmbLabelsPaperLayout.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.ImageComboBoxItem() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 4 x 12 labels", 0, 0), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 4 x 10 labels", 1, 1), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 3 x 10 labels", 2, 2), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 3 x 8 labels", 3, 3), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 3 x 7 labels", 4, 4), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 3 x 4 labels", 5, 5), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 2 x 8 labels", 6, 6), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 2 x 6 labels", 7, 7), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 2 x 4 labels", 8, 8)})
+        Me.cmbLabelsPaperLayout.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.ImageComboBoxItem() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 4 x 12 labels", 0, 7), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 4 x 10 labels", 1, 8), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 3 x 10 labels", 2, 0), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 3 x 8 labels", 3, 1), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 3 x 7 labels", 4, 2), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 3 x 4 labels", 5, 3), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 2 x 8 labels", 6, 4), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 2 x 6 labels", 7, 5), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("A4 - 2 x 4 labels", 8, 6)})
         Me.cmbLabelsPaperLayout.Properties.LargeImages = Me.SvgImageCollection32
         Me.cmbLabelsPaperLayout.Properties.SmallImages = Me.SvgImageCollection32
         Me.cmbLabelsPaperLayout.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
@@ -389,6 +389,7 @@ Partial Class dlgPrintoutLabels
         Me.SvgImageCollection32.Add("Label_2x6", "Label_2x6", GetType(My.Resources.Resources))
         Me.SvgImageCollection32.Add("Label_2x4", "Label_2x4", GetType(My.Resources.Resources))
         Me.SvgImageCollection32.Add("Label_4x12", "Label_4x12", GetType(My.Resources.Resources))
+        Me.SvgImageCollection32.Add("Label_4x10", "Label_4x10", GetType(My.Resources.Resources))
         '
         'svgboxPaperLayout
         '
