@@ -90,6 +90,7 @@ Public Class dlgPrintoutLabels
             Me.chkWithSubcomponents.Font = New Font(Me.chkWithSubcomponents.Font.FontFamily, Me.chkWithSubcomponents.Font.Size * 100 / gr.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        gr.Dispose()
         Call GetFormSize(Me, True)
 
         'Filling combos
@@ -178,6 +179,7 @@ Public Class dlgPrintoutLabels
                 MyDataReader.Close()
                 MyConnection.Close()
             Catch ex As Exception
+                MyConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -452,6 +454,7 @@ Public Class dlgPrintoutLabels
             End If
         Else
             SelectedPartNumberFrom = ""
+            LabelsRangeCount = 0
             Me.lblNumberOfLabels.Text = "Number of labels selected to print"
         End If
 
