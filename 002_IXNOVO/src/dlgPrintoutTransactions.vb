@@ -106,6 +106,7 @@ Public Class dlgPrintoutTransactions
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        grp.Dispose()
         ' The combos and dates are loaded after the saved size is applied, and flagLoadingData
         ' stays True until all three loaders have run.
         GetFormSize(Me, True)
@@ -154,6 +155,7 @@ Public Class dlgPrintoutTransactions
                 sqlReader.Close()
                 sqlConnection.Close()
             Catch ex As Exception
+                sqlConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -509,7 +511,7 @@ Public Class dlgPrintoutTransactions
                 Next
             End If
 
-            Dim _Users As New ArrayList
+            Dim _Users As ArrayList = UsersArrayList
 
             If Me.rbtgroupFilter.SelectedIndex = 0 Then
                 PartsForComponent = True
