@@ -117,6 +117,7 @@ Public Class dlgROItemCONNewEdit
             Me.myColCGNumberName.AppearanceCell.Font = New Font(Me.myColCGNumberName.AppearanceCell.Font.FontFamily, Me.myColCGNumberName.AppearanceCell.Font.Size * 100 / currentGraphics.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        currentGraphics.Dispose()
         GetFormSize(Me, True)
 
         ' The group tree and unit list are loaded before any item data, because
@@ -448,7 +449,7 @@ Public Class dlgROItemCONNewEdit
                 Me.cmbgridConsumableTitle.EditValue = treelistCG.FindNodeByID(Me.SelectedConsumableGroupNodeIndex).GetValue(0).ToString
             Else
                 For i = 0 To Me.ConsumableGroupList.Count - 1
-                    If Me.ConsumableGroupList.Item(i).GroupNumber = Me.SelectedConsumableGroupNumberTitle Then
+                    If Me.ConsumableGroupList.Item(i).GroupNumber = Me.SelectedConsumableGroupNumber Then
                         Me.memtxtGroupRemarks.Text = Me.ConsumableGroupList.Item(i).Remarks : Exit For
                     End If
                 Next
