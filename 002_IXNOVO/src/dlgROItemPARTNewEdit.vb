@@ -165,6 +165,8 @@ Public Class dlgROItemPARTNewEdit
         End If
 
 
+        myGraphic.Dispose()
+
         Call GetFormSize(Me, True)
         ' The unit list is filled before procRefreshDataItem sets the unit text.
         Call procRefreshCmbUnits()
@@ -204,12 +206,14 @@ Public Class dlgROItemPARTNewEdit
                 End Select
 
                 Me.spinQuantity.EditValue = 1
-                Select Case Me.flagLanguage
-                    Case "Polish"
-                        Me.cmbPartUnits.Text = .Unit.UnitTitle
-                    Case "English"
-                        Me.cmbPartUnits.Text = .Unit.UnitTitleEng
-                End Select
+                If .Unit IsNot Nothing Then
+                    Select Case Me.flagLanguage
+                        Case "Polish"
+                            Me.cmbPartUnits.Text = .Unit.UnitTitle
+                        Case "English"
+                            Me.cmbPartUnits.Text = .Unit.UnitTitleEng
+                    End Select
+                End If
 
                 Me.txtlblCatalogueNumber.Text = .CatalogNumber
                 Me.richRemarks.Text = ""
@@ -292,6 +296,8 @@ Public Class dlgROItemPARTNewEdit
 
         relEmpty.AppendText(relText)
         Me.richRemarks.RtfText = relEmpty.Rtf
+        relCleanText.Dispose()
+        relEmpty.Dispose()
     End Sub
     Private Sub procParseDetailsFromRemarks()
         ' Only acts while the dialog is loading, because flagLoadingData is cleared at the end of
