@@ -94,6 +94,7 @@ Public Class dlgReceiveROItemNew
             Me.cmbgridDeliveryPlace.Font = New System.Drawing.Font(Me.cmbgridDeliveryPlace.Font.FontFamily, Me.cmbgridDeliveryPlace.Font.Size * 100 / formGraphics.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        formGraphics.Dispose()
         ' The lookups are filled before procGetDataItem so that they already have their data
         ' sources when the item values are loaded.
         GetFormSize(Me, True)
@@ -299,13 +300,13 @@ Public Class dlgReceiveROItemNew
                         End If
                     Next
                 End If
-                ' Setting this flag makes FormClosing show the update splash. It is set even when
-                ' receiving fails.
+                ' Setting this flag makes FormClosing show the update splash. It is set only when
+                ' receiving succeeds.
                 flagCanClose = True
                 Me.Close()
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show("Item NOT succesfully received.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                flagCanClose = True
+                flagCanClose = False
                 Me.Close()
             End If
         End If
