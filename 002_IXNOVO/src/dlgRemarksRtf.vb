@@ -81,6 +81,7 @@ Public Class dlgRemarksRtf
             cbtCancel.Font = New Drawing.Font(cbtCancel.Font.FontFamily, cbtCancel.Font.Size * 100 / gr.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        gr.Dispose()
         Call modCom.GetFormSize(Me, True)
 
         '----------Pobranie danych----------
