@@ -122,7 +122,6 @@ Partial Public Class dlgRemoteManagement
             Me.cmbgridVessels.Font = New System.Drawing.Font(cmbgridVessels.Font.FontFamily, cmbgridVessels.Font.Size * 100 / g.DpiX)
             Me.cmbRemoteCommand.Font = New System.Drawing.Font(cmbRemoteCommand.Font.FontFamily, cmbRemoteCommand.Font.Size * 100 / g.DpiX)
             Me.cmbDailyReport.Font = New System.Drawing.Font(cmbDailyReport.Font.FontFamily, cmbDailyReport.Font.Size * 100 / g.DpiX)
-            Me.cmbgridVessels.Font = New System.Drawing.Font(cmbgridVessels.Font.FontFamily, cmbgridVessels.Font.Size * 100 / g.DpiX)
 
 
             Me.chkBackupDatabase.Font = New System.Drawing.Font(chkBackupDatabase.Font.FontFamily, chkBackupDatabase.Font.Size * 100 / g.DpiX)
@@ -147,6 +146,8 @@ Partial Public Class dlgRemoteManagement
             ' Both branches end with FixedDialog, so the border style is the same at every DPI.
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
+
+        g.Dispose()
 
         ' The saved size is applied after all font changes, so it is the last size change made
         ' during Load.
