@@ -137,6 +137,7 @@ Partial Class dlgRemoteManagement
             tabCommandDetails.TabPages.Item(i).PageVisible = False
         Next
         chklstArchiveFiles.UnCheckAll()
+        chkSynchronizeArchiveExportData.Checked = False
         chkClearExportData.Checked = False
         spinExportCounter.Value = 0
         spinImportCounter.Value = 0
@@ -151,6 +152,7 @@ Partial Class dlgRemoteManagement
         chkCommonAllUsers.Checked = False
         chkServersAllUsers.Checked = False
         chkSynchronizationAllUsers.Checked = False
+        chkUpdateConfigurationOnAllStation.Checked = False
         cbtUpdateHelp.Text = ""
 
         ' The vessel must be reloaded before the Select below, because procGetDataTab2 and
@@ -339,7 +341,7 @@ Partial Class dlgRemoteManagement
         ' packs that .vrc into a zip archive at the chosen path and then deletes it. Each stage
         ' sets its own negative ErrorFlag.
         Try
-            fileProfile = New FileStream(PassThruFilePath, FileMode.OpenOrCreate)
+            fileProfile = New FileStream(PassThruFilePath, FileMode.Create)
             zipProfile = New Compression.GZipStream(fileProfile, Compression.CompressionMode.Compress)
 
             Dim binWriter As New BinaryWriter(zipProfile)
@@ -365,6 +367,7 @@ Partial Class dlgRemoteManagement
             ErrorFlag = -1
             XtraMessageBox.Show(ex.Message, "Improper file name.", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        If ErrorFlag <> 0 Then Exit Sub
 
         Try
             ' The archive object is shared through frmZALVINIA. It is closed first so that any
@@ -380,21 +383,27 @@ Partial Class dlgRemoteManagement
                 ziplocal.AddFile(SelectedVessel.VesselPaths.VesselPathCollection(5).Path & SelectedVessel.VesselPrefix & "_RemoteCommand_" & NumExtender(RemoteCommand.CommandNumber.ToString, 3) & ".vrc", SelectedVessel.VesselPrefix & "_RemoteCommand_" & NumExtender(RemoteCommand.CommandNumber.ToString, 3) & ".vrc", AddressOf zipprogress, 0)
             Catch ex As Exception
                 ErrorFlag = -2
+                XtraMessageBox.Show(ex.Message, "File compression error.", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ziplocal.Close()
             End Try
             ' Only "Update help" carries a second entry: the selected help file, stored under the
-            ' command's script file name. It is added only when FindFile returns -1 for that name.
-            If RemoteCommand.CommandName = "Update help" Then
+            ' command's script file name. It is added only when the command file went in and
+            ' FindFile returns -1 for that name.
+            If RemoteCommand.CommandName = "Update help" AndAlso ErrorFlag = 0 Then
                 Try
                     If ziplocal.FindFile(RemoteCommand.CommandScriptFile) = -1 Then
                         ziplocal.AddFile(SelectedHelpPathFile, RemoteCommand.CommandScriptFile, AddressOf zipprogress, 0)
                     End If
                 Catch ex As Exception
                     ErrorFlag = -3
+                    XtraMessageBox.Show(ex.Message, "File compression error.", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
             ziplocal.Close()
             ziplocal = Nothing
+            If ErrorFlag < 0 AndAlso File.Exists(nPathFileNameZipped) Then
+                File.Delete(nPathFileNameZipped)
+            End If
 
             ' The temporary .vrc is removed after the archive is closed, so the archive is the
             ' only file left. The delete is skipped if an earlier step in this Try throws.
