@@ -138,6 +138,7 @@ Partial Public Class dlgRemoteManagement
                 End If
                 ZipArc = Nothing
             Catch ex As Exception
+                frmZALVINIA.zipCompressor.Close()
                 ErrorReading = -4
                 XtraMessageBox.Show(ex.Message,
                                     "Command decompression error.",
@@ -595,7 +596,7 @@ FinishProcedure:
 
                             zipCompressor.Close()
 
-                            If System.IO.File.Exists(NewVesselPath & Vessel.VesselPrefix & ".bak") Then
+                            If ZipStatus = 0 AndAlso System.IO.File.Exists(NewVesselPath & Vessel.VesselPrefix & ".bak") Then
                                 System.IO.File.Delete(NewVesselPath & Vessel.VesselPrefix & ".bak")
                             End If
 
@@ -603,6 +604,7 @@ FinishProcedure:
 
                             chklstArchiveFiles.Items.Clear()
                         Catch ex As Exception
+                            ZipStatus = -1
                             XtraMessageBox.Show("Can not compress database", "",
                                                 MessageBoxButtons.OK,
                                                 MessageBoxIcon.Error)
@@ -613,8 +615,8 @@ FinishProcedure:
                                             MessageBoxButtons.OK,
                                             MessageBoxIcon.Error)
                     End If
-                    VesselExport = ZipStatus
-                    If VesselExport = 1 Then
+                    If VesselExport = 0 Then VesselExport = ZipStatus
+                    If VesselExport = 0 Then
                         XtraMessageBox.Show("Database backup file stored in folder:" & vbLf _
                                             & Vessel.VesselPaths.VesselPathCollection(3).Path _
                                             & Vessel.VesselPrefix & ".zip",
