@@ -26,6 +26,7 @@ Partial Public Class dlgRemoteManagement
         Next
 
         If Count2 + Count1 = a + 1 Then
+            ok = True
             XtraMessageBox.Show("Remote command:" & vbLf &
                                 "Convert Daily Report - successfully executed.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -116,9 +117,11 @@ Partial Public Class dlgRemoteManagement
                 key = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\System")
                 key.SetValue("SystemVersion", frmZALVINIA.ZALVINIA.DBSystem)
                 key.SetValue("SystemLanguage", frmZALVINIA.ZALVINIA.SystemLanguage)
+                key.Close()
 
                 key = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Updates")
                 key.SetValue("CheckUpdatesOnStartup", frmZALVINIA.ZALVINIA.CheckForUpdates)
+                key.Close()
 
                 key = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\View")
                 key.SetValue("GeneralSaveFramesPositions", frmZALVINIA.ZALVINIA.SaveWindowsPositions)
@@ -126,13 +129,16 @@ Partial Public Class dlgRemoteManagement
                 key.SetValue("TADisplayDeletedTA", ViewDeletedTasks)
                 key.SetValue("ViewLastReportColumnInComponentManager", frmZALVINIA.ZALVINIA.ViewLastReportColumn)
                 key.SetValue("ViewPeriodColumnInComponentManager", frmZALVINIA.ZALVINIA.ViewPeriodColumn)
+                key.Close()
 
                 key = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ExpiryRange")
                 key.SetValue("ExpiryRangeFrom", frmZALVINIA.ZALVINIA.ExpiryRangeFrom.ToString)
                 key.SetValue("ExpiryRangeTo", frmZALVINIA.ZALVINIA.ExpiryRangeTo.ToString)
+                key.Close()
 
                 key = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Edition")
                 key.SetValue("ValidityEdit", funCode(frmZALVINIA.ZALVINIA.ValidityEdit))
+                key.Close()
 
                 key = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Directories")
                 key.SetValue("HelpDirectory", frmZALVINIA.ZALVINIA.HelpDirectoryLocal)
@@ -140,6 +146,7 @@ Partial Public Class dlgRemoteManagement
                 key.SetValue("HelpFilesLocation", frmZALVINIA.ZALVINIA.HelpFilesLocation)
                 key.SetValue("HelpFilesViewer", frmZALVINIA.ZALVINIA.HelpFilesViewer)
                 key.SetValue("HelpLanguage", frmZALVINIA.ZALVINIA.HelpLanguage)
+                key.Close()
 
                 ok = True
 
@@ -231,6 +238,7 @@ Partial Public Class dlgRemoteManagement
                 key.SetValue("Password", funCode(frmZALVINIA.ZALVINIA.FTPPassword))
                 key.SetValue("UsersRoot", frmZALVINIA.ZALVINIA.UsersRoot)
                 key.SetValue("UpgradeRoot", frmZALVINIA.ZALVINIA.UpgradeRoot)
+                key.Close()
 
                 key = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerMySQL")
                 key.SetValue("ServerName", frmZALVINIA.ZALVINIA.MySQLServer)
@@ -239,6 +247,7 @@ Partial Public Class dlgRemoteManagement
                 key.SetValue("Port", frmZALVINIA.ZALVINIA.MySQLPort)
                 key.SetValue("TimeOut", frmZALVINIA.ZALVINIA.MySQLTimeOut)
                 key.SetValue("Users", frmZALVINIA.ZALVINIA.MySQLUsersDatabase)
+                key.Close()
 
                 ok = True
 
@@ -326,6 +335,7 @@ Partial Public Class dlgRemoteManagement
                 key.SetValue("AutosynchronizationPeriod", frmZALVINIA.ZALVINIA.AutosynchronizationPeriod)
                 key.SetValue("DocumentEnclosureMaxSize", frmZALVINIA.ZALVINIA.DocumentEnclosureMaxSize)
                 key.SetValue("DrawingMaxSize", frmZALVINIA.ZALVINIA.DrawingMaxSize)
+                key.Close()
 
                 key = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\EventsNotification")
                 key.SetValue("Document", frmZALVINIA.ZALVINIA.NotificationDocument)
@@ -333,6 +343,7 @@ Partial Public Class dlgRemoteManagement
                 key.SetValue("ReportToConfirm", frmZALVINIA.ZALVINIA.NotificationReportToConfirm)
                 key.SetValue("RequisitionOrder", frmZALVINIA.ZALVINIA.NotificationRequisitionOrder)
                 key.SetValue("WorkOrder", frmZALVINIA.ZALVINIA.NotificationWorkOrder)
+                key.Close()
 
                 ok = True
 
