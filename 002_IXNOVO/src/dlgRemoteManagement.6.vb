@@ -29,12 +29,13 @@ Partial Public Class dlgRemoteManagement
             If CommandScriptLines.Count <> 0 Then
 
                 Dim j As Integer
+                Dim rkG, rkGU, rkGV, rkGD, rkGE, rkGH, rkGS, rkGM, rkGA, rkGN As RegistryKey
 
-                For j = 0 To CommandScriptLines.Count - 1
+                Try
+                For j = 0 To CommandScriptLines.Count - 2 Step 2
 
-                    ' Every entry is tested as a name, values included, so a value that spells a
-                    ' setting name is also applied as a name. A name with no following value reads
-                    ' past the end of the list and throws.
+                    ' Entries are read in pairs, a name then its value, so a value is never
+                    ' applied as a name. A last name with no following value is skipped.
                     Select Case CommandScriptLines(j).ToString
 
                         ' GENERAL
@@ -43,8 +44,8 @@ Partial Public Class dlgRemoteManagement
                             ' twice, the later value wins.
                             frmZALVINIA.ZALVINIA.SystemLanguage = CommandScriptLines(j + 1).ToString()
                         Case "CheckForUpdates"
-                            ' CBool and CInt throw on text they cannot convert. Nothing here
-                            ' catches that, so no registry write happens and no message is shown,
+                            ' CBool and CInt throw on text they cannot convert. That is caught
+                            ' below, so no registry write happens and failure is reported,
                             ' but settings already assigned to frmZALVINIA.ZALVINIA stay changed.
                             frmZALVINIA.ZALVINIA.CheckForUpdates = CBool(CommandScriptLines(j + 1).ToString)
                         Case "SaveWindowsPositions"
@@ -125,15 +126,15 @@ Partial Public Class dlgRemoteManagement
                 Next
 
                 ' GENERAL
-                Dim rkG As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\System")
+                rkG = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\System")
                 ' Every setting is written, not only the ones in the script. A setting the script
                 ' leaves out is rewritten from its current value in frmZALVINIA.ZALVINIA. SystemVersion
                 ' always comes from DBSystem and never from the script.
                 rkG.SetValue("SystemVersion", frmZALVINIA.ZALVINIA.DBSystem)
                 rkG.SetValue("SystemLanguage", frmZALVINIA.ZALVINIA.SystemLanguage)
-                Dim rkGU As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Updates")
+                rkGU = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Updates")
                 rkGU.SetValue("CheckUpdatesOnStartup", frmZALVINIA.ZALVINIA.CheckForUpdates)
-                Dim rkGV As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\View")
+                rkGV = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\View")
                 rkGV.SetValue("GeneralSaveFramesPositions", frmZALVINIA.ZALVINIA.SaveWindowsPositions)
                 ' These two are held in locals, not in frmZALVINIA.ZALVINIA, so they are written as False
                 ' unless the script names them.
@@ -141,17 +142,17 @@ Partial Public Class dlgRemoteManagement
                 rkGV.SetValue("TADisplayDeletedTA", TADeletedTA)
                 rkGV.SetValue("ViewLastReportColumnInComponentManager", frmZALVINIA.ZALVINIA.ViewLastReportColumn)
                 rkGV.SetValue("ViewPeriodColumnInComponentManager", frmZALVINIA.ZALVINIA.ViewPeriodColumn)
-                Dim rkGD As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ExpiryRange")
+                rkGD = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ExpiryRange")
                 ' These go in as strings, while the integer sizes in Synchronization go in as
                 ' integers and the Booleans as "True"/"False" strings. Whatever reads these values
                 ' back must expect the same kinds.
                 rkGD.SetValue("ExpiryRangeFrom", CStr(frmZALVINIA.ZALVINIA.ExpiryRangeFrom))
                 rkGD.SetValue("ExpiryRangeTo", CStr(frmZALVINIA.ZALVINIA.ExpiryRangeTo))
-                Dim rkGE As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Edition")
+                rkGE = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Edition")
                 ' This value and both passwords are stored as returned by modCom.funCode, not as
                 ' the script gave them.
                 rkGE.SetValue("ValidityEdit", modCom.funCode(frmZALVINIA.ZALVINIA.ValidityEdit))
-                Dim rkGH As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Directories")
+                rkGH = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Directories")
                 rkGH.SetValue("HelpDirectory", frmZALVINIA.ZALVINIA.HelpDirectoryLocal)
                 rkGH.SetValue("HelpDirectoryOnLine", frmZALVINIA.ZALVINIA.HelpDirectoryOnLine)
                 rkGH.SetValue("HelpFilesLocation", frmZALVINIA.ZALVINIA.HelpFilesLocation)
@@ -159,13 +160,13 @@ Partial Public Class dlgRemoteManagement
                 rkGH.SetValue("HelpLanguage", frmZALVINIA.ZALVINIA.HelpLanguage)
 
                 ' SERVERS
-                Dim rkGS As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerFTP")
+                rkGS = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerFTP")
                 rkGS.SetValue("ServerName", frmZALVINIA.ZALVINIA.FTPServer)
                 rkGS.SetValue("Login", frmZALVINIA.ZALVINIA.FTPLogin)
                 rkGS.SetValue("Password", modCom.funCode(frmZALVINIA.ZALVINIA.FTPPassword))
                 rkGS.SetValue("UsersRoot", frmZALVINIA.ZALVINIA.UsersRoot)
                 rkGS.SetValue("UpgradeRoot", frmZALVINIA.ZALVINIA.UpgradeRoot)
-                Dim rkGM As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerMySQL")
+                rkGM = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ServerMySQL")
                 rkGM.SetValue("ServerName", frmZALVINIA.ZALVINIA.MySQLServer)
                 rkGM.SetValue("Login", frmZALVINIA.ZALVINIA.MySQLLogin)
                 rkGM.SetValue("Password", modCom.funCode(frmZALVINIA.ZALVINIA.MySQLPassword))
@@ -174,7 +175,7 @@ Partial Public Class dlgRemoteManagement
                 rkGM.SetValue("Users", frmZALVINIA.ZALVINIA.MySQLUsersDatabase)
 
                 ' SYNCHRONIZATION
-                Dim rkGA As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Synchronization")
+                rkGA = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Synchronization")
                 rkGA.SetValue("Autosynchronization", frmZALVINIA.ZALVINIA.Autosynchronization)
                 ' The script cannot set mode, start time or period. Their current values are
                 ' written back unchanged.
@@ -186,7 +187,7 @@ Partial Public Class dlgRemoteManagement
                 rkGA.SetValue("DrawingMaxSize", frmZALVINIA.ZALVINIA.DrawingMaxSize)
 
                 ' EVENTS NOTIFICATION 
-                Dim rkGN As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\EventsNotification")
+                rkGN = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\EventsNotification")
                 rkGN.SetValue("Document", frmZALVINIA.ZALVINIA.NotificationDocument)
                 rkGN.SetValue("Task", frmZALVINIA.ZALVINIA.NotificationTask)
                 rkGN.SetValue("ReportToConfirm", frmZALVINIA.ZALVINIA.NotificationReportToConfirm)
@@ -196,6 +197,15 @@ Partial Public Class dlgRemoteManagement
                 ' This is reached only after every write. A registry failure throws instead of
                 ' returning False.
                 result = True
+                Catch ex As InvalidCastException
+                    result = False
+                Catch ex As OverflowException
+                    result = False
+                Finally
+                    For Each rk As RegistryKey In New RegistryKey() {rkG, rkGU, rkGV, rkGD, rkGE, rkGH, rkGS, rkGM, rkGA, rkGN}
+                        If rk IsNot Nothing Then rk.Close()
+                    Next
+                End Try
             Else
                 ' Nothing is written when parsing yields no entries.
                 result = False
