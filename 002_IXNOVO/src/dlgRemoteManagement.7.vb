@@ -231,15 +231,19 @@ Partial Public Class dlgRemoteManagement
             Catch ex As Exception
                 ReturnCode = -4
                 XtraMessageBox.Show(ex.Message, "Help decompression error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                frmZALVINIA.zipCompressor.Close()
             End Try
 
-            XtraMessageBox.Show("Remote command:" & vbLf & _
-                                "Update help - successfully executed." & vbLf & _
-                                "Help files updated.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If ReturnCode = 0 Then
+                XtraMessageBox.Show("Remote command:" & vbLf & _
+                                    "Update help - successfully executed." & vbLf & _
+                                    "Help files updated.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
         Else
             ReturnCode = -3
             XtraMessageBox.Show("Help compressed source path not definded.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
+        funUpdateHelp = ReturnCode
     End Function
 
     ''' <summary>
