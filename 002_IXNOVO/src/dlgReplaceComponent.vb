@@ -69,6 +69,7 @@ Public Class dlgReplaceComponent
             Me.lblDescription.Font = New Font(Me.lblDescription.Font.FontFamily, Me.lblDescription.Font.Size * 100 / ScreenDPIGraphics.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        ScreenDPIGraphics.Dispose()
 
         ' Runs after the font changes, which can rescale a form using AutoScaleMode.Font.
         GetFormSize(Me, True)
