@@ -42,6 +42,7 @@ Public Class dlgReportComponentChange
             Me.txtOLDComponentNumber.Font = New Font(Me.txtOLDComponentNumber.Font.FontFamily, Me.txtOLDComponentNumber.Font.Size * 100 / g.DpiX)
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
         GetFormSize(Me, True)
         txtOLDComponentNumber.Text = JobReportEdited.ComponentNumber
     End Sub
