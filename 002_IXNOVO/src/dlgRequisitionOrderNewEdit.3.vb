@@ -118,6 +118,7 @@ Partial Public Class dlgRequisitionOrderNewEdit
             ' FixedDialog is set in both branches, so the border style never depends on the DPI.
             FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
         ' This runs after the fonts are rescaled, so the restored size is applied to the rescaled
         ' layout.
         Call GetFormSize(Me, True)
