@@ -131,8 +131,8 @@ Partial Public Class dlgRequisitionOrderNewEdit
             If .ManufacturerComponentItemStamp <> "" Then
                 cmbgridComponentManufacturer.EditValue = .ManufacturerComponentItemStamp
             ' The fallback reads the manufacturer from the component only when the number is
-            ' "Consumables".
-            ElseIf .ComponentNumber <> "" And .ComponentNumber = "Consumables" Then
+            ' set and is not "Consumables".
+            ElseIf .ComponentNumber <> "" And .ComponentNumber <> "Consumables" Then
                 Dim ComponentTemp As New clsMAComponent(.ComponentNumber, Vessel.DatabaseConnectionString, False, Vessel.VesselsConnectionString, Vessel.VesselStatus.DBLanguage, True, True)
                 If ComponentTemp.ManufacturerItemStamp <> "" Then
                     ' This writes the found stamp back into the edited header, so the header
