@@ -803,9 +803,9 @@ Partial Public Class dlgRequisitionOrderNewEdit
         End If
 
         ' Runs after the Edit branch so access rights can make the department editable again. It
-        ' acts only where the combo ended up read-only, which is every Edit case, so it can only
+        ' acts only on active orders, where the combo always ends up read-only, so it can only
         ' grant editing, never take it away.
-        If flagOpenMode = "Edit" Then
+        If flagOpenMode = "Edit" And RequisitionOrderHeaderEdited.OrderStatus = "Active" Then
             If cmbGeneralDepartment.Properties.ReadOnly = True Then
                 cmbGeneralDepartment.Properties.ReadOnly = Not GetAccessGranted("RequisitionOrderDialog", "GeneralDepartment", frmZALVINIA.ZALVINIA.User.AccessLevel, frmZALVINIA.ZALVINIA.VesselsConnectionString)
             End If
