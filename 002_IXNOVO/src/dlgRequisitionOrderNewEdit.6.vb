@@ -37,7 +37,7 @@ Partial Public Class dlgRequisitionOrderNewEdit
             ' keeps the field and the frame's stored key matched to the visible selection.
             If gviewMainViewRequisitionOrderItems.FocusedRowHandle <> Int32.MinValue Then
                 Try
-                    RequisitionOrderItemStampSelected = gviewMainViewRequisitionOrderItems.GetFocusedDataRow()("ItemStamp").ToString
+                    RequisitionOrderItemStampSelected = gviewMainViewRequisitionOrderItems.GetFocusedRowCellValue("ItemStamp").ToString
                     frmZALVINIA.ZALVINIA.Frames.Item("RODLG" & Vessel.ItemStamp).ItemSelectedKeys.Item("gridROItems").ItemKey = RequisitionOrderItemStampSelected
                 Catch ex1 As Exception
                 End Try
