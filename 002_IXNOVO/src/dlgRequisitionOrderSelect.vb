@@ -70,6 +70,8 @@ Public Class dlgRequisitionOrderSelect
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
 
+        g.Dispose()
+
         GetFormSize(Me, True)
 
         ' Any language other than these two leaves the combo empty. An open order found below
