@@ -38,6 +38,7 @@ Public Class dlgRequisitionOrderSplitHistory
         If g.DpiX = 96 Then
             'we are at 100%  (96dpi)
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+            g.Dispose()
             Exit Sub
         End If
 
@@ -55,6 +56,8 @@ Public Class dlgRequisitionOrderSplitHistory
         Me.colSplitTo.AppearanceHeader.Font = New Font(Me.colSplitTo.AppearanceHeader.Font.FontFamily, Me.colSplitTo.AppearanceHeader.Font.Size * 100 / g.DpiX)
         Me.colSplitTo.AppearanceCell.Font = New Font(Me.colSplitTo.AppearanceCell.Font.FontFamily, Me.colSplitTo.AppearanceCell.Font.Size * 100 / g.DpiX)
 
+
+        g.Dispose()
 
         ' Both paths end with a fixed border.
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
