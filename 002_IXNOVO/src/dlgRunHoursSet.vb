@@ -68,6 +68,7 @@ Public Class dlgRunHoursSet
         Dim graphics As System.Drawing.Graphics = Me.CreateGraphics()
         If graphics.DpiX = 96 Then
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
+            graphics.Dispose()
             Exit Sub
         Else
             ' Only controls named below are rescaled; a control added to the form needs its own
@@ -85,6 +86,7 @@ Public Class dlgRunHoursSet
             Me.spinRunHoursUpdate.Font = New System.Drawing.Font(Me.spinRunHoursUpdate.Font.FontFamily, Me.spinRunHoursUpdate.Font.Size * 100 / graphics.DpiX)
             Me.chkUpdateReportsJobs.Font = New System.Drawing.Font(Me.chkUpdateReportsJobs.Font.FontFamily, Me.chkUpdateReportsJobs.Font.Size * 100 / graphics.DpiX)
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
+            graphics.Dispose()
         End If
     End Sub
     ''' <summary>
