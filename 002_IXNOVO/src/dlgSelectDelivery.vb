@@ -40,6 +40,7 @@ Public Class dlgSelectDelivery
                 ' selected" question even though a delivery was chosen.
                 Me.Close()
                 newFuelDeliveryForm.ShowDialog()
+                newFuelDeliveryForm.Dispose()
 
 
             Case "Oil"
@@ -59,6 +60,7 @@ Public Class dlgSelectDelivery
 
                 Me.Close()
                 newOilDeliveryForm.ShowDialog()
+                newOilDeliveryForm.Dispose()
 
             ' Nothing chosen yet: the close below asks for confirmation, and answering No keeps
             ' this dialog open.
@@ -85,6 +87,7 @@ Public Class dlgSelectDelivery
             Me.rbtgroupSelection.Font = New Drawing.Font(Me.rbtgroupSelection.Font.FontFamily, Me.rbtgroupSelection.Font.Size * 100 / grafx.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        grafx.Dispose()
 
         ' Starts with no item selected, so flagDeliveryKind stays "" until the user picks one and
         ' OK alone cannot choose a kind.
