@@ -81,14 +81,16 @@ Public Class dlgSelectSurvey
 
             ' Fix Form Font
 
-            Font = New Font(Font.FontFamily, Font.Size * CSng(100) / theGraphic.DpiX)
+            Font = New Font(Font.FontFamily, Font.Size * CSng(96) / theGraphic.DpiX)
             ' The buttons' fonts are scaled by the same factor as the form font.
-            cbtOK.Font = New Font(cbtOK.Font.FontFamily, cbtOK.Font.Size * CSng(100) / theGraphic.DpiX)
-            cbtCancel.Font = New Font(cbtCancel.Font.FontFamily, cbtCancel.Font.Size * CSng(100) / theGraphic.DpiX)
+            cbtOK.Font = New Font(cbtOK.Font.FontFamily, cbtOK.Font.Size * CSng(96) / theGraphic.DpiX)
+            cbtCancel.Font = New Font(cbtCancel.Font.FontFamily, cbtCancel.Font.Size * CSng(96) / theGraphic.DpiX)
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
 
         End If
+
+        theGraphic.Dispose()
 
         ' Starts with no survey picked, so flagSurveyKind stays "" until the user chooses one.
         rbtgroupSelection.SelectedIndex() = -1
