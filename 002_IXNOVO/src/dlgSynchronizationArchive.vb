@@ -39,6 +39,8 @@ Public Class dlgSynchronizationArchive
 
         End If
 
+        g.Dispose()
+
         procGetExportFilesData(Vessel.DatabaseConnectionString)
 
     End Sub
@@ -124,12 +126,13 @@ Public Class dlgSynchronizationArchive
                                     Dim pUserData As Object = 0
                                     Dim loc As Evvotra.ZIP.ZIPCALLBACKFUN = AddressOf zipprogress
 
-                                    ' If AddFile throws, the archive is closed without any
-                                    ' message, and the .bak is still deleted afterwards.
+                                    ' If AddFile throws, the archive is closed and the error is
+                                    ' passed on, so the .bak is kept.
                                     Try
                                         .AddFile(path & Vessel.VesselPrefix & ".bak", Vessel.VesselPrefix & ".bak", loc, pUserData)
                                     Catch ex As Exception
                                         .Close()
+                                        Throw
                                     End Try
 
                                     .Close()
@@ -141,16 +144,13 @@ Public Class dlgSynchronizationArchive
                                 End With
 
                                 chklstArchiveFiles.Items.Clear()
+                                XtraMessageBox.Show("Database backup file stored in folder:" & vbLf & Vessel.VesselPaths.VesselPathCollection(3).Path & Vessel.VesselPrefix & ".zip", "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
                             Catch ex As Exception
                                 XtraMessageBox.Show("Can not compress database", "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                             End Try
                         Else
                             XtraMessageBox.Show("Can not backup database", "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
                         End If
-
-                        ' This message follows the If, so it also appears after either error
-                        ' message above.
-                        XtraMessageBox.Show("Database backup file stored in folder:" & vbLf & Vessel.VesselPaths.VesselPathCollection(3).Path & Vessel.VesselPrefix & ".zip", "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
                     Catch ex As Exception
                         cnCopy.Close()
                         XtraMessageBox.Show(ex.Message.ToString, "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
