@@ -41,10 +41,10 @@ Partial Public Class dlgSynchronizer
 
     Private Sub dlgSynchronizer_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not IsNothing(Synchronizer) Then
-            If Synchronizer.SyncProgress <> 0 Then
+            If Synchronizer.SyncProgress > 0 AndAlso Synchronizer.SyncProgress < 6 Then
                 If Not (flagAutosynchronization) Then
 
-                    DevExpress.XtraEditors.XtraMessageBox.Show("Synchronization in progress. Cancel not alowed.", "", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                    DevExpress.XtraEditors.XtraMessageBox.Show("Synchronization in progress. Cancel not alowed.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     e.Cancel = True
                 Else
                     e.Cancel = False
@@ -77,6 +77,7 @@ Partial Public Class dlgSynchronizer
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
     End Sub
 
     Private Sub dlgSynchronizer_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
@@ -307,7 +308,9 @@ Partial Public Class dlgSynchronizer
                                 End If
                             Next
                             .Disconnect()
-                            System.IO.File.Delete(Synchronizer.SyncExportFilePath & Synchronizer.SyncFileNameCompressed)
+                            If Result = 1 Then System.IO.File.Delete(Synchronizer.SyncExportFilePath & Synchronizer.SyncFileNameCompressed)
+                        Else
+                            Result = -1
                         End If
                     Catch ex As Exception
                         Result = -1
@@ -355,6 +358,7 @@ Partial Public Class dlgSynchronizer
                                 Me.pbarExport.Value = 1
                                 Result = 1
                             Catch ex As Exception
+                                msgExport.Dispose()
                                 Try
                                     System.IO.File.Delete(Synchronizer.SyncExportFilePath & Synchronizer.SyncFileNameCompressed)
                                     Result = -1
@@ -365,6 +369,8 @@ Partial Public Class dlgSynchronizer
                         Else
                             Result = -2
                         End If
+                        msgExport.Dispose()
+                        smtpExport.Dispose()
                 End Select
         End Select
 
