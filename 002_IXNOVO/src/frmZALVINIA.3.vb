@@ -170,7 +170,7 @@ Partial Public Class frmZALVINIA
         If CommandScriptFile <> "" Then
             arrSctiptLines = ParseStringToArray(CommandScriptFile, "#")
             If arrSctiptLines.Count <> 0 Then
-                For x As Integer = 0 To arrSctiptLines.Count - 1
+                For x As Integer = 0 To arrSctiptLines.Count - 2 Step 2
                     '**********************************************************************
                     SystemParameterName = arrSctiptLines(x).ToString
                     '**********************************************************************
