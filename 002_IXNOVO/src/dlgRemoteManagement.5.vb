@@ -55,7 +55,7 @@ Partial Public Class dlgRemoteManagement
             ParametersArray = ParseStringToArray(CommandScriptFile, "#")
             If ParametersArray.Count <> 0 Then
 
-                For a = 0 To ParametersArray.Count - 1
+                For a = 0 To ParametersArray.Count - 2 Step 2
 
                     CommandParameter = ParametersArray(a).ToString
 
@@ -181,7 +181,7 @@ Partial Public Class dlgRemoteManagement
             ParametersArray = ParseStringToArray(CommandScriptFile, "#")
             If ParametersArray.Count <> 0 Then
 
-                For a = 0 To ParametersArray.Count - 1
+                For a = 0 To ParametersArray.Count - 2 Step 2
 
                     CommandParameter = ParametersArray(a).ToString
 
@@ -283,7 +283,7 @@ Partial Public Class dlgRemoteManagement
             ParametersArray = ParseStringToArray(CommandScriptFile, "#")
             If ParametersArray.Count <> 0 Then
 
-                For a = 0 To ParametersArray.Count - 1
+                For a = 0 To ParametersArray.Count - 2 Step 2
 
                     CommandParameter = ParametersArray(a).ToString
 
