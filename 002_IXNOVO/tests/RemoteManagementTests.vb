@@ -3,7 +3,8 @@ Imports System.Reflection
 Imports DevExpress.XtraEditors
 Imports Xunit
 
-''' <summary>Remote management: a command made and saved in the office's installation, loaded and carried out in the ship's; the
+''' <summary>Remote management: a command made and saved in the office's installation, loaded and carried out in the ship's; a
+''' daily report converted on the ship marked executed; a help update whose archive does not open marked failed; the
 ''' ship's list of the office's commands for its station.</summary>
 <Collection("System")>
 Public Class RemoteManagementTests
@@ -54,6 +55,62 @@ Public Class RemoteManagementTests
         InInstallation("Ship", Sub(ship) WithFile(ship, "procLoadConfiguration", file))
         Assert.Equal("Executed", New clsRCRemoteCommand(stamp, Db.Vessel.DatabaseConnectionString).CommandStation)
         Assert.Equal(7, New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection).VesselStatus.LastUpdateGenerated)
+    End Sub
+
+    ''' <summary>Saves in the office the command that the job picks for the vessel, loads it on the ship and gives the ship's
+    ''' state of the command.</summary>
+    Private Function CarriedOutOnTheShip(file As String, job As Action(Of dlgRemoteManagement)) As String
+        Dim stamp As String = ""
+        InInstallation("Office", Sub(office)
+                                     CType(office.Controls.Find("cmbgridVessels", True).Single(), LookUpEdit).EditValue = Db.Vessel.ItemStamp
+                                     job(office)
+                                     Assert.True(CType(office.Controls.Find("cbtSaveRemoteCommand", True).Single(), SimpleButton).Enabled)
+                                     WithFile(office, "procSaveConfiguration", file)
+                                     stamp = office.RemoteCommand.ItemStamp
+                                 End Sub)
+        Db.Run("VSL001", "DELETE FROM RCRemoteCommands WHERE RCR_ItemStamp = @Stamp", "@Stamp", stamp)
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
+        InInstallation("Ship", Sub(ship) WithFile(ship, "procLoadConfiguration", file))
+        Return New clsRCRemoteCommand(stamp, Db.Vessel.DatabaseConnectionString).CommandStation
+    End Function
+
+    <Fact>
+    Public Sub DailyReportConvertedOnTheShipIsExecuted()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        ' A daily report with one sea passage.
+        Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString)
+        Assert.Equal(1, header.UpdateNew())
+        Try
+            Assert.Equal(1, New clsDRItem(header, "Sea") With {.HourBegin = "08:00", .HourEnd = "16:00", .Distance = 100}.UpdateNew())
+            Dim station As String = CarriedOutOnTheShip(Path.Combine(Db.Folder, "VSL001_ConvertDailyReport.vrcz"),
+                                                        Sub(office)
+                                                            CType(office.Controls.Find("cmbRemoteCommand", True).Single(), ComboBoxEdit).SelectedItem = "Convert Daily Report"
+                                                            CType(office.Controls.Find("cmbDailyReport", True).Single(), ComboBoxEdit).SelectedItem = header.Number
+                                                        End Sub)
+            Assert.Equal("Executed", station)
+        Finally
+            Db.Run("VSL001", "DELETE FROM ERReportItems WHERE ERR_DRNumber = @Number", "@Number", header.Number)
+            Db.Run("VSL001", "DELETE FROM ERDetailItems WHERE ERD_DRNumber = @Number", "@Number", header.Number)
+            header.UpdateDelete()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HelpUpdateWhoseArchiveDoesNotOpenIsNotExecuted()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        ' The help file picked in the office is no zip archive.
+        Dim help As String = Path.Combine(Db.Folder, "help.zip")
+        File.WriteAllText(help, "not an archive")
+        Dim station As String = CarriedOutOnTheShip(Path.Combine(Db.Folder, "VSL001_UpdateHelp.vrcz"),
+                                                    Sub(office)
+                                                        CType(office.Controls.Find("cmbRemoteCommand", True).Single(), ComboBoxEdit).SelectedItem = "Update help"
+                                                        ' As the help file button sets them after its file dialog.
+                                                        office.SelectedHelpPathFile = help
+                                                        office.RemoteCommand.CommandScriptFile = "help.zip"
+                                                        CType(office.Controls.Find("cbtUpdateHelp", True).Single(), ButtonEdit).Text = "help.zip"
+                                                        GetType(dlgRemoteManagement).GetMethod("procSetUpButtons", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(office, Nothing)
+                                                    End Sub)
+        Assert.Equal("Err", station)
     End Sub
 
     <Fact>
