@@ -331,6 +331,7 @@ Public Class dlgLogChangesView
             Me.cmbPositions.Font = New Font(Me.cmbPositions.Font.FontFamily, Me.cmbPositions.Font.Size * 100 / screenGraphics.DpiX)
             Me.cmbUsers.Font = New Font(Me.cmbUsers.Font.FontFamily, Me.cmbUsers.Font.Size * 100 / screenGraphics.DpiX)
         End If
+        screenGraphics.Dispose()
         GetFormSize(Me, False)
     End Sub
 
