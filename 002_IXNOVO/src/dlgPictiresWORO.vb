@@ -136,14 +136,14 @@ Public Class dlgPictiresWORO
                     ' left out of the list, and Update then drops it from the order.
                     If WorkOrderEdited.DrawingsList.Item(iCounterPictures).ToString.StartsWith("DRA_") = False Then
                         Try
-                            Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathDocs & WorkOrderEdited.DrawingsList.Item(iCounterPictures).ToString)
+                            Dim img As System.Drawing.Image = funcLoadImage(tempPathDocs & WorkOrderEdited.DrawingsList.Item(iCounterPictures).ToString)
                             imlPictures.AddImage(img)
                             ' Each item's value is the file name and its image index is the image
                             ' just added.
                             lstimgPictures.Items.Add(WorkOrderEdited.DrawingsList.Item(iCounterPictures).ToString(), imlPictures.Images.Count - 1)
                         Catch et As Exception
                             Try
-                                Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(tempPathTemp & WorkOrderEdited.DrawingsList.Item(iCounterPictures).ToString)
+                                Dim img As System.Drawing.Image = funcLoadImage(tempPathTemp & WorkOrderEdited.DrawingsList.Item(iCounterPictures).ToString)
                                 imlPictures.AddImage(img)
                                 lstimgPictures.Items.Add(WorkOrderEdited.DrawingsList.Item(iCounterPictures).ToString(), imlPictures.Images.Count - 1)
                             Catch ex As Exception
