@@ -5,7 +5,8 @@ Imports Xunit
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components
 ''' on a new vessel database, a deleted device added again by its title, a job made from a layout, a job's report dialog
 ''' laid out whole, a job reported with its Internal advanced report and its report moved to another date with its trend
-''' row, a job loaded by its number with its own advanced report, new jobs and layouts numbered after ones saved
+''' row, a job's report refused when a figure of its advanced report that must not be 0 is left empty, a job loaded by
+''' its number with its own advanced report, new jobs and layouts numbered after ones saved
 ''' meanwhile, the reminder's jobs with no time ticked, task group numbers, the options' saved default currency, a task
 ''' saved, reopened and reported, its printout, a task of a stamp not stored given a document, the main window's status
 ''' bar set by its server check; a user's and the new events' printouts printed from their preview; the optimizer's
@@ -215,6 +216,42 @@ Public Class ManagerFaultsTests
         Dim saved As New clsMAAdvancedReportsDataList(job.GetLastReportItemStamp(), cs)
         Assert.Equal(32, saved.Count)
         Assert.Equal({"7", "7"}, {saved(saved.GetDataIndex("ENGPressure01Field")).ARSingle.ToString(), saved(saved.GetDataIndex("MeasurePlaceField")).ARString})
+    End Sub
+
+    <Fact>
+    Public Sub JobReportWithARequiredFigureLeftEmptyIsRefused()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        ' The program's advanced report form as an Internal advanced report of its own, and a job that it belongs to.
+        Dim layout As String = IO.Path.Combine(Db.Folder, "Cylinder pressures.repx")
+        Using form As New repARChild()
+            form.SaveLayout(layout)
+        End Using
+        Assert.Equal(1, New clsMAAdvancedReport(cs) With {.AdvancedReportTitle = "Cylinder pressures", .AdvancedReportType = "Internal",
+            .AdvancedReportFile = "Cylinder pressures.repx", .AdvancedReportXml = IO.File.ReadAllText(layout)}.UpdateNew())
+        Dim job As New clsMAJob(New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage), cs, vcs) With {.JobTitle = "Cylinder pressures"}
+        job.SetJobNumber("", "Checking", False)
+        job.GetAdvancedReportDataByTitle("Cylinder pressures")
+        Assert.Equal(1, job.UpdateNew())
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
+        ' Edit job, Report; every field filled in but the first pressure, which must not be 0, left empty; OK.
+        Assert.True(Db.System.ManageFrame("Open", "JOBDLG" & Db.Vessel.ItemStamp, 2, "Edit"))
+        Using dialog As New dlgJobNewEdit(New clsMAJob(job.ItemStamp, cs, vcs, True), Db.Vessel, "Edit", "ComponentsManager")
+            dialog.Show()
+            CType(dialog.Controls.Find("cbtReportJob", True).Single(), SimpleButton).PerformClick()
+            Dim report As Form = dialog.OwnedForms.OfType(Of dlgJobReportNewEdit).Single()
+            Dim fields As Control = report.Controls.Find("docviewAdvancedReportEdit", True).Single().Controls.OfType(Of FlowLayoutPanel).Single()
+            For i As Integer = 1 To fields.Controls.Count - 1
+                If TypeOf fields.Controls(i) Is TextBox Then fields.Controls(i).Text =
+                    If(fields.Controls(i - 1).Text = "ENGPressure01Field", "", If(fields.Controls(i - 1).Text.Contains("Date"), "2026-03-01", "7"))
+            Next
+            report.Controls.Find("txtDescription", True).Single().Text = "Pressures taken at sea"
+            CType(report.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+            ' The report is refused with its message, not saved, and its dialog stays open with what was typed; Cancel.
+            Assert.True(report.Visible)
+            CType(report.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+        End Using
+        Db.System.ManageFrame("Close", "JOBDLG" & Db.Vessel.ItemStamp, 2, "Edit")
+        Assert.Equal("", job.GetLastReportItemStamp())
     End Sub
 
     <Fact>
