@@ -1,3 +1,4 @@
+Imports DevExpress.XtraEditors
 Imports Xunit
 
 <Collection("System")>
@@ -11,5 +12,18 @@ Public Class LoginTests
         Assert.Equal("9", user.AccessLevel)
 
         Assert.False(New clsUser("U0001", "wrong", "Ship Master (Master)").ValidUser)
+    End Sub
+
+    <Fact>
+    Public Sub UserPickedThenClearedLeavesTheLoginOpen()
+        Using login As New dlgLogin
+            login.Show()
+            Dim users As LookUpEdit = CType(login.Controls.Find("cmbUsers", True).Single(), LookUpEdit)
+            ' The user picks the first user, then empties the box.
+            users.ItemIndex = 0
+            users.EditValue = Nothing
+            Assert.True(login.Visible)
+            Assert.Null(login.User)
+        End Using
     End Sub
 End Class
