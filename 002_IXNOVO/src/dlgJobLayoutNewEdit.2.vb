@@ -374,7 +374,7 @@ Partial Public Class dlgJobLayoutNewEdit
                             End If
                         Case "Edit"
                             Result = .UpdateEdit(False, "")
-                            If flagIsLayoutFromFile Then
+                            If flagIsLayoutFromFile AndAlso Result = 1 Then
                                 If .AdvancedReportItemStamp <> "" Then
                                     AdvancedReportEdited.UpdateNew(False, "")
                                 End If
