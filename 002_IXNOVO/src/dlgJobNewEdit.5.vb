@@ -137,6 +137,7 @@ Partial Public Class dlgJobNewEdit
                 cnConnection2.Close()
 
             Catch ex As Exception
+                cnConnection2.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -180,6 +181,7 @@ Partial Public Class dlgJobNewEdit
                 cnConnection2.Close()
 
             Catch ex As Exception
+                cnConnection2.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -224,6 +226,7 @@ Partial Public Class dlgJobNewEdit
                 cnConnection2.Close()
 
             Catch ex As Exception
+                cnConnection2.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -264,6 +267,7 @@ Partial Public Class dlgJobNewEdit
                 cnConnection2.Close()
 
             Catch ex As Exception
+                cnConnection2.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -305,6 +309,7 @@ Partial Public Class dlgJobNewEdit
                 cnConnection2.Close()
 
             Catch ex As Exception
+                cnConnection2.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
