@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components
-''' on a new vessel database, a deleted device added again by its title, a job made from a layout, a job's report dialog
+''' on a new vessel database, a deleted device added again by its title, a job made from a layout, a job left without its layout dropping the layout's advanced report, a job's report dialog
 ''' laid out whole, a job reported with its Internal advanced report and its report moved to another date with its trend
 ''' row, a job's report refused when a figure of its advanced report that must not be 0 is left empty, a job loaded by
 ''' its number with its own advanced report, new jobs and layouts numbered after ones saved
@@ -156,6 +156,31 @@ Public Class ManagerFaultsTests
             title.SelectedIndex = title.Properties.Items.IndexOf(layout.LayoutTitle)
             Assert.Equal({layout.LayoutCodeName, "Inspection", "D", "5"}, {dialog.JobEdited.LayoutNumber,
                 CType(dialog.Controls.Find("cmbJobType", True).Single(), ComboBoxEdit).Text, dialog.JobEdited.DueWindowType, dialog.JobEdited.DueWindowValue.ToString()})
+        End Using
+        Db.System.ManageFrame("Close", "JOBDLG" & Db.Vessel.ItemStamp, 2, "New")
+    End Sub
+
+    <Fact>
+    Public Sub JobLeftWithoutItsLayoutDropsTheLayoutsAdvancedReport()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim advanced As New clsMAAdvancedReport(cs) With {.AdvancedReportTitle = "Boiler water tests", .AdvancedReportType = "File",
+            .AdvancedReportFile = "Boiler water tests.xlsx"}
+        Assert.Equal(1, advanced.UpdateNew())
+        Dim layout As New clsMAJobLayout(cs) With {.LayoutCodeName = "C", .LayoutTitle = "Boiler water check", .Description = "Water tests",
+            .Department = "Engine", .Incharged = "Chief Engineer", .PeriodType = "W", .Period = 1, .AdvancedReportItemStamp = advanced.ItemStamp}
+        Assert.Equal(1, layout.UpdateNew())
+        ' The components manager's New periodic job, the layout picked by its number, then the blank number picked.
+        Assert.True(Db.System.ManageFrame("Open", "JOBDLG" & Db.Vessel.ItemStamp, 2, "New"))
+        Dim component As New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage)
+        Using dialog As New dlgJobNewEdit(New clsMAJob(component, cs, vcs), Db.Vessel, "New", "ComponentsManager")
+            dialog.Show()
+            Dim number As ComboBoxEdit = dialog.Controls.Find("cmbLayoutNumber", True).Single()
+            Dim report As ComboBoxEdit = dialog.Controls.Find("cmbAdvancedReportTitle", True).Single()
+            number.SelectedIndex = number.Properties.Items.IndexOf(layout.LayoutCodeName)
+            Assert.Equal("Boiler water tests", report.Text)
+            number.SelectedIndex = number.Properties.Items.IndexOf("")
+            ' The layout's fields are cleared, its advanced report with them: the job is not saved with it.
+            Assert.Equal({"", ""}, {report.Text, dialog.JobEdited.AdvancedReportItemStamp})
         End Using
         Db.System.ManageFrame("Close", "JOBDLG" & Db.Vessel.ItemStamp, 2, "New")
     End Sub
