@@ -55,6 +55,37 @@ Public Class OutsideTests
     End Sub
 
     <Fact>
+    Public Sub SparePartOfATwoCharacterNumberTakesItsLastCharacter()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Assert.Equal(1, New clsMAUnit(cs, Db.Vessel.VesselsConnectionString) With {.UnitTitle = "set"}.UpdateNew(False))
+        Assert.Equal(1, New clsMALocation(cs) With {.LocationTitle = "Pump store"}.UpdateNew())
+        ' A part number of two characters, B7: its prefix is B and its number 7.
+        Dim workbookFile As String = Path.Combine(Db.Folder, "short spare parts.xlsx")
+        Dim excel As Object = CreateObject("Excel.Application")
+        Dim book As Object = excel.Workbooks.Add()
+        Dim sheet As Object = book.Worksheets(1)
+        Dim row As Object() = {"B", "B7", "Bilge pump impeller", "ENG", "BP-7", "Pump store", "set", 2}
+        For c As Integer = 0 To 7
+            sheet.Range("ACDEFGHI".Substring(c, 1) & "2").Value = row(c)
+        Next
+        book.SaveAs(workbookFile)
+        book.Close()
+        excel.Quit()
+
+        Using dialog As New dlgImportSpareParts(Db.Vessel)
+            dialog.Show()
+            For Each field As String() In {({"txtImportFile", workbookFile}), ({"txtSparePartsPage", "Arkusz1"}), ({"txtFromRow", "2"}), ({"txtToRow", "2"})}
+                dialog.Controls.Find(field(0), True).Single().Text = field(1)
+            Next
+            CType(dialog.Controls.Find("cbtOK", True).Single(), Button).PerformClick()
+        End Using
+
+        Dim impeller As New clsMAComponent("B-7", cs, False, Db.Vessel.VesselsConnectionString, "Polish")
+        Assert.Equal({"BP-7", "Bilge pump impeller", "B"}, {impeller.CodeNumber, impeller.ComponentTitleEng, impeller.ComponentNumberOwner})
+        Assert.Equal(2, impeller.InStock)
+    End Sub
+
+    <Fact>
     Public Sub SynchronizationFilesGoAndComeByMail()
         ' The mail servers that the vessel's settings name, as the start command starts them: SMTP and POP3 on this machine,
         ' one mailbox for every address.
