@@ -28,9 +28,9 @@ Partial Public Class dlgDROperatingReport
             Dim strCmdOVNumbers As String
             ' DISTINCT gives one entry per voyage number, sorted highest first. BETWEEN includes
             ' both ends, and the bounds are the editors' DateTime values, time of day included.
-            strCmdOVNumbers = "SELECT DISTINCT OwnerVoyageNumber FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate ORDER BY OwnerVoyageNumber DESC"
+            strCmdOVNumbers = "SELECT DISTINCT OwnerVoyageNumber FROM DRHeaders WHERE IsDeleted='False' AND DateDREnd BETWEEN @BeginDate AND @EndDate ORDER BY OwnerVoyageNumber DESC"
             Dim strCmdCVNumbers As String
-            strCmdCVNumbers = "SELECT DISTINCT ChartererVoyageNumber FROM DRHeaders WHERE DateDREnd BETWEEN @BeginDate AND @EndDate ORDER BY ChartererVoyageNumber DESC"
+            strCmdCVNumbers = "SELECT DISTINCT ChartererVoyageNumber FROM DRHeaders WHERE IsDeleted='False' AND DateDREnd BETWEEN @BeginDate AND @EndDate ORDER BY ChartererVoyageNumber DESC"
 
             Dim cmdOVNumbersMDB As New SqlCommand(strCmdOVNumbers, cnMdb)
             'Add start date and end date
