@@ -291,10 +291,10 @@ Partial Public Class dlgDRGraphReport
                                         "WHERE DateDREnd BETWEEN @BeginDate AND @EndDate " & _
                                         "AND IsDeleted='False' ORDER BY exYear DESC, exMonth DESC"
             Dim sqlCmd As SqlClient.SqlCommand = New SqlClient.SqlCommand(QueryString, sqlCnnLocal)
-            ' Only the date part of each picker is sent, so both BETWEEN bounds are at midnight of
-            ' the chosen days.
+            ' Only the date part of each picker is sent, and one day is added to the final date, as
+            ' in the voyage, fuel, oil and cargo lists, so the whole final date is included.
             sqlCmd.Parameters.AddWithValue("@BeginDate", dtpInitialDate.DateTime.Date)
-            sqlCmd.Parameters.AddWithValue("@EndDate", dtpFinalDate.DateTime.Date)
+            sqlCmd.Parameters.AddWithValue("@EndDate", dtpFinalDate.DateTime.Date.AddDays(1))
             Try
                 sqlCnnLocal.Open()
                 Dim sqlReader As SqlClient.SqlDataReader = sqlCmd.ExecuteReader
@@ -332,7 +332,7 @@ Partial Public Class dlgDRGraphReport
                                         "AND IsDeleted='False' ORDER BY exYear DESC"
             Dim sqlCmd As SqlClient.SqlCommand = New SqlClient.SqlCommand(QueryString, sqlCnnLocal)
             sqlCmd.Parameters.AddWithValue("@BeginDate", dtpInitialDate.DateTime.Date)
-            sqlCmd.Parameters.AddWithValue("@EndDate", dtpFinalDate.DateTime.Date)
+            sqlCmd.Parameters.AddWithValue("@EndDate", dtpFinalDate.DateTime.Date.AddDays(1))
             Try
                 sqlCnnLocal.Open()
                 Dim sqlReader As SqlClient.SqlDataReader = sqlCmd.ExecuteReader
