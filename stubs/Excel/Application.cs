@@ -11,6 +11,9 @@ namespace Excel
     {
         public Workbooks Workbooks { get; } = new Workbooks();
 
+        // Nothing asks the user here, so whether Excel would show its alerts changes nothing.
+        public bool DisplayAlerts { get; set; } = true;
+
         // Nothing runs outside this process, so there is nothing to end.
         public void Quit() { }
     }
