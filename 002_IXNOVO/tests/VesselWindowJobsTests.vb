@@ -8,7 +8,8 @@ Imports Xunit
 ''' a draft above the hydrostatic table, its DWT carried check without cargo on board, an element's port cleared, a
 ''' completed report's header made for editing, the operating report printed from its preview, its cargoes of a report number
 ''' range and an owner voyage range together, the MRV logs exported, the MRV events log's last event of its month, its
-''' month without reports and its check of the distance between positions across the date line and along a parallel, and
+''' events saved in the workbook that its table export picks, its month without reports and its check of the distance
+''' between positions across the date line and along a parallel, and
 ''' the ETS report's emission rows, its preview in front and exported whole; the fuels and oils operations' selection
 ''' report previewed and printed; and the automation list printed from its preview with its lines whole.</summary>
 <Collection("System")>
@@ -247,6 +248,36 @@ Public Class VesselWindowJobsTests
             ' As Preview log extract builds it, for the month up to the vessel's last report.
             Dim log As New clsLogMRVEventsReport(#5/1/2013#, #5/11/2013#, "Cargo carried", Db.Vessel)
             Assert.Equal({#5/10/2013#, #5/11/2013#}, log.LogMRVEventList.Select(Function(e) e.DateEvent))
+        Finally
+            RemoveReports(numbers)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MRVLogTableExportSavesTheEventsInTheWorkbookPicked()
+        ' Two days at sea; the workbook picked in Export MRV log table's save dialog, with its LOGTABLE sheet.
+        Dim numbers As New List(Of String)
+        Dim table As String = Path.Combine(Db.Folder, "Export", "MRV log table.xls")
+        Try
+            AddSeaReport(numbers, #5/10/2013#, "N 10° 00.0'", "W 020° 00.0'", 200)
+            AddSeaReport(numbers, #5/11/2013#, "N 10° 00.0'", "W 016° 40.0'", 100, 100)
+            Directory.CreateDirectory(Path.GetDirectoryName(table))
+            Using book As New ClosedXML.Excel.XLWorkbook(), stream As New MemoryStream()
+                book.AddWorksheet("LOGTABLE")
+                book.SaveAs(stream)
+                File.WriteAllBytes(table, stream.ToArray())
+            End Using
+            Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            Using dialog As New dlgMRVReport(Db.Vessel)
+                ' The log as Preview MRV log makes it, then exported to the workbook picked.
+                GetType(dlgMRVReport).GetField("MRVEventsLogReport", flags).SetValue(dialog, New clsLogMRVEventsReport(#5/1/2013#, #5/11/2013#, "Cargo carried", Db.Vessel))
+                Assert.Equal(1, GetType(dlgMRVReport).GetMethod("funExportMRVEventsLogReportToTable", flags).Invoke(dialog, {table}))
+            End Using
+            ' The events' rows are in the file, from row 3 on.
+            Using book As New ClosedXML.Excel.XLWorkbook(New MemoryStream(File.ReadAllBytes(table)))
+                Dim sheet = book.Worksheet("LOGTABLE")
+                Assert.Equal({#5/10/2013#, #5/11/2013#}, {sheet.Cell("B3").GetDateTime(), sheet.Cell("B4").GetDateTime()})
+            End Using
         Finally
             RemoveReports(numbers)
         End Try
