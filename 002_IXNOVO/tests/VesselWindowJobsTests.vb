@@ -8,8 +8,8 @@ Imports Xunit
 ''' a draft above the hydrostatic table, its DWT carried check without cargo on board, an element's port cleared, a
 ''' completed report's header made for editing, the operating report printed from its preview, its cargoes of a report number
 ''' range and an owner voyage range together, the MRV logs exported, the MRV events log's last event of its month, its
-''' events saved in the workbook that its table export picks, its month without reports and its check of the distance
-''' between positions across the date line and along a parallel, and
+''' events saved in the workbooks that its table and events list exports pick, its month without reports and its check
+''' of the distance between positions across the date line and along a parallel, and
 ''' the ETS report's emission rows, its preview in front and exported whole; the fuels and oils operations' selection
 ''' report previewed and printed; and the automation list printed from its preview with its lines whole.</summary>
 <Collection("System")>
@@ -261,12 +261,7 @@ Public Class VesselWindowJobsTests
         Try
             AddSeaReport(numbers, #5/10/2013#, "N 10° 00.0'", "W 020° 00.0'", 200)
             AddSeaReport(numbers, #5/11/2013#, "N 10° 00.0'", "W 016° 40.0'", 100, 100)
-            Directory.CreateDirectory(Path.GetDirectoryName(table))
-            Using book As New ClosedXML.Excel.XLWorkbook(), stream As New MemoryStream()
-                book.AddWorksheet("LOGTABLE")
-                book.SaveAs(stream)
-                File.WriteAllBytes(table, stream.ToArray())
-            End Using
+            NewWorkbook(table, "LOGTABLE")
             Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
             Using dialog As New dlgMRVReport(Db.Vessel)
                 ' The log as Preview MRV log makes it, then exported to the workbook picked.
@@ -281,6 +276,43 @@ Public Class VesselWindowJobsTests
         Finally
             RemoveReports(numbers)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub MRVEventsListExportSavesTheEventsInTheWorkbookPicked()
+        ' Two days at sea; the workbook picked in Export events' save dialog, with its DRIEVENTS sheet.
+        Dim numbers As New List(Of String)
+        Dim list As String = Path.Combine(Db.Folder, "Export", "MRV events list.xls")
+        Try
+            AddSeaReport(numbers, #5/10/2013#, "N 10° 00.0'", "W 020° 00.0'", 200)
+            AddSeaReport(numbers, #5/11/2013#, "N 10° 00.0'", "W 016° 40.0'", 100, 100)
+            NewWorkbook(list, "DRIEVENTS")
+            Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            Dim log As New clsLogMRVEventsReport(#5/1/2013#, #5/11/2013#, "Cargo carried", Db.Vessel)
+            Using dialog As New dlgMRVReport(Db.Vessel)
+                ' The log as Preview MRV log makes it, then its elements' events exported to the workbook picked.
+                GetType(dlgMRVReport).GetField("MRVEventsLogReport", flags).SetValue(dialog, log)
+                Assert.Equal(1, GetType(dlgMRVReport).GetMethod("funExportMRVEventsLogReport", flags).Invoke(dialog, {list}))
+            End Using
+            ' Each element's report number is in the file, from row 2 on.
+            Assert.NotEmpty(log.LogDRIEvents)
+            Using book As New ClosedXML.Excel.XLWorkbook(New MemoryStream(File.ReadAllBytes(list)))
+                Dim sheet = book.Worksheet("DRIEVENTS")
+                Assert.Equal(log.LogDRIEvents.Select(Function(e) e.DRNumber), Enumerable.Range(2, log.LogDRIEvents.Count).Select(Function(row) sheet.Cell("B" & row).GetString()))
+            End Using
+        Finally
+            RemoveReports(numbers)
+        End Try
+    End Sub
+
+    ''' <summary>A workbook of one empty sheet of the name given, written to the file named.</summary>
+    Private Shared Sub NewWorkbook(file As String, sheet As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        Using book As New ClosedXML.Excel.XLWorkbook(), stream As New MemoryStream()
+            book.AddWorksheet(sheet)
+            book.SaveAs(stream)
+            IO.File.WriteAllBytes(file, stream.ToArray())
+        End Using
     End Sub
 
     <Fact>
