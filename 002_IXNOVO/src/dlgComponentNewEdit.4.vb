@@ -132,8 +132,8 @@ Partial Public Class dlgComponentNewEdit
                 flagCriticalEquipmentStatusChanged = False
             End If
 
-            ' A failed save in New or Edit shows a message, but the dialog still closes
-            ' afterwards, because flagCanClose is set after this block in every case.
+            ' A failed save in New or Edit shows a message and returns, so the dialog stays open
+            ' with the user's entries; flagCanClose is set after this block only on success.
             Select Case flagOpenMode
                 Case "New"
                     ' Only a return value of 1 counts as a successful insert.
@@ -176,6 +176,7 @@ Partial Public Class dlgComponentNewEdit
                                                             MessageBoxButtons.OK,
                                                             MessageBoxIcon.Information)
                         End If
+                        Return
                     End If
 
 
@@ -202,8 +203,8 @@ Partial Public Class dlgComponentNewEdit
                     End Select
 
                 Case "Edit"
-                    ' Any result other than 1 is reported as not updated, and Exit Select skips
-                    ' both the propagation and the refresh.
+                    ' Any result other than 1 is reported as not updated, and Return skips the
+                    ' propagation, the refresh and the close.
                     If ComponentEdited.UpdateEdit(False, "") <> 1 Then
                         If ComponentEdited.IsPart = True Then
                             XtraMessageBox.Show("Part not updated.",
@@ -216,7 +217,7 @@ Partial Public Class dlgComponentNewEdit
                                                     MessageBoxButtons.OK,
                                                     MessageBoxIcon.Information)
                         End If
-                        Exit Select
+                        Return
                     End If
                     If flagDeviceChanged Then
                         ' Each component in this list takes the new device title and is saved one
