@@ -12,7 +12,8 @@ Imports Xunit
 ''' bar set by its server check; a user's and the new events' printouts printed from their preview; the optimizer's
 ''' passage keeping its fuels in the order of its fuel types, its passages at the largest mean draft averaged, and its
 ''' averaged fuel of passages at one weather factor; the maintenance summary exported for its mail where dates are
-''' written with slashes; the address and automation code dialogs kept open when their save is refused.</summary>
+''' written with slashes; the address, automation code and consumable dialogs kept open when their save is
+''' refused.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -757,5 +758,31 @@ Public Class ManagerFaultsTests
             Assert.True(dialog.Visible)
             CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConsumableDialogStaysOpenWhenItsConsumableWasDeletedMeanwhile()
+        Dim vcs As String = Db.System.VesselsConnectionString
+        ' A consumable of its group and unit, as the consumables manager lists it.
+        Db.Run("IXNOVO", "INSERT INTO MAUnits (MAU_ItemStamp, MAU_UnitTitle, MAU_UnitTitleEng) VALUES ('MF-U1', 'szt', 'pcs')")
+        Db.Run("IXNOVO", "INSERT INTO POConsumablesGroups (POG_ItemStamp, POG_GroupNumber, POG_GroupTitle) VALUES ('MF-G1', '91', 'Cleaning')")
+        Db.Run("IXNOVO", "INSERT INTO POConsumables (PON_ItemStamp, PON_ConsumableNumber, PON_ConsumableTitle, PON_UnitItemStamp, PON_UnitPrice, PON_UnitPriceCurrency) " &
+            "VALUES ('MF-C1', '91001', 'Rags', 'MF-U1', 2, 'EUR')")
+        Try
+            ' Edit, while another user deletes the consumable; OK: "Consumable not updated", and the entry stays.
+            Assert.True(Db.System.ManageFrame("Open", "CONDLG", 2, "Edit"))
+            Using dialog As New dlgConsumableNewEdit(New clsPOConsumable("MF-C1", vcs, Db.System.SystemLanguage), vcs, "Edit", "", Db.System.SystemLanguage)
+                dialog.Show()
+                Db.Run("IXNOVO", "DELETE FROM POConsumables WHERE PON_ItemStamp = 'MF-C1'")
+                dialog.Controls.Find("txtConsumableTitle", True).Single().Text = "Cotton rags"
+                CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+                Assert.True(dialog.Visible)
+                Assert.Equal("Cotton rags", dialog.Controls.Find("txtConsumableTitle", True).Single().Text)
+                CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+            End Using
+        Finally
+            Db.Run("IXNOVO", "DELETE FROM POConsumablesGroups WHERE POG_ItemStamp = 'MF-G1'")
+            Db.Run("IXNOVO", "DELETE FROM MAUnits WHERE MAU_ItemStamp = 'MF-U1'")
+        End Try
     End Sub
 End Class
