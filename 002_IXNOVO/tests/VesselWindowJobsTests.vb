@@ -11,7 +11,8 @@ Imports Xunit
 ''' events saved in the workbooks that its table and events list exports pick, its month without reports and its check
 ''' of the distance between positions across the date line and along a parallel, and
 ''' the ETS report's emission rows, its preview in front and exported whole; the fuels and oils operations' selection
-''' report previewed and printed; and the automation list printed from its preview with its lines whole.</summary>
+''' report previewed and printed; the automation list printed from its preview with its lines whole; and the CII
+''' passage's distance cleared.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -633,5 +634,19 @@ Public Class VesselWindowJobsTests
             Assert.All(totals, Sub(figure) Assert.Contains(figure, shown))
             Assert.Equal(TestDatabases.Solid(shown), printed)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub CIIPassageDistanceClearedKeepsItsDialog()
+        ' Daily reports > vessel > CII passage: the passage distance cleared, a lone comma typed, then a distance.
+        Using dialog As New dlgCIISimulation(Db.Vessel)
+            dialog.Show()
+            Dim distance As TextEdit = CType(dialog.Controls.Find("txtDistance", True).Single(), TextEdit)
+            For Each typed As String In {"", ",", "120"}
+                Assert.Null(Record.Exception(Sub() distance.MaskBox.Text = typed))
+            Next
+            Assert.True(dialog.Visible)
+            dialog.Close()
+        End Using
     End Sub
 End Class
