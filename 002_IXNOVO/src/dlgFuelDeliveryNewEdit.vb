@@ -82,7 +82,7 @@ Public Class dlgFuelDeliveryNewEdit
             Me.lblDeliveredBy.Text = .UserSignature
             Me.cmbFuel.Text = .FuelName
             Me.txtDeliveryNote.Text = .DeliveryNote
-            Me.txtQuantity.Text = FormatNumber(.Quantity, 1).ToString
+            Me.txtQuantity.Text = .Quantity.ToString("R")
             Me.txtComments.Text = .Comments
             Me.cmbDeliveryPlace.Text = .DeliveryPlace
             Me.txtDeliverer.Text = .DelivererName

@@ -85,7 +85,7 @@ Public Class dlgOilDeliveryNewEdit
             Me.dtpDeliveryDate.DateTime = .OperationDate
             Me.lblDeliveredBy.Text = .UserSignature
             Me.cmbOil.Text = .OilName
-            Me.txtQuantity.Text = FormatNumber(.Quantity, 1).ToString
+            Me.txtQuantity.Text = .Quantity.ToString("R")
             Me.txtComments.Text = .Comments
             Me.cmbDeliveryPlace.Text = .DeliveryPlace
             Me.txtDeliverer.Text = .DelivererName
