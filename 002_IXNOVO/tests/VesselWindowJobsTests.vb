@@ -6,10 +6,11 @@ Imports Xunit
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at
 ''' a draft above the hydrostatic table, its DWT carried check without cargo on board, an element's port cleared, a
-''' completed report's header made for editing, the operating report printed from its preview, its cargoes of a report number
-''' range and an owner voyage range together, the MRV logs exported, the MRV events log's last event of its month, its
-''' events saved in the workbooks that its table and events list exports pick, its month without reports and its check
-''' of the distance between positions across the date line and along a parallel, and
+''' fuel consumption's comment edited with its quantity kept, a completed report's header made for editing, the operating
+''' report printed from its preview, its cargoes of a report number range and an owner voyage range together, the MRV logs
+''' exported, the MRV events log's last event of its month, its events saved in the workbooks that its table and events
+''' list exports pick, its month without reports and its check of the distance between positions across the date line
+''' and along a parallel, and
 ''' the ETS report's emission rows, its preview in front and exported whole; the fuels and oils operations' selection
 ''' report previewed and printed; the automation list printed from its preview with its lines whole; and the CII
 ''' passage's distance cleared.</summary>
@@ -495,6 +496,31 @@ Public Class VesselWindowJobsTests
         End Using
         Assert.Equal({"dlgFuelDeliveryNewEdit", "XtraMessageBoxForm", "XtraMessageBoxForm"}, opened)
         Assert.True(New clsDRFuelDelivery(delivery.ItemStamp, Db.Vessel.DatabaseConnectionString).IsDeleted)
+    End Sub
+
+    <Fact>
+    Public Sub FuelConsumptionEditedKeepsItsQuantity()
+        ' An element's consumption of 12.34 t of MDO, saved as the vessel window saves it.
+        Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString)
+        Assert.Equal(1, header.UpdateNew())
+        Dim item As New clsDRItem(header, "Port") With {.HourBegin = "00:00", .HourEnd = "23:59"}
+        Assert.Equal(1, item.UpdateNew())
+        Dim consumption As New clsDRFuelOperation("MDO", "ME1", item.ItemStamp, header.Number, "Port", Db.Vessel.DatabaseConnectionString) With {.Quantity = 12.34F}
+        Assert.Equal(1, consumption.UpdateNew())
+        Try
+            ' Opened as Fuels operations > Edit consumption opens it; only a comment typed, then OK.
+            Using dialog As New dlgFuelConsumptionEdit With {.flagConsumptionItemStamp = consumption.ItemStamp, .flagVesselItemStamp = Db.Vessel.ItemStamp,
+                                                              .flagOpenMode = "Edit", .flagDateInitial = consumption.OperationDate, .flagDateFinal = consumption.OperationDate}
+                dialog.Show()
+                dialog.Controls.Find("txtComments", True).Single().Text = "Sounded again"
+                CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+            End Using
+            Dim saved As New clsDRFuelOperation(consumption.ItemStamp, Db.Vessel.DatabaseConnectionString)
+            Assert.Equal("Sounded again", saved.Comments)
+            Assert.Equal(12.34F, saved.Quantity)
+        Finally
+            header.UpdateDelete()
+        End Try
     End Sub
 
     <Fact>
