@@ -6,14 +6,14 @@ Imports Xunit
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at
 ''' a draft above the hydrostatic table, its DWT carried check without cargo on board, an element's port cleared, a
-''' fuel consumption's comment edited with its quantity kept, a completed report's header made for editing, the operating
-''' report printed from its preview, its cargoes of a report number range and an owner voyage range together, the MRV logs
-''' exported, the MRV events log's last event of its month, its events saved in the workbooks that its table and events
-''' list exports pick, its month without reports and its check of the distance between positions across the date line
-''' and along a parallel, and
-''' the ETS report's emission rows, its preview in front and exported whole; the fuels and oils operations' selection
-''' report previewed and printed; the automation list printed from its preview with its lines whole; and the CII
-''' passage's distance cleared.</summary>
+''' fuel consumption's comment edited with its quantity kept, an element's stoppage saved only with its description, a
+''' completed report's header made for editing, the operating report printed from its preview, its cargoes of a report
+''' number range and an owner voyage range together, the MRV logs exported, the MRV events log's last event of its month,
+''' its events saved in the workbooks that its table and events list exports pick, its month without reports and its
+''' check of the distance between positions across the date line and along a parallel, and the ETS report's emission
+''' rows, its preview in front and exported whole; the fuels and oils operations' selection report previewed and
+''' printed; the automation list printed from its preview with its lines whole; and the CII passage's distance
+''' cleared.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -518,6 +518,35 @@ Public Class VesselWindowJobsTests
             Dim saved As New clsDRFuelOperation(consumption.ItemStamp, Db.Vessel.DatabaseConnectionString)
             Assert.Equal("Sounded again", saved.Comments)
             Assert.Equal(12.34F, saved.Quantity)
+        Finally
+            header.UpdateDelete()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ElementStoppageIsSavedOnlyWithItsDescription()
+        Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString)
+        Assert.Equal(1, header.UpdateNew())
+        Dim item As New clsDRItem(header, "Port") With {.HourBegin = "00:00", .HourEnd = "23:59"}
+        Assert.Equal(1, item.UpdateNew())
+        Try
+            ' Opened as an element's Stoppages > New opens it; its type and hours filled in, OK pressed without a description
+            ' (its "Empty field" message box answered), then with one.
+            Using dialog As New dlgDRStoppageNewEdit With {.flagOpenFrom = "DRItem", .flagOpenMode = "New", .flagDRItemItemStamp = item.ItemStamp,
+                                                            .flagDRItemHourBegin = "00:00", .flagDRItemHourEnd = "23:59", .flagVesselItemStamp = Db.Vessel.ItemStamp,
+                                                            .flagDRStoppageDateTime = Date.Today.AddHours(23), .flagDRNumber = header.Number,
+                                                            .flagOVN = header.OwnerVoyageNumber, .flagCVN = header.ChartererVoyageNumber, .flagPortName = item.PortName}
+                dialog.Show()
+                CType(dialog.Controls.Find("cmbStoppageType", True).Single(), ComboBoxEdit).SelectedIndex = 0
+                dialog.Controls.Find("txtHourFrom", True).Single().Text = "08:00"
+                dialog.Controls.Find("txtHourTo", True).Single().Text = "09:30"
+                Dim ok As SimpleButton = dialog.Controls.Find("cbtOK", True).Single()
+                ok.PerformClick()
+                Assert.Empty(New clsDRStoppages(item.ItemStamp, Db.Vessel.DatabaseConnectionString).DRStoppages)
+                dialog.Controls.Find("txtStoppageDescription", True).Single().Text = "Rain, hatches closed"
+                ok.PerformClick()
+            End Using
+            Assert.Equal("Rain, hatches closed", New clsDRStoppages(item.ItemStamp, Db.Vessel.DatabaseConnectionString).DRStoppages.Values.Single().Comments)
         Finally
             header.UpdateDelete()
         End Try
