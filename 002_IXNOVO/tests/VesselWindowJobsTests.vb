@@ -519,6 +519,8 @@ Public Class VesselWindowJobsTests
             Assert.Equal("Sounded again", saved.Comments)
             Assert.Equal(12.34F, saved.Quantity)
         Finally
+            ' Deleted, so that the fuels operations' totals of other tests see no consumption of this test.
+            consumption.UpdateDelete()
             header.UpdateDelete()
         End Try
     End Sub
