@@ -255,7 +255,7 @@ Public Class dlgDocumentVersionNewEdit
                 ' with a path separator.
                 Case False
 
-                    Select Case myNewFile.Extension
+                    Select Case myNewFile.Extension.ToLowerInvariant()
 
                         Case ".pdf"
 
@@ -680,7 +680,7 @@ Public Class dlgDocumentVersionNewEdit
             ' limit. Larger files need confirmation.
             If myNewFile.Length <= 1048576 Then ' Less than 1 MB
 
-                Select Case myNewFile.Extension
+                Select Case myNewFile.Extension.ToLowerInvariant()
 
                     Case ".pdf"
 
@@ -715,7 +715,7 @@ Public Class dlgDocumentVersionNewEdit
 
                 If XtraMessageBox.Show("Document enclosure file size above 1 MB. Enclose file?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
 
-                    Select Case myNewFile.Extension
+                    Select Case myNewFile.Extension.ToLowerInvariant()
 
                         Case ".pdf"
 
