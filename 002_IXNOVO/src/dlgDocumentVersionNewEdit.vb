@@ -851,8 +851,8 @@ Public Class dlgDocumentVersionNewEdit
     End Sub
 
     ''' <summary>
-    ''' Does nothing when the document has no versions. CopyTo does not overwrite, so an existing
-    ''' target file throws, and that lands in the same warning as every other failure.
+    ''' Does nothing when the document has no versions. CopyTo overwrites a target file that the
+    ''' save dialog has confirmed. Any failure lands in the same warning.
     ''' </summary>
     Private Sub cbtSaveDocumentFile_Click(sender As Object, e As EventArgs) Handles cbtSaveDocumentFile.Click
 
@@ -875,7 +875,7 @@ Public Class dlgDocumentVersionNewEdit
 
                             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                                myNewFile.CopyTo(dlgSaveEnclosed.FileName)
+                                myNewFile.CopyTo(dlgSaveEnclosed.FileName, True)
                                 XtraMessageBox.Show("File saved as: " & dlgSaveEnclosed.FileName, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                             End If
@@ -895,7 +895,7 @@ Public Class dlgDocumentVersionNewEdit
 
                             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                                myNewFile.CopyTo(dlgSaveEnclosed.FileName)
+                                myNewFile.CopyTo(dlgSaveEnclosed.FileName, True)
                                 XtraMessageBox.Show("File saved as: " & dlgSaveEnclosed.FileName, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                             End If

@@ -783,8 +783,8 @@ Public Class popDocument
     End Sub
     ''' <summary>
     ''' Copies the latest version's file. It tries DocumentFilePath first, then flagDocumentsPath
-    ''' &amp; DocumentFile. CopyTo does not overwrite, so choosing an existing target throws. A
-    ''' missing fallback file also throws, and both end in the "No file enclosed !" message.
+    ''' &amp; DocumentFile. CopyTo overwrites a target that the save dialog has confirmed. A
+    ''' missing fallback file throws and ends in the "No file enclosed !" message.
     ''' </summary>
     Private Sub cbtSaveDocumentFile_Click(sender As Object, e As EventArgs) Handles cbtSaveDocumentFile.Click
         Dim MyDocumentFileInfo As System.IO.FileInfo
@@ -801,7 +801,7 @@ Public Class popDocument
 
                         If dlgSaveEnclosed.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                            MyDocumentFileInfo.CopyTo(dlgSaveEnclosed.FileName)
+                            MyDocumentFileInfo.CopyTo(dlgSaveEnclosed.FileName, True)
 
                             XtraMessageBox.Show("File saved as: " & dlgSaveEnclosed.FileName, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -820,7 +820,7 @@ Public Class popDocument
 
                         If dlgSaveEnclosed.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                            MyDocumentFileInfo.CopyTo(dlgSaveEnclosed.FileName)
+                            MyDocumentFileInfo.CopyTo(dlgSaveEnclosed.FileName, True)
 
                             XtraMessageBox.Show("File saved as: " & dlgSaveEnclosed.FileName, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
