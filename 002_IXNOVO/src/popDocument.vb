@@ -554,6 +554,7 @@ Public Class popDocument
                 Reader.Close()
                 VesselsConnection.Close()
             Catch ex As Exception
+                VesselsConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -585,6 +586,7 @@ Public Class popDocument
                 Reader.Close()
                 VesselsConnection.Close()
             Catch ex As Exception
+                VesselsConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -616,6 +618,7 @@ Public Class popDocument
                 Reader.Close()
                 VesselsConnection.Close()
             Catch ex As Exception
+                VesselsConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -658,7 +661,9 @@ Public Class popDocument
                 Else
                     funFindGroupPrefix = ""
                 End If
+                VesselsConnection.Close()
             Catch ex As Exception
+                VesselsConnection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
