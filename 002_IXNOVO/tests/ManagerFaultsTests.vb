@@ -3,17 +3,18 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Faults seen in use: managers closed with a row selected, access rows clicked one after another, components
-''' on a new vessel database, a deleted device added again by its title, a job made from a layout, a job left without its layout dropping the layout's advanced report, a job's report dialog
-''' laid out whole, a job reported with its Internal advanced report and its report moved to another date with its trend
-''' row, a job's report refused when a figure of its advanced report that must not be 0 is left empty, a job loaded by
-''' its number with its own advanced report, new jobs and layouts numbered after ones saved
-''' meanwhile, the reminder's jobs with no time ticked, task group numbers, the options' saved default currency, a task
-''' saved, reopened and reported, its printout, a task of a stamp not stored given a document, the main window's status
-''' bar set by its server check; a user's and the new events' printouts printed from their preview; the optimizer's
-''' passage keeping its fuels in the order of its fuel types, its passages at the largest mean draft averaged, and its
-''' averaged fuel of passages at one weather factor; the maintenance summary exported for its mail where dates are
-''' written with slashes; the address, automation code and consumable dialogs kept open when their save is
-''' refused.</summary>
+''' on a new vessel database, a deleted device added again by its title, a job made from a layout, a job left without
+''' its layout dropping the layout's advanced report, a job's report dialog laid out whole, a job reported with its
+''' Internal advanced report and its report moved to another date with its trend row, a job's report refused when a
+''' figure of its advanced report that must not be 0 is left empty, a job loaded by its number with its own advanced
+''' report, new jobs and layouts numbered after ones saved meanwhile, the reminder's jobs with no time ticked, task
+''' group numbers, the options' saved default currency, a task saved, reopened and reported, its printout, a task of a
+''' stamp not stored given a document, the main window's status bar set by its server check; a user's and the new
+''' events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
+''' types, its passages at the largest mean draft averaged, and its averaged fuel of passages at one weather factor; the
+''' maintenance summary exported for its mail where dates are written with slashes; the address, automation code,
+''' consumable and device dialogs kept open when their save is refused; a document's new version taking the number
+''' typed.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -784,5 +785,41 @@ Public Class ManagerFaultsTests
             Db.Run("IXNOVO", "DELETE FROM POConsumablesGroups WHERE POG_ItemStamp = 'MF-G1'")
             Db.Run("IXNOVO", "DELETE FROM MAUnits WHERE MAU_ItemStamp = 'MF-U1'")
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeviceDialogStaysOpenOnATitleThatExists()
+        Dim vcs As String = Db.Vessel.VesselsConnectionString
+        Assert.Equal(1, New clsMADevice(vcs) With {.DeviceTitle = "Fresh water pump"}.UpdateNew())
+        ' Devices > New, the same title typed, OK: "Device already exists", and the entry stays to change.
+        Assert.True(Db.System.ManageFrame("Open", "DEVIDLG", 2, "New"))
+        Using dialog As New dlgDeviceNewEdit(New clsMADevice(vcs), vcs, "New", "DevicesManager")
+            dialog.Show()
+            dialog.Controls.Find("txtDeviceTitle", True).Single().Text = "Fresh water pump"
+            CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+            Assert.True(dialog.Visible)
+            CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewDocumentVersionTakesTheNumberTyped()
+        Dim enclosed As String = IO.Path.Combine(Db.Folder, "Garbage plan.txt")
+        IO.File.WriteAllText(enclosed, "Garbage plan")
+        ' The document dialog's New version: its proposed number changed to the one typed, a file enclosed, OK.
+        Using owner As New dlgDocumentNewEdit With {.DocumentEdited = New clsDocument("Garbage plan", "Ship Master", Db.Vessel.DatabaseConnectionString)}
+            Using dialog As New dlgDocumentVersionNewEdit With {.flagOpenMode = "New", .flagOpenFrom = "NewEditDelete", .flagIsLatestVersion = True,
+                    .flagDocumentVersionItemStamp = "", .flagDocumentsPath = Db.Vessel.VesselPaths.VesselPathCollection(2).Path, .Owner = owner}
+                dialog.Show()
+                dialog.flagEnclosedFilePath = enclosed
+                dialog.Controls.Find("txtDocumentVersionNumber", True).Single().Text = "Rev. A"
+                CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+                Assert.False(dialog.Visible)
+            End Using
+            With owner.DocumentEdited
+                Assert.Equal("Rev. A", .DocumentsVersionsCollection(.LatestVersionItemStamp).VersionNumber)
+                Assert.Equal("Rev. A", .VersionNumber)
+            End With
+        End Using
     End Sub
 End Class
