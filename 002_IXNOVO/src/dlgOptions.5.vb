@@ -324,7 +324,7 @@ Partial Public Class dlgOptions
                         If frmZALVINIA.ZALVINIA.SystemLanguage <> cmbSystemLanguage.Text Then
 
                             ' The per-vessel prompt and the stamping of DBLanguage work as in the
-                            ' first branch. Only the job layout and job list are converted here.
+                            ' first branch, including the log report items.
                             For i As Integer = 0 To frmZALVINIA.ZALVINIA.Vessels.Count - 1
 
                                 If frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.DBLanguage <> cmbSystemLanguage.Text Then
@@ -334,6 +334,7 @@ Partial Public Class dlgOptions
 
                                         Dim clsStdJobLayout As New clsMAJobLayoutList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString)
                                         Dim clsStdJobList As New clsMAJobList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString, True)
+                                        Dim clsStdLogReportItems As New clsMALogReportItemList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value, True)
 
                                         Select Case cmbSystemLanguage.Text
 
@@ -341,11 +342,13 @@ Partial Public Class dlgOptions
 
                                                 clsStdJobLayout.ConvertInchargedToPOL(frmZALVINIA.ZALVINIA.VesselsConnectionString)
                                                 clsStdJobList.ConvertInchargedToPOL(frmZALVINIA.ZALVINIA.VesselsConnectionString)
+                                                clsStdLogReportItems.ConvertInchargedToPOL(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString)
 
                                             Case "English"
 
                                                 clsStdJobLayout.ConvertInchargedToENG(frmZALVINIA.ZALVINIA.VesselsConnectionString)
                                                 clsStdJobList.ConvertInchargedToENG(frmZALVINIA.ZALVINIA.VesselsConnectionString)
+                                                clsStdLogReportItems.ConvertInchargedToENG(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString)
 
                                         End Select
 
@@ -430,7 +433,7 @@ Partial Public Class dlgOptions
                         If frmZALVINIA.ZALVINIA.SystemLanguage <> cmbSystemLanguage.Text Then
 
                             ' The per-vessel prompt and the stamping of DBLanguage work as in the
-                            ' first branch. Only the job layout and job list are converted here.
+                            ' first branch, including the log report items.
                             For i As Integer = 0 To frmZALVINIA.ZALVINIA.Vessels.Count - 1
 
                                 If frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.DBLanguage <> cmbSystemLanguage.Text Then
@@ -440,6 +443,7 @@ Partial Public Class dlgOptions
 
                                         Dim clsStdJobLayout As New clsMAJobLayoutList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString)
                                         Dim clsStdJobList As New clsMAJobList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString, True)
+                                        Dim clsStdLogReportItems As New clsMALogReportItemList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value, True)
 
                                         Select Case cmbSystemLanguage.Text
 
@@ -447,11 +451,13 @@ Partial Public Class dlgOptions
 
                                                 clsStdJobLayout.ConvertInchargedToPOL(frmZALVINIA.ZALVINIA.VesselsConnectionString)
                                                 clsStdJobList.ConvertInchargedToPOL(frmZALVINIA.ZALVINIA.VesselsConnectionString)
+                                                clsStdLogReportItems.ConvertInchargedToPOL(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString)
 
                                             Case "English"
 
                                                 clsStdJobLayout.ConvertInchargedToENG(frmZALVINIA.ZALVINIA.VesselsConnectionString)
                                                 clsStdJobList.ConvertInchargedToENG(frmZALVINIA.ZALVINIA.VesselsConnectionString)
+                                                clsStdLogReportItems.ConvertInchargedToENG(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString)
 
                                         End Select
 
