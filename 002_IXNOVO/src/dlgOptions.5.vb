@@ -222,6 +222,7 @@ Partial Public Class dlgOptions
                                     If XtraMessageBox.Show("Convert database " & frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselName & " to " & cmbSystemLanguage.Text & " language?", "Options", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
 
                                         SplashScreenManager.ShowForm(Me, GetType(WaitFTop))
+                                        Try
 
                                         Dim clsStdJobLayout As New clsMAJobLayoutList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString)
                                         Dim clsStdJobList As New clsMAJobList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString, True)
@@ -246,7 +247,9 @@ Partial Public Class dlgOptions
                                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.DBLanguage = cmbSystemLanguage.Text
                                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.UpdateEdit()
 
+                                        Finally
                                         SplashScreenManager.CloseForm()
+                                        End Try
 
                                     End If
                                 End If
@@ -331,6 +334,7 @@ Partial Public Class dlgOptions
                                     If XtraMessageBox.Show("Convert database " & frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselName & " to " & cmbSystemLanguage.Text & " language?", "Options", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
 
                                         SplashScreenManager.ShowForm(Me, GetType(WaitFTop))
+                                        Try
 
                                         Dim clsStdJobLayout As New clsMAJobLayoutList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString)
                                         Dim clsStdJobList As New clsMAJobList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString, True)
@@ -355,7 +359,9 @@ Partial Public Class dlgOptions
                                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.DBLanguage = cmbSystemLanguage.Text
                                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.UpdateEdit()
 
+                                        Finally
                                         SplashScreenManager.CloseForm()
+                                        End Try
 
                                     End If
                                 End If
@@ -440,6 +446,7 @@ Partial Public Class dlgOptions
                                     If XtraMessageBox.Show("Convert database " & frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselName & " to " & cmbSystemLanguage.Text & " language?", "Options", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
 
                                         SplashScreenManager.ShowForm(Me, GetType(WaitFTop))
+                                        Try
 
                                         Dim clsStdJobLayout As New clsMAJobLayoutList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString)
                                         Dim clsStdJobList As New clsMAJobList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DatabaseConnectionString, frmZALVINIA.ZALVINIA.VesselsConnectionString, True)
@@ -464,7 +471,9 @@ Partial Public Class dlgOptions
                                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.DBLanguage = cmbSystemLanguage.Text
                                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselStatus.UpdateEdit()
 
+                                        Finally
                                         SplashScreenManager.CloseForm()
+                                        End Try
 
                                     End If
                                 End If

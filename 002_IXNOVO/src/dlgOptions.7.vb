@@ -355,6 +355,7 @@ Partial Public Class dlgOptions
                                        "Options", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
                         SplashScreenManager.ShowForm(Me, GetType(WaitFTop))
+                        Try
 
                         Dim nVesselJobLayoutList As New clsMAJobLayoutList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(j).Value.DatabaseConnectionString)
                         Dim nVesselMAJobList As New clsMAJobList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(j).Value.DatabaseConnectionString,
@@ -373,7 +374,9 @@ Partial Public Class dlgOptions
                         ' so the combo must already show the target language.
                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(j).Value.VesselStatus.DBLanguage = cmbSystemLanguage.Text
                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(j).Value.VesselStatus.UpdateEdit()
+                        Finally
                         SplashScreenManager.CloseForm()
+                        End Try
                     End If
                 Next
 
@@ -383,6 +386,7 @@ Partial Public Class dlgOptions
                                        "Options", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
                         SplashScreenManager.ShowForm(Me, GetType(WaitFTop))
+                        Try
 
                         Dim nVesselJobLayoutList As New clsMAJobLayoutList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(j).Value.DatabaseConnectionString)
                         Dim nVesselMAJobList As New clsMAJobList(frmZALVINIA.ZALVINIA.Vessels.ElementAt(j).Value.DatabaseConnectionString,
@@ -396,7 +400,9 @@ Partial Public Class dlgOptions
 
                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(j).Value.VesselStatus.DBLanguage = cmbSystemLanguage.Text
                         frmZALVINIA.ZALVINIA.Vessels.ElementAt(j).Value.VesselStatus.UpdateEdit()
+                        Finally
                         SplashScreenManager.CloseForm()
+                        End Try
                     End If
                 Next
         End Select
