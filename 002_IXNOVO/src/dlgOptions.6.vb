@@ -85,7 +85,7 @@ Partial Public Class dlgOptions
 
             If .Connect(txtFTPServerName.Text, 21, txtFTPServerLogin.Text, txtFTPServerPassword.Text) Then
 
-                If .Get(txtFTPUpgradeRoot.Text & "_test.txt", "C:\_test.txt", 0) Then
+                If .Get(txtFTPUpgradeRoot.Text & "_test.txt", Path.Combine(Path.GetTempPath(), "_test.txt"), 0) Then
                     XtraMessageBox.Show("Connected successfully.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
                     XtraMessageBox.Show("FTP server upgrade root connection error.", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -301,7 +301,7 @@ Partial Public Class dlgOptions
 
                 If .Connect(txtFTPServerName.Text, 21, txtFTPServerLogin.Text, txtFTPServerPassword.Text) Then
 
-                    If .Get(txtFTPUsersRoot.Text & "_test.txt", "C:\_test.txt", 0) Then
+                    If .Get(txtFTPUsersRoot.Text & "_test.txt", Path.Combine(Path.GetTempPath(), "_test.txt"), 0) Then
                         ' This row reports the server name as its value, while the upgrade folder
                         ' row reports the folder path.
                         test = New clsTestResult("FTP server users root", txtFTPServerName.Text, True, "")
@@ -325,7 +325,7 @@ Partial Public Class dlgOptions
 
                 If .Connect(txtFTPServerName.Text, 21, txtFTPServerLogin.Text, txtFTPServerPassword.Text) Then
 
-                    If .Get(txtFTPUpgradeRoot.Text & "_test.txt", "C:\_test.txt", 0) Then
+                    If .Get(txtFTPUpgradeRoot.Text & "_test.txt", Path.Combine(Path.GetTempPath(), "_test.txt"), 0) Then
                         test = New clsTestResult("FTP server upgrade folder", txtFTPUpgradeRoot.Text, True, "")
                         result.Add(test)
                     Else
@@ -388,7 +388,7 @@ Partial Public Class dlgOptions
                             ' directory loop further down starts at 1 for that reason. A vessel
                             ' with no entries throws here, and the outer Catch then ends the whole
                             ' run without a report.
-                            If .Get(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselPaths.VesselPathCollection(0).Path & "_test.txt", "C:\_test.txt", 0) Then
+                            If .Get(frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselPaths.VesselPathCollection(0).Path & "_test.txt", Path.Combine(Path.GetTempPath(), "_test.txt"), 0) Then
                                 test = New clsTestResult("FTP server vessel folder", frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.VesselPaths.VesselPathCollection(0).Path, True, "")
                                 result.Add(test)
                             Else
