@@ -506,6 +506,7 @@ Public Class dlgPrintoutLabels
             End If
         Else
             SelectedPartNumberTo = ""
+            LabelsRangeCount = 0
             Me.lblNumberOfLabels.Text = "Number of labels selected to print"
         End If
 
