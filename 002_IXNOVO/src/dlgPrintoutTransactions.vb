@@ -193,6 +193,7 @@ Public Class dlgPrintoutTransactions
                 sqlReader.Close()
                 sqlConnection.Close()
             Catch ex As Exception
+                sqlConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -234,6 +235,7 @@ Public Class dlgPrintoutTransactions
                 sqlReader.Close()
                 sqlConnection.Close()
             Catch ex As Exception
+                sqlConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
