@@ -601,9 +601,9 @@ Public Class frmHydrostaticsManager
 
                 Try
 
-                    ' FileMode.OpenOrCreate opens an existing file in place instead of truncating
-                    ' it.
-                    Dim fs As New FileStream(pfilename, FileMode.OpenOrCreate)
+                    ' FileMode.Create truncates an existing file, so no bytes of an older,
+                    ' longer export stay after the new data.
+                    Dim fs As New FileStream(pfilename, FileMode.Create)
                     Dim gzs As New GZipStream(fs, CompressionMode.Compress)
                     Dim writer As New BinaryWriter(gzs)
                     Dim i As Integer
