@@ -9,10 +9,11 @@ Imports Xunit
 ''' <summary>
 ''' Jobs that rest on the DevExpress stand-in's editors and grid: windows whose designers set editor values while the
 ''' editors' settings are initialised (the port dialog, the automation and megatest reports), the trends dialog's check
-''' list, the documents manager's grid on a data set's table, the transactions log's operation icons, the parts
-''' list printout, a part clicked in the components manager and taken out of stock, a new part's number beside
-''' its spin button, a part's label printed from the location clicked on the paper layout, the engine report's
-''' figures and bars, and an engine's items after its counts are edited. Each window is opened as its menu opens it.
+''' list, the documents manager's grid on a data set's table, the transactions log's operation icons, the parts list
+''' printout, the transactions printout taking only the users checked, a part clicked in the components manager and
+''' taken out of stock, a new part's number beside its spin button, a part's label printed from the location clicked on
+''' the paper layout, the engine report's figures and bars, and an engine's items after its counts are edited. Each
+''' window is opened as its menu opens it.
 ''' </summary>
 <Collection("System")>
 Public Class StandInJobsATests
@@ -167,6 +168,39 @@ Public Class StandInJobsATests
                 Assert.Same(icons.Images(expected.Value), view.GetRowCellValue(row, "mycolOperation"))
             Next
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub TransactionsPrintoutTakesTheUsersChecked()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim part As clsMAComponent = NewPart()
+        ' The part taken out of stock by two users the day before.
+        For Each user As String In {"Cook", "Bosun"}
+            Dim item As New clsMALogTransactionItem(Db.Vessel.DatabaseConnectionString) With {.ComponentNumber = part.ComponentNumber, .Operation = "C", .Quantity = 1, .LogUserName = user, .DateTime = Date.Today.AddDays(-1)}
+            Assert.Equal(1, item.UpdateNew())
+        Next
+        ' Opened as the components manager's Transactions report opens it: the part from and to, the cook alone checked.
+        Dim frame As String = "TRREDLG" & Db.Vessel.ItemStamp
+        Assert.True(Db.System.ManageFrame("Open", frame, 1, "View"))
+        Using dialog As New dlgPrintoutTransactions(Db.Vessel)
+            dialog.Show()
+            Find(Of RadioGroup)(dialog, "rbtgroupFilter").SelectedIndex = 1
+            Find(Of ComboBoxEdit)(dialog, "cmbNumberFrom").EditValue = part.ComponentNumber
+            Find(Of ComboBoxEdit)(dialog, "cmbNumberTo").EditValue = part.ComponentNumber
+            Find(Of DateEdit)(dialog, "dtpDateFrom").EditValue = Date.Today.AddDays(-2)
+            Find(Of DateEdit)(dialog, "dtpDateTo").EditValue = Date.Today
+            Find(Of RadioGroup)(dialog, "rbtgroupUsers").SelectedIndex = 1
+            Find(Of CheckedComboBoxEdit)(dialog, "cmbchkUsers").Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem).
+                Single(Function(i) i.ToString() = "Cook").CheckState = CheckState.Checked
+            Dim before As Form() = Application.OpenForms.Cast(Of Form).ToArray()
+            Find(Of SimpleButton)(dialog, "cbtOK").PerformClick()
+            ' The printout's part holds the cook's transaction alone.
+            Assert.Equal({"Cook"}, dialog.TransactionReportList.Single().Select(Function(t) t.LogUserName))
+            For Each header As Form In Application.OpenForms.Cast(Of Form).Except(before).ToArray()
+                header.Close()
+            Next
+        End Using
+        Db.System.ManageFrame("Close", frame, 1, "View")
     End Sub
 
     <Fact>
