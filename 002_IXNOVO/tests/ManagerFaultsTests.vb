@@ -11,10 +11,10 @@ Imports Xunit
 ''' group numbers, the options' saved default currency, a task saved, reopened and reported, its printout, a task of a
 ''' stamp not stored given a document, the main window's status bar set by its server check; a user's and the new
 ''' events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
-''' types, its passages at the largest mean draft averaged, and its averaged fuel of passages at one weather factor; the
-''' maintenance summary exported for its mail where dates are written with slashes; the address, automation code,
-''' consumable and device dialogs kept open when their save is refused; a document's new version taking the number
-''' typed.</summary>
+''' types, its passages at the largest mean draft averaged, its averaged fuel of passages at one weather factor, and its
+''' results not reported saved with no vessel ticked; the maintenance summary exported for its mail where dates are
+''' written with slashes; the address, automation code, consumable and device dialogs kept open when their save is
+''' refused; a document's new version taking the number typed.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -712,6 +712,26 @@ Public Class ManagerFaultsTests
             band.PointsToAverage.Add(New clsOPTIPointSingle(7.62, 7.6, 7.6, 7.7, 0, 1.5, fuel))
         Next
         Assert.Equal(12.0F, band.AveragePoints().FuelSurveyCorrectionME1NM)
+    End Sub
+
+    <Fact>
+    Public Sub OptimizerResultsWithNoVesselTickedAreNotReportedSaved()
+        ' Opened as the main window's Optimizer menu opens it: the vessel ticked and its passages refreshed, the results
+        ' handed back as the results table hands them back, then the vessel unticked and Save pressed.
+        Assert.True(Db.System.ManageFrame("Open", "Optimizer", 1, "View"))
+        Using optimizer As New dlgOptimizer(Db.System.Vessels)
+            optimizer.Show()
+            Dim vessel = CType(optimizer.Controls.Find("cmbVessels", True).Single(), CheckedComboBoxEdit).Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem).Single()
+            vessel.CheckState = CheckState.Checked
+            CType(optimizer.Controls.Find("cbtRefreshTable", True).Single(), SimpleButton).PerformClick()
+            optimizer.OPTITms = New clsOPTITms(New ArrayList From {New clsOPTIPointSingle(7.62, 7.6, 7.6, 7.7, 0, 1.5, 12)})
+            vessel.CheckState = CheckState.Unchecked
+            CType(optimizer.Controls.Find("cbtSaveData", True).Single(), SimpleButton).PerformClick()
+            ' Nothing was saved: closing still asks to close without saving.
+            Assert.False(optimizer.flagCanClose)
+            optimizer.flagCanClose = True
+            optimizer.Close()
+        End Using
     End Sub
 
     <Fact>
