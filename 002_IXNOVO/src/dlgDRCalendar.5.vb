@@ -86,14 +86,20 @@ Partial Public Class dlgDRCalendar
                 mnuOperatingReport.Enabled = False
             End If
         Catch ex As Exception
-            SelectedRow = Nothing
-            cbtPortFullReport.Enabled = False
-            cbtPortPartlyReport.Enabled = False
-            cbtOperatingReport.Enabled = False
-            mnuPortFullReport.Enabled = False
-            mnuPortPartlyReport.Enabled = False
-            mnuOperatingReport.Enabled = False
+            procClearSelectedRow()
         End Try
+    End Sub
+    ''' <summary>
+    ''' With no valid row focused, nothing is selected and no report can be opened.
+    ''' </summary>
+    Private Sub procClearSelectedRow()
+        SelectedRow = Nothing
+        cbtPortFullReport.Enabled = False
+        cbtPortPartlyReport.Enabled = False
+        cbtOperatingReport.Enabled = False
+        mnuPortFullReport.Enabled = False
+        mnuPortPartlyReport.Enabled = False
+        mnuOperatingReport.Enabled = False
     End Sub
     Private Sub agviewMain_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles agviewMain.RowCellClick
 
@@ -225,13 +231,7 @@ Partial Public Class dlgDRCalendar
 
             End If
         Catch ex As Exception
-            SelectedRow = Nothing
-            cbtPortFullReport.Enabled = False
-            cbtPortPartlyReport.Enabled = False
-            cbtOperatingReport.Enabled = False
-            mnuPortFullReport.Enabled = False
-            mnuPortPartlyReport.Enabled = False
-            mnuOperatingReport.Enabled = False
+            procClearSelectedRow()
         End Try
 
     End Sub
