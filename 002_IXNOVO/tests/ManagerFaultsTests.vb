@@ -626,7 +626,11 @@ Public Class ManagerFaultsTests
                                   Using timer As New Timer With {.Interval = 200}
                                       AddHandler timer.Tick, Sub()
                                                                  Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Print")
-                                                                 Dim preview As frmPrintPreview = Application.OpenForms.OfType(Of frmPrintPreview).FirstOrDefault()
+                                                                 ' The preview once its first paint has drawn and counted its pages, as a user sees them before Print. A Print
+                                                                 ' before that left the drawing to a paint under the print dialog, which put the preview's controller back on the
+                                                                 ' document: the print went into the preview, disposing the pages it shows, and never reached the printer.
+                                                                 Dim preview As frmPrintPreview = Application.OpenForms.OfType(Of frmPrintPreview).FirstOrDefault(
+                                                                     Function(f) CType(f.Controls.Find("ssPrintStatus", True).Single(), StatusStrip).Items("ssPrintStatusPageNoTotal").Text <> "0")
                                                                  If dialog IsNot Nothing Then
                                                                      CType(dialog.AcceptButton, Button).PerformClick()
                                                                  ElseIf preview IsNot Nothing AndAlso Not clicked Then
