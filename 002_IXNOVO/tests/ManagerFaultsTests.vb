@@ -771,18 +771,29 @@ Public Class ManagerFaultsTests
     End Sub
 
     <Fact>
-    Public Sub AutomationCodeDialogStaysOpenOnACodeThatExists()
+    Public Sub AutomationCodeAndDeviceDialogsStayOpenOnAnEntryThatExists()
         Dim vcs As String = Db.System.VesselsConnectionString
         Assert.Equal(1, New clsMAAutomationCode(vcs) With {.AutomationCode = "FLS-01"}.UpdateNew())
-        ' Automation codes > New, the same code typed, OK: "Automation code already exists", and the entry stays to change.
+        Assert.Equal(1, New clsMADevice(vcs) With {.DeviceTitle = "Fresh water pump"}.UpdateNew())
+        ' Automation codes > New and Devices > New, the same code or title typed, OK: "Automation code already exists" and
+        ' "Device already exists", and the entry stays to change.
         Assert.True(Db.System.ManageFrame("Open", "AUTODLG", 2, "New"))
         Using dialog As New dlgAutomationCodeNewEdit(New clsMAAutomationCode(vcs), vcs, "New", "AutomationCodesManager")
-            dialog.Show()
-            dialog.Controls.Find("txtAutomationCode", True).Single().Text = "FLS-01"
-            CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
-            Assert.True(dialog.Visible)
-            CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+            StaysOpenAfterOK(dialog, "txtAutomationCode", "FLS-01")
         End Using
+        Assert.True(Db.System.ManageFrame("Open", "DEVIDLG", 2, "New"))
+        Using dialog As New dlgDeviceNewEdit(New clsMADevice(vcs), vcs, "New", "DevicesManager")
+            StaysOpenAfterOK(dialog, "txtDeviceTitle", "Fresh water pump")
+        End Using
+    End Sub
+
+    ''' <summary>Shows the dialog, types the text into its field, presses OK and sees the dialog still open; then Cancel.</summary>
+    Private Shared Sub StaysOpenAfterOK(dialog As Form, field As String, text As String)
+        dialog.Show()
+        dialog.Controls.Find(field, True).Single().Text = text
+        CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+        Assert.True(dialog.Visible)
+        CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
     End Sub
 
     <Fact>
@@ -809,21 +820,6 @@ Public Class ManagerFaultsTests
             Db.Run("IXNOVO", "DELETE FROM POConsumablesGroups WHERE POG_ItemStamp = 'MF-G1'")
             Db.Run("IXNOVO", "DELETE FROM MAUnits WHERE MAU_ItemStamp = 'MF-U1'")
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub DeviceDialogStaysOpenOnATitleThatExists()
-        Dim vcs As String = Db.Vessel.VesselsConnectionString
-        Assert.Equal(1, New clsMADevice(vcs) With {.DeviceTitle = "Fresh water pump"}.UpdateNew())
-        ' Devices > New, the same title typed, OK: "Device already exists", and the entry stays to change.
-        Assert.True(Db.System.ManageFrame("Open", "DEVIDLG", 2, "New"))
-        Using dialog As New dlgDeviceNewEdit(New clsMADevice(vcs), vcs, "New", "DevicesManager")
-            dialog.Show()
-            dialog.Controls.Find("txtDeviceTitle", True).Single().Text = "Fresh water pump"
-            CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
-            Assert.True(dialog.Visible)
-            CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
-        End Using
     End Sub
 
     <Fact>
