@@ -63,85 +63,18 @@ Public Class clsHydrostaticList
     ''' <summary>
     ''' Linear interpolation of V between the last row with draft at or below nDraft and the first
     ''' row above it. Example: rows at draft 2.0 with V 100 and 3.0 with V 160 give 100 + 60 * 0.5 /
-    ''' 1.0 = 130 at draft 2.5. Below the first row, HMin and vMin stay 0, so the line runs from
-    ''' draft 0 and V 0. Above the last row, the line through the last two rows goes on.
+    ''' 1.0 = 130 at draft 2.5. Below the first row, the lower draft and V stay 0, so the line runs
+    ''' from draft 0 and V 0. Above the last row, the line through the last two rows goes on.
     ''' </summary>
     Public Function GetV(nDraft As Single) As Single
-        Dim vMax As Single
-        Dim vMin As Single
-        Dim HMin As Single
-        Dim HMax As Single
-        ' Non-positive drafts and an empty list return 0.
-        If nDraft > 0 Then
-            If Me.Count <> 0 Then
-                For i As Integer = 0 To Me.Count - 1
-                    If Me(i).Draft <= nDraft Then
-                        vMin = Me(i).V
-                        HMin = Me(i).Draft
-                    Else
-                        vMax = Me(i).V
-                        HMax = Me(i).Draft
-                        Exit For
-                    End If
-                Next
-                If HMax = 0 AndAlso Me.Count > 1 Then
-                    vMin = Me(Me.Count - 2).V
-                    HMin = Me(Me.Count - 2).Draft
-                    vMax = Me(Me.Count - 1).V
-                    HMax = Me(Me.Count - 1).Draft
-                End If
-
-                If HMin <> HMax Then
-                    Return vMin + (((vMax - vMin) * (nDraft - HMin)) / (HMax - HMin))
-                Else
-                    Return 0
-                End If
-            Else
-                Return 0
-            End If
-        Else
-            Return 0
-        End If
+        Return funInterpolate(nDraft, Function(row) row.V, 0)
     End Function
 
     ''' <summary>
     ''' Same interpolation scheme as GetV, applied to D.
     ''' </summary>
     Public Function GetD(nDraft As Single) As Single
-        Dim dMax As Single
-        Dim dMin As Single
-        Dim HMin As Single
-        Dim HMax As Single
-        If nDraft > 0 Then
-            If Me.Count <> 0 Then
-                For i As Integer = 0 To Me.Count - 1
-                    If Me(i).Draft <= nDraft Then
-                        dMin = Me(i).D
-                        HMin = Me(i).Draft
-                    Else
-                        dMax = Me(i).D
-                        HMax = Me(i).Draft
-                        Exit For
-                    End If
-                Next
-                If HMax = 0 AndAlso Me.Count > 1 Then
-                    dMin = Me(Me.Count - 2).D
-                    HMin = Me(Me.Count - 2).Draft
-                    dMax = Me(Me.Count - 1).D
-                    HMax = Me(Me.Count - 1).Draft
-                End If
-
-                If HMin <> HMax Then
-                    Return dMin + (((dMax - dMin) * (nDraft - HMin)) / (HMax - HMin))
-                Else
-                    Return 0
-                End If
-            Else
-                Return 0
-            End If
-        Else
-            Return 0
-        End If
+        Return funInterpolate(nDraft, Function(row) row.D, 0)
     End Function
 
     ''' <summary>
@@ -149,39 +82,47 @@ Public Class clsHydrostaticList
     ''' return 1.025 instead of 0.
     ''' </summary>
     Public Function GetDensity(nDraft As Single) As Single
-        Dim densMax As Single
-        Dim densMin As Single
+        Return funInterpolate(nDraft, Function(row) row.Density, 1.025)
+    End Function
+
+    ''' <summary>
+    ''' The interpolation of GetV, GetD and GetDensity, of the value that nValue reads from a row.
+    ''' A non-positive draft, an empty list or a line of no height gives nNone.
+    ''' </summary>
+    Private Function funInterpolate(nDraft As Single, nValue As Func(Of clsHydrostatic, Single), nNone As Single) As Single
+        Dim valueMax As Single
+        Dim valueMin As Single
         Dim HMin As Single
         Dim HMax As Single
         If nDraft > 0 Then
             If Me.Count <> 0 Then
                 For i As Integer = 0 To Me.Count - 1
                     If Me(i).Draft <= nDraft Then
-                        densMin = Me(i).Density
+                        valueMin = nValue(Me(i))
                         HMin = Me(i).Draft
                     Else
-                        densMax = Me(i).Density
+                        valueMax = nValue(Me(i))
                         HMax = Me(i).Draft
                         Exit For
                     End If
                 Next
                 If HMax = 0 AndAlso Me.Count > 1 Then
-                    densMin = Me(Me.Count - 2).Density
+                    valueMin = nValue(Me(Me.Count - 2))
                     HMin = Me(Me.Count - 2).Draft
-                    densMax = Me(Me.Count - 1).Density
+                    valueMax = nValue(Me(Me.Count - 1))
                     HMax = Me(Me.Count - 1).Draft
                 End If
 
                 If HMin <> HMax Then
-                    Return densMin + (((densMax - densMin) * (nDraft - HMin)) / (HMax - HMin))
+                    Return valueMin + (((valueMax - valueMin) * (nDraft - HMin)) / (HMax - HMin))
                 Else
-                    Return 1.025
+                    Return nNone
                 End If
             Else
-                Return 1.025
+                Return nNone
             End If
         Else
-            Return 1.025
+            Return nNone
         End If
     End Function
 
