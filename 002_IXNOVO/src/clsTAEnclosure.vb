@@ -133,17 +133,7 @@ Public Class clsTAEnclosure : Implements IDisposable
                         ' No row exists for this stamp. The given stamp is kept but the item is
                         ' marked new, so a later UpdateNew would insert a row under that same
                         ' stamp.
-                        _TANumber = "ERRO00-TA-0000"
-                        _IsNew = True
-                        _IsEditable = True
-                        _IsDeleted = False
-                        _Title = ""
-                        _EnclosurePath = ""
-                        _EnclosureFile = ""
-                        _OpenerPosition = OpenerPosition
-                        _OwnerPosition = "" ' This a serious error and MUST never happen !!!!
-                        FixOwnerPositionDisplayed(_OwnerPosition)
-                        _EnclosureFileGhost = ""
+                        ResetToNewEntry(OpenerPosition)
                     End If
 
                     MyReader.Close()
@@ -156,19 +146,9 @@ Public Class clsTAEnclosure : Implements IDisposable
             Else
                 ' No connection string was given, so nothing is read. The item is a blank new one
                 ' that keeps the given stamp.
-                _TANumber = "ERRO00-TA-0000"
                 _ConnectionString = DatabaseConnectionString
                 _VesselsConnectionString = VesselsDatabaseConnectionString
-                _IsNew = True
-                _IsEditable = True
-                _IsDeleted = False
-                _Title = ""
-                _EnclosurePath = ""
-                _EnclosureFile = ""
-                _OpenerPosition = OpenerPosition
-                _OwnerPosition = "" ' This a serious error and MUST never happen !!!!
-                FixOwnerPositionDisplayed(_OwnerPosition)
-                _EnclosureFileGhost = ""
+                ResetToNewEntry(OpenerPosition)
             End If
         Else
             ' An empty stamp gets a fresh GUID, so a new row can never be saved under an empty
@@ -176,17 +156,7 @@ Public Class clsTAEnclosure : Implements IDisposable
             _ItemStamp = Guid.NewGuid.ToString
             _ConnectionString = DatabaseConnectionString
             _VesselsConnectionString = VesselsDatabaseConnectionString
-            _TANumber = "ERRO00-TA-0000"
-            _IsNew = True
-            _IsEditable = True
-            _IsDeleted = False
-            _Title = ""
-            _EnclosurePath = ""
-            _EnclosureFile = ""
-            _OpenerPosition = OpenerPosition
-            _OwnerPosition = "" ' This a serious error and MUST never happen !!!!
-            FixOwnerPositionDisplayed(_OwnerPosition)
-            _EnclosureFileGhost = ""
+            ResetToNewEntry(OpenerPosition)
         End If
     End Sub
 
@@ -257,17 +227,7 @@ Public Class clsTAEnclosure : Implements IDisposable
                             _IsEditable = False
                         End If
                     Else
-                        _TANumber = "ERRO00-TA-0000"
-                        _IsNew = True
-                        _IsEditable = True
-                        _IsDeleted = False
-                        _Title = ""
-                        _EnclosurePath = ""
-                        _EnclosureFile = ""
-                        _OpenerPosition = OpenerPosition
-                        _OwnerPosition = "" ' This a serious error and MUST never happen !!!!
-                        FixOwnerPositionDisplayed(_OwnerPosition)
-                        _EnclosureFileGhost = ""
+                        ResetToNewEntry(OpenerPosition)
                     End If
 
                     MyReader.Close()
@@ -276,49 +236,37 @@ Public Class clsTAEnclosure : Implements IDisposable
                 Catch ex As Exception
                     MyConnection.Close()
                     XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    _TANumber = "ERRO00-TA-0000"
-                    _IsNew = True
-                    _IsEditable = True
-                    _IsDeleted = False
-                    _Title = ""
-                    _EnclosurePath = ""
-                    _EnclosureFile = ""
-                    _OpenerPosition = OpenerPosition
-                    _OwnerPosition = ""
-                    FixOwnerPositionDisplayed(_OwnerPosition)
-                    _EnclosureFileGhost = ""
+                    ResetToNewEntry(OpenerPosition)
                 End Try
             Else
-                _TANumber = "ERRO00-TA-0000"
                 _ConnectionString = DatabaseConnectionString
                 _VesselsConnectionString = VesselsDatabaseConnectionString
-                _IsNew = True
-                _IsEditable = True
-                _IsDeleted = False
-                _Title = ""
-                _EnclosurePath = ""
-                _EnclosureFile = ""
-                _OpenerPosition = OpenerPosition
-                _OwnerPosition = "" ' This a serious error and MUST never happen !!!!
-                FixOwnerPositionDisplayed(_OwnerPosition)
-                _EnclosureFileGhost = ""
+                ResetToNewEntry(OpenerPosition)
             End If
         Else
             _ItemStamp = Guid.NewGuid.ToString
             _ConnectionString = DatabaseConnectionString
             _VesselsConnectionString = VesselsDatabaseConnectionString
-            _TANumber = "ERRO00-TA-0000"
-            _IsNew = True
-            _IsEditable = True
-            _IsDeleted = False
-            _Title = ""
-            _EnclosurePath = ""
-            _EnclosureFile = ""
-            _OpenerPosition = OpenerPosition
-            _OwnerPosition = "" ' This a serious error and MUST never happen !!!!
-            FixOwnerPositionDisplayed(_OwnerPosition)
-            _EnclosureFileGhost = ""
+            ResetToNewEntry(OpenerPosition)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The fields of a new, unsaved entry opened by OpenerPosition, as a stamp that no row has or a
+    ''' failed load leaves it. The stamp and the connection strings are left as they are.
+    ''' </summary>
+    Private Sub ResetToNewEntry(OpenerPosition As String)
+        _TANumber = "ERRO00-TA-0000"
+        _IsNew = True
+        _IsEditable = True
+        _IsDeleted = False
+        _Title = ""
+        _EnclosurePath = ""
+        _EnclosureFile = ""
+        _OpenerPosition = OpenerPosition
+        _OwnerPosition = "" ' This a serious error and MUST never happen !!!!
+        FixOwnerPositionDisplayed(_OwnerPosition)
+        _EnclosureFileGhost = ""
     End Sub
 
     ''' <summary>
