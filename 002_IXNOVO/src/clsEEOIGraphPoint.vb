@@ -351,11 +351,7 @@ Public Class clsEEOIGraphPoint
                                 ' next leg starts one minute after this report's end, unless that
                                 ' end is the window end. Otherwise it starts at that end, so
                                 ' consecutive legs share the boundary time.
-                                If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
-                                    PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
-                                Else
-                                    PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
-                                End If
+                                PortDateCharegeOBToTimestamp = funNextLegStart(Port, NextPort, PortDateChargeOBToTimestamp_)
                                 PortDateChargeOBToTimestamp_ = datDateFinal
                             Else
                                 PortDateChargeOBToTimestamp_ = datDateFinal
@@ -596,11 +592,7 @@ Public Class clsEEOIGraphPoint
                             If sqlReader("DateEnd") IsNot DBNull.Value Then
                                 ' Staying in the same port moves the next leg's start on by one
                                 ' minute, unless this report ends at the window end.
-                                If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
-                                    PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
-                                Else
-                                    PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
-                                End If
+                                PortDateCharegeOBToTimestamp = funNextLegStart(Port, NextPort, PortDateChargeOBToTimestamp_)
                                 PortDateChargeOBToTimestamp_ = datDateFinal
                             Else
                                 PortDateChargeOBToTimestamp_ = datDateFinal
@@ -838,11 +830,7 @@ Public Class clsEEOIGraphPoint
                                 ' When the port is the same as the next port, the following leg
                                 ' starts one minute later, unless this report ends at the window
                                 ' end.
-                                If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
-                                    PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
-                                Else
-                                    PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
-                                End If
+                                PortDateCharegeOBToTimestamp = funNextLegStart(Port, NextPort, PortDateChargeOBToTimestamp_)
                                 PortDateChargeOBToTimestamp_ = datDateFinal
                             Else
                                 PortDateChargeOBToTimestamp_ = datDateFinal
@@ -1083,11 +1071,7 @@ Public Class clsEEOIGraphPoint
                                 ' When the port is the same as the next port, the following leg
                                 ' starts one minute later, unless this report ends at the window
                                 ' end.
-                                If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
-                                    PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
-                                Else
-                                    PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
-                                End If
+                                PortDateCharegeOBToTimestamp = funNextLegStart(Port, NextPort, PortDateChargeOBToTimestamp_)
                                 PortDateChargeOBToTimestamp_ = datDateFinal
                             Else
                                 PortDateChargeOBToTimestamp_ = datDateFinal
@@ -1319,11 +1303,7 @@ Public Class clsEEOIGraphPoint
                                 ' When the port is the same as the next port, the following leg
                                 ' starts one minute later, unless this report ends at the window
                                 ' end.
-                                If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
-                                    PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
-                                Else
-                                    PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
-                                End If
+                                PortDateCharegeOBToTimestamp = funNextLegStart(Port, NextPort, PortDateChargeOBToTimestamp_)
                                 PortDateChargeOBToTimestamp_ = datDateFinal
                             Else
                                 PortDateChargeOBToTimestamp_ = datDateFinal
@@ -1547,11 +1527,7 @@ Public Class clsEEOIGraphPoint
                         If sqlReader("DateEnd") IsNot DBNull.Value Then
                             ' When the port is the same as the next port, the following leg starts
                             ' one minute later, unless this report ends at the window end.
-                            If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
-                                PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
-                            Else
-                                PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
-                            End If
+                            PortDateCharegeOBToTimestamp = funNextLegStart(Port, NextPort, PortDateChargeOBToTimestamp_)
                             PortDateChargeOBToTimestamp_ = datDateFinal
                         Else
                             PortDateChargeOBToTimestamp_ = datDateFinal
@@ -1770,11 +1746,7 @@ Public Class clsEEOIGraphPoint
                         If sqlReader("DateEnd") IsNot DBNull.Value Then
                             ' When the port is the same as the next port, the following leg starts
                             ' one minute later, unless this report ends at the window end.
-                            If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
-                                PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
-                            Else
-                                PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
-                            End If
+                            PortDateCharegeOBToTimestamp = funNextLegStart(Port, NextPort, PortDateChargeOBToTimestamp_)
                             PortDateChargeOBToTimestamp_ = datDateFinal
                         Else
                             PortDateChargeOBToTimestamp_ = datDateFinal
@@ -2004,11 +1976,7 @@ Public Class clsEEOIGraphPoint
                         If sqlReader("DateEnd") IsNot DBNull.Value Then
                             ' When the port is the same as the next port, the following leg starts
                             ' one minute later, unless this report ends at the window end.
-                            If Port = NextPort AndAlso PortDateChargeOBToTimestamp_.ToBinary < datDateFinal.ToBinary Then
-                                PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_.AddMinutes(1)
-                            Else
-                                PortDateCharegeOBToTimestamp = PortDateChargeOBToTimestamp_
-                            End If
+                            PortDateCharegeOBToTimestamp = funNextLegStart(Port, NextPort, PortDateChargeOBToTimestamp_)
                             PortDateChargeOBToTimestamp_ = datDateFinal
                         Else
                             PortDateChargeOBToTimestamp_ = datDateFinal
@@ -2074,6 +2042,17 @@ Public Class clsEEOIGraphPoint
             _Y_ValueWeatherFactor = 0
         End If
     End Sub
+
+    ''' <summary>
+    ''' Where the next leg starts: one minute after this report's end when the report names the same
+    ''' port as current and next, unless that end is the window end; otherwise at that end.
+    ''' </summary>
+    Private Function funNextLegStart(nPort As String, nNextPort As String, nDateEnd As Date) As Date
+        If nPort = nNextPort AndAlso nDateEnd.ToBinary < datDateFinal.ToBinary Then
+            Return nDateEnd.AddMinutes(1)
+        End If
+        Return nDateEnd
+    End Function
 
     ''' <summary>
     ''' Sets datDateInitial and datDateFinal from the daily report headers of one voyage.
