@@ -114,6 +114,7 @@ Partial Public Class dlgSynchronizer
                                                                 Synchronizer.ImportFiles.Remove(strZALVINIA)
                                                             End If
                                                         Catch ex As Exception
+                                                            Synchronizer.ImportFiles.Remove(strZALVINIA)
                                                         End Try
                                                     Next
 
@@ -356,6 +357,10 @@ Partial Public Class dlgSynchronizer
                             End If
                             .Disconnect()
                         Catch ex As Exception
+                            Try
+                                .Disconnect()
+                            Catch
+                            End Try
                             n = -1 'Problem with retrive files list
                         End Try
                     Else
