@@ -11,8 +11,9 @@ Partial Public Class dlgSynchronizer
 #Region "Send extra files to Sync deadlocks"
 
     ''' <summary>
-    ''' Returns 1 when at least one log was uploaded and verified, 0 when none was (including when
-    ''' Connect returns False), and -1 when any exception is raised.
+    ''' Returns 1 when at least one log was uploaded and verified, 0 when there was none to send,
+    ''' and -1 when logs were waiting but none was sent (Connect returned False or every upload
+    ''' failed) or any exception is raised.
     ''' </summary>
     Private Function funSendImportLog() As Integer
         Dim dt = New DataTable()
@@ -93,7 +94,10 @@ Partial Public Class dlgSynchronizer
         pbarLog.Visible = False
 
         ' A file that fails all three attempts does not change the count, so the result is still 1
-        ' if any other file was sent.
+        ' if any other file was sent. Logs waiting of which none was sent (the connection failed or
+        ' every upload failed) are a failure, as an exception is.
+        If totalSentFiles = 0 AndAlso Synchronizer.ExportLogs.Count > 0 Then totalSentFiles = -1
+
         Select Case totalSentFiles
             Case Is > 0
                 lblDescriptionExportLogSending.Text = "Export log sent (" & size & ")"
