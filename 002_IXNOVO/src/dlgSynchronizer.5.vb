@@ -1075,9 +1075,9 @@ Partial Public Class dlgSynchronizer
                             XtraMessageBox.Show("Summary electric - invalid mail address sending", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End Select
 
-                    ' With both results at 0 the sum is 0, and the summary is recorded as
-                    ' generated with today's date and written back with UpdateEdit.
-                    If intResultSumTech + intResultSumElec = 0 Then
+                    ' Only with both results at 0 is the summary recorded as generated with
+                    ' today's date and written back with UpdateEdit.
+                    If intResultSumTech = 0 AndAlso intResultSumElec = 0 Then
                         ' IF OK => update summary status vessel status
                         Vessel.VesselStatus.IsSummaryGenerated = True
                         Vessel.VesselStatus.SummaryGeneratedDate = Date.Today
