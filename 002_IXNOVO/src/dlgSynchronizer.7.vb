@@ -217,8 +217,8 @@ Partial Public Class dlgSynchronizer
 
             ' Equals highest minus last loaded. With LastUpdateLoaded = 40 and a highest file of
             ' 43, the count is 3 and the expected numbers are 41, 42 and 43. When the highest
-            ' number equals LastUpdateLoaded, the arrays are empty and nothing is reported.
-            intMissingFilesCount = intFileListNo - LowestFileNo - 1 + 1
+            ' number equals or is below LastUpdateLoaded, the arrays are empty and nothing is reported.
+            intMissingFilesCount = Math.Max(0, intFileListNo - LowestFileNo - 1 + 1)
 
             ReDim FileListItem(intMissingFilesCount - 1)
             ReDim MissingFilesNoList(intMissingFilesCount - 1)
