@@ -19,6 +19,7 @@ Public Class dlgSynchronizerLog
 
         With Me.CreateGraphics
             totalHeightCalibration = .DpiX
+            .Dispose()
 
             ' At 96 DPI no font scaling is done, so the border style is set here too, because Exit
             ' Sub skips the later assignment.
