@@ -52,6 +52,7 @@ Public Class dlgTaskDocumentNewEdit
             Me.txtDocumentDescription.Font = New Font(Me.txtDocumentDescription.Font.FontFamily, (Me.txtDocumentDescription.Font.Size() * 100) / PrintGraphics.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        PrintGraphics.Dispose()
 
         ' Reset before loading so the placeholder cleanup in FormClosing applies until OK
         ' succeeds.
@@ -108,12 +109,12 @@ Public Class dlgTaskDocumentNewEdit
     ''' </summary>
     Private Sub procSetUpButtons()
         ' DOCUMENT BUTTONS
-        If cmbTaskDocument.EditValue.ToString <> "" Then
+        If Convert.ToString(cmbTaskDocument.EditValue) <> "" Then
             cmbTaskDocument.Properties.Buttons(1).Enabled = True 'document details
             cmbTaskDocument.Properties.Buttons(2).Enabled = True 'document add
             txtDocumentDescription.Text = cmbTaskDocument.GetColumnValue("DocumentDescription").ToString
         End If
-        If cmbTaskDocument.EditValue.ToString = "" Then
+        If Convert.ToString(cmbTaskDocument.EditValue) = "" Then
             cmbTaskDocument.Properties.Buttons(1).Enabled = False 'document details
             cmbTaskDocument.Properties.Buttons(2).Enabled = False 'document add
         Else
@@ -184,7 +185,7 @@ Public Class dlgTaskDocumentNewEdit
     End Function
     Private Sub cmbTaskDocument_EditValueChanged(sender As Object, e As EventArgs) Handles cmbTaskDocument.EditValueChanged
         If flagLoadingData = False Then
-            flagDocumentItemStamp = cmbTaskDocument.EditValue.ToString
+            flagDocumentItemStamp = Convert.ToString(cmbTaskDocument.EditValue)
             procSetUpButtons()
         End If
     End Sub
@@ -204,6 +205,7 @@ Public Class dlgTaskDocumentNewEdit
                 Dim viewDialog As New dlgDocumentNewEdit With {.flagOpenMode = "View", .flagOpenFrom = "TaskDocumentNewEdit", .flagOwnerVesselItemStamp = Vessel.ItemStamp, .flagDocumentsPath = Vessel.VesselPaths.VesselPathCollection(2).Path}
                 viewDialog.DocumentEdited.Load(flagDocumentItemStamp, Vessel.DatabaseConnectionString)
                 viewDialog.ShowDialog()
+                viewDialog.Dispose()
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show("Can't open more windows.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
@@ -219,6 +221,7 @@ Public Class dlgTaskDocumentNewEdit
                 Dim editDialog As New dlgDocumentNewEdit With {.flagOpenMode = "Edit", .flagOpenFrom = "TaskDocumentNewEdit", .flagOwnerVesselItemStamp = Vessel.ItemStamp, .flagDocumentsPath = Vessel.VesselPaths.VesselPathCollection(2).Path}
                 editDialog.DocumentEdited.Load(flagDocumentItemStamp, Vessel.DatabaseConnectionString)
                 editDialog.ShowDialog()
+                editDialog.Dispose()
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show("Can't open more windows.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
