@@ -40,6 +40,7 @@ Public Class dlgTaskEditMode
             cbtCancel.Font = New Font(cbtCancel.Font.FontFamily, cbtCancel.Font.Size * 100 / grDpi.DpiX)
             FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog 'dialog setting
         End If
+        grDpi.Dispose() 'release device context
 
         procRefreshData() 'general display
     End Sub
