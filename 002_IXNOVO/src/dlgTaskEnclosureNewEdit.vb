@@ -78,6 +78,7 @@ Public Class dlgTaskEnclosureNewEdit
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        ToBeGrabed.Dispose()
         ' Until OK sets it again, any close is treated as a cancel, and in New mode that removes
         ' the entry created by procRefreshData.
         flagCanClose = False
@@ -313,6 +314,7 @@ Public Class dlgTaskEnclosureNewEdit
                         provErrEntry.SetError(Me.cbtEncloseFile, "")
                     Else
                         provErrEntry.SetError(Me.cbtEncloseFile, "File not found !")
+                        Exit For
                     End If
                 Next
             Else
@@ -458,6 +460,7 @@ Public Class dlgTaskEnclosureNewEdit
                         Catch ex As Exception
                             flagEnclosedFile = ""
                             DevExpress.XtraEditors.XtraMessageBox.Show("File not copied", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            Exit For
                         End Try
                     Next
                 Else
