@@ -46,6 +46,7 @@ Public Class dlgTaskGroupNewEdit
             Me.txtTaskGroupDescription.Font = New Font(Me.txtTaskGroupDescription.Font.FontFamily, Me.txtTaskGroupDescription.Font.Size * 100 / grafx.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        grafx.Dispose()
         Me.flagCanClose = False
         Me.procRefreshData()
     End Sub
