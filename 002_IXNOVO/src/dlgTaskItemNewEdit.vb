@@ -87,9 +87,9 @@ Public Class dlgTaskItemNewEdit
             txtMailAddress.Font = New Font(txtMailAddress.Font.FontFamily, txtMailAddress.Font.Size * 100 / g.DpiX)
             cmbOwnerSignature.Font = New Font(cmbOwnerSignature.Font.FontFamily, cmbOwnerSignature.Font.Size * 100 / g.DpiX)
             txtTaskItemComments.Font = New Font(txtTaskItemComments.Font.FontFamily, txtTaskItemComments.Font.Size * 100 / g.DpiX)
-            chkIsCompleted.Font = New Font(txtTaskItemComments.Font.FontFamily, txtTaskItemComments.Font.Size * 100 / g.DpiX)
-            chkMailNotification.Font = New Font(txtTaskItemComments.Font.FontFamily, txtTaskItemComments.Font.Size * 100 / g.DpiX)
-            dtpCompletionDate.Font = New Font(txtTaskItemComments.Font.FontFamily, txtTaskItemComments.Font.Size * 100 / g.DpiX)
+            chkIsCompleted.Font = New Font(chkIsCompleted.Font.FontFamily, chkIsCompleted.Font.Size * 100 / g.DpiX)
+            chkMailNotification.Font = New Font(chkMailNotification.Font.FontFamily, chkMailNotification.Font.Size * 100 / g.DpiX)
+            dtpCompletionDate.Font = New Font(dtpCompletionDate.Font.FontFamily, dtpCompletionDate.Font.Size * 100 / g.DpiX)
             lblCompletedBy.Font = New Font(lblCompletedBy.Font.FontFamily, lblCompletedBy.Font.Size * 100 / g.DpiX)
             lblTaskRealizationKind.Font = New Font(lblTaskRealizationKind.Font.FontFamily, lblTaskRealizationKind.Font.Size * 100 / g.DpiX)
             lblTaskStatus.Font = New Font(lblTaskStatus.Font.FontFamily, lblTaskStatus.Font.Size * 100 / g.DpiX, FontStyle.Bold)
@@ -99,6 +99,7 @@ Public Class dlgTaskItemNewEdit
             '
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
         '
         flagCanClose = False
         ' Any other language keeps the pl-PL culture set in the designer.
@@ -425,7 +426,7 @@ Public Class dlgTaskItemNewEdit
                 dtpCompletionDate.Enabled = True
                 ' The completer shown is the item's OpenerSignature, not the signature selected in
                 ' cmbOwnerSignature.
-                lblCompletedBy.Text = MyOwnerTask.TAItems.TAItemsCollection(flagTAItemCount).OpenerSignature
+                lblCompletedBy.Text = If(flagEditSerie, MyOwnerTasksEdited.ElementAt(0).Value, MyOwnerTask).TAItems.TAItemsCollection(flagTAItemCount).OpenerSignature
             Case False
                 dtpCompletionDate.Enabled = False
                 lblCompletedBy.Text = ""
@@ -594,7 +595,7 @@ Public Class dlgTaskItemNewEdit
                         ' Text is the displayed Polish name and EditValue is the Prefix bound as
                         ' ValueMember. The item keeps both.
                         TaskItemEditedCollection.OwnerPosition = cmbTaskOwnerPosition.EditValue.ToString
-                        TaskItemEditedCollection.OwnerSignature = cmbOwnerSignature.EditValue.ToString
+                        TaskItemEditedCollection.OwnerSignature = Convert.ToString(cmbOwnerSignature.EditValue)
                         TaskItemEditedCollection.IsMailNotified = chkMailNotification.Checked
                         TaskItemEditedCollection.MailAddress = txtMailAddress.Text
                         If chkIsCompleted.Checked Then
@@ -633,7 +634,7 @@ Public Class dlgTaskItemNewEdit
                     '
                     TaskEditedCollection.OwnerPositionDisplayed = cmbTaskOwnerPosition.Text
                     TaskEditedCollection.OwnerPosition = cmbTaskOwnerPosition.EditValue.ToString
-                    TaskEditedCollection.OwnerSignature = cmbOwnerSignature.EditValue.ToString
+                    TaskEditedCollection.OwnerSignature = Convert.ToString(cmbOwnerSignature.EditValue)
                     TaskEditedCollection.IsMailNotified = chkMailNotification.Checked
                     TaskEditedCollection.MailAddress = txtMailAddress.Text
                     If chkIsCompleted.Checked Then
@@ -752,7 +753,7 @@ Public Class dlgTaskItemNewEdit
         '
         If flagLoadingData = False Then
             Dim User As clsUser = New clsUser(flagVesselsDatabaseConnectionString)
-            User.LoadBySignature(cmbOwnerSignature.EditValue.ToString)
+            User.LoadBySignature(Convert.ToString(cmbOwnerSignature.EditValue))
             txtMailAddress.Text = User.MailAddress
         End If
     End Sub
