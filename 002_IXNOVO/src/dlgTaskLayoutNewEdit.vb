@@ -51,6 +51,7 @@ Public Class dlgTaskLayoutNewEdit
 
             FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        objGraphics.Dispose()
 
         ' Reset here so that the first close, whatever its cause, takes the no-splash path in
         ' FormClosing.
@@ -92,7 +93,7 @@ Public Class dlgTaskLayoutNewEdit
             .TaskDescription = txtTaskLayoutDescription.Text
             TaskLayout.CreatorsNumber = 1
             ' KeyPress and MaxLength 1 limit typed input to one digit, 0 to 9.
-            TaskLayout.ReceiversNumber = CInt(txtNumberOfReceivers.Text)
+            TaskLayout.ReceiversNumber = CInt(Val(txtNumberOfReceivers.Text))
             If TaskLayout.ReceiversNumber = 0 Then
                 XtraMessageBox.Show("Number of persons for realization must be specified !", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
@@ -221,6 +222,7 @@ Public Class dlgTaskLayoutNewEdit
             myReader.Close()
             mySqlConnection.Close()
         Catch myException As Exception
+            mySqlConnection.Close()
             XtraMessageBox.Show(myException.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
