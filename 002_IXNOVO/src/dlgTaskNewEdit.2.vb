@@ -96,6 +96,7 @@ Partial Public Class dlgTaskNewEdit
         Else
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        lgrAux.Dispose()
 
         Call GetFormSize(Me, True)
 
