@@ -55,6 +55,7 @@ Partial Public Class dlgTaskNewEdit
                                 reader.Close()
                                 dbConnection.Close()
                             Catch ex As Exception
+                                dbConnection.Close()
                                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
                             End Try
                         End If
