@@ -48,6 +48,7 @@ Partial Public Class dlgTaskNewEdit
             svSqlCn.Close()
 
         Catch ex As Exception
+            svSqlCn.Close()
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
