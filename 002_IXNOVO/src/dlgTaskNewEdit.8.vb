@@ -52,9 +52,10 @@ Partial Public Class dlgTaskNewEdit
                                     ' more vessels. CStr of a Date follows the current culture, so
                                     ' its format varies between machines.
                                     If MoreThanOneVesselChecked Then .Clipping = CStr(.DateCreated) & " - " & .Title
-                                    ' ResultOK is overwritten on every pass, so only the last
-                                    ' checked vessel's result reaches the message switch below.
-                                    ResultOK = .Update(frmZALVINIA.ZALVINIA.DBSystem, True, "")
+                                    ' The first failing vessel's result is kept; otherwise the
+                                    ' last checked vessel's result reaches the message switch below.
+                                    Dim ResultVessel As Integer = .Update(frmZALVINIA.ZALVINIA.DBSystem, True, "")
+                                    If ResultOK = -3 OrElse ResultOK = 1 Then ResultOK = ResultVessel
                                 End With
                             End If
                         Next
@@ -165,9 +166,10 @@ Partial Public Class dlgTaskNewEdit
             Select Case flagEditSerie
                 Case True
                     For I = 0 To Me.TasksEdited.Count - 1
-                        ' Every task is forwarded, but only the last return value decides the
-                        ' message.
-                        ResultForward = Me.TasksEdited.ElementAt(I).Value.ForwardToRealization(frmZALVINIA.ZALVINIA.DBSystem)
+                        ' Every task is forwarded; the first failing return value, or else the
+                        ' last one, decides the message.
+                        Dim ResultTask As Integer = Me.TasksEdited.ElementAt(I).Value.ForwardToRealization(frmZALVINIA.ZALVINIA.DBSystem)
+                        If I = 0 OrElse ResultForward = 1 Then ResultForward = ResultTask
                     Next
                 Case False
                     ResultForward = Me.TaskEdited.ForwardToRealization(frmZALVINIA.ZALVINIA.DBSystem)
@@ -221,9 +223,10 @@ Partial Public Class dlgTaskNewEdit
                     Select Case flagEditSerie
                         Case True
                             For I = 0 To Me.TasksEdited.Count - 1
-                                ' The same reason goes to every task in the series. The last
-                                ' return value decides the message.
-                                ResultBackToOwner = Me.TasksEdited.ElementAt(I).Value.BackToOwner(frmZALVINIA.ZALVINIA.DBSystem, flagSendBackToOwnerResultSentReason)
+                                ' The same reason goes to every task in the series. The first
+                                ' failing return value, or else the last one, decides the message.
+                                Dim ResultTask As Integer = Me.TasksEdited.ElementAt(I).Value.BackToOwner(frmZALVINIA.ZALVINIA.DBSystem, flagSendBackToOwnerResultSentReason)
+                                If I = 0 OrElse ResultBackToOwner = 1 Then ResultBackToOwner = ResultTask
                             Next
                         Case False
                             ResultBackToOwner = Me.TaskEdited.BackToOwner(frmZALVINIA.ZALVINIA.DBSystem, flagSendBackToOwnerResultSentReason)
@@ -410,10 +413,10 @@ Partial Public Class dlgTaskNewEdit
                         ResultDelete = 0
                 End Select
             Else
-                ' The message below follows UpdateDelete's code. The entry is then dropped from
-                ' the collection on the next line.
+                ' The message below follows UpdateDelete's code. The entry is dropped from the
+                ' collection only when UpdateDelete succeeds.
                 ResultDelete = TaskEdited.TADocuments.TADocumentsCollection.Item(frmZALVINIA.ZALVINIA.Frames("TADLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey).UpdateDelete(False, "")
-                Me.TaskEdited.TADocuments.TADocumentsCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey)
+                If ResultDelete = 1 Then Me.TaskEdited.TADocuments.TADocumentsCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey)
             End If
             Select Case ResultDelete
                 ' -2 and -1 show no message.
