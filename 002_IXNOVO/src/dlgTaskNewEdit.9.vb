@@ -134,7 +134,7 @@ Partial Public Class dlgTaskNewEdit
                         End Select
                     Else
                         deletionResult = TaskEdited.TAEnclosers.TAEnclosersCollection(frmZALVINIA.ZALVINIA.Frames("TADLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey).UpdateDelete(False, "")
-                        TaskEdited.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
+                        If deletionResult = 1 Then TaskEdited.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
                     End If
             End Select
 
