@@ -46,6 +46,7 @@ Public Class dlgTaskScenarioLoad
 
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        g.Dispose()
 
         ' Reset on every load, so only the Update path reaches the splash in FormClosing.
         flagCanClose = False ' true to allow close of parent
@@ -153,6 +154,7 @@ Public Class dlgTaskScenarioLoad
                 conn.Close()
 
             Catch ex As Exception
+                conn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
