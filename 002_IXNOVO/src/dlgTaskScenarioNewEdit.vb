@@ -47,6 +47,7 @@ Public Class dlgTaskScenarioNewEdit
             cbtCancel.Font = New System.Drawing.Font(cbtCancel.Font.FontFamily, cbtCancel.Font.Size * 100 / gfx.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        gfx.Dispose()
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
         flagCanClose = False 'FirstEstablishing
