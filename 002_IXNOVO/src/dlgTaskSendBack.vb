@@ -31,6 +31,8 @@ Public Class dlgTaskSendBack
 
         End If
 
+        Xgr.Dispose()
+
         ' Any other Language value keeps the pl-PL culture set in the designer.
         Select Case Language
             Case "Polish"
