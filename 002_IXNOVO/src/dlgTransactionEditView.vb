@@ -129,6 +129,8 @@ Public Class dlgTransactionEditView
 
         End If
 
+        CurrentGraphicUnit.Dispose()
+
         ' Set the size of the form
         ' ------------------------
         GetFormSize(Me, True)
@@ -262,7 +264,9 @@ Public Class dlgTransactionEditView
                     Case "Out of stock"
                         ' The new quantity may not exceed what was taken out plus what is in stock
                         ' now. With 4 taken and 6 in stock, the limit is 10.
-                        spinQuantity.Properties.MaxValue = EditedLogTransactionItem.Quantity + Part.InStock
+                        If flagIsConsumable = False Then
+                            spinQuantity.Properties.MaxValue = EditedLogTransactionItem.Quantity + Part.InStock
+                        End If
                         '               - title
                         If flagIsConsumable = True Then
                             gboxOperationDetails.CaptionImage = imlIML.Images(5) 'Consumables_16
@@ -588,7 +592,7 @@ Public Class dlgTransactionEditView
 
             ' The dialog closes whether or not the update succeeded.
             DevExpress.XtraEditors.XtraMessageBox.Show("Transaction NOT succesfully updated.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            flagCanClose = True
+            flagCanClose = False
             Me.Close()
 
         End If
