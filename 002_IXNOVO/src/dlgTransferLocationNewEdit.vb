@@ -102,6 +102,7 @@ Public Class dlgTransferLocationNewEdit
 
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        gFull.Dispose()
 
         ' The saved size is restored before data is loaded, and flagLoadingData is cleared only
         ' after loading and button setup are done.
@@ -381,7 +382,7 @@ Public Class dlgTransferLocationNewEdit
                 End With
                 ' The dialog closes after any save attempt once validation passes, including when
                 ' UpdateNew or UpdateEdit did not return 1.
-                flagCanClose = True
+                flagCanClose = (actionSuccess = 1)
                 Me.Close()
             Else
                 ' On invalid input the dialog stays open, with focus on the field that failed.
