@@ -119,6 +119,8 @@ Public Class dlgTransferPARTNewEdit
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
 
+        LocalGFX.Dispose()
+
         ' Called after the fonts are scaled and before the data is loaded.
         GetFormSize(Me, True)
 
@@ -190,6 +192,7 @@ Public Class dlgTransferPARTNewEdit
 
             Me.spinQuantityTransferred.EditValue = .QuantityTransfered
             Me.spinQuantityReturned.EditValue = .QuantityReturned
+            Me.chkReturnCompleted.Checked = (.Status = "Filed")
 
             ' Without a return date the editor keeps the empty value set in the designer.
             If .IsTransferReturnDate = True Then
@@ -339,7 +342,7 @@ Public Class dlgTransferPARTNewEdit
                         ' When editing, the quantity already on this transfer is added back to
                         ' what is in stock. For example, 5 in stock and 3 on the transfer allow up
                         ' to 8. The range check on this spin then enforces that cap.
-                        Me.spinQuantityTransferred.Properties.MaxValue = Me.TransferEdited.PartTransferred.InStock + CInt(spinQuantityTransferred.EditValue)
+                        Me.spinQuantityTransferred.Properties.MaxValue = Me.TransferEdited.PartTransferred.InStock + CInt(Me.TransferEdited.QuantityTransfered)
                         Me.memTransferRemarks.ReadOnly = False
                         Me.spinQuantityReturned.ReadOnly = True
                         Me.dtpReturnDate.ReadOnly = True
@@ -376,7 +379,7 @@ Public Class dlgTransferPARTNewEdit
                         Me.lookupToVesselDepartment.ReadOnly = True
                         Me.dtpTransferDate.ReadOnly = False
                         Me.spinQuantityTransferred.ReadOnly = False
-                        Me.spinQuantityTransferred.Properties.MaxValue = Me.TransferEdited.PartTransferred.InStock + CInt(spinQuantityTransferred.EditValue)
+                        Me.spinQuantityTransferred.Properties.MaxValue = Me.TransferEdited.PartTransferred.InStock + CInt(Me.TransferEdited.QuantityTransfered)
                         Me.memTransferRemarks.ReadOnly = False
                         Me.spinQuantityReturned.ReadOnly = False
                         Me.dtpReturnDate.ReadOnly = False
@@ -467,7 +470,7 @@ Public Class dlgTransferPARTNewEdit
             ' chosen vessel, and the old department may not be in it.
             Me.lookupToVesselDepartment.EditValue = ""
             Dim VesselsLocationList As New clsMATransferLocationList
-            Me.lookupToVesselDepartment.Properties.DataSource = VesselsLocationList.GetDepartmentsNames(Me.Vessel.VesselsConnectionString, Me.lookupToVessel.EditValue.ToString)
+            Me.lookupToVesselDepartment.Properties.DataSource = VesselsLocationList.GetDepartmentsNames(Me.Vessel.VesselsConnectionString, Convert.ToString(Me.lookupToVessel.EditValue))
             Me.lookupToVesselDepartment.Refresh()
         End If
     End Sub
@@ -699,6 +702,9 @@ Public Class dlgTransferPARTNewEdit
 
                 With Me.TransferEdited
 
+                    Dim OldQuantityTransfered = .QuantityTransfered
+                    Dim OldTransferActiveNonReturn As Boolean = (.TransferType = "NonReturn" And .Status = "Active")
+
                     Select Case Me.cmbTransferType.Text
                         Case "Transfer - with return"
                             .TransferType = "WithReturn"
@@ -724,11 +730,11 @@ Public Class dlgTransferPARTNewEdit
                         .ReturnDate = Me.dtpReturnDate.EditValue
                     End If
 
-                    ' The status follows the checkbox, not the status loaded with the transfer. An
-                    ' unchecked box passes an empty string to SetStatus.
+                    ' The status follows the checkbox, which starts from the status loaded with the
+                    ' transfer. An unchecked box passes an empty string to SetStatus.
                     If Me.chkReturnCompleted.Checked = True Then
+                        FlagTransferStatusFiled = (.Status <> "Filed")
                         .Status = .SetStatus("Filed")
-                        FlagTransferStatusFiled = True
                     Else
                         .Status = .SetStatus("")
                     End If
@@ -795,6 +801,9 @@ Public Class dlgTransferPARTNewEdit
                                     End Select
                                 Case Else
                                     XtraMessageBox.Show("Transfer not added. Transfer already exists.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    ' flagCanClose is still False, so no splash.
+                                    Me.Close()
+                                    Exit Sub
                             End Select
 
                         Case "Edit"
@@ -803,8 +812,9 @@ Public Class dlgTransferPARTNewEdit
                             Dim errTREDI As Integer = .UpdateEdit(False, "")
 
                             If errTREDI = 1 Then
-                                ' Stock is lowered for an edited transfer only when it becomes
-                                ' Filed through the Return completed box. An Active with-return
+                                ' Stock is lowered for an edited transfer when it becomes Filed
+                                ' through the Return completed box, or corrected when an Active
+                                ' non-return transfer changes its quantity. An Active with-return
                                 ' transfer leaves stock untouched.
                                 If FlagTransferStatusFiled = True Then
                                     Dim LogTransaction As clsMALogTransactionItem
@@ -827,6 +837,10 @@ Public Class dlgTransferPARTNewEdit
 
                                     TransferEdited.PartTransferred.LoadByNumber(TransferEdited.PartTransferred.ComponentNumber)
                                     Me.TransferEdited.PartTransferred.InStock -= LogTransaction.Quantity
+                                    Me.TransferEdited.PartTransferred.UpdateEditInStock(Vessel.VesselStatus.DBSystem, True)
+                                ElseIf OldTransferActiveNonReturn = True And .TransferType = "NonReturn" Then
+                                    TransferEdited.PartTransferred.LoadByNumber(TransferEdited.PartTransferred.ComponentNumber)
+                                    Me.TransferEdited.PartTransferred.InStock -= TransferEdited.QuantityTransfered - OldQuantityTransfered
                                     Me.TransferEdited.PartTransferred.UpdateEditInStock(Vessel.VesselStatus.DBSystem, True)
                                 End If
                             End If
@@ -868,6 +882,9 @@ Public Class dlgTransferPARTNewEdit
                                     End Select
                                 Case Else
                                     XtraMessageBox.Show("Transfer not updated.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    ' flagCanClose is still False, so no splash.
+                                    Me.Close()
+                                    Exit Sub
                             End Select
                     End Select
                 End With
