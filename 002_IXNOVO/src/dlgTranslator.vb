@@ -49,6 +49,7 @@ Public Class dlgTranslator
             Me.chkSaveAsDefault.Font = New Font(Me.chkSaveAsDefault.Font.FontFamily, Me.chkSaveAsDefault.Font.Size * 100.0F / objGraphics.DpiX)
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
+        objGraphics.Dispose()
 
         'Load window size from Registry
         GetFormSize(Me, True)
@@ -90,6 +91,7 @@ Public Class dlgTranslator
                     ' back is a string converted to Boolean on assignment.
                     Me.chkEncloseSeparatorLine.Checked = keyLocations.GetValue("EncloseSeparatorLine", False)
                     Me.chkEncloseLanguageAbbreviation.Checked = keyLocations.GetValue("EncloseLanguageAbbreviation", False)
+                    keyLocations.Close()
                 Else
                     'No Registry entries - use defaults
                     Me.cmbTranslationDirection.Text = "Polish > English"
@@ -115,6 +117,7 @@ Public Class dlgTranslator
         keyLocations.SetValue("TranslationTextLocation", Me.cmbTranslationTextLocation.Text)
         keyLocations.SetValue("EncloseSeparatorLine", Me.chkEncloseSeparatorLine.Checked)
         keyLocations.SetValue("EncloseLanguageAbbreviation", Me.chkEncloseLanguageAbbreviation.Checked)
+        keyLocations.Close()
     End Sub
 
 #End Region
@@ -229,8 +232,8 @@ Public Class dlgTranslator
                     cnt += 0
             End Select
 
-            ' Only the codes listed here assign TranslationResult; any other code, such as
-            ' "Replace" with a box still ticked (1310), reaches Case Else and assigns nothing.
+            ' Only the codes listed here assign TranslationResult; any other code reaches Case
+            ' Else and assigns nothing.
             Select Case cnt
 
                 ' The header line is in the output language. In "before" layouts it comes first,
@@ -289,7 +292,7 @@ Public Class dlgTranslator
                                                 & strOutputString
 
                 ' Replace returns only the translation; the original text is dropped.
-                Case 1300 'Polish > English + Replace
+                Case 1300, 1301, 1310, 1311 'Polish > English + Replace
                     frmZALVINIA.ZALVINIA.TranslationResult = strOutputString
 
 
@@ -339,7 +342,7 @@ Public Class dlgTranslator
                                                 & "---POL---" & vbCrLf _
                                                 & strOutputString
 
-                Case 2300 'English > Polish + Replace
+                Case 2300, 2301, 2310, 2311 'English > Polish + Replace
                     frmZALVINIA.ZALVINIA.TranslationResult = strOutputString
 
                 Case Else
