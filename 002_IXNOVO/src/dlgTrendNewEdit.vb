@@ -135,6 +135,7 @@ Public Class dlgTrendNewEdit
 
                 Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End Select
+        graph.Dispose()
 
         ' Restores the size that SaveFormSize stores in FormClosed.
         Call GetFormSize(Me, True)
@@ -186,6 +187,7 @@ Public Class dlgTrendNewEdit
             ' lets the disabled page box pass the non-empty check.
             Case "Internal (Built-in Advanced Report)"
                 txtTrendPointPage.Text = "Internal Report"
+                Call procValidateTxtNoEmptyDX(txtTrendPointPage, False)
             Case "External (Advanced Report excel file)"
                 txtTrendPointPage.Text = ""
             Case "Internal (Job report value)"
@@ -554,6 +556,7 @@ Public Class dlgTrendNewEdit
                                                         'Warning can not find file
                                                         TrendDataWarningInfo = "Can not open Advanced Report for: " & myJobsList.Item(i).JobNumber & " dated: " & myPublishedReportsList.Item(j).DateTime.ToShortDateString
                                                         'Open Logbook workbook
+                                                        xlSheet = Nothing
                                                         xlSheet = xlApp.Workbooks.Open(TrendFilePath & myPublishedReportsList.Item(j).AdvancedReport, , True)
 
                                                         'Warning can not find sheet
@@ -592,6 +595,11 @@ Public Class dlgTrendNewEdit
                                                         myTrendReport = Nothing
                                                     Catch ex As Exception
                                                         XtraMessageBox.Show(TrendDataWarningInfo, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                                        Try
+                                                            If xlSheet IsNot Nothing Then xlSheet.close(False)
+                                                        Catch exClose As Exception
+                                                        End Try
+                                                        xlSheet = Nothing
                                                     End Try
 
                                                 End If
@@ -607,8 +615,9 @@ Public Class dlgTrendNewEdit
                                         GC.Collect()
                                     Catch ex As Exception
                                         ' Errors outside the per-report Try, for example when
-                                        ' Excel cannot be created, end collection here without a
+                                        ' Excel cannot be created, end collection here with a
                                         ' message. Quit is wrapped because xlApp may not exist.
+                                        XtraMessageBox.Show("Trend reports not created. " & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                         xlSheet2 = Nothing
                                         xlSheet = Nothing
                                         Try
@@ -623,9 +632,11 @@ Public Class dlgTrendNewEdit
 
                             Else
                                 XtraMessageBox.Show("Trend not added.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                Exit Sub
                             End If
                         Else
                             XtraMessageBox.Show("Trend already exists.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            Exit Sub
                         End If
 
                     Case "Edit"
@@ -648,6 +659,7 @@ Public Class dlgTrendNewEdit
 
                         Else
                             XtraMessageBox.Show("Trend not updated.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            Exit Sub
                         End If
 
                 End Select
