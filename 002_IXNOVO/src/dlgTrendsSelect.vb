@@ -56,6 +56,7 @@ Public Class dlgTrendsSelect
             chkEncloseTable.Font = New Drawing.Font(chkEncloseTable.Font.FontFamily, chkEncloseTable.Font.Size * 100 / Gx.DpiX)
             FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        Gx.Dispose()
 
         ' procGetData must run first because procSetUpButtons reads the Count of TrendsList or
         ' ReportsList, and those lists are only created in procGetData.
@@ -117,6 +118,8 @@ Public Class dlgTrendsSelect
 
                         Catch ex As Exception
                             DBConnection.Close()
+                            datMinDate = Date.Today
+                            datMaxDate = Date.Today
                         End Try
 
                     Else
@@ -173,6 +176,8 @@ Public Class dlgTrendsSelect
 
                         Catch ex As Exception
                             DBConnection.Close()
+                            datMinDate = Date.Today
+                            datMaxDate = Date.Today
                         End Try
 
                     Else
