@@ -62,6 +62,7 @@ Public Class dlgUnitNewEdit
             Me.txtRemarks.Font = New Font(Me.txtRemarks.Font.FontFamily, Me.txtRemarks.Font.Size * 100 / CSng(loGraphics.DpiX))
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        loGraphics.Dispose()
         loGraphics = Nothing
         modCom.GetFormSize(Me, True)
         procGetUnitData()
