@@ -45,6 +45,7 @@ Public Class dlgUpgrade
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
 
+        g.Dispose()
         Call modCom.GetFormSize(Me, True)
 
         values = New FileInfo("C:\_vversion.txt")
@@ -56,6 +57,7 @@ Public Class dlgUpgrade
             intMinorNewVersion = CInt(reader.ReadLine())
             strUpgradeFile = reader.ReadLine()
             strNewVersionFile = reader.ReadLine()
+            reader.Close()
             flagExternalUpgrade = True
         Else
             intMajorNewVersion = frmZALVINIA.ZALVINIA.VoyagerStation.GetMaxMajorVersionInstalled()
@@ -280,20 +282,22 @@ Public Class dlgUpgrade
             f.CurrentWorkingDirectory = frmZALVINIA.ZALVINIA.UpgradeRoot
             dtb = f.List()
 
-            For intCodePointer = 0 To dtb.Rows.Count - 1 Step 1
-                If CStr(dtb.Rows(intCodePointer).Item("NAME")) = strNewVersionFile Then
-                    Dim intFiles As Int64 = 0
-                    intFiles = CLng(dtb.Rows(intCodePointer).Item("SIZE"))
+            If Not IsNothing(dtb) Then
+                For intCodePointer = 0 To dtb.Rows.Count - 1 Step 1
+                    If CStr(dtb.Rows(intCodePointer).Item("NAME")) = strNewVersionFile Then
+                        Dim intFiles As Int64 = 0
+                        intFiles = CLng(dtb.Rows(intCodePointer).Item("SIZE"))
 
-                    Select Case intFiles
-                        Case Is < 1024
-                            Me.lblDownloadSize.Text = "Download size: " + CStr(intFiles) + " B"
-                        Case Is >= 1024
-                            Me.lblDownloadSize.Text = "Download size: " + FormatNumber(intFiles / 1024, 1) + " kB"
-                    End Select
-                    pbarDownloadProgress.Properties.Maximum = CInt(intFiles)
-                End If
-            Next
+                        Select Case intFiles
+                            Case Is < 1024
+                                Me.lblDownloadSize.Text = "Download size: " + CStr(intFiles) + " B"
+                            Case Is >= 1024
+                                Me.lblDownloadSize.Text = "Download size: " + FormatNumber(intFiles / 1024, 1) + " kB"
+                        End Select
+                        pbarDownloadProgress.Properties.Maximum = CInt(intFiles)
+                    End If
+                Next
+            End If
 
             If (frmZALVINIA.ZALVINIA.Vessels.ElementAt(0).Value.VesselPaths.VesselPathCollection(5).Path <> "") Then
                 strTempPath = frmZALVINIA.ZALVINIA.Vessels.ElementAt(0).Value.VesselPaths.VesselPathCollection(5).Path
