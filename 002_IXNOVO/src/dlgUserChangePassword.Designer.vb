@@ -199,7 +199,7 @@ Partial Class dlgUserChangePassword
         Me.txtNewPasswordRepeated.Properties.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtNewPasswordRepeated.Properties.UseAdvancedMode = DevExpress.Utils.DefaultBoolean.[True]
         Me.txtNewPasswordRepeated.Size = New System.Drawing.Size(151, 40)
-        Me.txtNewPasswordRepeated.TabIndex = 1
+        Me.txtNewPasswordRepeated.TabIndex = 2
         '
         'txtRemindMePassword
         '
