@@ -42,6 +42,7 @@ Public Class dlgUserChangePassword
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        p.Dispose()
 
         flagCanClose = False
     End Sub
