@@ -41,6 +41,7 @@ Public Class dlgUserImportedPassword
             Me.cbtCancel.Font = New Font(Me.cbtCancel.Font.FontFamily, Me.cbtCancel.Font.Size * 100 / GR.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        GR.Dispose()
         ' Reset so that a close without an accepted password skips the splash.
         Me.flagCanClose = False
         ' Nothing unless the owner is a frmUsersManager, and cbtOK_Click writes through it. The
