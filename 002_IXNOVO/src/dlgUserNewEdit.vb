@@ -90,6 +90,8 @@ Public Class dlgUserNewEdit
 
     End If
 
+    g.Dispose()
+
     Me.flagCanClose = False             'flag for close form
 
     ' performs all initializations for databases and lists etc.
@@ -139,7 +141,7 @@ Public Class dlgUserNewEdit
     ' loads all available positions to combobox
     Dim SQLconnection As SqlConnection
     Dim SQLcommand As SqlCommand
-    Dim SQLreader As SqlDataReader
+    Dim SQLreader As SqlDataReader = Nothing
     Dim strSQL As String
     Dim strDataConnection As String
 
@@ -179,6 +181,8 @@ Public Class dlgUserNewEdit
 
     Catch ex As Exception
       ' error durin the access to database
+      If SQLreader IsNot Nothing Then SQLreader.Close()
+      SQLconnection.Close()
       XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
   End Sub
@@ -575,7 +579,10 @@ Public Class dlgUserNewEdit
       Me.chkActivated.Checked = True
       Me.UserEdited.Verified = 1
       Me.UserEdited.DateModified = DateTime.Now
-      Me.UserEdited.UpdateEdit("")
+      If Me.UserEdited.UpdateEdit("") <> 1 Then
+        XtraMessageBox.Show("Database not updated !", "Edit user", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Exit Sub
+      End If
 
       strDataExportUser = Me.dlgSaveExportUser.FileName
 
@@ -586,7 +593,7 @@ Public Class dlgUserNewEdit
 
   Private Sub procSaveExportedUser(ByVal ExportedUserPathFile As String)
     ' save exported user into file
-    Dim objStreamOutput As FileStream
+    Dim objStreamOutput As FileStream = Nothing
     Dim objStreamOutputCompressed As GZipStream
     Dim objBinWriterCompressed As BinaryWriter
 
@@ -622,6 +629,7 @@ Public Class dlgUserNewEdit
 
     Catch ex As Exception
       'cannot create file
+      If objStreamOutput IsNot Nothing Then objStreamOutput.Close()
       XtraMessageBox.Show("Improper file name.", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
 
