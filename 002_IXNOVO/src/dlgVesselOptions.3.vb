@@ -63,6 +63,7 @@ Partial Public Class dlgVesselOptions
             ' been replaced.
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        graphics.Dispose()
         flagCanClose = False
         ' Vessel must already be assigned when the form loads; it is read here and throughout
         ' procRefreshData.
