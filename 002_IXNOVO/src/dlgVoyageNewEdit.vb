@@ -88,6 +88,7 @@ Public Class dlgVoyageNewEdit
             End With
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        mygraph.Dispose()
 
         ' Reset on every load so that a Cancel or window close shows no splash.
         flagCanClose = False
@@ -105,10 +106,18 @@ Public Class dlgVoyageNewEdit
             Me.cmbVoyageOwner.Text = .VoyageOwner
             Me.dtpDateBegin.DateTime = .DateBegin
             Me.dtpDateEnd.DateTime = .DateEnd
-            ' Both hours always start as 00:00 and 23:59, covering the whole day, in New and Edit
-            ' mode alike.
-            Me.txtHourBegin.Text = "00:00"
-            Me.txtHourEnd.Text = "23:59"
+            ' In New mode both hours start as 00:00 and 23:59, covering the whole day. In Edit
+            ' mode the stored hours are shown, and an hour never stored starts as in New mode.
+            If flagOpenMode = "Edit" AndAlso .HourBegin <> "" Then
+                Me.txtHourBegin.Text = .HourBegin
+            Else
+                Me.txtHourBegin.Text = "00:00"
+            End If
+            If flagOpenMode = "Edit" AndAlso .HourEnd <> "" Then
+                Me.txtHourEnd.Text = .HourEnd
+            Else
+                Me.txtHourEnd.Text = "23:59"
+            End If
             Me.txtPlaceBegin.Text = .PlaceBegin
             Me.txtPlaceEnd.Text = .PlaceEnd
             Me.txtRemarks.Text = .Remarks
