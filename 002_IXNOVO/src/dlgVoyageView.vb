@@ -22,7 +22,10 @@ Public Class dlgVoyageView
     End Sub
 
     Private Sub dlgVoyageView_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim ImpostazioneDPI As Single = CreateGraphics().DpiX
+        Dim ImpostazioneDPI As Single
+        Using g As Graphics = CreateGraphics()
+            ImpostazioneDPI = g.DpiX
+        End Using
 
         ' At 96 DPI sizes stay as designed; only the owner and date values turn bold.
         If ImpostazioneDPI = 96 Then
