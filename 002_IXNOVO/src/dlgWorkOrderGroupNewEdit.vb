@@ -78,6 +78,7 @@ Public Class dlgWorkOrderGroupNewEdit
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        PageGraphics.Dispose()
 
         ' Get saved from size
         GetFormSize(Me, True)
@@ -425,11 +426,13 @@ Public Class dlgWorkOrderGroupNewEdit
 
                         Else
                             XtraMessageBox.Show("Work order group not added. Work order group already exists.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            Exit Sub
                         End If
 
                     Else
                         ' The record already exists
                         XtraMessageBox.Show("Work order group already exists.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                     '---------------------------------------------------------------------------------------------------
 
@@ -441,6 +444,7 @@ Public Class dlgWorkOrderGroupNewEdit
                         ' Only a return of 1 counts as updated; any other value leaves the
                         ' manager's selection and list untouched.
                         XtraMessageBox.Show("Work order group not updated.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     Else
                         ' Selecting new record
                         frmZALVINIA.ZALVINIA.Frames("WOGMAN" & Vessel.ItemStamp).ItemSelectedKeys("gridWOG").ItemKey = .ItemStamp
@@ -459,8 +463,8 @@ Public Class dlgWorkOrderGroupNewEdit
 
         End With
 
-        ' Reached after every New or Edit outcome, including a found duplicate or a store that did
-        ' not return 1. Once validation passes, the dialog always closes with the updated message.
+        ' Reached only after a New or Edit store that returned 1; the dialog then closes with the
+        ' updated message.
         flagCanClose = True
 
         ' Closing form
