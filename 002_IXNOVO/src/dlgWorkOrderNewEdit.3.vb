@@ -101,6 +101,7 @@ Partial Public Class dlgWorkOrderNewEdit
             ' dialog at any DPI.
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        oGraphics.Dispose()
         ' Runs after the font scaling. It pairs with SaveFormSize in FormClosed.
         modCom.GetFormSize(Me, True)
 
