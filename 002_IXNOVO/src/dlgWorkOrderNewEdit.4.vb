@@ -216,7 +216,7 @@ Partial Public Class dlgWorkOrderNewEdit
                 Me.cmbWorkType.Properties.ReadOnly = True
                 Me.cmbgridLocation.Properties.ReadOnly = True
                 CType(Me.cmbgridLocation.Properties, RepositoryItemButtonEdit).Buttons(1).Enabled = False
-                Me.chkRequisitionOrdersEnclosed.Properties.ReadOnly = False
+                Me.chkRequisitionOrdersEnclosed.Properties.ReadOnly = True
                 Me.cmbchkRequisitionOrders.Properties.ReadOnly = True
                 Me.memtxtDescription.Properties.ReadOnly = True
                 cbtReason.Enabled = True
