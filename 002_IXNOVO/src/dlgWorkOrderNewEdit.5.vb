@@ -63,6 +63,7 @@ Partial Public Class dlgWorkOrderNewEdit
             ' combo already checked.
             Dim workOrderJobSourceList As New ArrayList
             workOrderJobSourceList = ParseStringToArray(.WorkOrderJobSource, "#")
+            cmbWorkOrderSource.Properties.Items.Clear()
             For i As Integer = 0 To workOrderJobSourceList.Count - 1
                 cmbWorkOrderSource.Properties.Items.Add(workOrderJobSourceList(i).ToString)
                 ' Items(i) is looked up by position, so the combo's item list has to be empty when
