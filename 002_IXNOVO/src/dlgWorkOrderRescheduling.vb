@@ -117,6 +117,8 @@ Public Class dlgWorkOrderRescheduling
 
         End If
 
+        formGraphics.Dispose()
+
         ' Saved size is restored before the data load, and flagLoadingData is cleared only after
         ' all set-up, so no handler runs on partial data.
         Call modCom.GetFormSize(Me, True)
