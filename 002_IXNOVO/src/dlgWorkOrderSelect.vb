@@ -307,6 +307,7 @@ Public Class dlgWorkOrderSelect
         Else
             Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         End If
+        formGraphics.Dispose()
 
     End Sub
 End Class
