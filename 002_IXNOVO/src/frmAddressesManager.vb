@@ -85,6 +85,7 @@ Public Class frmAddressesManager
             colContactPerson.AppearanceCell.Font = New System.Drawing.Font(colContactPerson.AppearanceCell.Font.FontFamily, (colContactPerson.AppearanceCell.Font.Size * 100) / g.DpiX)
 
         End If
+        g.Dispose()
 
         Call GetFormSize(Me, False)
 
@@ -119,7 +120,7 @@ Public Class frmAddressesManager
         ' focused. Failures inside are ignored and the previous stamp is kept.
         If gviewMainView.FocusedRowHandle <> Integer.MinValue Then
             Try
-                SelectedAddressItemStamp = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString
+                SelectedAddressItemStamp = AddressesList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 frmZALVINIA.ZALVINIA.Frames("ADDRESS" + Vessel.ItemStamp).ItemSelectedKeys("gridA").ItemKey = SelectedAddressItemStamp
             Catch ex As Exception
             End Try
