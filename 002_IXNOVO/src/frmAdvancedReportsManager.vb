@@ -128,6 +128,8 @@ Public Class frmAdvancedReportsManager
 
         End If
 
+        screen.Dispose()
+
         ' Sizing is applied again after the font change, because setting Font under
         ' AutoScaleMode.Font can rescale the form.
         Call modCom.GetFormSize(Me, False)
