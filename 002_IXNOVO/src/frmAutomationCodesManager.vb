@@ -70,6 +70,7 @@ Public Class frmAutomationCodesManager
         Dim canvas As Graphics = Me.CreateGraphics
 
         sngDPIScalingFactor = canvas.DpiX
+        canvas.Dispose()
 
         ' At 96 DPI the fonts stay as designed. Otherwise the form and context menu fonts are
         ' scaled by 96/DPI and the other controls by 100/DPI. At 120 DPI, for example, a 10 pt
@@ -121,7 +122,7 @@ Public Class frmAutomationCodesManager
         ' values.
         If gviewMainView.FocusedRowHandle <> Integer.MinValue Then
             Try
-                SelectedAutomationCodeItemStamp = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString
+                SelectedAutomationCodeItemStamp = AutomationCodesList.Item(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 frmZALVINIA.ZALVINIA.Frames("AutomationCodesManager").ItemSelectedKeys("gridAutomationCodes").ItemKey = SelectedAutomationCodeItemStamp
             Catch ex As Exception
 
@@ -163,10 +164,14 @@ Public Class frmAutomationCodesManager
         gridAutomationCodes.DataSource = AutomationCodesList
         gridAutomationCodes.MainView.RefreshData()
 
-        ' On "Delete" the stored stamp keeps its current value; the argument is not used, since it
-        ' was cleared above.
+        ' On "Delete" the stored stamp is taken from the row focused after the removal; the
+        ' argument is not used, since it was cleared above.
         If RefreshMode <> "Delete" Then
             SelectedAutomationCodeItemStamp = SelectedAutomationCode
+        ElseIf gviewMainView.GetFocusedDataSourceRowIndex <> Integer.MinValue Then
+            SelectedAutomationCodeItemStamp = AutomationCodesList.Item(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
+        Else
+            SelectedAutomationCodeItemStamp = ""
         End If
         frmZALVINIA.ZALVINIA.Frames("AutomationCodesManager").ItemSelectedKeys("gridAutomationCodes").ItemKey = SelectedAutomationCodeItemStamp
 
