@@ -89,6 +89,7 @@ Partial Public Class frmAutomationReport
             Me.colAPNLocation.AppearanceCell.Font = New Font(Me.colAPNLocation.AppearanceCell.Font.FontFamily, Me.colAPNLocation.AppearanceCell.Font.Size * 100 / Graphics.DpiX)
 
         End If
+        Graphics.Dispose()
 
         Call modCom.GetFormSize(Me, False)
 
