@@ -247,10 +247,9 @@ Partial Public Class frmAutomationReport
             Else
                 CType(e.RepositoryItem, RepositoryItemProgressBar).Maximum = 100
             End If
-            ' Uses the colour stored by the most recent percent data request, not a value worked
-            ' out for this row here.
-            CType(e.RepositoryItem, RepositoryItemProgressBar).StartColor = cellProgBarColor
-            CType(e.RepositoryItem, RepositoryItemProgressBar).EndColor = cellProgBarColor
+            ' Uses the colour worked out here for this row's own job.
+            CType(e.RepositoryItem, RepositoryItemProgressBar).StartColor = funSetCellProgBarColour(JobsList(BandedGridViewJobs.GetDataSourceRowIndex(e.RowHandle)))
+            CType(e.RepositoryItem, RepositoryItemProgressBar).EndColor = funSetCellProgBarColour(JobsList(BandedGridViewJobs.GetDataSourceRowIndex(e.RowHandle)))
         End If
     End Sub
     ''' <summary>
@@ -330,7 +329,7 @@ Partial Public Class frmAutomationReport
                 e.Value = currJOB.PercentGone.ToString
             End If
 
-            ' Stored for CustomRowCellEdit, which colours the bar of the cell being drawn.
+            ' Stores the colour of the most recently requested percent cell.
             cellProgBarColor = funSetCellProgBarColour(currJOB)
         End If
     End Sub
