@@ -15,6 +15,7 @@ Public Class frmAutosynchronizer
             sbarStatus.Font = New Font(sbarStatus.Font.FontFamily, sbarStatus.Font.Size * 96 / g.DpiX)
             lblHeader.Font = New Font(lblHeader.Font.FontFamily, lblHeader.Font.Size * 100 / g.DpiX, FontStyle.Bold)
         End If
+        g.Dispose()
     End Sub
 
     Private Sub frmAutosynchronizer_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
@@ -24,6 +25,7 @@ Public Class frmAutosynchronizer
 
         If SyncKey IsNot Nothing Then
             itmLastSynchronization.Text = "Last synchronization: " & CStr(SyncKey.GetValue("LastAutosynchronization", "not performed"))
+            SyncKey.Close()
         Else
             itmLastSynchronization.Text = "Last synchronization: not performed"
         End If
@@ -54,7 +56,13 @@ Public Class frmAutosynchronizer
     End Sub
 
     Private Sub itmEnforceSynchronization_Click(sender As Object, e As EventArgs) Handles itmEnforceSynchronization.Click
-        procAutosynchronization()
+        Dim TimerWasEnabled As Boolean = timAutosynchronizationCheck.Enabled
+        timAutosynchronizationCheck.Enabled = False
+        Try
+            procAutosynchronization()
+        Finally
+            timAutosynchronizationCheck.Enabled = TimerWasEnabled
+        End Try
     End Sub
 
     Private Sub procAutosynchronization()
@@ -133,13 +141,15 @@ Public Class frmAutosynchronizer
                     Try
                         procAutosynchronization()
                     Catch ex As Exception
-                        ' The exception is swallowed, so the last-run stamp below is still written
-                        ' after a failed run.
+                        ' A failed run is traced, and the last-run stamp below is not written.
+                        System.Diagnostics.Trace.TraceError("Daily autosynchronization failed: " & ex.ToString)
                         timAutosynchronizationCheck.Enabled = True
+                        Return
                     End Try
                     Dim SynchronizationKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Synchronization")
                     ' Records the configured time of day, not the moment the run finished.
                     SynchronizationKey.SetValue("LastAutosynchronization", Date.Today.ToShortDateString & " " & frmZALVINIA.ZALVINIA.AutosynchronizationTime)
+                    SynchronizationKey.Close()
                     itmLastSynchronization.Text = "Last synchronization: " & Date.Today.ToShortDateString & " " & frmZALVINIA.ZALVINIA.AutosynchronizationTime
                     timAutosynchronizationCheck.Enabled = True
                 End If
@@ -155,10 +165,13 @@ Public Class frmAutosynchronizer
                         Try
                             procAutosynchronization()
                         Catch ex As Exception
+                            System.Diagnostics.Trace.TraceError("Periodic autosynchronization failed: " & ex.ToString)
                             timAutosynchronizationCheck.Enabled = True
+                            Continue For
                         End Try
                         Dim SynchronizationKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Synchronization")
                         SynchronizationKey.SetValue("LastAutosynchronization", AutosynchronizationTime.ToString)
+                        SynchronizationKey.Close()
                         itmLastSynchronization.Text = "Last synchronization: " & AutosynchronizationTime.ToString
                         timAutosynchronizationCheck.Enabled = True
                     End If
