@@ -100,6 +100,7 @@ Public Class frmCIIDataManager
             Me.colCIID4factor.AppearanceHeader.Font = New Font(Me.colCIID4factor.AppearanceHeader.Font.FontFamily, Me.colCIID4factor.AppearanceHeader.Font.Size * 100 / grCIIData.DpiX)
             Me.colCIID4factor.AppearanceCell.Font = New Font(Me.colCIID4factor.AppearanceCell.Font.FontFamily, Me.colCIID4factor.AppearanceCell.Font.Size * 100 / grCIIData.DpiX)
         End If
+        grCIIData.Dispose()
         ' Called again after the fonts are rescaled, in addition to the call in the constructor.
         Call modCom.GetFormSize(Me, False)
         Vessel.LoadByIMONumber(VesselIMONo)
@@ -324,6 +325,7 @@ Public Class frmCIIDataManager
         dlg.flagOpenMode = "View"
         dlg.CIIDataEdited.Load(SelectedCIIDataItemStamp)
         dlg.ShowDialog()
+        dlg.Dispose()
         ' The refresh runs only if the frame's MustRefresh flag is set once the modal dialog has
         ' closed. The key to reselect is read from the frame, not from SelectedCIIDataItemStamp.
         If frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "CIIDataManager").ItemSelectedKeys("dbgCIIData").MustRefresh Then
@@ -336,6 +338,7 @@ Public Class frmCIIDataManager
         ' An empty stamp is passed because a new record has no stamp yet.
         dlg.CIIDataEdited.Load("")
         dlg.ShowDialog()
+        dlg.Dispose()
         If frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "CIIDataManager").ItemSelectedKeys("dbgCIIData").MustRefresh Then
             procRefreshData(frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "CIIDataManager").ItemSelectedKeys("dbgCIIData").ItemKey, "New")
         End If
@@ -345,6 +348,7 @@ Public Class frmCIIDataManager
         dlg.flagOpenMode = "Edit"
         dlg.CIIDataEdited.Load(SelectedCIIDataItemStamp)
         dlg.ShowDialog()
+        dlg.Dispose()
         If frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "CIIDataManager").ItemSelectedKeys("dbgCIIData").MustRefresh Then
             ' "Edit" reloads only the matching item, so a changed year or value shows without
             ' reloading the list.
