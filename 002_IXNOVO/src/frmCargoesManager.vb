@@ -72,6 +72,7 @@ Public Class frmCargoesManager
             cbtDelete.Font = New Font(cbtDelete.Font.FontFamily, (cbtDelete.Font.Size * 100) / g.DpiX)
             cbtOK.Font = New Font(cbtOK.Font.FontFamily, (cbtOK.Font.Size * 100) / g.DpiX)
         End If
+        g.Dispose()
         '
         modCom.GetFormSize(Me, False)
         '
@@ -243,6 +244,9 @@ Public Class frmCargoesManager
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 '
             Finally
+                '
+                Conn.Close()
+                myCommand.Dispose()
                 '
             End Try
             '
