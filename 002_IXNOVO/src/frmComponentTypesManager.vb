@@ -111,6 +111,7 @@ Public Class frmComponentTypesManager
             Me.colComponentTypeDescription.AppearanceHeader.Font = New Font(Me.colComponentTypeDescription.AppearanceHeader.Font.FontFamily, Me.colComponentTypeDescription.AppearanceHeader.Font.Size * 100 / g.DpiX)
             Me.colComponentTypeDescription.AppearanceCell.Font = New Font(Me.colComponentTypeDescription.AppearanceCell.Font.FontFamily, Me.colComponentTypeDescription.AppearanceCell.Font.Size * 100 / g.DpiX)
         End If
+        g.Dispose()
         'Czytam rozmiar formy
         GetFormSize(Me, False)
 
@@ -145,7 +146,7 @@ Public Class frmComponentTypesManager
         gridCT.MainView.RefreshData()
         If gviewMainView.FocusedRowHandle <> Integer.MinValue Then
             Try
-                SelectedComponentTypeItemStamp = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString
+                SelectedComponentTypeItemStamp = ComponentTypesList.Item(gviewMainView.GetFocusedDataSourceRowIndex()).ItemStamp
                 frmZALVINIA.ZALVINIA.Frames("ComponentTypesManager").ItemSelectedKeys("gridCT").ItemKey = SelectedComponentTypeItemStamp
             Catch ex As Exception
             End Try
@@ -187,9 +188,13 @@ Public Class frmComponentTypesManager
         gridCT.DataSource = ComponentTypesList
         gridCT.MainView.RefreshData()
 
-        ' After a delete, the removed key is not copied over the current selection.
+        ' After a delete, the selection moves to the row focused afterwards, or is cleared.
         If RefreshMode <> "Delete" Then
             SelectedComponentTypeItemStamp = SelectedComponentType
+        ElseIf gviewMainView.GetFocusedDataSourceRowIndex() >= 0 AndAlso gviewMainView.GetFocusedDataSourceRowIndex() < ComponentTypesList.Count Then
+            SelectedComponentTypeItemStamp = ComponentTypesList.Item(gviewMainView.GetFocusedDataSourceRowIndex()).ItemStamp
+        Else
+            SelectedComponentTypeItemStamp = ""
         End If
         frmZALVINIA.ZALVINIA.Frames("ComponentTypesManager").ItemSelectedKeys("gridCT").ItemKey = SelectedComponentTypeItemStamp
         RemoteSelectComponentType(SelectedComponentTypeItemStamp)
