@@ -617,7 +617,7 @@ Partial Public Class frmComponentsManager
         ' depending on the button state just set by procSetUpButtons.
         If EditComponent.Enabled Then
             EditComponentProc()
-        ElseIf cbtViewJob.Enabled Then
+        ElseIf ViewComponent.Enabled Then
             ViewComponentProc()
         End If
 
