@@ -143,9 +143,9 @@ Partial Public Class frmComponentsManager
                 SplittersPostionsFinal.Position5 = 1
             Case 1
                 'Medium -> Big
-                colTreeComponentNumber.AppearanceCell.Font = New System.Drawing.Font(colTreeComponentNumber.AppearanceCell.Font.FontFamily, colTreeComponentNumber.AppearanceCell.Font.Size * 115 / 100)
-                colTreeComponentTitleUni.AppearanceCell.Font = New System.Drawing.Font(colTreeComponentTitleUni.AppearanceCell.Font.FontFamily, colTreeComponentTitleUni.AppearanceCell.Font.Size * 115 / 100)
-                colTreeComponentTitleEng.AppearanceCell.Font = New System.Drawing.Font(colTreeComponentTitleEng.AppearanceCell.Font.FontFamily, colTreeComponentTitleEng.AppearanceCell.Font.Size * 115 / 100)
+                colTreeComponentNumber.AppearanceCell.Font = New System.Drawing.Font(colTreeComponentNumber.AppearanceCell.Font.FontFamily, colTreeComponentNumber.AppearanceCell.Font.Size * 125 / 110)
+                colTreeComponentTitleUni.AppearanceCell.Font = New System.Drawing.Font(colTreeComponentTitleUni.AppearanceCell.Font.FontFamily, colTreeComponentTitleUni.AppearanceCell.Font.Size * 125 / 110)
+                colTreeComponentTitleEng.AppearanceCell.Font = New System.Drawing.Font(colTreeComponentTitleEng.AppearanceCell.Font.FontFamily, colTreeComponentTitleEng.AppearanceCell.Font.Size * 125 / 110)
 
                 SplittersPostionsFinal.Position5 = 2
             Case 2
