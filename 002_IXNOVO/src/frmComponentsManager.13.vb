@@ -244,7 +244,7 @@ Partial Public Class frmComponentsManager
             Select Case (flagSelectingMode)
                 Case "Component"
                     ' An empty selection clears the picture.
-                    If cmbDrawing.EditValue.ToString = "" Then
+                    If Convert.ToString(cmbDrawing.EditValue) = "" Then
                         picDrawing.Image = Nothing
 
                     Else
@@ -274,7 +274,7 @@ Partial Public Class frmComponentsManager
                     End If
 
                 Case "Part"
-                    If cmbDrawing.EditValue.ToString = "" Then
+                    If Convert.ToString(cmbDrawing.EditValue) = "" Then
                         picDrawing.Image = Nothing
                     Else
                         For i = 0 To SparePartsList(SelectedPartListIndex).Drawings.Count - 1
@@ -305,7 +305,7 @@ Partial Public Class frmComponentsManager
         Select Case (flagSelectingMode)
             Case "Component"
                 For i = 0 To ComponentList(SelectedComponentListIndex).Drawings.Count - 1
-                    If ComponentList(SelectedComponentListIndex).Drawings(i).ItemStamp = cmbDrawing.EditValue.ToString Then
+                    If ComponentList(SelectedComponentListIndex).Drawings(i).ItemStamp = Convert.ToString(cmbDrawing.EditValue) Then
                         If ComponentList(SelectedComponentListIndex).Drawings(i).DrawingFileName <> "" Then ' Non è necessario controllare l'esistenza perchè lo fa Process.Start
                             ' Any failure from Process.Start is reported as a missing file.
                             Try
@@ -318,7 +318,7 @@ Partial Public Class frmComponentsManager
                 Next
             Case "Part"
                 For i = 0 To SparePartsList(SelectedPartListIndex).Drawings.Count - 1
-                    If SparePartsList(SelectedPartListIndex).Drawings(i).ItemStamp = cmbDrawing.EditValue.ToString Then
+                    If SparePartsList(SelectedPartListIndex).Drawings(i).ItemStamp = Convert.ToString(cmbDrawing.EditValue) Then
                         If SparePartsList(SelectedPartListIndex).Drawings(i).DrawingFileName <> "" Then ' Non è necessario controllare l'esistenza perchè lo fa Process.Start
                             Try
                                 System.Diagnostics.Process.Start(Vessel.VesselPaths.VesselPathCollection(2).Path & SparePartsList(SelectedPartListIndex).Drawings(i).DrawingFileName)
