@@ -65,6 +65,8 @@ Partial Public Class frmComponentsManager
 
             Catch ex As Exception
 
+                SearchNumberSelected = ""
+                SearchTypeSelected = ""
             End Try
         Else
 
