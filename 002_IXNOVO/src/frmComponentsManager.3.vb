@@ -203,6 +203,7 @@ Partial Public Class frmComponentsManager
             Me.colGeneralDepartmentWO.AppearanceCell.Font = New Font(colGeneralDepartmentWO.AppearanceCell.Font.FontFamily, colGeneralDepartmentWO.AppearanceCell.Font.Size * 100.0F / graphics.DpiX)
 
         End If
+        graphics.Dispose()
 
         ' This is set before the data load, so it is already True even if loading raises an
         ' exception.
