@@ -109,7 +109,7 @@ Partial Public Class frmComponentsManager
 
             Case "Component"
 
-                If SelectedNumber.Length > 2 Then
+                If SelectedNumber.Length > 3 Then
 
                     ' The New item menu is usable when at least one of the two numbers was
                     ' predicted. Each New command then follows its own number.
@@ -246,6 +246,8 @@ Partial Public Class frmComponentsManager
                                     mnuNewComponent.Enabled = True
 
                                 End If
+                                NewPart.Enabled = False
+                                mnuNewPart.Enabled = False
 
 
                                 ViewComponent.Enabled = True
