@@ -24,7 +24,7 @@ Partial Public Class frmComponentsManager
         ' Without a vessels connection string the combo box keeps its current items.
         If Vessel.VesselsConnectionString = "" Then Exit Sub
 
-        Dim rdReader As SqlClient.SqlDataReader
+        Dim rdReader As SqlClient.SqlDataReader = Nothing
         Dim lVTSSConn As String = Vessel.VesselsConnectionString
         Dim lVTSSSqlConnection As New SqlClient.SqlConnection(lVTSSConn)
         Dim sqlCom As String = "SELECT MAV_DeviceTitle FROM MADevices WHERE MAV_IsDeleted='False' ORDER BY MAV_DeviceTitle ASC"
@@ -55,6 +55,8 @@ Partial Public Class frmComponentsManager
             lVTSSSqlConnection.Close()
 
         Catch ex As Exception
+            If rdReader IsNot Nothing Then rdReader.Close()
+            lVTSSSqlConnection.Close()
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         End Try
     End Sub
@@ -345,7 +347,7 @@ Partial Public Class frmComponentsManager
 
             treelistComponents.BeginUnboundLoad()
             For iLoop As Integer = 0 To lComponentList.Count - 1
-                If lComponentList(iLoop).HaveParts = True Then
+                If lComponentList(iLoop).HaveParts = True AndAlso Not IsNothing(treelistComponents.FindNodeByFieldValue("ComponentNumber", lComponentList(iLoop).ComponentNumber)) Then
                     treelistComponents.FindNodeByFieldValue("ComponentNumber", lComponentList(iLoop).ComponentNumber).SetValue(9, True)
                 End If
             Next iLoop
