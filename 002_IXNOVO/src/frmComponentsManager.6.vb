@@ -661,8 +661,8 @@ Partial Public Class frmComponentsManager
             ' place.
             Try
 
-                Me.SelectedPartItemStamp = gviewMainViewParts.GetFocusedDataRow()("ItemStamp").ToString
-                SelectedPartNumber = gviewMainViewParts.GetFocusedDataRow()("ComponentNumber").ToString
+                Me.SelectedPartItemStamp = gviewMainViewParts.GetFocusedRowCellValue("ItemStamp").ToString
+                SelectedPartNumber = gviewMainViewParts.GetFocusedRowCellValue("ComponentNumber").ToString
                 frmZALVINIA.ZALVINIA.Frames("COMP" & Vessel.ItemStamp).ItemSelectedKeys("gridParts").ItemKey = Me.SelectedPartItemStamp
             Catch ex As Exception
 
@@ -688,7 +688,7 @@ Partial Public Class frmComponentsManager
         If gviewMainViewJobs.FocusedRowHandle <> Integer.MinValue Then
             Try
 
-                Me.JobItemStampSelected = gviewMainViewJobs.GetFocusedDataRow()("ItemStamp").ToString
+                Me.JobItemStampSelected = gviewMainViewJobs.GetFocusedRowCellValue("ItemStamp").ToString
                 frmZALVINIA.ZALVINIA.Frames("COMP" & Vessel.ItemStamp).ItemSelectedKeys("gridJobs").ItemKey = Me.JobItemStampSelected
             Catch ex As Exception
 
@@ -710,7 +710,7 @@ Partial Public Class frmComponentsManager
         If gviewMainViewWorkOrders.FocusedRowHandle <> Integer.MinValue Then
             Try
 
-                Me.WorkOrderItemStampSelected = gviewMainViewWorkOrders.GetFocusedDataRow()("ItemStamp").ToString
+                Me.WorkOrderItemStampSelected = gviewMainViewWorkOrders.GetFocusedRowCellValue("ItemStamp").ToString
                 frmZALVINIA.ZALVINIA.Frames("COMP" & Vessel.ItemStamp).ItemSelectedKeys("gridWorkOrders").ItemKey = Me.WorkOrderItemStampSelected
             Catch ex As Exception
 
@@ -744,7 +744,7 @@ Partial Public Class frmComponentsManager
         If gviewMainViewRequisitionOrders.FocusedRowHandle <> Integer.MinValue Then
             Try
 
-                Me.RequisitionOrderItemStampSelected = gviewMainViewRequisitionOrders.GetFocusedDataRow()("ItemStamp").ToString
+                Me.RequisitionOrderItemStampSelected = gviewMainViewRequisitionOrders.GetFocusedRowCellValue("ItemStamp").ToString
                 frmZALVINIA.ZALVINIA.Frames("COMP" & Vessel.ItemStamp).ItemSelectedKeys("gridRequisitionOrders").ItemKey = Me.RequisitionOrderItemStampSelected
             Catch ex As Exception
 
