@@ -37,7 +37,7 @@ Partial Public Class frmComponentsManager
         If XtraMessageBox.Show("Delete selected job?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             ' An UpdateDelete result of 1 counts as success. Any other value shows the same
             ' message as declining the prompt.
-            If (JobsList(gviewMainViewJobs.GetFocusedDataSourceRowIndex).UpdateDelete(False, "")) = 1 Then
+            If gviewMainViewJobs.GetFocusedDataSourceRowIndex <> Integer.MinValue AndAlso (JobsList(gviewMainViewJobs.GetFocusedDataSourceRowIndex).UpdateDelete(False, "")) = 1 Then
                 RefreshDataJobs(JobItemStampSelected, "Delete")
                 procSetUpButtons(SelectedComponentNodeIndex, SelectedComponentNumber, False, False)
             Else
@@ -153,8 +153,8 @@ Partial Public Class frmComponentsManager
         If XtraMessageBox.Show("Cancel selected work order?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             ' Cancelling is a status change saved through UpdateEdit, not a row delete; an
             ' UpdateEdit result of 1 counts as success.
-            WorkOrdersList(gviewMainViewWorkOrders.GetFocusedDataSourceRowIndex).StatusGeneral = "Canceled"
-            If WorkOrdersList(gviewMainViewWorkOrders.GetFocusedDataSourceRowIndex).UpdateEdit(False, "") = 1 Then
+            If gviewMainViewWorkOrders.GetFocusedDataSourceRowIndex <> Integer.MinValue Then WorkOrdersList(gviewMainViewWorkOrders.GetFocusedDataSourceRowIndex).StatusGeneral = "Canceled"
+            If gviewMainViewWorkOrders.GetFocusedDataSourceRowIndex <> Integer.MinValue AndAlso WorkOrdersList(gviewMainViewWorkOrders.GetFocusedDataSourceRowIndex).UpdateEdit(False, "") = 1 Then
                 RefreshDataWorkOrders(WorkOrderItemStampSelected, "Cancel")
                 ' The part flag comes from the tree node found by SelectedComponentNodeIndex,
                 ' which is used as a node ID, not a list position.
