@@ -98,6 +98,7 @@ Public Class frmConsumableGroupsManager
             myColCGNumberName.AppearanceHeader.Font = New Font(myColCGNumberName.AppearanceHeader.Font.FontFamily, myColCGNumberName.AppearanceHeader.Font.Size * 100 / g.DpiX)
             myColCGNumberName.AppearanceCell.Font = New Font(myColCGNumberName.AppearanceCell.Font.FontFamily, myColCGNumberName.AppearanceCell.Font.Size * 100 / g.DpiX)
         End If
+        g.Dispose()
 
         ' Applied again after the fonts change, since with AutoScaleMode.Font a font change can
         ' rescale the form.
@@ -332,7 +333,7 @@ Public Class frmConsumableGroupsManager
                     ' returns Nothing for an unknown number, and .Id then fails.
                     SelectedConsumableGroupNodeIndex = treelistCG.FindNodeByFieldValue("GroupNumber", SelectedConsumableGroup).Id
                     ' Same derivation as in Load.
-                    If SelectedConsumableGroupNumber.Length < 3 Then
+                    If SelectedConsumableGroup.Length < 3 Then
                         If treelistCG.FindNodeByID(SelectedConsumableGroupNodeIndex).HasChildren Then
                             flagCalculatedNewConsumableGroupNumber = funSetNewConsumableGroupNumber((treelistCG.FindNodeByID(SelectedConsumableGroupNodeIndex).LastNode("GroupNumber").ToString))
                         Else
@@ -605,6 +606,11 @@ Public Class frmConsumableGroupsManager
             ' Column 5 holds the number and title text, as set in procRefreshCG.
             SelectedConsumableGroupNumberTitle = (e.Node.GetValue(5)).ToString
             SelectedConsumableGroupNodeIndex = e.Node.Id
+            If e.Node.ParentNode IsNot Nothing Then
+                SelectedConsumableGroupParentNodeIndex = e.Node.ParentNode.Id
+            Else
+                SelectedConsumableGroupParentNodeIndex = -1
+            End If
             frmZALVINIA.ZALVINIA.Frames("ConsumableGroupsManager").ItemSelectedKeys("treelistCG").ItemKey = SelectedConsumableGroupNumber
             ' Same derivation as in Load, for the node just focused.
             If SelectedConsumableGroupNumber.Length < 3 Then
@@ -646,7 +652,7 @@ Public Class frmConsumableGroupsManager
                 treelistCG.CollapseAll()
                 ' After collapsing, the focused group's branch is reopened so the selection stays
                 ' visible.
-                treelistCG.FocusedNode.ExpandAll()
+                If treelistCG.FocusedNode IsNot Nothing Then treelistCG.FocusedNode.ExpandAll()
 
         End Select
 
