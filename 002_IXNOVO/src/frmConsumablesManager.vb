@@ -177,6 +177,8 @@ Public Class frmConsumablesManager
             Me.colRemarksC.AppearanceCell.Font = New Font(Me.colRemarksC.AppearanceCell.Font.FontFamily, Me.colRemarksC.AppearanceCell.Font.Size * 100.0! / g.DpiX)
         End If
 
+        g.Dispose()
+
         ' Restore form size
         GetFormSize(Me, False)
 
@@ -218,7 +220,7 @@ Public Class frmConsumablesManager
         ' are then left in place.
         If gviewMainView.FocusedRowHandle <> Integer.MinValue Then
             Try
-                Me.SelectedConsumableItemStamp = gviewMainView.GetFocusedDataRow("ItemStamp").ToString
+                Me.SelectedConsumableItemStamp = ConsumableList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 Me.SelectedConsumableIndex = gviewMainView.GetFocusedDataSourceRowIndex
                 frmZALVINIA.ZALVINIA.Frames("ConsumablesManager").ItemSelectedKeys("gridC").ItemKey = Me.SelectedConsumableItemStamp
             Catch ex As Exception
@@ -349,8 +351,8 @@ Public Class frmConsumablesManager
 
         ' Root create
         Dim RootNode As New MyNode(0, Me.treelistCG.Nodes)
-        ' Node IDs are expected to be the list index plus one, with the root at 0. Every SetValue
-        ' below reaches its node through FindNodeByID on that assumption.
+        ' The root has ID 0. Group nodes below are filled through the node that AppendNode
+        ' returns, so their IDs need not follow the list index.
         Me.treelistCG.AppendNode(RootNode, -1)
         ' Value positions follow the column order: ItemStamp, GroupNumber, GroupTitle, Remarks,
         ' VesselsConnectionString, display text, number length.
@@ -378,18 +380,18 @@ Public Class frmConsumablesManager
                     Dim NewNode As New MyNode(i + 1, Me.treelistCG.Nodes)
                     ' A one-character group number is a first-level group placed under the root,
                     ' ID 0.
-                    Me.treelistCG.AppendNode(NewNode, 0)
-                    Me.treelistCG.FindNodeByID(i + 1).SetValue(0, ConsumableGroupList(i).ItemStamp)
-                    Me.treelistCG.FindNodeByID(i + 1).SetValue(1, ConsumableGroupList(i).GroupNumber)
-                    Me.treelistCG.FindNodeByID(i + 1).SetValue(2, ConsumableGroupList(i).GroupTitle)
-                    Me.treelistCG.FindNodeByID(i + 1).SetValue(3, "")
-                    Me.treelistCG.FindNodeByID(i + 1).SetValue(4, "")
-                    Me.treelistCG.FindNodeByID(i + 1).SetValue(5, ConsumableGroupList(i).GroupNumber & "  " & ConsumableGroupList(i).GroupTitle)
+                    Dim AddedNode As TreeListNode = Me.treelistCG.AppendNode(NewNode, 0)
+                    AddedNode.SetValue(0, ConsumableGroupList(i).ItemStamp)
+                    AddedNode.SetValue(1, ConsumableGroupList(i).GroupNumber)
+                    AddedNode.SetValue(2, ConsumableGroupList(i).GroupTitle)
+                    AddedNode.SetValue(3, "")
+                    AddedNode.SetValue(4, "")
+                    AddedNode.SetValue(5, ConsumableGroupList(i).GroupNumber & "  " & ConsumableGroupList(i).GroupTitle)
                     ' Length 1 matches the tree's format condition, so only first-level groups are
                     ' drawn bold.
-                    Me.treelistCG.FindNodeByID(i + 1).SetValue(6, ConsumableGroupList(i).GroupNumber.Length)
-                    Me.treelistCG.FindNodeByID(i + 1).ImageIndex = 4
-                    Me.treelistCG.FindNodeByID(i + 1).SelectImageIndex = 4
+                    AddedNode.SetValue(6, ConsumableGroupList(i).GroupNumber.Length)
+                    AddedNode.ImageIndex = 4
+                    AddedNode.SelectImageIndex = 4
 
                 ' A group number longer than one character hangs under the longest prefix already
                 ' in the tree. For example, "123" tries "12" and then "1". Parents must therefore
@@ -406,16 +408,16 @@ Public Class frmConsumablesManager
                         ' shorter prefix is tried.
                         Try    ' evitare che resituendo nothing vada in errore
                             If Not IsNothing(Me.treelistCG.FindNodeByFieldValue("GroupNumber", ConsumableGroupList(i).GroupNumber.Substring(0, NodeIndex))) Then
-                                Me.treelistCG.AppendNode(NewNode, Me.treelistCG.FindNodeByFieldValue("GroupNumber", ConsumableGroupList(i).GroupNumber.Substring(0, NodeIndex)))
-                                Me.treelistCG.FindNodeByID(i + 1).SetValue(0, ConsumableGroupList(i).ItemStamp)
-                                Me.treelistCG.FindNodeByID(i + 1).SetValue(1, ConsumableGroupList(i).GroupNumber)
-                                Me.treelistCG.FindNodeByID(i + 1).SetValue(2, ConsumableGroupList(i).GroupTitle)
-                                Me.treelistCG.FindNodeByID(i + 1).SetValue(3, "")
-                                Me.treelistCG.FindNodeByID(i + 1).SetValue(4, "")
-                                Me.treelistCG.FindNodeByID(i + 1).SetValue(5, ConsumableGroupList(i).GroupNumber & "  " & ConsumableGroupList(i).GroupTitle)
-                                Me.treelistCG.FindNodeByID(i + 1).SetValue(6, ConsumableGroupList(i).GroupNumber.Length)
-                                Me.treelistCG.FindNodeByID(i + 1).ImageIndex = 4
-                                Me.treelistCG.FindNodeByID(i + 1).SelectImageIndex = 4
+                                Dim AddedNode As TreeListNode = Me.treelistCG.AppendNode(NewNode, Me.treelistCG.FindNodeByFieldValue("GroupNumber", ConsumableGroupList(i).GroupNumber.Substring(0, NodeIndex)))
+                                AddedNode.SetValue(0, ConsumableGroupList(i).ItemStamp)
+                                AddedNode.SetValue(1, ConsumableGroupList(i).GroupNumber)
+                                AddedNode.SetValue(2, ConsumableGroupList(i).GroupTitle)
+                                AddedNode.SetValue(3, "")
+                                AddedNode.SetValue(4, "")
+                                AddedNode.SetValue(5, ConsumableGroupList(i).GroupNumber & "  " & ConsumableGroupList(i).GroupTitle)
+                                AddedNode.SetValue(6, ConsumableGroupList(i).GroupNumber.Length)
+                                AddedNode.ImageIndex = 4
+                                AddedNode.SelectImageIndex = 4
                                 Exit For
                             End If
                         Catch ex As Exception
