@@ -85,9 +85,11 @@ Public Class frmDRCalendar
             Call procGetPreliminaryAppointmentsData(flagFilterType, flagIsFindMode, DirectCast(ParseRangeCollection.Item(i), modCom.structParseRangeDataRow).RangeFrom, DirectCast(ParseRangeCollection.Item(i), modCom.structParseRangeDataRow).RangeTo)
         Next
 
-        ' This needs at least one item in DRCalendarItemList. It moves the view to the end date of
-        ' the last item.
-        calCalendar.GoToDate(DRCalendar.DRCalendarItemList(DRCalendar.DRCalendarItemList.Count - 1).DateEnd)
+        ' This moves the view to the end date of the last item. With no item the view stays where
+        ' it is.
+        If DRCalendar.DRCalendarItemList.Count > 0 Then
+            calCalendar.GoToDate(DRCalendar.DRCalendarItemList(DRCalendar.DRCalendarItemList.Count - 1).DateEnd)
+        End If
 
         SplashScreenManager.CloseForm()
 
@@ -125,17 +127,19 @@ Public Class frmDRCalendar
             calCalendar.Font = New Font(calCalendar.Font.FontFamily, calCalendar.Font.Size * 96.0F / formGraphics.DpiX)
             mapDetailView.Font = New Font(mapDetailView.Font.FontFamily, mapDetailView.Font.Size * 96.0F / formGraphics.DpiX)
             cbtHelp.Font = New Font(cbtHelp.Font.FontFamily, cbtHelp.Font.Size * 96.0F / formGraphics.DpiX)
-            cbtOperatingReport.Font = New Font(cbtHelp.Font.FontFamily, cbtHelp.Font.Size * 96.0F / formGraphics.DpiX)
-            cbtPortReport.Font = New Font(cbtHelp.Font.FontFamily, cbtHelp.Font.Size * 96.0F / formGraphics.DpiX)
-            cbtPrintCalendar.Font = New Font(cbtHelp.Font.FontFamily, cbtHelp.Font.Size * 96.0F / formGraphics.DpiX)
-            cbtPrintDetails.Font = New Font(cbtHelp.Font.FontFamily, cbtHelp.Font.Size * 96.0F / formGraphics.DpiX)
-            cbtPrintMap.Font = New Font(cbtHelp.Font.FontFamily, cbtHelp.Font.Size * 96.0F / formGraphics.DpiX)
+            cbtOperatingReport.Font = New Font(cbtOperatingReport.Font.FontFamily, cbtOperatingReport.Font.Size * 96.0F / formGraphics.DpiX)
+            cbtPortReport.Font = New Font(cbtPortReport.Font.FontFamily, cbtPortReport.Font.Size * 96.0F / formGraphics.DpiX)
+            cbtPrintCalendar.Font = New Font(cbtPrintCalendar.Font.FontFamily, cbtPrintCalendar.Font.Size * 96.0F / formGraphics.DpiX)
+            cbtPrintDetails.Font = New Font(cbtPrintDetails.Font.FontFamily, cbtPrintDetails.Font.Size * 96.0F / formGraphics.DpiX)
+            cbtPrintMap.Font = New Font(cbtPrintMap.Font.FontFamily, cbtPrintMap.Font.Size * 96.0F / formGraphics.DpiX)
             chkDetailView.Font = New Font(chkDetailView.Font.FontFamily, chkDetailView.Font.Size * 96.0F / formGraphics.DpiX)
             chkMapView.Font = New Font(chkMapView.Font.FontFamily, chkMapView.Font.Size * 96.0F / formGraphics.DpiX)
             cmbFilterCalendar.Font = New Font(cmbFilterCalendar.Font.FontFamily, cmbFilterCalendar.Font.Size * 96.0F / formGraphics.DpiX)
             txtSearchCalendar.Font = New Font(txtSearchCalendar.Font.FontFamily, txtSearchCalendar.Font.Size * 96.0F / formGraphics.DpiX)
 
         End If
+
+        formGraphics.Dispose()
 
         ' The saved size is restored after the font change, so the restored size is not rescaled
         ' by the new font.
@@ -363,7 +367,7 @@ Public Class frmDRCalendar
             flagUpdatingAppointments = True
 
             progAppointmentsUpdate.Properties.Minimum = 0
-            progAppointmentsUpdate.Properties.Maximum = DRCalendar.RemainingCount
+            progAppointmentsUpdate.Properties.Maximum = DRCalendar.RemainingCount + 1
             progAppointmentsUpdate.Visible = True
             progAppointmentsUpdate.Refresh()
 
@@ -373,7 +377,7 @@ Public Class frmDRCalendar
 
                 procUpdateAppointment(DRCalendar.DRCalendarItemList(i))
 
-                progAppointmentsUpdate.EditValue = DRCalendar.RemainingCount - 1 - i
+                progAppointmentsUpdate.EditValue = DRCalendar.RemainingCount + 1 - i
                 progAppointmentsUpdate.Refresh()
 
             Next
