@@ -96,6 +96,7 @@ Public Class frmDevicesManager
             colDeviceDescription.AppearanceHeader.Font = New System.Drawing.Font(colDeviceDescription.AppearanceHeader.Font.FontFamily, colDeviceDescription.AppearanceHeader.Font.Size * 100 / g.DpiX)
             colDeviceDescription.AppearanceCell.Font = New System.Drawing.Font(colDeviceDescription.AppearanceCell.Font.FontFamily, colDeviceDescription.AppearanceCell.Font.Size * 100 / g.DpiX)
         End If
+        g.Dispose()
 
         ' Sizing runs again here, after the font changes above.
         GetFormSize(Me, False)
@@ -125,7 +126,7 @@ Public Class frmDevicesManager
             ' Any failure is swallowed, so the refresh still finishes and the previous selection
             ' stamp is kept.
             Try
-                SelectedDeviceItemStamp = gviewMainView.GetFocusedDataRow().Item("ItemStamp").ToString
+                SelectedDeviceItemStamp = DevicesList(gviewMainView.GetFocusedDataSourceRowIndex()).ItemStamp
                 My.Forms.frmZALVINIA.ZALVINIA.Frames("DevicesManager").ItemSelectedKeys("gridDevice").ItemKey = SelectedDeviceItemStamp
             Catch ex As Exception
             End Try
@@ -158,6 +159,7 @@ Public Class frmDevicesManager
                         ' running on after RemoveAt would index past the shortened list.
                         DevicesList.RemoveAt(nCont)
                         SelectedDevice = ""
+                        SelectedDeviceItemStamp = ""
                         Exit For
                     End If
                 Next
@@ -166,8 +168,8 @@ Public Class frmDevicesManager
         gridDevices.DataSource = DevicesList
         gridDevices.MainView.RefreshData()
 
-        ' On Delete the stamp was cleared only in the local copy, so the field keeps its current
-        ' value.
+        ' On Delete the field was already cleared when the item was removed, so it keeps its
+        ' current value.
         If RefreshMode <> "Delete" Then
             SelectedDeviceItemStamp = SelectedDevice
         End If
