@@ -34,6 +34,7 @@ Public Class frmDocumentsGroupsManager
             cbtDelete.Font = New System.Drawing.Font(cbtDelete.Font.FontFamily, cbtDelete.Font.Size * 100 / formGraphics.DpiX)
             cbtOK.Font = New System.Drawing.Font(cbtOK.Font.FontFamily, cbtOK.Font.Size * 100 / formGraphics.DpiX)
         End If
+        formGraphics.Dispose()
 
         GetFormSize(Me, False)
 
@@ -110,6 +111,7 @@ Public Class frmDocumentsGroupsManager
             Dim myConnection As SqlConnection = New SqlConnection(myConnectionString)
             Dim strSQL As String = "SELECT * FROM DocumentsGroups ORDER BY GroupName ASC"
             Dim myCommand As SqlCommand = New SqlCommand(strSQL, myConnection)
+            Dim strSelectedKey As String = frmZALVINIA.ZALVINIA.Frames("DocumentsGroupsManager").ItemSelectedKeys("lstDocumentsGroups").ItemKey
 
             Try
                 Dim flagColor As Boolean
@@ -122,6 +124,7 @@ Public Class frmDocumentsGroupsManager
                 ' The list is cleared only after the connection opens and the query runs, so a
                 ' failure there leaves the old rows visible.
                 lstDocumentsGroups.Items.Clear()
+                frmZALVINIA.ZALVINIA.Frames("DocumentsGroupsManager").ItemSelectedKeys("lstDocumentsGroups").ItemKey = strSelectedKey
                 Do While myReader.Read
                     ' flagColor starts False, so rows alternate White, GhostWhite, White, starting
                     ' with the first row.
@@ -162,6 +165,7 @@ Public Class frmDocumentsGroupsManager
                 myConnection.Close()
 
             Catch ex As Exception
+                myConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -223,6 +227,7 @@ Public Class frmDocumentsGroupsManager
         dlgNew.flagOpenMode = "New"
         dlgNew.DocumentGroupEdited.LoadByItemStamp("")
         dlgNew.ShowDialog()
+        dlgNew.Dispose()
         ' The list reloads only when MustRefresh is True after the dialog closes; otherwise the
         ' existing rows are kept.
         If frmZALVINIA.ZALVINIA.Frames("DocumentsGroupsManager").ItemSelectedKeys("lstDocumentsGroups").MustRefresh = True Then
@@ -240,6 +245,7 @@ Public Class frmDocumentsGroupsManager
         ' Edit opens whichever group the stored key names, which is the selected row.
         dlgEdit.DocumentGroupEdited.LoadByItemStamp(frmZALVINIA.ZALVINIA.Frames("DocumentsGroupsManager").ItemSelectedKeys("lstDocumentsGroups").ItemKey)
         dlgEdit.ShowDialog()
+        dlgEdit.Dispose()
         If frmZALVINIA.ZALVINIA.Frames("DocumentsGroupsManager").ItemSelectedKeys("lstDocumentsGroups").MustRefresh = True Then
             procRefreshData()
         End If
