@@ -121,7 +121,7 @@ Partial Class frmDocumentsLocationsManager
         '
         'cbtDelete
         '
-        Me.cbtDelete.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.cbtDelete.DialogResult = System.Windows.Forms.DialogResult.None
         Me.cbtDelete.Location = New System.Drawing.Point(517, 3)
         Me.cbtDelete.Margin = New System.Windows.Forms.Padding(4)
         Me.cbtDelete.Name = "cbtDelete"
@@ -131,7 +131,7 @@ Partial Class frmDocumentsLocationsManager
         '
         'cbtEdit
         '
-        Me.cbtEdit.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.cbtEdit.DialogResult = System.Windows.Forms.DialogResult.None
         Me.cbtEdit.Location = New System.Drawing.Point(431, 3)
         Me.cbtEdit.Margin = New System.Windows.Forms.Padding(4)
         Me.cbtEdit.Name = "cbtEdit"
@@ -141,7 +141,7 @@ Partial Class frmDocumentsLocationsManager
         '
         'cbtNew
         '
-        Me.cbtNew.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.cbtNew.DialogResult = System.Windows.Forms.DialogResult.None
         Me.cbtNew.Location = New System.Drawing.Point(345, 3)
         Me.cbtNew.Margin = New System.Windows.Forms.Padding(4)
         Me.cbtNew.Name = "cbtNew"
