@@ -32,6 +32,7 @@ Public Class frmDocumentsLocationsManager
             cbtDelete.Font = New System.Drawing.Font(cbtDelete.Font.FontFamily, cbtDelete.Font.Size * 100 / g.DpiX)
             cbtOK.Font = New System.Drawing.Font(cbtOK.Font.FontFamily, cbtOK.Font.Size * 100 / g.DpiX)
         End If
+        g.Dispose()
         ' ******************************************************** Dpi ***************************************************************
         Call modCom.GetFormSize(Me, False)
         SplashScreenManager.ShowForm(Me, GetType(WaitF))
@@ -157,6 +158,7 @@ Public Class frmDocumentsLocationsManager
                 Reader.Close()
                 CN.Close()
             Catch ex As Exception
+                CN.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
