@@ -110,6 +110,7 @@ Partial Public Class frmDocumentsManager
 
         End If
 
+        ZALVINIAGraph.Dispose()
 
         ' This restores the size saved by SaveFormSize in FormClosed. It runs after the fonts are
         ' rescaled and before the data is loaded.
