@@ -356,16 +356,16 @@ Partial Public Class frmDocumentsManager
             Dim flagElapsedTime As Long = (FinalVersionDate.ToBinary() - InitialVersionDate.ToBinary())
             Select Case flagElapsedTime
                 Case Is >= 0
-                    ' Both bounds are cut to midnight. When VersionDate carries a time of day, a
-                    ' version at 14:00 on the final day lies after the upper bound and is left
-                    ' out.
+                    ' The lower bound is cut to midnight and the upper bound is the following
+                    ' midnight, excluded, so versions at any time of day on the final day are
+                    ' included.
                     InitialVersionDate = InitialVersionDate.Add(-InitialVersionDate.TimeOfDay)
-                    FinalVersionDate = FinalVersionDate.Add(-FinalVersionDate.TimeOfDay)
-                    sqlPartRange = " AND VersionDate BETWEEN @InitialVersionDate AND @FinalVersionDate ORDER BY DocumentName ASC"
+                    FinalVersionDate = FinalVersionDate.Add(-FinalVersionDate.TimeOfDay).AddDays(1)
+                    sqlPartRange = " AND VersionDate >= @InitialVersionDate AND VersionDate < @FinalVersionDate ORDER BY DocumentName ASC"
                 Case Is < 0
-                    InitialVersionDate = InitialVersionDate.Add(-InitialVersionDate.TimeOfDay)
+                    InitialVersionDate = InitialVersionDate.Add(-InitialVersionDate.TimeOfDay).AddDays(1)
                     FinalVersionDate = FinalVersionDate.Add(-FinalVersionDate.TimeOfDay)
-                    sqlPartRange = " AND VersionDate BETWEEN @FinalVersionDate AND @InitialVersionDate ORDER BY DocumentName ASC"
+                    sqlPartRange = " AND VersionDate >= @FinalVersionDate AND VersionDate < @InitialVersionDate ORDER BY DocumentName ASC"
             End Select
 
 
@@ -421,7 +421,6 @@ Partial Public Class frmDocumentsManager
             ' reselected only when the manager frame's key is flagged MustRefresh.
             If frmZALVINIA.ZALVINIA.Frames("DOMAN" + Vessel.ItemStamp).ItemSelectedKeys("dbgDocuments").MustRefresh Then
                 procReFilter()
-                procRefreshGrid(True)
                 advgridvMainView.RefreshData()
                 SelectDocument(frmZALVINIA.ZALVINIA.Frames("DOMAN" + Vessel.ItemStamp).ItemSelectedKeys("dbgDocuments").ItemKey)
             End If
@@ -447,7 +446,6 @@ Partial Public Class frmDocumentsManager
             NewForm.ShowDialog()
             If frmZALVINIA.ZALVINIA.Frames("DOMAN" + Vessel.ItemStamp).ItemSelectedKeys("dbgDocuments").MustRefresh Then
                 procReFilter()
-                procRefreshGrid(True)
                 advgridvMainView.RefreshData()
                 SelectDocument(frmZALVINIA.ZALVINIA.Frames("DOMAN" + Vessel.ItemStamp).ItemSelectedKeys("dbgDocuments").ItemKey)
             End If
