@@ -179,8 +179,9 @@ Partial Public Class frmDocumentsManager
 
     Private Sub cbtSearchByActive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtSearchByActive.Click
         Me.flagLoadingData = True
-        ' These arguments are identical to the expiry search; only flagLastFilter differs.
-        procFilterBy("", "", "", "", "", Me.datInitialDateTime, Me.datFinalDateTime, Me.dtpExpiryDate.Value, "", "", Me.dtpActiveOnlyDate.Value)
+        ' The date ranges come from the stored fields, so only the active date is taken from the
+        ' screen.
+        procFilterBy("", "", "", "", "", Me.datInitialDateTime, Me.datFinalDateTime, Me.datFinalExpiryDateTime, "", "", Me.dtpActiveOnlyDate.Value)
         frmZALVINIA.ZALVINIA.Frames("DOMAN" & Vessel.ItemStamp).ItemSelectedKeys("dbgDocuments").ItemKey = ""
         SetUpButtons(frmZALVINIA.ZALVINIA.Frames("DOMAN" & Vessel.ItemStamp).ItemSelectedKeys("dbgDocuments").ItemKey)
         Me.flagLoadingData = False
@@ -208,6 +209,13 @@ Partial Public Class frmDocumentsManager
 
 #Region "Main View Formatting and ToolTips"
 
+    Private fntExpiryBold As Font
+
+    Private Function GetExpiryBoldFont(ByVal baseFont As Font) As Font
+        If fntExpiryBold Is Nothing Then fntExpiryBold = New Font(baseFont, FontStyle.Bold)
+        Return fntExpiryBold
+    End Function
+
     Private Sub advgridvMainView_CustomDrawCell(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles advgridvMainView.CustomDrawCell
         ' "Urgent" must match the text written by CustomUnboundColumnData. That handler always
         ' sets "Urgent" or "", so CellValue is never Nothing here.
@@ -225,21 +233,21 @@ Partial Public Class frmDocumentsManager
             ' to today+30 turn orange, and today or earlier turns red. The three bands do not
             ' overlap, so each cell gets at most one style.
             If CDate(e.CellValue) <= Today.AddDays((frmZALVINIA.ZALVINIA.ExpiryRangeFrom + frmZALVINIA.ZALVINIA.ExpiryRangeTo) * 30) And CDate(e.CellValue) > Today.AddDays(frmZALVINIA.ZALVINIA.ExpiryRangeFrom * 30) Then
-                Dim FontBold As New Font(e.Appearance.Font, FontStyle.Bold)
+                Dim FontBold As Font = GetExpiryBoldFont(e.Appearance.Font)
                 e.Appearance.ForeColor = Color.Yellow
                 e.Appearance.Font = FontBold
                 e.Appearance.BackColor = Color.LightGray
             End If
 
             If CDate(e.CellValue) <= Today.AddDays(frmZALVINIA.ZALVINIA.ExpiryRangeFrom * 30) And CDate(e.CellValue) > Today Then
-                Dim FontBold As New Font(e.Appearance.Font, FontStyle.Bold)
+                Dim FontBold As Font = GetExpiryBoldFont(e.Appearance.Font)
                 e.Appearance.ForeColor = Color.Orange
                 e.Appearance.Font = FontBold
                 e.Appearance.BackColor = Color.LightGray
             End If
 
             If CDate(e.CellValue) <= Today Then
-                Dim FontBold As New Font(e.Appearance.Font, FontStyle.Bold)
+                Dim FontBold As Font = GetExpiryBoldFont(e.Appearance.Font)
                 e.Appearance.ForeColor = Color.Red
                 e.Appearance.Font = FontBold
                 e.Appearance.BackColor = Color.LightGray
