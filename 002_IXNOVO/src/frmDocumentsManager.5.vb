@@ -4,6 +4,7 @@ Partial Public Class frmDocumentsManager
 #Region "Variables"
 
     ' Filters
+    Private strLastKeywordFilter As String
 
 #End Region
 
@@ -15,7 +16,9 @@ Partial Public Class frmDocumentsManager
     ''' selection reset.
     ''' </summary>
     Private Sub cmbDocKeyWords_DrawItem(sender As Object, e As DevExpress.XtraEditors.ListBoxDrawItemEventArgs) Handles cmbDocKeywords.DrawItem
-        ' Filter by Keyword
+        ' Filter by Keyword, once per keyword rather than once per drawn item
+        If flagLoadingData OrElse (flagLastFilter = "Keywords" AndAlso cmbDocKeyWords.Text = strLastKeywordFilter) Then Exit Sub
+        strLastKeywordFilter = cmbDocKeyWords.Text
         flagLoadingData = True
 
         ' The keyword fills the fourth text slot and the other text slots stay empty, so this
