@@ -1,3 +1,4 @@
+Imports System.Collections.Generic
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraSplashScreen
@@ -20,6 +21,8 @@ Public Class frmDrawingsManager
     ''' stay the grid's data source whenever those are read.
     ''' </summary>
     Private DrawingsList As clsMADrawingList
+    ' Thumbnails already read from disk, by full file path.
+    Private DrawingThumbnails As New Dictionary(Of String, Image)
     Dim tempWaitFormManager As New SplashScreenManager
 
     ''' <summary>
@@ -53,6 +56,7 @@ Public Class frmDrawingsManager
     Private Sub frmUnitsManager_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Save size and position
         Call SaveFormSize(Me, Nothing)
+        Call ClearDrawingThumbnails()
         frmZALVINIA.ZALVINIA.ManageFrame("Close", "DrawingsManager", 1, "View")
     End Sub
     ''' <summary>
@@ -90,6 +94,7 @@ Public Class frmDrawingsManager
             Me.mycolDrawing.AppearanceHeader.Font = New Font(Me.mycolDrawing.AppearanceHeader.Font.FontFamily, Me.mycolDrawing.AppearanceHeader.Font.Size * 100 / grfx.DpiX)
             Me.mycolDrawing.AppearanceCell.Font = New Font(Me.mycolDrawing.AppearanceCell.Font.FontFamily, Me.mycolDrawing.AppearanceCell.Font.Size * 100 / grfx.DpiX)
         End If
+        grfx.Dispose()
         ' Setup form
         Call GetFormSize(Me, False)
         ' Show wait form
@@ -119,7 +124,7 @@ Public Class frmDrawingsManager
         ' Select passed item
         If gviewMainView.FocusedRowHandle <> Integer.MinValue Then
             Try
-                Me.SelectedDrawingItemStamp = gviewMainView.GetFocusedDataRow().Item("ItemStamp").ToString
+                Me.SelectedDrawingItemStamp = Me.DrawingsList(gviewMainView.GetFocusedDataSourceRowIndex()).ItemStamp
                 ' The selection is also kept in the shared frame registry under "DrawingsManager",
                 ' the frame released in FormClosed.
                 frmZALVINIA.ZALVINIA.Frames("DrawingsManager").ItemSelectedKeys("gridDrawings").ItemKey = Me.SelectedDrawingItemStamp
@@ -162,12 +167,17 @@ Public Class frmDrawingsManager
         End Select
         ' Get data
         Me.gridDrawings.DataSource = Me.DrawingsList
+        Call ClearDrawingThumbnails()
         Me.gridDrawings.MainView.RefreshData()
         ' Select passed item
         If RefreshMode <> "Delete" Then
-            ' In Delete mode SelectedDrawing has just been blanked. The earlier stamp is kept
-            ' instead, and that is what gets stored and searched for below.
             Me.SelectedDrawingItemStamp = SelectedDrawing
+        ElseIf gviewMainView.GetFocusedDataSourceRowIndex() <> Integer.MinValue Then
+            ' In Delete mode SelectedDrawing has just been blanked. The stamp of the row that now
+            ' has focus is taken instead, and that is what gets stored and searched for below.
+            Me.SelectedDrawingItemStamp = Me.DrawingsList(gviewMainView.GetFocusedDataSourceRowIndex()).ItemStamp
+        Else
+            Me.SelectedDrawingItemStamp = ""
         End If
         frmZALVINIA.ZALVINIA.Frames("DrawingsManager").ItemSelectedKeys("gridDrawings").ItemKey = Me.SelectedDrawingItemStamp
         Call RemoteSelectDrawing(Me.SelectedDrawingItemStamp)
@@ -309,6 +319,13 @@ Public Class frmDrawingsManager
         End If
     End Sub
 
+    Private Sub ClearDrawingThumbnails()
+        For Each thumbnail As Image In Me.DrawingThumbnails.Values
+            thumbnail.Dispose()
+        Next
+        Me.DrawingThumbnails.Clear()
+    End Sub
+
     Private Sub gviewMainView_CustomUnboundColumnData(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs) Handles gviewMainView.CustomUnboundColumnData
         Dim drawingLoaded As clsMADrawing
 
@@ -320,7 +337,13 @@ Public Class frmDrawingsManager
                 ' cell empty. Only a failure while reading shows the no-preview image.
                 If (New IO.FileInfo(Me.Vessel.VesselPaths.VesselPathCollection(2).Path + drawingLoaded.DrawingFileName)).Exists Then
                     ' Image.FromFile keeps the file open until the Image is disposed.
-                    e.Value = Image.FromFile(Me.Vessel.VesselPaths.VesselPathCollection(2).Path + drawingLoaded.DrawingFileName)
+                    Dim thumbPath As String = Me.Vessel.VesselPaths.VesselPathCollection(2).Path + drawingLoaded.DrawingFileName
+                    If Not Me.DrawingThumbnails.ContainsKey(thumbPath) Then
+                        Using fileImage As Image = Image.FromFile(thumbPath)
+                            Me.DrawingThumbnails(thumbPath) = New Bitmap(fileImage)
+                        End Using
+                    End If
+                    e.Value = Me.DrawingThumbnails(thumbPath)
                 End If
             Catch ex As Exception
                 e.Value = My.Resources.No_preview_128
