@@ -114,6 +114,7 @@ Public Class frmETSPhaseInDataManager
             Me.colETSPhaseInComments.AppearanceHeader.Font = New Font(Me.colETSPhaseInComments.AppearanceHeader.Font.FontFamily, Me.colETSPhaseInComments.AppearanceHeader.Font.Size * 100 / graph.DpiX)
             Me.colETSPhaseInComments.AppearanceCell.Font = New Font(Me.colETSPhaseInComments.AppearanceCell.Font.FontFamily, Me.colETSPhaseInComments.AppearanceCell.Font.Size * 100 / graph.DpiX)
         End If
+        graph.Dispose()
 
         'Load form size
         modCom.GetFormSize(Me, False)
@@ -148,7 +149,7 @@ Public Class frmETSPhaseInDataManager
             Try
                 ' Any failure reading the focused row is swallowed, and the earlier stamp stays in
                 ' place.
-                SelectedETSPhaseInDataItemStamp = gviewMainViewETSPhaseInData.GetFocusedDataRow()("ItemStamp").ToString
+                SelectedETSPhaseInDataItemStamp = ETSPhaseInDataList(gviewMainViewETSPhaseInData.GetFocusedDataSourceRowIndex).ItemStamp
             Catch ex As Exception
 
             End Try
@@ -588,7 +589,7 @@ Public Class frmETSPhaseInDataManager
                 End If
 
                 'Set SelectedETSPhaseInDataItemStamp for the current frame
-                frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "ETSPhaseInDataManager").ItemSelectedKeys("dbgETSPhaseInData").ItemKey = ""
+                frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "ETSPhaseInDataManager").ItemSelectedKeys("dbgETSPhaseInData").ItemKey = SelectedETSPhaseInDataItemStamp
 
                 'SetUpButtons
                 procSetUpButtons(frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "ETSPhaseInDataManager").ItemSelectedKeys("dbgETSPhaseInData").ItemKey)
