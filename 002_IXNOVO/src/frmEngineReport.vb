@@ -80,6 +80,7 @@ Public Class frmEngineReport
             chkAE3.Font = New Font(chkAE3.Font.FontFamily, (chkAE3.Font.Size * 100 / gfx.DpiX), FontStyle.Bold)
             chkAE4.Font = New Font(chkAE4.Font.FontFamily, (chkAE4.Font.Size * 100 / gfx.DpiX), FontStyle.Bold)
         End If
+        gfx.Dispose()
         ' GetFormSize runs again here, after the fonts are resized; the constructor already called
         ' it once.
         GetFormSize(Me, False)
@@ -181,6 +182,7 @@ Public Class frmEngineReport
             ' DPI it becomes 15.
             ThisRow = (10 * thisPercent)
         End If
+        gfx.Dispose()
 
         Dim thisPadCaption As ctrlEngineReportItemPadCaption
         Dim thisPad As ctrlEngineReportItemPad
