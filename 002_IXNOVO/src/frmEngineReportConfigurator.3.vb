@@ -43,6 +43,7 @@ Partial Public Class frmEngineReportConfigurator
             colJobNumber.AppearanceHeader.Font = New Font(colJobNumber.AppearanceHeader.Font.FontFamily, colJobNumber.AppearanceHeader.Font.Size * 100 / formGraphics.DpiX)
             colJobNumber.AppearanceCell.Font = New Font(colJobNumber.AppearanceCell.Font.FontFamily, colJobNumber.AppearanceCell.Font.Size * 100 / formGraphics.DpiX)
         End If
+        formGraphics.Dispose()
 
         ' Edit is the mode until a check button changes it, so EngineReport must already be set
         ' for the Edit path.
@@ -81,6 +82,7 @@ Partial Public Class frmEngineReportConfigurator
         Else
             flagScale = formGraphics.DpiX / 96
         End If
+        formGraphics.Dispose()
 
         Select Case flagNewEditMode
 
