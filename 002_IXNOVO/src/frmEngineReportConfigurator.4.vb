@@ -125,6 +125,7 @@ Partial Public Class frmEngineReportConfigurator
         Dim EREngineListExpImp As clsEREngineListExpImp
         Dim EREngineDetailListExpImp As clsEREngineDetailListExpImp
         Dim PathFileName As String
+        Dim FileStream As System.IO.FileStream = Nothing
 
 
         SaveFileName = ""
@@ -147,7 +148,7 @@ Partial Public Class frmEngineReportConfigurator
 
         Try
             ' FileMode.Create replaces an existing file of the same name without asking.
-            Dim FileStream As New System.IO.FileStream(PathFileName, System.IO.FileMode.Create)
+            FileStream = New System.IO.FileStream(PathFileName, System.IO.FileMode.Create)
             Dim GZipStream As New System.IO.Compression.GZipStream(FileStream, System.IO.Compression.CompressionMode.Compress)
             ' Closing binWriter also closes the GZipStream and the FileStream. The compressed data
             ' is only complete once that close has run.
@@ -288,6 +289,12 @@ Partial Public Class frmEngineReportConfigurator
             XtraMessageBox.Show("Engine Report configuration data successfully exported.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Catch ex As Exception
+            If FileStream IsNot Nothing Then
+                Try
+                    FileStream.Close()
+                Catch
+                End Try
+            End If
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
