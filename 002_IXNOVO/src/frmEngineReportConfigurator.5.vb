@@ -33,10 +33,12 @@ Partial Public Class frmEngineReportConfigurator
                 Dim oldDetails As New clsEREngineDetailListExpImp(Vessel.DatabaseConnectionString, Vessel.VesselsConnectionString)
                 Dim newEngines As New clsEREngineListExpImp()
                 Dim newDetails As New clsEREngineDetailListExpImp()
+                Dim fileStream As FileStream = Nothing
+                Dim reader As BinaryReader = Nothing
                 Try
-                    Dim fileStream As New FileStream(fileName, FileMode.Open)
+                    fileStream = New FileStream(fileName, FileMode.Open)
                     Dim zipStream As New GZipStream(fileStream, CompressionMode.Decompress)
-                    Dim reader As New BinaryReader(zipStream)
+                    reader = New BinaryReader(zipStream)
                     fileVersion = reader.ReadString()
                     ' The file's version is compared as a number with the database version. A file
                     ' newer than the database is rejected before any record is read. An equal or
@@ -59,12 +61,12 @@ Partial Public Class frmEngineReportConfigurator
                         ' forever.
                         For lineIndex = 1 To 10000000
                             ' A failed read, such as running past the end of the decompressed
-                            ' stream, is treated as the file-end marker. A truncated file ends the
-                            ' loop instead of jumping to the outer handler.
+                            ' stream, is passed on to the outer handler, so a truncated file
+                            ' replaces nothing.
                             Try
                                 line = reader.ReadString()
                             Catch ex As Exception
-                                line = fileEnd
+                                Throw
                             End Try
                             Select Case line
                                 Case fileEnd
@@ -90,13 +92,13 @@ Partial Public Class frmEngineReportConfigurator
                                                 Dim engineValid As Boolean = True
                                                 ' Each field is a tag string followed by its value,
                                                 ' and they must come in exactly this order. A tag
-                                                ' that does not match leaves the value unread and
-                                                ' the property at its default, and the later reads
-                                                ' fall out of step. Only an exception from a read
-                                                ' marks the record invalid.
+                                                ' that does not match marks the record invalid, as
+                                                ' does an exception from a read.
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "ItemStamp" Then
                                                         engine.ItemStamp = reader.ReadString()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -108,6 +110,8 @@ Partial Public Class frmEngineReportConfigurator
                                                         ' counts, and strings for the rest. A mismatch
                                                         ' shifts every later read in the stream.
                                                         engine.IsFlyWheelBearing = reader.ReadBoolean()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -115,6 +119,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "EngineName" Then
                                                         engine.EngineName = reader.ReadString()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -122,6 +128,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "EngineType" Then
                                                         engine.EngineType = reader.ReadString()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -129,6 +137,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "ComponentNumber" Then
                                                         engine.ComponentNumber = reader.ReadString()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -136,6 +146,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "EngineCylinderCountType" Then
                                                         engine.EngineCylinderCountType = reader.ReadString()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -143,6 +155,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberBlocks" Then
                                                         engine.NumberBlocks = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -150,6 +164,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberCylinderCovers" Then
                                                         engine.NumberCylinderCovers = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -157,6 +173,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberCylinderLiners" Then
                                                         engine.NumberCylinderLiners = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -164,6 +182,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberInjectionValves" Then
                                                         engine.NumberInjectionValves = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -171,6 +191,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberInjectionValvesPerCyl" Then
                                                         engine.NumberInjectionValvesPerCyl = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -178,6 +200,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberPistonCranks" Then
                                                         engine.NumberPistonCranks = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -185,6 +209,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberCrossHeadBearings" Then
                                                         engine.NumberCrossHeadBearings = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -192,6 +218,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberCrankPinBearings" Then
                                                         engine.NumberCrankPinBearings = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -199,6 +227,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberMainBearings" Then
                                                         engine.NumberMainBearings = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -206,6 +236,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberFuelPumps" Then
                                                         engine.NumberFuelPumps = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -213,6 +245,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberTurbochargers" Then
                                                         engine.NumberTurbochargers = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -220,6 +254,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberAirCoolers" Then
                                                         engine.NumberAirCoolers = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -227,6 +263,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "NumberExhaustValves" Then
                                                         engine.NumberExhaustValves = reader.ReadInt32()
+                                                    Else
+                                                        engineValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     engineValid = False
@@ -246,11 +284,13 @@ Partial Public Class frmEngineReportConfigurator
                                                 Dim engineDetail As New clsEREngineDetailExpImp(Vessel.DatabaseConnectionString, Vessel.VesselsConnectionString)
                                                 Dim detailValid As Boolean = True
                                                 ' Item fields follow the same tag-then-value order
-                                                ' rule as engine fields. Only a read exception marks
-                                                ' the item invalid.
+                                                ' rule as engine fields. A tag mismatch or a read
+                                                ' exception marks the item invalid.
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "ItemStamp" Then
                                                         engineDetail.ItemStamp = reader.ReadString()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -258,6 +298,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "IsCommon" Then
                                                         engineDetail.IsCommon = reader.ReadBoolean()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -265,6 +307,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "ComponentNumber" Then
                                                         engineDetail.ComponentNumber = reader.ReadString()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -272,6 +316,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "JobNumber" Then
                                                         engineDetail.JobNumber = reader.ReadString()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -279,6 +325,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "ItemCode" Then
                                                         engineDetail.ItemCode = reader.ReadString()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -286,6 +334,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "EngineName" Then
                                                         engineDetail.EngineName = reader.ReadString()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -293,6 +343,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "EngineBlockNumber" Then
                                                         engineDetail.EngineBlockNumber = reader.ReadInt32()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -300,6 +352,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "ArrowDirection" Then
                                                         engineDetail.ArrowDirection = reader.ReadInt32()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -307,6 +361,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "X" Then
                                                         engineDetail.X = reader.ReadInt32()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -314,6 +370,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "Y" Then
                                                         engineDetail.Y = reader.ReadInt32()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -321,6 +379,8 @@ Partial Public Class frmEngineReportConfigurator
                                                 Try
                                                     If modCom.LeftTrimString(reader.ReadString(), 2) = "AlterNumber" Then
                                                         engineDetail.AlterNumber = reader.ReadString()
+                                                    Else
+                                                        detailValid = False
                                                     End If
                                                 Catch ex As Exception
                                                     detailValid = False
@@ -372,6 +432,11 @@ Partial Public Class frmEngineReportConfigurator
                 Catch ex As Exception
                     ' Any other exception, including one raised while opening or decompressing the
                     ' file, only shows its message.
+                    If reader IsNot Nothing Then
+                        reader.Close()
+                    ElseIf fileStream IsNot Nothing Then
+                        fileStream.Close()
+                    End If
                     XtraMessageBox.Show(ex.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                 End Try
             End If
