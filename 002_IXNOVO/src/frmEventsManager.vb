@@ -193,6 +193,7 @@ Public Partial Class frmEventsManager
 
         End If
 
+        gfx.Dispose()
         SetUpButtons()
         flagLoadingData = False
 
@@ -213,7 +214,7 @@ Public Partial Class frmEventsManager
             ' A failure while reading the focused row is swallowed, leaving SelectedEventItemStamp
             ' and the frame key unchanged.
             Try
-                SelectedEventItemStamp = advgridvMainView.GetFocusedDataRow()("ItemStamp").ToString
+                SelectedEventItemStamp = EventsList.Item(advgridvMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 frmZALVINIA.ZALVINIA.Frames("EventsManager").ItemSelectedKeys("dbgEvents").ItemKey = SelectedEventItemStamp
             Catch ex As Exception
 
@@ -651,6 +652,7 @@ Public Partial Class frmEventsManager
         For i As Integer = 0 To frmZALVINIA.ZALVINIA.Vessels.Count - 1
             If frmZALVINIA.ZALVINIA.Vessels.ElementAt(i).Value.DBSystem = frmZALVINIA.ZALVINIA.DBSystem Then
                 EventsList.LoadNewDatabaseEvents(frmZALVINIA.ZALVINIA.VesselsConnectionString, "", "", "", "", True, frmZALVINIA.ZALVINIA.Notifications)
+                Exit For
             End If
 
         Next
