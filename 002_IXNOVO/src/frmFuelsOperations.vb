@@ -86,6 +86,7 @@ Public Class frmFuelsOperations
             Me.LabelControl3.Font = New Font(Me.LabelControl3.Font.FontFamily, Me.LabelControl3.Font.Size * 100 / dDPI.DpiX)
 
         End If
+        dDPI.Dispose()
 
         ' The saved size and position are restored after the fonts are scaled.
         Call GetFormSize(Me, False)
@@ -433,6 +434,8 @@ Public Class frmFuelsOperations
             Catch ex As Exception
                 ' Errors are shown and not rethrown, so the grid and pickers keep whatever state
                 ' they reached.
+                If myDataReader IsNot Nothing Then myDataReader.Close()
+                dbcVessel.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -456,7 +459,7 @@ Public Class frmFuelsOperations
         Try
             ' With an empty grid, MySelectedRow is Nothing and this call throws. The Catch then
             ' sets up the buttons with no operation kind.
-            Call procSetUpButtons(frmZALVINIA.ZALVINIA.Frames.Item(Vessel.VesselIMONo & "FuelsOperations").ItemSelectedKeys.Item("dbgOperations").ItemKey, MySelectedRow.Cells(2).ToString)
+            Call procSetUpButtons(frmZALVINIA.ZALVINIA.Frames.Item(Vessel.VesselIMONo & "FuelsOperations").ItemSelectedKeys.Item("dbgOperations").ItemKey, MySelectedRow.Cells(2).Value.ToString)
         Catch ex As Exception
             Call procSetUpButtons(frmZALVINIA.ZALVINIA.Frames.Item(Vessel.VesselIMONo & "FuelsOperations").ItemSelectedKeys.Item("dbgOperations").ItemKey, "")
         End Try
@@ -725,12 +728,16 @@ Public Class frmFuelsOperations
                     End If
 
                     ' These are rewritten on every row read, so after the loop they follow grid
-                    ' order, not date order. Row 0 becomes the final date, and the last row minus
-                    ' one minute becomes the initial date. This gives newest and oldest only under
-                    ' the DESC order used when From is not after To. If no row is read, they keep
-                    ' their previous values.
-                    datFinalDateTimeForReport = CDate(dbgOperations.Rows.Item(0).Cells("OperationDate").Value)
-                    datInitialDateTimeForReport = CDate(dbgOperations.Rows.Item(dbgOperations.Rows.Count - 1).Cells("OperationDate").Value).AddMinutes(-1)
+                    ' order. Under the DESC order row 0 is the newest and the last row the oldest;
+                    ' under the ASC order it is the reverse. The oldest minus one minute becomes
+                    ' the initial date. If no row is read, they keep their previous values.
+                    If lngDateSpan >= 0 Then
+                        datFinalDateTimeForReport = CDate(dbgOperations.Rows.Item(0).Cells("OperationDate").Value)
+                        datInitialDateTimeForReport = CDate(dbgOperations.Rows.Item(dbgOperations.Rows.Count - 1).Cells("OperationDate").Value).AddMinutes(-1)
+                    Else
+                        datFinalDateTimeForReport = CDate(dbgOperations.Rows.Item(dbgOperations.Rows.Count - 1).Cells("OperationDate").Value)
+                        datInitialDateTimeForReport = CDate(dbgOperations.Rows.Item(0).Cells("OperationDate").Value).AddMinutes(-1)
+                    End If
 
                 End While
 
@@ -749,6 +756,8 @@ Public Class frmFuelsOperations
                 dbcVessel.Close()
 
             Catch ex As Exception
+                If myDataReader IsNot Nothing Then myDataReader.Close()
+                dbcVessel.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
