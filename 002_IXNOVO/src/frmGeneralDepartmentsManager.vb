@@ -85,6 +85,7 @@ Public Class frmGeneralDepartmentsManager
             Me.colGeneralDepartmentDescription.AppearanceHeader.Font = New System.Drawing.Font(Me.colGeneralDepartmentDescription.AppearanceHeader.Font.FontFamily, (Me.colGeneralDepartmentDescription.AppearanceHeader.Font.Size * 100 / g.DpiX))
             Me.colGeneralDepartmentDescription.AppearanceCell.Font = New System.Drawing.Font(Me.colGeneralDepartmentDescription.AppearanceCell.Font.FontFamily, (Me.colGeneralDepartmentDescription.AppearanceCell.Font.Size * 100 / g.DpiX))
         End If
+        g.Dispose()
 
         ' Runs again after the font rescale; the call in the constructor ran before it.
         GetFormSize(Me, False)
@@ -108,7 +109,7 @@ Public Class frmGeneralDepartmentsManager
             ' Any exception here is swallowed, leaving the field and the stored key with their
             ' previous values.
             Try
-                Me.SelectedGeneralDepartmentItemStamp = Me.gviewMainView.GetFocusedDataRow("ItemStamp").ToString
+                Me.SelectedGeneralDepartmentItemStamp = Me.GeneralDepartmentsList(Me.gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 frmZALVINIA.ZALVINIA.Frames("GeneralDepartmentsManager").ItemSelectedKeys("gridGD").ItemKey = Me.SelectedGeneralDepartmentItemStamp
             Catch ex As Exception
             End Try
@@ -141,10 +142,13 @@ Public Class frmGeneralDepartmentsManager
         End Select
         Me.gridGD.DataSource = Me.GeneralDepartmentsList
         Me.gridGD.MainView.RefreshData()
-        ' For Delete the field is not overwritten here, so it keeps the stamp it held when
-        ' RefreshData was called.
+        ' For Delete the stamp of the row that now has focus is taken instead of the removed one.
         If RefreshMode <> "Delete" Then
             Me.SelectedGeneralDepartmentItemStamp = SelectedGeneralDepartment
+        ElseIf Me.gviewMainView.GetFocusedDataSourceRowIndex <> Integer.MinValue Then
+            Me.SelectedGeneralDepartmentItemStamp = Me.GeneralDepartmentsList(Me.gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
+        Else
+            Me.SelectedGeneralDepartmentItemStamp = ""
         End If
         frmZALVINIA.ZALVINIA.Frames("GeneralDepartmentsManager").ItemSelectedKeys("gridGD").ItemKey = Me.SelectedGeneralDepartmentItemStamp
         Me.RemoteSelectGeneralDepartment(Me.SelectedGeneralDepartmentItemStamp)
