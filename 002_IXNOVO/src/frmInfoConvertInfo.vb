@@ -8,6 +8,7 @@ Public Class frmInfoConvertInfo
             ' At 120 DPI, a 10pt font shrinks to 10*100/120, about 8.3pt.
             Font = New Font(Font.FontFamily, Font.Size * 100.0F / Graph.DpiX)
         End If
+        Graph.Dispose()
     End Sub
 
 End Class
