@@ -87,6 +87,7 @@ Public Class frmJobsManager
             colDeviceTitle.AppearanceHeader.Font = New Font(colDeviceTitle.AppearanceHeader.Font.FontFamily, colDeviceTitle.AppearanceHeader.Font.Size * 100 / flag.DpiX)
             colDeviceTitle.AppearanceCell.Font = New Font(colDeviceTitle.AppearanceCell.Font.FontFamily, colDeviceTitle.AppearanceCell.Font.Size * 100 / flag.DpiX)
         End If
+        flag.Dispose()
         ' Size is restored again because changing Font under AutoScaleMode.Font can rescale the
         ' form.
         GetFormSize(Me, False)
@@ -138,7 +139,7 @@ Public Class frmJobsManager
         ' previous stamp is kept.
         If gviewMainView.FocusedRowHandle <> Integer.MinValue Then
             Try
-                SelectedJobItemStamp = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString()
+                SelectedJobItemStamp = JobsList.Item(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
             Catch ex As Exception
                 'nothing done
             End Try
@@ -175,7 +176,13 @@ Public Class frmJobsManager
         ' A rebind is needed because "New" replaces the list object the grid holds.
         gridJobs.DataSource = JobsList
         gridJobs.MainView.RefreshData()
-        If RefreshMode <> "Delete" Then SelectedJobItemStamp = SelectedJob
+        If RefreshMode <> "Delete" Then
+            SelectedJobItemStamp = SelectedJob
+        ElseIf gviewMainView.GetFocusedDataSourceRowIndex() <> Integer.MinValue Then
+            SelectedJobItemStamp = JobsList.Item(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
+        Else
+            SelectedJobItemStamp = ""
+        End If
         frmZALVINIA.ZALVINIA.Frames.Item("JOBS" & Vessel.ItemStamp).ItemSelectedKeys.Item("gridJobs").ItemKey = SelectedJobItemStamp
         Call RemoteSelectJob(SelectedJobItemStamp)
     End Sub
