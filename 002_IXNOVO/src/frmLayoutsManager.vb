@@ -79,6 +79,8 @@ Public Class frmLayoutsManager
 
         End If
 
+        graphicsNow.Dispose()
+
         ' Changing Me.Font under AutoScaleMode.Font rescales the form, so the saved size is
         ' applied again after the fonts are set.
         modCom.GetFormSize(Me, False)
@@ -189,6 +191,10 @@ Public Class frmLayoutsManager
         gridJobLayouts.MainView.RefreshData()
         If RefreshMode <> "Delete" Then
             SelectedJobLayoutItemStamp = SelectedLayout
+        ElseIf gviewMainView.GetFocusedDataSourceRowIndex <> GridControl.InvalidRowHandle Then
+            SelectedJobLayoutItemStamp = JobLayoutsList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
+        Else
+            SelectedJobLayoutItemStamp = ""
         End If
 
         ' The selection is stored under the same "JOBLAY" frame key that FormClosed releases.
@@ -469,6 +475,7 @@ Public Class frmLayoutsManager
                         XtraMessageBox.Show("Not all translations done" & vbLf & "Present translations: " & PerformedTranslations.ToString & vbLf & "Total job layouts to translate: " & JobLayoutsChecklListTmp.Count.ToString, "Translate Job layout")
                     End If
                 Next
+                PerformedTranslations += iiCount
                 XtraMessageBox.Show("Translation completed" & vbLf & "Total job layouts translated: " & PerformedTranslations.ToString & vbLf & "Total job layouts to translate: " & JobLayoutsChecklListTmp.Count.ToString, "Translate Job layout")
         End Select
     End Sub
