@@ -114,6 +114,8 @@ Public Class frmLocationsManager
 
         End If
 
+        gLocationsDepartments.Dispose()
+
         Call GetFormSize(Me, False)
 
         'Call the procedure to get the locations.
@@ -160,7 +162,7 @@ Public Class frmLocationsManager
 
                 ' Any failure here leaves SelectedLocationItemStamp and the stored frame key
                 ' unchanged.
-                SelectedLocationItemStamp = gviewMainView.GetFocusedDataRow()("ItemStamp").ToString
+                SelectedLocationItemStamp = LocationsList(gviewMainView.GetFocusedDataSourceRowIndex()).ItemStamp
 
                 ' Remember the last selected location in the frame definition:
                 frmZALVINIA.ZALVINIA.Frames("LOCATI" & Vessel.ItemStamp).ItemSelectedKeys("gridL").ItemKey = SelectedLocationItemStamp
@@ -234,8 +236,14 @@ Public Class frmLocationsManager
         gridLocations.DataSource = LocationsList
         gridLocations.MainView.RefreshData()
 
+        ' After a delete, the row the grid now focuses becomes the selection, as FocusedRowChanged
+        ' sets it.
         If RefreshMode <> "Delete" Then
             SelectedLocationItemStamp = SelectedLocation
+        ElseIf gviewMainView.GetFocusedDataSourceRowIndex() <> Integer.MinValue Then
+            SelectedLocationItemStamp = LocationsList(gviewMainView.GetFocusedDataSourceRowIndex()).ItemStamp
+        Else
+            SelectedLocationItemStamp = ""
         End If
 
         ' Remember the last selected location in the frame definition:
