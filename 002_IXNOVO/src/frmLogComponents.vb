@@ -126,13 +126,17 @@ Public Class frmLogComponents
 
         End If
 
+        myGraph.Dispose()
+
         ' Setting Font above can rescale the form under AutoScaleMode.Font, so the saved size is
         ' applied again afterwards.
         modCom.GetFormSize(Me, False)
 
-        Call Me.procGetData()
-
-        tempWaitFormManager.CloseForm()
+        Try
+            Call Me.procGetData()
+        Finally
+            tempWaitFormManager.CloseForm()
+        End Try
 
         flagLoadingData = False
 
