@@ -245,6 +245,7 @@ Partial Public Class frmLogReports
             f = New Font(colAPNResult.AppearanceCell.Font.FontFamily, (colAPNResult.AppearanceCell.Font.Size * 100 / g.DpiX))
             colAPNResult.AppearanceCell.Font = f
         End If
+        g.Dispose()
 
         ' The saved size is applied again after the font changes, so it is the last size set
         ' before the form is shown.
