@@ -74,6 +74,7 @@ Partial Public Class frmLogReports
 					cmbSelectedPosition.Enabled = True
 					cmbSelectedPosition.Text = HistoryRegKey.GetValue("PositionValue", "")
 			End Select
+			HistoryRegKey.Close()
 			Return
 		End If
 
@@ -111,6 +112,7 @@ Partial Public Class frmLogReports
 				cmbSelectedPosition.Enabled = True
 				cmbSelectedPosition.Text = HistoryRegKey.GetValue("PositionValue", "")
 		End Select
+		HistoryRegKey.Close()
 
 
 	End Sub
@@ -138,6 +140,7 @@ Partial Public Class frmLogReports
 			' old value stays in the registry, and it is ignored on load.
 			HistoryRegKey.SetValue("PositionValue", cmbSelectedPosition.Text)
 		End If
+		HistoryRegKey.Close()
 
 	End Sub
 #End Region
@@ -160,8 +163,8 @@ Partial Public Class frmLogReports
 			Try
 				' Any failure while reading the focused row is swallowed, and the previous
 				' selection values stay.
-				SelectedReportItemStamp = gviewMainView.GetFocusedDataRow().Item("ItemStamp").ToString()
-				SelectedReportOwner = gviewMainView.GetFocusedDataRow().Item("LogUserName").ToString()
+				SelectedReportItemStamp = JobReportsList.Item(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
+				SelectedReportOwner = JobReportsList.Item(gviewMainView.GetFocusedDataSourceRowIndex).LogUserName
 				frmZALVINIA.ZALVINIA.Frames("LOGREP" + Vessel.ItemStamp).ItemSelectedKeys("gridLR").ItemKey = SelectedReportItemStamp
 			Catch ex As Exception
 			End Try
