@@ -102,6 +102,7 @@ Public Class frmLogRequisitionOrders
             Me.colGeneralDepartmentRO.AppearanceHeader.Font = New Font(Me.colGeneralDepartmentRO.AppearanceHeader.Font.FontFamily, Me.colGeneralDepartmentRO.AppearanceHeader.Font.Size * 100.0F / g.DpiX)
             Me.colGeneralDepartmentRO.AppearanceCell.Font = New Font(Me.colGeneralDepartmentRO.AppearanceCell.Font.FontFamily, Me.colGeneralDepartmentRO.AppearanceCell.Font.Size * 100.0F / g.DpiX)
         End If
+        g.Dispose()
 
         ' Applied again after the font changes, because with AutoScaleMode.Font a new form font
         ' rescales the form's size.
@@ -124,7 +125,7 @@ Public Class frmLogRequisitionOrders
             ' A failure reading the focused row or storing the key is ignored. The stamp then
             ' stays as it was, empty on first load, so View stays disabled.
             Try
-                SelectedRequisitionOrderItemStamp = gviewMainView.GetFocusedDataRow().Item("ItemStamp").ToString
+                SelectedRequisitionOrderItemStamp = RequisitionOrderList.Item(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 frmZALVINIA.ZALVINIA.Frames("LOGRO" & Vessel.ItemStamp).ItemSelectedKeys("gridRequisitionOrders").ItemKey = SelectedRequisitionOrderItemStamp
             Catch ex As Exception
 
