@@ -127,6 +127,7 @@ Public Class frmLogTransactions
             colDelivererName.AppearanceCell.Font = New System.Drawing.Font(colDelivererName.AppearanceCell.Font.FontFamily, colDelivererName.AppearanceCell.Font.Size * 100 / startScale.DpiX)
 
         End If
+        startScale.Dispose()
         '-------------------------------------------------------------------------------------------------------------------------------------
         GetFormSize(Me, False)
 
