@@ -141,6 +141,8 @@ Public Class frmLogWorkOrders
             colGeneralDepartment.AppearanceCell.Font = New Font(colGeneralDepartment.AppearanceCell.Font.FontFamily, colGeneralDepartment.AppearanceCell.Font.Size * 100 / graphics.DpiX)
         End If
 
+        graphics.Dispose()
+
         ' The size is applied again after the font changes, because changing Font under
         ' AutoScaleMode.Font can rescale the form.
         GetFormSize(Me, False)
