@@ -30,20 +30,23 @@ Partial Public Class frmMegatestReport
         Me.Text = Vessel.VesselName & " - megatest report"
 
         SplashScreenManager.ShowForm(Me, GetType(WaitF))
+        Try
 
-        'Obsługa wielu języków
-        Select Case Vessel.VesselStatus.DBLanguage
-            ' For any other language neither column is hidden, so both titles show.
-            Case "Polish"
-                BandedGridViewJobs.Columns.ColumnByName("colComponentTitleEng").Visible = False
-            Case "English"
-                BandedGridViewJobs.Columns.ColumnByName("colComponentTitle").Visible = False
-        End Select
+            'Obsługa wielu języków
+            Select Case Vessel.VesselStatus.DBLanguage
+                ' For any other language neither column is hidden, so both titles show.
+                Case "Polish"
+                    BandedGridViewJobs.Columns.ColumnByName("colComponentTitleEng").Visible = False
+                Case "English"
+                    BandedGridViewJobs.Columns.ColumnByName("colComponentTitle").Visible = False
+            End Select
 
-        ' This must be filled before GetDataJobs, which passes it to the job list.
-        JobTypes.Add("Megatest")
-        GetDataJobs()
-        SplashScreenManager.CloseForm()
+            ' This must be filled before GetDataJobs, which passes it to the job list.
+            JobTypes.Add("Megatest")
+            GetDataJobs()
+        Finally
+            SplashScreenManager.CloseForm()
+        End Try
 
         ' This must run after GetDataJobs, because it reads the job stamp chosen there.
         procSetUpButtons()
