@@ -65,6 +65,7 @@ Partial Public Class frmMegatestReport
             Me.colAPNLocation.AppearanceHeader.Font = New Drawing.Font(Me.colAPNLocation.AppearanceHeader.Font.FontFamily, Me.colAPNLocation.AppearanceHeader.Font.Size * 100 / g.DpiX)
             Me.colAPNLocation.AppearanceCell.Font = New Drawing.Font(Me.colAPNLocation.AppearanceCell.Font.FontFamily, Me.colAPNLocation.AppearanceCell.Font.Size * 100 / g.DpiX)
         End If
+        g.Dispose()
 
         ' Size and layout are applied before the buttons are set up and the device grouping is
         ' added.
