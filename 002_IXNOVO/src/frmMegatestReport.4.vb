@@ -158,13 +158,14 @@ Partial Public Class frmMegatestReport
         ' The progress bar maximum follows the value once it passes 100, so 130 gives a maximum of
         ' 130 and a full bar. Values up to 100 keep a maximum of 100.
         If e.Column.FieldName = "mycolPercentGone" Then
+            e.RepositoryItem = CType(e.RepositoryItem.Clone(), DevExpress.XtraEditors.Repository.RepositoryItemProgressBar)
             If CInt(e.CellValue) > 100 Then
                 CType(e.RepositoryItem, DevExpress.XtraEditors.Repository.RepositoryItemProgressBar).Maximum = CInt(e.CellValue)
             Else
                 CType(e.RepositoryItem, DevExpress.XtraEditors.Repository.RepositoryItemProgressBar).Maximum = 100
             End If
-            ' The colour is whatever CustomUnboundColumnData last stored while fetching
-            ' mycolPercentGone. The two handlers share state through cellProgBarColor.
+            ' The colour is worked out for the job of the row being edited.
+            cellProgBarColor = funSetCellProgBarColour(JobsList(BandedGridViewJobs.GetDataSourceRowIndex(e.RowHandle)))
             CType(e.RepositoryItem, DevExpress.XtraEditors.Repository.RepositoryItemProgressBar).StartColor = cellProgBarColor
             CType(e.RepositoryItem, DevExpress.XtraEditors.Repository.RepositoryItemProgressBar).EndColor = cellProgBarColor
 
@@ -214,8 +215,7 @@ Partial Public Class frmMegatestReport
             Else
                 e.Value = j.PercentGone.ToString
             End If
-            ' The colour is worked out when the percent value is fetched, not when the cell is
-            ' drawn.
+            ' The colour is also worked out when the percent value is fetched.
             cellProgBarColor = funSetCellProgBarColour(j)
 
         End If
@@ -299,23 +299,26 @@ Partial Public Class frmMegatestReport
     End Sub
 
     Private Sub cbtReportsForFilteredJobs_Click(sender As Object, e As EventArgs) Handles cbtReportsForFilteredJobs.Click
-        ' Checking header button 0 runs gboxX_CustomButtonChecked, which expands all groups. This
-        ' happens before the job list is built, so jobs inside collapsed device groups are counted
-        ' among the view's rows and get passed on.
+        ' Header button 0 is checked and all groups are expanded before the job list is built, so
+        ' jobs inside collapsed device groups are counted among the view's rows and get passed on.
         gboxX.CustomHeaderButtons(0).Properties.Checked = True
+        BandedGridViewJobs.ExpandAllGroups()
         procReportsForFilteredJobs()
     End Sub
     Private Sub cbtLastReportForFilteredJobs_Click(sender As Object, e As EventArgs) Handles cbtLastReportForFilteredJobs.Click
         gboxX.CustomHeaderButtons(0).Properties.Checked = True
+        BandedGridViewJobs.ExpandAllGroups()
         procLastReportForFilteredJobs()
     End Sub
 
     Private Sub cbtLastReportNotPassed_Click(sender As Object, e As EventArgs) Handles cbtLastReportNotPassed.Click
         gboxX.CustomHeaderButtons(0).Properties.Checked = True
+        BandedGridViewJobs.ExpandAllGroups()
         procLastReportNotPassedForFilteredJobs()
     End Sub
     Private Sub cbtShowInReminder_Click(sender As Object, e As EventArgs) Handles cbtShowInReminder.Click
         gboxX.CustomHeaderButtons(0).Properties.Checked = True
+        BandedGridViewJobs.ExpandAllGroups()
         procShowInReminder()
     End Sub
     Private Sub cbtPrint_Click(sender As Object, e As EventArgs) Handles cbtPrintReport.Click
@@ -324,6 +327,7 @@ Partial Public Class frmMegatestReport
         Dim i As Integer
 
         gboxX.CustomHeaderButtons(0).Properties.Checked = True
+        BandedGridViewJobs.ExpandAllGroups()
         Dim Report As repMegatestReport
 
 
@@ -346,6 +350,7 @@ Partial Public Class frmMegatestReport
         Dim i As Integer
 
         gboxX.CustomHeaderButtons(0).Properties.Checked = True
+        BandedGridViewJobs.ExpandAllGroups()
         Dim Report As repMegatestReport
 
 
