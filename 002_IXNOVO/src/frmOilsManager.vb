@@ -55,6 +55,7 @@ Public Class frmOilsManager
             Me.cbtDelete.Font = New System.Drawing.Font(Me.cbtDelete.Font.FontFamily, Me.cbtDelete.Font.Size * 100.0F / device.DpiX)
             Me.cbtOK.Font = New System.Drawing.Font(Me.cbtOK.Font.FontFamily, Me.cbtOK.Font.Size * 100.0F / device.DpiX)
         End If
+        device.Dispose()
         ' Restores the size saved by SaveFormSize when the form closes.
         GetFormSize(Me, False)
 
@@ -223,6 +224,7 @@ Public Class frmOilsManager
 
                 ' Error!
             Catch ex As Exception
+                myConnection.Close()
                 ' After an error the list keeps whatever it held before the query.
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -320,6 +322,7 @@ Public Class frmOilsManager
         FormMode.flagOwnerVesselIMONo = Vessel.VesselIMONo
         FormMode.OilEdited.Load("", Vessel.DatabaseConnectionString)
         FormMode.ShowDialog()
+        FormMode.Dispose()
 
         ' The list is reloaded only when the frame's MustRefresh flag is set once the dialog has
         ' closed.
@@ -338,6 +341,7 @@ Public Class frmOilsManager
         ' selected row's ItemStamp.
         FormMode.OilEdited.Load(frmZALVINIA.ZALVINIA.Frames.Item(Vessel.VesselIMONo & "OilsManager").ItemSelectedKeys.Item("lstOils").ItemKey, Vessel.DatabaseConnectionString)
         FormMode.ShowDialog()
+        FormMode.Dispose()
 
         If frmZALVINIA.ZALVINIA.Frames.Item(Vessel.VesselIMONo & "OilsManager").ItemSelectedKeys.Item("lstOils").MustRefresh Then procRefreshData()
         lstOils.Focus()
