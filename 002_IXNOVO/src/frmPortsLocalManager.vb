@@ -121,6 +121,7 @@ Public Class frmPortsLocalManager
             Me.colPrefixLocal.AppearanceHeader.Font = New Font(Me.colPrefixLocal.AppearanceHeader.Font.FontFamily, Me.colPrefixLocal.AppearanceHeader.Font.Size * 100 / formGraphics.DpiX)
             Me.colPrefixLocal.AppearanceCell.Font = New Font(Me.colPrefixLocal.AppearanceCell.Font.FontFamily, Me.colPrefixLocal.AppearanceCell.Font.Size * 100 / formGraphics.DpiX)
         End If
+        formGraphics.Dispose()
 
         ' This runs again here, after the font changes, even though the constructor already called
         ' it.
@@ -140,8 +141,8 @@ Public Class frmPortsLocalManager
         ' Integer.MinValue is the grid's invalid row handle, meaning no row is focused.
         If gviewMainViewCommon.FocusedRowHandle <> Integer.MinValue Then
             Try
-                SelectedPortItemCommonStamp = gviewMainViewCommon.GetFocusedDataRow()("ItemStamp").ToString
-                SelectedPortCommonPrefix = gviewMainViewCommon.GetFocusedDataRow()("PrefixCommon").ToString
+                SelectedPortItemCommonStamp = PortsList(gviewMainViewCommon.GetFocusedDataSourceRowIndex).ItemStamp
+                SelectedPortCommonPrefix = PortsList(gviewMainViewCommon.GetFocusedDataSourceRowIndex).PrefixCommon
             Catch ex As Exception
             End Try
         End If
