@@ -80,6 +80,7 @@ Public Class frmPortsManager
             Me.colPrefixCommon.AppearanceHeader.Font = New Font(Me.colPrefixCommon.AppearanceHeader.Font.FontFamily, Me.colPrefixCommon.AppearanceHeader.Font.Size * 100 / g.DpiX)
             Me.colPrefixCommon.AppearanceCell.Font = New Font(Me.colPrefixCommon.AppearanceCell.Font.FontFamily, Me.colPrefixCommon.AppearanceCell.Font.Size * 100 / g.DpiX)
         End If
+        g.Dispose()
         Call modCom.GetFormSize(Me, False)
         Call procGetData()
         ' Closes the splash screen opened in the constructor, after the data is bound.
@@ -183,7 +184,7 @@ Public Class frmPortsManager
         gridPorts.MainView.RefreshData()
         If gviewMainView.FocusedRowHandle <> Integer.MinValue Then
             Try
-                SelectedPortItemStamp = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString
+                SelectedPortItemStamp = PortsList.Item(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
             Catch ex As Exception
             End Try
         End If
