@@ -31,6 +31,7 @@ Public Class frmPositionsManager
             Me.cbtDelete.Font = New Font(Me.cbtDelete.Font.FontFamily, Me.cbtDelete.Font.Size * 100 / tmpGraphics.DpiX)
             Me.cbtOK.Font = New Font(Me.cbtOK.Font.FontFamily, Me.cbtOK.Font.Size * 100 / tmpGraphics.DpiX)
         End If
+        tmpGraphics.Dispose()
         ' The saved size is restored after the font changes. With AutoScaleMode.Font, a font
         ' change can rescale the form.
         modCom.GetFormSize(Me, False)
@@ -152,6 +153,8 @@ Public Class frmPositionsManager
                 sqlConn.Close()
 
             Catch ex As Exception
+                If dtr IsNot Nothing Then dtr.Close()
+                sqlConn.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
