@@ -59,6 +59,7 @@ Public Class frmPrintoutComponents
             colNotes.AppearanceHeader.Font = New Font(colNotes.AppearanceHeader.Font.FontFamily, colNotes.AppearanceHeader.Font.Size * 100 / e1.DpiX)
             colNotes.AppearanceCell.Font = New Font(colNotes.AppearanceCell.Font.FontFamily, colNotes.AppearanceCell.Font.Size * 100 / e1.DpiX)
         End If
+        e1.Dispose()
 
         ' The saved size is restored after the fonts are rescaled. FormClosed stores the size with
         ' SaveFormSize.
