@@ -181,6 +181,7 @@ Partial Public Class frmPrintoutParts
             Me.mycolExpiryDate.AppearanceCell.Font = New Font(Me.mycolExpiryDate.AppearanceCell.Font.FontFamily, Me.mycolExpiryDate.AppearanceCell.Font.Size * 100 / formGraphics.DpiX)
 
         End If
+        formGraphics.Dispose()
 
         ' The saved size is applied after the fonts have been rescaled.
         Call GetFormSize(Me, False)
