@@ -88,6 +88,8 @@ Partial Public Class frmPrintoutParts
 
                 ' Any failure, including a failed connection, is only shown to the user. Because
                 ' the combos were cleared first, they may be left empty or partly filled.
+                If objSqlDataReader1 IsNot Nothing Then objSqlDataReader1.Close()
+                objSqlConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -128,6 +130,8 @@ Partial Public Class frmPrintoutParts
 
             Catch ex As Exception
 
+                If objSqlDataReader1 IsNot Nothing Then objSqlDataReader1.Close()
+                objSqlConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -170,6 +174,8 @@ Partial Public Class frmPrintoutParts
 
             Catch ex As Exception
 
+                If objSqlDataReader1 IsNot Nothing Then objSqlDataReader1.Close()
+                objSqlConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -212,6 +218,8 @@ Partial Public Class frmPrintoutParts
 
             Catch ex As Exception
 
+                If objSqlDataReader1 IsNot Nothing Then objSqlDataReader1.Close()
+                objSqlConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
