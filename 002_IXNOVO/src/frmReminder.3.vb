@@ -222,6 +222,7 @@ Partial Public Class frmReminder
             Me.colDOCIncharged.AppearanceCell.Font = New System.Drawing.Font(Me.colDOCIncharged.AppearanceCell.Font.FontFamily,
                 Me.colDOCIncharged.AppearanceCell.Font.Size * 100 / gDev11.DpiX)
         End If
+        gDev11.Dispose()
         ' The return value of this call is discarded here. The Shown handler calls it again and
         ' keeps the result for the splitter positions.
         Call GetFormSize(Me, False)
