@@ -459,6 +459,8 @@ Partial Public Class frmReminder
         End If
 
 
+        permKey.Close()
+
         ' The device filter always starts as all devices and is disabled.
         rbtgroupDevices.SelectedIndex = 0
         cmbchkDevices.Enabled = False
@@ -533,6 +535,7 @@ Partial Public Class frmReminder
                 Next
                 permKey.SetValue("ValueJobs", SelectedJobsTypes)
         End Select
+        permKey.Close()
     End Sub
 
 End Class
