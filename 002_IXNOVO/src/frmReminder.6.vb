@@ -53,6 +53,7 @@ Partial Public Class frmReminder
             ' ShowDialog blocks until the dialog closes. This makes the MustRefresh check below
             ' see the flag the dialog set.
             NewDocumentForm.ShowDialog(Me)
+            NewDocumentForm.Dispose()
 
             ' The grid is reloaded only when the dialog flagged a change. The stored key is passed
             ' so the same document can be re-focused.
@@ -100,6 +101,7 @@ Partial Public Class frmReminder
             NewDocumentForm.flagDocumentsPath = Vessel.VesselPaths.VesselPathCollection(2).Path
             NewDocumentForm.DocumentEdited.Load(frmZALVINIA.ZALVINIA.Frames("REMIND" & Vessel.ItemStamp).ItemSelectedKeys("gridDocuments").ItemKey, Vessel.DatabaseConnectionString)
             NewDocumentForm.ShowDialog(Me)
+            NewDocumentForm.Dispose()
 
             If frmZALVINIA.ZALVINIA.Frames("REMIND" & Vessel.ItemStamp).ItemSelectedKeys("gridDocuments").MustRefresh = True Then
                 RefreshDataDocuments(frmZALVINIA.ZALVINIA.Frames("REMIND" & Vessel.ItemStamp).ItemSelectedKeys("gridDocuments").ItemKey, "Edit")
@@ -273,12 +275,14 @@ Partial Public Class frmReminder
     ''' <summary>
     ''' Values above 100 raise Maximum to the value itself, so an overdue job shows a full bar
     ''' instead of a clipped one. For example, 130 gives Maximum 130. The colour comes from
-    ''' cellProgBarColor. That is one shared field set in CustomUnboundColumnData for this column,
-    ''' so it holds the colour of the row whose data was fetched last.
+    ''' cellProgBarColor, which is set here from the row being painted, and each cell gets its own
+    ''' copy of the repository item.
     ''' </summary>
     Private Sub gviewMainViewJobs_CustomRowCellEdit(sender As Object, e As DevExpress.XtraGrid.Views.Grid.CustomRowCellEditEventArgs) Handles gviewMainViewJobs.CustomRowCellEdit
 
         If e.Column.FieldName = "mycolPercentGone" Then
+            e.RepositoryItem = CType(e.RepositoryItem.Clone(), DevExpress.XtraEditors.Repository.RepositoryItem)
+            cellProgBarColor = funSetCellProgBarColourJob(JobsList.Item(gviewMainViewJobs.GetDataSourceRowIndex(e.RowHandle)))
             ' The cell value is either 0 or PercentGone as a string, and CInt accepts both.
             If CInt(e.CellValue) > 100 Then
                 CType(e.RepositoryItem, DevExpress.XtraEditors.Repository.RepositoryItemProgressBar).Maximum = CInt(e.CellValue)
@@ -366,9 +370,6 @@ Partial Public Class frmReminder
             Else
                 e.Value = CurrentJob.PercentGone.ToString
             End If
-            ' Stores this job's colour for CustomRowCellEdit, which paints the bar and reads the
-            ' shared field.
-            cellProgBarColor = funSetCellProgBarColourJob(CurrentJob)
         End If
 
         If e.Column.FieldName = "mycolLastReport" And e.IsGetData Then
@@ -457,11 +458,13 @@ Partial Public Class frmReminder
 
     ''' <summary>
     ''' Same bar rule as the jobs grid. A value above 100 stretches Maximum, and the colour comes
-    ''' from the value set for the row just fetched.
+    ''' from the row being painted, on the cell's own copy of the repository item.
     ''' </summary>
     Private Sub gviewMainViewTasks_CustomRowCellEdit(sender As Object, e As DevExpress.XtraGrid.Views.Grid.CustomRowCellEditEventArgs) Handles gviewMainViewTasks.CustomRowCellEdit
 
         If e.Column.FieldName = "mycolTAPercentGone" Then
+            e.RepositoryItem = CType(e.RepositoryItem.Clone(), DevExpress.XtraEditors.Repository.RepositoryItem)
+            cellProgBarColor = funSetCellProgBarColourTask(TasksList.Item(gviewMainViewTasks.GetDataSourceRowIndex(e.RowHandle)))
             If CType(e.CellValue, Integer) > 100 Then
                 CType(e.RepositoryItem, DevExpress.XtraEditors.Repository.RepositoryItemProgressBar).Maximum = CInt(e.CellValue)
             Else
@@ -491,8 +494,7 @@ Partial Public Class frmReminder
             End If
         End If
 
-        ' Negative task percentages are shown as 0. The colour is kept in the shared field for
-        ' CustomRowCellEdit.
+        ' Negative task percentages are shown as 0.
         If e.Column.FieldName = "mycolTAPercentGone" And e.IsGetData Then
             Dim CurrentTask As clsTAHeader = TasksList.Item(e.ListSourceRowIndex)
             If CurrentTask.PercentGone < 0 Then
@@ -500,7 +502,6 @@ Partial Public Class frmReminder
             Else
                 e.Value = CurrentTask.PercentGone.ToString
             End If
-            cellProgBarColor = funSetCellProgBarColourTask(CurrentTask)
         End If
 
     End Sub
@@ -538,6 +539,8 @@ Partial Public Class frmReminder
     Private Sub gviewMainViewDocuments_CustomRowCellEdit(sender As Object, e As DevExpress.XtraGrid.Views.Grid.CustomRowCellEditEventArgs) Handles gviewMainViewDocuments.CustomRowCellEdit
 
         If e.Column.FieldName = "mycolDOCPercentGone" Then
+            e.RepositoryItem = CType(e.RepositoryItem.Clone(), DevExpress.XtraEditors.Repository.RepositoryItem)
+            cellProgBarColor = funSetCellProgBarColourDocument(DocumentsList.Item(gviewMainViewDocuments.GetDataSourceRowIndex(e.RowHandle)))
             If CType(e.CellValue, Integer) > 100 Then
                 CType(e.RepositoryItem, DevExpress.XtraEditors.Repository.RepositoryItemProgressBar).Maximum = CInt(e.CellValue)
             Else
@@ -559,8 +562,7 @@ Partial Public Class frmReminder
             End If
         End If
 
-        ' Negative document percentages are shown as 0. The colour is kept in the shared field for
-        ' CustomRowCellEdit.
+        ' Negative document percentages are shown as 0.
         If e.Column.FieldName = "mycolDOCPercentGone" And e.IsGetData Then
             Dim CurrentDocument As clsDocument = DocumentsList.Item(e.ListSourceRowIndex)
             If CurrentDocument.PercentGone < 0 Then
@@ -568,7 +570,6 @@ Partial Public Class frmReminder
             Else
                 e.Value = CurrentDocument.PercentGone.ToString
             End If
-            cellProgBarColor = funSetCellProgBarColourDocument(CurrentDocument)
         End If
 
     End Sub
