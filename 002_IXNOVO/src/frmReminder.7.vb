@@ -16,6 +16,7 @@ Partial Public Class frmReminder
                     For i As Integer = 0 To .cmbchkJobTypes.Properties.Items.Count - 1
                         .cmbchkJobTypes.Properties.Items(i).CheckState = CheckState.Unchecked
                     Next
+                    .cmbchkJobTypes.RefreshEditValue()
                     .cmbchkJobTypes.Enabled = False
                 Case 1
                     .cmbchkJobTypes.Enabled = True
@@ -42,6 +43,7 @@ Partial Public Class frmReminder
                     For i As Integer = 0 To .cmbchkDevices.Properties.Items.Count - 1
                         .cmbchkDevices.Properties.Items(i).CheckState = CheckState.Unchecked
                     Next
+                    .cmbchkDevices.RefreshEditValue()
                     .cmbchkDevices.Enabled = False
                 Case 1
                     .cmbchkDevices.Enabled = True
