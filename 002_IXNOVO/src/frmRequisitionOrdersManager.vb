@@ -125,6 +125,8 @@ Class frmRequisitionOrdersManager
             colGeneralDepartmentRO.AppearanceCell.Font = New Font(colGeneralDepartmentRO.AppearanceCell.Font.FontFamily, colGeneralDepartmentRO.AppearanceCell.Font.Size * 100 / gr.DpiX)
         End If
 
+        gr.Dispose()
+
         ' Ship users see who created each order; office users see the technical manager instead.
         Select Case Vessel.DBSystem
             Case "Ship"
@@ -216,7 +218,7 @@ Class frmRequisitionOrdersManager
             ' example on an empty list.
             If gviewMainView.FocusedRowHandle <> Int32.MinValue Then
                 Try
-                    SelectedRequisitionOrderItemStamp = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString
+                    SelectedRequisitionOrderItemStamp = RequisitionOrdersList.Item(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                     frmZALVINIA.ZALVINIA.Frames("ROMAN" & Vessel.ItemStamp).ItemSelectedKeys("gridRequisitionOrders").ItemKey = SelectedRequisitionOrderItemStamp
                 Catch ex As Exception
 
@@ -483,9 +485,10 @@ Class frmRequisitionOrdersManager
                     Dim auxValueYears As New ArrayList
                     auxValueYears = ParseStringToArray(rKey.GetValue("ValueYears", ""), "#")
                     For x = 0 To auxValueYears.Count - 1
-                        ' Each saved year must still be among the items loaded by
-                        ' procRefreshCmbYears.
-                        cmbchkSelectedYears.Properties.Items.Item(auxValueYears(x).ToString).CheckState = CheckState.Checked
+                        ' A saved year no longer among the items loaded by
+                        ' procRefreshCmbYears is skipped.
+                        Dim yearItem = cmbchkSelectedYears.Properties.Items.Item(auxValueYears(x).ToString)
+                        If yearItem IsNot Nothing Then yearItem.CheckState = CheckState.Checked
                     Next
             End Select
 
@@ -509,11 +512,13 @@ Class frmRequisitionOrdersManager
                     Dim auxValueYears As New ArrayList
                     auxValueYears = ParseStringToArray(rKey.GetValue("ValueYears", ""), "#")
                     For x = 0 To auxValueYears.Count - 1
-                        cmbchkSelectedYears.Properties.Items.Item(auxValueYears(x).ToString).CheckState = CheckState.Checked
+                        Dim yearItem = cmbchkSelectedYears.Properties.Items.Item(auxValueYears(x).ToString)
+                        If yearItem IsNot Nothing Then yearItem.CheckState = CheckState.Checked
                     Next
             End Select
 
         End If
+        rKey.Close()
     End Sub
 
     ''' <summary>
@@ -545,6 +550,7 @@ Class frmRequisitionOrdersManager
             Next
             rKey.SetValue("ValueYears", valueyears)
         End If
+        rKey.Close()
     End Sub
 
     ''' <summary>
