@@ -45,6 +45,8 @@ Public Class frmTaskLayoutManager
         End If
 
 
+        g.Dispose()
+
         SplashScreenManager.ShowForm(Me, GetType(WaitF))
         procRefreshData()
         SplashScreenManager.CloseForm()
@@ -173,6 +175,7 @@ Public Class frmTaskLayoutManager
             Catch ex As Exception
                 ' Errors are shown to the user and not rethrown. Rows already added before the
                 ' failure stay in the grid.
+                VesselsDB.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -293,6 +296,7 @@ Public Class frmTaskLayoutManager
         TaskLayoutEdit.Language = frmZALVINIA.ZALVINIA.SystemLanguage
         TaskLayoutEdit.TaskLayoutEdited.Load("")
         TaskLayoutEdit.ShowDialog()
+        TaskLayoutEdit.Dispose()
 
 
         'If main form must be refreshed
@@ -311,6 +315,7 @@ Public Class frmTaskLayoutManager
         ' Edits the layout whose ItemStamp is the stored selection key.
         TaskLayoutEdit.TaskLayoutEdited.Load(frmZALVINIA.ZALVINIA.Frames("TasksLayoutsManager").ItemSelectedKeys("dbgTasksLayouts").ItemKey)
         TaskLayoutEdit.ShowDialog()
+        TaskLayoutEdit.Dispose()
 
         'If main form must be refreshed
         If frmZALVINIA.ZALVINIA.Frames("TasksLayoutsManager").ItemSelectedKeys("dbgTasksLayouts").MustRefresh Then
