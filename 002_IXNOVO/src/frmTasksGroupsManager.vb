@@ -30,6 +30,7 @@ Public Class frmTasksGroupsManager
             Me.cbtDelete.Font = New Font(cbtDelete.Font.FontFamily, (Me.cbtDelete.Font.Size * 100 / gr.DpiX))
             Me.cbtOK.Font = New Font(cbtOK.Font.FontFamily, (Me.cbtOK.Font.Size * 100 / gr.DpiX))
         End If
+        gr.Dispose()
 
         ' A wait form covers the data load and closes when it returns.
         SplashScreenManager.ShowForm(Me, GetType(WaitF))
@@ -115,6 +116,7 @@ Public Class frmTasksGroupsManager
                 Dim TaskNumberRead As SqlDataReader = TaskNumberCommand.ExecuteReader
 
                 lstTasksGroups.Items.Clear()
+                lstTasksGroups.Groups.Clear()
 
                 Do While TaskNumberRead.Read
 
@@ -189,6 +191,7 @@ Public Class frmTasksGroupsManager
                 TaskNumberSql.Close()
 
             Catch ex As Exception
+                TaskNumberSql.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
