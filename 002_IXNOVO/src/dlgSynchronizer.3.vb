@@ -147,6 +147,7 @@ Partial Public Class dlgSynchronizer
                                                                 Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                             End If
                                                         Catch ex As Exception
+                                                            Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                         End Try
                                                     Next
                                                     Exit Select
@@ -178,6 +179,7 @@ Partial Public Class dlgSynchronizer
                                                                 Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                             End If
                                                         Catch ex As Exception
+                                                            Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                         End Try
                                                     Next
                                                     Exit Select
@@ -209,6 +211,7 @@ Partial Public Class dlgSynchronizer
                                                                 Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                             End If
                                                         Catch ex As Exception
+                                                            Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                         End Try
                                                     Next
 
@@ -251,6 +254,7 @@ Partial Public Class dlgSynchronizer
                                                                 Synchronizer.ImportFiles.Remove(strZALVINIA)
                                                             End If
                                                         Catch ex As Exception
+                                                            Synchronizer.ImportFiles.Remove(strZALVINIA)
                                                         End Try
                                                     Next
                                                     Exit Select
@@ -282,6 +286,7 @@ Partial Public Class dlgSynchronizer
                                                                 Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                             End If
                                                         Catch ex As Exception
+                                                            Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                         End Try
                                                     Next
                                                     Exit Select
@@ -313,6 +318,7 @@ Partial Public Class dlgSynchronizer
                                                                 Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                             End If
                                                         Catch ex As Exception
+                                                            Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                         End Try
                                                     Next
                                                     Exit Select
@@ -344,6 +350,7 @@ Partial Public Class dlgSynchronizer
                                                                 Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                             End If
                                                         Catch ex As Exception
+                                                            Synchronizer.ImportLogs.Remove(strZALVINIA)
                                                         End Try
                                                     Next
                                                     Exit Select
