@@ -613,6 +613,7 @@ Partial Public Class frmReminder
                 For f As Integer = 0 To cmbchkUsers.Properties.Items.Count - 1
                     cmbchkUsers.Properties.Items.Item(f).CheckState = CheckState.Unchecked
                 Next
+                cmbchkUsers.RefreshEditValue()
                 cmbchkUsers.Enabled = False
             Case 1
                 cmbchkUsers.Enabled = True
