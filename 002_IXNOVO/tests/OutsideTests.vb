@@ -3,7 +3,8 @@ Imports System.Net.Mail
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>The jobs that reach outside code: the spare parts import from an Excel workbook, and synchronization files by mail.</summary>
+''' <summary>The jobs that reach outside code: the spare parts import from an Excel workbook, synchronization files by mail,
+''' and a text translated through the translation service to replace the original.</summary>
 <Collection("System")>
 Public Class OutsideTests
     Private ReadOnly Db As TestDatabases
@@ -130,6 +131,46 @@ Public Class OutsideTests
             For Each id As String In servers
                 Process.GetProcessById(CInt(id)).Kill()
             Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TranslationReplacesTheTextAfterASeparatorWasTickedForAppend()
+        ' The translation service's stand-in (stubs/Translator, which answers with the text itself) on this machine, and
+        ' the program pointed at it.
+        Dim repository As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(repository, "stubs", "Translator", "Translator.csproj"))
+            repository = Path.GetDirectoryName(repository.TrimEnd("/"c))
+        Loop
+        Dim service As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(repository, "stubs", "Translator", "bin", "Debug", "net48", "Translator.exe") & """ 5081") With {.UseShellExecute = False})
+        Environment.SetEnvironmentVariable("IXNOVO_TRANSLATOR_URL", "http://127.0.0.1:5081/translate_a/single")
+        Try
+            Assert.True(Threading.SpinWait.SpinUntil(Function()
+                                                         Try
+                                                             Using client As New Net.Sockets.TcpClient("127.0.0.1", 5081)
+                                                             End Using
+                                                             Return True
+                                                         Catch ex As Net.Sockets.SocketException
+                                                             Return False
+                                                         End Try
+                                                     End Function, 10000))
+            ' A job's description translated as its dialog's translate button opens the translator: the separator ticked
+            ' under "Append before text", then "Replace" picked, which disables the box with its tick, and Translate.
+            Db.System.TranslationResult = ""
+            Using dialog As New dlgTranslator("Wymiana filtra paliwa", "Append")
+                dialog.Show()
+                Dim location As DevExpress.XtraEditors.ComboBoxEdit = dialog.Controls.Find("cmbTranslationTextLocation", True).Single()
+                location.SelectedIndex = location.Properties.Items.IndexOf("Append before text")
+                CType(dialog.Controls.Find("chkEncloseSeparatorLine", True).Single(), DevExpress.XtraEditors.CheckEdit).Checked = True
+                location.SelectedIndex = location.Properties.Items.IndexOf("Replace")
+                CType(dialog.Controls.Find("cbtTranslate", True).Single(), Button).PerformClick()
+            End Using
+            ' The translation alone replaces the text.
+            Assert.True(Db.System.IsTranslated)
+            Assert.Equal("Wymiana filtra paliwa", Db.System.TranslationResult)
+        Finally
+            service.Kill()
+            service.WaitForExit()
         End Try
     End Sub
 End Class
