@@ -162,9 +162,15 @@ Public Class frmAddressesManager
         gridAddresses.DataSource = AddressesList
         gridAddresses.MainView.RefreshData()
 
-        ' In "Delete" mode the stored stamp is not taken from the argument, which was cleared
-        ' above.
-        If RefreshMode <> "Delete" Then SelectedAddressItemStamp = SelectedAddress
+        ' In "Delete" mode the stamp of the row that now has focus is taken instead of the removed
+        ' one.
+        If RefreshMode <> "Delete" Then
+            SelectedAddressItemStamp = SelectedAddress
+        ElseIf gviewMainView.GetFocusedDataSourceRowIndex <> Integer.MinValue Then
+            SelectedAddressItemStamp = AddressesList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
+        Else
+            SelectedAddressItemStamp = ""
+        End If
 
         frmZALVINIA.ZALVINIA.Frames("ADDRESS" + Vessel.ItemStamp).ItemSelectedKeys("gridA").ItemKey = SelectedAddressItemStamp
 
