@@ -47,7 +47,6 @@ Partial Public Class frmDocumentsManager
             ' handle is located in the new data.
             If frmZALVINIA.ZALVINIA.Frames("DOMAN" & Me.Vessel.ItemStamp).ItemSelectedKeys("dbgDocuments").MustRefresh Then
                 procReFilter()
-                procRefreshGrid(True)
                 Me.advgridvMainView.RefreshData()
                 SelectDocument(frmZALVINIA.ZALVINIA.Frames("DOMAN" & Me.Vessel.ItemStamp).ItemSelectedKeys("dbgDocuments").ItemKey)
             End If
