@@ -59,7 +59,7 @@ Partial Public Class frmDocumentsManager
                 flagLastFilter = "Expiry"
             Case "Active"
                 flagLoadingData = True
-                procFilterBy("", "", "", "", "", datInitialDateTime, datFinalDateTime, dtpExpiryDate.Value, "", "", dtpActiveOnlyDate.Value)
+                procFilterBy("", "", "", "", "", datInitialDateTime, datFinalDateTime, datFinalExpiryDateTime, "", "", dtpActiveOnlyDate.Value)
                 flagLoadingData = False
                 flagLastFilter = "Active"
             Case "Priority"
