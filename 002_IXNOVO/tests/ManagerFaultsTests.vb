@@ -14,7 +14,8 @@ Imports Xunit
 ''' types, its passages at the largest mean draft averaged, its averaged fuel of passages at one weather factor, and its
 ''' results not reported saved with no vessel ticked; the maintenance summary exported for its mail where dates are
 ''' written with slashes; the address, automation code, consumable and device dialogs kept open when their save is
-''' refused; a document's new version taking the number typed.</summary>
+''' refused; a document's new version taking the number typed; the documents manager's name search finding documents
+''' versioned today, and kept after a document is edited.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -840,6 +841,61 @@ Public Class ManagerFaultsTests
                 Assert.Equal("Rev. A", .DocumentsVersionsCollection(.LatestVersionItemStamp).VersionNumber)
                 Assert.Equal("Rev. A", .VersionNumber)
             End With
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DocumentsManagerFindsByNameTheDocumentsVersionedToday()
+        ' Two documents saved now, versioned at this time of day, the newest of the vessel's.
+        For Each name As String In {"Bilge water plan", "Bilge alarm list"}
+            Assert.Equal(1, New clsDocument(name, "Ship Master", Db.Vessel.DatabaseConnectionString) With {.GenerationDateTime = Date.Now}.UpdateNew())
+        Next
+        ' Opened as its menu opens it; "Bilge" typed in the name box and its button pressed: both are listed.
+        Dim frame As String = "DOMAN" & Db.Vessel.ItemStamp
+        Db.System.ManageFrame("Open", frame, 1, "View")
+        If Db.System.Frames(frame).ItemSelectedKeys.Count = 0 Then Db.System.Frames(frame).ItemSelectedKeys.Add("dbgDocuments", New clsItemSelectedKey("dbgDocuments", "", False))
+        Using manager As New frmDocumentsManager
+            manager.Vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
+            manager.Show()
+            Dim name As ComboBoxEdit = CType(manager.Controls.Find("cmbDocName", True).Single(), ComboBoxEdit)
+            name.Text = "Bilge"
+            name.PerformClick(name.Properties.Buttons(0))
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(CType(manager.Controls.Find("dbgDocuments", True).Single(), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Base.ColumnView)
+            Assert.Equal({"Bilge alarm list", "Bilge water plan"}, Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, "DocumentName"))))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DocumentsManagerKeepsItsNameSearchAfterADocumentIsEdited()
+        For Each name As String In {"Fire plan", "Fire drill list", "Mooring plan"}
+            Assert.Equal(1, New clsDocument(name, "Ship Master", Db.Vessel.DatabaseConnectionString) With {.GenerationDateTime = Date.Now, .VersionDate = Date.Today.AddDays(-1), .VersionNumber = "1"}.UpdateNew())
+        Next
+        ' Opened as its menu opens it; "Fire" searched by name, Fire plan clicked, Edit, OK.
+        Dim frame As String = "DOMAN" & Db.Vessel.ItemStamp
+        Db.System.ManageFrame("Open", frame, 1, "View")
+        If Db.System.Frames(frame).ItemSelectedKeys.Count = 0 Then Db.System.Frames(frame).ItemSelectedKeys.Add("dbgDocuments", New clsItemSelectedKey("dbgDocuments", "", False))
+        Using manager As New frmDocumentsManager
+            manager.Vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
+            manager.Show()
+            Dim name As ComboBoxEdit = CType(manager.Controls.Find("cmbDocName", True).Single(), ComboBoxEdit)
+            name.Text = "Fire"
+            name.PerformClick(name.Properties.Buttons(0))
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(CType(manager.Controls.Find("dbgDocuments", True).Single(), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Base.ColumnView)
+            Dim listed = Function() Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, "DocumentName"))).ToArray()
+            Assert.Equal({"Fire drill list", "Fire plan"}, listed())
+            view.FocusedRowHandle = Array.IndexOf(listed(), "Fire plan")
+            Using user As New Timer With {.Interval = 100}
+                AddHandler user.Tick, Sub()
+                                          For Each dialog As dlgDocumentNewEdit In Application.OpenForms.OfType(Of dlgDocumentNewEdit).Where(Function(f) f.Visible).ToArray()
+                                              user.Stop()
+                                              CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+                                          Next
+                                      End Sub
+                user.Start()
+                CType(manager.Controls.Find("cbtEditDocument", True).Single(), SimpleButton).PerformClick()
+            End Using
+            ' Saved, the document is listed again under the search, the other documents left out.
+            Assert.Equal({"Fire drill list", "Fire plan"}, listed())
         End Using
     End Sub
 End Class
