@@ -423,8 +423,8 @@ Partial Public Class frmComponentsManager
             ' before.
             If gviewMainViewParts.FocusedRowHandle <> DevExpress.XtraGrid.GridControl.InvalidRowHandle Then
                 Try
-                    SelectedPartItemStamp = gviewMainViewParts.GetFocusedDataRow.Item("ItemStamp").ToString
-                    SelectedPartNumber = gviewMainViewParts.GetFocusedDataRow.Item("ComponentNumber").ToString
+                    SelectedPartItemStamp = gviewMainViewParts.GetFocusedRowCellValue("ItemStamp").ToString
+                    SelectedPartNumber = gviewMainViewParts.GetFocusedRowCellValue("ComponentNumber").ToString
                     SelectedPartListIndex = myNext
                     My.Forms.frmZALVINIA.ZALVINIA.Frames("COMP" & Vessel.ItemStamp).ItemSelectedKeys("gridParts").ItemKey = SelectedPartItemStamp
                 Catch ex1 As Exception : End Try
@@ -451,8 +451,8 @@ Partial Public Class frmComponentsManager
         Catch ex As Exception
             If gviewMainViewParts.FocusedRowHandle <> DevExpress.XtraGrid.GridControl.InvalidRowHandle Then
                 Try
-                    SelectedPartItemStamp = gviewMainViewParts.GetFocusedDataRow.Item("ItemStamp").ToString
-                    SelectedPartNumber = gviewMainViewParts.GetFocusedDataRow.Item("ComponentNumber").ToString
+                    SelectedPartItemStamp = gviewMainViewParts.GetFocusedRowCellValue("ItemStamp").ToString
+                    SelectedPartNumber = gviewMainViewParts.GetFocusedRowCellValue("ComponentNumber").ToString
                     SelectedPartListIndex = myNext
                     My.Forms.frmZALVINIA.ZALVINIA.Frames("COMP" & Vessel.ItemStamp).ItemSelectedKeys("gridParts").ItemKey = SelectedPartItemStamp
                 Catch ex1 As Exception : End Try
