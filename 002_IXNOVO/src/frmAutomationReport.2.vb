@@ -91,8 +91,8 @@ Partial Public Class frmAutomationReport
         If Me.BandedGridViewJobs.FocusedRowHandle <> DevExpress.XtraGrid.GridControl.InvalidRowHandle Then
             ' Any failure here is ignored, and the components window below is still synced.
             Try
-                SelectedJobItemStamp = BandedGridViewJobs.GetFocusedDataRow().Item("ItemStamp").ToString
-                SelectedJobComponentNumber = BandedGridViewJobs.GetFocusedDataRow().Item("ComponentNumber").ToString
+                SelectedJobItemStamp = BandedGridViewJobs.GetFocusedRowCellValue("ItemStamp").ToString
+                SelectedJobComponentNumber = BandedGridViewJobs.GetFocusedRowCellValue("ComponentNumber").ToString
                 ' This frame key matches the one closed in FormClosed.
                 frmZALVINIA.ZALVINIA.Frames("AUTOMA" & Vessel.ItemStamp).ItemSelectedKeys("gridJobs").ItemKey = SelectedJobItemStamp
             Catch ex As Exception
