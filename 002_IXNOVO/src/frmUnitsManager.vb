@@ -88,6 +88,7 @@ Public Class frmUnitsManager
             RelFont = New System.Drawing.Font(Me.colUnitDescription.AppearanceCell.Font.FontFamily, Me.colUnitDescription.AppearanceCell.Font.Size * 100 / RelGraph.DpiX)
             Me.colUnitDescription.AppearanceCell.Font = RelFont
         End If
+        RelGraph.Dispose()
         ' Called again after the fonts change; the constructor already called it once.
         GetFormSize(Me, False)
         procGetData()
@@ -106,7 +107,7 @@ Public Class frmUnitsManager
         ' while reading the row is swallowed and leaves the stamp as it was.
         If gviewMainView.FocusedRowHandle <> Integer.MinValue Then
             Try
-                SelectedUnitItemStamp = gviewMainView.GetFocusedDataRow()("ItemStamp").ToString()
+                SelectedUnitItemStamp = UnitsList.Item(gviewMainView.GetFocusedDataSourceRowIndex()).ItemStamp
                 frmZALVINIA.ZALVINIA.Frames("UnitsManager").ItemSelectedKeys("gridUnit").ItemKey = SelectedUnitItemStamp
             Catch ex As Exception
 
@@ -146,10 +147,13 @@ Public Class frmUnitsManager
         ' the same list.
         gridUnit.DataSource = UnitsList
         gridUnit.MainView.RefreshData()
-        ' After "Delete" the parameter is not copied, so SelectedUnitItemStamp keeps its current
-        ' value for the reselect below.
+        ' After "Delete" the selection moves to the row focused afterwards, or is cleared.
         If RefreshMode <> "Delete" Then
             SelectedUnitItemStamp = SelectedUnit
+        ElseIf gviewMainView.GetFocusedDataSourceRowIndex() >= 0 AndAlso gviewMainView.GetFocusedDataSourceRowIndex() < UnitsList.Count Then
+            SelectedUnitItemStamp = UnitsList.Item(gviewMainView.GetFocusedDataSourceRowIndex()).ItemStamp
+        Else
+            SelectedUnitItemStamp = ""
         End If
         frmZALVINIA.ZALVINIA.Frames("UnitsManager").ItemSelectedKeys("gridUnit").ItemKey = SelectedUnitItemStamp
         RemoteSelectUnit(SelectedUnitItemStamp)
