@@ -79,6 +79,7 @@ Public Class popAutomationCode
             Me.txtRemarks.Font = New Font(Me.txtRemarks.Font.FontFamily, Me.txtRemarks.Font.Size * 100 / grfx.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        grfx.Dispose()
 
         ' Runs after the font change so placement uses the final form size.
         Call modCom.SetFormLocation(Me, X, Y)

@@ -59,6 +59,7 @@ Public Class popComponentType
             Me.chkIsReportReqired.Font = New System.Drawing.Font(Me.chkIsReportReqired.Font.FontFamily, Me.chkIsReportReqired.Font.Size * 100 / DPI.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        DPI.Dispose()
 
         ' The X and Y given to the constructor are applied here, after the fonts are resized.
         modCom.SetFormLocation(Me, X, Y)

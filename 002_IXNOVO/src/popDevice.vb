@@ -37,6 +37,7 @@ Public Class popDevice
             Me.txtRemarks.Font = New Font(txtRemarks.Font.FontFamily, Me.txtRemarks.Font.Size * 100 / G.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        G.Dispose()
         modCom.SetFormLocation(Me, X, Y)
         procGetDeviceData()
         ' Runs after the data load, so the caption and read-only state follow the device and the

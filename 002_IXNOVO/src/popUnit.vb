@@ -50,6 +50,7 @@ Public Class popUnit
             txtRemarks.Font = New Drawing.Font(txtRemarks.Font.FontFamily, txtRemarks.Font.Size * 100 / graphic.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        graphic.Dispose()
 
         SetFormLocation(Me, X, Y)
 
