@@ -15,7 +15,7 @@ Imports Xunit
 ''' results not reported saved with no vessel ticked; the maintenance summary exported for its mail where dates are
 ''' written with slashes; the address, automation code, consumable and device dialogs kept open when their save is
 ''' refused; a document's new version taking the number typed; the documents manager's name search finding documents
-''' versioned today, and kept after a document is edited.</summary>
+''' versioned today, and kept after a document is edited; the components manager's drawing box emptied by the user.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -820,6 +820,36 @@ Public Class ManagerFaultsTests
         Finally
             Db.Run("IXNOVO", "DELETE FROM POConsumablesGroups WHERE POG_ItemStamp = 'MF-G1'")
             Db.Run("IXNOVO", "DELETE FROM MAUnits WHERE MAU_ItemStamp = 'MF-U1'")
+        End Try
+    End Sub
+
+    ''' <summary>The components manager opened as Components > vessel opens it, on the first group of its tree.</summary>
+    Private Function OpenComponentsManager() As frmComponentsManager
+        Dim frame As String = "COMP" & Db.Vessel.ItemStamp
+        Assert.True(Db.System.ManageFrame("Open", frame, 1, "View"))
+        For Each key As String In {"treelistComponents", "gridJobs", "gridWorkOrders", "gridRequisitionOrders", "gridParts"}
+            Db.System.Frames(frame).ItemSelectedKeys.Add(key, New clsItemSelectedKey(key, "", False))
+        Next
+        Dim manager As New frmComponentsManager(New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection))
+        manager.Show()
+        Return manager
+    End Function
+
+    <Fact>
+    Public Sub ComponentsManagerDrawingBoxEmptiedClearsThePicture()
+        Dim manager As frmComponentsManager = OpenComponentsManager()
+        Try
+            ' The user types a letter into the drawing box and deletes it again: the box holds no drawing.
+            Dim drawing As LookUpEdit = CType(manager.Controls.Find("cmbDrawing", True).Single(), LookUpEdit)
+            Assert.Empty(Faults(Sub()
+                                    drawing.MaskBox.Text = "x"
+                                    drawing.MaskBox.Text = ""
+                                    Application.DoEvents()
+                                End Sub))
+            Assert.Null(drawing.EditValue)
+            Assert.Null(CType(manager.Controls.Find("picDrawing", True).Single(), PictureEdit).Image)
+        Finally
+            manager.Close()
         End Try
     End Sub
 
