@@ -15,7 +15,8 @@ Imports Xunit
 ''' results not reported saved with no vessel ticked; the maintenance summary exported for its mail where dates are
 ''' written with slashes; the address, automation code, consumable and device dialogs kept open when their save is
 ''' refused; a document's new version taking the number typed; the documents manager's name search finding documents
-''' versioned today, and kept after a document is edited; the components manager's drawing box emptied by the user.</summary>
+''' versioned today, and kept after a document is edited; the components manager's drawing box emptied by the user and
+''' its tree's font stepped through its three sizes.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -848,6 +849,23 @@ Public Class ManagerFaultsTests
                                 End Sub))
             Assert.Null(drawing.EditValue)
             Assert.Null(CType(manager.Controls.Find("picDrawing", True).Single(), PictureEdit).Image)
+        Finally
+            manager.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ComponentsTreeFontComesBackAfterItsThreeSizes()
+        Dim manager As frmComponentsManager = OpenComponentsManager()
+        Try
+            Dim number As DevExpress.XtraTreeList.Columns.TreeListColumn = CType(manager.Controls.Find("treelistComponents", True).Single(), DevExpress.XtraTreeList.TreeList).Columns("ComponentNumber")
+            Dim size As Single = number.AppearanceCell.Font.Size
+            ' The size button pressed three times steps the tree's font through small, medium and big back to where it was.
+            Dim sizeButton As SimpleButton = CType(manager.Controls.Find("cbtSmallBig", True).Single(), SimpleButton)
+            For press As Integer = 1 To 3
+                sizeButton.PerformClick()
+            Next
+            Assert.Equal(size, number.AppearanceCell.Font.Size, 2)
         Finally
             manager.Close()
         End Try
