@@ -128,7 +128,7 @@ Public Class frmTransferLocationsManager
         If Not Me.gviewMainView.FocusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle Then
 
             Try
-                SelectedTransferLocationItemStamp = Me.gviewMainView.GetFocusedDataRow().Item("ItemStamp").ToString()
+                SelectedTransferLocationItemStamp = TransferLocationsList.Item(Me.gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 ' The frame key is updated only when the focused row's stamp could be read.
                 frmZALVINIA.ZALVINIA.Frames("TransferLocationsManager").ItemSelectedKeys.Item("gridTransferLocations").ItemKey = SelectedTransferLocationItemStamp
 

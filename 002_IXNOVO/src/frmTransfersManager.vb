@@ -284,7 +284,7 @@ Public Class frmTransfersManager
         ' Integer.MinValue is the grid's invalid row handle, meaning no row has focus.
         If Me.gviewMainView.FocusedRowHandle <> Integer.MinValue Then
             Try
-                Me.SelectedTransferItemStamp = Me.gviewMainView.GetFocusedDataRow()("ItemStamp").ToString
+                Me.SelectedTransferItemStamp = Me.TransfersList.Item(Me.gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 frmZALVINIA.ZALVINIA.Frames("LOGTNS" & Me.Vessel.ItemStamp).ItemSelectedKeys("gridTransfers").ItemKey = Me.SelectedTransferItemStamp
             Catch ex As Exception
 
