@@ -16,7 +16,8 @@ Imports Xunit
 ''' written with slashes; the address, automation code, consumable and device dialogs kept open when their save is
 ''' refused; a document's new version taking the number typed; the documents manager's name search finding documents
 ''' versioned today, and kept after a document is edited; the components manager's drawing box emptied by the user and
-''' its tree's font stepped through its three sizes.</summary>
+''' its tree's font stepped through its three sizes; a consumable's out-of-stock transaction opened for editing; a filed
+''' transfer saved again from its dialog staying filed without taking its parts out of stock again.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -945,5 +946,56 @@ Public Class ManagerFaultsTests
             ' Saved, the document is listed again under the search, the other documents left out.
             Assert.Equal({"Fire drill list", "Fire plan"}, listed())
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConsumablesOutOfStockTransactionOpensForEditing()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        ' Four rags taken out of stock, as a requisition order's consumable logs them.
+        Dim taken As New clsMALogTransactionItem(cs) With {.ComponentNumber = "Consumable", .ComponentTitle = "Rags", .Operation = "C", .Quantity = 4,
+            .LogUserName = Db.System.User.UserSignature, .DateTime = Date.Today}
+        Assert.Equal(1, taken.UpdateNew())
+        ' Opened as the transactions log's Edit opens it.
+        Assert.True(Db.System.ManageFrame("Open", "TRANDLG" & Db.Vessel.ItemStamp, 1, "Edit"))
+        Using dialog As New dlgTransactionEditView(New clsMALogTransactionItem(taken.ItemStamp, cs, False), Db.Vessel, "Edit")
+            Assert.Empty(Faults(AddressOf dialog.Show))
+            Assert.True(dialog.Visible)
+            Assert.Equal(4D, CType(dialog.Controls.Find("spinQuantity", True).Single(), SpinEdit).Value)
+            CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FiledTransferSavedAgainStaysFiled()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim language As String = Db.Vessel.VesselStatus.DBLanguage
+        ' A part of which 2 are in stock, after 5 went to the dock's stores with return, 3 came back and the transfer was filed
+        ' (its Return completed box ticked: the 2 not returned went out of stock).
+        Dim tree As New clsMAComponentList(cs, vcs, language, False, False, False)
+        Dim component As New clsMAComponent("511", tree.GetPredictedNewComponentNumber("511", cs), False, False, language, cs, vcs)
+        component.ComponentNumber = component.ComponentNumberDefault
+        Assert.Equal(1, component.UpdateNew())
+        Dim part As New clsMAComponent(component.ComponentNumber, tree.GetPredictedNewPartNumber(component.ComponentNumber, cs), True, False, language, cs, vcs) With {.InStock = 2}
+        part.ComponentNumber = part.ComponentNumberDefault
+        Assert.Equal(1, part.UpdateNew())
+        Db.Run("IXNOVO", "INSERT INTO MATransferLocations (TRL_ItemStamp, TRL_LocationVesselName, TRL_LocationVesselDepartment) VALUES ('MF-TL1', 'Dock', 'Stores')")
+        Dim transfer As New clsMATransfer(part.ItemStamp, language, vcs, cs, Db.Vessel.VesselName, False) With {.LocationVesselNameTo = "Dock",
+            .LocationVesselDepartmentTo = "Stores", .QuantityTransfered = 5, .QuantityReturned = 3, .Status = "Filed"}
+        Assert.Equal(1, transfer.UpdateNew())
+        Try
+            ' Opened for editing as the transfer's event opens it, then OK.
+            Assert.True(Db.System.ManageFrame("Open", "TRANDLG" & Db.Vessel.ItemStamp, 1, "Edit"))
+            Using dialog As New dlgTransferPARTNewEdit(New clsMATransfer(transfer.ItemStamp, vcs, cs), Db.Vessel, "Edit", "AlertControl")
+                dialog.Show()
+                CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+                Assert.False(dialog.Visible)
+            End Using
+            Assert.Equal("Filed", New clsMATransfer(transfer.ItemStamp, vcs, cs).Status)
+            Assert.Equal(2, New clsMAComponent(part.ItemStamp, cs, vcs, language, True, True).InStock)
+        Finally
+            Db.Run("IXNOVO", "DELETE FROM MATransferLocations WHERE TRL_ItemStamp = 'MF-TL1'")
+        End Try
     End Sub
 End Class
