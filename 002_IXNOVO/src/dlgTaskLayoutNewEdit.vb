@@ -98,7 +98,7 @@ Public Class dlgTaskLayoutNewEdit
                 XtraMessageBox.Show("Number of persons for realization must be specified !", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
-            TaskLayout.NotificationsNumber = CInt(txtNumberOfNotifications.Text)
+            TaskLayout.NotificationsNumber = CInt(Val(txtNumberOfNotifications.Text))
             TaskLayout.Confirmation = chkConfirmationRequired.Checked
             TaskLayout.PrivateTask = chkPrivateTask.Checked
             ' Zero notifications is accepted only while the field is disabled. The group rule in
