@@ -273,7 +273,8 @@ Partial Public Class dlgTaskNewEdit
                     Select Case flagEditSerie
                         Case True
                             For I = 0 To Me.TasksEdited.Count - 1
-                                ResultBackToRealization = Me.TasksEdited.ElementAt(I).Value.BackToRealization(frmZALVINIA.ZALVINIA.DBSystem, flagSendBackToRealizationResultSentReason)
+                                Dim ResultTask As Integer = Me.TasksEdited.ElementAt(I).Value.BackToRealization(frmZALVINIA.ZALVINIA.DBSystem, flagSendBackToRealizationResultSentReason)
+                                If I = 0 OrElse ResultBackToRealization = 1 Then ResultBackToRealization = ResultTask
                             Next
                         Case False
                             ResultBackToRealization = Me.TaskEdited.BackToRealization(frmZALVINIA.ZALVINIA.DBSystem, flagSendBackToRealizationResultSentReason)
