@@ -119,9 +119,9 @@ Partial Public Class dlgTaskNewEdit
                         Else
                             ' UpdateDelete runs while the entry is still in the collection,
                             ' because the entry is looked up by key. The Remove on the next line
-                            ' runs whatever UpdateDelete returned.
+                            ' runs only when UpdateDelete succeeded.
                             deletionResult = TasksEdited.ElementAt(actualTaskIndex).Value.TAEnclosers.TAEnclosersCollection(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey).UpdateDelete(False, "")
-                            TasksEdited.ElementAt(actualTaskIndex).Value.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
+                            If deletionResult = 1 Then TasksEdited.ElementAt(actualTaskIndex).Value.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
                         End If
                     Next actualTaskIndex
                 Case Else
