@@ -103,9 +103,10 @@ Partial Public Class dlgTaskNewEdit
                 Case True
                     ' In serie mode the enclosure key selected in the shared "TADLGSerie" frame is
                     ' deleted from every task in TasksEdited, so each task must hold an enclosure
-                    ' under that same key. deletionResult is overwritten on each pass, so only the
-                    ' last task's result decides the message below.
+                    ' under that same key. The first failing task's result, or else the last
+                    ' task's result, decides the message below.
                     For actualTaskIndex = 0 To TasksEdited.Count - 1 Step 1
+                        Dim earlierResult As Integer = deletionResult
                         ' An enclosure flagged IsNew is only removed from the in-memory
                         ' collection. Any other enclosure is first deleted through its own
                         ' UpdateDelete and then dropped from the collection.
@@ -123,6 +124,7 @@ Partial Public Class dlgTaskNewEdit
                             deletionResult = TasksEdited.ElementAt(actualTaskIndex).Value.TAEnclosers.TAEnclosersCollection(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey).UpdateDelete(False, "")
                             If deletionResult = 1 Then TasksEdited.ElementAt(actualTaskIndex).Value.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
                         End If
+                        If actualTaskIndex > 0 AndAlso earlierResult <> 1 Then deletionResult = earlierResult
                     Next actualTaskIndex
                 Case Else
                     If TaskEdited.TAEnclosers.TAEnclosersCollection(frmZALVINIA.ZALVINIA.Frames("TADLG" & flagOwnerVesselItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey).IsNew = True Then  'Check is new
