@@ -98,6 +98,7 @@ Partial Public Class frmTasksManager
             colDateDue.AppearanceHeader.Font = New Font(colDateDue.AppearanceHeader.Font.FontFamily, colDateDue.AppearanceHeader.Font.Size * 100 / g.DpiX)
             colDateDue.AppearanceCell.Font = New Font(colDateDue.AppearanceCell.Font.FontFamily, colDateDue.AppearanceCell.Font.Size * 100 / g.DpiX)
         End If
+        g.Dispose()
         GetFormSize(Me, False)
         ' "AlertControl" and any unrecognised or empty value both open on the user's tasks. Only
         ' "EventsManager" opens on all tasks.

@@ -34,6 +34,7 @@ Public Class frmTasksScenariosManager
             Me.cbtDelete.Font = New System.Drawing.Font(Me.cbtDelete.Font.FontFamily, (Me.cbtDelete.Font.Size * 100 / graph.DpiX))
             Me.cbtOK.Font = New System.Drawing.Font(Me.cbtOK.Font.FontFamily, (Me.cbtOK.Font.Size * 100 / graph.DpiX))
         End If
+        graph.Dispose()
         ' The wait form covers the database load and is closed once the grid is filled.
         DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(Me, GetType(WaitF))
         procRefreshData()

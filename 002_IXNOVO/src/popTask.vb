@@ -300,6 +300,7 @@ Public Class popTask
 
             Me.FormBorderStyle = FormBorderStyle.FixedToolWindow
         End If
+        myGraphics.Dispose()
 
 
         ' Set the position of the form
