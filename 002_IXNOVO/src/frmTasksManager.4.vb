@@ -180,6 +180,7 @@ Partial Public Class frmTasksManager
                         mysqlconn.Close()
 
                     Catch exc As Exception
+                        mysqlconn.Close()
                         XtraMessageBox.Show(exc.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
 
@@ -317,6 +318,7 @@ Partial Public Class frmTasksManager
                         mysqlconn.Close()
 
                     Catch exc As Exception
+                        mysqlconn.Close()
                         XtraMessageBox.Show(exc.Message.ToString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If

@@ -235,6 +235,7 @@ Partial Public Class frmTasksManager
                     Catch ex As Exception
                         ' A failure on one vessel is reported and the loop goes on to the next
                         ' vessel.
+                        SQLcon.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                     End Try

@@ -163,6 +163,7 @@ Public Class frmTasksScenariosManager
                 cnnSQLTasksScenarios.Close()
 
             Catch ex As Exception
+                cnnSQLTasksScenarios.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString,
                                       "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 

@@ -426,6 +426,7 @@ Public Class popTask
                                 ' A failure on one vessel is shown and the loop continues with the
                                 ' next vessel. TasksEdited can therefore hold fewer vessels than
                                 ' qualify.
+                                connection.Close()
                                 DevExpress.XtraEditors.XtraMessageBox.Show(exp.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             End Try
                         End If
@@ -1035,6 +1036,7 @@ Public Class popTask
                 dataReader.Close()
                 connection.Close()
             Catch exp As Exception
+                connection.Close()
                 DevExpress.XtraEditors.XtraMessageBox.Show(exp.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
