@@ -243,6 +243,7 @@ Public Class frmTasksGroupsManager
         TaskGroupNewEdit.flagOpenMode = "New"
         TaskGroupNewEdit.TaskGroupEdited.Load("")
         TaskGroupNewEdit.ShowDialog()
+        TaskGroupNewEdit.Dispose()
         ' The dialog reports a change through MustRefresh, and the list reloads only when it is
         ' set.
         If frmZALVINIA.ZALVINIA.Frames("TasksGroupsManager").ItemSelectedKeys("lstTasksGroups").MustRefresh Then
@@ -256,6 +257,7 @@ Public Class frmTasksGroupsManager
         ' Edit opens the group whose ItemStamp is the stored key; New loads an empty key.
         TaskGroupNewEdit.TaskGroupEdited.Load(frmZALVINIA.ZALVINIA.Frames("TasksGroupsManager").ItemSelectedKeys("lstTasksGroups").ItemKey)
         TaskGroupNewEdit.ShowDialog()
+        TaskGroupNewEdit.Dispose()
         If frmZALVINIA.ZALVINIA.Frames("TasksGroupsManager").ItemSelectedKeys("lstTasksGroups").MustRefresh Then
             procRefreshData()
         End If

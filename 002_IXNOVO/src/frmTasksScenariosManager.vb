@@ -251,6 +251,7 @@ Public Class frmTasksScenariosManager
         vdialog.TaskScenarioEdited.Load(frmZALVINIA.ZALVINIA.Frames.Item("TasksScenariosManager").ItemSelectedKeys.Item("dbgTasksScenarios").ItemKey)
         ' is shown as modal dialogue blocking access to other windows
         vdialog.ShowDialog()
+        vdialog.Dispose()
 
         ' The dialog is modal, so this check runs only after it closes. The grid reloads only when
         ' the stored key is flagged MustRefresh.
