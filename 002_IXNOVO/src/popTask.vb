@@ -1966,9 +1966,9 @@ Public Class popTask
             Else
                 oneState = TaskEdited.TADocuments.TADocumentsCollection.Item(frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey).UpdateDelete(False, "") ' Return 0 if not updated / 1 if updated
 
-                ' Removed from the collection whatever UpdateDelete returned. Only result 1 clears
+                ' Removed from the collection only when UpdateDelete succeeded. Only result 1 clears
                 ' the key and rebuilds the grids.
-                TaskEdited.TADocuments.TADocumentsCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey)
+                If oneState = 1 Then TaskEdited.TADocuments.TADocumentsCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskDocuments").ItemKey)
             End If
 
 
@@ -2131,9 +2131,9 @@ Public Class popTask
                         Else
 
                             ' A stored enclosure is deleted through UpdateDelete and then removed
-                            ' from the collection, whatever UpdateDelete returned.
+                            ' from the collection, when UpdateDelete succeeded.
                             oneState = TasksEdited.ElementAt(counterEditedCollection).Value.TAEnclosers.TAEnclosersCollection.Item(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey).UpdateDelete(False, "") ' Return 0 if not updated / 1 if updated
-                            TasksEdited.ElementAt(counterEditedCollection).Value.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
+                            If oneState = 1 Then TasksEdited.ElementAt(counterEditedCollection).Value.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
 
                         End If
                     Next counterEditedCollection
@@ -2152,7 +2152,7 @@ Public Class popTask
                     Else
 
                         oneState = TaskEdited.TAEnclosers.TAEnclosersCollection.Item(frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey).UpdateDelete(False, "") ' Return 0 if not updated / 1 if updated
-                        TaskEdited.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
+                        If oneState = 1 Then TaskEdited.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLG" & Vessel.ItemStamp).ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
 
                     End If
             End Select
