@@ -2109,8 +2109,8 @@ Public Class popTask
     Private Sub procDeleteEnclosure()
 
         ' In serie mode the selected key is deleted from every task of the series, so each task
-        ' must hold an enclosure under that same key. oneState keeps only the last task's result,
-        ' so the message reports that task alone.
+        ' must hold an enclosure under that same key. The first failing task's result, or else
+        ' the last task's result, decides the message.
         Dim oneState As Integer = -5
 
         If DevExpress.XtraEditors.XtraMessageBox.Show("Delete selected enclosure?", "Delete enclosure", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
@@ -2120,6 +2120,7 @@ Public Class popTask
                 Case True
 
                     For counterEditedCollection As Integer = 0 To TasksEdited.Count - 1
+                        Dim earlierState As Integer = oneState
                         If TasksEdited.ElementAt(counterEditedCollection).Value.TAEnclosers.TAEnclosersCollection.Item(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey).IsNew Then
 
                             Select Case TasksEdited.ElementAt(counterEditedCollection).Value.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
@@ -2136,6 +2137,7 @@ Public Class popTask
                             If oneState = 1 Then TasksEdited.ElementAt(counterEditedCollection).Value.TAEnclosers.TAEnclosersCollection.Remove(frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskEnclosures").ItemKey)
 
                         End If
+                        If counterEditedCollection > 0 AndAlso earlierState <> 1 Then oneState = earlierState
                     Next counterEditedCollection
 
                 Case Else
