@@ -8,9 +8,10 @@ Imports Xunit
 ''' Internal advanced report and its report moved to another date with its trend row, a job's report refused when a
 ''' figure of its advanced report that must not be 0 is left empty, a job loaded by its number with its own advanced
 ''' report, new jobs and layouts numbered after ones saved meanwhile, the reminder's jobs with no time ticked, task
-''' group numbers, the options' saved default currency, a task saved, reopened and reported, its printout, a task of a
-''' stamp not stored given a document, the main window's status bar set by its server check; a user's and the new
-''' events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
+''' group numbers, task groups under their headings after a new heading, a task layout left open on a letter pasted for
+''' its number of receivers, the options' saved default currency, a task saved, reopened and reported, its printout, a
+''' task of a stamp not stored given a document, the main window's status bar set by its server check; a user's and the
+''' new events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
 ''' types, its passages at the largest mean draft averaged, its averaged fuel of passages at one weather factor, and its
 ''' results not reported saved with no vessel ticked; the maintenance summary exported for its mail where dates are
 ''' written with slashes; the address, automation code, consumable and device dialogs kept open when their save is
@@ -997,5 +998,62 @@ Public Class ManagerFaultsTests
         Finally
             Db.Run("IXNOVO", "DELETE FROM MATransferLocations WHERE TRL_ItemStamp = 'MF-TL1'")
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub TaskGroupsStayUnderTheirHeadingsAfterANewHeading()
+        ' The deck's heading and daily group, and an engine daily group whose heading is not made yet.
+        For Each made As clsTaskGroup In {New clsTaskGroup With {.TaskNo = "1", .TaskName = "Deck"}, New clsTaskGroup With {.TaskNo = "11", .TaskName = "Deck daily"},
+                                          New clsTaskGroup With {.TaskNo = "21", .TaskName = "Engine daily"}}
+            Assert.Equal(1, made.UpdateNew())
+        Next
+        ' Tasks > Tasks groups, as its menu opens it; New, a common group 2 Engine, OK.
+        Assert.True(Db.System.ManageFrame("Open", "TasksGroupsManager", 1, "View"))
+        Db.System.Frames("TasksGroupsManager").ItemSelectedKeys.Add("lstTasksGroups", New clsItemSelectedKey("lstTasksGroups", "", False))
+        Using manager As New frmTasksGroupsManager, user As New Timer With {.Interval = 200}
+            manager.Show()
+            Dim typed As Boolean
+            AddHandler user.Tick, Sub()
+                                      Dim dialog As dlgTaskGroupNewEdit = Application.OpenForms.OfType(Of dlgTaskGroupNewEdit).FirstOrDefault()
+                                      If dialog IsNot Nothing AndAlso typed Then
+                                          dialog.Close()
+                                      ElseIf dialog IsNot Nothing Then
+                                          typed = True
+                                          dialog.Controls.Find("cmbTaskGroupType", True).Single().Text = "Common group"
+                                          dialog.Controls.Find("txtTaskGroupNo", True).Single().Text = "2"
+                                          dialog.Controls.Find("txtTaskGroupName", True).Single().Text = "Engine"
+                                          CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+                                      End If
+                                  End Sub
+            user.Start()
+            Dim newGroup As SimpleButton = manager.Controls.Find("cbtNew", True).Single()
+            Assert.Empty(Faults(AddressOf newGroup.PerformClick))
+            user.Stop()
+            ' The reloaded list has each heading once, and the engine daily group under the engine's.
+            Dim list As ListView = manager.Controls.Find("lstTasksGroups", True).Single()
+            Assert.Equal({"1 - Deck", "2 - Engine"}, list.Groups.Cast(Of ListViewGroup).Select(Function(g) g.Header))
+            Assert.Equal("2 - Engine", list.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = "21").Group.Header)
+            manager.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TaskLayoutWithALetterPastedForItsReceiversStaysOpen()
+        Assert.Equal(1, New clsTaskGroup With {.TaskNo = "13", .TaskName = "Deck hatches"}.UpdateNew())
+        ' Tasks layouts > New: its title, description and group, and a letter pasted into the number of persons for
+        ' realization (a paste passes the field's digits-only key filter); OK: "Number of persons for realization must be
+        ' specified !", and the entry stays.
+        Using dialog As New dlgTaskLayoutNewEdit With {.flagOpenMode = "New", .Language = Db.System.SystemLanguage}
+            dialog.TaskLayoutEdited.Load("")
+            dialog.Show()
+            dialog.Controls.Find("txtTaskLayoutName", True).Single().Text = "Hatch seals"
+            dialog.Controls.Find("txtTaskLayoutDescription", True).Single().Text = "Hatch cover seals checked"
+            dialog.Controls.Find("cmbTaskGroupName", True).Single().Text = "Deck hatches"
+            dialog.Controls.Find("txtNumberOfReceivers", True).Single().Text = "x"
+            Dim ok As SimpleButton = dialog.Controls.Find("cbtOK", True).Single()
+            Assert.Empty(Faults(AddressOf ok.PerformClick))
+            Assert.True(dialog.Visible)
+            dialog.Close()
+        End Using
     End Sub
 End Class
