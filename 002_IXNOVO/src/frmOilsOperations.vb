@@ -152,6 +152,7 @@ Public Class frmOilsOperations
             cmbChartererVoyageNo.Font = New Font(cmbChartererVoyageNo.Font.FontFamily,
                         cmbChartererVoyageNo.Font.Size * 100 / TemporaryGraphics.DpiX)
         End If
+        TemporaryGraphics.Dispose()
 
         GetFormSize(Me, False)
 
@@ -512,6 +513,7 @@ Public Class frmOilsOperations
                 datFinalDateTimeForReport = datFinalDateTime
 
             Catch ex As Exception
+                SQLConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", _
                 MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -543,7 +545,7 @@ Public Class frmOilsOperations
             ' a row. The Catch then passes an empty kind, which disables every edit and delete
             ' action.
             procSetUpButtons(frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "OilsOperations").ItemSelectedKeys.Item("dbgOperations").ItemKey, _
-                             rowToMark.Cells(2).ToString)
+                             rowToMark.Cells(2).Value.ToString)
         Catch ex As Exception
             procSetUpButtons(frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "OilsOperations").ItemSelectedKeys.Item("dbgOperations").ItemKey, _
                                          "")
@@ -840,13 +842,18 @@ Public Class frmOilsOperations
                     End If
 
                     ' Insert report dates
-                    datFinalDateTimeForReport = CDate(dbgOperations.Rows(0).Cells("OperationDate").Value)
-                    ' This line and the one above run for every row read. After the loop, the
-                    ' report's final date comes from the first grid row, and its initial date is
-                    ' one minute before the last row's date. With the descending order of a normal
-                    ' range, these are the newest and oldest operations. An empty result keeps the
+                    ' These lines run for every row read. After the loop, the report's final date
+                    ' is the newest operation, the first grid row under the descending order of a
+                    ' normal range and the last under the ascending order of a reversed one, and
+                    ' its initial date is one minute before the oldest. An empty result keeps the
                     ' report dates from the previous load or filter.
-                    datInitialDateTimeForReport = CDate(dbgOperations.Rows(dbgOperations.Rows.Count - 1).Cells("OperationDate").Value).AddMinutes(-1)
+                    If FinalDate.ToBinary - InitialDate.ToBinary >= 0 Then
+                        datFinalDateTimeForReport = CDate(dbgOperations.Rows(0).Cells("OperationDate").Value)
+                        datInitialDateTimeForReport = CDate(dbgOperations.Rows(dbgOperations.Rows.Count - 1).Cells("OperationDate").Value).AddMinutes(-1)
+                    Else
+                        datFinalDateTimeForReport = CDate(dbgOperations.Rows(dbgOperations.Rows.Count - 1).Cells("OperationDate").Value)
+                        datInitialDateTimeForReport = CDate(dbgOperations.Rows(0).Cells("OperationDate").Value).AddMinutes(-1)
+                    End If
                 End While
 
                 ' Mark every second row for better look
@@ -864,6 +871,7 @@ Public Class frmOilsOperations
                 drdResult.Close()
                 SQLConnection.Close()
             Catch ex As Exception
+                SQLConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", _
                                     MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
