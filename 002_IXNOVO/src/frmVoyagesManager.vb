@@ -81,6 +81,7 @@ Public Class frmVoyagesManager
 
             '-end scaling 
         End If
+        tmpGraphics.Dispose()
 
         '-restore size
         GetFormSize(Me, False)

@@ -66,6 +66,7 @@ Public Class popVoyage
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        mGraphics.Dispose()
 
         Call SetFormLocation(Me, X, Y)
 
