@@ -157,7 +157,7 @@ Public Class frmAdvancedReportsManager
 
             Try
 
-                SelectedAdvancedReportItemStamp = gviewMainView.GetFocusedDataRow()("ItemStamp").ToString
+                SelectedAdvancedReportItemStamp = AdvancedReportsList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
 
                 ' The "ADVREP" key with the vessel stamp must match the key used when this frame
                 ' is closed. "gridAR" holds the grid's selected item.

@@ -123,7 +123,7 @@ Public Class frmVoyagesManager
             With frmZALVINIA.ZALVINIA
                 Try
                     ' Any failure here is swallowed and leaves the stored key unchanged.
-                    .Frames(Vessel.VesselIMONo & "VoyagesManager").ItemSelectedKeys("dbgVoyages").ItemKey = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString()
+                    .Frames(Vessel.VesselIMONo & "VoyagesManager").ItemSelectedKeys("dbgVoyages").ItemKey = VoyagesList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 Catch ex As Exception
 
                 End Try
