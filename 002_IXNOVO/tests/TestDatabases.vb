@@ -103,6 +103,13 @@ Public Class TestDatabases
         End Using
     End Sub
 
+    ''' <summary>A new vessel database of the name given, made from the schema and vessel-start.sql as the Training Vessel's
+    ''' is made.</summary>
+    Friend Sub NewVesselDatabase(database As String)
+        Run(database, Part(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")), "VESSEL DATABASE"))
+        Run(database, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "vessel-start.sql")))
+    End Sub
+
     ''' <summary>Starts one of the repository's server scripts (mail-server.sh, print-server.sh) on this folder, as the start
     ''' command starts it; what it prints, its servers' PIDs.</summary>
     Friend Function StartServers(script As String) As String

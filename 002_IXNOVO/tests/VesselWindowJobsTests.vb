@@ -12,8 +12,8 @@ Imports Xunit
 ''' its events saved in the workbooks that its table and events list exports pick, its month without reports and its
 ''' check of the distance between positions across the date line and along a parallel, and the ETS report's emission
 ''' rows, its preview in front and exported whole; the fuels and oils operations' selection report previewed and
-''' printed; the automation list printed from its preview with its lines whole; and the CII passage's distance
-''' cleared.</summary>
+''' printed; the automation list printed from its preview with its lines whole; the CII passage's distance cleared; and
+''' the daily reports calendar of a vessel without reports opened.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -705,5 +705,27 @@ Public Class VesselWindowJobsTests
             Assert.True(dialog.Visible)
             dialog.Close()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub CalendarOfAVesselWithoutReportsOpens()
+        ' A second vessel on a new vessel database, which holds no daily report yet.
+        Dim cs As String = TestDatabases.VesselConnectionString.Replace("VSL001", "VSL053")
+        Db.NewVesselDatabase("VSL053")
+        Db.Run("IXNOVO", "INSERT INTO Vessels (ItemStamp, VesselNo, VesselName, VesselPrefix, VesselIMONo, ConnectionString, VesselDatabase) " &
+            "VALUES ('V0053', '53', 'New Vessel', 'VSL053', '7654321', @ConnectionString, 'VSL053')", "@ConnectionString", cs)
+        Try
+            ' Daily reports > Calendar, as the vessel window's menu opens it.
+            Using calendar As New frmDRCalendar(cs, "V0053")
+                calendar.Show()
+                Application.DoEvents()
+                Assert.True(calendar.Visible)
+                ' Its wait form closed.
+                Assert.Empty(Application.OpenForms.OfType(Of WaitF)())
+                calendar.Close()
+            End Using
+        Finally
+            Db.Run("IXNOVO", "DELETE FROM Vessels WHERE ItemStamp='V0053'")
+        End Try
     End Sub
 End Class
