@@ -12,8 +12,8 @@ Imports Xunit
 ''' its events saved in the workbooks that its table and events list exports pick, its month without reports and its
 ''' check of the distance between positions across the date line and along a parallel, and the ETS report's emission
 ''' rows, its preview in front and exported whole; the fuels and oils operations' selection report previewed and
-''' printed; the automation list printed from its preview with its lines whole; the CII passage's distance cleared; and
-''' the daily reports calendar of a vessel without reports opened.</summary>
+''' printed; the automation list printed from its preview with its lines whole; the CII passage's distance cleared; the
+''' daily reports calendar of a vessel without reports opened; and a voyage edited keeping its hours.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -727,5 +727,24 @@ Public Class VesselWindowJobsTests
         Finally
             Db.Run("IXNOVO", "DELETE FROM Vessels WHERE ItemStamp='V0053'")
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub VoyageEditedKeepsItsHours()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Dim voyage As New clsVoyage(cs) With {.VoyageNo = "53/2011", .DateBegin = #5/1/2011#, .DateEnd = #5/9/2011#, .HourBegin = "06:30", .HourEnd = "18:45"}
+        Assert.Equal(1, voyage.UpdateNew())
+        ' Voyages > Edit on the voyage, as the voyages manager opens it, then OK.
+        Dim frame As String = Db.Vessel.VesselIMONo & "VoyagesManager"
+        Db.System.ManageFrame("Open", frame, 1, "View")
+        Db.System.Frames(frame).ItemSelectedKeys("dbgVoyages") = New clsItemSelectedKey("dbgVoyages", voyage.ItemStamp, False)
+        Using dialog As New dlgVoyageNewEdit("Edit", "Window", Db.Vessel.VesselIMONo, cs)
+            dialog.VoyageEdited.LoadByItemStamp(voyage.ItemStamp, cs)
+            dialog.Show()
+            CType(dialog.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+            Assert.True(dialog.IsDisposed)
+        End Using
+        Dim saved As New clsVoyage(voyage.ItemStamp, cs)
+        Assert.Equal({"06:30", "18:45"}, {saved.HourBegin, saved.HourEnd})
     End Sub
 End Class
