@@ -75,7 +75,7 @@ Public Class dlgWorkOrderSelect
         ' value, which is "" on first load.
         If gviewMainViewWorkOrders.FocusedRowHandle <> Integer.MinValue Then
             Try
-                WorkOrderItemStampSelected = gviewMainViewWorkOrders.GetFocusedDataRow("ItemStamp").ToString
+                WorkOrderItemStampSelected = WorkOrdersList.Item(gviewMainViewWorkOrders.GetFocusedDataSourceRowIndex).ItemStamp
             Catch ex As Exception
             End Try
         End If

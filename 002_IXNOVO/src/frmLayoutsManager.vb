@@ -155,7 +155,7 @@ Public Class frmLayoutsManager
 
         If gviewMainView.FocusedRowHandle = GridControl.InvalidRowHandle Then Exit Sub
         Try
-            SelectedJobLayoutItemStamp = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString
+            SelectedJobLayoutItemStamp = JobLayoutsList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
         Catch ex As Exception
 
         End Try

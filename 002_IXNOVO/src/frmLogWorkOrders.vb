@@ -167,7 +167,7 @@ Public Class frmLogWorkOrders
         ' set.
         If gviewMainView.FocusedRowHandle <> Integer.MinValue Then
             Try
-                SelectedWorkOrderItemStamp = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString
+                SelectedWorkOrderItemStamp = WorkOrderList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 frmZALVINIA.ZALVINIA.Frames("LOGWO" & Vessel.ItemStamp).ItemSelectedKeys("gridWorkOrders").ItemKey = SelectedWorkOrderItemStamp
             Catch ex As Exception
 

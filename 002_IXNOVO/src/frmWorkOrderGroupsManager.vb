@@ -131,7 +131,7 @@ Public Class frmWorkOrderGroupsManager
             ' Any failure while reading the row or setting the frame key is swallowed. The
             ' selection and the frame key then keep their previous values.
             Try
-                Me.SelectedWorkOrderGroupItemStamp = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString
+                Me.SelectedWorkOrderGroupItemStamp = WorkOrderGroupList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                 frmZALVINIA.ZALVINIA.Frames("WOGMAN" + Vessel.ItemStamp).ItemSelectedKeys("gridWOG").ItemKey = SelectedWorkOrderGroupItemStamp
             Catch ex As Exception
             End Try

@@ -268,7 +268,7 @@ Public Class frmWorkOrdersManager
                 Try
                     ' Any failure while reading the key is swallowed, leaving the previous
                     ' SelectedWorkOrderItemStamp and frame key in place.
-                    SelectedWorkOrderItemStamp = gviewMainView.GetFocusedDataRow().Item("ItemStamp").ToString
+                    SelectedWorkOrderItemStamp = WorkOrderList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                     frmZALVINIA.ZALVINIA.Frames("WOMAN" & Vessel.ItemStamp).ItemSelectedKeys("gridWorkOrders").ItemKey = SelectedWorkOrderItemStamp
 
                 Catch ex As Exception
@@ -317,7 +317,7 @@ Public Class frmWorkOrdersManager
             ' If the lookup throws, the selection falls back to the row that currently has focus.
             If Not gviewMainView.FocusedRowHandle = Integer.MinValue Then
                 Try
-                    SelectedWorkOrderItemStamp = gviewMainView.GetFocusedDataRow().Item("ItemStamp").ToString
+                    SelectedWorkOrderItemStamp = WorkOrderList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                     frmZALVINIA.ZALVINIA.Frames("WOMAN" & Vessel.ItemStamp).ItemSelectedKeys("gridWorkOrders").ItemKey = SelectedWorkOrderItemStamp
 
                 Catch ex2 As Exception
