@@ -351,6 +351,7 @@ Partial Public Class dlgJobLayoutNewEdit
 
                             If Result <> 1 Then
                                 XtraMessageBox.Show("Job layout not added. Code number already exists.", "", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                                Exit Sub
                             Else
                                 ' Opening from the components manager or an engine report needs no
                                 ' owner refresh.
@@ -387,6 +388,7 @@ Partial Public Class dlgJobLayoutNewEdit
 
                             If Result <> 1 Then
                                 XtraMessageBox.Show("Job not updated.", "", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                                Exit Sub
                             Else
 
                                 ' After a successful edit every job built on this layout is

@@ -219,10 +219,10 @@ Partial Public Class dlgJobNewEdit
             Select Case flagOpenMode
                 Case "New"
                     ' UpdateNew counts as a success only when it returns 1. On failure the message
-                    ' is shown and no window is refreshed, but the dialog still closes below.
+                    ' is shown and the dialog stays open with the entered values.
                     If .UpdateNew(False, "") <> 1 Then
                         XtraMessageBox.Show("Job not added.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Exit Select
+                        Exit Sub
                     End If
 
 
@@ -253,6 +253,7 @@ Partial Public Class dlgJobNewEdit
                 Case "Edit"
                     If .UpdateEdit(False, "", False, flagPeriodChanged, flagConfirmerChanged) <> 1 Then
                         XtraMessageBox.Show("Job not updated.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     Else
                         Select Case flagOpenFrom
                             Case "ComponentsManager"
