@@ -94,6 +94,7 @@ Public Class frmWorkOrderGroupsManager
             Me.colRemarks.AppearanceHeader.Font = New System.Drawing.Font(colRemarks.AppearanceHeader.Font.FontFamily, colRemarks.AppearanceHeader.Font.Size * 100 / graphicsObj.DpiX)
             Me.colRemarks.AppearanceCell.Font = New System.Drawing.Font(colRemarks.AppearanceCell.Font.FontFamily, colRemarks.AppearanceCell.Font.Size * 100 / graphicsObj.DpiX)
         End If
+        graphicsObj.Dispose()
         ' AutoScaleMode is Font, so changing the form font rescales the form. The saved size is
         ' applied again afterwards.
         GetFormSize(Me, False)

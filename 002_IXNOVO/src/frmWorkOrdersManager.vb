@@ -152,6 +152,7 @@ Public Class frmWorkOrdersManager
             colGeneralDepartment.AppearanceCell.Font = New Font(colGeneralDepartment.AppearanceCell.Font.FontFamily, colGeneralDepartment.AppearanceCell.Font.Size * 100 / FormGraphics.DpiX)
 
         End If
+        FormGraphics.Dispose()
 
         ' A "Ship" database hides the technical manager column and an "Office" database hides the
         ' incharged column. Any other value keeps both.

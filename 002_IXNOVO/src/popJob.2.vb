@@ -111,6 +111,7 @@ Partial Public Class popJob
         Else
             FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        grJobTitle.Dispose()
 
 
         ' The combo lists are reloaded before procGetJobData, so the job's values are set into

@@ -99,6 +99,7 @@ Public Class popJobLayout
 
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        Graphic.Dispose()
 
 
         SetFormLocation(Me, X, Y)

@@ -180,6 +180,7 @@ Public Class popJobReport
             txtlblConfirmedBy.Font = New Font(txtlblConfirmedBy.Font.FontFamily, txtlblConfirmedBy.Font.Size * 100 / g.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        g.Dispose()
 
         SetFormLocation(Me, X, Y)
 

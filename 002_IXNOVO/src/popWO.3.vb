@@ -84,6 +84,7 @@ Partial Public Class popWO
             LabelControl22.Font = New Font(LabelControl22.Font.FontFamily, LabelControl22.Font.Size * 100 / g.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        g.Dispose()
 
         SetFormLocation(Me, X, Y)
         Call procRefreshCmbIncharged()
