@@ -2,7 +2,8 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>Requisition and work orders, stored and changed as their dialogs store and change them, a partly received item split
-''' into another order, a work order's picture shown, and a work order filed by its report logged as filed.</summary>
+''' into another order, a work order's picture shown, a rescheduled work order's dialog listing its job sources once, and a
+''' work order filed by its report logged as filed.</summary>
 <Collection("System")>
 Public Class OrderTests
     Private ReadOnly Db As TestDatabases
@@ -84,6 +85,28 @@ Public Class OrderTests
             Assert.Equal(Db.System.User.UserSignature, stored.ApprovedBySignature)
             approve.Checked = False
             Assert.False(New clsWOWorkOrderHeader(Db.Vessel, order.ItemStamp, True, False).IsApproved)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RescheduledWorkOrderListsItsJobSourcesOnce()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim order As New clsWOWorkOrderHeader(Db.Vessel, "4.2.1", "English") With {.WorkOrderTitle = "Boiler inspection", .WorkOrderJobSource = "J-101#J-102#"}
+        Assert.Equal(1, order.UpdateNew())
+        Db.System.ManageFrame("Open", "WODLG" & Db.Vessel.ItemStamp, 1, "Edit")
+        Dim edited As New clsWOWorkOrderHeader(Db.Vessel, order.ItemStamp, True, False)
+        Using dialog As New dlgWorkOrderNewEdit(edited, Db.Vessel, "Edit", "AlertControl")
+            dialog.Show()
+            ' Reschedule, OK: the rescheduling dialog stores the order and refreshes the order's dialog, its owner.
+            Using rescheduling As New dlgWorkOrderRescheduling(edited, Db.Vessel) With {.Owner = dialog}
+                rescheduling.Show()
+                CType(rescheduling.Controls.Find("cbtOK", True).Single(), DevExpress.XtraEditors.SimpleButton).PerformClick()
+            End Using
+            Dim sources As DevExpress.XtraEditors.CheckedComboBoxEdit = dialog.Controls.Find("cmbWorkOrderSource", True).Single()
+            Assert.Equal({"J-101", "J-102"}, sources.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem).Select(Function(i) CStr(i.Value)))
+            Assert.All(sources.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem), Sub(i) Assert.Equal(CheckState.Checked, i.CheckState))
+            ' Closed, which gives the work order dialog's window back.
+            dialog.Close()
         End Using
     End Sub
 
