@@ -14,11 +14,12 @@ Imports Xunit
 ''' new events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
 ''' types, its passages at the largest mean draft averaged, its averaged fuel of passages at one weather factor, and its
 ''' results not reported saved with no vessel ticked; the maintenance summary exported for its mail where dates are
-''' written with slashes; the address, automation code, consumable and device dialogs kept open when their save is
-''' refused; a document's new version taking the number typed; the documents manager's name search finding documents
-''' versioned today, and kept after a document is edited; the components manager's drawing box emptied by the user and
-''' its tree's font stepped through its three sizes; a consumable's out-of-stock transaction opened for editing; a filed
-''' transfer saved again from its dialog staying filed without taking its parts out of stock again.</summary>
+''' written with slashes; the address, automation code, consumable, device and work order group dialogs kept open when
+''' their save is refused; a document's new version taking the number typed; the documents manager's name search finding
+''' documents versioned today, and kept after a document is edited; the components manager's drawing box emptied by the
+''' user and its tree's font stepped through its three sizes; a consumable's out-of-stock transaction opened for
+''' editing; a filed transfer saved again from its dialog staying filed without taking its parts out of stock
+''' again.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -1054,6 +1055,17 @@ Public Class ManagerFaultsTests
             Assert.Empty(Faults(AddressOf ok.PerformClick))
             Assert.True(dialog.Visible)
             dialog.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderGroupDialogStaysOpenOnATitleThatExists()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Assert.Equal(1, New clsWOWorkOrderGroup(cs) With {.GroupTitle = "Dry dock"}.UpdateNew())
+        ' Work order groups > New, the same title typed, OK: "Work order group already exists", and the entry stays to change.
+        Assert.True(Db.System.ManageFrame("Open", "WOGDLG" & Db.Vessel.ItemStamp, 2, "New"))
+        Using dialog As New dlgWorkOrderGroupNewEdit(New clsWOWorkOrderGroup(cs), Db.Vessel, "New", "WorkOrderGroupsManager")
+            StaysOpenAfterOK(dialog, "txtWorkOrderGroupTitle", "Dry dock")
         End Using
     End Sub
 End Class
