@@ -87,6 +87,8 @@ Public Class frmHydrostaticsManager
 
         End If
 
+        grafx.Dispose()
+
         GetFormSize(Me, False)
 
         Vessel.LoadByIMONumber(flagVesselIMONo)
@@ -599,13 +601,17 @@ Public Class frmHydrostaticsManager
 
             If pfilename <> "" Then
 
+                Dim fs As FileStream = Nothing
+                Dim gzs As GZipStream = Nothing
+                Dim writer As BinaryWriter = Nothing
+
                 Try
 
                     ' FileMode.Create truncates an existing file, so no bytes of an older,
                     ' longer export stay after the new data.
-                    Dim fs As New FileStream(pfilename, FileMode.Create)
-                    Dim gzs As New GZipStream(fs, CompressionMode.Compress)
-                    Dim writer As New BinaryWriter(gzs)
+                    fs = New FileStream(pfilename, FileMode.Create)
+                    gzs = New GZipStream(fs, CompressionMode.Compress)
+                    writer = New BinaryWriter(gzs)
                     Dim i As Integer
 
                     ' The version string must come first, because import reads it before any
@@ -655,6 +661,10 @@ Public Class frmHydrostaticsManager
 
                 Catch ex As Exception
 
+                    If writer IsNot Nothing Then writer.Close()
+                    If gzs IsNot Nothing Then gzs.Close()
+                    If fs IsNot Nothing Then fs.Close()
+
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Try
@@ -692,13 +702,17 @@ Public Class frmHydrostaticsManager
 
             If pfilename <> "" Then
 
+                Dim fs As FileStream = Nothing
+                Dim gzs As GZipStream = Nothing
+                Dim reader As BinaryReader = Nothing
+
                 Try
 
-                    ' The reader must be closed on each path that finishes normally, to release
-                    ' the file.
-                    Dim fs As New FileStream(pfilename, FileMode.Open)
-                    Dim gzs As New GZipStream(fs, CompressionMode.Decompress)
-                    Dim reader As New BinaryReader(gzs)
+                    ' The reader is closed on each path that finishes normally, and in the Catch
+                    ' below when a read throws, to release the file.
+                    fs = New FileStream(pfilename, FileMode.Open)
+                    gzs = New GZipStream(fs, CompressionMode.Decompress)
+                    reader = New BinaryReader(gzs)
 
                     pversion = reader.ReadString
 
@@ -912,9 +926,11 @@ Public Class frmHydrostaticsManager
 
                             Next
 
+                            ImportStatusFull = True
+
                             For i = 0 To HydrostaticsListImported.Count - 1
 
-                                HydrostaticsListImported.Item(i).UpdateNew(False, "")
+                                If HydrostaticsListImported.Item(i).UpdateNew(False, "") <> 1 Then ImportStatusFull = False
 
                             Next i
 
@@ -923,6 +939,8 @@ Public Class frmHydrostaticsManager
                             HydrostaticsList = New clsHydrostaticList(VesselConnectionString)
 
                             procGetData()
+
+                            If ImportStatusFull = False Then XtraMessageBox.Show("Hydrostatic data not fully imported.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                         Else
 
@@ -933,6 +951,10 @@ Public Class frmHydrostaticsManager
                     End If
 
                 Catch ex As Exception
+
+                    If reader IsNot Nothing Then reader.Close()
+                    If gzs IsNot Nothing Then gzs.Close()
+                    If fs IsNot Nothing Then fs.Close()
 
                     XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
