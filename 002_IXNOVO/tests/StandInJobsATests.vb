@@ -8,7 +8,8 @@ Imports Xunit
 
 ''' <summary>
 ''' Jobs that rest on the DevExpress stand-in's editors and grid: windows whose designers set editor values while the
-''' editors' settings are initialised (the port dialog, the automation and megatest reports), the trends dialog's check
+''' editors' settings are initialised (the port dialog, the automation and megatest reports), each megatest's bar in the
+''' megatest report coloured and scaled by its own job, the trends dialog's check
 ''' list, the documents manager's grid on a data set's table, the transactions log's operation icons, the parts list
 ''' printout, the transactions printout taking only the users checked, a part clicked in the components manager and
 ''' taken out of stock, a new part's number beside its spin button, a part's label printed from the location clicked on
@@ -109,6 +110,39 @@ Public Class StandInJobsATests
                 Assert.InRange(inkWidth(picture, line), whole - 2, whole + 2)
             End Using
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub MegatestReportColoursEachJobsBarByItsOwnJob()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim language As String = Db.Vessel.VesselStatus.DBLanguage
+        Dim component As New clsMAComponent("311", New clsMAComponentList(cs, vcs, language, False, False, False).GetPredictedNewComponentNumber("311", cs), False, False, language, cs, vcs)
+        component.ComponentNumber = component.ComponentNumberDefault
+        Assert.Equal(1, component.UpdateNew())
+        ' Two megatests of a 10-day period, never reported: one due in 5 days (50 % gone), one 10 days overdue (200 %).
+        Dim jobs As clsMAJob() = {5, -10}.Select(Function(days)
+                                                    Dim job As New clsMAJob(component, cs, vcs) With {.JobTitle = "Insulation test", .APNCode = "TM", .PeriodType = "D", .Period = 10, .DueDate = Date.Today.AddDays(days)}
+                                                    job.SetJobNumber("", "Megatest", False)
+                                                    Assert.Equal(1, job.UpdateNew())
+                                                    Return job
+                                                End Function).ToArray()
+        Try
+            OpenFrame("MEGATE" & Db.Vessel.ItemStamp, "gridJobs")
+            Using report As New frmMegatestReport(Db.Vessel)
+                report.Show()
+                ' Each row's bar as the grid asks for it before drawing the row: the first job's, then the second's.
+                Dim view As DevExpress.XtraGrid.Views.Grid.GridView = CType(Member(report, "BandedGridViewJobs"), DevExpress.XtraGrid.Views.Grid.GridView)
+                Dim percent As GridColumn = view.Columns.ColumnByFieldName("mycolPercentGone")
+                Dim bars = jobs.Select(Function(job) CType(view.GetRowCellRepositoryItem(Enumerable.Range(0, view.RowCount).Single(Function(r) CStr(view.GetRowCellValue(r, "ItemStamp")) = job.ItemStamp), percent),
+                                                           DevExpress.XtraEditors.Repository.RepositoryItemProgressBar)).ToArray()
+                Assert.Equal({Drawing.Color.Green, Drawing.Color.Red}, bars.Select(Function(b) b.StartColor))
+                Assert.Equal({100, 200}, bars.Select(Function(b) b.Maximum))
+            End Using
+        Finally
+            For Each job In jobs
+                job.UpdateDelete()
+            Next
+        End Try
     End Sub
 
     <Fact>
