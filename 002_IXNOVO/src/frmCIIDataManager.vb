@@ -119,7 +119,7 @@ Public Class frmCIIDataManager
         ' row fails, SelectedCIIDataItemStamp keeps its earlier value.
         If gviewMainViewCIIData.FocusedRowHandle <> Int32.MinValue Then
             Try
-                SelectedCIIDataItemStamp = gviewMainViewCIIData.GetFocusedDataRow().Item("ItemStamp").ToString()
+                SelectedCIIDataItemStamp = CIIDataList.Item(gviewMainViewCIIData.GetFocusedDataSourceRowIndex).ItemStamp
             Catch ex As Exception
             End Try
         End If
