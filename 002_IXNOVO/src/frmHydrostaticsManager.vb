@@ -115,7 +115,7 @@ Public Class frmHydrostaticsManager
 
             Try
                 ' A failure here is ignored, and the previous stamp is kept.
-                SelectedHydrostaticItemStamp = gviewMainViewHydrostatics.GetFocusedDataRow.Item("ItemStamp").ToString
+                SelectedHydrostaticItemStamp = CType(HydrostaticsList.Item(gviewMainViewHydrostatics.GetFocusedDataSourceRowIndex), clsHydrostatic).ItemStamp
             Catch ex As Exception
 
             End Try
