@@ -151,8 +151,8 @@ Public Class frmPortsLocalManager
         gridPortsLocal.MainView.RefreshData()
         If gviewMainViewLocal.FocusedRowHandle <> Integer.MinValue Then
             Try
-                SelectedPortLocalItemStamp = gviewMainViewLocal.GetFocusedDataRow()("ItemStamp").ToString
-                SelectedPortLocalPrefix = gviewMainViewLocal.GetFocusedDataRow()("PortPrefixLocal").ToString
+                SelectedPortLocalItemStamp = PortsLocalList(gviewMainViewLocal.GetFocusedDataSourceRowIndex).ItemStamp
+                SelectedPortLocalPrefix = PortsLocalList(gviewMainViewLocal.GetFocusedDataSourceRowIndex).PortPrefixLocal
             Catch ex As Exception
             End Try
         End If
