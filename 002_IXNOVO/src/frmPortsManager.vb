@@ -393,7 +393,7 @@ Public Class frmPortsManager
                 gridPorts.MainView.RefreshData()
                 If gviewMainView.FocusedRowHandle <> Integer.MinValue Then
                     Try
-                        SelectedPortItemStamp = gviewMainView.GetFocusedDataRow.Item("ItemStamp").ToString
+                        SelectedPortItemStamp = PortsList.Item(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
                     Catch ex As Exception
                     End Try
                 End If
