@@ -69,8 +69,8 @@ Partial Public Class frmMegatestReport
             ' Errors are swallowed; if only the frame lookup fails, the stamp and component number
             ' read above are kept.
             Try
-                SelectedJobItemStamp = Me.BandedGridViewJobs.GetFocusedDataRow.Item("ItemStamp").ToString
-                SelectedJobComponentNumber = Me.BandedGridViewJobs.GetFocusedDataRow.Item("ComponentNumber").ToString
+                SelectedJobItemStamp = JobsList(Me.BandedGridViewJobs.GetFocusedDataSourceRowIndex).ItemStamp
+                SelectedJobComponentNumber = JobsList(Me.BandedGridViewJobs.GetFocusedDataSourceRowIndex).ComponentNumber
                 frmZALVINIA.ZALVINIA.Frames("MEGATE" & Vessel.ItemStamp).ItemSelectedKeys.Item("gridJobs").ItemKey = SelectedJobItemStamp
 
             Catch ex As Exception
