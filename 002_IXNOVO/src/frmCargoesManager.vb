@@ -336,6 +336,7 @@ Public Class frmCargoesManager
         dlgX.CargoEdited.Load("", Vessel.DatabaseConnectionString)
         '
         dlgX.ShowDialog()
+        dlgX.Dispose()
         '
         If frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "CargoesManager").ItemSelectedKeys("lstCargoes").MustRefresh Then
             '
@@ -363,6 +364,7 @@ Public Class frmCargoesManager
         dlgX.CargoEdited.Load(frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "CargoesManager").ItemSelectedKeys("lstCargoes").ItemKey, Vessel.DatabaseConnectionString)
         '
         dlgX.ShowDialog()
+        dlgX.Dispose()
         '
         If frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "CargoesManager").ItemSelectedKeys("lstCargoes").MustRefresh Then
             '

@@ -521,6 +521,7 @@ Public Class frmETSPhaseInDataManager
 
         'Dialog
         Dialog.ShowDialog()
+        Dialog.Dispose()
 
         'Refresh if needed
         If frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "ETSPhaseInDataManager").ItemSelectedKeys("dbgETSPhaseInData").MustRefresh Then
@@ -538,6 +539,7 @@ Public Class frmETSPhaseInDataManager
 
         'Dialog
         Dialog.ShowDialog()
+        Dialog.Dispose()
 
         'Refresh if needed
         If frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "ETSPhaseInDataManager").ItemSelectedKeys("dbgETSPhaseInData").MustRefresh Then
@@ -556,6 +558,7 @@ Public Class frmETSPhaseInDataManager
 
         'Dialog
         Dialog.ShowDialog()
+        Dialog.Dispose()
 
         'Refresh if needed
         If frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "ETSPhaseInDataManager").ItemSelectedKeys("dbgETSPhaseInData").MustRefresh Then

@@ -484,6 +484,7 @@ Public Class frmHydrostaticsManager
         dlgX.HydrostaticEdited.Load("")
 
         dlgX.ShowDialog()
+        dlgX.Dispose()
 
         ' The refresh runs only when the dialog set MustRefresh. It uses whatever ItemKey holds
         ' after the dialog closes.
@@ -504,6 +505,7 @@ Public Class frmHydrostaticsManager
         dlgX.HydrostaticEdited.Load(SelectedHydrostaticItemStamp)
 
         dlgX.ShowDialog()
+        dlgX.Dispose()
 
         If frmZALVINIA.ZALVINIA.Frames(Vessel.VesselIMONo & "HydrostaticsManager").ItemSelectedKeys("dbgHydrostatics").MustRefresh Then
 

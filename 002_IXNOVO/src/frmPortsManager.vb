@@ -220,6 +220,7 @@ Public Class frmPortsManager
         'Ustawiamy właściwości edytowanego portu jako pusty
         FormToOpen.PortEdited.LoadByItemStamp("")
         FormToOpen.ShowDialog()
+        FormToOpen.Dispose()
 
         ' The list is refreshed only when the frame's MustRefresh flag is set after the dialog
         ' closes. The key passed is read at that point.
@@ -232,6 +233,7 @@ Public Class frmPortsManager
         FormToOpen.flagOpenMode = "Edit"
         FormToOpen.PortEdited.LoadByItemStamp(frmZALVINIA.ZALVINIA.Frames("PortsManager").ItemSelectedKeys("lstPorts").ItemKey)
         FormToOpen.ShowDialog()
+        FormToOpen.Dispose()
 
         If frmZALVINIA.ZALVINIA.Frames("PortsManager").ItemSelectedKeys("lstPorts").MustRefresh Then
             Call procRefreshData(frmZALVINIA.ZALVINIA.Frames("PortsManager").ItemSelectedKeys("lstPorts").ItemKey, "Edit")
