@@ -5,15 +5,16 @@ Imports Xunit
 
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at
-''' a draft above the hydrostatic table, its DWT carried check without cargo on board, an element's port cleared, a
-''' fuel consumption's comment edited with its quantity kept, an element's stoppage saved only with its description, a
-''' completed report's header made for editing, the operating report printed from its preview, its cargoes of a report
-''' number range and an owner voyage range together, the MRV logs exported, the MRV events log's last event of its month,
-''' its events saved in the workbooks that its table and events list exports pick, its month without reports and its
-''' check of the distance between positions across the date line and along a parallel, and the ETS report's emission
-''' rows, its preview in front and exported whole; the fuels and oils operations' selection report previewed and
-''' printed; the automation list printed from its preview with its lines whole; the CII passage's distance cleared; the
-''' daily reports calendar of a vessel without reports opened; and a voyage edited keeping its hours.</summary>
+''' a draft above the hydrostatic table, its DWT carried check without cargo on board, the hydrostatic table exported
+''' and imported again saying that a row of it was lost, an element's port cleared, a fuel consumption's comment edited
+''' with its quantity kept, an element's stoppage saved only with its description, a completed report's header made for
+''' editing, the operating report printed from its preview, its cargoes of a report number range and an owner voyage
+''' range together, the MRV logs exported, the MRV events log's last event of its month, its events saved in the
+''' workbooks that its table and events list exports pick, its month without reports and its check of the distance
+''' between positions across the date line and along a parallel, and the ETS report's emission rows, its preview in
+''' front and exported whole; the fuels and oils operations' selection report previewed and printed; the automation list
+''' printed from its preview with its lines whole; the CII passage's distance cleared; the daily reports calendar of a
+''' vessel without reports opened; and a voyage edited keeping its hours.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -567,6 +568,54 @@ Public Class VesselWindowJobsTests
                 Assert.Equal(14500.0, CDbl(dialog.Controls.Find("lblBuoyancy", True).Single().Text), 1)
                 Assert.Equal(14862.5, CDbl(dialog.Controls.Find("lblDisplacement", True).Single().Text), 1)
             End Using
+        Finally
+            Db.Run("VSL001", "DELETE FROM Hydrostatics")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HydrostaticImportThatLosesARowSaysSo()
+        ' Two rows of the hydrostatic table, the second edited to the first's draft, as the hydrostatic dialog's Edit can.
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Assert.Equal(1, New clsHydrostatic(cs) With {.Draft = 8, .V = 10000, .D = 10250}.UpdateNew())
+        Dim second As New clsHydrostatic(cs) With {.Draft = 10, .V = 13000, .D = 13325}
+        Assert.Equal(1, second.UpdateNew())
+        second.Draft = 8
+        Assert.Equal(1, second.UpdateEdit())
+        Dim file As String = Path.Combine(Db.Folder, "Export", "hydrostatics.hcfg"), shown As New List(Of String)
+        Dim frame As String = Db.Vessel.VesselIMONo & "HydrostaticsManager"
+        Try
+            ' Hydrostatics opened as the vessel window's menu opens it; Export to the file picked, then Import of that file.
+            Db.System.ManageFrame("Open", frame, 1, "View")
+            Db.System.Frames(frame).ItemSelectedKeys("dbgHydrostatics") = New clsItemSelectedKey("dbgHydrostatics", "", False)
+            Using manager As New frmHydrostaticsManager(Db.Vessel.VesselIMONo, cs, Db.Vessel.VesselsConnectionString), user As New Timer With {.Interval = 100}
+                manager.Show()
+                AddHandler user.Tick, Sub()
+                                          For Each form As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f IsNot manager).ToArray()
+                                              If form.GetType().Name.EndsWith("MessageBoxForm") Then
+                                                  shown.Add(String.Join(" ", AllControls(form).OfType(Of Label).Select(Function(l) l.Text)))
+                                                  form.Close()
+                                              Else
+                                                  ' The file dialog: the file's name typed in its name box, then its Save or Open button.
+                                                  AllControls(form).OfType(Of ComboBox).Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                                  AllControls(form).OfType(Of Button).First(Function(b) {"Save", "Open"}.Contains(b.Text)).PerformClick()
+                                              End If
+                                          Next
+                                      End Sub
+                TestDatabases.KeepMessageBoxes = True
+                user.Start()
+                Try
+                    For Each button As String In {"cbtExport", "cbtImport"}
+                        CType(manager.Controls.Find(button, True).Single(), SimpleButton).PerformClick()
+                    Next
+                Finally
+                    TestDatabases.KeepMessageBoxes = False
+                End Try
+                manager.Close()
+            End Using
+            ' The file's second row, refused at its draft, is lost from the table, and the import says so.
+            Assert.Equal(1, New clsHydrostaticList(cs).Count)
+            Assert.Equal({"Hydrostatic data successfully exported.", "Hydrostatic data not fully imported."}, shown)
         Finally
             Db.Run("VSL001", "DELETE FROM Hydrostatics")
         End Try
