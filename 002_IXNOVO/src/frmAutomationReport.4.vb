@@ -239,6 +239,7 @@ Partial Public Class frmAutomationReport
     ''' </summary>
     Private Sub BandedGridViewJobs_CustomRowCellEdit(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.CustomRowCellEditEventArgs) Handles BandedGridViewJobs.CustomRowCellEdit
         If e.Column.FieldName = "mycolPercentGone" Then
+            e.RepositoryItem = CType(e.RepositoryItem.Clone(), RepositoryItemProgressBar)
             ' Values above 100 raise the maximum to the value itself, so an overdue job draws a
             ' full bar. For example, 130 gives a 0..130 scale. Values up to 100 keep the 0..100
             ' scale.
@@ -328,9 +329,6 @@ Partial Public Class frmAutomationReport
             Else
                 e.Value = currJOB.PercentGone.ToString
             End If
-
-            ' Stores the colour of the most recently requested percent cell.
-            cellProgBarColor = funSetCellProgBarColour(currJOB)
         End If
     End Sub
     ''' <summary>

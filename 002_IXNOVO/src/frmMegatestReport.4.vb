@@ -215,8 +215,6 @@ Partial Public Class frmMegatestReport
             Else
                 e.Value = j.PercentGone.ToString
             End If
-            ' The colour is also worked out when the percent value is fetched.
-            cellProgBarColor = funSetCellProgBarColour(j)
 
         End If
 
