@@ -896,32 +896,12 @@ Public Class ManagerFaultsTests
     End Sub
 
     <Fact>
-    Public Sub DocumentsManagerFindsByNameTheDocumentsVersionedToday()
-        ' Two documents saved now, versioned at this time of day, the newest of the vessel's.
-        For Each name As String In {"Bilge water plan", "Bilge alarm list"}
-            Assert.Equal(1, New clsDocument(name, "Ship Master", Db.Vessel.DatabaseConnectionString) With {.GenerationDateTime = Date.Now}.UpdateNew())
-        Next
-        ' Opened as its menu opens it; "Bilge" typed in the name box and its button pressed: both are listed.
-        Dim frame As String = "DOMAN" & Db.Vessel.ItemStamp
-        Db.System.ManageFrame("Open", frame, 1, "View")
-        If Db.System.Frames(frame).ItemSelectedKeys.Count = 0 Then Db.System.Frames(frame).ItemSelectedKeys.Add("dbgDocuments", New clsItemSelectedKey("dbgDocuments", "", False))
-        Using manager As New frmDocumentsManager
-            manager.Vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
-            manager.Show()
-            Dim name As ComboBoxEdit = CType(manager.Controls.Find("cmbDocName", True).Single(), ComboBoxEdit)
-            name.Text = "Bilge"
-            name.PerformClick(name.Properties.Buttons(0))
-            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(CType(manager.Controls.Find("dbgDocuments", True).Single(), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Base.ColumnView)
-            Assert.Equal({"Bilge alarm list", "Bilge water plan"}, Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, "DocumentName"))))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub DocumentsManagerKeepsItsNameSearchAfterADocumentIsEdited()
+    Public Sub DocumentsManagerFindsByNameTheDocumentsVersionedTodayAndKeepsTheSearchAfterAnEdit()
+        ' Three documents saved now, versioned at this time of day, the newest of the vessel's.
         For Each name As String In {"Fire plan", "Fire drill list", "Mooring plan"}
-            Assert.Equal(1, New clsDocument(name, "Ship Master", Db.Vessel.DatabaseConnectionString) With {.GenerationDateTime = Date.Now, .VersionDate = Date.Today.AddDays(-1), .VersionNumber = "1"}.UpdateNew())
+            Assert.Equal(1, New clsDocument(name, "Ship Master", Db.Vessel.DatabaseConnectionString) With {.GenerationDateTime = Date.Now, .VersionNumber = "1"}.UpdateNew())
         Next
-        ' Opened as its menu opens it; "Fire" searched by name, Fire plan clicked, Edit, OK.
+        ' Opened as its menu opens it; "Fire" searched by name: both are listed. Fire plan clicked, Edit, OK.
         Dim frame As String = "DOMAN" & Db.Vessel.ItemStamp
         Db.System.ManageFrame("Open", frame, 1, "View")
         If Db.System.Frames(frame).ItemSelectedKeys.Count = 0 Then Db.System.Frames(frame).ItemSelectedKeys.Add("dbgDocuments", New clsItemSelectedKey("dbgDocuments", "", False))
