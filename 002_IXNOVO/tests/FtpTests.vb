@@ -27,15 +27,7 @@ Public Class FtpTests
         IO.File.Copy(IO.Path.Combine(repository, "001_Evvotra", "server", "EvvotraServer.xml"), IO.Path.Combine(folder, "EvvotraServer.xml"), True)
         Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & GetType(Evvotra.EvvotraFTP).Assembly.Location & """ 21 EvvotraServer.xml") With {
             .WorkingDirectory = folder, .UseShellExecute = False})
-        Xunit.Assert.True(Threading.SpinWait.SpinUntil(Function()
-                                                          Try
-                                                              Using client As New Net.Sockets.TcpClient("localhost", 21)
-                                                              End Using
-                                                              Return True
-                                                          Catch ex As Net.Sockets.SocketException
-                                                              Return False
-                                                          End Try
-                                                      End Function, 10000))
+        Xunit.Assert.True(TestDatabases.Answers("localhost", 21))
         Db.System.FTPServer = "localhost" : Db.System.FTPLogin = "ixnovo" : Db.System.FTPPassword = "ixnovo" : Db.System.UpgradeRoot = ""
         Using configuration As New clsServersConfiguration(Db.System.VesselsConnectionString) With {
             .FTPServerName = "localhost", .FTPServerLogin = "ixnovo", .FTPSeverPassword = "ixnovo", .FTPUpgradeRoot = ""}

@@ -145,15 +145,7 @@ Public Class OutsideTests
         Dim service As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(repository, "stubs", "Translator", "bin", "Debug", "net48", "Translator.exe") & """ 5081") With {.UseShellExecute = False})
         Environment.SetEnvironmentVariable("IXNOVO_TRANSLATOR_URL", "http://127.0.0.1:5081/translate_a/single")
         Try
-            Assert.True(Threading.SpinWait.SpinUntil(Function()
-                                                         Try
-                                                             Using client As New Net.Sockets.TcpClient("127.0.0.1", 5081)
-                                                             End Using
-                                                             Return True
-                                                         Catch ex As Net.Sockets.SocketException
-                                                             Return False
-                                                         End Try
-                                                     End Function, 10000))
+            Assert.True(TestDatabases.Answers("127.0.0.1", 5081))
             ' A job's description translated as its dialog's translate button opens the translator: the separator ticked
             ' under "Append before text", then "Replace" picked, which disables the box with its tick, and Translate.
             Db.System.TranslationResult = ""

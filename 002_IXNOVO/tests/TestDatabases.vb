@@ -140,6 +140,19 @@ Public Class TestDatabases
         Return Solid(gs.StandardOutput.ReadToEnd())
     End Function
 
+    ''' <summary>Whether a server that a test started answers on its port within 10 seconds.</summary>
+    Friend Shared Function Answers(host As String, port As Integer) As Boolean
+        Return Threading.SpinWait.SpinUntil(Function()
+                                                Try
+                                                    Using client As New Net.Sockets.TcpClient(host, port)
+                                                    End Using
+                                                    Return True
+                                                Catch ex As Net.Sockets.SocketException
+                                                    Return False
+                                                End Try
+                                            End Function, 10000)
+    End Function
+
     ''' <summary>The text without its white space, as a printout and its preview are compared.</summary>
     Friend Shared Function Solid(text As String) As String
         Return String.Concat(text.Where(Function(c) Not Char.IsWhiteSpace(c)))
