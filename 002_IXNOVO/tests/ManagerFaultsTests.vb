@@ -212,20 +212,27 @@ Public Class ManagerFaultsTests
         Db.System.ManageFrame("Close", "JREPDLG" & Db.Vessel.ItemStamp, 1, "New")
     End Sub
 
-    <Fact>
-    Public Sub JobWithAnInternalAdvancedReportIsReported()
+    ''' <summary>A job of component 111 saved with an Internal advanced report of the title: the program's advanced report
+    ''' form saved to a file as its layout and enclosed.</summary>
+    Private Function JobWithInternalAdvancedReport(jobTitle As String, reportTitle As String) As clsMAJob
         Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
-        ' An Internal advanced report whose layout is the program's advanced report form, saved to a file and enclosed.
-        Dim layout As String = IO.Path.Combine(Db.Folder, "Engine measures.repx")
+        Dim layout As String = IO.Path.Combine(Db.Folder, reportTitle & ".repx")
         Using form As New repARChild()
             form.SaveLayout(layout)
         End Using
-        Assert.Equal(1, New clsMAAdvancedReport(cs) With {.AdvancedReportTitle = "Engine measures", .AdvancedReportType = "Internal",
-            .AdvancedReportFile = "Engine measures.repx", .AdvancedReportXml = IO.File.ReadAllText(layout)}.UpdateNew())
-        Dim job As New clsMAJob(New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage), cs, vcs) With {.JobTitle = "Main engine measures"}
+        Assert.Equal(1, New clsMAAdvancedReport(cs) With {.AdvancedReportTitle = reportTitle, .AdvancedReportType = "Internal",
+            .AdvancedReportFile = reportTitle & ".repx", .AdvancedReportXml = IO.File.ReadAllText(layout)}.UpdateNew())
+        Dim job As New clsMAJob(New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage), cs, vcs) With {.JobTitle = jobTitle}
         job.SetJobNumber("", "Checking", False)
-        job.GetAdvancedReportDataByTitle("Engine measures")
+        job.GetAdvancedReportDataByTitle(reportTitle)
         Assert.Equal(1, job.UpdateNew())
+        Return job
+    End Function
+
+    <Fact>
+    Public Sub JobWithAnInternalAdvancedReportIsReported()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
+        Dim job As clsMAJob = JobWithInternalAdvancedReport("Main engine measures", "Engine measures")
         ' The user's local application data, where the report dialog writes the filled-in form on its way to the database;
         ' the main window's events, loaded by its timer, which a report updates.
         IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
@@ -253,17 +260,7 @@ Public Class ManagerFaultsTests
     <Fact>
     Public Sub JobReportWithARequiredFigureLeftEmptyIsRefused()
         Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString
-        ' The program's advanced report form as an Internal advanced report of its own, and a job that it belongs to.
-        Dim layout As String = IO.Path.Combine(Db.Folder, "Cylinder pressures.repx")
-        Using form As New repARChild()
-            form.SaveLayout(layout)
-        End Using
-        Assert.Equal(1, New clsMAAdvancedReport(cs) With {.AdvancedReportTitle = "Cylinder pressures", .AdvancedReportType = "Internal",
-            .AdvancedReportFile = "Cylinder pressures.repx", .AdvancedReportXml = IO.File.ReadAllText(layout)}.UpdateNew())
-        Dim job As New clsMAJob(New clsMAComponent("111", cs, False, vcs, Db.Vessel.VesselStatus.DBLanguage), cs, vcs) With {.JobTitle = "Cylinder pressures"}
-        job.SetJobNumber("", "Checking", False)
-        job.GetAdvancedReportDataByTitle("Cylinder pressures")
-        Assert.Equal(1, job.UpdateNew())
+        Dim job As clsMAJob = JobWithInternalAdvancedReport("Cylinder pressures", "Cylinder pressures")
         IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
         ' Edit job, Report; every field filled in but the first pressure, which must not be 0, left empty; OK.
         Assert.True(Db.System.ManageFrame("Open", "JOBDLG" & Db.Vessel.ItemStamp, 2, "Edit"))

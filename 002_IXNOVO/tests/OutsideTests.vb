@@ -13,19 +13,13 @@ Public Class OutsideTests
         Db = databases
     End Sub
 
-    <Fact>
-    Public Sub SparePartsAreImportedFromAWorkbook()
-        Dim cs As String = Db.Vessel.DatabaseConnectionString
-        Assert.Equal(1, New clsMAUnit(cs, Db.Vessel.VesselsConnectionString) With {.UnitTitle = "pcs"}.UpdateNew(False))
-        Assert.Equal(1, New clsMALocation(cs) With {.LocationTitle = "Engine store"}.UpdateNew())
-        ' The workbook as Excel makes it: number prefix (A), part number (C), title (D), language (E), code (F), location (G),
-        ' unit (H) and quantity (I), a row a part; a row with no part number takes the prefix and the last number plus 10.
-        Dim workbookFile As String = Path.Combine(Db.Folder, "spare parts.xlsx")
+    ''' <summary>The rows written from row 2 on to a workbook of the name, made through the Excel object, then imported
+    ''' through the spare parts import, opened as the vessel options open it and filled in as the user fills it in.</summary>
+    Private Sub ImportSpareParts(name As String, rows As Object()())
+        Dim workbookFile As String = Path.Combine(Db.Folder, name)
         Dim excel As Object = CreateObject("Excel.Application")
         Dim book As Object = excel.Workbooks.Add()
         Dim sheet As Object = book.Worksheets(1)
-        Dim rows As Object()() = {New Object() {"'12.34", "12.34.05", "Fuel filter", "ENG", "FF-100", "Engine store", "pcs", 4},
-                                  New Object() {"'12.34", Nothing, "Uszczelka filtra", "POL", "FG-7", "Engine store", "pcs", 10}}
         For r As Integer = 0 To rows.Length - 1
             For c As Integer = 0 To 7
                 sheet.Range("ACDEFGHI".Substring(c, 1) & (r + 2).ToString).Value = rows(r)(c)
@@ -34,15 +28,24 @@ Public Class OutsideTests
         book.SaveAs(workbookFile)
         book.Close()
         excel.Quit()
-
-        ' Opened as the vessel options open it, and filled in as the user fills it in.
         Using dialog As New dlgImportSpareParts(Db.Vessel)
             dialog.Show()
-            For Each field As String() In {({"txtImportFile", workbookFile}), ({"txtSparePartsPage", "Arkusz1"}), ({"txtFromRow", "2"}), ({"txtToRow", "3"})}
+            For Each field As String() In {({"txtImportFile", workbookFile}), ({"txtSparePartsPage", "Arkusz1"}), ({"txtFromRow", "2"}), ({"txtToRow", (rows.Length + 1).ToString})}
                 dialog.Controls.Find(field(0), True).Single().Text = field(1)
             Next
             CType(dialog.Controls.Find("cbtOK", True).Single(), Button).PerformClick()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SparePartsAreImportedFromAWorkbook()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Assert.Equal(1, New clsMAUnit(cs, Db.Vessel.VesselsConnectionString) With {.UnitTitle = "pcs"}.UpdateNew(False))
+        Assert.Equal(1, New clsMALocation(cs) With {.LocationTitle = "Engine store"}.UpdateNew())
+        ' The workbook as Excel makes it: number prefix (A), part number (C), title (D), language (E), code (F), location (G),
+        ' unit (H) and quantity (I), a row a part; a row with no part number takes the prefix and the last number plus 10.
+        ImportSpareParts("spare parts.xlsx", {New Object() {"'12.34", "12.34.05", "Fuel filter", "ENG", "FF-100", "Engine store", "pcs", 4},
+                                              New Object() {"'12.34", Nothing, "Uszczelka filtra", "POL", "FG-7", "Engine store", "pcs", 10}})
 
         Dim filter As New clsMAComponent("12.34-5", cs, False, Db.Vessel.VesselsConnectionString, "Polish")
         Assert.Equal({"FF-100", "Fuel filter", "Fuel filter", "12.34"}, {filter.CodeNumber, filter.ComponentTitleUni, filter.ComponentTitleEng, filter.ComponentNumberOwner})
@@ -61,25 +64,7 @@ Public Class OutsideTests
         Assert.Equal(1, New clsMAUnit(cs, Db.Vessel.VesselsConnectionString) With {.UnitTitle = "set"}.UpdateNew(False))
         Assert.Equal(1, New clsMALocation(cs) With {.LocationTitle = "Pump store"}.UpdateNew())
         ' A part number of two characters, B7: its prefix is B and its number 7.
-        Dim workbookFile As String = Path.Combine(Db.Folder, "short spare parts.xlsx")
-        Dim excel As Object = CreateObject("Excel.Application")
-        Dim book As Object = excel.Workbooks.Add()
-        Dim sheet As Object = book.Worksheets(1)
-        Dim row As Object() = {"B", "B7", "Bilge pump impeller", "ENG", "BP-7", "Pump store", "set", 2}
-        For c As Integer = 0 To 7
-            sheet.Range("ACDEFGHI".Substring(c, 1) & "2").Value = row(c)
-        Next
-        book.SaveAs(workbookFile)
-        book.Close()
-        excel.Quit()
-
-        Using dialog As New dlgImportSpareParts(Db.Vessel)
-            dialog.Show()
-            For Each field As String() In {({"txtImportFile", workbookFile}), ({"txtSparePartsPage", "Arkusz1"}), ({"txtFromRow", "2"}), ({"txtToRow", "2"})}
-                dialog.Controls.Find(field(0), True).Single().Text = field(1)
-            Next
-            CType(dialog.Controls.Find("cbtOK", True).Single(), Button).PerformClick()
-        End Using
+        ImportSpareParts("short spare parts.xlsx", {New Object() {"B", "B7", "Bilge pump impeller", "ENG", "BP-7", "Pump store", "set", 2}})
 
         Dim impeller As New clsMAComponent("B-7", cs, False, Db.Vessel.VesselsConnectionString, "Polish")
         Assert.Equal({"BP-7", "Bilge pump impeller", "B"}, {impeller.CodeNumber, impeller.ComponentTitleEng, impeller.ComponentNumberOwner})
