@@ -249,8 +249,9 @@ Partial Public Class frmAutomationReport
                 CType(e.RepositoryItem, RepositoryItemProgressBar).Maximum = 100
             End If
             ' Uses the colour worked out here for this row's own job.
-            CType(e.RepositoryItem, RepositoryItemProgressBar).StartColor = funSetCellProgBarColour(JobsList(BandedGridViewJobs.GetDataSourceRowIndex(e.RowHandle)))
-            CType(e.RepositoryItem, RepositoryItemProgressBar).EndColor = funSetCellProgBarColour(JobsList(BandedGridViewJobs.GetDataSourceRowIndex(e.RowHandle)))
+            cellProgBarColor = funSetCellProgBarColour(JobsList(BandedGridViewJobs.GetDataSourceRowIndex(e.RowHandle)))
+            CType(e.RepositoryItem, RepositoryItemProgressBar).StartColor = cellProgBarColor
+            CType(e.RepositoryItem, RepositoryItemProgressBar).EndColor = cellProgBarColor
         End If
     End Sub
     ''' <summary>
