@@ -38,6 +38,7 @@ Partial Public Class frmTasksManager
         regKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\View")
 
         regvalTADisplayDeletedTA = CBool(regKey.GetValue("TADisplayDeletedTA", False))
+        regKey.Close()
 
         ' Cleared once, before the loop, so rows from every vessel add up in one list.
         TAListItems.Clear()
@@ -144,13 +145,13 @@ Partial Public Class frmTasksManager
 
                     End Select
 
-                    ' Drops the time of day so both creation bounds fall at midnight; BETWEEN
-                    ' includes both ends.
+                    ' Drops the time of day so both creation bounds fall at midnight; the final
+                    ' bound is the next midnight and is excluded, so the whole final day counts.
                     InitialDateTask = InitialDateTask.Add(-InitialDateTask.TimeOfDay)
-                    FinalDateTask = FinalDateTask.Add(-FinalDateTask.TimeOfDay)
+                    FinalDateTask = FinalDateTask.Add(-FinalDateTask.TimeOfDay).AddDays(1)
                     ' ORDER BY rides on this fragment, so it must stay last in the concatenation
                     ' below.
-                    InitialDateTaskConditionString = " AND DateCreated BETWEEN @InitialDateTask AND @FinalDateTask ORDER BY TaskNumber DESC"
+                    InitialDateTaskConditionString = " AND DateCreated >= @InitialDateTask AND DateCreated < @FinalDateTask ORDER BY TaskNumber DESC"
                     cmdSelect = cmdSelect + NumberTaskConditionString + TitleTaskConditionString + DescriptionTaskConditionString + ToTaskConditionString + CreatedByConditionString + StatusTaskConditionString + IsDueDateConditionString + PriorityTaskConditionString + IsDeletedConditionString + InitialDateTaskConditionString
                     Dim cmdSQL As New SqlClient.SqlCommand(cmdSelect, SQLcon)
 
