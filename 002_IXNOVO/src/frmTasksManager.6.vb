@@ -239,19 +239,24 @@ Partial Public Class frmTasksManager
 
     End Sub
 
+    Private fGroupBoldFont As System.Drawing.Font
+    Private fGroupClipFont As System.Drawing.Font
+
     Private Sub advgridvMainView_CustomDrawGroupRow(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowObjectCustomDrawEventArgs) Handles advgridvMainView.CustomDrawGroupRow
         Dim gInfo As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridGroupRowInfo = TryCast(e.Info, DevExpress.XtraGrid.Views.Grid.ViewInfo.GridGroupRowInfo)
         Dim fBold As System.Drawing.Font
 
         ' "Ship" and "Office" group rows are drawn bold at 12 pixels.
-        Select Case gInfo.EditValue.ToString
+        Select Case Convert.ToString(gInfo.EditValue)
             Case "Ship"
-                fBold = New System.Drawing.Font(e.Appearance.Font.FontFamily, 12, FontStyle.Bold, GraphicsUnit.Pixel)
+                If fGroupBoldFont Is Nothing Then fGroupBoldFont = New System.Drawing.Font(e.Appearance.Font.FontFamily, 12, FontStyle.Bold, GraphicsUnit.Pixel)
+                fBold = fGroupBoldFont
                 e.Appearance.Font = fBold
                 e.Appearance.ForeColor = Color.DarkBlue
                 e.Appearance.BackColor = Color.LightSteelBlue
             Case "Office"
-                fBold = New System.Drawing.Font(e.Appearance.Font.FontFamily, 12, FontStyle.Bold, GraphicsUnit.Pixel)
+                If fGroupBoldFont Is Nothing Then fGroupBoldFont = New System.Drawing.Font(e.Appearance.Font.FontFamily, 12, FontStyle.Bold, GraphicsUnit.Pixel)
+                fBold = fGroupBoldFont
                 e.Appearance.Font = fBold
                 e.Appearance.ForeColor = Color.DarkBlue
                 e.Appearance.BackColor = Color.LightSteelBlue
@@ -260,7 +265,8 @@ Partial Public Class frmTasksManager
         ' This check runs after the value match and is independent of it. It replaces the font for
         ' any group whose text starts with "Clipping".
         If gInfo.GroupText.StartsWith("Clipping") Then
-            fBold = New System.Drawing.Font(e.Appearance.Font.FontFamily, 11, FontStyle.Regular, GraphicsUnit.Pixel)
+            If fGroupClipFont Is Nothing Then fGroupClipFont = New System.Drawing.Font(e.Appearance.Font.FontFamily, 11, FontStyle.Regular, GraphicsUnit.Pixel)
+            fBold = fGroupClipFont
             e.Appearance.Font = fBold
             e.Appearance.ForeColor = Color.DarkBlue
         End If
