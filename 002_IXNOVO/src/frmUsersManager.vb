@@ -30,6 +30,7 @@ Public Class frmUsersManager
             Me.cbtImportUser.Font = New Font(Me.cbtImportUser.Font.FontFamily, Me.cbtImportUser.Font.Size * 100 / mG.DpiX)
             Me.cbtOK.Font = New Font(Me.cbtOK.Font.FontFamily, Me.cbtOK.Font.Size * 100 / mG.DpiX)
         End If
+        mG.Dispose()
 
         modCom.GetFormSize(Me, False)
         DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(DirectCast(Me, Form), GetType(WaitF))
@@ -170,6 +171,7 @@ Public Class frmUsersManager
                 drReaderQR.Close()
                 mysqlConnection.Close()
             Catch ex As Exception
+                mysqlConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -266,10 +268,11 @@ Public Class frmUsersManager
     End Sub
 
     Private Sub procLoadImportUser(ImportedUserPathFile As String)
+        Dim mybinaryreader As BinaryReader = Nothing
         Try
             Dim PositionFileQ As New FileStream(ImportedUserPathFile, FileMode.Open)
             Dim Comp As New GZipStream(PositionFileQ, CompressionMode.Decompress)
-            Dim mybinaryreader As New BinaryReader(Comp)
+            mybinaryreader = New BinaryReader(Comp)
 
             strNewPassword = ""
             Dim userX As New clsUser(frmZALVINIA.ZALVINIA.VesselsConnectionString)
@@ -329,6 +332,7 @@ Public Class frmUsersManager
                     XtraMessageBox.Show("Password not defined.", "Import user", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Select
         Catch ex As Exception
+            If mybinaryreader IsNot Nothing Then mybinaryreader.Close()
             XtraMessageBox.Show("Improper file format.", "Import user", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         lstUsers.Focus()
