@@ -146,6 +146,7 @@ Partial Public Class frmVessel
                 mnuUndeleteDR.Enabled = False
                 mnuRefresh.Enabled = False
                 mnuClose.Enabled = False
+                mnuLogChanges.Enabled = False
                 mnuOptions.Enabled = False
                 mnuExportDailyReport.Enabled = False
                 mnuConvertDailyReport.Enabled = False
