@@ -494,7 +494,12 @@ Partial Public Class frmVessel
                     If oCtrlDRHeader.DRIsSelected = True Then
                         ' Clear removes every control, header and entries alike, because the whole
                         ' report goes.
+                        Dim oDRControls(scrolDailyReport.Controls.Count - 1) As Control
+                        scrolDailyReport.Controls.CopyTo(oDRControls, 0)
                         scrolDailyReport.Controls.Clear()
+                        For Each oDRControl As Control In oDRControls
+                            oDRControl.Dispose()
+                        Next
                         oCtrlDRHeader.Dispose()
                         ' Header and entries are only flagged here. The single Update call below
                         ' writes them together.
