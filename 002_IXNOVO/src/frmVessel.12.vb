@@ -237,6 +237,7 @@ Partial Public Class frmVessel
 
         Dim tempD As New dlgMRVReport(Me.Vessel)
         tempD.ShowDialog()
+        tempD.Dispose()
 
         Cursor.Current = OldCursor
 
@@ -249,6 +250,7 @@ Partial Public Class frmVessel
 
         Dim tempD As New dlgETSReport(Me.Vessel)
         tempD.ShowDialog()
+        tempD.Dispose()
 
         Cursor.Current = OldCursor
 
@@ -315,9 +317,9 @@ Partial Public Class frmVessel
 
     Private Sub BandedGridViewMonitoring_CustomRowCellEdit(sender As Object, e As CustomRowCellEditEventArgs) Handles BandedGridViewMonitoring.CustomRowCellEdit
 
-        If e.Column.FieldName = "MonitoringSolved" Then
+        If e.Column.FieldName = "MonitoringSolved" AndAlso BandedGridViewMonitoring.IsDataRow(e.RowHandle) Then
 
-            Dim tmp_obj As clsDRMonitoring = MonitoringDailyReport.Item(e.RowHandle)
+            Dim tmp_obj As clsDRMonitoring = MonitoringDailyReport.Item(BandedGridViewMonitoring.GetDataSourceRowIndex(e.RowHandle))
 
             Dim tmp_repositoryitem As New DevExpress.XtraEditors.Repository.RepositoryItem
 
