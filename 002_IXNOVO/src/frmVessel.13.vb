@@ -26,6 +26,7 @@ Partial Public Class frmVessel
                 ' Modal with this form as owner, so the vessel form stays blocked until the dialog
                 ' closes.
                 dlg.ShowDialog(Me)
+                dlg.Dispose()
 
             Case 1
                 'Help
