@@ -111,6 +111,7 @@ Partial Public Class frmVessel
             Me.colMonitoringSolved.AppearanceHeader.Font = New Font(Me.colMonitoringSolved.AppearanceHeader.Font.FontFamily, Me.colMonitoringSolved.AppearanceHeader.Font.Size * 100 / grx.DpiX)
             Me.colMonitoringSolved.AppearanceCell.Font = New Font(Me.colMonitoringSolved.AppearanceCell.Font.FontFamily, Me.colMonitoringSolved.AppearanceCell.Font.Size * 100 / grx.DpiX)
         End If
+        grx.Dispose()
 
         ' The saved size is restored before any data loads. flagCanClose starts True, so a freshly
         ' opened window closes without asking.
