@@ -106,6 +106,9 @@ Partial Public Class frmVessel
                 procRefreshData(True)
                 procRefreshCIIData(flagCIIYear)
             End If
+            ' A loaded report closes the wait screen above, before its refresh. Without one it
+            ' is closed here.
+            SplashScreenManager.CloseForm(False)
             ' Flags and buttons are reset even when no report was loaded, but only if
             ' funFixGraphicLayerUpdate allowed the update.
             flagIsDREditied = False
