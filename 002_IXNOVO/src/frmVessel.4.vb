@@ -123,11 +123,11 @@ Partial Public Class frmVessel
                     'right
                     Dim iRightDRHeaderDateToLength As Integer = DailyReport.DRHeader.DateDREnd.ToString.Length + DailyReport.DRHeader.HourTo.Length
 
-                    ' 48 is the expected total of two 24-character timestamps. Only then are the
-                    ' times parsed and compared. Any other sum skips the comparison and reports
-                    ' each side that is not 24.
-                    Select Case iLeftDRHeaderDateFromLength + iLeftDRItemFromLength
-                        Case 48
+                    ' Both timestamps are expected to be 24 characters. Only then are the
+                    ' times parsed and compared. Otherwise the comparison is skipped and each
+                    ' side that is not 24 is reported.
+                    Select Case True
+                        Case iLeftDRHeaderDateFromLength = 24 AndAlso iLeftDRItemFromLength = 24
                             ' Hours and minutes come from characters 0-1 and 3-4 of the hour text,
                             ' so "14:30" adds 14 hours and 30 minutes to the date.
                             If DailyReport.DRHeader.DateDRBegin.AddHours(DailyReport.DRHeader.HourFrom.Substring(0, 2)).AddMinutes(DailyReport.DRHeader.HourFrom.Substring(3, 2)) <> .Item(ctrlDRHader.dbgGeneralOverview.Rows(iRow).Cells(0).Value.ToString).DateBegin.AddHours(.Item(ctrlDRHader.dbgGeneralOverview.Rows(iRow).Cells(0).Value.ToString).HourBegin.Substring(0, 2)).AddMinutes(.Item(ctrlDRHader.dbgGeneralOverview.Rows(iRow).Cells(0).Value.ToString).HourBegin.Substring(3, 2)) Then
@@ -194,8 +194,8 @@ Partial Public Class frmVessel
 
                     ' Each period must start exactly, to the minute, where the previous one ended.
                     ' A gap and an overlap are both flagged on this row's DateFrom.
-                    Select Case iLeftDRItemPreviousToLength + iLeftDRItemFromLength
-                        Case 48
+                    Select Case True
+                        Case iLeftDRItemPreviousToLength = 24 AndAlso iLeftDRItemFromLength = 24
                             If .Item(ctrlDRHader.dbgGeneralOverview.Rows(iRow - 1).Cells(0).Value.ToString).DateEnd.AddHours(.Item(ctrlDRHader.dbgGeneralOverview.Rows(iRow - 1).Cells(0).Value.ToString).HourEnd.Substring(0, 2)).AddMinutes(.Item(ctrlDRHader.dbgGeneralOverview.Rows(iRow - 1).Cells(0).Value.ToString).HourEnd.Substring(3, 2)) <> .Item(ctrlDRHader.dbgGeneralOverview.Rows(iRow).Cells(0).Value.ToString).DateBegin.AddHours(.Item(ctrlDRHader.dbgGeneralOverview.Rows(iRow).Cells(0).Value.ToString).HourBegin.Substring(0, 2)).AddMinutes(.Item(ctrlDRHader.dbgGeneralOverview.Rows(iRow).Cells(0).Value.ToString).HourBegin.Substring(3, 2)) Then
                                 ctrlDRHader.dbgGeneralOverview.Rows(iRow).Cells("DateFrom").Style.BackColor = Color.Red
                                 ctrlDRHader.dbgGeneralOverview.Rows(iRow).Cells("DateFrom").Style.SelectionBackColor = Color.Red
