@@ -22,8 +22,8 @@ Partial Public Class frmVessel
     ''' <summary>
     ''' Sums fuel quantities per fuel name, in total and per consumer, and writes them into the fuel
     ''' totals grid of the daily report header control. It then sums lubricating oils by name and
-    ''' rebuilds the oil totals grid. An empty report leaves the fuel grid unchanged and the oil
-    ''' grid empty.
+    ''' rebuilds the oil totals grid. An empty report leaves the fuel grid's figures at 0 and the
+    ''' oil grid empty.
     ''' </summary>
     Private Sub procSetAgregateConsumptions()
 
@@ -137,7 +137,16 @@ Partial Public Class frmVessel
         Dim QtaFuelTotal As KeyValuePair(Of String, Single)
 
         ' The fuel grid is updated in place, not cleared. Rows and cell colours from earlier calls
-        ' persist, and a hidden row is shown again once its fuel has a total here.
+        ' persist, and a hidden row is shown again once its fuel has a total here. Figures from
+        ' earlier calls are set back to 0 first, so a fuel or consumer no longer in the report
+        ' shows 0 and not its old total; cells left empty stay empty.
+        For Each oFuelRow As DataGridViewRow In ctrOp.dbgFuelTotal.Rows
+            For z As Integer = 1 To ctrOp.dbgFuelTotal.Columns.Count - 1
+                If oFuelRow.Cells(z).Value IsNot Nothing AndAlso oFuelRow.Cells(z).Value.ToString <> "" Then
+                    oFuelRow.Cells(z).Value = FormatNumber(0, 1).ToString
+                End If
+            Next
+        Next
         For x As Integer = 0 To MEF.Count - 1
 
             Existe = False
