@@ -65,9 +65,8 @@ Partial Public Class frmVessel
 
 		' The header's height pushes flagBottomLine past 10 once a header panel is placed.
 		If flagBottomLine > 10 Then
-			' The status bar shows the first ten characters of the date's default text, so what
-			' appears follows the current culture's date format.
-			sbatitemDRDate.Text = DailyReport.DRHeader.DateDREnd.ToString.Substring(0, 10)
+			' The status bar shows the date as year-month-day, whatever the current culture.
+			sbatitemDRDate.Text = DailyReport.DRHeader.DateDREnd.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture)
 			sbatitemDRNumber.Text = DailyReport.DRHeader.Number
 			Return True
 		Else
