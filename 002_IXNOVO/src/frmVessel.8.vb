@@ -228,6 +228,7 @@ Partial Public Class frmVessel
         ' CreateSubKey opens the key or creates it if absent. The value defaults to False when
         ' missing, so deleted reports stay hidden. It is read on every call, so a change takes
         ' effect on the next filter.
+        If regKey IsNot Nothing Then regKey.Close()
         regKey = Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\View")
         regvalDRDisplayDeletedDR = regKey.GetValue("DRDisplayDeletedDR", False)
 
@@ -267,7 +268,7 @@ Partial Public Class frmVessel
                 Select Case DRNumberFrom.Length
                     Case 0
                         DRNumber = " Number >= ''"
-                    Case 11
+                    Case Else
                         DRNumber = " Number BETWEEN @DRNumberFrom AND @DRNumberTo"
                 End Select
             End If
@@ -420,6 +421,7 @@ Partial Public Class frmVessel
                 conn.Close()
 
             Catch ex As Exception
+                conn.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
