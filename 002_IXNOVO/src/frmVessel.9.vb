@@ -103,10 +103,9 @@ Partial Public Class frmVessel
                                     If CDate(myDataReader("DateDREnd")) >= Vessel.MinEditDate Then
                                         Try
                                             ' Number must have at least 11 characters. The date
-                                            ' text is cut to the first 10 characters of its
-                                            ' culture-formatted string. If either step fails, the
-                                            ' empty Catch drops only this row.
-                                            parent2Completed.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & myDataReader("DateDREnd").ToString.Substring(0, 10) & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 5, 5)
+                                            ' is shown as the culture's short date. If either
+                                            ' step fails, the empty Catch drops only this row.
+                                            parent2Completed.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & CDate(myDataReader("DateDREnd")).ToShortDateString & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 5, 5)
                                             ' Every node key is ItemStamp plus "N". The lookup at
                                             ' the end of this method relies on the same suffix.
                                             parent2Completed.Nodes(myDataReader("ItemStamp").ToString & "N").ForeColor = Color.LightGray
@@ -192,6 +191,7 @@ Partial Public Class frmVessel
                 dtpToDate.EditValue = datFinalDateTime
             Catch ex As Exception
                 ' A failure partway through leaves the nodes added so far in the tree.
+                myConnection.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "frmVessel:procRefreshData", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
