@@ -1278,7 +1278,7 @@ Partial Class frmVessel
         ArcScaleRange1.Name = "RangeA"
         ArcScaleRange1.ShapeOffset = -4.0!
         ArcScaleRange1.StartThickness = 22.0!
-        ArcScaleRange1.StartValue = 22.0!
+        ArcScaleRange1.StartValue = 0.0!
         ArcScaleRange2.AppearanceRange.ContentBrush = New DevExpress.XtraGauges.Core.Drawing.SolidBrushObject("Color:#9BBB59")
         ArcScaleRange2.EndThickness = 22.0!
         ArcScaleRange2.EndValue = 10.0!
