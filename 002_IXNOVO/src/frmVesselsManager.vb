@@ -39,6 +39,7 @@ Public Class frmVesselsManager
             Me.cbtDelete.Font = New Font(Me.cbtDelete.Font.FontFamily, Me.cbtDelete.Font.Size * 100 / g.DpiX)
             Me.cbtOK.Font = New Font(Me.cbtOK.Font.FontFamily, Me.cbtOK.Font.Size * 100 / g.DpiX)
         End If
+        g.Dispose()
 
         ' Restores the size that FormClosed saves with SaveFormSize.
         modCom.GetFormSize(Me, False)
@@ -132,7 +133,7 @@ Public Class frmVesselsManager
             ' Create the command
             Dim cm As New SqlCommand(MyQuery, cn)
             ' Create the drr
-            Dim drr As SqlDataReader
+            Dim drr As SqlDataReader = Nothing
             Dim flagTurn As Boolean
             Dim ListItem As ListViewItem
             Try
@@ -216,6 +217,8 @@ Public Class frmVesselsManager
                 drr.Close()
                 cn.Close()
             Catch ex As Exception
+                If drr IsNot Nothing Then drr.Close()
+                cn.Close()
                 ' DevExpress.XtraEditors.XtraMessageBox.Show() method is used to display popup
                 DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
