@@ -15,6 +15,7 @@ Partial Public Class frmZALVINIA
             Dim myFont2 As New Font(Me.sbarStatus.Font.FontFamily, Me.sbarStatus.Font.Size * 96 / MyGraphic.DpiX)
             Me.sbarStatus.Font = myFont2
         End If
+        MyGraphic.Dispose()
         ' Dictionaries already loaded in the shared storage are not loaded again.
         For Counter As Integer = 0 To Me.SharedDictionaryStorageZALVINIA.Dictionaries.Count - 1
             If Not Me.SharedDictionaryStorageZALVINIA.Dictionaries(Counter).Loaded Then
