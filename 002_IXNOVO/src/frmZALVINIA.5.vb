@@ -50,7 +50,7 @@ Partial Public Class frmZALVINIA
                 My.Computer.Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\System").SetValue("IsTestMode", False)
                 ZALVINIA.IsTestMode = False
                 itmTestMode.BackgroundImage = Nothing
-                backwGetEvents.RunWorkerAsync(True)
+                If Not backwGetEvents.IsBusy Then backwGetEvents.RunWorkerAsync(True)
                 timInternetConnection.Enabled = True
                 timServerConnection.Enabled = True
                 timGetEvents.Enabled = True
@@ -472,7 +472,7 @@ Partial Public Class frmZALVINIA
     Private Sub gboxEventsHeader_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles gboxEventsHeader.CustomButtonClick
         Select Case e.Button.Properties.VisibleIndex
             Case 0
-                backwGetEvents.RunWorkerAsync(True)
+                If Not backwGetEvents.IsBusy Then backwGetEvents.RunWorkerAsync(True)
         End Select
     End Sub
 End Class
