@@ -64,7 +64,7 @@ Module modER
         EastWeight = 0
         WestWeight = 0
         For i = 0 To i_item - 1
-            Select Case WindParametersArray(1, i).Substring(0, 1)
+            Select Case (WindParametersArray(1, i) & " ").Substring(0, 1)
                 Case "N"
                     Try
                         ' A missing or non-numeric weight counts as 1, so an item with no Chr(134)
@@ -245,7 +245,7 @@ Module modER
         StarboardWeight = 0
         PortWeight = 0
         For i = 0 To i_item - 1
-            Select Case HullDirectionArray(1, i).Substring(0, 1)
+            Select Case (HullDirectionArray(1, i) & " ").Substring(0, 1)
                 Case "F"
                     Try
                         ForwardWeight += CSng(HullDirectionArray(2, i))
