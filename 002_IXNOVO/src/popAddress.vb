@@ -68,6 +68,7 @@ Public Class popAddress
             LabelControl12.Font = New System.Drawing.Font(LabelControl12.Font.FontFamily, LabelControl12.Font.Size * 100 / g.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        g.Dispose()
         ' StartPosition is Manual in the designer, so this call alone decides where the window
         ' appears.
         SetFormLocation(Me, X, Y)
@@ -288,5 +289,6 @@ Public Class popAddress
     Private Sub cbtChangeNumber_Click(sender As Object, e As EventArgs) Handles cbtChangeNumber.Click
         Dim myAddressNumberChange As New dlgAddressNumberChange(AddressEdited, Vessel)
         myAddressNumberChange.ShowDialog(Me)
+        myAddressNumberChange.Dispose()
     End Sub
 End Class
