@@ -79,6 +79,8 @@ Public Class popConsumable
             Me.FormBorderStyle = FormBorderStyle.FixedToolWindow
         End If
 
+        g.Dispose()
+
         SetFormLocation(Me, X, Y)
 
 
@@ -217,7 +219,7 @@ Public Class popConsumable
 
                     ' The group combos and the reason check box open only when GetAccessGranted
                     ' allows the given form/control key for the user's access level. In this
-                    ' branch the reason check box is checked under the key "chkIsOriginal".
+                    ' branch the reason check box is checked under its own key.
                     If cmbConsumableGroupTitle.Properties.ReadOnly = True Then
                         cmbConsumableGroupTitle.Properties.ReadOnly = Not GetAccessGranted("dlgConsumableNewEdit", "cmbConsumableGroup", frmZALVINIA.ZALVINIA.User.AccessLevel, frmZALVINIA.ZALVINIA.VesselsConnectionString)   'if no control for this form control
                     End If
@@ -227,7 +229,7 @@ Public Class popConsumable
                     End If
 
                     If chkIsOrderingReasonRequired.Properties.ReadOnly = True Then
-                        chkIsOrderingReasonRequired.Properties.ReadOnly = Not GetAccessGranted("dlgConsumableNewEdit", "chkIsOriginal", frmZALVINIA.ZALVINIA.User.AccessLevel, frmZALVINIA.ZALVINIA.VesselsConnectionString)   'if no control for this form control
+                        chkIsOrderingReasonRequired.Properties.ReadOnly = Not GetAccessGranted("dlgConsumableNewEdit", "chkIsOrderingReasonRequired", frmZALVINIA.ZALVINIA.User.AccessLevel, frmZALVINIA.ZALVINIA.VesselsConnectionString)   'if no control for this form control
                     End If
                 End If
 
@@ -314,6 +316,7 @@ Public Class popConsumable
 
             cnSQL.Close()
         Catch exp As Exception
+            cnSQL.Close()
             DevExpress.XtraEditors.XtraMessageBox.Show(exp.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -354,6 +357,7 @@ Public Class popConsumable
 
             cnSQL.Close()
         Catch exp As Exception
+            cnSQL.Close()
             DevExpress.XtraEditors.XtraMessageBox.Show(exp.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -407,10 +411,11 @@ Public Class popConsumable
         End If
 
         ' Fills in the other half of the group pair (title for this number). Only the group fields
-        ' and check boxes are refreshed below, not the number box.
+        ' and check boxes are refreshed below, along with the number box.
         qConsumable.GetConsumableGroupNumberTitle()
 
         procGetConsumableGroupData()
+        txtConsumableNumber.Text = qConsumable.ConsumableNumber
         procSetUpButtons()
 
         qConsumable = Nothing
