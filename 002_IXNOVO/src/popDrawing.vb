@@ -50,6 +50,8 @@ Public Class popDrawing
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
 
+        g.Dispose()
+
         Call SetFormLocation(Me, X, Y)
 
         Call procGetDrawingData()
