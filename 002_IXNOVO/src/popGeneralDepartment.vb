@@ -39,6 +39,7 @@ Public Class popGeneralDepartment
             Me.txtRemarks.Font = New System.Drawing.Font(Me.txtRemarks.Font.FontFamily, Me.txtRemarks.Font.Size * 100.0F / graphics.DpiX)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
+        graphics.Dispose()
         Call SetFormLocation(Me, X, Y)
         Call procGetGeneralDepartmentData()
         Call procSetUpButtons()
