@@ -94,6 +94,7 @@ Partial Public Class popJob
                 SQLConnection1.Close()
                 '-------------------------------------------------------------------------------------------
             Catch ex As Exception
+                SQLConnection1.Close()
                 ' Errors are only shown, never rethrown, so the form keeps loading with whatever
                 ' items were added.
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -139,6 +140,7 @@ Partial Public Class popJob
                 SQLConnection1.Close()
                 '-------------------------------------------------------------------------------------------
             Catch ex As Exception
+                SQLConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -177,6 +179,7 @@ Partial Public Class popJob
                 SQLConnection1.Close()
                 '-------------------------------------------------------------------------------------------
             Catch ex As Exception
+                SQLConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
