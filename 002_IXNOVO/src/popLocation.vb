@@ -60,6 +60,8 @@ Public Class popLocation
 
         End If
 
+        currentGraphics.Dispose()
+
         ' The position is applied after the fonts are set and before the lists are filled.
         modCom.SetFormLocation(Me, Me.X, Me.Y)
 
