@@ -57,6 +57,7 @@ Public Class popPortCommon
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
         End If
 
+        g.Dispose()
         SetFormLocation(Me, X, Y)
 
         Me.flagCanClose = False
