@@ -96,6 +96,7 @@ Partial Public Class popRO
             Me.FormBorderStyle = FormBorderStyle.FixedToolWindow
 
         End If
+        graph.Dispose()
         ' The saved X, Y position is applied after the font and border changes in both branches.
         SetFormLocation(Me, X, Y)
 
