@@ -238,6 +238,7 @@ Partial Public Class popRO
         If frmZALVINIA.ZALVINIA.ManageFrame("Open", "ROICDLG", 1, "New") = True Then
             Dim dialogRONewEdit As New dlgROItemCONNewEdit(RequisitionOrderHeaderEdited.RequisitionOrderNumber, Vessel, "New")
             dialogRONewEdit.ShowDialog(Me)
+            dialogRONewEdit.Dispose()
         Else
             XtraMessageBox.Show("Can't open more windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -247,6 +248,7 @@ Partial Public Class popRO
         If frmZALVINIA.ZALVINIA.ManageFrame("Open", "ROIPDLG", 1, "New") = True Then
             Dim dialogRONewEdit As New dlgROItemPARTNewEdit(Component, RequisitionOrderHeaderEdited.RequisitionOrderNumber, RequisitionOrderHeaderEdited.Language, Vessel, "New") ' avo novo menjano u lang
             dialogRONewEdit.ShowDialog(Me)
+            dialogRONewEdit.Dispose()
         Else
             XtraMessageBox.Show("Can't open more windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -262,6 +264,7 @@ Partial Public Class popRO
                 If frmZALVINIA.ZALVINIA.ManageFrame("Open", "ROICDLG", 1, "Edit") = True Then
                     Dim dialogRONewEdit As New dlgROItemCONNewEdit(RequisitionOrderHeaderEdited.RequisitionOrderItems(RequisitionOrderItemIndex), Vessel, "Edit")
                     dialogRONewEdit.ShowDialog(Me)
+                    dialogRONewEdit.Dispose()
                 Else
                     XtraMessageBox.Show("Can't open more windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
@@ -269,6 +272,7 @@ Partial Public Class popRO
                 If frmZALVINIA.ZALVINIA.ManageFrame("Open", "ROIPDLG", 1, "Edit") = True Then
                     Dim dialogRONewEdit As New dlgROItemPARTNewEdit(RequisitionOrderHeaderEdited.RequisitionOrderItems(RequisitionOrderItemIndex), Vessel, "Edit")
                     dialogRONewEdit.ShowDialog(Me)
+                    dialogRONewEdit.Dispose()
                 Else
                     XtraMessageBox.Show("Can't open more windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
