@@ -171,7 +171,7 @@ Partial Public Class popWO
                 Me.cmbWorkType.Properties.ReadOnly = True
                 Me.cmbgridLocation.Properties.ReadOnly = True
                 CType(Me.cmbgridLocation.Properties, RepositoryItemButtonEdit).Buttons.Item(1).Enabled = False
-                Me.chkRequisitionOrdersEnclosed.Properties.ReadOnly = False
+                Me.chkRequisitionOrdersEnclosed.Properties.ReadOnly = True
                 Me.cmbchkRequisitionOrders.Properties.ReadOnly = True
                 'items
                 Me.memtxtDescription.Properties.ReadOnly = True
@@ -258,12 +258,12 @@ Partial Public Class popWO
         Dim RequisitionOrders As New SortedList(Of String, String)
         Dim RequisitionOrdersHeaders As New clsRORequisitionOrderHeaderList
         RequisitionOrders = RequisitionOrdersHeaders.GetForRequisitionOrderOrders(WorkOrderHeaderEdited.GeneralDepartment, Vessel.DatabaseConnectionString, Vessel.VesselsConnectionString)
-        RequisitionOrders.Reverse()
+        Dim ReversedRequisitionOrders = RequisitionOrders.Reverse().ToList()
 
-        For i = 0 To RequisitionOrders.Count - 1
+        For i = 0 To ReversedRequisitionOrders.Count - 1
             ' The key is stored as the item value so that the enclosed orders can be found again
             ' by key. The shown text is "key - value", for example "12 - Pump spares".
-            Me.cmbchkRequisitionOrders.Properties.Items.Add(RequisitionOrders.ElementAt(i).Key, RequisitionOrders.ElementAt(i).Key & " - " & RequisitionOrders.ElementAt(i).Value)
+            Me.cmbchkRequisitionOrders.Properties.Items.Add(ReversedRequisitionOrders(i).Key, ReversedRequisitionOrders(i).Key & " - " & ReversedRequisitionOrders(i).Value)
         Next
     End Sub
     ''' <summary>
@@ -342,11 +342,11 @@ Partial Public Class popWO
             ' The job source is stored as one string separated by "#". Each part becomes one
             ' entry, and every entry is shown as checked.
             jobsource = ParseStringToArray(.WorkOrderJobSource, "#")
+            Me.cmbWorkOrderSource.Properties.Items.Clear()
             For i = 0 To jobsource.Count - 1
                 Me.cmbWorkOrderSource.Properties.Items.Add(jobsource(i).ToString)
-                ' Items(i) is the entry just added only while the source list starts out empty.
-                ' The list is never cleared here, so calling this again would check the wrong
-                ' entries.
+                ' Items(i) is the entry just added because the source list is cleared before
+                ' the loop.
                 Me.cmbWorkOrderSource.Properties.Items(i).CheckState = CheckState.Checked
             Next
             Me.cmbWorkOrderGroup.Text = .WorkOrderGroupTitle
