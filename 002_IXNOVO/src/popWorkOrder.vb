@@ -289,15 +289,14 @@ Partial Public Class popWO
         End If
     End Sub
     ''' <summary>
-    ''' EditValue must not be Nothing here, because ToString is called on it. The clear buttons set
-    ''' it to "" for that reason.
+    ''' An EditValue of Nothing is read as an empty stamp. The clear buttons set it to "".
     ''' </summary>
     Private Sub cmbgridContractorDetails_EditValueChanged(sender As Object, e As System.EventArgs) Handles cmbgridContractorDetails.EditValueChanged
         If Not (flagLoadingData) Then
             ' The contractor is loaded before the stamp is stored, and RefreshCards runs after
             ' both, so the cards reflect the new contractor.
-            WorkOrderHeaderEdited.Contractor.LoadByItemStamp(Me.cmbgridContractorDetails.EditValue.ToString)
-            WorkOrderHeaderEdited.ContractorItemStamp = Me.cmbgridContractorDetails.EditValue.ToString
+            WorkOrderHeaderEdited.Contractor.LoadByItemStamp(Convert.ToString(Me.cmbgridContractorDetails.EditValue))
+            WorkOrderHeaderEdited.ContractorItemStamp = Convert.ToString(Me.cmbgridContractorDetails.EditValue)
             WorkOrderHeaderEdited.RefreshCards()
             Call procSetUpButtons()
             If WorkOrderHeaderEdited.ContractorType = "Service" Then
