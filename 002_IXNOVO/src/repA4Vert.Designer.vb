@@ -1230,7 +1230,7 @@ Class repA4Vert
         Me.EngineChargeField.StylePriority.UseFont = False
         Me.EngineChargeField.Tag = "Integer"
         Me.EngineChargeField.Text = "0"
-        Me.EngineChargeField.TextFormatString = "{0:%}"
+        Me.EngineChargeField.TextFormatString = "{0:F0}"
         Me.EngineChargeField.Weight = 5.3253777161422711R
         '
         'XrTable4
