@@ -98,7 +98,7 @@ Public Class repAR
         headlblJob.Text = JobReport.JobNumber + " - " + JobReport.JobTitle
 
         ''-> 029
-        fotlblLayoutName.Text = AdvancedReport.AdvancedReportTitle
+        fotlblLayoutName.Text = AdvancedReport.AdvancedReportFile
         ''<- 029
 
         fotlblSignedByName.Text = JobReport.LogUserName
