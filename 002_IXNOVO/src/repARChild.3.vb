@@ -270,11 +270,9 @@ Partial Public Class repARChild
                                             Case "Bit"
                                                 If cCon1.Target = "LastReportData" Then
                                                     For [cInt] = 0 To cARDataList.Count - 1
-                                                        ' Unlike the other Bit cases, a match here also
-                                                        ' needs ARBit to be True. A False entry leaves the
-                                                        ' check box in its designed state, and the search
-                                                        ' goes on to any later entry with the same name.
-                                                        If (cARDataList.Item([cInt]).ControlName = cCon1.Name) AndAlso (cARDataList.Item([cInt]).ARBit) Then
+                                                        ' As in the other Bit cases, the first entry with a
+                                                        ' matching name sets the check box, True or False.
+                                                        If (cARDataList.Item([cInt]).ControlName = cCon1.Name) Then
                                                             CType(cCon1, DevExpress.XtraReports.UI.XRCheckBox).Checked = cARDataList.Item([cInt]).ARBit
                                                             Exit For
                                                         End If
