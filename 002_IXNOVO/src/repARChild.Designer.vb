@@ -1159,7 +1159,7 @@ Partial Class repARChild
         Me.EngineChargeField.StylePriority.UseFont = False
         Me.EngineChargeField.Tag = "Integer"
         Me.EngineChargeField.Text = "0"
-        Me.EngineChargeField.TextFormatString = "{0:%}"
+        Me.EngineChargeField.TextFormatString = "{0:F0}"
         Me.EngineChargeField.Weight = 5.325377716142271R
         '
         'XrTableRow1
