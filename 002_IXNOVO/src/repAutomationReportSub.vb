@@ -687,6 +687,8 @@ Public Class repAutomationReportSub
 
         Next
 
+        Rtf.Dispose()
+
     End Sub
 
 End Class
