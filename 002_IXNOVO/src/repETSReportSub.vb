@@ -215,6 +215,7 @@ Public Class repETSReportSub
         ' use.
         tabcellConsumptionSummary.Text = CO2EmitedSummary.ToString("N3")
         tabcellConsumptionForEUASummary.Text = CO2EmitedUnderEUASummary.ToString("N3")
+        BaseFontBold.Dispose()
     End Sub
 
 End Class
