@@ -717,10 +717,8 @@ Public Class repEngineReport
                     End If
                 Next
 
-                ' The "Turbocharger 1" caption is drawn when either code occurs. If only TC02
-                ' items exist, this row shows the caption and no cards, and the second row is not
-                ' drawn.
-                If (intC1 + intC2) >= 1 Then
+                ' The "Turbocharger 1" caption is drawn when a TC01 item occurs.
+                If intC1 = 1 Then
                     'Header
                     fltLeft = 0
                     ' Cards on this row start at 118.66. Only two fit before the air cooler
@@ -755,8 +753,8 @@ Public Class repEngineReport
                     Next
                 End If
 
-                ' The sum is 2 only when both TC01 and TC02 items exist.
-                If (intC1 + intC2) = 2 Then
+                ' Drawn when a TC02 item exists.
+                If intC2 = 1 Then
                     'Header
                     fltLeft = 0
 
@@ -797,7 +795,7 @@ Public Class repEngineReport
             'Aircoolers
             If .AirCoolers.Count <> 0 Then
 
-                ' Same presence flags as for turbochargers, so the sum is again 0, 1 or 2.
+                ' Same presence flags as for turbochargers, one for each unit code.
                 Dim intC1 As Integer = 0
                 Dim intC2 As Integer = 0
                 For i As Integer = 0 To .AirCoolers.Count - 1
@@ -814,9 +812,8 @@ Public Class repEngineReport
                     End If
                 Next
 
-                ' The "Air cooler 1" caption is drawn when either AC01 or AC02 occurs. AC02 items
-                ' alone give a caption with no cards on this row.
-                If (intC1 + intC2) >= 1 Then
+                ' The "Air cooler 1" caption is drawn when an AC01 item occurs.
+                If intC1 = 1 Then
                     'Header
                     fltLeft = 35 * 10
 
@@ -852,8 +849,8 @@ Public Class repEngineReport
                     Next
                 End If
 
-                ' Drawn only when both AC01 and AC02 items exist.
-                If (intC1 + intC2) = 2 Then
+                ' Drawn when an AC02 item exists.
+                If intC2 = 1 Then
                     'Header
                     fltLeft = 35 * 10
 
