@@ -157,9 +157,10 @@ Partial Class repMRVReport
                 Me.tabcellRemarks.Text = .Remarks
 
             Catch ex As Exception
-                ' Any failure is only reported in a message box; the report object is still
-                ' created, with only the fields filled before the failure.
+                ' Any failure is reported in a message box and then passed on to the caller, so
+                ' no partly filled report is returned.
                 DevExpress.XtraEditors.XtraMessageBox.Show("Unable to generate MRV emission report", "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Throw
             End Try
         End With
 
