@@ -623,6 +623,8 @@ Public Class repMegatestReportSub
             Job = Nothing
         Next
 
+        TextFormatObject.Dispose()
+
     End Sub
 
 End Class
