@@ -554,7 +554,7 @@ Partial Class repOperateReportTotals
         Me.Margins = New DevExpress.Drawing.DXMargins(150.0!, 104.0!, 163.0!, 124.0!)
         Me.PageHeight = 2970
         Me.PageWidth = 2100
-        Me.PaperKind = DevExpress.Drawing.Printing.DXPaperKind.A3
+        Me.PaperKind = DevExpress.Drawing.Printing.DXPaperKind.A4
         Me.ReportUnit = DevExpress.XtraReports.UI.ReportUnit.TenthsOfAMillimeter
         Me.ShowPreviewMarginLines = False
         Me.SnapGridSize = 25.0!
