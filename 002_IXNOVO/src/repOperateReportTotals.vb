@@ -45,12 +45,10 @@ Public Class repOperateReportTotals
         ' The new columns are blank at this point and are filled by index below, so inserting each
         ' one to the right of the unit cell does not change the outcome.
         For i As Integer = 0 To nCargosTotalsInTime.CargosOperationsInPortsCollection.Count - 1
-            If nCargosTotalsInTime.CargosOperationsInPortsCollection.ElementAt(i).Key <> "" Then
-                tabDCHeader.InsertColumnToRight(tabDCheadUnit, True)
-                tabLCHeader.InsertColumnToRight(tabLCheadUnit, True)
-                tabDCContents.InsertColumnToRight(tabcellDCContentUnit, True)
-                tabLCContents.InsertColumnToRight(tabcellLCContentUnit, True)
-            End If
+            tabDCHeader.InsertColumnToRight(tabDCheadUnit, True)
+            tabLCHeader.InsertColumnToRight(tabLCheadUnit, True)
+            tabDCContents.InsertColumnToRight(tabcellDCContentUnit, True)
+            tabLCContents.InsertColumnToRight(tabcellLCContentUnit, True)
         Next
         For i As Integer = 0 To nCargosTotalsInTime.CargosOperationsInPortsCollection.Count - 1
             ' Port columns start at index 2 because cells 0 and 1 hold the cargo type and the
