@@ -564,10 +564,9 @@ Partial Public Class repPortReport
                         Try
                             For K = 0 To vDutyFree.OperatingReportItemsExport.Count - 1
                                 ' J runs 5 to 17, so J - 5 picks cargo units 0 to 12 by position
-                                ' in each port's collection. If any port has fewer than J - 4
-                                ' units, ElementAt throws and the empty Catch below leaves this
-                                ' column without a total, even if earlier ports had quantities.
-                                If Not vDutyFree.OperatingReportItemsExport.ElementAt(K).Value.CargosCollection.ElementAt(J - 5).Value.IsZeroQuantitySum Then
+                                ' in each port's collection. A port with fewer than J - 4 units
+                                ' adds nothing to this column.
+                                If vDutyFree.OperatingReportItemsExport.ElementAt(K).Value.CargosCollection.Count > J - 5 AndAlso Not vDutyFree.OperatingReportItemsExport.ElementAt(K).Value.CargosCollection.ElementAt(J - 5).Value.IsZeroQuantitySum Then
                                     vCargoUnitTotal = vCargoUnitTotal + vDutyFree.OperatingReportItemsExport.ElementAt(K).Value.CargosCollection.ElementAt(J - 5).Value.Quantity
                                     vCargoUnitFound = True
                                 End If
@@ -708,9 +707,9 @@ Partial Public Class repPortReport
                         Try
                             For K = 0 To vDutyFree.OperatingReportItemsImport.Count - 1
                                 ' J runs 5 to 17, so J - 5 picks cargo units 0 to 12 by position.
-                                ' A port with fewer than J - 4 units makes ElementAt throw, and
-                                ' the empty Catch leaves this column's total blank.
-                                If Not vDutyFree.OperatingReportItemsImport.ElementAt(K).Value.CargosCollection.ElementAt(J - 5).Value.IsZeroQuantitySum Then
+                                ' A port with fewer than J - 4 units adds nothing to this
+                                ' column.
+                                If vDutyFree.OperatingReportItemsImport.ElementAt(K).Value.CargosCollection.Count > J - 5 AndAlso Not vDutyFree.OperatingReportItemsImport.ElementAt(K).Value.CargosCollection.ElementAt(J - 5).Value.IsZeroQuantitySum Then
                                     vCargoUnitTotal = vCargoUnitTotal + vDutyFree.OperatingReportItemsImport.ElementAt(K).Value.CargosCollection.ElementAt(J - 5).Value.Quantity
                                     vCargoUnitFound = True
                                 End If
