@@ -403,6 +403,8 @@ Public Class repReminderPrintoutJobSub
 
         Next
 
+        TextHelp.Dispose()
+
     End Sub
 
 End Class
