@@ -30,10 +30,10 @@ Public Class repRunHoursList
                 Me.detcellNumber.Text = aMAComponentList.Item(iComponent).ComponentNumber
 
                 Select Case frmZALVINIA.ZALVINIA.SystemLanguage
-                    Case "Polish"
-                        Me.detcellComponent.Text = aMAComponentList.Item(iComponent).ComponentTitleUni
                     Case "English"
                         Me.detcellComponent.Text = aMAComponentList.Item(iComponent).ComponentTitleEng
+                    Case Else
+                        Me.detcellComponent.Text = aMAComponentList.Item(iComponent).ComponentTitleUni
                 End Select
 
                 Me.detcellLastCounter.Text = aMAComponentList.Item(iComponent).RunHours.ToString
