@@ -38,7 +38,11 @@ Public Class repTaskPrintoutRolesSub
                     Else
                         Me.tabcellCompleted.Text = "---- -- --"
                     End If
-                    Me.tabcellIncharged.Text = .CompletedBy
+                    If .Status = "Completed" Then
+                        Me.tabcellIncharged.Text = .CompletedBy
+                    Else
+                        Me.tabcellIncharged.Text = .OwnerSignature
+                    End If
                 End With
             Else
                 ' Prepara altre righe
