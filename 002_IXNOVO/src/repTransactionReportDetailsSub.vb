@@ -105,8 +105,8 @@ Public Class repTransactionReportDetailsSub
                 Me.tabcelldetOrderNo.Text = relMALogTransactionItem.RequisitionOrder
                 Me.tabcelldetInvoiceNo.Text = relMALogTransactionItem.Invoice
                 Me.tabcelldetUserSignature.Text = relMALogTransactionItem.LogUserName
-                ' Only this designer row adds the inventarisation prefix, on its own line before
-                ' the remarks.
+                ' The inventarisation prefix goes on its own line before the remarks, the same as
+                ' in the rows built in code.
                 If relMALogTransactionItem.IsInventarisation Then Me.tabcelldetRemarks.Text = "Inventarisation transaction" & vbLf & relMALogTransactionItem.Remarks Else Me.tabcelldetRemarks.Text = relMALogTransactionItem.Remarks
 
                 relMALogTransactionItem = Nothing
@@ -220,7 +220,7 @@ Public Class repTransactionReportDetailsSub
                             XrTableRow3.Cells(j).TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleLeft
                             XrTableRow3.Cells(j).Font = fontTabText
                             XrTableRow3.Cells(j).Borders = DevExpress.XtraPrinting.BorderSide.Left Or DevExpress.XtraPrinting.BorderSide.Right Or DevExpress.XtraPrinting.BorderSide.Bottom
-                            CType(XrTableRow3.Cells(j), DevExpress.XtraReports.UI.XRTableCell).Text = relMALogTransactionItem.Remarks
+                            If relMALogTransactionItem.IsInventarisation Then CType(XrTableRow3.Cells(j), DevExpress.XtraReports.UI.XRTableCell).Text = "Inventarisation transaction" & vbLf & relMALogTransactionItem.Remarks Else CType(XrTableRow3.Cells(j), DevExpress.XtraReports.UI.XRTableCell).Text = relMALogTransactionItem.Remarks
                     End Select
                 Next
                 Me.tabDetails.Rows.Add(XrTableRow3)
