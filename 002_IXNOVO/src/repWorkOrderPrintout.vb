@@ -6,6 +6,7 @@ Imports DevExpress.XtraPrinting.Drawing
 Imports DevExpress.XtraPrinting.Preview
 Imports DevExpress.XtraReports.UI
 
+Imports System.Collections.Generic
 Imports System.ComponentModel
 Imports System.IO
 
@@ -15,6 +16,7 @@ Public Class repWorkOrderPrintout
   Private tempPathTemp As String        'internal report variable - temporary vessel path
   Private tempPathDocs As String        'internal report variable - vessel documents path
   Private PictureList As clsMAPictureList 'report datasource - list of clsMAPicture objecttype
+  Private PictureCache As New Dictionary(Of Integer, System.Drawing.Image) 'loaded pictures by list row index
 
   Public Sub New(ByRef WorkOrderHeader As clsWOWorkOrderHeader, ByRef WorkOrderItem As clsWOWorkOrderItem, ByRef relVessel As clsVessel, ByRef relStatusSystem As clsStatusSystem)
 
@@ -198,6 +200,10 @@ Public Class repWorkOrderPrintout
     ' The picture column is unbound. ListSourceRowIndex indexes PictureList, so PictureList must
     ' stay the grid's DataSource.
     If e.Column.FieldName = "mycolPicture" And e.IsGetData = True Then
+      If PictureCache.ContainsKey(e.ListSourceRowIndex) Then
+        e.Value = PictureCache(e.ListSourceRowIndex)
+        Exit Sub
+      End If
       Dim oPicture As clsMAPicture = PictureList.Item(e.ListSourceRowIndex)
       Dim oBitmap As System.Drawing.Image
 
@@ -205,17 +211,32 @@ Public Class repWorkOrderPrintout
       Try
         ' The paths are joined by plain concatenation, so each stored folder path must end with
         ' its separator. The documents folder is tried first, then the temporary folder.
-        oBitmap = System.Drawing.Image.FromFile(tempPathDocs & oPicture.PictureFileName)
+        oBitmap = LoadPictureCopy(tempPathDocs & oPicture.PictureFileName)
         e.Value = oBitmap
+        PictureCache(e.ListSourceRowIndex) = oBitmap
       Catch ex As Exception
         'Equipment drawing
         Try
-          oBitmap = System.Drawing.Image.FromFile(tempPathTemp & oPicture.PictureFileName)
+          oBitmap = LoadPictureCopy(tempPathTemp & oPicture.PictureFileName)
           e.Value = oBitmap
+          PictureCache(e.ListSourceRowIndex) = oBitmap
         Catch ex2 As Exception
         End Try
       End Try
     End If
+  End Sub
+
+  Private Function LoadPictureCopy(ByVal filePath As String) As System.Drawing.Image
+    Using fileImage As System.Drawing.Image = System.Drawing.Image.FromFile(filePath)
+      Return New System.Drawing.Bitmap(fileImage)
+    End Using
+  End Function
+
+  Private Sub repWorkOrderPrintout_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+    For Each oImage As System.Drawing.Image In PictureCache.Values
+      oImage.Dispose()
+    Next
+    PictureCache.Clear()
   End Sub
 
   Public Function ConvertByteArrayToImage(ByVal byteArrayIn() As Byte) As DevExpress.Drawing.DXImage
