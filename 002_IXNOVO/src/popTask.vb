@@ -1636,7 +1636,7 @@ Public Class popTask
                             myop.flagTAItemItemStamp = frmZALVINIA.ZALVINIA.Frames("TADLGSerie").ItemSelectedKeys("dbgTaskItems").ItemKey
                             myop.flagTAItemCount = e.RowIndex
                             myop.flagVesselsDatabaseConnectionString = TasksEdited.ElementAt(0).Value.VesselsConnectionString
-                            myop.flagTANumber = "******-TA****"
+                            myop.flagTANumber = "******-TA-****"
 
                             myop.Owner = Me
                             myop.flagEditSerie = True
