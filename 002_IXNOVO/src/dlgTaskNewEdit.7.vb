@@ -235,7 +235,7 @@ Partial Public Class dlgTaskNewEdit
                             ' The clicked row index is passed as the item count.
                             TaskItemNewEdit.flagTAItemCount = e.RowIndex
                             TaskItemNewEdit.flagVesselsDatabaseConnectionString = TasksEdited.ElementAt(0).Value.VesselsConnectionString
-                            TaskItemNewEdit.flagTANumber = "******-TA****"
+                            TaskItemNewEdit.flagTANumber = "******-TA-****"
                             ' The item editor is owned by this dialog. ShowDialog blocks until the
                             ' item editor is closed, and only then does the refresh run.
                             TaskItemNewEdit.Owner = Me
