@@ -10,16 +10,16 @@ Imports Xunit
 ''' report, new jobs and layouts numbered after ones saved meanwhile, the reminder's jobs with no time ticked, task
 ''' group numbers, task groups under their headings after a new heading, a task layout left open on a letter pasted for
 ''' its number of receivers, the options' saved default currency, a task saved, reopened and reported, its printout, a
-''' task of a stamp not stored given a document, the main window's status bar set by its server check; a user's and the
-''' new events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
-''' types, its passages at the largest mean draft averaged, its averaged fuel of passages at one weather factor, and its
-''' results not reported saved with no vessel ticked; the maintenance summary exported for its mail where dates are
-''' written with slashes; the address, automation code, consumable, device and work order group dialogs kept open when
-''' their save is refused; a document's new version taking the number typed; the documents manager's name search finding
-''' documents versioned today, and kept after a document is edited; the components manager's drawing box emptied by the
-''' user and its tree's font stepped through its three sizes; a consumable's out-of-stock transaction opened for
-''' editing; a filed transfer saved again from its dialog staying filed without taking its parts out of stock
-''' again.</summary>
+''' task created later in its day listed among the active tasks, a task of a stamp not stored given a document, the main
+''' window's status bar set by its server check; a user's and the new events' printouts printed from their preview; the
+''' optimizer's passage keeping its fuels in the order of its fuel types, its passages at the largest mean draft
+''' averaged, its averaged fuel of passages at one weather factor, and its results not reported saved with no vessel
+''' ticked; the maintenance summary exported for its mail where dates are written with slashes; the address, automation
+''' code, consumable, device and work order group dialogs kept open when their save is refused; a document's new version
+''' taking the number typed; the documents manager's name search finding documents versioned today, and kept after a
+''' document is edited; the components manager's drawing box emptied by the user and its tree's font stepped through its
+''' three sizes; a consumable's out-of-stock transaction opened for editing; a filed transfer saved again from its
+''' dialog staying filed without taking its parts out of stock again.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -617,6 +617,30 @@ Public Class ManagerFaultsTests
             manager.Kill()
         End Try
         Assert.Same(printout, active)
+    End Sub
+
+    <Fact>
+    Public Sub TaskCreatedLaterInItsDayIsListedAmongTheActiveTasks()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, vcs As String = Db.Vessel.VesselsConnectionString, path As String = Db.Vessel.VesselPaths.VesselPathCollection(2).Path
+        ' A task saved as the New task dialog saves it, its creation stamped today at 10:00 as the table's default
+        ' stamps a row, the latest of the vessel's tasks.
+        Dim layout As New clsTaskLayout With {.TaskNo = "0903", .TaskName = "Bilge alarms test", .TaskDescription = "Bilge alarms"}
+        layout.TaskString = layout.TaskLayoutToString(New structTaskLayoutFromString With {.CreatorsNumber = 1, .ReceiversNumber = 1})
+        Assert.Equal(1, layout.UpdateNew())
+        Dim task As New clsTAHeader(Db.Vessel, "", Db.System.DBSystem, cs, vcs, path)
+        task.ChangeLayoutByName(layout.TaskName)
+        task.Title = "Bilge alarms" : task.DateCreated = Date.Today.AddHours(10)
+        Assert.Equal(1, task.Update(Db.System.DBSystem, True, ""))
+        ' Tasks > Tasks, then Show all active tasks, which runs up to the latest creation day: the task is listed.
+        Assert.True(Db.System.ManageFrame("Open", "TasksManager", 1, "View"))
+        Db.System.Frames("TasksManager").ItemSelectedKeys.Add("dbgTasks", New clsItemSelectedKey("dbgTasks", "", False))
+        Using manager As New frmTasksManager With {.flagOpenFrom = "Voyager"}
+            manager.Show()
+            CType(manager.Controls.Find("cbtShowAllActiveTasks", True).Single(), SimpleButton).PerformClick()
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(CType(manager.Controls.Find("dbgTasks", True).Single(), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Base.ColumnView)
+            Assert.Contains(task.ItemStamp, Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, "ItemStamp"))))
+            manager.Close()
+        End Using
     End Sub
 
     ''' <summary>Runs the job, which opens the program's print preview, then the preview's Print, the print dialog answered
