@@ -67,7 +67,8 @@ Public Class frmTransferLocationsManager
     Private Sub frmTransferLocationsManager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' ELEMENTY GUI: ustawienia czcionek
-        With CreateGraphics()
+        Dim tmpGraphics As Graphics = CreateGraphics()
+        With tmpGraphics
             ' At exactly 96 DPI nothing is rescaled. Otherwise the form and popup menu use a
             ' 96-based factor and the other controls a 100-based one. At 120 DPI an 8.25 pt font
             ' becomes 6.6 pt with the first factor and 6.875 pt with the second.
@@ -91,15 +92,18 @@ Public Class frmTransferLocationsManager
 
             End If
         End With
+        tmpGraphics.Dispose()
 
         ' Called again after the font rescaling above.
         GetFormSize(Me, False)
 
         ' ŁADOWANIE DANYCH
-        procGetData()
-
-        ' ELEMENTY GUI: schowanie kontrolki: "IN PROGRESS..."
-        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        Try
+            procGetData()
+        Finally
+            ' ELEMENTY GUI: schowanie kontrolki: "IN PROGRESS..."
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        End Try
 
 
         ' KONFIGURACJA ELEMENTÓW
@@ -177,9 +181,13 @@ Public Class frmTransferLocationsManager
         Me.gridTransferLocations.MainView.RefreshData()
 
         ' Only New and Edit adopt the passed key as the current selection. For Delete the
-        ' previously stored stamp is kept.
+        ' row now focused in the grid is adopted.
         If Not RefreshMode = "Delete" Then
             SelectedTransferLocationItemStamp = SelectedTransferLocation
+        ElseIf Me.gviewMainView.GetFocusedDataSourceRowIndex <> DevExpress.XtraGrid.GridControl.InvalidRowHandle Then
+            SelectedTransferLocationItemStamp = TransferLocationsList.Item(Me.gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
+        Else
+            SelectedTransferLocationItemStamp = ""
         End If
         frmZALVINIA.ZALVINIA.Frames("TransferLocationsManager").ItemSelectedKeys.Item("gridTransferLocations").ItemKey = SelectedTransferLocationItemStamp
 
