@@ -118,6 +118,7 @@ Public Class frmTransfersManager
                     Me.cmbchkSearchTransferStatus.Properties.Items(2).CheckState = CheckState.Checked
             End Select
         End If
+        RK.Close()
     End Sub
     ''' <summary>
     ''' CInt of a CheckState writes 0 for unchecked, 1 for checked and 2 for indeterminate.
@@ -130,6 +131,7 @@ Public Class frmTransfersManager
         RK.SetValue("TransferStatusActive", CInt(Me.cmbchkSearchTransferStatus.Properties.Items(0).CheckState))
         RK.SetValue("TransferStatusFiled", CInt(Me.cmbchkSearchTransferStatus.Properties.Items(1).CheckState))
         RK.SetValue("TransferStatusCanceled", CInt(Me.cmbchkSearchTransferStatus.Properties.Items(2).CheckState))
+        RK.Close()
 
     End Sub
 
@@ -205,6 +207,8 @@ Public Class frmTransfersManager
             Me.mycolReturnDate.AppearanceHeader.Font = New Font(Me.mycolReturnDate.AppearanceHeader.Font.FontFamily, (Me.mycolReturnDate.AppearanceHeader.Font.Size * 100) / Graphic.DpiX)
             Me.mycolReturnDate.AppearanceCell.Font = New Font(Me.mycolReturnDate.AppearanceCell.Font.FontFamily, (Me.mycolReturnDate.AppearanceCell.Font.Size * 100) / Graphic.DpiX)
         End If
+
+        Graphic.Dispose()
 
         ' Changing Font under AutoScaleMode.Font can rescale the form, so the stored size is
         ' applied again after the fonts are set.
