@@ -25,8 +25,11 @@ Public Class frmUnitsManager
         ' The wait form covers building the whole unit list, which happens here in the constructor
         ' rather than in Load.
         DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(Me, GetType(WaitF))
-        UnitsList = New clsMAUnitList(False, Vessel.DatabaseConnectionString, Vessel.VesselsConnectionString)
-        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        Try
+            UnitsList = New clsMAUnitList(False, Vessel.DatabaseConnectionString, Vessel.VesselsConnectionString)
+        Finally
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        End Try
     End Sub
 
     Private Sub frmUnitsManager_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
