@@ -175,10 +175,14 @@ Public Class frmWorkOrderGroupsManager
         ' instance.
         gridWorkOrderGroups.DataSource = WorkOrderGroupList
         Me.gridWorkOrderGroups.MainView.RefreshData()
-        ' After a delete the stored selection is left to FocusedRowChanged, which fires when the
-        ' grid moves off the removed row.
+        ' After a delete the stored selection is read from the row that the grid now focuses,
+        ' whether or not the grid moved off the removed row.
         If RefreshMode <> "Delete" Then
             Me.SelectedWorkOrderGroupItemStamp = SelectedWorkOrderGroup
+        ElseIf Me.gviewMainView.GetFocusedDataSourceRowIndex <> Integer.MinValue Then
+            Me.SelectedWorkOrderGroupItemStamp = WorkOrderGroupList(Me.gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
+        Else
+            Me.SelectedWorkOrderGroupItemStamp = ""
         End If
         ' The frame key is "WOGMAN" plus the vessel's ItemStamp, the same key that FormClosed
         ' releases.
