@@ -376,7 +376,7 @@ Public Class frmWorkOrdersManager
 
             popmnuWorkOrders.Items("EditWorkOrder").Enabled = True
             popmnuWorkOrders.Items("ViewWorkOrder").Enabled = True
-            popmnuWorkOrders.Items("DeleteWorkOrder").Visible = False
+            popmnuWorkOrders.Items("DeleteWorkOrder").Visible = True
         End If
 
         'ACCESS LEVELS
@@ -386,7 +386,7 @@ Public Class frmWorkOrdersManager
         If cbtDelete.Visible = True Then cbtDelete.Visible = GetAccessGranted("WorkOrdersManager", "DeleteWorkOrder", frmZALVINIA.ZALVINIA.User.AccessLevel, frmZALVINIA.ZALVINIA.VesselsConnectionString)
 
         If popmnuWorkOrders.Items("EditWorkOrder").Enabled = True Then popmnuWorkOrders.Items("EditWorkOrder").Enabled = GetAccessGranted("WorkOrdersManager", "EditWorkOrder", frmZALVINIA.ZALVINIA.User.AccessLevel, frmZALVINIA.ZALVINIA.VesselsConnectionString)
-        If popmnuWorkOrders.Items("DeleteWorkOrder").Visible = True Then popmnuWorkOrders.Items("DeleteWorkOrder").Visible = GetAccessGranted("WorkOrdersManager", "DeleteWorkOrder", frmZALVINIA.ZALVINIA.User.AccessLevel, frmZALVINIA.ZALVINIA.VesselsConnectionString)
+        If popmnuWorkOrders.Items("DeleteWorkOrder").Available = True Then popmnuWorkOrders.Items("DeleteWorkOrder").Visible = GetAccessGranted("WorkOrdersManager", "DeleteWorkOrder", frmZALVINIA.ZALVINIA.User.AccessLevel, frmZALVINIA.ZALVINIA.VesselsConnectionString)
     End Sub
 
 #End Region
@@ -632,6 +632,7 @@ Public Class frmWorkOrdersManager
                     Next
             End Select
         End If
+        ThisRegistryKey.Close()
     End Sub
 
     Private Sub procRegistrySave()
@@ -684,6 +685,7 @@ Public Class frmWorkOrdersManager
                 Next
                 ThisRegistryKey.SetValue("ValueGroups", MsgGroups)
         End Select
+        ThisRegistryKey.Close()
 
     End Sub
 
