@@ -450,11 +450,11 @@ Public Class frmVoyagesManager
             ' selection untouched.
             If clsVoyage.UpdateDelete(False, "") = 1 Then
                 With frmZALVINIA.ZALVINIA
-                    '-clear indicator
-                    .Frames(Vessel.VesselIMONo & "VoyagesManager").ItemSelectedKeys("dbgVoyages").ItemKey = ""
-
                     '-send unique key to method to handle it 
                     Call procRefreshData(.Frames(Vessel.VesselIMONo & "VoyagesManager").ItemSelectedKeys("dbgVoyages").ItemKey, "Delete")
+
+                    '-clear indicator
+                    .Frames(Vessel.VesselIMONo & "VoyagesManager").ItemSelectedKeys("dbgVoyages").ItemKey = ""
 
                     '-set up buttons status
                     Call procSetUpButtons(.Frames(Vessel.VesselIMONo & "VoyagesManager").ItemSelectedKeys("dbgVoyages").ItemKey)
