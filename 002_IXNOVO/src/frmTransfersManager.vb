@@ -330,8 +330,14 @@ Public Class frmTransfersManager
         Me.gridTransfers.DataSource = Me.TransfersList
         Me.gridTransfers.MainView.RefreshData()
 
-        ' In "Delete" mode SelectedTransferItemStamp keeps the value it had before the call.
-        If RefreshMode <> "Delete" Then Me.SelectedTransferItemStamp = SelectedTransfer
+        ' In "Delete" mode SelectedTransferItemStamp is read from the row that the grid now focuses.
+        If RefreshMode <> "Delete" Then
+            Me.SelectedTransferItemStamp = SelectedTransfer
+        ElseIf Me.gviewMainView.GetFocusedDataSourceRowIndex <> Integer.MinValue Then
+            Me.SelectedTransferItemStamp = Me.TransfersList.Item(Me.gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
+        Else
+            Me.SelectedTransferItemStamp = ""
+        End If
         frmZALVINIA.ZALVINIA.Frames("LOGTNS" & Me.Vessel.ItemStamp).ItemSelectedKeys("gridTransfers").ItemKey = Me.SelectedTransferItemStamp
         Me.RemoteSelectTransfer(Me.SelectedTransferItemStamp)
 
