@@ -283,10 +283,14 @@ Public Class frmConsumablesManager
         Me.gridC.DataSource = ConsumableList
         Me.gridC.MainView.RefreshData()
 
-        ' After a delete, the stored stamp keeps its current value instead of taking the cleared
-        ' argument.
+        ' After a delete, the stored stamp is read from the row that the grid now focuses instead of
+        ' taking the cleared argument.
         If RefreshMode <> "Delete" Then
             Me.SelectedConsumableItemStamp = SelectedConsumable
+        ElseIf gviewMainView.GetFocusedDataSourceRowIndex <> Integer.MinValue Then
+            Me.SelectedConsumableItemStamp = ConsumableList(gviewMainView.GetFocusedDataSourceRowIndex).ItemStamp
+        Else
+            Me.SelectedConsumableItemStamp = ""
         End If
 
         frmZALVINIA.ZALVINIA.Frames("ConsumablesManager").ItemSelectedKeys("gridC").ItemKey = Me.SelectedConsumableItemStamp
