@@ -330,7 +330,7 @@ Class frmRequisitionOrdersManager
             popmnuRequisitionOrders.Items("NewRequisitionOrder").Enabled = True
             popmnuRequisitionOrders.Items("EditRequisitionOrder").Enabled = True
 
-            popmnuRequisitionOrders.Items("DeleteRequisitionOrder").Visible = False
+            popmnuRequisitionOrders.Items("DeleteRequisitionOrder").Visible = True
 
             ' Only an order still "Not sent" can be canceled from here. This reads the focused
             ' row, so a non-empty stamp must always come with a valid focused row.
@@ -368,7 +368,7 @@ Class frmRequisitionOrdersManager
         If popmnuRequisitionOrders.Items("CancelRequisitionOrder").Enabled = True Then
             popmnuRequisitionOrders.Items("CancelRequisitionOrder").Enabled = GetAccessGranted("RequisitionOrdersManager", "CancelRequisitionOrder", frmZALVINIA.ZALVINIA.User.AccessLevel, frmZALVINIA.ZALVINIA.VesselsConnectionString)
         End If
-        If popmnuRequisitionOrders.Items("DeleteRequisitionOrder").Visible = True Then
+        If popmnuRequisitionOrders.Items("DeleteRequisitionOrder").Available = True Then
             popmnuRequisitionOrders.Items("DeleteRequisitionOrder").Visible = GetAccessGranted("RequisitionOrdersManager", "DeleteRequisitionOrder", frmZALVINIA.ZALVINIA.User.AccessLevel, frmZALVINIA.ZALVINIA.VesselsConnectionString)
         End If
     End Sub
