@@ -1,9 +1,10 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>Requisition and work orders, stored and changed as their dialogs store and change them, a partly received item split
-''' into another order, a work order's picture shown, a rescheduled work order's dialog listing its job sources once, and a
-''' work order filed by its report logged as filed.</summary>
+''' <summary>Requisition and work orders, stored and changed as their dialogs store and change them, a partly received
+''' item split into another order, a work order's picture shown, a rescheduled work order's dialog listing its job
+''' sources once, a work order filed by its report logged as filed, and the work orders manager's context menu offering
+''' Delete for the order selected.</summary>
 <Collection("System")>
 Public Class OrderTests
     Private ReadOnly Db As TestDatabases
@@ -139,6 +140,27 @@ Public Class OrderTests
             pictures.SelectedIndex = 0
             Assert.Equal(name, pictures.SelectedValue)
             Assert.NotNull(CType(dialog.Controls.Find("picPicturePreview", True).Single(), DevExpress.XtraEditors.PictureEdit).Image)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrdersManagerMenuOffersDeleteForTheSelectedOrder()
+        ' Logged in as the master (level 9), who may delete work orders.
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim order As New clsWOWorkOrderHeader(Db.Vessel, "4.2.1", "English") With {.WorkOrderTitle = "Bilge pump overhaul"}
+        Assert.Equal(1, order.UpdateNew())
+        ' Work orders, as the components manager's menu opens it; the order focused.
+        Dim frame As String = "WOMAN" & Db.Vessel.ItemStamp
+        Db.System.ManageFrame("Open", frame, 1, "View")
+        Db.System.Frames(frame).ItemSelectedKeys("gridWorkOrders") = New clsItemSelectedKey("gridWorkOrders", "", False)
+        Using manager As New frmWorkOrdersManager(Db.Vessel)
+            manager.Show()
+            manager.RemoteSelectWorkOrder(order.ItemStamp)
+            ' Its context menu offers Delete beside Edit and View.
+            Dim menu As ContextMenuStrip = GetType(frmWorkOrdersManager).GetProperty("popmnuWorkOrders", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(manager)
+            Assert.True(menu.Items("EditWorkOrder").Enabled)
+            Assert.True(menu.Items("DeleteWorkOrder").Available)
+            manager.Close()
         End Using
     End Sub
 End Class

@@ -14,7 +14,7 @@ Imports Xunit
 ''' between positions across the date line and along a parallel, and the ETS report's emission rows, its preview in
 ''' front and exported whole; the fuels and oils operations' selection report previewed and printed; the automation list
 ''' printed from its preview with its lines whole; the CII passage's distance cleared; the daily reports calendar of a
-''' vessel without reports opened; and a voyage edited keeping its hours.</summary>
+''' vessel without reports opened; a voyage edited keeping its hours; and one deleted, no longer listed.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -795,5 +795,37 @@ Public Class VesselWindowJobsTests
         End Using
         Dim saved As New clsVoyage(voyage.ItemStamp, cs)
         Assert.Equal({"06:30", "18:45"}, {saved.HourBegin, saved.HourEnd})
+    End Sub
+
+    <Fact>
+    Public Sub VoyageDeletedLeavesTheVoyagesList()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Dim voyage As New clsVoyage(cs) With {.VoyageNo = "55/2011", .DateBegin = #6/1/2011#, .DateEnd = #6/9/2011#, .HourBegin = "06:00", .HourEnd = "18:00"}
+        Assert.Equal(1, voyage.UpdateNew())
+        ' Voyages, as the vessel window's menu opens it; the voyage focused, Delete answered Yes.
+        Dim frame As String = Db.Vessel.VesselIMONo & "VoyagesManager"
+        Db.System.ManageFrame("Open", frame, 1, "View")
+        Db.System.Frames(frame).ItemSelectedKeys("dbgVoyages") = New clsItemSelectedKey("dbgVoyages", "", False)
+        Using manager As New frmVoyagesManager With {.flgVesselItemStamp = Db.Vessel.ItemStamp}, user As New Timer With {.Interval = 50}
+            manager.Show()
+            manager.RemoteSelectVoyage(voyage.ItemStamp)
+            AddHandler user.Tick, Sub()
+                                      For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.EndsWith("MessageBoxForm")).ToArray()
+                                          CType(box.AcceptButton, Button).PerformClick()
+                                      Next
+                                  End Sub
+            TestDatabases.KeepMessageBoxes = True
+            user.Start()
+            Try
+                CType(manager.Controls.Find("cbtDelete", True).Single(), SimpleButton).PerformClick()
+            Finally
+                TestDatabases.KeepMessageBoxes = False
+            End Try
+            ' Deleted, the voyage is no longer listed.
+            Assert.True(New clsVoyage(voyage.ItemStamp, cs).IsDeleted)
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(manager.Controls.Find("gridVoyages", True).Single(), DevExpress.XtraGrid.GridControl).MainView
+            Assert.DoesNotContain(voyage.ItemStamp, Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, "ItemStamp"))))
+            manager.Close()
+        End Using
     End Sub
 End Class
