@@ -113,7 +113,7 @@ Partial Public Class frmVessel
                                         End Try
                                     Else
                                         Try
-                                            parent2Archive.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & myDataReader("DateDREnd").ToString.Substring(0, 10) & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 7, 7)
+                                            parent2Archive.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & CDate(myDataReader("DateDREnd")).ToShortDateString & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 7, 7)
                                             parent2Archive.Nodes(myDataReader("ItemStamp").ToString & "N").ForeColor = Color.LightGray
                                         Catch ex As Exception
                                         End Try
@@ -121,13 +121,13 @@ Partial Public Class frmVessel
                                 Case False
                                     If CDate(myDataReader("DateDREnd")) >= Vessel.MinEditDate Then
                                         Try
-                                            parent2NotCompleted.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & myDataReader("DateDREnd").ToString.Substring(0, 10) & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 5, 5)
+                                            parent2NotCompleted.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & CDate(myDataReader("DateDREnd")).ToShortDateString & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 5, 5)
                                             parent2NotCompleted.Nodes(myDataReader("ItemStamp").ToString & "N").ForeColor = Color.LightGray
                                         Catch ex As Exception
                                         End Try
                                     Else
                                         Try
-                                            parent2Archive.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & myDataReader("DateDREnd").ToString.Substring(0, 10) & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 7, 7)
+                                            parent2Archive.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & CDate(myDataReader("DateDREnd")).ToShortDateString & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 7, 7)
                                             parent2Archive.Nodes(myDataReader("ItemStamp").ToString & "N").ForeColor = Color.LightGray
                                         Catch ex As Exception
                                         End Try
@@ -138,7 +138,7 @@ Partial Public Class frmVessel
                                 Case True
                                     If CDate(myDataReader("DateDREnd")) >= Vessel.MinEditDate Then
                                         Try
-                                            parent2Completed.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & myDataReader("DateDREnd").ToString.Substring(0, 10) & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 6, 6)
+                                            parent2Completed.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & CDate(myDataReader("DateDREnd")).ToShortDateString & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 6, 6)
                                             ' DayOfWeek names are enum names and are not
                                             ' localized, so this weekend match holds under any
                                             ' culture. Weekend reports are blue.
@@ -152,7 +152,7 @@ Partial Public Class frmVessel
                                         End Try
                                     Else
                                         Try
-                                            parent2Archive.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & myDataReader("DateDREnd").ToString.Substring(0, 10) & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 7, 7)
+                                            parent2Archive.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & CDate(myDataReader("DateDREnd")).ToShortDateString & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 7, 7)
                                             parent2Archive.Nodes(myDataReader("ItemStamp").ToString & "N").ForeColor = Color.Gray
                                         Catch ex As Exception
                                         End Try
@@ -160,7 +160,7 @@ Partial Public Class frmVessel
                                 Case False
                                     If CDate(myDataReader("DateDREnd")) >= Vessel.MinEditDate Then
                                         Try
-                                            parent2NotCompleted.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & myDataReader("DateDREnd").ToString.Substring(0, 10) & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 4, 4)
+                                            parent2NotCompleted.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & CDate(myDataReader("DateDREnd")).ToShortDateString & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 4, 4)
                                             Select Case CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString()
                                                 Case "Saturday"
                                                     parent2NotCompleted.Nodes(myDataReader("ItemStamp").ToString & "N").ForeColor = Color.Blue
@@ -171,7 +171,7 @@ Partial Public Class frmVessel
                                         End Try
                                     Else
                                         Try
-                                            parent2Archive.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & myDataReader("DateDREnd").ToString.Substring(0, 10) & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 7, 7)
+                                            parent2Archive.Nodes.Add(myDataReader("ItemStamp").ToString & "N", myDataReader("Number").ToString.Substring(7, 4) & " (" & CDate(myDataReader("DateDREnd")).ToShortDateString & " " & CType(myDataReader("DateDREnd"), DateTime).DayOfWeek.ToString() & ")", 7, 7)
                                             parent2Archive.Nodes(myDataReader("ItemStamp").ToString & "N").ForeColor = Color.Gray
                                         Catch ex As Exception
                                         End Try
