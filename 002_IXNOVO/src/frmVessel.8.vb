@@ -358,18 +358,18 @@ Partial Public Class frmVessel
                                         ' key is ItemStamp plus "N", and the colour line finds the
                                         ' node again by that same key, so both must build it
                                         ' identically.
-                                        nodes_Completed.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + RST("DateDREnd").ToString.Substring(0, 10) + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 5, 5)
+                                        nodes_Completed.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + CDate(RST("DateDREnd")).ToShortDateString + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 5, 5)
                                         nodes_Completed.Nodes(RST("ItemStamp").ToString + "N").ForeColor = Color.LightGray
                                     Else
-                                        nodes_Archive.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + RST("DateDREnd").ToString.Substring(0, 10) + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 7, 7)
+                                        nodes_Archive.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + CDate(RST("DateDREnd")).ToShortDateString + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 7, 7)
                                         nodes_Archive.Nodes(RST("ItemStamp").ToString + "N").ForeColor = Color.LightGray
                                     End If
                                 Case False
                                     If CDate(RST("DateDREnd")) >= Vessel.MinEditDate Then
-                                        nodes_NotCompleted.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + RST("DateDREnd").ToString.Substring(0, 10) + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 5, 5)
+                                        nodes_NotCompleted.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + CDate(RST("DateDREnd")).ToShortDateString + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 5, 5)
                                         nodes_NotCompleted.Nodes(RST("ItemStamp").ToString + "N").ForeColor = Color.LightGray
                                     Else
-                                        nodes_Archive.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + RST("DateDREnd").ToString.Substring(0, 10) + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 7, 7)
+                                        nodes_Archive.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + CDate(RST("DateDREnd")).ToShortDateString + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 7, 7)
                                         nodes_Archive.Nodes(RST("ItemStamp").ToString + "N").ForeColor = Color.LightGray
                                     End If
                             End Select
@@ -379,7 +379,7 @@ Partial Public Class frmVessel
                             Select Case CBool(RST("IsCompleted"))
                                 Case True
                                     If CDate(RST("DateDREnd")) >= Vessel.MinEditDate Then
-                                        nodes_Completed.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + RST("DateDREnd").ToString.Substring(0, 10) + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 6, 6)
+                                        nodes_Completed.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + CDate(RST("DateDREnd")).ToShortDateString + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 6, 6)
 
                                         Select Case CDate(RST("DateDREnd")).DayOfWeek.ToString
                                             Case "Saturday"
@@ -388,12 +388,12 @@ Partial Public Class frmVessel
                                                 nodes_Completed.Nodes(RST("ItemStamp").ToString + "N").ForeColor = Color.Blue
                                         End Select
                                     Else
-                                        nodes_Archive.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + RST("DateDREnd").ToString.Substring(0, 10) + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 7, 7)
+                                        nodes_Archive.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + CDate(RST("DateDREnd")).ToShortDateString + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 7, 7)
                                         nodes_Archive.Nodes(RST("ItemStamp").ToString + "N").ForeColor = Color.Gray
                                     End If
                                 Case False
                                     If CDate(RST("DateDREnd")) >= Vessel.MinEditDate Then
-                                        nodes_NotCompleted.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + RST("DateDREnd").ToString.Substring(0, 10) + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 4, 4)
+                                        nodes_NotCompleted.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + CDate(RST("DateDREnd")).ToShortDateString + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 4, 4)
 
                                         Select Case CDate(RST("DateDREnd")).DayOfWeek.ToString
                                             Case "Saturday"
@@ -403,7 +403,7 @@ Partial Public Class frmVessel
                                         End Select
 
                                     Else
-                                        nodes_Archive.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + RST("DateDREnd").ToString.Substring(0, 10) + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 7, 7)
+                                        nodes_Archive.Nodes.Add(RST("ItemStamp").ToString + "N", RST("Number").ToString.Substring(7, 4) + " (" + CDate(RST("DateDREnd")).ToShortDateString + " " + CDate(RST("DateDREnd")).DayOfWeek.ToString + ")", 7, 7)
 
                                         nodes_Archive.Nodes(RST("ItemStamp").ToString + "N").ForeColor = Color.Gray
 
