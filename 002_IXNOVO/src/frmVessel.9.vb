@@ -32,6 +32,7 @@ Partial Public Class frmVessel
         Dim nCounter As Integer = 0
 
         ' Get regvalDRDisplayDeletedDR
+        If regKey IsNot Nothing Then regKey.Close()
         regKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\View")
         ' The setting defaults to False, so deleted reports stay hidden until the registry value
         ' is set.
