@@ -168,7 +168,12 @@ Partial Public Class frmVessel
             ' displayed controls are cleared before the old object is dropped.
             tmpitemstamp = DailyReport.DRHeader.ItemStamp
 
+            Dim oDRControls(scrolDailyReport.Controls.Count - 1) As Control
+            scrolDailyReport.Controls.CopyTo(oDRControls, 0)
             scrolDailyReport.Controls.Clear() 'Clear source data'
+            For Each oDRControl As Control In oDRControls
+                oDRControl.Dispose()
+            Next
             DailyReport.DRHeader.IsDeleted = False 'Unset IsDeleted flag on DR object'
             DailyReport.UnDelete() 'Undelete DR object in database'
 
