@@ -76,6 +76,7 @@ Partial Public Class frmVessel
         With New dlgDREngineeringReport
             .flgVesselItemStamp = Vessel.ItemStamp
             .ShowDialog()
+            .Dispose()
         End With
 
     End Sub
@@ -154,6 +155,7 @@ Partial Public Class frmVessel
         With New dlgDROperatingReport
             .flgVesselItemStamp = Vessel.ItemStamp
             .ShowDialog()
+            .Dispose()
         End With
 
     End Sub
@@ -228,6 +230,7 @@ Partial Public Class frmVessel
         With New dlgDRGraphReport
             .flgVesselItemStamp = Vessel.ItemStamp
             .ShowDialog()
+            .Dispose()
         End With
 
         Cursor.Current = OldCursor
@@ -281,6 +284,7 @@ Partial Public Class frmVessel
 
         Dim tmdlgOptimizerSelectDraft As New dlgOptimizerSelectDraft(Vessel.DatabaseConnectionString, Vessel.ItemStamp)
         tmdlgOptimizerSelectDraft.ShowDialog()
+        tmdlgOptimizerSelectDraft.Dispose()
 
     End Sub
 
@@ -584,6 +588,7 @@ Partial Public Class frmVessel
 
         With New dlgCIISimulation(Me.Vessel)
             .ShowDialog(owner:=Me)
+            .Dispose()
         End With
 
     End Sub
