@@ -14,7 +14,9 @@ Imports Xunit
 ''' between positions across the date line and along a parallel, and the ETS report's emission rows, its preview in
 ''' front and exported whole; the fuels and oils operations' selection report previewed and printed; the automation list
 ''' printed from its preview with its lines whole; the CII passage's distance cleared; the daily reports calendar of a
-''' vessel without reports opened; a voyage edited keeping its hours; and one deleted, no longer listed.</summary>
+''' vessel without reports opened; a voyage edited keeping its hours, and one deleted no longer listed; Update with no
+''' report picked closing its wait screen; and a report picked showing its date in the status bar as
+''' year-month-day.</summary>
 <Collection("System")>
 Public Class VesselWindowJobsTests
     Private ReadOnly Db As TestDatabases
@@ -827,5 +829,50 @@ Public Class VesselWindowJobsTests
             Assert.DoesNotContain(voyage.ItemStamp, Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, "ItemStamp"))))
             manager.Close()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub UpdateWithoutAReportClosesItsWaitScreen()
+        ' Edit with no report picked, then Update, as the vessel window's menu runs them.
+        Dim frame As String = "DR" & Db.Vessel.ItemStamp
+        Db.System.ManageFrame("Open", frame, 1, "View")
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Using window As New frmVessel
+            window.Vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
+            window.Show()
+            CType(GetType(frmVessel).GetProperty("mnuEdit", flags).GetValue(window), ToolStripMenuItem).PerformClick()
+            Dim update As ToolStripMenuItem = GetType(frmVessel).GetProperty("mnuUpdate", flags).GetValue(window)
+            Assert.True(update.Enabled)
+            update.PerformClick()
+            ' The wait screen that Update shows is closed again.
+            Dim waiting As Boolean = Application.OpenForms.OfType(Of WaitF)().Any(Function(f) f.Visible)
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+            Assert.False(waiting)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReportPickedShowsItsDateAsYearMonthDay()
+        ' A report of 5 March 2024, a one-digit month and day, saved as the vessel window saves it.
+        Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString) With {
+            .DateDRBegin = #3/5/2024#, .DateDREnd = #3/5/2024#, .HourFrom = "00:00", .HourTo = "23:59"}
+        Assert.Equal(1, header.UpdateNew())
+        Dim frame As String = "DR" & Db.Vessel.ItemStamp
+        Db.System.ManageFrame("Open", frame, 1, "View")
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Try
+            Using window As New frmVessel
+                window.Vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
+                window.Show()
+                ' Picked in the report list; the status bar shows its date as its placeholder ____-__-__ lays it out.
+                Dim reports As TreeView = window.Controls.Find("TVDR", True).Single()
+                reports.SelectedNode = reports.Nodes.Find(header.ItemStamp & "N", True).Single()
+                Dim shown As ToolStripStatusLabel = GetType(frmVessel).GetProperty("sbatitemDRDate", flags).GetValue(window)
+                Assert.Equal("2024-03-05", shown.Text)
+                GetType(frmVessel).GetMethod("funUnloadGraphicLayer", flags).Invoke(window, Nothing)
+            End Using
+        Finally
+            RemoveReports(New List(Of String) From {header.Number})
+        End Try
     End Sub
 End Class
