@@ -278,7 +278,7 @@ Partial Public Class frmZALVINIA
             backwGetEvents.CancelAsync()
             ' The non-Nothing argument makes DoWork call GetEvents(True) for the newly logged-in
             ' user.
-            backwGetEvents.RunWorkerAsync(True)
+            If Not backwGetEvents.IsBusy Then backwGetEvents.RunWorkerAsync(True)
         End If
 
     End Sub
