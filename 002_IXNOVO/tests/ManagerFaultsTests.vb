@@ -9,17 +9,18 @@ Imports Xunit
 ''' figure of its advanced report that must not be 0 is left empty, a job loaded by its number with its own advanced
 ''' report, new jobs and layouts numbered after ones saved meanwhile, the reminder's jobs with no time ticked, task
 ''' group numbers, task groups under their headings after a new heading, a task layout left open on a letter pasted for
-''' its number of receivers, the options' saved default currency, a task saved, reopened and reported, its printout, a
-''' task created later in its day listed among the active tasks, a task of a stamp not stored given a document, the main
-''' window's status bar set by its server check; a user's and the new events' printouts printed from their preview; the
-''' optimizer's passage keeping its fuels in the order of its fuel types, its passages at the largest mean draft
-''' averaged, its averaged fuel of passages at one weather factor, and its results not reported saved with no vessel
-''' ticked; the maintenance summary exported for its mail where dates are written with slashes; the address, automation
-''' code, consumable, device and work order group dialogs kept open when their save is refused; a document's new version
-''' taking the number typed; the documents manager's name search finding documents versioned today, and kept after a
-''' document is edited; the components manager's drawing box emptied by the user and its tree's font stepped through its
-''' three sizes; a consumable's out-of-stock transaction opened for editing; a filed transfer saved again from its
-''' dialog staying filed without taking its parts out of stock again.</summary>
+''' its number of receivers, the options' saved default currency, their test mode ticked and unticked twice in a row, a
+''' task saved, reopened and reported, its printout, a task created later in its day listed among the active tasks, a
+''' task of a stamp not stored given a document, the main window's status bar set by its server check; a user's and the
+''' new events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
+''' types, its passages at the largest mean draft averaged, its averaged fuel of passages at one weather factor, and its
+''' results not reported saved with no vessel ticked; the maintenance summary exported for its mail where dates are
+''' written with slashes; the address, automation code, consumable, device and work order group dialogs kept open when
+''' their save is refused; a document's new version taking the number typed; the documents manager's name search finding
+''' documents versioned today, and kept after a document is edited; the components manager's drawing box emptied by the
+''' user and its tree's font stepped through its three sizes; a consumable's out-of-stock transaction opened for
+''' editing; a filed transfer saved again from its dialog staying filed without taking its parts out of stock
+''' again.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -487,6 +488,37 @@ Public Class ManagerFaultsTests
         options.Show()
         Assert.Equal("EUR", options.Controls.Find("cmbDefaultCurrency", True).Single().Text)
         CType(options.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub OptionsTestModeTickedAndUntickedTwice()
+        ' General > Options as the main window opens it, its Test mode ticked and unticked twice in a row: the second
+        ' untick comes while the events worker that the first one started is still busy, then Cancel.
+        Dim main As frmZALVINIA = TestDatabases.Main
+        Dim worker As Global.System.ComponentModel.BackgroundWorker = GetType(frmZALVINIA).GetProperty("backwGetEvents", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main)
+        Assert.True(Db.System.ManageFrame("Open", "Options", 1, "View"))
+        Dim options As New dlgOptions With {.flagOpenFrom = "MainWindow"}
+        options.Show()
+        Dim testMode As CheckEdit = options.Controls.Find("chkTestMode", True).Single()
+        Try
+            Assert.Empty(Faults(Sub()
+                                    For Each ticked As Boolean In {True, False, True, False}
+                                        testMode.Checked = ticked
+                                    Next
+                                End Sub))
+            Assert.False(Db.System.IsTestMode)
+        Finally
+            CType(options.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+            Assert.True(Threading.SpinWait.SpinUntil(Function()
+                                                         Application.DoEvents()
+                                                         Return Not worker.IsBusy
+                                                     End Function, 30000))
+            ' The main window's timers that the untick started, stopped again for the other tests, as the window starts
+            ' them only once it is shown.
+            For Each timer As String In {"timInternetConnection", "timServerConnection", "timGetEvents", "timNewVersion", "timRemoteCommands"}
+                CType(GetType(frmZALVINIA).GetProperty(timer, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main), Timer).Enabled = False
+            Next
+        End Try
     End Sub
 
     <Fact>
