@@ -128,6 +128,8 @@ Public Class popDocument
 
         ' ***********************************************************************
 
+        formGraphics.Dispose()
+
         SetFormLocation(Me, X, Y)
 
         ' Reset on every load, so the first close request always takes the first branch in
@@ -923,6 +925,10 @@ Public Class popDocument
             .IsExpiryDate = chkIsExpiryDate.Checked
             .ExpiryDate = dtpExpiryDate.Value
 
+            .IsActiveInDateRange = chkIsActiveInDateRange.Checked
+            .ActiveFromDate = dtpFromDate.Value
+            .ActiveToDate = dtpToDate.Value
+
         End With
 
         dlgDocumentVersionNewEdit.flagOpenMode = "New"
@@ -966,6 +972,9 @@ Public Class popDocument
             .IsExpiryDate = chkIsExpiryDate.Checked
             .ExpiryDate = dtpExpiryDate.Value
 
+            .IsActiveInDateRange = chkIsActiveInDateRange.Checked
+            .ActiveFromDate = dtpFromDate.Value
+            .ActiveToDate = dtpToDate.Value
 
         End With
 
@@ -1033,6 +1042,7 @@ Public Class popDocument
                     procRefreshData()
                     procSetUpButtons(flagDocumentVersionItemStamp)
                 Else
+                    .DocumentsVersionsCollection(flagDocumentVersionItemStamp).IsDeleted = False
                     XtraMessageBox.Show("Version not deleted.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End With
@@ -1060,6 +1070,9 @@ Public Class popDocument
             .VersionDate = dtpDocumentVersionDate.Value
             .IsExpiryDate = chkIsExpiryDate.Checked
             .ExpiryDate = dtpExpiryDate.Value
+            .IsActiveInDateRange = chkIsActiveInDateRange.Checked
+            .ActiveFromDate = dtpFromDate.Value
+            .ActiveToDate = dtpToDate.Value
             .DocumentDescription = txtDocumentDescription.Text
 
             .DocumentGroup = cmbDocumentGroup.Text
