@@ -352,7 +352,7 @@ Partial Public Class dlgDocumentNewEdit
 
     ''' <summary>
     ''' Copies the form fields into DocumentEdited, then opens the version dialog for a new latest
-    ''' version. The active date range is not copied here; only cbtOK_Click copies it.
+    ''' version.
     ''' </summary>
     Private Sub procNewVersion()
 
@@ -379,6 +379,9 @@ Partial Public Class dlgDocumentNewEdit
                 .ModifiedBy = frmZALVINIA.ZALVINIA.User.UserSignature
                 .IsExpiryDate = chkIsExpiryDate.Checked
                 .ExpiryDate = dtpExpiryDate.DateTime.Date
+                .IsActiveInDateRange = chkIsActiveInDateRange.Checked
+                .ActiveFromDate = dtpFromDate.DateTime.Date
+                .ActiveToDate = dtpToDate.DateTime.Date
             End With
 
             'go to NewEdit newest version
@@ -422,6 +425,9 @@ Partial Public Class dlgDocumentNewEdit
                 .ModifiedBy = frmZALVINIA.ZALVINIA.User.UserSignature
                 .IsExpiryDate = chkIsExpiryDate.Checked
                 .ExpiryDate = dtpExpiryDate.DateTime.Date
+                .IsActiveInDateRange = chkIsActiveInDateRange.Checked
+                .ActiveFromDate = dtpFromDate.DateTime.Date
+                .ActiveToDate = dtpToDate.DateTime.Date
             End With
 
             'go to NewEdit selected version

@@ -18,6 +18,9 @@ Partial Public Class dlgDocumentNewEdit
                 .IsExpiryDate = Me.chkIsExpiryDate.Checked
                 ' The expiry date is copied even when IsExpiryDate is unchecked.
                 .ExpiryDate = Me.dtpExpiryDate.DateTime.Date
+                .IsActiveInDateRange = Me.chkIsActiveInDateRange.Checked
+                .ActiveFromDate = Me.dtpFromDate.DateTime.Date
+                .ActiveToDate = Me.dtpToDate.DateTime.Date
                 .DocumentDescription = Me.txtDocumentDescription.Text
                 .DocumentGroup = Me.cmbDocumentGroup.Text
                 .DocumentGroupPrefix = Me.lblDocumentGroupPrefix.Text
