@@ -16,11 +16,11 @@ Imports Xunit
 ''' types, its passages at the largest mean draft averaged, its averaged fuel of passages at one weather factor, and its
 ''' results not reported saved with no vessel ticked; the maintenance summary exported for its mail where dates are
 ''' written with slashes; the address, automation code, consumable, device and work order group dialogs kept open when
-''' their save is refused; a document's new version taking the number typed; the documents manager's name search finding
-''' documents versioned today, and kept after a document is edited; the components manager's drawing box emptied by the
-''' user and its tree's font stepped through its three sizes; a consumable's out-of-stock transaction opened for
-''' editing; a filed transfer saved again from its dialog staying filed without taking its parts out of stock
-''' again.</summary>
+''' their save is refused; a document's new version taking the number typed, and a new document keeping the active range
+''' set before its new version's dialog; the documents manager's name search finding documents versioned today, and kept
+''' after a document is edited; the components manager's drawing box emptied by the user and its tree's font stepped
+''' through its three sizes; a consumable's out-of-stock transaction opened for editing; a filed transfer saved again
+''' from its dialog staying filed without taking its parts out of stock again.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -945,6 +945,43 @@ Public Class ManagerFaultsTests
                 Assert.Equal("Rev. A", .DocumentsVersionsCollection(.LatestVersionItemStamp).VersionNumber)
                 Assert.Equal("Rev. A", .VersionNumber)
             End With
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewDocumentKeepsItsActiveRangeAcrossTheNewVersionDialog()
+        ' Documents > New, as the documents manager opens it: a name, an active range ticked and dated, then New version,
+        ' its dialog cancelled.
+        Dim frame As String = "DODLG" & Db.Vessel.ItemStamp
+        Assert.True(Db.System.ManageFrame("Open", frame, 1, "New"))
+        If Db.System.Frames(frame).ItemSelectedKeys.Count = 0 Then Db.System.Frames(frame).ItemSelectedKeys.Add("dbgDocumentVersions", New clsItemSelectedKey("dbgDocumentVersions", "", False))
+        Dim versionDialog As dlgDocumentVersionNewEdit = Nothing
+        Using dialog As New dlgDocumentNewEdit With {.flagOpenMode = "New", .flagOpenFrom = "DocumentManager", .flagOwnerVesselItemStamp = Db.Vessel.ItemStamp,
+                .flagDocumentsPath = Db.Vessel.VesselPaths.VesselPathCollection(2).Path}
+            dialog.DocumentEdited.Load("", Db.Vessel.DatabaseConnectionString)
+            dialog.Show()
+            dialog.Controls.Find("txtDocumentName", True).Single().Text = "Ballast water plan"
+            CType(dialog.Controls.Find("chkIsActiveInDateRange", True).Single(), CheckEdit).Checked = True
+            CType(dialog.Controls.Find("dtpFromDate", True).Single(), DateEdit).DateTime = New Date(2026, 3, 1)
+            CType(dialog.Controls.Find("dtpToDate", True).Single(), DateEdit).DateTime = New Date(2026, 9, 30)
+            Using user As New Timer With {.Interval = 200}
+                AddHandler user.Tick, Sub()
+                                          versionDialog = Application.OpenForms.OfType(Of dlgDocumentVersionNewEdit).FirstOrDefault(Function(f) f.Visible)
+                                          If versionDialog IsNot Nothing Then
+                                              user.Stop()
+                                              CType(versionDialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+                                          End If
+                                      End Sub
+                user.Start()
+                Assert.Empty(Faults(AddressOf CType(dialog.Controls.Find("cbtNew", True).Single(), SimpleButton).PerformClick))
+            End Using
+            Assert.NotNull(versionDialog)
+            versionDialog.Dispose()
+            ' Back in the document dialog, the range is still the one set.
+            Assert.True(CType(dialog.Controls.Find("chkIsActiveInDateRange", True).Single(), CheckEdit).Checked)
+            Assert.Equal(New Date(2026, 3, 1), CType(dialog.Controls.Find("dtpFromDate", True).Single(), DateEdit).DateTime.Date)
+            Assert.Equal(New Date(2026, 9, 30), CType(dialog.Controls.Find("dtpToDate", True).Single(), DateEdit).DateTime.Date)
+            dialog.Close()
         End Using
     End Sub
 
