@@ -168,6 +168,7 @@ Partial Public Class popJob
         Dim RescheduleForm As New dlgJobReschedule(JobEdited, Vessel)
 
         RescheduleForm.ShowDialog(Me)
+        RescheduleForm.Dispose()
     End Sub
 
     ''' <summary>
