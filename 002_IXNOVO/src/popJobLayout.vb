@@ -191,6 +191,7 @@ Public Class popJobLayout
             cn.Close()
 
         Catch ex As Exception
+            cn.Close()
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -223,6 +224,7 @@ Public Class popJobLayout
             cn.Close()
 
         Catch ex As Exception
+            cn.Close()
             XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -439,7 +441,6 @@ Public Class popJobLayout
                         Select Case Me.JobLayoutEdited.LayoutCodeName.Substring(0, 1)
 
                             Case "A"
-                                cmbAPNCode.EditValue = ""
                                 cmbAPNCode.Enabled = True
                                 cmbAPNCode.Properties.ReadOnly = False
 
@@ -941,7 +942,7 @@ Public Class popJobLayout
             ' The ItemStamp is written straight into the shared job layout before its report data
             ' is reloaded. procSetUpButtons then enables the view button only for a non-empty
             ' stamp.
-            Me.JobLayoutEdited.AdvancedReportItemStamp = cmbAdvancedReportTitle.EditValue.ToString
+            Me.JobLayoutEdited.AdvancedReportItemStamp = Convert.ToString(cmbAdvancedReportTitle.EditValue)
             Me.JobLayoutEdited.GetAdvancedReportDataByItemStamp()
 
             procSetUpButtons()
