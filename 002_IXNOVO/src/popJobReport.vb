@@ -1053,6 +1053,7 @@ Public Class popJobReport
 
         Dim myChildForm As New dlgReportComponentChange(JobReportNewEdit, Vessel)
         myChildForm.ShowDialog(Me)
+        myChildForm.Dispose()
 
     End Sub
 
