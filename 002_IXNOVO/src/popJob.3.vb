@@ -219,6 +219,7 @@ Partial Public Class popJob
                 SQLConnection1.Close()
                 '-------------------------------------------------------------------------------------------
             Catch ex As Exception
+                SQLConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -257,6 +258,7 @@ Partial Public Class popJob
                 SQLConnection1.Close()
                 '-------------------------------------------------------------------------------------------
             Catch ex As Exception
+                SQLConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -296,6 +298,7 @@ Partial Public Class popJob
                 SQLConnection1.Close()
                 '-------------------------------------------------------------------------------------------
             Catch ex As Exception
+                SQLConnection1.Close()
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
