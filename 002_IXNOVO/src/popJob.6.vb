@@ -711,6 +711,7 @@ Partial Public Class popJob
         ' form waits until it closes.
         Dim jobComponentChange As New dlgJobComponentChange(JobEdited, Vessel)
         jobComponentChange.ShowDialog(Me)
+        jobComponentChange.Dispose()
     End Sub
 #End Region
 
