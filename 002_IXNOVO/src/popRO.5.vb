@@ -353,6 +353,7 @@ Partial Public Class popRO
         Dim dlgSplitOrderLine As dlgRequisitionOrderSplit
         dlgSplitOrderLine = New dlgRequisitionOrderSplit(RequisitionOrderHeaderEdited, RequisitionOrderHeaderEdited.RequisitionOrderItems(RequisitionOrderItemIndex), Vessel)
         dlgSplitOrderLine.ShowDialog(Me)
+        dlgSplitOrderLine.Dispose()
     End Sub
 
     Private Sub procSplitRequisitionOrderHistory()
@@ -361,6 +362,7 @@ Partial Public Class popRO
         If RequisitionOrderItemIndex <> -1 Then
             dlgSplitOrderLine = New dlgRequisitionOrderSplitHistory(RequisitionOrderHeaderEdited.RequisitionOrderItems(RequisitionOrderItemIndex))
             dlgSplitOrderLine.ShowDialog(Me)
+            dlgSplitOrderLine.Dispose()
         End If
     End Sub
 
