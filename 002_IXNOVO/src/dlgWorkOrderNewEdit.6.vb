@@ -480,8 +480,8 @@ Partial Public Class dlgWorkOrderNewEdit
 
         If Not flagLoadingData Then
 
-            WorkOrderHeaderEdited.Contractor.LoadByItemStamp(cmbgridContractorDetails.EditValue.ToString)
-            WorkOrderHeaderEdited.ContractorItemStamp = cmbgridContractorDetails.EditValue.ToString
+            WorkOrderHeaderEdited.Contractor.LoadByItemStamp(Convert.ToString(cmbgridContractorDetails.EditValue))
+            WorkOrderHeaderEdited.ContractorItemStamp = Convert.ToString(cmbgridContractorDetails.EditValue)
             WorkOrderHeaderEdited.RefreshCards()
             SetUpButtons()
 
