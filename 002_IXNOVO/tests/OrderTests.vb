@@ -3,8 +3,9 @@ Imports Xunit
 
 ''' <summary>Requisition and work orders, stored and changed as their dialogs store and change them, a partly received
 ''' item split into another order, a work order's picture shown, a rescheduled work order's dialog listing its job
-''' sources once, a work order filed by its report logged as filed, and the work orders manager's context menu offering
-''' Delete for the order selected.</summary>
+''' sources once, a work order's popup listing its department's requisition orders newest first and keeping its required
+''' parts box as stored when clicked, a work order filed by its report logged as filed, and the work orders manager's
+''' context menu offering Delete for the order selected.</summary>
 <Collection("System")>
 Public Class OrderTests
     Private ReadOnly Db As TestDatabases
@@ -108,6 +109,32 @@ Public Class OrderTests
             Assert.All(sources.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem), Sub(i) Assert.Equal(CheckState.Checked, i.CheckState))
             ' Closed, which gives the work order dialog's window back.
             dialog.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderPopupListsRequisitionOrdersNewestFirstAndKeepsItsRequiredPartsBoxAsStored()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim department As String = "Stores " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim numbers As New List(Of String)
+        For Each title As String In {"Paint", "Brushes"}
+            Dim requisition As New clsRORequisitionOrderHeader(Db.Vessel, "Consumables", "English") With {.RequisitionOrderTitle = title, .GeneralDepartment = department}
+            Assert.Equal(1, requisition.OrderItem(Line(requisition, title, 5)))
+            Assert.Equal(1, requisition.UpdateNew())
+            numbers.Add(requisition.RequisitionOrderNumber)
+        Next
+        Dim order As New clsWOWorkOrderHeader(Db.Vessel, "4.2.1", "English") With {.WorkOrderTitle = "Hatch painting", .GeneralDepartment = department}
+        Assert.Equal(1, order.UpdateNew())
+        ' Opened as the work orders manager opens it over a work order's row.
+        Using popup As New popWO(New clsWOWorkOrderHeader(Db.Vessel, order.ItemStamp, True, False), Db.Vessel, "View", "WOMAN" & Db.Vessel.ItemStamp, 0, 0)
+            popup.Show()
+            Dim requisitions As DevExpress.XtraEditors.CheckedComboBoxEdit = popup.Controls.Find("cmbchkRequisitionOrders", True).Single()
+            Assert.Equal({numbers(1), numbers(0)}, requisitions.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem).Select(Function(i) CStr(i.Value)))
+            Dim enclosed As DevExpress.XtraEditors.CheckEdit = popup.Controls.Find("chkRequisitionOrdersEnclosed", True).Single()
+            Assert.False(enclosed.Checked)
+            ' The user clicks the box of the popup, which only shows the order.
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(enclosed.Controls.OfType(Of CheckBox).Single(), {EventArgs.Empty})
+            Assert.False(enclosed.Checked)
         End Using
     End Sub
 
