@@ -7,20 +7,22 @@ Imports Xunit
 ''' its layout dropping the layout's advanced report, a job's report dialog laid out whole, a job reported with its
 ''' Internal advanced report and its report moved to another date with its trend row, a job's report refused when a
 ''' figure of its advanced report that must not be 0 is left empty, a job loaded by its number with its own advanced
-''' report, new jobs and layouts numbered after ones saved meanwhile, the reminder's jobs with no time ticked, task
-''' group numbers, task groups under their headings after a new heading, a task layout left open on a letter pasted for
-''' its number of receivers, the options' saved default currency, their test mode ticked and unticked twice in a row, a
-''' task saved, reopened and reported, its printout, a task created later in its day listed among the active tasks, a
-''' task of a stamp not stored given a document, the main window's status bar set by its server check; a user's and the
-''' new events' printouts printed from their preview; the optimizer's passage keeping its fuels in the order of its fuel
-''' types, its passages at the largest mean draft averaged, its averaged fuel of passages at one weather factor, and its
-''' results not reported saved with no vessel ticked; the maintenance summary exported for its mail where dates are
-''' written with slashes; the address, automation code, consumable, device and work order group dialogs kept open when
-''' their save is refused; a document's new version taking the number typed, and a new document keeping the active range
-''' set before its new version's dialog; the documents manager's name search finding documents versioned today, and kept
-''' after a document is edited; the components manager's drawing box emptied by the user and its tree's font stepped
-''' through its three sizes; a consumable's out-of-stock transaction opened for editing; a filed transfer saved again
-''' from its dialog staying filed without taking its parts out of stock again.</summary>
+''' report, a logged report's advanced report naming its layout file in its footer, a new report's form taking a check
+''' box in a table cell's container left clear in the job's last report, new jobs and layouts numbered after ones saved
+''' meanwhile, the reminder's jobs with no time ticked, task group numbers, task groups under their headings after a new
+''' heading, a task layout left open on a letter pasted for its number of receivers, the options' saved default
+''' currency, their test mode ticked and unticked twice in a row, a task saved, reopened and reported, its printout, a
+''' task created later in its day listed among the active tasks, a task of a stamp not stored given a document, the main
+''' window's status bar set by its server check; a user's and the new events' printouts printed from their preview; the
+''' optimizer's passage keeping its fuels in the order of its fuel types, its passages at the largest mean draft
+''' averaged, its averaged fuel of passages at one weather factor, and its results not reported saved with no vessel
+''' ticked; the maintenance summary exported for its mail where dates are written with slashes; the address, automation
+''' code, consumable, device and work order group dialogs kept open when their save is refused; a document's new version
+''' taking the number typed, and a new document keeping the active range set before its new version's dialog; the
+''' documents manager's name search finding documents versioned today, and kept after a document is edited; the
+''' components manager's drawing box emptied by the user and its tree's font stepped through its three sizes; a
+''' consumable's out-of-stock transaction opened for editing; a filed transfer saved again from its dialog staying filed
+''' without taking its parts out of stock again.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -297,6 +299,48 @@ Public Class ManagerFaultsTests
         Dim loaded As New clsMAJob(cs, vcs, True, True)
         loaded.LoadByNumber(job.JobNumber, True)
         Assert.Equal({"Stern tube oil samples", "File"}, {loaded.AdvancedReportTitle, loaded.AdvancedReportType})
+    End Sub
+
+    <Fact>
+    Public Sub LoggedReportsAdvancedReportNamesItsLayoutFile()
+        Dim job As clsMAJob = JobWithInternalAdvancedReport("Boiler measures", "Boiler measures")
+        Dim layout As String = New clsMAAdvancedReport(job.AdvancedReportItemStamp, Db.Vessel.DatabaseConnectionString).AdvancedReportXml
+        ' A report of the job, its advanced report built as the job's report dialog builds it, with its layout as a stream.
+        Dim logged As New clsMALogReportItem(Db.Vessel) With {.JobNumber = job.JobNumber, .JobTitle = job.JobTitle, .ComponentNumber = "111",
+            .ReportSource = "Planned job", .AdvancedReportType = "Internal", .AdvancedReportXml = layout}
+        Dim exported As String = IO.Path.Combine(Db.Folder, "boiler measures.csv")
+        Using stream As New IO.MemoryStream(Text.Encoding.UTF8.GetBytes(layout)),
+              report As New repAR("View", job.AdvancedReportItemStamp, logged, stream, Db.System.User, Db.Vessel)
+            report.ExportToCsv(exported)
+        End Using
+        ' Its footer names the layout's file, as the advanced report's other builds do.
+        Assert.Contains("Boiler measures.repx", IO.File.ReadAllText(exported))
+    End Sub
+
+    <Fact>
+    Public Sub NewReportTakesACheckBoxInATableCellLeftClearInTheLastReport()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Dim job As clsMAJob = JobWithInternalAdvancedReport("Bilge alarm test", "Bilge alarms")
+        ' The job's last report, with a check box of its form left clear.
+        Dim last As New clsMALogReportItem(Db.Vessel) With {.JobNumber = job.JobNumber, .JobTitle = job.JobTitle, .ComponentNumber = "111",
+            .ReportSource = "Planned job", .DateTime = New Date(2026, 3, 2, 10, 0, 0), .AdvancedReportType = "Internal", .AdvancedReportXml = "<Report />"}
+        Assert.Equal(1, New clsMAAdvancedReportsData(cs) With {.LogReportItemStamp = last.ItemStamp, .ControlName = "AlarmSoundedCheck", .DataType = "Bit",
+            .ARBit = False}.UpdateNew())
+        Assert.Equal(1, last.UpdateNew())
+        ' A new report's form, the check box ticked by its design in a container in a table cell, filled from the last report
+        ' as a new report's form is: the box is cleared.
+        Dim box As New DevExpress.XtraReports.UI.XRCheckBox With {.Name = "AlarmSoundedCheck", .Tag = "Bit", .Target = "LastReportData", .Checked = True}
+        Dim cell As New DevExpress.XtraReports.UI.XRTableCell With {.Tag = "Container"}
+        cell.Controls.Add(box)
+        Dim row As New DevExpress.XtraReports.UI.XRTableRow
+        row.Cells.Add(cell)
+        Dim table As New DevExpress.XtraReports.UI.XRTable With {.Tag = "Table"}
+        table.Rows.Add(row)
+        Using form As New repARChild("New", New clsMALogReportItem(Db.Vessel) With {.JobNumber = job.JobNumber})
+            form.Bands("Detail").Controls.Add(table)
+            form.LoadLastReportData()
+        End Using
+        Assert.False(box.Checked)
     End Sub
 
     <Fact>
