@@ -68,5 +68,6 @@ Public Class repJobSingleSub
 
             End If
         Next
+        CellFontBold.Dispose()
     End Sub
 End Class
