@@ -146,6 +146,7 @@ Public Class repMaSummNotActiveJobsSub
         Next
 
 
+        tableFont2.Dispose()
     End Sub
 
 
