@@ -82,6 +82,7 @@ Public Class repMaSummROSub
         Next
 
 
+        FontBold.Dispose()
     End Sub
 
 End Class
