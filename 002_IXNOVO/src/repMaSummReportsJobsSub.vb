@@ -77,6 +77,7 @@ Public Class repMaSummReportsJobsSub
         Next rCounter
 
 
+        FontNormalBold.Dispose()
     End Sub
 
 
