@@ -161,6 +161,7 @@ Public Class repMaSummRescheduledJobsSub
 
         Next
 
+        tabRowFontBold.Dispose()
     End Sub
 
 End Class
