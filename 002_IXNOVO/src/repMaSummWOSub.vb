@@ -92,6 +92,7 @@ Public Class repMaSummWOSub
             End If
         Next
 
+        tabFontTitles.Dispose()
     End Sub
 
 
