@@ -90,6 +90,7 @@ Public Class repMaSummPeriodChanged
 
             End If
         Next
+        FontBold.Dispose()
     End Sub
 
 End Class
