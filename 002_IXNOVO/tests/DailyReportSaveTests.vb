@@ -1,7 +1,7 @@
 Imports Xunit
 
-''' <summary>Daily reports saved and split as the vessel window and its split dialog save and split them, and read as the
-''' engineering report reads them.</summary>
+''' <summary>Daily reports saved and split as the vessel window and its split dialog save and split them, and read as
+''' the engineering report reads them, its wind and hull directions averaged over the elements that have them.</summary>
 <Collection("System")>
 Public Class DailyReportSaveTests
     Private ReadOnly Db As TestDatabases
@@ -73,6 +73,24 @@ Public Class DailyReportSaveTests
             ' As the engineering report reads each report of its range.
             Dim row As New clsEngineeringReportItem(header.ItemStamp, Db.Vessel.VesselPrefix, Db.Vessel.VesselStatus.IsTimetableVessel, Db.Vessel.DatabaseConnectionString)
             Assert.Equal(25.0, row.TotalDistanceManouvering)
+        Finally
+            header.UpdateDelete()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EngineeringReportAveragesTheWindAroundASeaElementWithoutDirections()
+        ' A report with two sea elements: one stored with no wind or hull direction, then six hours of north wind on the bow.
+        Dim header As New clsDRHeader(Db.Vessel.VesselPrefix, Db.Vessel.DatabaseConnectionString)
+        Assert.Equal(1, header.UpdateNew())
+        Try
+            Assert.Equal(1, New clsDRItem(header, "Sea") With {.HourBegin = "00:00", .HourEnd = "12:00", .WeatherWind = "", .WeatherHullDirection = ""}.UpdateNew())
+            Assert.Equal(1, New clsDRItem(header, "Sea") With {.HourBegin = "12:00", .HourEnd = "18:00", .WeatherWind = "N", .WeatherHullDirection = "F"}.UpdateNew())
+
+            ' As the engineering report reads each report of its range.
+            Dim row As New clsEngineeringReportItem(header.ItemStamp, Db.Vessel.VesselPrefix, Db.Vessel.VesselStatus.IsTimetableVessel, Db.Vessel.DatabaseConnectionString)
+            Assert.Equal("N", row.WeatherWind)
+            Assert.Equal("F", row.WeatherHullDirection)
         Finally
             header.UpdateDelete()
         End Try
