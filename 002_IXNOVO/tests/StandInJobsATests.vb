@@ -9,11 +9,11 @@ Imports Xunit
 ''' <summary>
 ''' Jobs that rest on the DevExpress stand-in's editors and grid: windows whose designers set editor values while the
 ''' editors' settings are initialised (the port dialog, the automation and megatest reports), each megatest's bar in the
-''' megatest report coloured and scaled by its own job, the trends dialog's check
-''' list, the documents manager's grid on a data set's table, the transactions log's operation icons, the parts list
-''' printout, the transactions printout taking only the users checked, a part clicked in the components manager and
-''' taken out of stock, a new part's number beside its spin button, a part's label printed from the location clicked on
-''' the paper layout, the engine report's figures and bars, and an engine's items after its counts are edited. Each
+''' megatest report coloured and scaled by its own job, the trends dialog's check list, the documents manager's grid on
+''' a data set's table, the transactions log's operation icons, the parts list printout, the transactions printout
+''' taking only the users checked and its details marking each inventarisation, a part clicked in the components manager
+''' and taken out of stock, a new part's number beside its spin button, a part's label printed from the location clicked
+''' on the paper layout, the engine report's figures and bars, and an engine's items after its counts are edited. Each
 ''' window is opened as its menu opens it.
 ''' </summary>
 <Collection("System")>
@@ -235,6 +235,21 @@ Public Class StandInJobsATests
             Next
         End Using
         Db.System.ManageFrame("Close", frame, 1, "View")
+    End Sub
+
+    <Fact>
+    Public Sub DetailedTransactionsPrintoutMarksEachInventarisation()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        ' Two stock counts of one part, as the detailed transactions printout lists them in its first block.
+        Dim items As New ArrayList
+        For Each remarks As String In {"First count", "Second count"}
+            items.Add(New clsMALogTransactionItem(Db.Vessel.DatabaseConnectionString) With {.ComponentNumber = "77-I", .Operation = "D", .Quantity = 2, .Remarks = remarks, .IsInventarisation = True})
+        Next
+        Using report As New repTransactionReportDetailsSub(items, 1)
+            ' Each item takes two rows, its remarks in the third cell of the lower one, both marked as inventarisations.
+            Dim rows = CType(GetType(repTransactionReportDetailsSub).GetProperty("tabDetails", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(report), DevExpress.XtraReports.UI.XRTable).Rows
+            Assert.Equal({"Inventarisation transaction" & vbLf & "First count", "Inventarisation transaction" & vbLf & "Second count"}, {rows(1).Cells(2).Text, rows(3).Cells(2).Text})
+        End Using
     End Sub
 
     <Fact>
