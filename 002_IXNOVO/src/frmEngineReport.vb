@@ -514,8 +514,8 @@ Public Class frmEngineReport
                     If TC01 = 0 Then
                         ' The turbocharger group is read from characters 4 to 7 of ItemCode
                         ' (Substring(3, 4)), so an ItemCode shorter than seven characters throws
-                        ' here. TC01 and TC02 are each capped at 1, which makes their sum the
-                        ' number of distinct groups present, from 0 to 2.
+                        ' here. TC01 and TC02 are each capped at 1 and tell whether their group is
+                        ' present.
                         If thisEngine.Turbochargers.ElementAt(i).Value.ItemCode.Substring(3, 4) = "TC01" Then
                             TC01 = TC01 + 1
                         End If
@@ -527,9 +527,9 @@ Public Class frmEngineReport
                     End If
                 Next
 
-                ' A sum of at least 1 draws the TC01 row. The TC02 row below is drawn only when
-                ' both groups are present.
-                If (TC01 + TC02) >= 1 Then
+                ' The TC01 row is drawn when a TC01 item exists, and the TC02 row below when a
+                ' TC02 item exists.
+                If TC01 = 1 Then
                     Dim RecSetCaption As ctrlEngineReportItemPadCaption = New ctrlEngineReportItemPadCaption("TC01")
                     RecSetCaption.Left = 5
                     RecSetCaption.Top = ThisRow
@@ -556,7 +556,7 @@ Public Class frmEngineReport
                 ' The TC02 row sits one row step below ThisRow, but ThisRow is not advanced after
                 ' the turbochargers. The air cooler rows therefore start on the same Top as TC01,
                 ' placed further right from x 310.
-                If (TC01 + TC02) = 2 Then
+                If TC02 = 1 Then
                     Dim RecSetCaption As ctrlEngineReportItemPadCaption = New ctrlEngineReportItemPadCaption("TC02")
                     RecSetCaption.Left = 5
                     RecSetCaption.Top = ThisRow + CInt(90 * thisPercent)
@@ -596,7 +596,7 @@ Public Class frmEngineReport
                     End If
                 Next
 
-                If (AC01 + AC02) >= 1 Then
+                If AC01 = 1 Then
                     Dim RecSetCaption As ctrlEngineReportItemPadCaption = New ctrlEngineReportItemPadCaption("AC01")
                     RecSetCaption.Left = 310 * thisPercent
                     RecSetCaption.Top = ThisRow
@@ -622,7 +622,7 @@ Public Class frmEngineReport
                     Next
                 End If
 
-                If (AC01 + AC02) = 2 Then
+                If AC02 = 1 Then
                     Dim RecSetCaption As ctrlEngineReportItemPadCaption = New ctrlEngineReportItemPadCaption("AC02")
 
                     RecSetCaption.Left = 310 * thisPercent
@@ -929,7 +929,7 @@ Public Class frmEngineReport
                     End If
                 Next
 
-                If (TC01 + TC02) >= 1 Then
+                If TC01 = 1 Then
                     Dim NewRecordSetCaption As ctrlEngineReportItemPadCaption = New ctrlEngineReportItemPadCaption("TC01")
                     NewRecordSetCaption.Left = 5
                     NewRecordSetCaption.Top = ThisRow
@@ -953,7 +953,7 @@ Public Class frmEngineReport
 
                 ' TC02 is drawn one row step below TC01 without moving ThisRow, so the air coolers
                 ' start on the TC01 line.
-                If (TC01 + TC02) = 2 Then
+                If TC02 = 1 Then
                     Dim NewRecordSetCaption As ctrlEngineReportItemPadCaption = New ctrlEngineReportItemPadCaption("TC02")
                     NewRecordSetCaption.Left = 5
                     NewRecordSetCaption.Top = ThisRow + CInt(90 * thisPercent)
@@ -993,7 +993,7 @@ Public Class frmEngineReport
                     End If
                 Next
 
-                If (AC01 + AC02) >= 1 Then
+                If AC01 = 1 Then
                     Dim NewRecordSetCaption As ctrlEngineReportItemPadCaption = New ctrlEngineReportItemPadCaption("AC01")
                     NewRecordSetCaption.Left = 310 * thisPercent
                     NewRecordSetCaption.Top = ThisRow
@@ -1016,7 +1016,7 @@ Public Class frmEngineReport
                     Next
                 End If
 
-                If (AC01 + AC02) = 2 Then
+                If AC02 = 1 Then
                     Dim NewRecordSetCaption As ctrlEngineReportItemPadCaption = New ctrlEngineReportItemPadCaption("AC02")
                     NewRecordSetCaption.Left = 310 * thisPercent
                     NewRecordSetCaption.Top = ThisRow + CInt(90 * thisPercent)
