@@ -219,9 +219,9 @@ Public Class repOperatingReport
                                 ' Summary column j adds up the (j - 5)-th cargo of every item by
                                 ' raw position, but writes into the next compacted slot. It lines
                                 ' up with the headings only when every item lists the same cargos
-                                ' in the same order. When an item has fewer cargos, ElementAt
-                                ' throws, and the empty Catch leaves this column blank and unused.
-                                If oOperatingReport.OperatingReportItemsExport.ElementAt(m).Value.CargosCollection.ElementAt(j - 5).Value.IsZeroQuantitySum = False Then
+                                ' in the same order. An item with fewer cargos adds nothing to
+                                ' this column.
+                                If oOperatingReport.OperatingReportItemsExport.ElementAt(m).Value.CargosCollection.Count > j - 5 AndAlso oOperatingReport.OperatingReportItemsExport.ElementAt(m).Value.CargosCollection.ElementAt(j - 5).Value.IsZeroQuantitySum = False Then
                                     oValue += oOperatingReport.OperatingReportItemsExport.ElementAt(m).Value.CargosCollection.ElementAt(j - 5).Value.Quantity
                                     bEmpty = True
                                 End If
@@ -351,7 +351,7 @@ Public Class repOperatingReport
                         Try
 
                             For m = 0 To oOperatingReport.OperatingReportItemsImport.Count - 1
-                                If oOperatingReport.OperatingReportItemsImport.ElementAt(m).Value.CargosCollection.ElementAt(j - 5).Value.IsZeroQuantitySum = False Then
+                                If oOperatingReport.OperatingReportItemsImport.ElementAt(m).Value.CargosCollection.Count > j - 5 AndAlso oOperatingReport.OperatingReportItemsImport.ElementAt(m).Value.CargosCollection.ElementAt(j - 5).Value.IsZeroQuantitySum = False Then
                                     oValue += oOperatingReport.OperatingReportItemsImport.ElementAt(m).Value.CargosCollection.ElementAt(j - 5).Value.Quantity
                                     bEmpty = True
                                 End If
