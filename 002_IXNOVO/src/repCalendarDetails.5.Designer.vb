@@ -432,7 +432,7 @@ Partial Class repCalendarDetails
                         Dim flag As Boolean = False
                         Try
                             For intj = 0 To oprGeneral.OperatingReportItemsExport.Count - 1
-                                If Not oprGeneral.OperatingReportItemsExport.ElementAt(intj).Value.CargosCollection.ElementAt(intRowID - 5).Value.IsZeroQuantitySum Then
+                                If oprGeneral.OperatingReportItemsExport.ElementAt(intj).Value.CargosCollection.Count > intRowID - 5 AndAlso Not oprGeneral.OperatingReportItemsExport.ElementAt(intj).Value.CargosCollection.ElementAt(intRowID - 5).Value.IsZeroQuantitySum Then
                                     sum = sum + oprGeneral.OperatingReportItemsExport.ElementAt(intj).Value.CargosCollection.ElementAt(intRowID - 5).Value.Quantity
                                     flag = True
                                 End If
@@ -547,7 +547,7 @@ Partial Class repCalendarDetails
                         Dim flag As Boolean = False
                         Try
                             For intj = 0 To oprGeneral.OperatingReportItemsImport.Count - 1
-                                If Not oprGeneral.OperatingReportItemsImport.ElementAt(intj).Value.CargosCollection.ElementAt(intRowID - 5).Value.IsZeroQuantitySum Then
+                                If oprGeneral.OperatingReportItemsImport.ElementAt(intj).Value.CargosCollection.Count > intRowID - 5 AndAlso Not oprGeneral.OperatingReportItemsImport.ElementAt(intj).Value.CargosCollection.ElementAt(intRowID - 5).Value.IsZeroQuantitySum Then
                                     sum = sum + oprGeneral.OperatingReportItemsImport.ElementAt(intj).Value.CargosCollection.ElementAt(intRowID - 5).Value.Quantity
                                     flag = True
                                 End If
