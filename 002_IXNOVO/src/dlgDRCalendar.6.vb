@@ -552,10 +552,9 @@ Partial Public Class dlgDRCalendar
                                 For i1 = 0 To OperatingReport.OperatingReportItemsExport.Count - 1
                                     ' j - 5 maps cells 5 to 17 onto cargo indices 0 to 12, and
                                     ' each item's quantity at that index is added unless it is
-                                    ' flagged zero-sum. If an item has fewer cargos, ElementAt
-                                    ' throws. The empty Catch then drops this column's total
-                                    ' only, and the loop goes on with the next column.
-                                    If OperatingReport.OperatingReportItemsExport.ElementAt(i1).Value.CargosCollection.ElementAt(j - 5).Value.IsZeroQuantitySum = False Then
+                                    ' flagged zero-sum. An item with fewer cargos adds nothing
+                                    ' to this column.
+                                    If OperatingReport.OperatingReportItemsExport.ElementAt(i1).Value.CargosCollection.Count > j - 5 AndAlso OperatingReport.OperatingReportItemsExport.ElementAt(i1).Value.CargosCollection.ElementAt(j - 5).Value.IsZeroQuantitySum = False Then
                                         TotalOP += OperatingReport.OperatingReportItemsExport.ElementAt(i1).Value.CargosCollection.ElementAt(j - 5).Value.Quantity
                                         isZeroSumOpExport = True
                                     End If
@@ -696,8 +695,8 @@ Partial Public Class dlgDRCalendar
                             Try
                                 For i1 = 0 To OperatingReport.OperatingReportItemsImport.Count - 1
                                     ' Same per-column total as for loaded cargo. A short
-                                    ' collection drops only this column's total.
-                                    If OperatingReport.OperatingReportItemsImport.ElementAt(i1).Value.CargosCollection.ElementAt(j - 5).Value.IsZeroQuantitySum = False Then
+                                    ' collection adds nothing to this column.
+                                    If OperatingReport.OperatingReportItemsImport.ElementAt(i1).Value.CargosCollection.Count > j - 5 AndAlso OperatingReport.OperatingReportItemsImport.ElementAt(i1).Value.CargosCollection.ElementAt(j - 5).Value.IsZeroQuantitySum = False Then
                                         TotalOP += OperatingReport.OperatingReportItemsImport.ElementAt(i1).Value.CargosCollection.ElementAt(j - 5).Value.Quantity
                                         isZeroSumOpImport = True
                                     End If
