@@ -21,24 +21,6 @@ Public Class EditorsGridExportTests
         Return CType(form.Controls.Find(name, True).Single(), T)
     End Function
 
-    ''' <summary>Presses the default button of each message box the program shows while the action runs.</summary>
-    Private Shared Sub AnswerMessageBoxes(action As Action)
-        Using timer As New Timer With {.Interval = 50}
-            AddHandler timer.Tick, Sub()
-                                       For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.EndsWith("MessageBoxForm")).ToArray()
-                                           CType(box.AcceptButton, Button).PerformClick()
-                                       Next
-                                   End Sub
-            TestDatabases.KeepMessageBoxes = True
-            timer.Start()
-            Try
-                action()
-            Finally
-                TestDatabases.KeepMessageBoxes = False
-            End Try
-        End Using
-    End Sub
-
     <Fact>
     Public Sub RequisitionOrderGeneralDepartmentButtonOpensItsList()
         Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
@@ -212,7 +194,7 @@ Public Class EditorsGridExportTests
         Using form As New frmEngineReportConfigurator(Db.Vessel, report)
             form.Show()
             Dim wizard As Control = form.Controls.Find("wizEngineReport", True).Single()
-            Dim clickNext As Action = Sub() AnswerMessageBoxes(Sub() wizard.Controls.OfType(Of FlowLayoutPanel).Single().Controls.OfType(Of Button).Single(Function(b) b.Text = "Next >" OrElse b.Text = "Finish").PerformClick())
+            Dim clickNext As Action = Sub() TestDatabases.AnswerMessageBoxes(Sub() wizard.Controls.OfType(Of FlowLayoutPanel).Single().Controls.OfType(Of Button).Single(Function(b) b.Text = "Next >" OrElse b.Text = "Finish").PerformClick())
             clickNext()
             Find(Of CheckButton)(form, "chkbtnNewEngineReport").Checked = True
             clickNext() : clickNext() : clickNext()

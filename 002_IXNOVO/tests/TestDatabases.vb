@@ -153,6 +153,24 @@ Public Class TestDatabases
                                             End Function, 10000)
     End Function
 
+    ''' <summary>Presses the default button of each message box the program shows while the action runs.</summary>
+    Friend Shared Sub AnswerMessageBoxes(action As Action)
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.EndsWith("MessageBoxForm")).ToArray()
+                                           CType(box.AcceptButton, Button).PerformClick()
+                                       Next
+                                   End Sub
+            KeepMessageBoxes = True
+            timer.Start()
+            Try
+                action()
+            Finally
+                KeepMessageBoxes = False
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>The text without its white space, as a printout and its preview are compared.</summary>
     Friend Shared Function Solid(text As String) As String
         Return String.Concat(text.Where(Function(c) Not Char.IsWhiteSpace(c)))

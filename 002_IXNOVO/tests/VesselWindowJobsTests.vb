@@ -808,21 +808,10 @@ Public Class VesselWindowJobsTests
         Dim frame As String = Db.Vessel.VesselIMONo & "VoyagesManager"
         Db.System.ManageFrame("Open", frame, 1, "View")
         Db.System.Frames(frame).ItemSelectedKeys("dbgVoyages") = New clsItemSelectedKey("dbgVoyages", "", False)
-        Using manager As New frmVoyagesManager With {.flgVesselItemStamp = Db.Vessel.ItemStamp}, user As New Timer With {.Interval = 50}
+        Using manager As New frmVoyagesManager With {.flgVesselItemStamp = Db.Vessel.ItemStamp}
             manager.Show()
             manager.RemoteSelectVoyage(voyage.ItemStamp)
-            AddHandler user.Tick, Sub()
-                                      For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.EndsWith("MessageBoxForm")).ToArray()
-                                          CType(box.AcceptButton, Button).PerformClick()
-                                      Next
-                                  End Sub
-            TestDatabases.KeepMessageBoxes = True
-            user.Start()
-            Try
-                CType(manager.Controls.Find("cbtDelete", True).Single(), SimpleButton).PerformClick()
-            Finally
-                TestDatabases.KeepMessageBoxes = False
-            End Try
+            TestDatabases.AnswerMessageBoxes(Sub() CType(manager.Controls.Find("cbtDelete", True).Single(), SimpleButton).PerformClick())
             ' Deleted, the voyage is no longer listed.
             Assert.True(New clsVoyage(voyage.ItemStamp, cs).IsDeleted)
             Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(manager.Controls.Find("gridVoyages", True).Single(), DevExpress.XtraGrid.GridControl).MainView
