@@ -17,7 +17,7 @@ Imports Xunit
 ''' window is opened as its menu opens it.
 ''' </summary>
 <Collection("System")>
-Public Class StandInJobsATests
+Public Class StandInJobsTests
     Private ReadOnly Db As TestDatabases
 
     Public Sub New(databases As TestDatabases)
