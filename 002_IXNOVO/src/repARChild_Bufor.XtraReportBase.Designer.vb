@@ -1,4 +1,0 @@
-Partial Class repARChild_Bufor
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

@@ -1,5 +1,0 @@
-Partial Class repCalendarDetails
-
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class

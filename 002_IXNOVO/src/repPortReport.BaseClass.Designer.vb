@@ -1,4 +1,0 @@
-Partial Class repPortReport
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class
