@@ -206,7 +206,7 @@ Partial Public Class ctrlDRHeader
     ''' Same pattern as the voyage number: monitoring 1107 while the name is empty, and 2102 when it
     ''' differs from the last header's MasterName.
     ''' </summary>
-    Private Sub cmbMasterName_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmbMAName.Validating
+    Private Sub cmbMAName_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmbMAName.Validating
         Dim cmb As ComboBox = sender
         procValidateCmbNoEmpty(cmb, e.Cancel)
 

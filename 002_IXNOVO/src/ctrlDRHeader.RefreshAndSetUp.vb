@@ -760,7 +760,7 @@ Partial Public Class ctrlDRHeader
 
 #Region "DataTime Picker Change Date Delegates"
 
-    Private Sub dtpDRDate_ValueChanged(sender As Object, e As EventArgs) Handles dtpDRDateBegin.ValueChanged
+    Private Sub dtpDRDateBegin_ValueChanged(sender As Object, e As EventArgs) Handles dtpDRDateBegin.ValueChanged
         Me.lblDRDateBegin.Text = Me.dtpDRDateBegin.Value.ToShortDateString
         Call procSetUncompleted()
     End Sub

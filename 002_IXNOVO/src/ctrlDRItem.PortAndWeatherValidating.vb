@@ -235,7 +235,7 @@ Partial Public Class ctrlDRItem
     ''' <summary>
     ''' This runs whether or not _DRItemMAIsCompleted is set, unlike the time and weather handlers.
     ''' </summary>
-    Private Sub cmbMAPortLocal_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles cmbMAPortsLocal.Validating
+    Private Sub cmbMAPortsLocal_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles cmbMAPortsLocal.Validating
         Dim txt As LookUpEdit = CType(sender, LookUpEdit)
 
         Call procValidateCmbNoEmptyDX(txt, e.Cancel)

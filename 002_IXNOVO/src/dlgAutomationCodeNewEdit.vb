@@ -80,7 +80,7 @@ Public Class dlgAutomationCodeNewEdit
     ''' only when flagCanClose was already True, which is the OK path. Cancel and the window's close
     ''' box arrive with it False.
     ''' </summary>
-    Private Sub dlgDeviceNewEdit_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub dlgAutomationCodeNewEdit_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If flagOpenMode = "View" Then Exit Sub
         If Not flagCanClose Then
             flagCanClose = True

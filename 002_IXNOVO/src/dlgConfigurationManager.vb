@@ -264,7 +264,7 @@ Public Class dlgConfigurationManager
         Me.Close()
     End Sub
 
-    Private Sub cbtApplyChanges_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbtApplyConfiguration.Click
+    Private Sub cbtApplyConfiguration_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbtApplyConfiguration.Click
         Dim IndexRow As Integer
         Dim OperationsSummary As structConfigurationResults
         Dim OperationsSuccess As Boolean = True

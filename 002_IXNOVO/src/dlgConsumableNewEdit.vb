@@ -379,7 +379,7 @@ Public Class dlgConsumableNewEdit
             End Try
         End If
     End Sub
-    Private Sub cmbConsumableGroup_SelectedIndexChanged(sender As Object, e As EventArgs) _
+    Private Sub cmbConsumableGroupTitle_SelectedIndexChanged(sender As Object, e As EventArgs) _
     Handles cmbConsumableGroupTitle.SelectedIndexChanged
         If Not flagLoadingData Then
             With ConsumableEdited

@@ -16,7 +16,7 @@ Partial Public Class dlgDRCalendar
     ''' Runs every time the dialog loses activation, including when focus moves to another window
     ''' while it stays open, so frmZALVINIA can be refreshed many times in one session.
     ''' </summary>
-    Private Sub frmDRCalendar_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub dlgDRCalendar_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
@@ -24,7 +24,7 @@ Partial Public Class dlgDRCalendar
     ''' FormClosed fires once, after the dialog has closed, so the size is saved a single time per
     ''' close rather than on every resize.
     ''' </summary>
-    Private Sub frmDRCalendar_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub dlgDRCalendar_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
 
         SaveFormSize(Me, Nothing)
 

@@ -12,7 +12,7 @@ Partial Public Class dlgDRCalendar
 
 #Region "Load Form Routines"
 
-    Private Sub frmDRCalendar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub dlgDRCalendar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
             ' The graphics object is used only to read the horizontal DPI.
             Dim g As Graphics = Me.CreateGraphics()
 

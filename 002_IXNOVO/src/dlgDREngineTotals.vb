@@ -27,7 +27,7 @@ Public Class dlgDREngineTotals
 
     Dim Vessel As New clsVessel(New clsVesselPathCollection())
 
-    Private Sub dlgDRFuelsReports_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dlgDREngineTotals_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim GraphLoad As Graphics = CreateGraphics()
 

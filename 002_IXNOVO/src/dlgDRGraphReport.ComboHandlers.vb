@@ -472,7 +472,7 @@ Partial Public Class dlgDRGraphReport
         Next
     End Sub
 
-    Private Sub cmbCargoes_Closed(sender As Object, e As ClosedEventArgs) Handles cmbCargos.Closed
+    Private Sub cmbCargos_Closed(sender As Object, e As ClosedEventArgs) Handles cmbCargos.Closed
 
         Dim intCount As Integer
 

@@ -108,12 +108,12 @@ Partial Public Class dlgDRGraphReport
     ''' <summary>
     ''' The main form is repainted whenever this dialog loses focus.
     ''' </summary>
-    Private Sub dlgDRGraphDialog_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub dlgDRGraphReport_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
 
-    Private Sub dlgDRGraphDialog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dlgDRGraphReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim lbl As Graphics = Me.CreateGraphics
         If lbl.DpiX = 96 Then
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog

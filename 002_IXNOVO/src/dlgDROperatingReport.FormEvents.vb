@@ -49,7 +49,7 @@ Partial Public Class dlgDROperatingReport
     ''' <summary>
     ''' Every time this dialog loses activation, frmZALVINIA is repaired.
     ''' </summary>
-    Private Sub dlgDREngineeringReport_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub dlgDROperatingReport_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         My.Forms.frmZALVINIA.Refresh()
     End Sub
 

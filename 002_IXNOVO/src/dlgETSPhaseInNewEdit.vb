@@ -32,7 +32,7 @@ Public Class dlgETSPhaseInNewEdit
     ''' box, just sets the flag and closes. After a successful save, OK sets it True first, so the
     ''' splash shows before the dialog closes.
     ''' </summary>
-    Private Sub dlgCIIDataNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub dlgETSPhaseInNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If flagCanClose = False Then
             flagCanClose = True
             e.Cancel = False
@@ -42,7 +42,7 @@ Public Class dlgETSPhaseInNewEdit
         End If
     End Sub
 
-    Private Sub dlgCIIDataNewEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub dlgETSPhaseInNewEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim graph As Graphics
         graph = Me.CreateGraphics()
 

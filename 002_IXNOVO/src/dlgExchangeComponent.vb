@@ -27,7 +27,7 @@ Public Class dlgExchangeComponent
     ''' Saves size and reports the close to ManageFrame under the "ECODLG" key combined with the
     ''' vessel's ItemStamp.
     ''' </summary>
-    Private Sub dlgJobComponentChange_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub dlgExchangeComponent_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         'Saving form size and location
         Call modCom.SaveFormSize(Me, Nothing)
         'Logging closng time
@@ -38,7 +38,7 @@ Public Class dlgExchangeComponent
     ''' A close is never cancelled. With the flag False (Cancel or title bar) the form closes
     ''' silently. With True (after an update) the splash is shown first.
     ''' </summary>
-    Private Sub dlgJobComponentChange_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub dlgExchangeComponent_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If flagCanClose = False Then
             flagCanClose = True
             e.Cancel = False
@@ -48,7 +48,7 @@ Public Class dlgExchangeComponent
         End If
     End Sub
 
-    Private Sub dlgJobComponentChange_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dlgExchangeComponent_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'Display at 100% zoom
         Dim graP As Graphics

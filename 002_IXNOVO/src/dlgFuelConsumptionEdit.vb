@@ -34,7 +34,7 @@ Public Class dlgFuelConsumptionEdit
         End If
     End Sub
 
-    Private Sub dlgFuelDeliveryNewEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dlgFuelConsumptionEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Proper scaling at font size of '125%' ->'120dpi'
         Dim g As Graphics = Me.CreateGraphics()
         ' At 96 DPI only the border and the bold report label change. At any other DPI each font

@@ -382,7 +382,7 @@ Public Class dlgFuelSurveyNewEdit
         procValidateCmbNoEmptyDX(cmbFuel, e.Cancel)
     End Sub
 
-    Private Sub cmbDeliveryPlace_Validating(ByVal sender As Object, _
+    Private Sub cmbSurveyPlace_Validating(ByVal sender As Object, _
         ByVal e As System.ComponentModel.CancelEventArgs) Handles cmbSurveyPlace.Validating
         procValidateCmbNoEmptyDX(cmbSurveyPlace, e.Cancel)
     End Sub

@@ -40,7 +40,7 @@ Public Class dlgGeneralDepartmentNewEdit
     ''' procSetUpButtons runs after that because it reads the title and open mode. flagLoadingData
     ''' is cleared last.
     ''' </summary>
-    Private Sub dlgGeneralDepartmentsNewEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dlgGeneralDepartmentNewEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim g As Graphics = Me.CreateGraphics()
         If g.DpiX = 96 Then '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''' 96 DPI = 100 % 
@@ -66,11 +66,11 @@ Public Class dlgGeneralDepartmentNewEdit
         flagLoadingData = False
     End Sub
 
-    Private Sub dlgGeneralDepartmentsNewEdit_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
+    Private Sub dlgGeneralDepartmentNewEdit_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub dlgGeneralDepartmentsNewEdit_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub dlgGeneralDepartmentNewEdit_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         modCom.SaveFormSize(Me, Nothing)
         ' The result of ManageFrame is stored in flagCanClose after the form has already closed.
         flagCanClose = frmZALVINIA.ZALVINIA.ManageFrame("Close", "GENDDLG", 1, flagOpenMode)
@@ -81,7 +81,7 @@ Public Class dlgGeneralDepartmentNewEdit
     ''' failed save), it is set True and the form closes without the splash. If cbtOK already set it
     ''' True, SplashUpdated is shown first. View mode skips both.
     ''' </summary>
-    Private Sub dlgGeneralDepartmentsNewEdit_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub dlgGeneralDepartmentNewEdit_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If flagOpenMode <> "View" Then
             If flagCanClose = False Then
                 flagCanClose = True

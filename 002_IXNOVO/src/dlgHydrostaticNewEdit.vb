@@ -34,7 +34,7 @@ Public Class dlgHydrostaticNewEdit
     ''' Neither branch cancels the close. Only a close with flagCanClose already True shows
     ''' SplashUpdated, and a close with it False turns it True.
     ''' </summary>
-    Private Sub dlgPortNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub dlgHydrostaticNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If flagCanClose = False Then
             flagCanClose = True
             e.Cancel = False
@@ -44,7 +44,7 @@ Public Class dlgHydrostaticNewEdit
         End If
     End Sub
 
-    Private Sub dlgPortNewEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub dlgHydrostaticNewEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         'ORIGINAL DPI. DEVELOPMENT MONITOR
         Dim formGraphics As Graphics = Me.CreateGraphics

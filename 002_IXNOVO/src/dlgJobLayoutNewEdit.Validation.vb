@@ -282,7 +282,7 @@ Partial Public Class dlgJobLayoutNewEdit
         procValidateCmbNoEmptyDX(CType(sender, DevExpress.XtraEditors.ComboBoxEdit), e.Cancel)
     End Sub
 
-    Private Sub cmbContent_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmbJobLayoutType.Validating
+    Private Sub cmbJobLayoutType_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmbJobLayoutType.Validating
         ' "-" is the placeholder type and is rejected as a selection.
         procValidateCmbNoContentDX(CType(cmbJobLayoutType, DevExpress.XtraEditors.ComboBoxEdit), "-", e.Cancel)
     End Sub

@@ -446,7 +446,7 @@ Partial Public Class dlgJobNewEdit
         End If
     End Sub
 
-    Private Sub cbtJobLog_Click(sender As Object, e As EventArgs) Handles cbtJobHistory.Click
+    Private Sub cbtJobHistory_Click(sender As Object, e As EventArgs) Handles cbtJobHistory.Click
         Dim flagOpenNewWindow As Boolean
 
         flagOpenNewWindow = frmZALVINIA.ZALVINIA.ManageFrame("Open", "LOGCOM" & Vessel.ItemStamp, 1, "View")

@@ -69,7 +69,7 @@ Public Class dlgLocationNewEdit
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub dlgLoacationNewEdit_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub dlgLocationNewEdit_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Call SaveFormSize(Me, Nothing)
         ' Releases the frame registered under "LOCADLG" plus the vessel's ItemStamp.
         frmZALVINIA.ZALVINIA.ManageFrame("Close", "LOCADLG" & CStr(Vessel.ItemStamp), 2, flagOpenMode)

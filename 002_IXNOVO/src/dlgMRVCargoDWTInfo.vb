@@ -40,7 +40,7 @@ Public Class dlgMRVCargoDWTInfo
 
     End Sub
 
-    Private Sub SplashUpgrade_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub dlgMRVCargoDWTInfo_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim v As Graphics = Me.CreateGraphics
 
         ' At 96 DPI the designer fonts are kept and the form gets a tool-window border.

@@ -319,7 +319,7 @@ Partial Public Class dlgMRVReport
             XtraMessageBox.Show("Unable to show MRV report", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
-    Private Sub cbtCheckLogExtract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtPreviewLogExtract.Click
+    Private Sub cbtPreviewLogExtract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtPreviewLogExtract.Click
 
         ' All note files are written to the current user's desktop.
         Dim strPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)

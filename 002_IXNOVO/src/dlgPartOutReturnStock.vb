@@ -45,7 +45,7 @@ Public Class dlgPartOutReturnStock
         End Select
     End Sub
 
-    Private Sub dlgROItemOutReturnStock_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
+    Private Sub dlgPartOutReturnStock_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
         frmZALVINIA.Refresh()
 
     End Sub
@@ -54,7 +54,7 @@ Public Class dlgPartOutReturnStock
     ''' The frame key is "STOCDLG" plus the vessel stamp, so it has to match the key this dialog is
     ''' registered under elsewhere.
     ''' </summary>
-    Private Sub dlgROItemOutReturnStock_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub dlgPartOutReturnStock_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         modCom.SaveFormSize(Me, Nothing)
         frmZALVINIA.ZALVINIA.ManageFrame("Close", "STOCDLG" + Vessel.ItemStamp, 1, "New")
     End Sub
@@ -64,7 +64,7 @@ Public Class dlgPartOutReturnStock
     ''' and closes without the splash. cbtOK sets the flag before closing, so SplashUpdated appears
     ''' only after a successful update.
     ''' </summary>
-    Private Sub dlgROItemOutReturnStock_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub dlgPartOutReturnStock_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         If flagCanClose = False Then
             flagCanClose = True
             e.Cancel = False
@@ -74,7 +74,7 @@ Public Class dlgPartOutReturnStock
         e.Cancel = False
     End Sub
 
-    Private Sub dlgROItemOutReturnStock_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dlgPartOutReturnStock_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim g As Graphics = CreateGraphics()
         ' At 96 DPI the designer fonts are kept as they are. At other DPIs each font is scaled by
         ' 100 / DpiX. For example, 8.25 pt at 120 DPI becomes 8.25 * 100 / 120 = 6.875 pt.

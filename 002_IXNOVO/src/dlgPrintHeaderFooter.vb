@@ -99,7 +99,7 @@ Partial Public Class dlgPrintHeaderFooter
     ''' Runs on every close, whatever the DialogResult, so the owner always receives the current
     ''' editor contents.
     ''' </summary>
-    Private Sub dlgPrintLogReports_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub dlgPrintHeaderFooter_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Select Case flagOpenFrom
             Case "LogReports"
                 ' Me.Owner must already be set to a form of this type. A Nothing owner or a

@@ -378,7 +378,7 @@ Public Class dlgPrintoutTransactions
     End Sub
 
     '#########################################################################################################
-    Private Sub cbtHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click
+    Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click
         ' Explains functions of controls
         ' Created: 26.07.08
         '#########################################################################################################

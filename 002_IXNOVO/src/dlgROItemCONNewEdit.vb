@@ -71,14 +71,14 @@ Public Class dlgROItemCONNewEdit
             Case "English" : Dim currentCultureInfo As New System.Globalization.CultureInfo("en-US") : Me.SpellCheckerPOL.Culture = currentCultureInfo
         End Select
     End Sub
-    Private Sub dlgROItemCONNew_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub dlgROItemCONNewEdit_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         frmZALVINIA.Refresh()
     End Sub
-    Private Sub dlgROItemCONNew_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub dlgROItemCONNewEdit_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         SaveFormSize(Me, Nothing)
         frmZALVINIA.ZALVINIA.ManageFrame("Close", "ROICDLG", 1, flagOpenMode)
     End Sub
-    Private Sub dlgROItemCONNew_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub dlgROItemCONNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The splash runs only when flagCanClose was set before Close, that is after a save or in
         ' View mode. Other closes just set the flag. e.Cancel is never set True, so closing is
         ' never blocked.
@@ -88,7 +88,7 @@ Public Class dlgROItemCONNewEdit
             SplashUpdated.ShowDialog(Me) : e.Cancel = False
         End If
     End Sub
-    Private Sub dlgROItemCONNew_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub dlgROItemCONNewEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' At 96 DPI only the fixed border and the bold quantity font are applied. At any other DPI
         ' each font is multiplied by 100 / DpiX: at 120 DPI an 8.25 pt font becomes 8.25 × 100 /
         ' 120 = 6.875 pt.

@@ -28,7 +28,7 @@ Partial Class dlgRemoteManagement
         End If
     End Sub
 
-    Private Sub cbtOptionsVesselMiscelaneous_Click(sender As Object, e As EventArgs) Handles cbtOptionsVesselMiscellaneous.Click
+    Private Sub cbtOptionsVesselMiscellaneous_Click(sender As Object, e As EventArgs) Handles cbtOptionsVesselMiscellaneous.Click
         ' Same key as the Engines button, so only one vessel options window is counted per vessel
         ' whichever button opened it.
         If frmZALVINIA.ZALVINIA.ManageFrame("Open", SelectedVessel.VesselIMONo & "VesselOptions", 1, "View") Then

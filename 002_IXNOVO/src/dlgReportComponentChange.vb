@@ -11,10 +11,10 @@ Public Class dlgReportComponentChange
         JobReportEdited = EditedJobReport
         Vessel = relVessel
     End Sub
-    Private Sub dlgJobComponentChange_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub dlgReportComponentChange_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         SaveFormSize(Me, Nothing)
     End Sub
-    Private Sub dlgJobComponentChange_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub dlgReportComponentChange_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The first close request only sets the flag and lets the form close without the splash.
         ' The splash appears only when cbtOK_Click has already set flagCanClose after a saved
         ' update.
@@ -27,7 +27,7 @@ Public Class dlgReportComponentChange
         e.Cancel = False
     End Sub
 
-    Private Sub dlgJobComponentChange_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dlgReportComponentChange_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim g As Graphics = CreateGraphics()
         Dim dpiX = g.DpiX
         If dpiX = 96 Then

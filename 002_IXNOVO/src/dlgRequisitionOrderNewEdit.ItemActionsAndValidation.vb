@@ -222,7 +222,7 @@ Partial Public Class dlgRequisitionOrderNewEdit
         If cancel_event Then provErrEntry.SetError(myCmb, "Empty field not alowed !") Else provErrEntry.SetError(myCmb, "")
     End Sub
 
-    Private Sub txtROrderTitle_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles txtRequisitionOrderTitle.Validating
+    Private Sub txtRequisitionOrderTitle_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles txtRequisitionOrderTitle.Validating
         procValidateTxtNoEmptyDX(Me.txtRequisitionOrderTitle, e.Cancel)
     End Sub
 
@@ -387,7 +387,7 @@ Partial Public Class dlgRequisitionOrderNewEdit
         End If
     End Sub
 
-    Private Sub cbtJobHistory_Click(sender As Object, e As EventArgs) Handles cbtChangesHistory.Click
+    Private Sub cbtChangesHistory_Click(sender As Object, e As EventArgs) Handles cbtChangesHistory.Click
         Dim Edits As Boolean
         Edits = frmZALVINIA.ZALVINIA.ManageFrame("Open", "LOGCOM" & Vessel.ItemStamp, 1, "View")
         ' Same seeding as the transactions history, using the "gridLC" key of the "LOGCOM" frame.

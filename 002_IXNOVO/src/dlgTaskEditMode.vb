@@ -27,7 +27,7 @@ Public Class dlgTaskEditMode
         If flagEditSerieClippingName <> "" And flagTaskStatus = "Project" Then rbtgroupSelection.Properties.Items.Item(1).Enabled = True Else rbtgroupSelection.Properties.Items.Item(1).Enabled = False
     End Sub
     '________________________________________________________________________standard events
-    Private Sub dlgTaskEditSelect_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub dlgTaskEditMode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim grDpi As Graphics = CreateGraphics() 'check resolution
         If grDpi.DpiX = 96 Then
             FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog 'dialog setting

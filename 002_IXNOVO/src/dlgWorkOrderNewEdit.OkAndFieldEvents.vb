@@ -630,7 +630,7 @@ Partial Public Class dlgWorkOrderNewEdit
 
     End Sub
 
-    Private Sub chkPurchaseOrdersEnclosed_CheckedChanged(sender As Object, e As EventArgs) Handles chkRequisitionOrdersEnclosed.CheckedChanged
+    Private Sub chkRequisitionOrdersEnclosed_CheckedChanged(sender As Object, e As EventArgs) Handles chkRequisitionOrdersEnclosed.CheckedChanged
 
         If Not flagLoadingData Then
 

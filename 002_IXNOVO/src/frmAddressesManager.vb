@@ -481,7 +481,7 @@ Public Class frmAddressesManager
         Call procViewAddress()
     End Sub
 
-    Private Sub ViewDepartment_Click(sender As Object, e As EventArgs) Handles ViewAddress.Click
+    Private Sub ViewAddress_Click(sender As Object, e As EventArgs) Handles ViewAddress.Click
         Call procViewAddress()
     End Sub
 
@@ -489,7 +489,7 @@ Public Class frmAddressesManager
         Call procNewAddress()
     End Sub
 
-    Private Sub NewDepartment_Click(sender As Object, e As EventArgs) Handles NewAddress.Click
+    Private Sub NewAddress_Click(sender As Object, e As EventArgs) Handles NewAddress.Click
         Call procNewAddress()
     End Sub
 
@@ -497,7 +497,7 @@ Public Class frmAddressesManager
         Call procEditAddress()
     End Sub
 
-    Private Sub EditDepartment_Click(sender As Object, e As EventArgs) Handles EditAddress.Click
+    Private Sub EditAddress_Click(sender As Object, e As EventArgs) Handles EditAddress.Click
         Call procEditAddress()
     End Sub
 
@@ -505,7 +505,7 @@ Public Class frmAddressesManager
         Call procDeleteAddress()
     End Sub
 
-    Private Sub DeleteDepartment_Click(sender As Object, e As EventArgs) Handles DeleteAddress.Click
+    Private Sub DeleteAddress_Click(sender As Object, e As EventArgs) Handles DeleteAddress.Click
         Call procDeleteAddress()
     End Sub
 

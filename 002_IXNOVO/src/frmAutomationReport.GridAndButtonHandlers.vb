@@ -420,7 +420,7 @@ Partial Public Class frmAutomationReport
         Call procShowInReminder()
     End Sub
 
-    Private Sub cbtPrint_Click(sender As Object, e As EventArgs) Handles cbtPrintReport.Click
+    Private Sub cbtPrintReport_Click(sender As Object, e As EventArgs) Handles cbtPrintReport.Click
         Dim arrJobs As New ArrayList
         gboxX.CustomHeaderButtons.Item(0).Properties.Checked = True
         For i = 0 To Me.BandedGridViewJobs.RowCount - 1

@@ -558,7 +558,7 @@ Public Class frmComponentTypesManager
         procViewComponentType()
     End Sub
 
-    Private Sub ViewDepartment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewComponentType.Click
+    Private Sub ViewComponentType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewComponentType.Click
         procViewComponentType()
     End Sub
 
@@ -566,7 +566,7 @@ Public Class frmComponentTypesManager
         procNewComponentType()
     End Sub
 
-    Private Sub NewDepartment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewComponentType.Click
+    Private Sub NewComponentType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewComponentType.Click
         procNewComponentType()
     End Sub
 
@@ -574,7 +574,7 @@ Public Class frmComponentTypesManager
         procEditComponentType()
     End Sub
 
-    Private Sub EditDepartment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditComponentType.Click
+    Private Sub EditComponentType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditComponentType.Click
         procEditComponentType()
     End Sub
 
@@ -582,7 +582,7 @@ Public Class frmComponentTypesManager
         procDeleteComponentType()
     End Sub
 
-    Private Sub DeleteDepartment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteComponentType.Click
+    Private Sub DeleteComponentType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteComponentType.Click
         procDeleteComponentType()
     End Sub
 

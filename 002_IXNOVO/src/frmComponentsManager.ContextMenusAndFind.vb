@@ -283,7 +283,7 @@ Partial Public Class frmComponentsManager
     End Sub
 
 #End Region
-    Private Sub cmbFindComponent_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles cmbFindComponentJob.ButtonClick
+    Private Sub cmbFindComponentJob_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles cmbFindComponentJob.ButtonClick
 
         ' Button 1 runs the search. Button 2 clears the results, hides the result panel and
         ' disables itself until the next search with text.

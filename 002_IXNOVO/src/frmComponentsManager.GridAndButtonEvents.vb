@@ -161,7 +161,7 @@ Partial Public Class frmComponentsManager
 
         End If
     End Sub
-    Private Sub cbtReportsHistory_Click(sender As Object, e As EventArgs) Handles cbtReportsHistoryComponent.Click
+    Private Sub cbtReportsHistoryComponent_Click(sender As Object, e As EventArgs) Handles cbtReportsHistoryComponent.Click
         Dim Access As Boolean
         Access = frmZALVINIA.ZALVINIA.ManageFrame("Open", "LOGREP" + Vessel.ItemStamp, 1, "View")
 
@@ -290,7 +290,7 @@ Partial Public Class frmComponentsManager
         procUnexpectedJob()
     End Sub
 
-    Private Sub NewUnexpectedJob_Click(sender As Object, e As EventArgs) Handles NewUnplannedJob.Click
+    Private Sub NewUnplannedJob_Click(sender As Object, e As EventArgs) Handles NewUnplannedJob.Click
         procUnexpectedJob()
     End Sub
 
@@ -311,19 +311,19 @@ Partial Public Class frmComponentsManager
     Private Sub mnuNewComponent_Click(sender As Object, e As EventArgs) Handles mnuNewComponent.Click
         procNewComponent()
     End Sub
-    Private Sub popmnuNewComponent_Click(sender As Object, e As EventArgs) Handles NewComponent.Click
+    Private Sub NewComponent_Click(sender As Object, e As EventArgs) Handles NewComponent.Click
         procNewComponent()
     End Sub
     Private Sub mnuNewPart_Click(sender As Object, e As EventArgs) Handles mnuNewPart.Click
         procNewPart()
     End Sub
-    Private Sub popmnuNewPart_Click(sender As Object, e As EventArgs) Handles NewPart.Click
+    Private Sub NewPart_Click(sender As Object, e As EventArgs) Handles NewPart.Click
         procNewPart()
     End Sub
     Private Sub mnuEditComponent_Click(sender As Object, e As EventArgs) Handles mnuEditComponent.Click
         EditComponentProc()
     End Sub
-    Private Sub popmnuEditComponent_Click(sender As Object, e As EventArgs) Handles EditComponent.Click
+    Private Sub EditComponent_Click(sender As Object, e As EventArgs) Handles EditComponent.Click
         EditComponentProc()
     End Sub
     Private Sub mnuViewComponent_Click(sender As Object, e As EventArgs) Handles mnuViewComponent.Click
@@ -335,7 +335,7 @@ Partial Public Class frmComponentsManager
     Private Sub mnuDeleteComponent_Click(sender As Object, e As EventArgs) Handles mnuDeleteComponent.Click
         procDeleteComponent()
     End Sub
-    Private Sub popmnuDeleteComponent_Click(sender As Object, e As EventArgs) Handles DeleteComponent.Click
+    Private Sub DeleteComponent_Click(sender As Object, e As EventArgs) Handles DeleteComponent.Click
         procDeleteComponent()
     End Sub
 

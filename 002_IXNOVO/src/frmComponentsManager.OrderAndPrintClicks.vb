@@ -321,10 +321,10 @@ Partial Public Class frmComponentsManager
         Dim dlgNotesRtf As New dlgNotesRtf(richNotes, Vessel, "ComponentNotes", "View")
         dlgNotesRtf.ShowDialog(Me)
     End Sub
-    Private Sub cbtReplaceComponent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtExchangeComponent.Click
+    Private Sub cbtExchangeComponent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtExchangeComponent.Click
         procExchangeComponent()
     End Sub
-    Private Sub ReplaceComponentCOM_Click(sender As System.Object, e As System.EventArgs) Handles ExchangeComponentCOM.Click
+    Private Sub ExchangeComponentCOM_Click(sender As System.Object, e As System.EventArgs) Handles ExchangeComponentCOM.Click
         procExchangeComponent()
     End Sub
     Private Sub cbtReplaceComponent_Click_1(sender As System.Object, e As System.EventArgs) Handles cbtReplaceComponent.Click

@@ -749,7 +749,7 @@ Public Class frmConsumablesManager
 
 #Region "Grid events"
 
-    Private Sub gridMainView_CustomUnboundColumnData(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs) Handles gviewMainView.CustomUnboundColumnData
+    Private Sub gviewMainView_CustomUnboundColumnData(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs) Handles gviewMainView.CustomUnboundColumnData
 
         If e.Column.FieldName = "myColIsOriginalConsumable" And e.IsGetData Then
             ' e.ListSourceRowIndex indexes ConsumableList directly, so the grid's DataSource must
@@ -794,7 +794,7 @@ Public Class frmConsumablesManager
     ''' The stamp and index are kept in step with the focused row, and the buttons are re-evaluated
     ''' because the grants depend on the item.
     ''' </summary>
-    Private Sub gridMainView_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles gviewMainView.FocusedRowChanged
+    Private Sub gviewMainView_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles gviewMainView.FocusedRowChanged
 
         If gviewMainView.GetFocusedDataSourceRowIndex <> Integer.MinValue Then
 
@@ -915,25 +915,25 @@ Public Class frmConsumablesManager
 
 #Region "NEW FILE MENU"
 
-    Private Sub cbtViewConsumable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtView.Click
+    Private Sub cbtView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtView.Click
 
         procViewConsumable()
 
     End Sub
 
-    Private Sub cbtNewConsumable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtNew.Click
+    Private Sub cbtNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtNew.Click
 
         procNewConsumable()
 
     End Sub
 
-    Private Sub cbtEditConsumable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtEdit.Click
+    Private Sub cbtEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtEdit.Click
 
         procEditConsumable()
 
     End Sub
 
-    Private Sub cbtDeleteConsumable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtDelete.Click
+    Private Sub cbtDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtDelete.Click
 
         procDeleteConsumable()
 

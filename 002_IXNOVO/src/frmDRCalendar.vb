@@ -32,7 +32,7 @@ Public Class frmDRCalendar
 
     ''' <summary>
     ''' Filter codes passed to clsDRCalendar: N, C, F or O, set from the combo in
-    ''' cmbFilter_SelectedIndexChanged.
+    ''' cmbFilterCalendar_SelectedIndexChanged.
     ''' </summary>
     Private flagFilterType As String = "N" '(N)o filter, (F)uel, (O)il, (C)urrent location
     Private flagIsFindMode As Boolean = False
@@ -693,7 +693,7 @@ Public Class frmDRCalendar
     ''' re-enable controls when it completes. Fuel and oil filters re-enable them at once without
     ''' that fetch.
     ''' </summary>
-    Private Sub cmbFilter_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbFilterCalendar.SelectedIndexChanged
+    Private Sub cmbFilterCalendar_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbFilterCalendar.SelectedIndexChanged
 
         flagIsFindMode = False
         txtSearchCalendar.Text = ""

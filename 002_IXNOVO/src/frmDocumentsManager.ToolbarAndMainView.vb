@@ -88,7 +88,7 @@ Partial Public Class frmDocumentsManager
 
 #Region "Toolbar Buttons and related Processes"
 
-    Private Sub cbtNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtNewDocument.Click
+    Private Sub cbtNewDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtNewDocument.Click
         procNewDocument()
     End Sub
 
@@ -96,7 +96,7 @@ Partial Public Class frmDocumentsManager
         procNewDocument()
     End Sub
 
-    Private Sub cbtEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtEditDocument.Click
+    Private Sub cbtEditDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtEditDocument.Click
         procEditDocument()
     End Sub
 
@@ -105,7 +105,7 @@ Partial Public Class frmDocumentsManager
     End Sub
 
 
-    Private Sub cbtDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtDeleteDocument.Click
+    Private Sub cbtDeleteDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtDeleteDocument.Click
         procDeleteDocument()
     End Sub
 

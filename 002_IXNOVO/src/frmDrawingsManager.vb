@@ -46,14 +46,14 @@ Public Class frmDrawingsManager
     ''' <summary>
     ''' Process when form is Deactivated
     ''' </summary>
-    Private Sub frmUnitsManager_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub frmDrawingsManager_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
     ''' <summary>
     ''' Process when form is closed
     ''' </summary>
-    Private Sub frmUnitsManager_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmDrawingsManager_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Save size and position
         Call SaveFormSize(Me, Nothing)
         Call ClearDrawingThumbnails()
@@ -62,7 +62,7 @@ Public Class frmDrawingsManager
     ''' <summary>
     ''' Process when form is closing
     ''' </summary>
-    Private Sub frmUnitsManager_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmDrawingsManager_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         ' Check for other owned forms
         If Me.OwnedForms.Count <> 0 Then e.Cancel = True
@@ -462,7 +462,7 @@ Public Class frmDrawingsManager
         Call procViewDrawing()
     End Sub
 
-    Private Sub ViewDevice_Click(sender As Object, e As EventArgs) Handles ViewDrawing.Click
+    Private Sub ViewDrawing_Click(sender As Object, e As EventArgs) Handles ViewDrawing.Click
         Call procViewDrawing()
     End Sub
 
@@ -470,7 +470,7 @@ Public Class frmDrawingsManager
         Call procEditDrawing()
     End Sub
 
-    Private Sub EditDevice_Click(sender As Object, e As EventArgs) Handles EditDrawing.Click
+    Private Sub EditDrawing_Click(sender As Object, e As EventArgs) Handles EditDrawing.Click
         Call procEditDrawing()
     End Sub
 
@@ -478,7 +478,7 @@ Public Class frmDrawingsManager
         Call procDeleteDevice()
     End Sub
 
-    Private Sub DeleteDevice_Click(sender As Object, e As EventArgs) Handles DeleteDrawing.Click
+    Private Sub DeleteDrawing_Click(sender As Object, e As EventArgs) Handles DeleteDrawing.Click
         Call procDeleteDevice()
     End Sub
 

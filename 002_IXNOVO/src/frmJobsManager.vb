@@ -504,21 +504,21 @@ Public Class frmJobsManager
         Me.Close()
     End Sub
 
-    Private Sub cbtViewJob_Click(sender As Object, e As EventArgs) Handles cbtView.Click
+    Private Sub cbtView_Click(sender As Object, e As EventArgs) Handles cbtView.Click
         Call procViewJob()
     End Sub
     Private Sub ViewJob_Click(sender As Object, e As EventArgs) Handles ViewJob.Click
         Call procViewJob()
     End Sub
 
-    Private Sub cbtEditJob_Click(sender As Object, e As EventArgs) Handles cbtEdit.Click
+    Private Sub cbtEdit_Click(sender As Object, e As EventArgs) Handles cbtEdit.Click
         Call procEditJob()
     End Sub
     Private Sub EditJob_Click(sender As Object, e As EventArgs) Handles EditJob.Click
         Call procEditJob()
     End Sub
 
-    Private Sub cbtDeleteJob_Click(sender As Object, e As EventArgs) Handles cbtDelete.Click
+    Private Sub cbtDelete_Click(sender As Object, e As EventArgs) Handles cbtDelete.Click
         Call procDeleteJob()
     End Sub
     Private Sub DeleteJob_Click(sender As Object, e As EventArgs) Handles DeleteJob.Click

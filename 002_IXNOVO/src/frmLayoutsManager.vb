@@ -480,7 +480,7 @@ Public Class frmLayoutsManager
         End Select
     End Sub
 
-    Private Sub cbtViewJobLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtView.Click
+    Private Sub cbtView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtView.Click
         procViewJobLayout()
     End Sub
 
@@ -488,7 +488,7 @@ Public Class frmLayoutsManager
         procViewJobLayout()
     End Sub
 
-    Private Sub cbtNewJobLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtNew.Click
+    Private Sub cbtNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtNew.Click
         procNewJobLayout()
     End Sub
 
@@ -496,14 +496,14 @@ Public Class frmLayoutsManager
         procNewJobLayout()
     End Sub
 
-    Private Sub cbtEditJobLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtEdit.Click
+    Private Sub cbtEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtEdit.Click
         procEditJobLayout()
     End Sub
     Private Sub EditJobLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditJobLayout.Click
         procEditJobLayout()
     End Sub
 
-    Private Sub cbtDeleteJobLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtDelete.Click
+    Private Sub cbtDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbtDelete.Click
         procDeleteJobLayout()
     End Sub
     Private Sub DeleteJobLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteJobLayout.Click

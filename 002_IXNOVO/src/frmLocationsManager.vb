@@ -684,7 +684,7 @@ Public Class frmLocationsManager
 
     End Sub
 
-    Private Sub ViewDepartment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewLocation.Click
+    Private Sub ViewLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewLocation.Click
 
         ' Call the View location procedure.
 
@@ -700,7 +700,7 @@ Public Class frmLocationsManager
 
     End Sub
 
-    Private Sub NewDepartment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewLocation.Click
+    Private Sub NewLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewLocation.Click
 
         ' Call the New location procedure.
 
@@ -716,7 +716,7 @@ Public Class frmLocationsManager
 
     End Sub
 
-    Private Sub EditDepartment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditLocation.Click
+    Private Sub EditLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditLocation.Click
 
         ' Call the Edit location procedure.
 
@@ -732,7 +732,7 @@ Public Class frmLocationsManager
 
     End Sub
 
-    Private Sub DeleteDepartment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteLocation.Click
+    Private Sub DeleteLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteLocation.Click
 
         ' Call the Delete location procedure.
 

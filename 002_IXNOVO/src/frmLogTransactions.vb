@@ -57,11 +57,11 @@ Public Class frmLogTransactions
 
     End Sub
 
-    Private Sub frmLogReports_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub frmLogTransactions_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub frmLogReports_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmLogTransactions_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
 
         SaveFormSize(Me, Nothing)
 
@@ -71,14 +71,14 @@ Public Class frmLogTransactions
 
     End Sub
 
-    Private Sub frmLogReports_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmLogTransactions_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is refused while any owned window is open. The view/edit dialogs and the
         ' header/footer dialog are all given this form as owner, so the LOGTRA frame is only
         ' released in FormClosed after they close.
         If Me.OwnedForms.Count <> 0 Then e.Cancel = True
     End Sub
 
-    Private Sub frmLogReports_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmLogTransactions_Load(sender As Object, e As EventArgs) Handles Me.Load
         '-------------------------------------------------------------------------------------------------------------------------------------
         'Form font
         Dim startScale As Graphics = Me.CreateGraphics()
@@ -533,7 +533,7 @@ Public Class frmLogTransactions
         procViewTransaction()
     End Sub
 
-    Private Sub ViewJobReport_Click(sender As Object, e As EventArgs) Handles ViewTransaction.Click
+    Private Sub ViewTransaction_Click(sender As Object, e As EventArgs) Handles ViewTransaction.Click
         procViewTransaction()
     End Sub
 
@@ -541,7 +541,7 @@ Public Class frmLogTransactions
         procNewTransaction()
     End Sub
 
-    Private Sub NewJobReport_Click(sender As Object, e As EventArgs) Handles NewTransaction.Click
+    Private Sub NewTransaction_Click(sender As Object, e As EventArgs) Handles NewTransaction.Click
         procNewTransaction()
     End Sub
 
@@ -549,7 +549,7 @@ Public Class frmLogTransactions
         procEditTransaction()
     End Sub
 
-    Private Sub EditJobReport_Click(sender As Object, e As EventArgs) Handles EditTransaction.Click
+    Private Sub EditTransaction_Click(sender As Object, e As EventArgs) Handles EditTransaction.Click
         procEditTransaction()
     End Sub
 
@@ -557,7 +557,7 @@ Public Class frmLogTransactions
         procDeleteTransaction()
     End Sub
 
-    Private Sub DeleteJobReport_Click(sender As Object, e As EventArgs) Handles DeleteTransaction.Click
+    Private Sub DeleteTransaction_Click(sender As Object, e As EventArgs) Handles DeleteTransaction.Click
         procDeleteTransaction()
     End Sub
 

@@ -115,17 +115,17 @@ Partial Public Class frmMegatestReport
 
     End Sub
 
-    Private Sub frmAutomationReport_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub frmMegatestReport_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub frmAutomationReport_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmMegatestReport_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' The frame key "MEGATE" plus the vessel stamp must match the key used when the focused
         ' job is recorded in GetDataJobs.
         frmZALVINIA.ZALVINIA.ManageFrame("Close", "MEGATE" & Vessel.ItemStamp, 1, "View")
     End Sub
 
-    Private Sub frmAutomationReport_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMegatestReport_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         SaveFormSize(Me, Nothing)
         ' Closing is refused while any owned window is open, but the size above is saved even when
         ' the close is cancelled.

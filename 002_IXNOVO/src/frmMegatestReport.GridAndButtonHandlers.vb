@@ -319,7 +319,7 @@ Partial Public Class frmMegatestReport
         BandedGridViewJobs.ExpandAllGroups()
         procShowInReminder()
     End Sub
-    Private Sub cbtPrint_Click(sender As Object, e As EventArgs) Handles cbtPrintReport.Click
+    Private Sub cbtPrintReport_Click(sender As Object, e As EventArgs) Handles cbtPrintReport.Click
 
         Dim JobList As New ArrayList
         Dim i As Integer

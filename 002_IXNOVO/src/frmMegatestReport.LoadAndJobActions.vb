@@ -6,7 +6,7 @@ Imports DevExpress.Utils
 
 Partial Public Class frmMegatestReport
 
-    Private Sub frmAutomationReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMegatestReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Fonts are rescaled only off 96 DPI. Most use Size * 100 / DpiX, so a 9 pt font at 120
         ' DPI becomes 7.5 pt. The popup menu uses 96 instead, which gives 7.2 pt.

@@ -1307,9 +1307,9 @@ Public Class frmOilsOperations
 
 #End Region
 
-#Region "=== txtSearchByDRNumber_Click ===================================================="
+#Region "=== cbtSearchByDRNumber_Click ===================================================="
 
-    Private Sub txtSearchByDRNumber_Click(sender As Object, e As EventArgs) Handles cbtSearchByDRNumber.Click
+    Private Sub cbtSearchByDRNumber_Click(sender As Object, e As EventArgs) Handles cbtSearchByDRNumber.Click
 
         flagLoadingData = True
         procFilterBy("", True, True, True, datInitialDateTime, datFinalDateTime, "", "", txtDRNumber.Text)

@@ -342,7 +342,7 @@ Public Class frmPortsLocalManager
     ''' <summary>
     ''' Opens page 2250 in English or Polish. With any other language, no page is chosen.
     ''' </summary>
-    Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles cbtHelp.Click
+    Private Sub cbtHelp_Click(sender As Object, e As EventArgs) Handles cbtHelp.Click
         Dim tempForm As frmHelp
 
         Select Case frmZALVINIA.ZALVINIA.HelpFilesViewer

@@ -334,7 +334,7 @@ Partial Public Class frmPrintoutParts
 
     End Sub
 
-    Private Sub chkDevice_CheckedChanged(sender As Object, e As EventArgs) Handles chkDeviceShow.CheckedChanged
+    Private Sub chkDeviceShow_CheckedChanged(sender As Object, e As EventArgs) Handles chkDeviceShow.CheckedChanged
 
         If chkDeviceShow.Checked = True Then
             gviewMainView.Columns.Item("DeviceTitle").Visible = True
@@ -344,7 +344,7 @@ Partial Public Class frmPrintoutParts
 
     End Sub
 
-    Private Sub chkComponentType_CheckedChanged(sender As Object, e As EventArgs) Handles chkComponentTypeShow.CheckedChanged
+    Private Sub chkComponentTypeShow_CheckedChanged(sender As Object, e As EventArgs) Handles chkComponentTypeShow.CheckedChanged
 
         If chkComponentTypeShow.Checked = True Then
             gviewMainView.Columns.Item("ComponentType").Visible = True

@@ -8,14 +8,14 @@ Public Class frmTasksGroupsManager
     Private Sub frmTasksGroupsManager_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         frmZALVINIA.Refresh()
     End Sub
-    Private Sub frmWorkflowGroupsManager_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmTasksGroupsManager_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
 
         SaveFormSize(Me, Nothing)
 
         ' Tells the main window this frame is closed, after its size has been saved.
         frmZALVINIA.ZALVINIA.ManageFrame("Close", "TasksGroupsManager", 1, "View")
     End Sub
-    Private Sub frmWorkflowGroupsManager_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTasksGroupsManager_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Fonts are scaled down when the screen is not at 96 DPI. The form and its controls use
         ' 100/DpiX, the menu 96/DpiX. Example: at 120 DPI a size 10 font becomes 8.33, or 8 in the
@@ -229,13 +229,13 @@ Public Class frmTasksGroupsManager
     Private Sub cbtDelete_Click(sender As System.Object, e As System.EventArgs) Handles cbtDelete.Click
         Call procDeleteTaskGroup()
     End Sub
-    Private Sub NewTaskGroups_Click(sender As System.Object, e As System.EventArgs) Handles NewTaskGroup.Click
+    Private Sub NewTaskGroup_Click(sender As System.Object, e As System.EventArgs) Handles NewTaskGroup.Click
         Call procNewTaskGroup()
     End Sub
-    Private Sub EditTasksGroups_Click(sender As System.Object, e As System.EventArgs) Handles EditTaskGroup.Click
+    Private Sub EditTaskGroup_Click(sender As System.Object, e As System.EventArgs) Handles EditTaskGroup.Click
         Call procEditTaskGroup()
     End Sub
-    Private Sub DeleteTasksGroups_Click(sender As System.Object, e As System.EventArgs) Handles DeleteTaskGroup.Click
+    Private Sub DeleteTaskGroup_Click(sender As System.Object, e As System.EventArgs) Handles DeleteTaskGroup.Click
         Call procDeleteTaskGroup()
     End Sub
     Private Sub procNewTaskGroup()

@@ -43,12 +43,12 @@ Partial Public Class frmTasksManager
         InitializeComponent()
     End Sub
 
-    Private Sub frmTasksManagerAllVessels_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub frmTasksManager_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         ' Refreshes the main window whenever focus leaves this form.
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub frmTasksManagerAllVessels_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmTasksManager_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Tells the main window that this TasksManager frame has closed.
         frmZALVINIA.ZALVINIA.ManageFrame("Close", "TasksManager", 1, "View")
     End Sub

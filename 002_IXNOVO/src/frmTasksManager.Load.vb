@@ -20,7 +20,7 @@ Partial Public Class frmTasksManager
     ''' either the user's tasks or all tasks, chosen by flagOpenFrom, and the command buttons are
     ''' set for the selected task.
     ''' </summary>
-    Private Sub frmTasksManagerAllVessels_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTasksManager_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim g = Me.CreateGraphics()
         ' Scaling runs only when DpiX is not 96. At 96 DPI every control keeps its designed size,
         ' even though the 100/DpiX factor used below would enlarge it by about 4% (10pt * 100 / 96

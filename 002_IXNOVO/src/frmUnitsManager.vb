@@ -459,7 +459,7 @@ Public Class frmUnitsManager
         procViewUnit()
     End Sub
 
-    Private Sub ViewDepartment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewUnit.Click
+    Private Sub ViewUnit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewUnit.Click
         procViewUnit()
     End Sub
 

@@ -468,7 +468,7 @@ Public Class frmWorkOrderGroupsManager
     ''' <summary>
     ''' Call procedure
     ''' </summary>
-    Private Sub ViewDepartment_Click(sender As Object, e As EventArgs) Handles ViewWorkOrderGroup.Click
+    Private Sub ViewWorkOrderGroup_Click(sender As Object, e As EventArgs) Handles ViewWorkOrderGroup.Click
         procViewWorkOrderGroup()
     End Sub
 
@@ -483,7 +483,7 @@ Public Class frmWorkOrderGroupsManager
     ''' <summary>
     ''' Call procedure
     ''' </summary>
-    Private Sub NewDepartment_Click(sender As Object, e As EventArgs) Handles NewWorkOrderGroup.Click
+    Private Sub NewWorkOrderGroup_Click(sender As Object, e As EventArgs) Handles NewWorkOrderGroup.Click
         procNewWorkOrderGroup()
 
     End Sub
@@ -499,7 +499,7 @@ Public Class frmWorkOrderGroupsManager
     ''' <summary>
     ''' Call procedure
     ''' </summary>
-    Private Sub EditDepartment_Click(sender As Object, e As EventArgs) Handles EditWorkOrderGroup.Click
+    Private Sub EditWorkOrderGroup_Click(sender As Object, e As EventArgs) Handles EditWorkOrderGroup.Click
         procEditWorkOrderGroup()
 
     End Sub
@@ -516,7 +516,7 @@ Public Class frmWorkOrderGroupsManager
     ''' <summary>
     ''' Call procedure
     ''' </summary>
-    Private Sub DeleteDepartment_Click(sender As Object, e As EventArgs) Handles DeleteWorkOrderGroup.Click
+    Private Sub DeleteWorkOrderGroup_Click(sender As Object, e As EventArgs) Handles DeleteWorkOrderGroup.Click
         procDeleteWorkOrderGroup()
     End Sub
 

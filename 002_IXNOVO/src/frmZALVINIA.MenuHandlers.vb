@@ -19,7 +19,7 @@ Partial Public Class frmZALVINIA
     ''' Opens the events manager as an MDI child, passing the first two characters of the login and
     ''' the user signature.
     ''' </summary>
-    Private Sub mnuItemNewEvents_Click(sender As Object, e As EventArgs) Handles mnuNewEvents.Click
+    Private Sub mnuNewEvents_Click(sender As Object, e As EventArgs) Handles mnuNewEvents.Click
 
         Dim CanOpen As Boolean
 

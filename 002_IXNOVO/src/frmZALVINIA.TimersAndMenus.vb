@@ -373,7 +373,7 @@ Partial Public Class frmZALVINIA
             XtraMessageBox.Show("Can't open more windows.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
-    Private Sub mnuDevices_Click(sender As Object, e As EventArgs) Handles mnuDevicesManager.Click
+    Private Sub mnuDevicesManager_Click(sender As Object, e As EventArgs) Handles mnuDevicesManager.Click
         Dim IsFrameOpened As Boolean = ZALVINIA.ManageFrame("Open", "DevicesManager", 1, "View")
         Dim objDevicesManager As frmDevicesManager
 

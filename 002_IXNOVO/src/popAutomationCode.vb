@@ -56,10 +56,10 @@ Public Class popAutomationCode
 
     End Sub
     '----------------------------------------------------------------------------
-    ' Procedure : dlgAutomationCodeNewEdit_Load
+    ' Procedure : popAutomationCode_Load
     ' Purpose   : Called when form is about to be displayed
     '----------------------------------------------------------------------------
-    Private Sub dlgAutomationCodeNewEdit_Load(ByVal sender As System.Object, _
+    Private Sub popAutomationCode_Load(ByVal sender As System.Object, _
                                             ByVal e As System.EventArgs) _
                                             Handles Me.Load
 
@@ -103,7 +103,7 @@ Public Class popAutomationCode
 
     End Sub
 
-    Private Sub dlgAutomationCodeNewEdit_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub popAutomationCode_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
 
         ' Repaints the main window when focus leaves this popup.
         frmZALVINIA.Refresh()
@@ -111,10 +111,10 @@ Public Class popAutomationCode
     End Sub
 
     '----------------------------------------------------------------------------
-    ' Procedure : dlgDeviceNewEdit_FormClosing
+    ' Procedure : popAutomationCode_FormClosing
     ' Purpose   : Form is closing
     '----------------------------------------------------------------------------
-    Private Sub dlgDeviceNewEdit_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popAutomationCode_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' In View mode the form closes with no extra handling.
         If flagOpenMode <> "View" Then

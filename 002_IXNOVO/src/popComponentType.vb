@@ -45,7 +45,7 @@ Public Class popComponentType
         flagOpenFrom = relOpenFrom
     End Sub
 
-    Private Sub dlgComponentTypeNewEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub popComponentType_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim DPI As Graphics = Me.CreateGraphics()
         If (DPI.DpiX = 96) Then
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
@@ -76,11 +76,11 @@ Public Class popComponentType
     '
     'Inpt   : none
     '---------------------------------------------------------------------------------------------------------------------
-    Private Sub dlgComponentTypeNewEdit_Deactivate(sender As Object, e As System.EventArgs) Handles MyBase.Deactivate
+    Private Sub popComponentType_Deactivate(sender As Object, e As System.EventArgs) Handles MyBase.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub dlgComponentTypeNewEdit_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub popComponentType_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' In View mode closing is never touched. In other modes the close always goes ahead,
         ' because e.Cancel stays False.
         If flagOpenMode <> "View" Then

@@ -48,7 +48,7 @@ Public Class popConsumable
 
     End Sub
 
-    Private Sub dlgConsumableNewEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub popConsumable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim g As Graphics = Me.CreateGraphics
 
@@ -98,12 +98,12 @@ Public Class popConsumable
         flagLoadingData = False
     End Sub
 
-    Private Sub dlgConsumableNewEdit_Deactivate(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Deactivate
+    Private Sub popConsumable_Deactivate(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Deactivate
         ' Repaints the main form when this dialog loses focus.
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub dlgConsumableNewEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popConsumable_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' In New or Edit mode the first close only sets flagCanClose and shows no splash. Later
         ' closes show SplashUpdated. The close is never cancelled here, and View mode skips both.
@@ -363,7 +363,7 @@ Public Class popConsumable
 
     End Sub
 
-    Private Sub cmbConsumableGroup_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbConsumableGroupTitle.SelectedIndexChanged
+    Private Sub cmbConsumableGroupTitle_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbConsumableGroupTitle.SelectedIndexChanged
         Dim qConsumable As clsPOConsumable
 
         If flagLoadingData = True Then Exit Sub

@@ -22,7 +22,7 @@ Public Class popDevice
         flagOpenFrom = relOpenFrom
 
     End Sub
-    Private Sub dlgDeviceNewEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub popDevice_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim G As Graphics = Me.CreateGraphics
         ' At 96 DPI the designer fonts are kept. Otherwise each font is scaled by 100/DpiX; at 144
         ' DPI, 8.25pt becomes about 5.73pt.
@@ -45,10 +45,10 @@ Public Class popDevice
         procSetUpButtons()
         flagLoadingData = False
     End Sub
-    Private Sub dlgDeviceNewEdit_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub popDevice_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         frmZALVINIA.Refresh()
     End Sub
-    Private Sub dlgDeviceNewEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popDevice_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing in View mode is never held up and shows no splash. In other modes, the splash
         ' shows only when flagCanClose was already True before closing.
         If flagOpenMode <> "View" Then

@@ -59,7 +59,7 @@ Public Class popDocument
     ''' flagCanClose is already True, SplashUpdated is shown modally before closing. In View mode
     ''' the close goes ahead with no splash.
     ''' </summary>
-    Private Sub dlgDocumentNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popDocument_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If flagOpenMode <> "View" Then
 
             If flagCanClose = False Then
@@ -82,7 +82,7 @@ Public Class popDocument
     ''' example, at 144 DPI, 8.25 pt × 100 / 144 ≈ 5.73 pt. The context menu uses 96 / DpiX instead:
     ''' 8.25 × 96 / 144 = 5.5 pt.
     ''' </summary>
-    Private Sub dlgDocumentNewEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub popDocument_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         ' ***********************************************************************************
         ' Third-party form resizing - not need for large DpiX >96

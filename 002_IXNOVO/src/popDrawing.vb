@@ -34,7 +34,7 @@ Public Class popDrawing
         flagOpenFrom = relOpenFrom
     End Sub
 
-    Private Sub dlgDrawingNewEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub popDrawing_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim g As Graphics = Me.CreateGraphics
         If g.DpiX = 96 Then
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
@@ -60,7 +60,7 @@ Public Class popDrawing
         flagLoadingData = False
     End Sub
 
-    Private Sub dlgDrawingNewEdit_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
+    Private Sub popDrawing_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
@@ -69,7 +69,7 @@ Public Class popDrawing
     ''' The SplashUpdated screen shows only when flagCanClose was already True on entry. In View
     ''' mode nothing runs.
     ''' </summary>
-    Private Sub dlgDrawingNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub popDrawing_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         If Not flagOpenMode = "View" Then
             If Not flagCanClose Then
                 flagCanClose = True

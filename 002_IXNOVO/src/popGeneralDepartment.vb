@@ -24,7 +24,7 @@ Public Class popGeneralDepartment
         flagOpenMode = relOpenMode
         flagOpenFrom = relOpenFrom
     End Sub
-    Private Sub dlgGeneralDepartmentsNewEdit_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub popGeneralDepartment_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim graphics As Graphics = Me.CreateGraphics()
         If graphics.DpiX = 96.0F Then
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
@@ -45,10 +45,10 @@ Public Class popGeneralDepartment
         Call procSetUpButtons()
         Me.flagLoadingData = False
     End Sub
-    Private Sub dlgGeneralDepartmentsNewEdit_Deactivate(sender As Object, e As System.EventArgs) Handles Me.Deactivate
+    Private Sub popGeneralDepartment_Deactivate(sender As Object, e As System.EventArgs) Handles Me.Deactivate
         frmZALVINIA.Refresh()
     End Sub
-    Private Sub dlgGeneralDepartmentsNewEdit_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popGeneralDepartment_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' View mode closes with no prompt. The splash is shown only if flagCanClose was already
         ' True when closing began.
         If flagOpenMode <> "View" Then

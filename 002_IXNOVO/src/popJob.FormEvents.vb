@@ -40,7 +40,7 @@ Partial Public Class popJob
         End If
     End Sub
 
-    Private Sub dlgJobNewEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub popJob_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim grJobTitle As System.Drawing.Graphics
         grJobTitle = CreateGraphics()
@@ -136,11 +136,11 @@ Partial Public Class popJob
     ''' <summary>
     ''' Runs every time the dialog loses activation, including when it opens an owned dialog.
     ''' </summary>
-    Private Sub dlgJobNewEdit_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate
+    Private Sub popJob_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub dlgJobNewEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub popJob_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' In View mode the form always closes without any check.
         If flagOpenMode <> "View" Then
             ' Closing is refused while any owned form is open, such as the reschedule dialog shown

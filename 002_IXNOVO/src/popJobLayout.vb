@@ -64,7 +64,7 @@ Public Class popJobLayout
         Me.flagOpenFrom = relOpenFrom
     End Sub
 
-    Private Sub dlgJobLayoutNewEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub popJobLayout_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         '-incrise fonts (for greater DPI settings) -----------
         Dim Graphic As Graphics = CreateGraphics()
         If Graphic.DpiX = 96 Then 'default font
@@ -120,11 +120,11 @@ Public Class popJobLayout
     ''' <summary>
     ''' Repaints the main window when this dialog loses focus.
     ''' </summary>
-    Private Sub dlgJobLayoutNewEdit_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
+    Private Sub popJobLayout_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub dlgJobLayoutNewEdit_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub popJobLayout_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         SaveFormSize(Me, Nothing)
     End Sub
 
@@ -132,7 +132,7 @@ Public Class popJobLayout
     ''' Closing is never cancelled here, since e.Cancel is set to False in both branches. In View
     ''' mode nothing runs.
     ''' </summary>
-    Private Sub dlgJobLayoutNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub popJobLayout_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         '-stop closing and if not save changes
         If Me.flagOpenMode <> "View" Then
             If flagCanClose = False Then 'first run click cross to close
@@ -252,7 +252,7 @@ Public Class popJobLayout
 
             ' LayoutCodeName must hold at least one character here, because Substring(0, 1) throws
             ' on an empty string. Its first letter is the job type: A, C, I, M, O, R, T or S. Any
-            ' other letter shows "-", which cmbContent_Validating rejects.
+            ' other letter shows "-", which cmbJobLayoutType_Validating rejects.
             Select Case .LayoutCodeName.Substring(0, 1)
                 Case "A"
                     cmbJobLayoutType.Text = "Automation"
@@ -773,7 +773,7 @@ Public Class popJobLayout
         procValidateCmbNoEmptyDX(myobject, e.Cancel)
     End Sub
 
-    Private Sub cmbContent_Validating(sender As Object, e As CancelEventArgs) Handles cmbJobLayoutType.Validating
+    Private Sub cmbJobLayoutType_Validating(sender As Object, e As CancelEventArgs) Handles cmbJobLayoutType.Validating
         Dim myobject As DevExpress.XtraEditors.ComboBoxEdit = sender
 
         procValidateCmbNoContentDX(myobject, "-", e.Cancel)

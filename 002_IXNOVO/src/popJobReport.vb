@@ -126,7 +126,7 @@ Public Class popJobReport
     ''' Closing is never cancelled here. The only choice is whether SplashUpdated is shown first:
     ''' never in "View" mode, and otherwise only when flagCanClose was already True.
     ''' </summary>
-    Private Sub dlgJobReportNewEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popJobReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         If flagOpenMode = "View" Then
             Exit Sub
@@ -141,7 +141,7 @@ Public Class popJobReport
         End If
     End Sub
 
-    Private Sub dlgJobReportNewEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub popJobReport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Fonts are scaled only when the screen is not at 96 dpi. Each font size is multiplied by
         ' 100 / DpiX. Example: at 120 dpi, 8.25 pt becomes 8.25 * 100 / 120 = 6.875 pt.

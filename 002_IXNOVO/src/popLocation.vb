@@ -35,7 +35,7 @@ Public Class popLocation
     End Sub
 
 
-    Private Sub dlgLocationNewEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub popLocation_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         Dim currentGraphics As Graphics = Me.CreateGraphics
 
@@ -75,7 +75,7 @@ Public Class popLocation
 
     End Sub
 
-    Private Sub dlgLocationNewEdit_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub popLocation_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         ' Repaints frmZALVINIA whenever this window loses focus.
         frmZALVINIA.Refresh()
     End Sub
@@ -84,7 +84,7 @@ Public Class popLocation
     ''' The close is never cancelled. Outside View, the first close only sets flagCanClose. A later
     ''' close while it is True shows SplashUpdated first.
     ''' </summary>
-    Private Sub dlgLocationNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popLocation_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         '________________________________
         ' THE PROCEDURE TO CLOSE FORM
         If Not (flagOpenMode = "View") Then

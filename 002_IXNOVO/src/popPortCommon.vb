@@ -29,7 +29,7 @@ Public Class popPortCommon
     ''' The first close after Load goes through without the splash, because Load resets flagCanClose
     ''' to False. Every later close shows SplashUpdated modally before closing.
     ''' </summary>
-    Private Sub dlgPortNewEdit_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popPortCommon_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If flagCanClose = False Then
             flagCanClose = True
             e.Cancel = False
@@ -43,7 +43,7 @@ Public Class popPortCommon
     ''' At 96 DPI the designer fonts are kept. At other DPIs each font size is multiplied by 100 /
     ''' DpiX, so at 120 DPI an 8.25 pt font becomes 6.875 pt.
     ''' </summary>
-    Private Sub dlgPortNewEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub popPortCommon_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim g As Graphics = Me.CreateGraphics
         If g.DpiX = 96 Then
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow

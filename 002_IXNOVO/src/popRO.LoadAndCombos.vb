@@ -15,7 +15,7 @@ Partial Public Class popRO
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub dlgRequisitionOrderNewEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub popRO_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim graph As Graphics = Me.CreateGraphics()
 
@@ -147,13 +147,13 @@ Partial Public Class popRO
 
     End Sub
 
-    Private Sub dlgRequisitionOrderNewEdit_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub popRO_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         ' The main form is redrawn whenever this dialog loses focus, so it can show changes made
         ' here.
         My.Forms.frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub dlgRequisitionOrderNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popRO_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' In View mode the form closes at once, with no splash and no change to flagCanClose.
         If flagOpenMode = "View" Then Exit Sub
 

@@ -213,7 +213,7 @@ Public Class popTask
     ''' <param name="sender">Source of the Event</param>
     ''' <param name="e">FormClosedEventArgs</param>
     ''' <remarks></remarks>
-    Private Sub dlgTaskNewEdit_FormClosed(ByVal sender As Object,
+    Private Sub popTask_FormClosed(ByVal sender As Object,
                                           ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The grid clears its selection when the window is disposed, after its frame is closed below.
         flagLoadingData = True
@@ -236,7 +236,7 @@ Public Class popTask
     ''' <param name="sender">Source of the event</param>
     ''' <param name="e">FormClosingEventArgs</param>
     ''' <remarks></remarks>
-    Private Sub dlgTaskNewEdit_FormClosing(ByVal sender As Object,
+    Private Sub popTask_FormClosing(ByVal sender As Object,
                                            ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         ' View mode leaves flagCanClose alone and shows nothing. In the other modes closing is
         ' never cancelled here. If flagCanClose is False it is only set to True. SplashUpdated
@@ -265,7 +265,7 @@ Public Class popTask
     ''' <param name="sender">Source of the event</param>
     ''' <param name="e">EventArgs</param>
     ''' <remarks></remarks>
-    Private Sub dlgTaskNewEdit_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub popTask_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         ' Fonts are scaled only when the screen is not at 96 DPI, by Size × 100 / DpiX. Example:
         ' at 120 DPI an 8.25 pt font becomes 8.25 × 100 / 120 = 6.875 pt; at 144 DPI it becomes

@@ -37,7 +37,7 @@ Public Class popUnit
         flagOpenFrom = relOpenFrom
     End Sub
 
-    Private Sub dlgUnitNewEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub popUnit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim graphic As Graphics = Me.CreateGraphics()
         If graphic.DpiX = 96 Then
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
@@ -61,11 +61,11 @@ Public Class popUnit
 
     End Sub
 
-    Private Sub dlgUnitNewEdit_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
+    Private Sub popUnit_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub dlgUnitNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popUnit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' In View mode nothing happens here. Otherwise a close with flagCanClose False sets it
         ' True and closes without the splash. SplashUpdated is shown only when flagCanClose was
         ' already True before the close.

@@ -39,7 +39,7 @@ Public Class popVoyage
     End Sub
 
 
-    Private Sub dlgVoyageView_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub popVoyage_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim mGraphics As Graphics = Me.CreateGraphics
 
         If mGraphics.DpiX = 96 Then

@@ -10,7 +10,7 @@ Imports DevExpress.XtraEditors.Repository
 Partial Public Class popWO
     Inherits System.Windows.Forms.Form
 
-    Private Sub dlgWorkOrderNewEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub popWO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim g As Graphics
         g = CreateGraphics()
@@ -139,12 +139,12 @@ Partial Public Class popWO
         flagLoadingData = False
     End Sub
 
-    Private Sub dlgWorkOrderNewEdit_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub popWO_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         ' This runs every time the dialog loses focus, not only when it closes.
         frmZALVINIA.Refresh()
     End Sub
 
-    Private Sub dlgWorkOrderNewEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub popWO_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' In View mode no splash is ever shown.
         If flagOpenMode <> "View" Then
             ' The first close with flagCanClose False only sets the flag and closes without the

@@ -398,7 +398,7 @@ Partial Public Class popWO
     ''' <summary>
     ''' Turning enclosure off clears the requisition orders error, since the list is then optional.
     ''' </summary>
-    Private Sub chkPurchaseOrdersEnclosed_CheckedChanged(sender As Object, e As System.EventArgs) Handles chkRequisitionOrdersEnclosed.CheckedChanged
+    Private Sub chkRequisitionOrdersEnclosed_CheckedChanged(sender As Object, e As System.EventArgs) Handles chkRequisitionOrdersEnclosed.CheckedChanged
         If Not (flagLoadingData) Then
             Select Case Me.chkRequisitionOrdersEnclosed.Checked
                 Case Is = True
