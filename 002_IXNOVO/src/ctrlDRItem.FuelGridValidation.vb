@@ -72,7 +72,7 @@ Partial Public Class ctrlDRItem
                             ' consumption rows 0 gives 12, so the checks run and 1334 is raised.
                             ' Run hours 0 and consumption 0 gives 0, so nothing is raised.
                             If ROB_Boiler <> 0 Then
-                                Dim nbundition As Integer
+                                Dim rowIndex As Integer
                                 Dim BoilerTotal As Double = 0
                                 For x = 0 To dbgItemFuelConsumption.Rows.Count - 1
                                     ' Run hours are checked only while the item is being edited.
@@ -120,7 +120,7 @@ Partial Public Class ctrlDRItem
                                         End If
                                     End If
                                 Next
-                                nbundition = 0
+                                rowIndex = 0
                                 ' Unlike the run-hours check, this check runs whether or not the
                                 ' item is being edited. A boiler with run hours but no consumption
                                 ' is flagged on every validation that is not off hire.
@@ -132,22 +132,22 @@ Partial Public Class ctrlDRItem
                                         ' The consumption error is placed on every row from 5 down
                                         ' to the last row of this column, because no single row is
                                         ' to blame.
-                                        For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                            dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "Boiler fuel consumption – improper or missing"
+                                        For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                            dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "Boiler fuel consumption – improper or missing"
                                         Next
                                         CEQValidated = False
                                     Else
                                         CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1334, Me.DRItemQueue)
                                         CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                        For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                            dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                        For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                            dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                         Next
                                     End If
                                 Else
                                     CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1334, Me.DRItemQueue)
                                     CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                    For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                        dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                    For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                        dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                     Next
                                 End If
                             Else
@@ -174,7 +174,7 @@ Partial Public Class ctrlDRItem
                             Next
 
                             If ROB_Incinerator <> 0 Then
-                                Dim nbundition As Integer
+                                Dim rowIndex As Integer
                                 Dim IncineratorTotal As Double = 0
                                 For x = 0 To dbgItemFuelConsumption.Rows.Count - 1
                                     If x = 0 AndAlso _DRItemIsEdited Then
@@ -202,28 +202,28 @@ Partial Public Class ctrlDRItem
                                         End If
                                     End If
                                 Next
-                                nbundition = 0
+                                rowIndex = 0
                                 If IncineratorTotal = 0 Then
                                     If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                         Dim monitoring As New clsDRMonitoring(1336, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                         CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                         CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                                        For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                            dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "Incinerator fuel consumption – improper or missing"
+                                        For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                            dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "Incinerator fuel consumption – improper or missing"
                                         Next
                                         CEQValidated = False
                                     Else
                                         CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1336, Me.DRItemQueue)
                                         CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                        For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                            dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                        For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                            dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                         Next
                                     End If
                                 Else
                                     CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1336, Me.DRItemQueue)
                                     CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                    For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                        dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                    For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                        dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                     Next
                                 End If
                             Else
@@ -248,7 +248,7 @@ Partial Public Class ctrlDRItem
                             Next
 
                             If ROB_Other <> 0 Then
-                                Dim nbundition As Integer
+                                Dim rowIndex As Integer
                                 Dim OtherTotal As Double = 0
                                 For x = 0 To dbgItemFuelConsumption.Rows.Count - 1
                                     If x = 0 AndAlso _DRItemIsEdited Then
@@ -276,28 +276,28 @@ Partial Public Class ctrlDRItem
                                         End If
                                     End If
                                 Next
-                                nbundition = 0
+                                rowIndex = 0
                                 If OtherTotal = 0 Then
                                     If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                         Dim monitoring As New clsDRMonitoring(1338, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                         CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                         CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                                        For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                            dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "Other fuel consumption – improper or missing"
+                                        For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                            dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "Other fuel consumption – improper or missing"
                                         Next
                                         CEQValidated = False
                                     Else
                                         CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1338, Me.DRItemQueue)
                                         CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                        For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                            dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                        For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                            dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                         Next
                                     End If
                                 Else
                                     CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1338, Me.DRItemQueue)
                                     CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                    For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                        dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                    For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                        dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                     Next
                                 End If
                             Else
@@ -590,103 +590,103 @@ Partial Public Class ctrlDRItem
                                 ' on every pass for any AE column in use.
                                 Select Case dbgItemFuelConsumption.Columns(y).HeaderText
                                     Case "AE 1"
-                                        Dim nbundition As Integer = 0
+                                        Dim rowIndex As Integer = 0
                                         If AE_Fuel_Consumption = 0 Then
                                             If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                                 Dim monitoring As New clsDRMonitoring(1329, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "AE 1 fuel consumption – improper or missing"
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "AE 1 fuel consumption – improper or missing"
                                                 Next
                                                 CEQValidated = False
                                             Else
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1329, Me.DRItemQueue)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                                 Next
                                             End If
                                         Else
                                             CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1329, Me.DRItemQueue)
                                             CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                            For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                            For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                             Next
                                         End If
                                     Case "AE 2"
-                                        Dim nbundition As Integer = 0
+                                        Dim rowIndex As Integer = 0
                                         If AE_Fuel_Consumption = 0 Then
                                             If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                                 Dim monitoring As New clsDRMonitoring(1330, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "AE 2 fuel consumption – improper or missing"
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "AE 2 fuel consumption – improper or missing"
                                                 Next
                                                 CEQValidated = False
                                             Else
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1330, Me.DRItemQueue)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                                 Next
                                             End If
                                         Else
                                             CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1330, Me.DRItemQueue)
                                             CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                            For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                            For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                             Next
                                         End If
                                     Case "AE 3"
-                                        Dim nbundition As Integer = 0
+                                        Dim rowIndex As Integer = 0
                                         If AE_Fuel_Consumption = 0 Then
                                             If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                                 Dim monitoring As New clsDRMonitoring(1331, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "AE 3 fuel consumption – improper or missing"
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "AE 3 fuel consumption – improper or missing"
                                                 Next
                                                 CEQValidated = False
                                             Else
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1331, Me.DRItemQueue)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                                 Next
                                             End If
                                         Else
                                             CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1331, Me.DRItemQueue)
                                             CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                            For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                            For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                             Next
                                         End If
                                     Case "AE 4"
-                                        Dim nbundition As Integer = 0
+                                        Dim rowIndex As Integer = 0
                                         If AE_Fuel_Consumption = 0 Then
                                             If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                                 Dim monitoring As New clsDRMonitoring(1332, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "AE 4 fuel consumption – improper or missing"
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "AE 4 fuel consumption – improper or missing"
                                                 Next
                                                 CEQValidated = False
                                             Else
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1332, Me.DRItemQueue)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                                 Next
                                             End If
                                         Else
                                             CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1332, Me.DRItemQueue)
                                             CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                            For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                            For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                             Next
                                         End If
                                 End Select
@@ -1085,103 +1085,103 @@ Partial Public Class ctrlDRItem
                                 ' item is being edited.
                                 Select Case dbgItemFuelConsumption.Columns(y).HeaderText
                                     Case "ME 1"
-                                        Dim nbundition As Integer = 0
+                                        Dim rowIndex As Integer = 0
                                         If ME_Fuel_Consumption = 0 Then
                                             If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                                 Dim monitoring As New clsDRMonitoring(1317, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "ME 1 fuel consumption – improper or missing"
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "ME 1 fuel consumption – improper or missing"
                                                 Next
                                                 CEQValidated = False
                                             Else
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1317, Me.DRItemQueue)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                                 Next
                                             End If
                                         Else
                                             CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1317, Me.DRItemQueue)
                                             CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                            For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                            For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                             Next
                                         End If
                                     Case "ME 2"
-                                        Dim nbundition As Integer = 0
+                                        Dim rowIndex As Integer = 0
                                         If ME_Fuel_Consumption = 0 Then
                                             If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                                 Dim monitoring As New clsDRMonitoring(1318, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "ME 2 fuel consumption – improper or missing"
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "ME 2 fuel consumption – improper or missing"
                                                 Next
                                                 CEQValidated = False
                                             Else
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1318, Me.DRItemQueue)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                                 Next
                                             End If
                                         Else
                                             CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1318, Me.DRItemQueue)
                                             CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                            For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                            For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                             Next
                                         End If
                                     Case "ME 3"
-                                        Dim nbundition As Integer = 0
+                                        Dim rowIndex As Integer = 0
                                         If ME_Fuel_Consumption = 0 Then
                                             If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                                 Dim monitoring As New clsDRMonitoring(1319, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "ME 3 fuel consumption – improper or missing"
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "ME 3 fuel consumption – improper or missing"
                                                 Next
                                                 CEQValidated = False
                                             Else
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1319, Me.DRItemQueue)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                                 Next
                                             End If
                                         Else
                                             CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1319, Me.DRItemQueue)
                                             CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                            For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                            For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                             Next
                                         End If
                                     Case "ME 4"
-                                        Dim nbundition As Integer = 0
+                                        Dim rowIndex As Integer = 0
                                         If ME_Fuel_Consumption = 0 Then
                                             If (CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Status <> "Off hire Shipyard") Then
                                                 Dim monitoring As New clsDRMonitoring(1320, CType(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Starszy Mechanik", Me._DRDatabaseConnectionString)
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(monitoring)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = "ME 4 fuel consumption – improper or missing"
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = "ME 4 fuel consumption – improper or missing"
                                                 Next
                                                 CEQValidated = False
                                             Else
                                                 CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1320, Me.DRItemQueue)
                                                 CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                                For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                    dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                                For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                    dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                                 Next
                                             End If
                                         Else
                                             CType(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1320, Me.DRItemQueue)
                                             CType(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                                            For nbundition = 5 To dbgItemFuelConsumption.Rows.Count - 1
-                                                dbgItemFuelConsumption.Rows(nbundition).Cells(y).ErrorText = ""
+                                            For rowIndex = 5 To dbgItemFuelConsumption.Rows.Count - 1
+                                                dbgItemFuelConsumption.Rows(rowIndex).Cells(y).ErrorText = ""
                                             Next
                                         End If
                                 End Select

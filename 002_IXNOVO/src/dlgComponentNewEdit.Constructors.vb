@@ -100,11 +100,11 @@ Partial Public Class dlgComponentNewEdit
         ' leaves the designer's setting.
         Select Case Vessel.VesselStatus.DBLanguage
                 Case "Polish"
-                    Dim rusCulture As New System.Globalization.CultureInfo("pl-PL")
-                    SpellCheckerPOL.Culture = rusCulture
+                    Dim spellCheckerCulture As New System.Globalization.CultureInfo("pl-PL")
+                    SpellCheckerPOL.Culture = spellCheckerCulture
                 Case "English"
-                    Dim rusCulture As New System.Globalization.CultureInfo("en-US")
-                    SpellCheckerPOL.Culture = rusCulture
+                    Dim spellCheckerCulture As New System.Globalization.CultureInfo("en-US")
+                    SpellCheckerPOL.Culture = spellCheckerCulture
         End Select
 
     End Sub
@@ -171,11 +171,11 @@ Partial Public Class dlgComponentNewEdit
 
         Select Case Vessel.VesselStatus.DBLanguage
             Case "Polish"
-                Dim rusCulture As New System.Globalization.CultureInfo("pl-PL")
-                SpellCheckerPOL.Culture = rusCulture
+                Dim spellCheckerCulture As New System.Globalization.CultureInfo("pl-PL")
+                SpellCheckerPOL.Culture = spellCheckerCulture
             Case "English"
-                Dim rusCulture As New System.Globalization.CultureInfo("en-US")
-                SpellCheckerPOL.Culture = rusCulture
+                Dim spellCheckerCulture As New System.Globalization.CultureInfo("en-US")
+                SpellCheckerPOL.Culture = spellCheckerCulture
         End Select
 
     End Sub

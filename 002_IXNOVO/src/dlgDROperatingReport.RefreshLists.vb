@@ -352,7 +352,7 @@ Partial Public Class dlgDROperatingReport
         Dim strWhereDates As String = ""
         Dim strAditionalConditions As String = ""
 
-        Dim lstDportructures As New List(Of String)
+        Dim lstNumbers As New List(Of String)
 
         If Not Vessel.DatabaseConnectionString = "" Then
 
@@ -425,25 +425,25 @@ Partial Public Class dlgDROperatingReport
                 Dim sqlreadOperatingReport As SqlClient.SqlDataReader
                 sqlreadOperatingReport = sqlcomOperatingReport.ExecuteReader
 
-                lstDportructures.Clear()
+                lstNumbers.Clear()
 
                 Do While sqlreadOperatingReport.Read = True
 
                     ' Null owner numbers are not skipped and arrive as empty strings.
-                    lstDportructures.Add(sqlreadOperatingReport.Item("OwnerNumber").ToString)
+                    lstNumbers.Add(sqlreadOperatingReport.Item("OwnerNumber").ToString)
 
                 Loop
 
                 sqlreadOperatingReport.Close()
                 sqlconOperatingReport.Close()
 
-                Return lstDportructures
+                Return lstNumbers
 
             Catch expError As Exception
 
                 sqlconOperatingReport.Close()
                 XtraMessageBox.Show(expError.Message.ToString, "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
-                Return lstDportructures
+                Return lstNumbers
 
             End Try
 
@@ -472,7 +472,7 @@ Partial Public Class dlgDROperatingReport
         Dim strWhereDates As String = ""
         Dim strAditionalConditions As String = ""
 
-        Dim lstDportructures As New List(Of String)
+        Dim lstNumbers As New List(Of String)
 
         If Not Vessel.DatabaseConnectionString = "" Then
 
@@ -546,24 +546,24 @@ Partial Public Class dlgDROperatingReport
                 Dim sqlreadOwnerVoyageNumber As SqlClient.SqlDataReader
                 sqlreadOwnerVoyageNumber = sqlcomOwnerVoyageNumber.ExecuteReader
 
-                lstDportructures.Clear()
+                lstNumbers.Clear()
 
                 Do While sqlreadOwnerVoyageNumber.Read = True
 
-                    lstDportructures.Add(sqlreadOwnerVoyageNumber.Item("OwnerVoyageNumber").ToString)
+                    lstNumbers.Add(sqlreadOwnerVoyageNumber.Item("OwnerVoyageNumber").ToString)
 
                 Loop
 
                 sqlreadOwnerVoyageNumber.Close()
                 sqlconOwnerVoyageNumber.Close()
 
-                Return lstDportructures
+                Return lstNumbers
 
             Catch expError As Exception
 
                 sqlconOwnerVoyageNumber.Close()
                 XtraMessageBox.Show(expError.Message.ToString, "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
-                Return lstDportructures
+                Return lstNumbers
 
             End Try
 
@@ -590,7 +590,7 @@ Partial Public Class dlgDROperatingReport
         Dim strWhereDates As String = ""
         Dim strAditionalConditions As String = ""
 
-        Dim lstDportructures As New List(Of String)
+        Dim lstNumbers As New List(Of String)
 
         If Not Vessel.DatabaseConnectionString = "" Then
 
@@ -664,24 +664,24 @@ Partial Public Class dlgDROperatingReport
                 Dim sqlreadChartererVoyageNumber As SqlClient.SqlDataReader
                 sqlreadChartererVoyageNumber = sqlcomChartererVoyageNumber.ExecuteReader
 
-                lstDportructures.Clear()
+                lstNumbers.Clear()
 
                 Do While sqlreadChartererVoyageNumber.Read = True
 
-                    lstDportructures.Add(sqlreadChartererVoyageNumber.Item("ChartererVoyageNumber").ToString)
+                    lstNumbers.Add(sqlreadChartererVoyageNumber.Item("ChartererVoyageNumber").ToString)
 
                 Loop
 
                 sqlreadChartererVoyageNumber.Close()
                 sqlconChartererVoyageNumber.Close()
 
-                Return lstDportructures
+                Return lstNumbers
 
             Catch expError As Exception
 
                 sqlconChartererVoyageNumber.Close()
                 XtraMessageBox.Show(expError.Message.ToString, "", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
-                Return lstDportructures
+                Return lstNumbers
 
             End Try
 

@@ -223,24 +223,24 @@ Partial Public Class dlgPrintHeaderFooter
     End Sub
 
     Private Sub dlgPrintHeaderFooter_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        Dim graphics_Renamed As System.Drawing.Graphics = Me.CreateGraphics
+        Dim graphics As System.Drawing.Graphics = Me.CreateGraphics
         ' Only exactly 96 DPI keeps the designed fonts. The border style is still set on both
         ' paths, so every exit leaves a fixed dialog.
-        If graphics_Renamed.DpiX = 96 Then
+        If graphics.DpiX = 96 Then
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
-            graphics_Renamed.Dispose()
+            graphics.Dispose()
             Exit Sub
         End If
         ' At 96 DPI the method already returned. At any other DPI each font is resized to Size *
         ' 100 / DpiX. For example, 9 pt at 144 DPI becomes 6.25 pt, and at 120 DPI it becomes 7.5
         ' pt.
-        Me.Font = New Font(Me.Font.FontFamily, Me.Font.Size * 100.0F / graphics_Renamed.DpiX)
+        Me.Font = New Font(Me.Font.FontFamily, Me.Font.Size * 100.0F / graphics.DpiX)
         ' The clipboard bar, OK and Cancel fonts are set separately from the form font, so each
         ' gets the same factor.
-        Me.ClipboardBar1.Appearance.Font = New Font(Me.ClipboardBar1.Appearance.Font.FontFamily, Me.ClipboardBar1.Appearance.Font.Size * 100.0F / graphics_Renamed.DpiX)
-        Me.cbtOK.Font = New Font(Me.cbtOK.Font.FontFamily, Me.cbtOK.Font.Size * 100.0F / graphics_Renamed.DpiX)
-        Me.cbtCancel.Font = New Font(Me.cbtCancel.Font.FontFamily, Me.cbtCancel.Font.Size * 100.0F / graphics_Renamed.DpiX)
-        graphics_Renamed.Dispose()
+        Me.ClipboardBar1.Appearance.Font = New Font(Me.ClipboardBar1.Appearance.Font.FontFamily, Me.ClipboardBar1.Appearance.Font.Size * 100.0F / graphics.DpiX)
+        Me.cbtOK.Font = New Font(Me.cbtOK.Font.FontFamily, Me.cbtOK.Font.Size * 100.0F / graphics.DpiX)
+        Me.cbtCancel.Font = New Font(Me.cbtCancel.Font.FontFamily, Me.cbtCancel.Font.Size * 100.0F / graphics.DpiX)
+        graphics.Dispose()
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
     End Sub
 End Class
