@@ -60,7 +60,7 @@ Partial Public Class ctrlDRItem
                             ' no alert exists yet, _monitoringSolved stays False, so the message
                             ' shows for a freshly raised alert too.
                             If _monitoringSolved = False Then
-                                provMessage.SetError(cmb, CType("Time zone - changed", String))
+                                provMessage.SetError(cmb, "Time zone - changed")
                             Else
                                 provMessage.SetError(cmb, "")
                             End If
@@ -86,7 +86,7 @@ Partial Public Class ctrlDRItem
                                         TryCast(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(2201, DRItemQueue)
                                         TryCast(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
                                     End If
-                                    provMessage.SetError(cmb, CType("", String))
+                                    provMessage.SetError(cmb, "")
                                     Exit For
                                 End If
                             Next
@@ -104,7 +104,7 @@ Partial Public Class ctrlDRItem
                                     TryCast(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(2201, DRItemQueue)
                                     TryCast(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
                                 End If
-                                provMessage.SetError(cmb, CType("", String))
+                                provMessage.SetError(cmb, "")
                                 Exit For
                             End If
                         Next
@@ -131,7 +131,7 @@ Partial Public Class ctrlDRItem
                                 Next
 
                                 If _monitoringSolved = False Then
-                                    provMessage.SetError(cmb, CType("Time zone - changed", String))
+                                    provMessage.SetError(cmb, "Time zone - changed")
                                 Else
                                     provMessage.SetError(cmb, "")
                                 End If
@@ -152,7 +152,7 @@ Partial Public Class ctrlDRItem
                                             TryCast(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(2201, DRItemQueue)
                                             TryCast(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
                                         End If
-                                        provMessage.SetError(cmb, CType("", String))
+                                        provMessage.SetError(cmb, "")
                                         Exit For
                                     End If
                                 Next
@@ -185,7 +185,7 @@ Partial Public Class ctrlDRItem
                                 Next
 
                                 If _monitoringSolved = False Then
-                                    provMessage.SetError(cmb, CType("Time zone - changed", String))
+                                    provMessage.SetError(cmb, "Time zone - changed")
                                 Else
                                     provMessage.SetError(cmb, "")
                                 End If
@@ -206,7 +206,7 @@ Partial Public Class ctrlDRItem
                                             TryCast(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(2201, DRItemQueue)
                                             TryCast(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
                                         End If
-                                        provMessage.SetError(cmb, CType("", String))
+                                        provMessage.SetError(cmb, "")
                                         Exit For
                                     End If
                                 Next
@@ -227,7 +227,7 @@ Partial Public Class ctrlDRItem
                                 TryCast(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(2201, DRItemQueue)
                                 TryCast(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
                             End If
-                            provMessage.SetError(cmb, CType("", String))
+                            provMessage.SetError(cmb, "")
                             Exit For
                         End If
                     Next
@@ -270,11 +270,11 @@ Partial Public Class ctrlDRItem
                         Dim _newMI As New clsDRMonitoring(1219, TryCast(Me.ParentForm, frmVessel).DailyReport.DRHeader.Number, Me.DRItemQueue, "Kapitan", _DRDatabaseConnectionString)
                         TryCast(Me.ParentForm, frmVessel).MonitoringDailyReport.AddIfNewMonitoringItem(_newMI)
                         TryCast(Me.ParentForm, frmVessel).GetMonitoringData(False, True)
-                        provErrEntry.SetError(cmb, CType("Sea state - required", String))
+                        provErrEntry.SetError(cmb, "Sea state - required")
                     Else
                         TryCast(Me.ParentForm, frmVessel).MonitoringDailyReport.RemoveMonitoringItem(1219, Me.DRItemQueue)
                         TryCast(Me.ParentForm, frmVessel).GetMonitoringData(False, False)
-                        provErrEntry.SetError(cmb, CType("", String))
+                        provErrEntry.SetError(cmb, "")
                     End If
                 End If
             End If

@@ -100,7 +100,7 @@ Partial Public Class dlgDRGraphReport
         End Select
     End Sub
     Private Sub cmbResultsCompare_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbResultsCompare.SelectedIndexChanged
-        Me.flagCompareResult = CStr(Me.cmbResultsCompare.Text)
+        Me.flagCompareResult = Me.cmbResultsCompare.Text
     End Sub
 
     ''' <summary>

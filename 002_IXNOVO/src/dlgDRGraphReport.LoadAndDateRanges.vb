@@ -204,10 +204,10 @@ Partial Public Class dlgDRGraphReport
             ' Both pickers are widened to plus or minus 100 years before the database limits are
             ' applied. This way the new limits are set against a wide range, not the limits left
             ' from an earlier load.
-            dtpInitialDate.Properties.MinValue = CDate(Date.Today.AddYears(-100))
-            dtpInitialDate.Properties.MaxValue = CDate(Date.Today.AddYears(100))
-            dtpFinalDate.Properties.MinValue = CDate(Date.Today.AddYears(-100))
-            dtpFinalDate.Properties.MaxValue = CDate(Date.Today.AddYears(100))
+            dtpInitialDate.Properties.MinValue = Date.Today.AddYears(-100)
+            dtpInitialDate.Properties.MaxValue = Date.Today.AddYears(100)
+            dtpFinalDate.Properties.MinValue = Date.Today.AddYears(-100)
+            dtpFinalDate.Properties.MaxValue = Date.Today.AddYears(100)
 
             Dim QueryString As String = "SELECT MIN(DateDREnd) AS MinDate, MAX(DateDREnd) AS MaxDate FROM DRHeaders WHERE IsDeleted='False'"
             Dim sqlCmd As SqlClient.SqlCommand = New SqlClient.SqlCommand(QueryString, sqlCnnLocal)

@@ -359,7 +359,7 @@ Partial Public Class dlgJobReportNewEdit
                                         ' If ARString is Nothing while the text is not empty,
                                         ' ARString.ToString throws. The catch drops only the log
                                         ' entry, and the value is still saved below.
-                                        Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, CType(CurrentFieldFromReportDesignerPanel.Text, String), frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
+                                        Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, CurrentFieldFromReportDesignerPanel.Text, frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
                                         SQLLogItem.UpdateNew(False, "")
                                     End If
                                 End If
@@ -367,7 +367,7 @@ Partial Public Class dlgJobReportNewEdit
                                 'Oh well
                             End Try
                             Try
-                                AdvancedReportDataList(ChangedILMADataIndex).ARString = CType(CurrentFieldFromReportDesignerPanel.Text, String)
+                                AdvancedReportDataList(ChangedILMADataIndex).ARString = CurrentFieldFromReportDesignerPanel.Text
                             Catch ex As Exception
                                 boolAllGood = False
                             End Try
@@ -387,7 +387,7 @@ Partial Public Class dlgJobReportNewEdit
                                             'logging
                                             If AdvancedReportDataList(ChangedILMADataIndex).IsNew = False Then
                                                 If AdvancedReportDataList(ChangedILMADataIndex).ARString <> CurrentFieldFromReportDesignerPanel.Text Then
-                                                    Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, CType(CurrentFieldFromReportDesignerPanel.Text, String), frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
+                                                    Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, CurrentFieldFromReportDesignerPanel.Text, frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
                                                     SQLLogItem.UpdateNew(False, "")
                                                 End If
                                             End If
@@ -395,7 +395,7 @@ Partial Public Class dlgJobReportNewEdit
                                             'Oh well
                                         End Try
                                         Try
-                                            AdvancedReportDataList(ChangedILMADataIndex).ARString = CType(CurrentFieldFromReportDesignerPanel.Text, String)
+                                            AdvancedReportDataList(ChangedILMADataIndex).ARString = CurrentFieldFromReportDesignerPanel.Text
                                         Catch ex As Exception
                                             boolAllGood = False
                                         End Try
@@ -730,7 +730,7 @@ Partial Public Class dlgJobReportNewEdit
                                                 ' A stored Nothing equals empty text here, so no
                                                 ' change is logged between the two.
                                                 If AdvancedReportDataList(ChangedILMADataIndex).ARString <> CC.Text Then
-                                                    Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, CType(CC.Text, String), frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
+                                                    Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, CC.Text, frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
                                                     SQLLogItem.UpdateNew(False, "")
                                                 End If
                                             End If
@@ -738,7 +738,7 @@ Partial Public Class dlgJobReportNewEdit
                                             'Oh well
                                         End Try
                                         Try
-                                            AdvancedReportDataList(ChangedILMADataIndex).ARString = CType(CC.Text, String)
+                                            AdvancedReportDataList(ChangedILMADataIndex).ARString = CC.Text
                                         Catch ex As Exception
                                             boolAllGood = False
                                         End Try
@@ -754,7 +754,7 @@ Partial Public Class dlgJobReportNewEdit
                                                         'logging
                                                         If AdvancedReportDataList(ChangedILMADataIndex).IsNew = False Then
                                                             If AdvancedReportDataList(ChangedILMADataIndex).ARString <> CC.Text Then
-                                                                Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, CType(CC.Text, String), frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
+                                                                Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, CC.Text, frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
                                                                 SQLLogItem.UpdateNew(False, "")
                                                             End If
                                                         End If
@@ -762,7 +762,7 @@ Partial Public Class dlgJobReportNewEdit
                                                         'Oh well
                                                     End Try
                                                     Try
-                                                        AdvancedReportDataList(ChangedILMADataIndex).ARString = CType(CC.Text, String)
+                                                        AdvancedReportDataList(ChangedILMADataIndex).ARString = CC.Text
                                                     Catch ex As Exception
                                                         boolAllGood = False
                                                     End Try
@@ -1108,7 +1108,7 @@ Partial Public Class dlgJobReportNewEdit
                                                         ' The old value is passed without ToString here, so
                                                         ' a Nothing stored value reaches the log item as it
                                                         ' is.
-                                                        Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString, CType(CC.Text, String), frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
+                                                        Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString, CC.Text, frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
                                                         SQLLogItem.UpdateNew(False, "")
                                                     End If
                                                 End If
@@ -1116,7 +1116,7 @@ Partial Public Class dlgJobReportNewEdit
                                                 'Oh well
                                             End Try
                                             Try
-                                                AdvancedReportDataList(ChangedILMADataIndex).ARString = CType(CC.Text, String)
+                                                AdvancedReportDataList(ChangedILMADataIndex).ARString = CC.Text
                                             Catch ex As Exception
                                                 boolAllGood = False
                                             End Try
@@ -1134,7 +1134,7 @@ Partial Public Class dlgJobReportNewEdit
                                                             'logging
                                                             If AdvancedReportDataList(ChangedILMADataIndex).IsNew = False Then
                                                                 If AdvancedReportDataList(ChangedILMADataIndex).ARString <> CC.Text Then
-                                                                    Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString, CType(CC.Text, String), frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
+                                                                    Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString, CC.Text, frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
                                                                     SQLLogItem.UpdateNew(False, "")
                                                                 End If
                                                             End If
@@ -1142,7 +1142,7 @@ Partial Public Class dlgJobReportNewEdit
                                                             'Oh well
                                                         End Try
                                                         Try
-                                                            AdvancedReportDataList(ChangedILMADataIndex).ARString = CType(CC.Text, String)
+                                                            AdvancedReportDataList(ChangedILMADataIndex).ARString = CC.Text
                                                         Catch ex As Exception
                                                             boolAllGood = False
                                                         End Try
@@ -1456,7 +1456,7 @@ Partial Public Class dlgJobReportNewEdit
                                                             'logging
                                                             If AdvancedReportDataList(ChangedILMADataIndex).IsNew = False Then
                                                                 If AdvancedReportDataList(ChangedILMADataIndex).ARString <> InnerCC.Text Then
-                                                                    Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, CType(InnerCC.Text, String), frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
+                                                                    Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, InnerCC.Text, frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
                                                                     SQLLogItem.UpdateNew(False, "")
                                                                 End If
                                                             End If
@@ -1464,7 +1464,7 @@ Partial Public Class dlgJobReportNewEdit
                                                             'Oh well
                                                         End Try
                                                         Try
-                                                            AdvancedReportDataList(ChangedILMADataIndex).ARString = CType(InnerCC.Text, String)
+                                                            AdvancedReportDataList(ChangedILMADataIndex).ARString = InnerCC.Text
                                                         Catch ex As Exception
                                                             boolAllGood = False
                                                         End Try
@@ -1480,7 +1480,7 @@ Partial Public Class dlgJobReportNewEdit
                                                                         'logging
                                                                         If AdvancedReportDataList(ChangedILMADataIndex).IsNew = False Then
                                                                             If AdvancedReportDataList(ChangedILMADataIndex).ARString <> InnerCC.Text Then
-                                                                                Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, CType(InnerCC.Text, String), frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
+                                                                                Dim SQLLogItem As New clsMALogItemItem(JobReportNewEdit.ItemStamp, "Report", JobReportNewEdit.JobNumber, JobReportNewEdit.JobTitle, "Edit", "Form field " & AdvancedReportDataList(ChangedILMADataIndex).ControlName & " value", AdvancedReportDataList(ChangedILMADataIndex).ARString.ToString, InnerCC.Text, frmZALVINIA.ZALVINIA.DongleNumber, JobReportNewEdit.ConnectionString)
                                                                                 SQLLogItem.UpdateNew(False, "")
                                                                             End If
                                                                         End If
@@ -1488,7 +1488,7 @@ Partial Public Class dlgJobReportNewEdit
                                                                         'Oh well
                                                                     End Try
                                                                     Try
-                                                                        AdvancedReportDataList(ChangedILMADataIndex).ARString = CType(InnerCC.Text, String)
+                                                                        AdvancedReportDataList(ChangedILMADataIndex).ARString = InnerCC.Text
                                                                     Catch ex As Exception
                                                                         boolAllGood = False
                                                                     End Try

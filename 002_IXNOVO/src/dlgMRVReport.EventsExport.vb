@@ -207,19 +207,19 @@ Partial Public Class dlgMRVReport
         ' these cases. Any other text leaves the checkbox as it was.
         Select Case cmbVesselType.Text
 
-            Case CStr("Multipurpose ship")
+            Case "Multipurpose ship"
 
                 ' For these types the option is forced on and locked.
                 chkEncloseMonitoringData.Checked = True
                 chkEncloseMonitoringData.Enabled = False
 
-            Case CStr("Ro-pax ship")
+            Case "Ro-pax ship"
 
                 ' Ro-pax clears the option and lets the user decide.
                 chkEncloseMonitoringData.Checked = False
                 chkEncloseMonitoringData.Enabled = True
 
-            Case CStr("General cargo ship")
+            Case "General cargo ship"
 
                 chkEncloseMonitoringData.Checked = True
                 chkEncloseMonitoringData.Enabled = False

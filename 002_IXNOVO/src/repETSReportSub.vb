@@ -48,7 +48,7 @@ Public Class repETSReportSub
                 tabcellCO2EmissionTotal.Text = Math.Round(ETSItem.CO2Emited, 3)
                 ' Casting to Single drops double-precision noise. For example, 0.07 * 100 gives
                 ' 7.000000000000001 as a Double but prints as "7%" once cast.
-                tabcellPhaseInScope.Text = CSng(CSng(ETSItem.PhaseInScope * 100)) & "%"
+                tabcellPhaseInScope.Text = CSng(ETSItem.PhaseInScope * 100) & "%"
                 ' This shows the share removed from the emission, not the factor itself. For
                 ' example, a ReductionFactor of 0.95 prints "5%", and 1 prints "0%".
                 tabcellIceClassReduction.Text = Math.Round((CSng(100) - CSng(ETSItem.ReductionFactor * 100)), 0) & "%"
@@ -186,7 +186,7 @@ Public Class repETSReportSub
                         ETSrow.Cells(i).TextAlignment = TextAlignment.MiddleCenter
                         ETSrow.Cells(i).Font = BaseFont
                         ETSrow.Cells(i).Borders = BorderSide.Right Or BorderSide.Bottom Or BorderSide.Left
-                        CType(ETSrow.Cells(i), XRTableCell).Text = CSng(CSng(ETSItem.PhaseInScope * 100)) & "%"
+                        CType(ETSrow.Cells(i), XRTableCell).Text = CSng(ETSItem.PhaseInScope * 100) & "%"
                     End If
                     If i = 17 Then 'Reduction
                         ETSrow.Cells(i).WidthF = 160
