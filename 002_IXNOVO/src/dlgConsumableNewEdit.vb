@@ -63,46 +63,46 @@ Public Class dlgConsumableNewEdit
     '           FORM EVENTS
     '----------------------------------------------------------------------------------------------------------------
     Private Sub dlgConsumableNewEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim flaftg As Graphics = Me.CreateGraphics
+        Dim g As Graphics = Me.CreateGraphics
         ' At 96 DPI the fonts are left as designed. Otherwise each size is scaled by 100/DpiX; for
         ' example, 8.25 pt at 120 DPI becomes 8.25 * 100 / 120 = 6.875 pt.
-        If flaftg.DpiX = 96 Then
+        If g.DpiX = 96 Then
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
             txtConsumableNumber.Font = New Font(txtConsumableNumber.Font.FontFamily, txtConsumableNumber.Font.Size,
                                                 FontStyle.Bold)
         Else 'set fonts appropriate for large and normal monitor resolutions
-            Me.Font = New Font(Me.Font.FontFamily, Me.Font.Size * 100 / flaftg.DpiX)
-            lblHeader.Font = New Font(lblHeader.Font.FontFamily, lblHeader.Font.Size * 100 / flaftg.DpiX, FontStyle.Bold)
-            cbtOK.Font = New Font(cbtOK.Font.FontFamily, cbtOK.Font.Size * 100 / flaftg.DpiX)
-            cbtCancel.Font = New Font(cbtCancel.Font.FontFamily, cbtCancel.Font.Size * 100 / flaftg.DpiX)
+            Me.Font = New Font(Me.Font.FontFamily, Me.Font.Size * 100 / g.DpiX)
+            lblHeader.Font = New Font(lblHeader.Font.FontFamily, lblHeader.Font.Size * 100 / g.DpiX, FontStyle.Bold)
+            cbtOK.Font = New Font(cbtOK.Font.FontFamily, cbtOK.Font.Size * 100 / g.DpiX)
+            cbtCancel.Font = New Font(cbtCancel.Font.FontFamily, cbtCancel.Font.Size * 100 / g.DpiX)
             txtConsumableNumber.Font = New Font(txtConsumableNumber.Font.FontFamily,
-                                                txtConsumableNumber.Font.Size * 100 / flaftg.DpiX, FontStyle.Bold)
+                                                txtConsumableNumber.Font.Size * 100 / g.DpiX, FontStyle.Bold)
             txtConsumableTitle.Font = New Font(txtConsumableTitle.Font.FontFamily,
-                                               txtConsumableTitle.Font.Size * 100 / flaftg.DpiX)
+                                               txtConsumableTitle.Font.Size * 100 / g.DpiX)
             cmbConsumableGroupNumber.Font =
                 New Font(cmbConsumableGroupNumber.Font.FontFamily,
-                         cmbConsumableGroupNumber.Font.Size * 100 / flaftg.DpiX)
+                         cmbConsumableGroupNumber.Font.Size * 100 / g.DpiX)
             cmbConsumableGroupTitle.Font = New Font(cmbConsumableGroupTitle.Font.FontFamily,
-                                                    cmbConsumableGroupTitle.Font.Size * 100 / flaftg.DpiX)
-            cmbUnit.Font = New Font(cmbUnit.Font.FontFamily, cmbUnit.Font.Size * 100 / flaftg.DpiX)
+                                                    cmbConsumableGroupTitle.Font.Size * 100 / g.DpiX)
+            cmbUnit.Font = New Font(cmbUnit.Font.FontFamily, cmbUnit.Font.Size * 100 / g.DpiX)
             txtUnitDescription.Font = New Font(txtUnitDescription.Font.FontFamily,
-                                               txtUnitDescription.Font.Size * 100 / flaftg.DpiX)
-            txtRemarks.Font = New Font(txtRemarks.Font.FontFamily, txtRemarks.Font.Size * 100 / flaftg.DpiX)
-            txtUnitPrice.Font = New Font(txtUnitPrice.Font.FontFamily, txtUnitPrice.Font.Size * 100 / flaftg.DpiX)
-            cmbCurrency.Font = New Font(cmbCurrency.Font.FontFamily, cmbCurrency.Font.Size * 100 / flaftg.DpiX)
-            chkIsOriginal.Font = New Font(chkIsOriginal.Font.FontFamily, chkIsOriginal.Font.Size * 100 / flaftg.DpiX)
+                                               txtUnitDescription.Font.Size * 100 / g.DpiX)
+            txtRemarks.Font = New Font(txtRemarks.Font.FontFamily, txtRemarks.Font.Size * 100 / g.DpiX)
+            txtUnitPrice.Font = New Font(txtUnitPrice.Font.FontFamily, txtUnitPrice.Font.Size * 100 / g.DpiX)
+            cmbCurrency.Font = New Font(cmbCurrency.Font.FontFamily, cmbCurrency.Font.Size * 100 / g.DpiX)
+            chkIsOriginal.Font = New Font(chkIsOriginal.Font.FontFamily, chkIsOriginal.Font.Size * 100 / g.DpiX)
             chkIsOrderingReasonRequired.Font = (New Font(chkIsOrderingReasonRequired.Font.FontFamily,
-                                                         chkIsOrderingReasonRequired.Font.Size * 100 / flaftg.DpiX))
-            LabelControl1.Font = (New Font(LabelControl1.Font.FontFamily, LabelControl1.Font.Size * 100 / flaftg.DpiX))
-            LabelControl2.Font = (New Font(LabelControl2.Font.FontFamily, LabelControl2.Font.Size * 100 / flaftg.DpiX))
-            LabelControl3.Font = (New Font(LabelControl3.Font.FontFamily, LabelControl3.Font.Size * 100 / flaftg.DpiX))
-            LabelControl4.Font = (New Font(LabelControl4.Font.FontFamily, LabelControl4.Font.Size * 100 / flaftg.DpiX))
-            LabelControl5.Font = (New Font(LabelControl5.Font.FontFamily, LabelControl5.Font.Size * 100 / flaftg.DpiX))
-            LabelControl6.Font = (New Font(LabelControl6.Font.FontFamily, LabelControl6.Font.Size * 100 / flaftg.DpiX))
-            LabelControl7.Font = (New Font(LabelControl7.Font.FontFamily, LabelControl7.Font.Size * 100 / flaftg.DpiX))
+                                                         chkIsOrderingReasonRequired.Font.Size * 100 / g.DpiX))
+            LabelControl1.Font = (New Font(LabelControl1.Font.FontFamily, LabelControl1.Font.Size * 100 / g.DpiX))
+            LabelControl2.Font = (New Font(LabelControl2.Font.FontFamily, LabelControl2.Font.Size * 100 / g.DpiX))
+            LabelControl3.Font = (New Font(LabelControl3.Font.FontFamily, LabelControl3.Font.Size * 100 / g.DpiX))
+            LabelControl4.Font = (New Font(LabelControl4.Font.FontFamily, LabelControl4.Font.Size * 100 / g.DpiX))
+            LabelControl5.Font = (New Font(LabelControl5.Font.FontFamily, LabelControl5.Font.Size * 100 / g.DpiX))
+            LabelControl6.Font = (New Font(LabelControl6.Font.FontFamily, LabelControl6.Font.Size * 100 / g.DpiX))
+            LabelControl7.Font = (New Font(LabelControl7.Font.FontFamily, LabelControl7.Font.Size * 100 / g.DpiX))
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
         End If
-        flaftg.Dispose()
+        g.Dispose()
         modCom.GetFormSize(Me, True)
         ' Order matters. The lists are filled before procGetConsumableData writes the object's
         ' Text values into them, and procSetUpButtons runs after because it reads
