@@ -50,13 +50,13 @@ namespace Evvotra
 		private string m_transferFilename = "";
 		private int m_timeout = 10000;
 		private string m_lastErrorText = "";
-		private event EventHandler b;
-		private event EventHandler c;
-		private event EventHandler d;
-		private event EventHandler f;
-		private event ProgressEventHandler g;
-		private event ProgressEventHandler h;
-		private event ProgressEventHandler i;
+		private event EventHandler m_endGet;
+		private event EventHandler m_endPut;
+		private event EventHandler m_endList;
+		private event EventHandler m_reply;
+		private event ProgressEventHandler m_progress;
+		private event ProgressEventHandler m_transferBegin;
+		private event ProgressEventHandler m_transferComplete;
 		private cThArgs thArgs = new cThArgs();
 		#endregion
 #region ctor / dtor
@@ -88,12 +88,12 @@ namespace Evvotra
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				b+=value;
+				m_endGet+=value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				b-=value;
+				m_endGet-=value;
 			}
 		}
 
@@ -105,12 +105,12 @@ namespace Evvotra
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				c+=value;
+				m_endPut+=value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				c-=value;
+				m_endPut-=value;
 			}
 		}
 		/// <summary>
@@ -121,12 +121,12 @@ namespace Evvotra
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				d+=value;
+				m_endList+=value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				d-=value;
+				m_endList-=value;
 			}
 		}
 
@@ -138,12 +138,12 @@ namespace Evvotra
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				f+=value;
+				m_reply+=value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				f-=value;
+				m_reply-=value;
 			}
 		}
 		/// <summary>
@@ -154,12 +154,12 @@ namespace Evvotra
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				g+=value;
+				m_progress+=value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				g-=value;
+				m_progress-=value;
 			}
 		}
 
@@ -171,12 +171,12 @@ namespace Evvotra
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				h+=value;
+				m_transferBegin+=value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				h-=value;
+				m_transferBegin-=value;
 			}
 		}
 
@@ -188,12 +188,12 @@ namespace Evvotra
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add
 			{
-				i+=value;
+				m_transferComplete+=value;
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove
 			{
-				i-=value;
+				m_transferComplete-=value;
 			}
 		}
 #endregion
@@ -322,7 +322,7 @@ namespace Evvotra
 			if(gotCode) r = int.Parse(l.Substring(0,3));
 			// Reply is raised for every reply, including ones read during background transfers, so
 			// handlers may run off the UI thread.
-			if(f!=null) f(this,new EventArgs());
+			if(m_reply!=null) m_reply(this,new EventArgs());
 			// So now lets look for special response codes
 			switch(r)
 			{
@@ -756,7 +756,7 @@ namespace Evvotra
                     return false;
                 }
                 m_transferFilename = LocalFilename;
-                if (h != null) h(this, new ProgressEventArgs(m_transferFilename, 0));
+                if (m_transferBegin != null) m_transferBegin(this, new ProgressEventArgs(m_transferFilename, 0));
 
                 int size = 0;
                 long appendBytes = 0;
@@ -771,7 +771,7 @@ namespace Evvotra
                     // Keeping both counters equal stops the timer from raising Progress again for
                     // this chunk, which was already reported here.
                     m_bytesTransferred2 = m_bytesTransferred = appendBytes;
-                    if (g != null) g(this, new ProgressEventArgs(m_transferFilename, appendBytes));
+                    if (m_progress != null) m_progress(this, new ProgressEventArgs(m_transferFilename, appendBytes));
                 } while (size > 0 && !m_abort);
 
                 d1.Close();
@@ -780,7 +780,7 @@ namespace Evvotra
                 // Reads the transfer-complete reply only after the data socket has closed.
                 int replyCode = ReadReply();
                 sGet.Close();
-                if (i != null) i(this, new ProgressEventArgs(m_transferFilename, appendBytes));
+                if (m_transferComplete != null) m_transferComplete(this, new ProgressEventArgs(m_transferFilename, appendBytes));
                 m_busy = false;
                 // On the exception paths m_busy stays true, and later operations are then refused.
                 return replyCode / 100 <= 3;
@@ -858,7 +858,7 @@ namespace Evvotra
 			byte[] dataArray = new byte[65536];
 			m_transferFilename = LocalFilename;
 			System.IO.FileStream fStrm = new System.IO.FileStream(LocalFilename,System.IO.FileMode.Open);
-			if(h!=null) h(this,new ProgressEventArgs(m_transferFilename,0));
+			if(m_transferBegin!=null) m_transferBegin(this,new ProgressEventArgs(m_transferFilename,0));
 			do
 			{
 				// Reads at most 4096 bytes per chunk, even though the buffer is 64 KB.
@@ -868,14 +868,14 @@ namespace Evvotra
 				d1.Send (dataArray,size,System.Net.Sockets.SocketFlags.None);
 				iTotalSent+=size;
 				m_bytesTransferred2 = m_bytesTransferred = iTotalSent;
-				if(g != null) g(this, new ProgressEventArgs(m_transferFilename,iTotalSent));
+				if(m_progress != null) m_progress(this, new ProgressEventArgs(m_transferFilename,iTotalSent));
 			}while( size>0 && !m_abort);
 			fStrm.Close();
 			d1.Close();
 			d1 = null;
 			// TransferComplete fires before the server's final reply is read, so it does not mean
 			// the server accepted the file.
-			if(i!=null) i(this,new ProgressEventArgs(m_transferFilename,iTotalSent));
+			if(m_transferComplete!=null) m_transferComplete(this,new ProgressEventArgs(m_transferFilename,iTotalSent));
 			m_busy = false;
 			return ReadReply()/100 == 2;
 		}
@@ -955,7 +955,7 @@ namespace Evvotra
 			// the other.
 			if(m_bytesTransferred!=m_bytesTransferred2)
 			{
-				if(g!=null) g(this,new ProgressEventArgs(m_transferFilename,m_bytesTransferred));	
+				if(m_progress!=null) m_progress(this,new ProgressEventArgs(m_transferFilename,m_bytesTransferred));	
 				m_bytesTransferred2 = m_bytesTransferred;
 			}
 			if(m_thread==null) return;
@@ -967,13 +967,13 @@ namespace Evvotra
 				switch(m_threadAction)
 				{
 					case 1:
-						if(b!=null) b(this,new EventArgs());
+						if(m_endGet!=null) m_endGet(this,new EventArgs());
 						break;
 					case 2:
-						if(c!=null) c(this, new EventArgs());
+						if(m_endPut!=null) m_endPut(this, new EventArgs());
 						break;
 					case 3:
-						if(d!=null) d(this, new EventArgs());
+						if(m_endList!=null) m_endList(this, new EventArgs());
 						break;
 					default:
 						break;
