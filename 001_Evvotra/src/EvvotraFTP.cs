@@ -22,15 +22,15 @@ namespace Evvotra
 #region Private members
 		License m_lic;
 		System.Net.Sockets.Socket tcpClient;
-		System.Net.Sockets.Socket d1;
+		System.Net.Sockets.Socket dataSocket;
 		System.Timers.Timer timer;
         private bool m_abort = false;
         private bool m_busy = false;
         private string m_lastServerResponse = "";
         private int m_lastServerResponseCode = 0;
         private string m_cwd;
-        private int d1port;
-        private string d1addr;
+        private int m_dataPort;
+        private string m_dataAddress;
 		private int m_lastError=0;
         System.Data.DataTable m_dir;
         /// <summary>
@@ -337,8 +337,8 @@ namespace Evvotra
 					// Removes ".p1.p2" (both lengths plus two dots) so that only the address
 					// remains.
 					tmp = tmp.Substring(0,tmp.Length - (p2.Length + p1.Length +2)); 
-					d1addr = tmp;
-					d1port = int.Parse(p1)*256 + int.Parse(p2);
+					m_dataAddress = tmp;
+					m_dataPort = int.Parse(p1)*256 + int.Parse(p2);
 					break;
 				case 257: // Current working directory response
 					// 257 replies carry the path in double quotes. The text between the first two
@@ -560,13 +560,13 @@ namespace Evvotra
 			SendCommand("TYPE A");
 			SendCommand("PASV");
 			// If PASV has never succeeded, this returns with m_busy still true.
-			if(d1addr==null) return null;
-			d1 = new System.Net.Sockets.Socket (System.Net.Sockets.AddressFamily.InterNetwork, 
+			if(m_dataAddress==null) return null;
+			dataSocket = new System.Net.Sockets.Socket (System.Net.Sockets.AddressFamily.InterNetwork, 
 				System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.Tcp );
 
-			d1.Connect(new System.Net.IPEndPoint(System.Net.IPAddress.Parse(d1addr),d1port));
-			d1.SendTimeout=m_timeout;
-			d1.ReceiveTimeout=m_timeout;
+			dataSocket.Connect(new System.Net.IPEndPoint(System.Net.IPAddress.Parse(m_dataAddress),m_dataPort));
+			dataSocket.SendTimeout=m_timeout;
+			dataSocket.ReceiveTimeout=m_timeout;
 			SendCommand("LIST");
 			
 			string str = "";
@@ -577,7 +577,7 @@ namespace Evvotra
 				DoEvents();
 				// The server closes the data socket when the listing is complete, and Receive
 				// returns 0 at that point, which ends the loop.
-				size = d1.Receive (dataArray,dataArray.Length,System.Net.Sockets.SocketFlags.None);			
+				size = dataSocket.Receive (dataArray,dataArray.Length,System.Net.Sockets.SocketFlags.None);			
 				if(size<1) break;
 				str += System.Text.Encoding.ASCII.GetString(dataArray,0,size);
 			}while(size>0);
@@ -587,8 +587,8 @@ namespace Evvotra
 
 			string[] lines = str.Split('\n');
 			
-			d1.Close();
-			d1 = null;
+			dataSocket.Close();
+			dataSocket = null;
 			// Reads the 226 completion reply only after the data socket has closed, which is the
 			// order the server sends them.
 			ReadReply();
@@ -696,7 +696,7 @@ namespace Evvotra
         {
             if (m_busy || !IsConnected) return false;
             m_abort = false;
-            if (d1 != null) d1.Close();
+            if (dataSocket != null) dataSocket.Close();
             string ts = RemoteFilename;
 
             // With a wildcard, LocalFilename supplies only the target folder. Each matching remote
@@ -726,12 +726,12 @@ namespace Evvotra
                 // Binary mode, so the file bytes arrive unchanged.
                 SendCommand("TYPE I");
                 SendCommand("PASV");
-                d1 = new System.Net.Sockets.Socket(System.Net.Sockets.AddressFamily.InterNetwork,
+                dataSocket = new System.Net.Sockets.Socket(System.Net.Sockets.AddressFamily.InterNetwork,
                         System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.Tcp);
 
-                d1.Connect(d1addr, d1port);
-                d1.SendTimeout = m_timeout;
-                d1.ReceiveTimeout = m_timeout;
+                dataSocket.Connect(m_dataAddress, m_dataPort);
+                dataSocket.SendTimeout = m_timeout;
+                dataSocket.ReceiveTimeout = m_timeout;
                 System.IO.FileStream sGet;
                 if (OffsetBytes > 0)
                 {
@@ -751,7 +751,7 @@ namespace Evvotra
                 if (SendCommand("RETR " + RemoteFilename) / 100 > 2)
                 {
                     sGet.Close();
-                    if (d1 != null) d1.Close();
+                    if (dataSocket != null) dataSocket.Close();
                     m_busy = false;
                     return false;
                 }
@@ -763,7 +763,7 @@ namespace Evvotra
                 byte[] dataArray = new byte[4096];
                 do
                 {
-                    size = d1.Receive(dataArray, dataArray.Length, System.Net.Sockets.SocketFlags.None);
+                    size = dataSocket.Receive(dataArray, dataArray.Length, System.Net.Sockets.SocketFlags.None);
                     if (size < 1) break;
                     DoEvents();
                     sGet.Write(dataArray, 0, size);
@@ -774,8 +774,8 @@ namespace Evvotra
                     if (m_progress != null) m_progress(this, new ProgressEventArgs(m_transferFilename, appendBytes));
                 } while (size > 0 && !m_abort);
 
-                d1.Close();
-                d1 = null;
+                dataSocket.Close();
+                dataSocket = null;
 
                 // Reads the transfer-complete reply only after the data socket has closed.
                 int replyCode = ReadReply();
@@ -831,25 +831,25 @@ namespace Evvotra
 
 			m_busy=true;
 			m_lastError =0;
-			if(d1!=null)d1.Close();
-			d1 = null;
+			if(dataSocket!=null)dataSocket.Close();
+			dataSocket = null;
 			SendCommand("TYPE I");
 			SendCommand("PASV");
-			d1 = new System.Net.Sockets.Socket (System.Net.Sockets.AddressFamily.InterNetwork, 
+			dataSocket = new System.Net.Sockets.Socket (System.Net.Sockets.AddressFamily.InterNetwork, 
 				System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.Tcp );
-			d1.Connect(d1addr,d1port);
-			d1.SendTimeout=m_timeout;
-			d1.ReceiveTimeout=m_timeout;
+			dataSocket.Connect(m_dataAddress,m_dataPort);
+			dataSocket.SendTimeout=m_timeout;
+			dataSocket.ReceiveTimeout=m_timeout;
 			// Lingering up to 10 seconds on close gives the last buffered bytes time to reach the
 			// server before the socket goes away.
-			d1.LingerState = new System.Net.Sockets.LingerOption(true,10);
+			dataSocket.LingerState = new System.Net.Sockets.LingerOption(true,10);
 
 			// 150 or 125 (opening data connection) pass. 4xx and 5xx abort before the local file
 			// is opened.
 			if(SendCommand("STOR " + RemoteFilename)/100 >3)
 			{
-				if(d1!=null) d1.Close();
-				d1=null;
+				if(dataSocket!=null) dataSocket.Close();
+				dataSocket=null;
 				m_busy=false;
 				return false;
 			}
@@ -865,14 +865,14 @@ namespace Evvotra
 				size = fStrm.Read (dataArray, 0, 4096);
 				if(size<1) break;
 				DoEvents();				
-				d1.Send (dataArray,size,System.Net.Sockets.SocketFlags.None);
+				dataSocket.Send (dataArray,size,System.Net.Sockets.SocketFlags.None);
 				iTotalSent+=size;
 				m_bytesTransferred2 = m_bytesTransferred = iTotalSent;
 				if(m_progress != null) m_progress(this, new ProgressEventArgs(m_transferFilename,iTotalSent));
 			}while( size>0 && !m_abort);
 			fStrm.Close();
-			d1.Close();
-			d1 = null;
+			dataSocket.Close();
+			dataSocket = null;
 			// TransferComplete fires before the server's final reply is read, so it does not mean
 			// the server accepted the file.
 			if(m_transferComplete!=null) m_transferComplete(this,new ProgressEventArgs(m_transferFilename,iTotalSent));
