@@ -57,7 +57,7 @@ namespace Evvotra
 		private event ProgressEventHandler m_progress;
 		private event ProgressEventHandler m_transferBegin;
 		private event ProgressEventHandler m_transferComplete;
-		private cThArgs thArgs = new cThArgs();
+		private ThreadArgs thArgs = new ThreadArgs();
 		#endregion
 #region ctor / dtor
 		/// <summary>
@@ -995,9 +995,9 @@ namespace Evvotra
 			// m_busy is set only later, inside the worker, so two Begin calls made close together
 			// can both pass this check.
 			if(m_busy)return false;
-			thArgs.s1=RemoteFilename;
-			thArgs.s2=LocalFilename;
-			thArgs.l1=OffsetBytes;
+			thArgs.SourceFilename=RemoteFilename;
+			thArgs.TargetFilename=LocalFilename;
+			thArgs.OffsetBytes=OffsetBytes;
 			m_threadAction=1;
 			m_thread = new System.Threading.Thread(new System.Threading.ThreadStart(GetThread));
 			m_thread.Start();
@@ -1017,8 +1017,8 @@ namespace Evvotra
 			// The first argument is passed to Put as its local file and the second as its remote
 			// name. The parameter names here are the other way round.
 			if(m_busy)return false;
-			thArgs.s1=RemoteFilename;
-			thArgs.s2=LocalFilename;
+			thArgs.SourceFilename=RemoteFilename;
+			thArgs.TargetFilename=LocalFilename;
 			m_threadAction=2;
 			m_thread = new System.Threading.Thread(new System.Threading.ThreadStart(PutThread));
 			m_thread.Start();
@@ -1044,7 +1044,7 @@ namespace Evvotra
 		{
 			try
 			{
-				m_asyncResult = Get(thArgs.s1,thArgs.s2,thArgs.l1);
+				m_asyncResult = Get(thArgs.SourceFilename,thArgs.TargetFilename,thArgs.OffsetBytes);
 			}
 			catch(System.IO.IOException e)
 			{ 
@@ -1064,7 +1064,7 @@ namespace Evvotra
 		{
 			try
 			{
-				m_asyncResult = Put(thArgs.s1,thArgs.s2);
+				m_asyncResult = Put(thArgs.SourceFilename,thArgs.TargetFilename);
 			}
 			catch(System.IO.IOException e)
 			{ 
@@ -1100,11 +1100,11 @@ namespace Evvotra
 		/// Holds the arguments handed to a single background worker. There is one shared instance,
 		/// so a new Begin call overwrites these values.
 		/// </summary>
-		private class cThArgs
+		private class ThreadArgs
 		{
-			public string s1,s2;
-			public long l1;
-			public cThArgs()
+			public string SourceFilename,TargetFilename;
+			public long OffsetBytes;
+			public ThreadArgs()
 			{
 			}
 		}
