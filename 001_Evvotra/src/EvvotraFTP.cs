@@ -1114,10 +1114,7 @@ namespace Evvotra
 	/// </summary>
 	public class ProgressEventArgs : EventArgs
 	{
-		/// <summary>
-		/// Holds a byte count, not a percentage.
-		/// </summary>
-		private long m_percent;
+		private long m_bytesTransferred;
 		private string m_filename;
 		/// <summary>
 		/// Constructor for ProgressEventArgs
@@ -1126,7 +1123,7 @@ namespace Evvotra
 		/// <param name="BytesTransferred"></param>
 		public ProgressEventArgs(string Filename, long BytesTransferred)
 		{
-			m_percent = BytesTransferred;
+			m_bytesTransferred = BytesTransferred;
 			m_filename = Filename;
 		}
 		/// <summary>
@@ -1136,7 +1133,7 @@ namespace Evvotra
 		{
 			get
 			{
-				return m_percent;
+				return m_bytesTransferred;
 			}
 		}
 		/// <summary>
