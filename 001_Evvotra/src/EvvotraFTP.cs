@@ -46,7 +46,7 @@ namespace Evvotra
 		/// transfer resyncs them after each chunk.
 		/// </summary>
 		private long m_bytesTransferred=-1;
-		private long m_bytesTransferred2=-1;
+		private long m_bytesReported=-1;
 		private string m_transferFilename = "";
 		private int m_timeout = 10000;
 		private string m_lastErrorText = "";
@@ -770,7 +770,7 @@ namespace Evvotra
                     appendBytes += size;
                     // Keeping both counters equal stops the timer from raising Progress again for
                     // this chunk, which was already reported here.
-                    m_bytesTransferred2 = m_bytesTransferred = appendBytes;
+                    m_bytesReported = m_bytesTransferred = appendBytes;
                     if (m_progress != null) m_progress(this, new ProgressEventArgs(m_transferFilename, appendBytes));
                 } while (size > 0 && !m_abort);
 
@@ -867,7 +867,7 @@ namespace Evvotra
 				DoEvents();				
 				dataSocket.Send (dataArray,size,System.Net.Sockets.SocketFlags.None);
 				iTotalSent+=size;
-				m_bytesTransferred2 = m_bytesTransferred = iTotalSent;
+				m_bytesReported = m_bytesTransferred = iTotalSent;
 				if(m_progress != null) m_progress(this, new ProgressEventArgs(m_transferFilename,iTotalSent));
 			}while( size>0 && !m_abort);
 			fStrm.Close();
@@ -953,10 +953,10 @@ namespace Evvotra
 		{
 			// Raises Progress from the timer thread when a transfer updates one counter without
 			// the other.
-			if(m_bytesTransferred!=m_bytesTransferred2)
+			if(m_bytesTransferred!=m_bytesReported)
 			{
 				if(m_progress!=null) m_progress(this,new ProgressEventArgs(m_transferFilename,m_bytesTransferred));	
-				m_bytesTransferred2 = m_bytesTransferred;
+				m_bytesReported = m_bytesTransferred;
 			}
 			if(m_thread==null) return;
 			// The End* event fires on the first tick after the worker thread stops. m_threadAction
