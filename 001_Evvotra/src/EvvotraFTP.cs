@@ -697,11 +697,10 @@ namespace Evvotra
             if (m_busy || !IsConnected) return false;
             m_abort = false;
             if (dataSocket != null) dataSocket.Close();
-            string ts = RemoteFilename;
 
             // With a wildcard, LocalFilename supplies only the target folder. Each matching remote
             // name is downloaded into that folder through a plain recursive Get.
-            if (ts.IndexOfAny(new char[] { '*', '?' }) > -1)
+            if (RemoteFilename.IndexOfAny(new char[] { '*', '?' }) > -1)
             {
                 LocalFilename = System.IO.Path.GetDirectoryName(LocalFilename);
                 System.Data.DataTable tmp = List();
@@ -814,8 +813,7 @@ namespace Evvotra
 		{
 			if(m_busy || !IsConnected)return false;
 			m_abort=false;
-			string ls = LocalFilename;
-			if(ls.IndexOfAny( new char[] {'*','?'} )>-1)
+			if(LocalFilename.IndexOfAny( new char[] {'*','?'} )>-1)
 			{
 				// With a wildcard, each matching local file in the folder is uploaded under its
 				// own file name, and RemoteFilename is ignored.
