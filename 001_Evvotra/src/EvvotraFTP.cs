@@ -359,7 +359,7 @@ namespace Evvotra
 		/// <returns></returns>
 		string ReadLine()
 		{
-			char[] reply={'\r','\n'};
+			char[] lineEnd={'\r','\n'};
 			byte[] arr = new Byte[4096];
 			int size = 0;
 			String s= "";
@@ -373,12 +373,12 @@ namespace Evvotra
 					// Reads one byte at a time so the read stops exactly at the line end and never
 					// takes bytes that belong to the next reply.
 					size = tcpClient.Receive(arr,1,System.Net.Sockets.SocketFlags.None);
-					if(size==0) return s.Trim(reply);
+					if(size==0) return s.Trim(lineEnd);
 					// LF is dropped. CR ends the line, so a CRLF pair is handled as one line
 					// break.
 					if(arr[0] == 10)  continue;
 					s += System.Text.Encoding.ASCII.GetString(arr,0,size);
-					if(s.EndsWith("\r")) return s.Trim(reply);
+					if(s.EndsWith("\r")) return s.Trim(lineEnd);
 					// Pumps the Windows Forms message loop during a blocking read so the UI stays
 					// responsive. Through Application.DoEvents this also runs on background
 					// threads.
@@ -394,7 +394,7 @@ namespace Evvotra
 			}
 			// On a timeout or other socket error, returns whatever text was collected, possibly
 			// empty. ReadReply treats an empty first line as the end of the reply.
-			return s.Trim(reply);
+			return s.Trim(lineEnd);
 		}
 		/// <summary>
 		/// Returns the last server response.
@@ -582,8 +582,8 @@ namespace Evvotra
 				str += System.Text.Encoding.ASCII.GetString(dataArray,0,size);
 			}while(size>0);
             
-			char[] reply={'\r'};
-			str=str.Trim(reply);
+			char[] lineEnd={'\r'};
+			str=str.Trim(lineEnd);
 
 			string[] lines = str.Split('\n');
 			
@@ -667,7 +667,7 @@ namespace Evvotra
 				}
 				// What remains after the fixed fields is the name, so names containing spaces stay
 				// whole. The CR left over from splitting on LF is trimmed off.
-				x=x.Trim(reply);
+				x=x.Trim(lineEnd);
 				x=x.Trim();
 				if(x=="..") continue;
 				if(x==".") continue;
