@@ -455,12 +455,12 @@ namespace Evvotra
 		/// <returns>True if they mask matches some files, False otherwise</returns>
         public bool FileExist(string mask)
         {
-            System.Data.DataTable tm = List();
+            System.Data.DataTable listing = List();
 
-            if( tm == null ) return false;
+            if( listing == null ) return false;
 			// DataTable LIKE supports * and % wildcards. Single quotes are doubled so a name like
 			// O'Neil cannot break the filter expression.
-			return ( tm.Select( "NAME like '" + EscapeFilterValue(mask) + "'" ).GetLength( 0 ) > 0);
+			return ( listing.Select( "NAME like '" + EscapeFilterValue(mask) + "'" ).GetLength( 0 ) > 0);
 		}
 
         private static bool IsInsideFolder(string folder, string path)
@@ -703,9 +703,9 @@ namespace Evvotra
             if (RemoteFilename.IndexOfAny(new char[] { '*', '?' }) > -1)
             {
                 LocalFilename = System.IO.Path.GetDirectoryName(LocalFilename);
-                System.Data.DataTable tmp = List();
-                if (tmp == null) return false;
-                System.Data.DataRow[] r = tmp.Select("NAME like '" + EscapeFilterValue(RemoteFilename) + "'");
+                System.Data.DataTable listing = List();
+                if (listing == null) return false;
+                System.Data.DataRow[] r = listing.Select("NAME like '" + EscapeFilterValue(RemoteFilename) + "'");
                 if (r.Length == 0) return false;
                 for (int i = 0; i < r.Length; i++)
                 {
