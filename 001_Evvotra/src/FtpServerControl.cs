@@ -56,34 +56,34 @@ namespace Evvotra
 		public bool UserLoginAndAuthentication() 
 		{
 			// obtain input + authenticate the client.
-			string m_clientUser; // Return username from server and check for password afterwards
-			string m_clientPassword;
+			string clientUser; // Return username from server and check for password afterwards
+			string clientPassword;
 
 			// Username	
-			string m_login = ReadControl();
-			if(m_login.ToUpper().IndexOf("USER") < 0)
+			string login = ReadControl();
+			if(login.ToUpper().IndexOf("USER") < 0)
 			{
 				WriteControl("530","No Username, Login incorrect");
 				return false;
 			}
 
 			// get username :
-			m_clientUser = m_login.Substring(m_login.IndexOf(" ") + 1,m_login.Length - m_login.IndexOf(" ") - 1);
-			WriteControl("331","User " + m_clientUser + " okay, need password.");
+			clientUser = login.Substring(login.IndexOf(" ") + 1,login.Length - login.IndexOf(" ") - 1);
+			WriteControl("331","User " + clientUser + " okay, need password.");
 
 			// Now for password
-			m_login = ReadControl();
-			if(m_login.ToUpper().IndexOf("PASS") < 0)
+			login = ReadControl();
+			if(login.ToUpper().IndexOf("PASS") < 0)
 			{
 				WriteControl("530","No Password, Login incorrect");
 				return false;
 			}
 
 			// Authenticate with supplied username and password
-			m_clientPassword = m_login.Substring(m_login.IndexOf(" ") + 1,m_login.Length - m_login.IndexOf(" ") - 1);
+			clientPassword = login.Substring(login.IndexOf(" ") + 1,login.Length - login.IndexOf(" ") - 1);
 
 			// Check login 
-			m_clientAuthenticationToken = Authentication.Authenticate(m_clientUser,m_clientPassword,m_configFile);
+			m_clientAuthenticationToken = Authentication.Authenticate(clientUser,clientPassword,m_configFile);
 
 			if(m_clientAuthenticationToken == null)
 			{
