@@ -140,9 +140,7 @@ namespace Evvotra
 					strData = null;
 				}
 
-				string printout1 = strCommand.ToUpper();
-
-				switch (printout1)
+				switch (strCommand.ToUpper())
 				{
 					case "SYST":
 						WriteControl("215", "Windows_NT");
