@@ -859,24 +859,24 @@ namespace Evvotra
 
 		private int PortParsePort(string s)
 		{
-			string ip = "";
+			string portText = "";
 			int count = 0;
 			for (int i=0;i<s.Length;i++)
 			{
 				if (s[i] == '.') count++;
 				if (count >= 4)
 				{
-					ip += s[i];
+					portText += s[i];
 				}
 			}
-			ip = ip.Substring(1,ip.Length-1);
+			portText = portText.Substring(1,portText.Length-1);
 
-			string port1 = Convert.ToString(int.Parse(ip.Substring(0,ip.IndexOf("."))),2);
+			string port1 = Convert.ToString(int.Parse(portText.Substring(0,portText.IndexOf("."))),2);
 			int length = port1.Length;
 			for (int i=0;i<(8-length);i++)
 				port1 = "0"+port1;
 
-			string port2 = Convert.ToString(int.Parse(ip.Substring(ip.IndexOf(".")+1,ip.Length-ip.IndexOf(".") - 1)),2);
+			string port2 = Convert.ToString(int.Parse(portText.Substring(portText.IndexOf(".")+1,portText.Length-portText.IndexOf(".") - 1)),2);
 			length = port2.Length;
 			for (int i=0;i<(8-length);i++)
 				port2 = "0"+port2;
