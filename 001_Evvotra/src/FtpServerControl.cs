@@ -817,18 +817,18 @@ namespace Evvotra
 		/// <returns></returns>
 		private string GetPasvConnectionString(string ip, int port)
 		{
-			string tempIP = "";
-			tempIP = ip.Replace('.',',');
-			tempIP += ",";
+			string hostAndPort = "";
+			hostAndPort = ip.Replace('.',',');
+			hostAndPort += ",";
 			string locPort = Convert.ToString(port,2);
 			int length = locPort.Length;
 			for(int i=0;i<(16-length);i++)
 				locPort = "0" + locPort;
 			string firstOctet = locPort.Substring(locPort.Length - 8);
 			string secondOctet = locPort.Substring(0,locPort.Length - 8);
-			tempIP = tempIP + Convert.ToInt32(secondOctet,2).ToString() + ",";
-			tempIP += Convert.ToInt32(firstOctet,2).ToString();
-			return tempIP;
+			hostAndPort = hostAndPort + Convert.ToInt32(secondOctet,2).ToString() + ",";
+			hostAndPort += Convert.ToInt32(firstOctet,2).ToString();
+			return hostAndPort;
 		}
 
 		private string GetDataType()
