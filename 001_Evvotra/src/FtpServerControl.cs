@@ -152,8 +152,8 @@ namespace Evvotra
 						WriteControl("200","NOOP okay.");
 						break;
 					case "PORT":
-						string[] temp = input.Split(',');
-						if (temp.Length < 6)
+						string[] portFields = input.Split(',');
+						if (portFields.Length < 6)
 						{
 							WriteControl("550","Invalid arguments.");
 							break;
