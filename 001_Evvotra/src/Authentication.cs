@@ -67,8 +67,7 @@ namespace Evvotra
 					}
 					// return our new user to serverlistener.cs that can init his connection under this
 					// username class
-					Authentication newAuth = new Authentication(username, theUser.SelectSingleNode("home").InnerText,restrict);
-					return newAuth;
+					return new Authentication(username, theUser.SelectSingleNode("home").InnerText,restrict);
 					
 				}
 			}
