@@ -1,4 +1,0 @@
-Partial Class dlgVesselOptions
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
