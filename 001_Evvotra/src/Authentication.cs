@@ -65,7 +65,7 @@ namespace Evvotra
 					{
 						restrict = bool.Parse(theUser.SelectSingleNode("restricthome").InnerText);
 					}
-					// return our new user to serverlistener.cs that can init his connection under this
+					// return our new user to FtpServerControl, which can init his connection under this
 					// username class
 					return new Authentication(username, theUser.SelectSingleNode("home").InnerText,restrict);
 					
