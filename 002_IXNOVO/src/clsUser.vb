@@ -83,8 +83,8 @@ Public Class clsUser
         Me._Verified = 0
         '
         '
-        Select Case Me._Login & Me._Password
-            Case ""
+        Select Case Me._Login & vbNullChar & Me._Password
+            Case vbNullChar
                 '
                 Me._IsNew = False
                 Me._IsDeleted = False
@@ -107,7 +107,7 @@ Public Class clsUser
                 Me._DateModified = Me._DateModified.AddMilliseconds(-Me._DateModified.Millisecond)
                 Me._Department = ""
                 '
-            Case "ADMADM"
+            Case "ADM" & vbNullChar & "ADM"
                 '
                 Me._IsNew = False
                 Me._IsDeleted = False
@@ -128,7 +128,7 @@ Public Class clsUser
                 Me._DateModified = Me._DateModified.AddMilliseconds(-Me._DateModified.Millisecond)
                 Me._Department = ""
                 '
-            Case "ADMIALLSHIPS"
+            Case "ADMI" & vbNullChar & "ALLSHIPS"
                 '
                 Me._IsNew = False
                 Me._IsDeleted = False

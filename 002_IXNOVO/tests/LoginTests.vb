@@ -12,6 +12,9 @@ Public Class LoginTests
         Assert.Equal("9", user.AccessLevel)
 
         Assert.False(New clsUser("U0001", "wrong", "Ship Master (Master)").ValidUser)
+        ' By login and password, each is matched as itself: the built-in administrator's, split otherwise, is refused.
+        Assert.True(New clsUser("ADMI", "ALLSHIPS").ValidUser)
+        Assert.False(New clsUser("ADMIA", "LLSHIPS").ValidUser)
     End Sub
 
     <Fact>
