@@ -337,7 +337,7 @@ Partial Public Class dlgSynchronizer
                     Case "Office"
                         Dim smtpExport As New System.Net.Mail.SmtpClient(Vessel.VoyagerSMTPServer, 25)
                         smtpExport.Credentials = New System.Net.NetworkCredential(Vessel.VoyagerMailLogin, Vessel.VoyagerMailPassword)
-                        smtpExport.EnableSsl = False
+                        smtpExport.EnableSsl = True
                         Dim maVessel As New System.Net.Mail.MailAddress(Vessel.VesselMailAddress)
                         Dim msgExport As New System.Net.Mail.MailMessage
                         msgExport.From = New System.Net.Mail.MailAddress(Vessel.VoyagerMailAddress)

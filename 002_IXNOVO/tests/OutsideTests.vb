@@ -82,6 +82,12 @@ Public Class OutsideTests
         Dim cs As String = Db.Vessel.DatabaseConnectionString
         Try
             Assert.Equal(2, servers.Length)
+            ' The program sends with STARTTLS: its user trusts the mail server's certificate, as the start command makes it.
+            Using certSync As Process = Process.Start(New ProcessStartInfo("cert-sync", "--quiet --user """ & Path.Combine(Db.Folder, "mail-server", "tls.pem") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                certSync.StandardOutput.ReadToEnd()
+                certSync.WaitForExit()
+                Assert.Equal(0, certSync.ExitCode)
+            End Using
             ' The ship: a change packed into its next synchronization file, which the ship's user mails to the office as the
             ' program asks (from a ship it sends nothing itself).
             Db.System.DBSystem = "Ship"
@@ -107,6 +113,8 @@ Public Class OutsideTests
                 Assert.Equal("VSL001-00001.ouz", dialog.Synchronizer.SyncFileNameCompressed)
                 Assert.StartsWith("Export information sent", dialog.Controls.Find("lblDescriptionExportSending", True).Single().Text)
                 Assert.True(delivered(2))
+                ' The office's mail, the second to arrive, went encrypted: the server logs its TLS version and cipher.
+                Assert.Contains(" X=TLS", File.ReadAllLines(log).Where(Function(line) line.Contains(" <= ")).ElementAt(1))
                 Assert.True(dialog.Synchronizer.ImportFiles(ship.SyncFileNameCompressed))
                 Assert.Equal(File.ReadAllBytes(ship.SyncExportFilePath & ship.SyncFileNameCompressed),
                              File.ReadAllBytes(dialog.Synchronizer.SyncImportFilePath & ship.SyncFileNameCompressed))
