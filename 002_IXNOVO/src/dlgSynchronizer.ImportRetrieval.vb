@@ -485,7 +485,7 @@ Partial Public Class dlgSynchronizer
                             'Notify sender
                             Dim smtpClient As New SmtpClient(Vessel.VoyagerSMTPServer, 25)
                             smtpClient.Credentials = New NetworkCredential(Vessel.VoyagerMailLogin, Vessel.VoyagerMailPassword)
-                            smtpClient.EnableSsl = False
+                            smtpClient.EnableSsl = True
 
                             Dim vesselMailAddress As New MailAddress(Vessel.VesselMailAddress)
                             Dim mail As New MailMessage
@@ -550,7 +550,7 @@ Partial Public Class dlgSynchronizer
 
                         Dim smtpClient As New SmtpClient(Vessel.VoyagerSMTPServer, 25)
                         smtpClient.Credentials = New NetworkCredential(Vessel.VoyagerMailLogin, Vessel.VoyagerMailPassword)
-                        smtpClient.EnableSsl = False
+                        smtpClient.EnableSsl = True
 
                         Dim vesselMailAddress As New MailAddress(Vessel.VesselMailAddress)
                         Dim mail As New MailMessage
