@@ -454,13 +454,13 @@ Partial Public Class dlgOptions
                     ' that.
                     If Vessel.VoyagerSMTPServer <> "" Then
 
-                        ' SMTP on port 25 without SSL. The vessel sends a real message to its own
+                        ' SMTP on port 25 with STARTTLS. The vessel sends a real message to its own
                         ' address, so each full test delivers one mail per vessel that has an SMTP
                         ' server.
                         Dim SmtpClient = New SmtpClient(Vessel.VoyagerSMTPServer, 25)
                         SmtpClient.Credentials = New Net.NetworkCredential(Vessel.VoyagerMailLogin, Vessel.VoyagerMailPassword)
 
-                        SmtpClient.EnableSsl = False
+                        SmtpClient.EnableSsl = True
                         ' The MailAddress constructor throws on an empty or malformed address. It
                         ' sits outside the Try, so a bad vessel address ends the whole run.
                         Dim vesselAddress = New MailAddress(Vessel.VoyagerMailAddress)
