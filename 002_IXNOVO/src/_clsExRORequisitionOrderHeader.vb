@@ -703,7 +703,7 @@ Public Class _clsExRORequisitionOrderHeader
 
                     Dim smtp As New System.Net.Mail.SmtpClient(Me.Vessel.VoyagerSMTPServer, 25)
                     smtp.Credentials = New System.Net.NetworkCredential(Me.Vessel.VoyagerMailLogin, Me.Vessel.VoyagerMailPassword)
-                    smtp.EnableSsl = False
+                    smtp.EnableSsl = True
                     Dim mailTo As New System.Net.Mail.MailAddress(TechnicalManager.ContactEmail)
                     Dim mailMessage As New System.Net.Mail.MailMessage
                     mailMessage.From = New System.Net.Mail.MailAddress(Me.Vessel.VoyagerMailAddress)
@@ -760,7 +760,7 @@ Public Class _clsExRORequisitionOrderHeader
                     dataSetRoitems = New clsRORequisitionOrderItemList(_RequisitionOrderNumber, _ConnectionString, True, _VesselsConnectionString)
                     Dim smtp As New System.Net.Mail.SmtpClient(Me.Vessel.VoyagerSMTPServer, 25)
                     smtp.Credentials = New System.Net.NetworkCredential(Me.Vessel.VoyagerMailLogin, Me.Vessel.VoyagerMailPassword)
-                    smtp.EnableSsl = False
+                    smtp.EnableSsl = True
                     Dim mailTo As New System.Net.Mail.MailAddress(TechnicalManager.ContactEmail)
                     Dim mailMessage As New System.Net.Mail.MailMessage
                     mailMessage.From = New System.Net.Mail.MailAddress(Me.Vessel.VoyagerMailAddress)
