@@ -887,7 +887,7 @@ Public Class _clsExWOWorkOrderHeader
                     Dim smtp As New Mail.SmtpClient(Me.Vessel.VoyagerSMTPServer, 25)
                     smtp.Credentials = New Net.NetworkCredential(Me.Vessel.VoyagerMailLogin,
                                                                  Me.Vessel.VoyagerMailPassword)
-                    smtp.EnableSsl = False
+                    smtp.EnableSsl = True
 
                     Dim adrFrom As New Mail.MailAddress(Me.TechnicalManager.ContactEmail)
                     Dim WOMailMessage As New Mail.MailMessage
@@ -959,7 +959,7 @@ Public Class _clsExWOWorkOrderHeader
                     Dim smtp As New Mail.SmtpClient(Me.Vessel.VoyagerSMTPServer, 25)
                     smtp.Credentials = New Net.NetworkCredential(Me.Vessel.VoyagerMailLogin,
                                                                  Me.Vessel.VoyagerMailPassword)
-                    smtp.EnableSsl = False
+                    smtp.EnableSsl = True
 
                     Dim adrFrom As New Mail.MailAddress(Me.TechnicalManager.ContactEmail)
                     Dim WOMailMessage As New Mail.MailMessage
