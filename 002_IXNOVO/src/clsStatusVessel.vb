@@ -1246,7 +1246,7 @@ Public Class clsStatusVessel
                     'I step: receiver's mail prepare
                     Dim transmitter As New Net.Mail.SmtpClient(Vessel.VoyagerSMTPServer, 25)
                     transmitter.Credentials = New Net.NetworkCredential(Vessel.VoyagerMailLogin, Vessel.VoyagerMailPassword)
-                    transmitter.EnableSsl = False
+                    transmitter.EnableSsl = True
                     'receiver's mail address
                     Dim address As New System.Net.Mail.MailAddress(vtoMailAddress)
                     Dim message As New Net.Mail.MailMessage()
