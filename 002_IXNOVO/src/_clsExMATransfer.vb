@@ -557,7 +557,7 @@ Public Class _clsExMATransfer
                 If Vessel.VoyagerMailAddress <> "" And Vessel1.VesselMailAddress <> "" Then
                     Dim smtpClient As System.Net.Mail.SmtpClient = New System.Net.Mail.SmtpClient(Vessel.VoyagerSMTPServer, 25)
                     smtpClient.Credentials = New System.Net.NetworkCredential(Vessel.VoyagerMailLogin, Vessel.VoyagerMailPassword)
-                    smtpClient.EnableSsl = False
+                    smtpClient.EnableSsl = True
 
                     Dim address As New System.Net.Mail.MailAddress(Vessel1.VesselMailAddress)
 
