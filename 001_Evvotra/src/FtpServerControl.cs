@@ -905,7 +905,8 @@ namespace Evvotra
 						while (strBuf.IndexOf('\n') < 0 && strBuf[0] != ((char)(0)))
 						{
 							buf = new Byte[64]; // New buffer again so we dont repeat our data
-							m_client.GetStream().Read(buf, 0, buf.Length);
+							if (m_client.GetStream().Read(buf, 0, buf.Length) == 0)
+								return ""; // the client has gone in the middle of a line
 							strBuf += System.Text.Encoding.ASCII.GetString(buf);
 						}
 

@@ -1,6 +1,9 @@
 using System.Collections.Generic;
 using System.Data;
 using System.IO;
+using System.Net.Sockets;
+using System.Text;
+using System.Threading;
 using Xunit;
 
 namespace Evvotra.Tests
@@ -85,6 +88,21 @@ namespace Evvotra.Tests
 			{
 				ftp.Disconnect();
 			}
+		}
+
+		[Fact]
+		public void CommandCutOffByTheClientEndsItsSession()
+		{
+			// The client sends part of a command line and goes away: the server stops reading that session.
+			using (TcpClient client = new TcpClient(m_server.Host, m_server.Port))
+			{
+				new StreamReader(client.GetStream()).ReadLine();
+				client.GetStream().Write(Encoding.ASCII.GetBytes("USER " + FtpServerFixture.User), 0, 5 + FtpServerFixture.User.Length);
+			}
+			Thread.Sleep(500);
+			double used = m_server.ProcessorSeconds;
+			Thread.Sleep(2000);
+			Assert.True(m_server.ProcessorSeconds - used < 1);
 		}
 
 		[Fact]

@@ -62,6 +62,19 @@ namespace Evvotra.Tests
 			throw new InvalidOperationException("The FTP server did not start");
 		}
 
+		/// <summary>
+		/// The processor time in seconds that the server has used so far, from /proc (Mono gives none for another process):
+		/// user and system time, in ticks of 1/100 s.
+		/// </summary>
+		public double ProcessorSeconds
+		{
+			get
+			{
+				string[] stat = File.ReadAllText("/proc/" + m_server.Id + "/stat").Split(')')[1].Split(' ');
+				return (long.Parse(stat[12]) + long.Parse(stat[13])) / 100.0;
+			}
+		}
+
 		public void Dispose()
 		{
 			if (!m_server.HasExited) m_server.Kill();
