@@ -160,6 +160,12 @@ namespace Evvotra
 						}
 						string data = input.Substring(input.IndexOf(" ") + 1,input.Length - input.IndexOf(" ") - 1);
 						data = data.Replace(',','.');
+						if(PortParseIP(data) != ((IPEndPoint)m_client.Client.RemoteEndPoint).Address.ToString())
+						{
+							// data connections go to the client's own address alone
+							WriteControl("500","Illegal PORT command.");
+							break;
+						}
 						m_clientIP = PortParseIP(data);
 						m_clientPort = PortParsePort(data);
 						WriteControl("200","Port command okay. "+m_clientIP.ToString() + ":" + m_passivePort.ToString());

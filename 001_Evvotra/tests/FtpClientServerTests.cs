@@ -48,6 +48,9 @@ namespace Evvotra.Tests
 			ftp.Progress += (sender, e) => { lock (progress) progress.Add(e.BytesTransferred); };
 			try
 			{
+				// A data connection to a host other than the client's own is refused, and the transfers go on.
+				Assert.Equal(500, ftp.SendCommand("PORT 192,0,2,1,0,21"));
+
 				Assert.True(ftp.Put(local, "data.bin"));
 				lock (progress) Assert.Contains((long)content.Length, progress);
 				Assert.Equal(content, File.ReadAllBytes(Path.Combine(m_server.Home, "data.bin")));
