@@ -203,6 +203,7 @@ namespace Evvotra
 						{
 							try
 							{
+								if (m_passivePort >= 65535) m_passivePort = 3500; // after the last port, start again at the first
 								Interlocked.Increment(ref m_passivePort);
 								this.m_passiveSocket = new TcpListener(Dns.GetHostByName(Dns.GetHostName()).AddressList[0],m_passivePort);
 								m_passive = true;

@@ -109,6 +109,34 @@ namespace Evvotra.Tests
 		}
 
 		[Fact]
+		public void PassiveModeGoesOnAfterTheLastPort()
+		{
+			// Each PASV takes the server's next port: more of them than there are ports, in sessions of a thousand.
+			for (int session = 0; session < 63; session++)
+			{
+				using (TcpClient client = new TcpClient(m_server.Host, m_server.Port))
+				{
+					client.ReceiveTimeout = 5000;
+					StreamReader reader = new StreamReader(client.GetStream());
+					StreamWriter writer = new StreamWriter(client.GetStream());
+					writer.AutoFlush = true;
+					reader.ReadLine();
+					writer.Write("USER " + FtpServerFixture.User + "\r\n");
+					reader.ReadLine();
+					writer.Write("PASS " + FtpServerFixture.Password + "\r\n");
+					Assert.StartsWith("230", reader.ReadLine());
+					for (int i = 0; i < 1000; i++)
+					{
+						writer.Write("PASV\r\n");
+						Assert.StartsWith("227", reader.ReadLine());
+					}
+					writer.Write("QUIT\r\n");
+					reader.ReadLine();
+				}
+			}
+		}
+
+		[Fact]
 		public void WrongPasswordIsRefused()
 		{
 			EvvotraFTP ftp = new EvvotraFTP();
