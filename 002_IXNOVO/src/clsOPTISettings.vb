@@ -196,10 +196,10 @@ Public Class clsOPTISettings
 #Region " Functions"
 
     ''' <summary>
-    ''' Replaces the stored settings by deleting every row and inserting this one. Returns the
-    ''' number of rows inserted. Returns -1 if a row is still there after the delete, and -4 for an
-    ''' empty connection string. After an error in the insert step the message box is shown and the
-    ''' function falls through to the Integer default of 0.
+    ''' Replaces the stored settings by deleting every row and inserting this one, both in one
+    ''' transaction. Returns the number of rows inserted. Returns -1 if a row is still there after
+    ''' the delete, and -4 for an empty connection string. After an error the message box is shown,
+    ''' the stored row stays and the function falls through to the Integer default of 0.
     ''' </summary>
     Public Function UpdateNew(ByVal VesselConnectionString As String, ByVal IsFormExport As Boolean) As Integer
 
@@ -213,21 +213,23 @@ Public Class clsOPTISettings
             Dim commandDel As New System.Data.SqlClient.SqlCommand(commandStringDel, sqlCon)
             Dim commandString As String
             Dim command As System.Data.SqlClient.SqlCommand
+            Dim transaction As System.Data.SqlClient.SqlTransaction = Nothing
             Try
                 sqlCon.Open()
-                ' Delete errors are caught and dropped here. A row that survives is caught by the
-                ' read below, which then returns -1 and inserts nothing.
+                ' The delete takes effect only with the insert below, at Commit. Closing the
+                ' connection before that rolls it back. A delete error closes it here, and the read
+                ' below then fails.
+                transaction = sqlCon.BeginTransaction()
+                commandDel.Transaction = transaction
                 commandDel.ExecuteReader.Close()
-                sqlCon.Close()
             Catch ex As Exception
                 sqlCon.Close()
             End Try
 
             commandString = "SELECT * FROM OPTSettings"
-            command = New System.Data.SqlClient.SqlCommand(commandString, sqlCon)
+            command = New System.Data.SqlClient.SqlCommand(commandString, sqlCon, transaction)
 
             Try
-                sqlCon.Open()
                 Dim myResult As System.Data.SqlClient.SqlDataReader
 
                 myResult = command.ExecuteReader
@@ -242,7 +244,7 @@ Public Class clsOPTISettings
                     ", @OPS_MinTm, @OPS_DraftToAverage, @OPS_TrimToAverage" &
                     ", @OPS_IsTimetable, @OPS_SinglePassages, @OPS_AveragedPassages, @OPS_Vessels, @OPS_Comments)"
 
-                    command = New System.Data.SqlClient.SqlCommand(commandString, sqlCon)
+                    command = New System.Data.SqlClient.SqlCommand(commandString, sqlCon, transaction)
 
                     command.Parameters.AddWithValue("@OPS_ItemStamp", _ItemStamp)
                     command.Parameters.AddWithValue("@OPS_DateCreated", _DateCreated)
@@ -263,6 +265,7 @@ Public Class clsOPTISettings
                     command.Parameters.AddWithValue("@OPS_Comments", _Comments)
 
                     Result = command.ExecuteNonQuery()
+                    transaction.Commit()
 
                     sqlCon.Close()
                     _IsEmpty = False

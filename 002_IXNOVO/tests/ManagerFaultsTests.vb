@@ -841,6 +841,21 @@ Public Class ManagerFaultsTests
     End Sub
 
     <Fact>
+    Public Sub OptimizerSettingsThatCannotBeSavedLeaveTheSavedOnes()
+        ' Settings saved, then settings saved again from a From date emptied in its editor, a date SQL Server cannot store.
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Try
+            Assert.Equal(1, New clsOPTISettings With {.DateFrom = #1/1/2011#}.UpdateNew(cs, False))
+            Assert.NotEqual(1, New clsOPTISettings With {.DateFrom = Date.MinValue}.UpdateNew(cs, False))
+            Dim stored As New clsOPTISettings(cs)
+            Assert.False(stored.IsEmpty)
+            Assert.Equal(#1/1/2011#, stored.DateFrom)
+        Finally
+            Db.Run("VSL001", "DELETE FROM OPTSettings")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MaintenanceSummaryIsExportedWhereDatesHaveSlashes()
         ' The technical summary as the synchronization sends it, in a culture whose short dates read 3/14/2025.
         Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture

@@ -23,8 +23,16 @@ Namespace Global.System.Data.SqlClient
             Me.Connection = connection
         End Sub
 
+        Public Sub New(cmdText As String, connection As SqlConnection, transaction As SqlTransaction)
+            Me.New(cmdText, connection)
+            Me.Transaction = transaction
+        End Sub
+
         Public Property CommandText As String = ""
         Public Property Connection As SqlConnection
+        ''' <summary>The transaction the command runs in. SQLite runs every command of a connection in the connection's
+        ''' transaction, so it is only kept.</summary>
+        Public Property Transaction As SqlTransaction
         Public ReadOnly Property Parameters As New SqlParameterCollection()
 
         Public Function ExecuteNonQuery() As Integer

@@ -79,6 +79,12 @@ Namespace Global.System.Data.SqlClient
             Return cn
         End Function
 
+        ''' <summary>A local transaction, in which the commands given it run until Commit.</summary>
+        Public Function BeginTransaction() As SqlTransaction
+            If Inner Is Nothing Then Throw New InvalidOperationException("Invalid operation. The connection is closed.")
+            Return New SqlTransaction(Me)
+        End Function
+
         Public Sub Close()
             If Inner IsNot Nothing Then
                 Inner.Dispose()
