@@ -180,7 +180,7 @@ Partial Public Class clsZALVINIA
         For i = 0 To Vessels.Count - 1
             If Vessels.ElementAt(i).Value.DatabaseConnectionString <> "" And Vessels.ElementAt(i).Value.VesselName = VesselName Then
                 Dim startText As String = "Commenced: " & Now.ToShortTimeString()
-                funConvertDatabaseFrom51To52(Vessels.ElementAt(i).Value.VesselName, Vessels.ElementAt(i).Value.DatabaseConnectionString)
+                funConvertDatabaseFrom55To56(Vessels.ElementAt(i).Value.VesselName, Vessels.ElementAt(i).Value.DatabaseConnectionString, Vessels.ElementAt(i).Value.VesselsConnectionString)
                 XtraMessageBox.Show(startText & ", completed: " & Now.ToShortTimeString(), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Next

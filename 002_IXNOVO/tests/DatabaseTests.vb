@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>The program's SQL Server databases (here through the SqlClient stand-in) read and written by its own classes,
-''' and the vessel database conversions of the options (2.0 to 2.5, 2.8 to 2.9) on a database of their own.</summary>
+''' and the vessel database conversions (2.0 to 2.5 and 2.8 to 2.9 of the options, 5.5 to 5.6) on a database of their own.</summary>
 <Collection("System")>
 Public Class DatabaseTests
     Private ReadOnly Db As TestDatabases
@@ -112,6 +112,23 @@ Public Class DatabaseTests
         ' The options raise a vessel's database version to 2.5 only when its conversion succeeds.
         Dim convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom20To25", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Assert.False(CBool(convert.Invoke(Db.System, {"Training Vessel", TestDatabases.VesselConnectionString.Replace("VSL001", "MISSING25")})))
+    End Sub
+
+    <Fact>
+    Public Sub ConversionFrom55To56AddsTheColumnsOfAVesselDatabase()
+        ' A vessel database at 5.5, its addresses without the date of their change, which the 5.6 conversion adds; its
+        ' vessel among the running system's vessels.
+        Db.Run("ADDR55", "CREATE TABLE MAAddresses (MAA_ItemStamp nvarchar(50), MAA_VOYAddressNumber nvarchar(10), MAA_IsDeleted bit DEFAULT 0)")
+        Dim vessel As New clsVessel(New clsVesselPathCollection) With {.VesselName = "Conversion Vessel", .VesselsConnectionString = "",
+            .DatabaseConnectionString = TestDatabases.VesselConnectionString.Replace("VSL001", "ADDR55")}
+        Db.System.Vessels.Add(vessel.ItemStamp, vessel)
+        Try
+            Db.System.EnforceConvertDailyReportsFrom55To56("Conversion Vessel")
+        Finally
+            Db.System.Vessels.Remove(vessel.ItemStamp)
+        End Try
+        ' Fails on a missing column.
+        Db.Run("ADDR55", "SELECT MAA_DateModified FROM MAAddresses")
     End Sub
 
     <Fact>
