@@ -971,7 +971,7 @@ Public Class clsMAUnit
 
                     If IsFTPSynchronization = False Then
                         If _ConnectionString <> "" Then
-                            Dim ExportLogger As New clsExportLogger("_clsExMAUnit", _ItemStamp, "D", frmZALVINIA.ZALVINIA.DBSystem, _ConnectionString, "", SyncFileName, "")
+                            Dim ExportLogger As New clsExportLogger("_clsExMAUnit", _ItemStamp, "U", frmZALVINIA.ZALVINIA.DBSystem, _ConnectionString, "", SyncFileName, "")
                             ExportLogger.UpdateNewEntry(IsFromExport)
                         End If
                     End If

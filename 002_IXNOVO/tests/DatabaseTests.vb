@@ -93,8 +93,14 @@ Public Class DatabaseTests
     Public Sub NewUnitWhoseLocalTitleAnActiveUnitHasIsNotAdded()
         ' As the units dialog saves a new unit on an English database: its English title is free, its local title taken.
         Dim cs As String = Db.Vessel.DatabaseConnectionString
-        Assert.Equal(1, New clsMAUnit(cs, Db.Vessel.VesselsConnectionString) With {.UnitTitle = "kg", .UnitTitleEng = "kilogram"}.UpdateNew(False))
+        Dim unit As New clsMAUnit(cs, Db.Vessel.VesselsConnectionString) With {.UnitTitle = "kg", .UnitTitleEng = "kilogram"}
+        Assert.Equal(1, unit.UpdateNew(False))
         Assert.Equal(-1, New clsMAUnit(cs, Db.Vessel.VesselsConnectionString) With {.UnitTitle = "kg", .UnitTitleEng = "kilo"}.UpdateNew(False))
+        ' The unit deleted, then restored: the next synchronization carries it restored, not deleted a second time.
+        Assert.Equal(1, unit.UpdateDelete(False))
+        Assert.Equal(1, unit.UpdateUnDelete(False))
+        Dim synchronizer As New clsSynchronizer(Db.Vessel, Db.Vessel.VesselsConnectionString, Db.System.Notifications, New ArrayList())
+        Assert.Equal({"D", "N", "U"}, synchronizer.ExportLoggersCollection.Values.Where(Function(l) l.TableItemStamp = unit.ItemStamp).Select(Function(l) l.Operation).OrderBy(Function(o) o))
     End Sub
 
     <Fact>
