@@ -1202,7 +1202,7 @@ Public Class clsMAAddress : Implements IDisposable
     ''' Works out the next free address number inside the range for the current role and site. The
     ''' range is 1000 numbers wide, and its low end is the role offset times 1000. Ship adds 90000
     ''' to that, Office does not. Ship, vendor only (offset 1): the range is 91000..91999. If the
-    ''' highest live number is 91004 the result is 91005, and if there is none it is 91001. Office,
+    ''' highest stored number is 91004 the result is 91005, and if there is none it is 91001. Office,
     ''' manufacturer only (offset 2): the range is 2000..2999 and the first number is 2001. A full
     ''' range spills over: 91999 gives 92000, which lies in the next role's range.
     ''' </summary>
@@ -1222,15 +1222,14 @@ Public Class clsMAAddress : Implements IDisposable
                 Case "Ship"
                     _00000 = 90000 + (_OffsetNumber * 1000)
                     _99999 = 90000 + ((_OffsetNumber * 1000) + 999)
-                    ' Rows marked deleted are left out of MAX. If the highest number in a range
-                    ' was soft-deleted, that number is handed out again. UpdateNew still finds the
-                    ' deleted row by number and returns -1. Example: with 91005 deleted and 91004
-                    ' live, the result is 91005 and the insert is refused.
-                    SqlStr = "SELECT MAX(MAA_VOYAddressNumber) AS AddressCount FROM MAAddresses WHERE MAA_VOYAddressNumber BETWEEN @BetweenLo AND @BetweenHi AND MAA_IsDeleted='False'"
+                    ' Rows marked deleted count in MAX too, because UpdateNew refuses a number
+                    ' that any row holds, deleted or not. Example: with 91005 deleted and 91004
+                    ' live, the result is 91006.
+                    SqlStr = "SELECT MAX(MAA_VOYAddressNumber) AS AddressCount FROM MAAddresses WHERE MAA_VOYAddressNumber BETWEEN @BetweenLo AND @BetweenHi"
                 Case "Office"
                     _00000 = (_OffsetNumber * 1000)
                     _99999 = ((_OffsetNumber * 1000) + 999)
-                    SqlStr = "SELECT MAX(MAA_VOYAddressNumber) AS AddressCount FROM MAAddresses WHERE MAA_VOYAddressNumber BETWEEN @BetweenLo AND @BetweenHi AND MAA_IsDeleted='False'"
+                    SqlStr = "SELECT MAX(MAA_VOYAddressNumber) AS AddressCount FROM MAAddresses WHERE MAA_VOYAddressNumber BETWEEN @BetweenLo AND @BetweenHi"
             End Select
 
             Dim SourceCmd As New SqlClient.SqlCommand(SqlStr, SourceCon)

@@ -36,11 +36,12 @@ Public Class DatabaseTests
     <Fact>
     Public Sub OfficeNumbersTheAddressesOfAGroupOneAfterAnother()
         ' The office numbers a group's addresses in the group's thousand (technical managers: 3000 to 3999) by the
-        ' highest number there, a text that SQL Server compares with the range's ends as a number.
+        ' highest number there, a text that SQL Server compares with the range's ends as a number. The highest one
+        ' deleted keeps its number: the next address takes the number after it.
         Dim installation As String = Db.System.DBSystem
         Db.System.DBSystem = "Office"
         Try
-            For Each number As String In {"03001", "03002"}
+            For Each number As String In {"03001", "03002", "03003"}
                 ' As the address dialog makes a new address: its group picked, its number set, its fields typed, Update.
                 Dim address As New clsMAAddress(Db.Vessel.DatabaseConnectionString, True) With {.IsTechnicalManager = True}
                 address.SetAddressNumber()
@@ -48,6 +49,8 @@ Public Class DatabaseTests
                 address.AddressTitle = "Technical manager " & number
                 address.AddressLine = "Gdynia"
                 Assert.Equal(1, address.UpdateNew(True, False, ""))
+                ' As the addresses manager deletes it.
+                If number = "03002" Then Assert.Equal(1, address.UpdateDelete(True, False, ""))
             Next
         Finally
             Db.System.DBSystem = installation
