@@ -417,7 +417,6 @@ Public Class clsMAUnitMySQL
 
                 End If
                 reader.Close()
-                ' Closed before UpdateUnDelete runs, since that method opens its own connection.
                 MysqlConn.Close()
 
                 ' A non-deleted row with this title already exists, so nothing is inserted.
