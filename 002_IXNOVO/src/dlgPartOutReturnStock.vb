@@ -12,6 +12,9 @@ Public Class dlgPartOutReturnStock
     Public flagOperationType As String    'Out of stock, Out of stock - inventarisation, Return to stock - inventarisation, Return to stock - transfer
     Private Part As clsMAComponent
     Private Vessel As clsVessel
+    ' The log entry of this dialog's operation, kept across presses of OK so that a retry after a
+    ' failure writes the same entry again rather than a second one.
+    Private Transaction As clsMALogTransactionItem
 
     ''' <summary>
     ''' Builds the dialog for one part. relDialogMode must be "OutOfStock" or "ReturnToStock"; any
@@ -280,7 +283,7 @@ Public Class dlgPartOutReturnStock
     ''' stock out and "D" returns it; IsInventarisation and IsTransfer mark the kind of correction.
     ''' </summary>
     Private Sub cbtOK_Click(sender As Object, e As EventArgs) Handles cbtOK.Click
-        Dim Transaction As New clsMALogTransactionItem(Vessel.DatabaseConnectionString)
+        If Transaction Is Nothing Then Transaction = New clsMALogTransactionItem(Vessel.DatabaseConnectionString)
 
         Select Case flagOperationType
             Case "Out of stock"
@@ -303,6 +306,8 @@ Public Class dlgPartOutReturnStock
                     .RequisitionOrder = ""
                     .Unit = Part.Unit.UnitTitle
                     output += .UpdateNew(False, "")
+                    ' -1: an earlier press wrote this entry; it takes the values entered now.
+                    If output = -1 Then output = .UpdateEdit(False, "")
 
                 End With
 
@@ -315,11 +320,11 @@ Public Class dlgPartOutReturnStock
                     .InStock -= CInt(spinQuantity.Value)
                 End With
 
-                output += Part.UpdateEditInStock(Vessel.VesselStatus.DBSystem, True)
+                If output = 1 Then output += Part.UpdateEditInStock(Vessel.VesselStatus.DBSystem, True)
 
-                ' Each of UpdateNew and UpdateEditInStock adds its result to output, and only a
-                ' total of 2 is taken as success. If the stock update fails after the log entry is
-                ' written, the message is shown and the dialog stays open.
+                ' The stock is changed only once the log entry is written, each adding its result
+                ' to output, and only a total of 2 is taken as success. If either fails, the
+                ' message is shown and the dialog stays open; OK again rewrites the same entry.
                 If output = 2 Then
                     For i = 0 To Application.OpenForms.Count - 1 Step 1
                         ' The components manager is found by its caption, "<VesselName> -
@@ -357,6 +362,7 @@ Public Class dlgPartOutReturnStock
                     .RequisitionOrder = ""
                     .Unit = Part.Unit.UnitTitle
                     output += .UpdateNew(False, "")
+                    If output = -1 Then output = .UpdateEdit(False, "")
                 End With
 
                 'decrease number in stock in db
@@ -366,7 +372,7 @@ Public Class dlgPartOutReturnStock
                     .InStock -= CInt(spinQuantity.Value)
                 End With
 
-                output += Part.UpdateEditInStock(Vessel.VesselStatus.DBSystem, True)
+                If output = 1 Then output += Part.UpdateEditInStock(Vessel.VesselStatus.DBSystem, True)
 
                 ' The check needs both the log insert and the stock update to succeed, as for a
                 ' plain out-of-stock operation.
@@ -402,6 +408,7 @@ Public Class dlgPartOutReturnStock
                     .RequisitionOrder = ""
                     .Unit = Part.Unit.UnitTitle
                     output += .UpdateNew(False, "")
+                    If output = -1 Then output = .UpdateEdit(False, "")
                 End With
 
                 'increase number in stock in db
@@ -411,7 +418,7 @@ Public Class dlgPartOutReturnStock
                     .InStock += CInt(spinQuantity.Value)
                 End With
 
-                output += Part.UpdateEditInStock(Vessel.VesselStatus.DBSystem, True)
+                If output = 1 Then output += Part.UpdateEditInStock(Vessel.VesselStatus.DBSystem, True)
 
                 If output = 2 Then
                     For i = 0 To Application.OpenForms.Count - 1 Step 1
@@ -445,6 +452,7 @@ Public Class dlgPartOutReturnStock
                     .RequisitionOrder = ""
                     .Unit = Part.Unit.UnitTitle
                     output += .UpdateNew(False, "")
+                    If output = -1 Then output = .UpdateEdit(False, "")
                 End With
 
                 'increase number in stock in db
@@ -454,7 +462,7 @@ Public Class dlgPartOutReturnStock
                     .InStock += CInt(spinQuantity.Value)
                 End With
 
-                output += Part.UpdateEditInStock(Vessel.VesselStatus.DBSystem, True)
+                If output = 1 Then output += Part.UpdateEditInStock(Vessel.VesselStatus.DBSystem, True)
 
                 If output = 2 Then
                     For i = 0 To Application.OpenForms.Count - 1 Step 1
