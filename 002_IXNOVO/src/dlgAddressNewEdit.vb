@@ -110,12 +110,14 @@ Public Class dlgAddressNewEdit
     ''' <summary>
     ''' Outside View mode, closing is never cancelled. If flagCanClose is True, as set by cbtOK,
     ''' SplashUpdated is shown first. If it is False, as after Cancel or the close box, it is set
-    ''' True and the form closes without the splash.
+    ''' True and the form closes without the splash; in Edit mode AddressEdited is first read back
+    ''' from its stored row, so group flags and a number changed in the dialog are dropped.
     ''' </summary>
     Private Sub dlgAddressNewEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         If flagOpenMode <> "View" Then
             If Not flagCanClose Then
+                If flagOpenMode = "Edit" Then AddressEdited.LoadByItemStamp(AddressEdited.ItemStamp)
                 flagCanClose = True
                 e.Cancel = False
             Else
@@ -128,7 +130,7 @@ Public Class dlgAddressNewEdit
     End Sub
     ''' <summary>
     ''' Fills the fields from AddressEdited. Nothing goes back to it until OK, apart from the group
-    ''' flags written in CloseUp.
+    ''' flags written in CloseUp, which a cancelled edit reads back from the stored row.
     ''' </summary>
     Private Sub procGetAddressData()
 
@@ -314,8 +316,8 @@ Public Class dlgAddressNewEdit
     End Sub
 
     ''' <summary>
-    ''' Group flags are written to AddressEdited at once, not on OK, so Cancel does not undo them.
-    ''' The address number is then recomputed and shown again.
+    ''' Group flags are written to AddressEdited at once, not on OK; Cancel in Edit mode reads them
+    ''' back from the stored row. The address number is then recomputed and shown again.
     ''' </summary>
     Private Sub cmbAddressGroup_CloseUp(sender As Object, e As CloseUpEventArgs) Handles cmbAddressGroup.CloseUp
         If flagLoadingData Then Exit Sub

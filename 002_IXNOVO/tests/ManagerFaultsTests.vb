@@ -22,7 +22,7 @@ Imports Xunit
 ''' documents manager's name search finding documents versioned today, and kept after a document is edited; the
 ''' components manager's drawing box emptied by the user and its tree's font stepped through its three sizes; a
 ''' consumable's out-of-stock transaction opened for editing; a filed transfer saved again from its dialog staying filed
-''' without taking its parts out of stock again.</summary>
+''' without taking its parts out of stock again; an address's groups changed in its Edit dialog and cancelled.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -885,6 +885,31 @@ Public Class ManagerFaultsTests
             Assert.True(dialog.Visible)
             CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddressGroupsChangedInEditAreDroppedByCancel()
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Dim stored As New clsMAAddress(cs) With {.IsAgent = True, .AddressTitle = "West Agency", .AddressLine = "Quay 4"}
+        stored.SetAddressNumber()
+        Assert.Equal(1, stored.UpdateNew(False))
+        ' Addresses > Edit, the address loaded as the manager loads it; its group changed from Agent to Vendor, which moves
+        ' its number to the vendors' range; Cancel.
+        Dim address As New clsMAAddress(cs, True)
+        address.LoadByItemStamp(stored.ItemStamp)
+        Assert.True(Db.System.ManageFrame("Open", "ADDRDLG" & Db.Vessel.ItemStamp, 2, "Edit"))
+        Using dialog As New dlgAddressNewEdit(address, Db.Vessel, "Edit", "AddressesManager")
+            dialog.Show()
+            Dim groups As CheckedComboBoxEdit = CType(dialog.Controls.Find("cmbAddressGroup", True).Single(), CheckedComboBoxEdit)
+            groups.ShowPopup()
+            groups.Properties.Items("Agent").CheckState = CheckState.Unchecked
+            groups.Properties.Items("Vendor").CheckState = CheckState.Checked
+            groups.ClosePopup()
+            Assert.NotEqual(stored.VOYAddressNumber, address.VOYAddressNumber)
+            CType(dialog.Controls.Find("cbtCancel", True).Single(), SimpleButton).PerformClick()
+        End Using
+        Assert.True(address.IsAgent AndAlso Not address.IsVendor)
+        Assert.Equal(stored.VOYAddressNumber, address.VOYAddressNumber)
     End Sub
 
     <Fact>
