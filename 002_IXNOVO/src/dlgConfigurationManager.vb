@@ -221,7 +221,7 @@ Public Class dlgConfigurationManager
                 Case "AutomationCodes"
                     dbgConfigurationToSave.Rows(index).Cells("IsTableSelected").Value = VoyagerConfigurator.ConfigurationsToSaveSelectedCollection.Item("AutomationCodes")
                     dbgConfigurationToSave.Rows(index).Cells("TableDescription").Value = "Automation codes"
-                    If VoyagerConfigurator.DevicesToDeleteCollection.Count = 0 Then
+                    If VoyagerConfigurator.AutomationCodesToDeleteCollection.Count = 0 Then
                         dbgConfigurationToSave.Rows(index).ReadOnly = True
                         dbgConfigurationToSave.Rows(index).Cells("IsTableSelected").ToolTipText = "No automation codes to save"
                     Else

@@ -22,7 +22,8 @@ Imports Xunit
 ''' documents manager's name search finding documents versioned today, and kept after a document is edited; the
 ''' components manager's drawing box emptied by the user and its tree's font stepped through its three sizes; a
 ''' consumable's out-of-stock transaction opened for editing; a filed transfer saved again from its dialog staying filed
-''' without taking its parts out of stock again; an address's groups changed in its Edit dialog and cancelled.</summary>
+''' without taking its parts out of stock again; an address's groups changed in its Edit dialog and cancelled; the
+''' configuration manager's automation codes row locked while no code is stored.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -910,6 +911,30 @@ Public Class ManagerFaultsTests
         End Using
         Assert.True(address.IsAgent AndAlso Not address.IsVendor)
         Assert.Equal(stored.VOYAddressNumber, address.VOYAddressNumber)
+    End Sub
+
+    <Fact>
+    Public Sub ConfigurationManagerLocksTheAutomationCodesRowWhileNoCodeIsStored()
+        Dim vcs As String = Db.System.VesselsConnectionString
+        ' A device stored and no automation code (the codes stored meanwhile are set aside and put back after).
+        Dim device As New clsMADevice(vcs) With {.DeviceTitle = "Ballast pump"}
+        Assert.Equal(1, device.UpdateNew())
+        Db.Run("IXNOVO", "CREATE TABLE KeptCodes AS SELECT * FROM MAAutomationCodes; DELETE FROM MAAutomationCodes")
+        Try
+            ' General > Configuration manager: the automation codes row has nothing to save, the devices row has.
+            Assert.True(Db.System.ManageFrame("Open", "ConfigurationManager", 1, "View"))
+            Using dialog As New dlgConfigurationManager With {.VesselsConnectionString = vcs}
+                dialog.Show()
+                Application.DoEvents()
+                Dim rows = CType(dialog.Controls.Find("dbgConfigurationToSave", True).Single(), DataGridView).Rows.Cast(Of DataGridViewRow)()
+                Dim row = Function(name As String) rows.Single(Function(r) CStr(r.Cells("TableName").Value) = name)
+                Assert.False(row("Devices").ReadOnly)
+                Assert.True(row("AutomationCodes").ReadOnly)
+                dialog.Close()
+            End Using
+        Finally
+            Db.Run("IXNOVO", "INSERT INTO MAAutomationCodes SELECT * FROM KeptCodes; DROP TABLE KeptCodes")
+        End Try
     End Sub
 
     <Fact>
