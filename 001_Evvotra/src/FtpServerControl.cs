@@ -901,20 +901,22 @@ namespace Evvotra
 		{
 			string strBuf = "";
 			byte[] buf = new Byte[64];
+			int count;
 			try
 			{
 				// check we can read from the socket.
 				if (m_client.GetStream().CanRead)
 				{
-					if ((m_client.GetStream().Read(buf, 0, buf.Length)) >= 0)
+					if ((count = m_client.GetStream().Read(buf, 0, buf.Length)) >= 0)
 					{
-						strBuf = System.Text.Encoding.ASCII.GetString(buf);
+						// Only the bytes read are taken; an empty read keeps the zeroed buffer, which the test below takes for nothing read.
+						strBuf = System.Text.Encoding.ASCII.GetString(buf, 0, count == 0 ? buf.Length : count);
 						while (strBuf.IndexOf('\n') < 0 && strBuf[0] != ((char)(0)))
 						{
 							buf = new Byte[64]; // New buffer again so we dont repeat our data
-							if (m_client.GetStream().Read(buf, 0, buf.Length) == 0)
+							if ((count = m_client.GetStream().Read(buf, 0, buf.Length)) == 0)
 								return ""; // the client has gone in the middle of a line
-							strBuf += System.Text.Encoding.ASCII.GetString(buf);
+							strBuf += System.Text.Encoding.ASCII.GetString(buf, 0, count);
 						}
 
 						if (strBuf.Length == 64 && strBuf[0] == ((char)(0)))//Worked Before was ""

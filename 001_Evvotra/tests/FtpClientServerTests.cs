@@ -109,6 +109,27 @@ namespace Evvotra.Tests
 		}
 
 		[Fact]
+		public void CommandSentInPartsIsReadWhole()
+		{
+			// The user name comes in two pieces: the server joins them into one command line.
+			using (TcpClient client = new TcpClient(m_server.Host, m_server.Port))
+			{
+				client.NoDelay = true;
+				client.ReceiveTimeout = 5000;
+				StreamReader reader = new StreamReader(client.GetStream());
+				StreamWriter writer = new StreamWriter(client.GetStream());
+				writer.AutoFlush = true;
+				reader.ReadLine();
+				writer.Write("USER " + FtpServerFixture.User);
+				Thread.Sleep(300);
+				writer.Write("\r\n");
+				Assert.Equal("331 User " + FtpServerFixture.User + " okay, need password.", reader.ReadLine());
+				writer.Write("PASS " + FtpServerFixture.Password + "\r\n");
+				Assert.StartsWith("230", reader.ReadLine());
+			}
+		}
+
+		[Fact]
 		public void PassiveModeGoesOnAfterTheLastPort()
 		{
 			// Each PASV takes the server's next port: more of them than there are ports, in sessions of a thousand.
