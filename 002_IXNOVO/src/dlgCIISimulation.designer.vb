@@ -578,7 +578,7 @@ Partial Class dlgCIISimulation
         Me.RepositoryItemTextEditDecimal.MaskSettings.Set("MaskManagerType", GetType(DevExpress.Data.Mask.NumericMaskManager))
         Me.RepositoryItemTextEditDecimal.MaskSettings.Set("MaskManagerSignature", "allowNull=False")
         Me.RepositoryItemTextEditDecimal.MaskSettings.Set("mask", "")
-        Me.RepositoryItemTextEditDecimal.MaskSettings.Set("valueType", GetType(UInt16))
+        Me.RepositoryItemTextEditDecimal.MaskSettings.Set("valueType", GetType(UInt32))
         Me.RepositoryItemTextEditDecimal.MaskSettings.Set("autoHideDecimalSeparator", True)
         Me.RepositoryItemTextEditDecimal.MaskSettings.Set("hideInsignificantZeros", True)
         Me.RepositoryItemTextEditDecimal.MaxLength = 7

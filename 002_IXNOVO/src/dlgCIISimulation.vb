@@ -194,8 +194,7 @@ Public Class dlgCIISimulation
 
             Select Case FieldName
                 Case "Quantity"
-                    ' The cell editor's value type is UInt16, so quantities range from 0 to 65535
-                    ' kg before being widened here.
+                    ' The cell editor's value type is UInt32, the type taken here: whole kilograms.
                     CIISimulationFuelList.Item(rowHandle).Quantity = CType(e.Value, UInteger)
                     'Recalculating passage fuel kilos
                     CIISimulationFuelList.RecalculateEmisions()
