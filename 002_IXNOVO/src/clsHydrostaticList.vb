@@ -79,7 +79,7 @@ Public Class clsHydrostaticList
 
     ''' <summary>
     ''' Same interpolation scheme for density, but the non-positive-draft and empty-list cases
-    ''' return 1.025 instead of 0.
+    ''' return 1.025 instead of 0, and below the first row the line runs from draft 0 and 1.025.
     ''' </summary>
     Public Function GetDensity(nDraft As Single) As Single
         Return funInterpolate(nDraft, Function(row) row.Density, 1.025)
@@ -87,11 +87,12 @@ Public Class clsHydrostaticList
 
     ''' <summary>
     ''' The interpolation of GetV, GetD and GetDensity, of the value that nValue reads from a row.
-    ''' A non-positive draft, an empty list or a line of no height gives nNone.
+    ''' A non-positive draft, an empty list or a line of no height gives nNone, and below the first
+    ''' row the line runs from draft 0 and nNone.
     ''' </summary>
     Private Function funInterpolate(nDraft As Single, nValue As Func(Of clsHydrostatic, Single), nNone As Single) As Single
         Dim valueMax As Single
-        Dim valueMin As Single
+        Dim valueMin As Single = nNone
         Dim HMin As Single
         Dim HMax As Single
         If nDraft > 0 Then

@@ -5,7 +5,7 @@ Imports Xunit
 
 ''' <summary>Jobs of the vessel window: a new daily report's users, a new element's fuel consumption table, its engines'
 ''' columns from the options, a fuel delivery picked, one edited and deleted in an element, an element's DWT carried at
-''' a draft above the hydrostatic table, its DWT carried check without cargo on board, the hydrostatic table exported
+''' drafts above and below the hydrostatic table, its DWT carried check without cargo on board, the hydrostatic table exported
 ''' and imported again saying that a row of it was lost, an element's port cleared, a fuel consumption's comment edited
 ''' with its quantity kept, an element's stoppage saved only with its description, a completed report's header made for
 ''' editing, the operating report printed from its preview, its cargoes of a report number range and an owner voyage
@@ -558,7 +558,7 @@ Public Class VesselWindowJobsTests
     End Sub
 
     <Fact>
-    Public Sub DWTCarriedAboveTheHydrostaticTableGoesOnFromItsLastRows()
+    Public Sub DWTCarriedOutsideTheHydrostaticTableGoesOnFromItsRows()
         ' A hydrostatic table of two rows, at drafts 8 and 10 m, saved as the hydrostatics manager saves them.
         Assert.Equal(1, New clsHydrostatic(Db.Vessel.DatabaseConnectionString) With {.Draft = 8, .V = 10000, .D = 10250}.UpdateNew())
         Assert.Equal(1, New clsHydrostatic(Db.Vessel.DatabaseConnectionString) With {.Draft = 10, .V = 13000, .D = 13325}.UpdateNew())
@@ -569,6 +569,12 @@ Public Class VesselWindowJobsTests
                 ' The table's line goes on past its last row: 1500 m3 and 1537.5 t a metre.
                 Assert.Equal(14500.0, CDbl(dialog.Controls.Find("lblBuoyancy", True).Single().Text), 1)
                 Assert.Equal(14862.5, CDbl(dialog.Controls.Find("lblDisplacement", True).Single().Text), 1)
+            End Using
+            ' And at 4 m, below the first row: the line from draft 0 gives half the first row, at the table's density.
+            Using dialog As New dlgDRDWTCarried(Db.Vessel.VesselIMONo, Date.Today, Date.Today, "00:00", "12:00", 1.025F, 4, 5000, "")
+                dialog.Show()
+                Assert.Equal(5000.0, CDbl(dialog.Controls.Find("lblBuoyancy", True).Single().Text), 1)
+                Assert.Equal(5125.0, CDbl(dialog.Controls.Find("lblDisplacement", True).Single().Text), 1)
             End Using
         Finally
             Db.Run("VSL001", "DELETE FROM Hydrostatics")
