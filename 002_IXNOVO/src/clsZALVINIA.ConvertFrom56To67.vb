@@ -44,7 +44,9 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                ' Only columns that are there already (2705: column names in each table must be
+                ' unique) count the step as done; any other failure leaves the total short.
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
         End If
 
@@ -75,7 +77,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
         End If
 
@@ -168,7 +170,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
         End If
 
@@ -190,7 +192,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
         End If
 
@@ -210,7 +212,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
         End If
 
@@ -296,7 +298,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
 
         End If
@@ -339,7 +341,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
 
         End If
@@ -382,7 +384,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
         End If
 
@@ -497,7 +499,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
         End If
 
@@ -515,7 +517,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
         End If
 
@@ -563,7 +565,6 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
             End Try
         End If
 
@@ -601,7 +602,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
         End If
 
@@ -619,7 +620,7 @@ Partial Public Class clsZALVINIA
                 SQLConnect.Close()
             Catch ex As Exception
                 SQLConnect.Close()
-                intReturn -= 1
+                If funIsSqlError(ex, 2705) Then intReturn -= 1
             End Try
         End If
 

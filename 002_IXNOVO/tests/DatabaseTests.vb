@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>The program's SQL Server databases (here through the SqlClient stand-in) read and written by its own classes,
-''' and the vessel database conversions (2.0 to 2.5 and 2.8 to 2.9 of the options, 5.5 to 5.6) on a database of their own.</summary>
+''' and the vessel database conversions (2.0 to 2.5 and 2.8 to 2.9 of the options, 5.5 to 5.6, 6.1 to 6.3) on a database of their own.</summary>
 <Collection("System")>
 Public Class DatabaseTests
     Private ReadOnly Db As TestDatabases
@@ -138,6 +138,17 @@ Public Class DatabaseTests
         End Try
         ' Fails on a missing column.
         Db.Run("ADDR55", "SELECT MAA_DateModified FROM MAAddresses")
+    End Sub
+
+    <Fact>
+    Public Sub ConversionFrom62To63CountsAColumnAddedOrThereAlreadyButNotAFailedStatement()
+        ' A vessel database whose transactions table is missing, so that the 6.3 column cannot be added; and one whose
+        ' jobs have the 6.2 column already, as a conversion run once before left them.
+        Db.Run("JOBS61", "CREATE TABLE MAJobs (MAJ_ItemStamp nvarchar(50), MAJ_CriticalEquipmentNumber nvarchar(20) NOT NULL DEFAULT '')")
+        Dim convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom62To63", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.False(CBool(convert.Invoke(Db.System, {"Training Vessel", TestDatabases.VesselConnectionString.Replace("VSL001", "JOBS61")})))
+        convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom61To62", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.True(CBool(convert.Invoke(Db.System, {"Training Vessel", TestDatabases.VesselConnectionString.Replace("VSL001", "JOBS61")})))
     End Sub
 
     <Fact>
