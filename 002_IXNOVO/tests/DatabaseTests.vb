@@ -34,6 +34,25 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub SynchronizedRowThatTheDatabaseRefusesIsLoggedAsAnError()
+        ' A vessel database whose voyages have a column more than the program writes. The rows of a ship's file are
+        ' loaded into it as the synchronizer loads them: each entry stored, then its row written through the class of
+        ' its table. The database refuses each; its entry says so.
+        Db.NewVesselDatabase("REFUSED")
+        Db.Run("REFUSED", "ALTER TABLE Voyages ADD COLUMN VoyageCharterer nvarchar(255) DEFAULT ''")
+        Dim cs As String = TestDatabases.VesselConnectionString.Replace("VSL001", "REFUSED")
+        Dim entries As New List(Of String)
+        For Each row As String() In {({"_clsExVoyage", "N", "UpdateNew"})}
+            Dim entry As New clsExportLogger(row(0), "", row(1), "Ship", cs, "", "VSL001-00001.vuz")
+            entry.UpdateNewEntry(True)
+            entries.Add(entry.ItemStamp)
+            Dim written As Object = If(row(0) = "_clsExVoyage", CObj(New _clsExVoyage(entry.ItemStamp, cs) With {.VoyageNo = "12/2024"}), New _clsExWOWorkOrderItem(entry.ItemStamp, cs))
+            CallByName(written, row(2), CallType.Method, "VSL001-00001.vuz")
+        Next
+        Assert.Equal({"Err"}, entries.Select(Function(stamp) New clsExportLogger(stamp, cs).Synchronized))
+    End Sub
+
+    <Fact>
     Public Sub OfficeNumbersTheAddressesOfAGroupOneAfterAnother()
         ' The office numbers a group's addresses in the group's thousand (technical managers: 3000 to 3999) by the
         ' highest number there, a text that SQL Server compares with the range's ends as a number. The highest one
