@@ -265,6 +265,8 @@ Partial Public Class clsZALVINIA
             Next N
             If intReturn = clsList.Count Then
                 blnReturn = True
+            Else
+                blnReturn = False
             End If
         End If
 

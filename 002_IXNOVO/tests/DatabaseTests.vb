@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>The program's SQL Server databases (here through the SqlClient stand-in) read and written by its own classes,
-''' and the vessel database conversions (2.0 to 2.5 and 2.8 to 2.9 of the options, 5.5 to 5.6, 6.1 to 6.3) on a database of their own.</summary>
+''' and the vessel database conversions (2.0 to 2.5 and 2.8 to 2.9 of the options, 5.5 to 5.6, 6.1 to 6.5) on a database of their own.</summary>
 <Collection("System")>
 Public Class DatabaseTests
     Private ReadOnly Db As TestDatabases
@@ -160,7 +160,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub ConversionFrom62To63CountsAColumnAddedOrThereAlreadyButNotAFailedStatement()
+    Public Sub ConversionsFrom61To65CountAStepDoneOrThereAlreadyButNotAFailedOne()
         ' A vessel database whose transactions table is missing, so that the 6.3 column cannot be added; and one whose
         ' jobs have the 6.2 column already, as a conversion run once before left them.
         Db.Run("JOBS61", "CREATE TABLE MAJobs (MAJ_ItemStamp nvarchar(50), MAJ_CriticalEquipmentNumber nvarchar(20) NOT NULL DEFAULT '')")
@@ -168,6 +168,13 @@ Public Class DatabaseTests
         Assert.False(CBool(convert.Invoke(Db.System, {"Training Vessel", TestDatabases.VesselConnectionString.Replace("VSL001", "JOBS61")})))
         convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom61To62", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Assert.True(CBool(convert.Invoke(Db.System, {"Training Vessel", TestDatabases.VesselConnectionString.Replace("VSL001", "JOBS61")})))
+        ' The 6.5 conversion deletes the events of a vessels database; one of these two stays, as a trigger keeps it.
+        Db.Run("EVENTS64", "CREATE TABLE Events (ItemStamp nvarchar(255) DEFAULT '', TimeStamp datetime DEFAULT CURRENT_TIMESTAMP, EventName nvarchar(255) DEFAULT '', " &
+            "EventDescription nvarchar(255) DEFAULT '', EventItemStamp nvarchar(255) DEFAULT '', VesselName nvarchar(255) DEFAULT '', VesselIMONo nvarchar(255) DEFAULT '', " &
+            "UsersInterested nvarchar(255) DEFAULT '', ReadedBy nvarchar(255) DEFAULT ''); INSERT INTO Events (ItemStamp, EventName) VALUES ('E0001', 'New order'), ('E0002', 'New order'); " &
+            "CREATE TRIGGER EventKept BEFORE DELETE ON Events WHEN old.ItemStamp = 'E0002' BEGIN SELECT RAISE(IGNORE); END")
+        convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom64To65", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.False(CBool(convert.Invoke(Db.System, {TestDatabases.SystemConnectionString.Replace("IXNOVO", "EVENTS64")})))
     End Sub
 
     <Fact>
