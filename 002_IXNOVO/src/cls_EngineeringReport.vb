@@ -334,21 +334,22 @@ Public Class cls_EngineeringReport : Implements IDisposable
             If DRNumberFrom = "" And DRNumberTo = "" Then
                 sqlDRWHERE = " Number >= ''"
             Else
-                ' This is used when either bound is given, so a single empty bound still takes
-                ' part in BETWEEN.
-                sqlDRWHERE = " Number BETWEEN @DRNumberFrom AND @DRNumberTo"
+                ' This is used when either bound is given. An empty From matches from the lowest
+                ' number, and an empty To leaves the range open above, so a From alone matches
+                ' that number and every later one.
+                sqlDRWHERE = " Number >= @DRNumberFrom AND (@DRNumberTo = '' OR Number <= @DRNumberTo)"
             End If
 
             If OVNumberFrom = "" And OVNumberTo = "" Then
                 sqlOVWHERE = ""
             Else
-                sqlOVWHERE = " AND OwnerVoyageNumber BETWEEN @OVNumberFrom AND @OVNumberTo"
+                sqlOVWHERE = " AND OwnerVoyageNumber >= @OVNumberFrom AND (@OVNumberTo = '' OR OwnerVoyageNumber <= @OVNumberTo)"
             End If
 
             If CVNumberFrom = "" And CVNumberTo = "" Then
                 sqlCVWHERE = ""
             Else
-                sqlCVWHERE = " AND ChartererVoyageNumber BETWEEN @CVNumberFrom AND @CVNumberTo"
+                sqlCVWHERE = " AND ChartererVoyageNumber >= @CVNumberFrom AND (@CVNumberTo = '' OR ChartererVoyageNumber <= @CVNumberTo)"
             End If
 
             sqlIfDeletedWHERE = " AND IsDeleted = '0'"

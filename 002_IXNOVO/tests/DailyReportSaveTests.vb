@@ -1,7 +1,8 @@
 Imports Xunit
 
 ''' <summary>Daily reports saved and split as the vessel window and its split dialog save and split them, and read as
-''' the engineering report reads them, its wind and hull directions averaged over the elements that have them.</summary>
+''' the engineering report reads them, its wind and hull directions averaged over the elements that have them, and its
+''' reports from a report number on.</summary>
 <Collection("System")>
 Public Class DailyReportSaveTests
     Private ReadOnly Db As TestDatabases
@@ -93,6 +94,29 @@ Public Class DailyReportSaveTests
             Assert.Equal("F", row.WeatherHullDirection)
         Finally
             header.UpdateDelete()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EngineeringReportFromAReportNumberOnListsThatReportAndTheLaterOnes()
+        ' Two reports of today, one after the other, each saved with its engineering report row as the vessel window saves it.
+        Dim cs As String = Db.Vessel.DatabaseConnectionString, headers As New List(Of clsDRHeader)
+        Try
+            For n As Integer = 1 To 2
+                headers.Add(New clsDRHeader(Db.Vessel.VesselPrefix, cs))
+                Assert.Equal(1, headers.Last().UpdateNew())
+                Assert.Equal(1, New cls_EngineeringReportReportItem(New clsDR(headers.Last().ItemStamp, Db.Vessel.VesselPrefix, Db.Vessel.VesselStatus.IsTimetableVessel, cs)).UpdateNew())
+            Next
+            ' As the engineering report dialog's Generate gathers it, with the first report's number in From and To left empty.
+            Dim report As New cls_EngineeringReport(Date.Today, Date.Today, headers(0).Number, "", "", "", "", "", Db.Vessel.VesselPrefix, cs)
+            Dim listed As List(Of String) = report.EngineeringReportReportItems.Select(Function(r) r.DRNumber).ToList()
+            Assert.Contains(headers(0).Number, listed)
+            Assert.Contains(headers(1).Number, listed)
+        Finally
+            For Each header As clsDRHeader In headers
+                Db.Run("VSL001", "DELETE FROM ERReportItems WHERE ERR_ItemStamp=@ItemStamp", "@ItemStamp", header.ItemStamp)
+                header.UpdateDelete()
+            Next
         End Try
     End Sub
 End Class
