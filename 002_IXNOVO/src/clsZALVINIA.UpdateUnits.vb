@@ -29,7 +29,7 @@ Partial Public Class clsZALVINIA : Implements IDisposable
         Dim intResult As Integer
 
         ' Both lists start empty, so the loops below see a count of zero rather than Nothing when
-        ' no server or connection string is configured.
+        ' no vessels connection string is configured.
         MAUnitMySQLList = New clsMAUnitMySQLList
         MAUnitList = New clsMAUnitList
 
@@ -45,10 +45,13 @@ Partial Public Class clsZALVINIA : Implements IDisposable
 
         Try
 
-            ' The central dictionary is only queried when a MySQL server is configured; otherwise
-            ' it stays an empty list.
+            ' The central dictionary is only queried when a MySQL server is configured; without
+            ' it there is nothing to rebuild the units from, so no unit is changed.
             If (Me.MySQLServer <> "") Then
                 MAUnitMySQLList = New clsMAUnitMySQLList(Me.VoyagerdataConnectionString)
+            Else
+                intResult = -10
+                Return intResult
             End If
 
             If (Me.VesselsConnectionString <> "") Then

@@ -123,6 +123,15 @@ Public Class DatabaseTests
         Assert.Equal(1, unit.UpdateUnDelete(False))
         Dim synchronizer As New clsSynchronizer(Db.Vessel, Db.Vessel.VesselsConnectionString, Db.System.Notifications, New ArrayList())
         Assert.Equal({"D", "N", "U"}, synchronizer.ExportLoggersCollection.Values.Where(Function(l) l.TableItemStamp = unit.ItemStamp).Select(Function(l) l.Operation).OrderBy(Function(o) o))
+        ' The rebuild of the vessel's units from the central ones, no MySQL server set, leaves the units as they are.
+        Dim server As String = Db.System.MySQLServer
+        Db.System.MySQLServer = ""
+        Try
+            GetType(clsZALVINIA).GetMethod("funUpdateUnits", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Db.System, {Db.Vessel})
+        Finally
+            Db.System.MySQLServer = server
+        End Try
+        Assert.True(New clsMAUnitList(True, cs, Db.Vessel.VesselsConnectionString).IsItemStamp(unit.ItemStamp, Db.Vessel.VesselsConnectionString))
     End Sub
 
     <Fact>
