@@ -315,9 +315,6 @@ Public Class frmPortsManager
 
         'Create clsPortList object
         Dim mVesselList As New clsPortList(VesselsConnectionString)
-        ' Every stored port is deleted before the workbook is even opened, so an import replaces
-        ' the whole list instead of adding to it.
-        mVesselList.DeleteAll()
 
         'Odwołujemy się do skoroszytu I RUUUUSZAAAAAM po Excelu
         Dim oBookp
@@ -333,6 +330,9 @@ Public Class frmPortsManager
 
             'Przeglądamy raport do ostatniego rekordu (wg kolumny A)
             oSheetp = oBookp.Worksheets("PORTS")
+            ' Every stored port is deleted once the PORTS sheet is open, before its first row is
+            ' saved, so an import replaces the whole list instead of adding to it.
+            mVesselList.DeleteAll()
             ' Reading starts at row 1 and stops at the first empty cell in column A. A header row
             ' is therefore imported as a port, and rows after a blank name are never read.
             ' Example: names in A1 to A40 with A41 empty gives 40 records.
@@ -401,7 +401,14 @@ Public Class frmPortsManager
                 End If
                 XtraMessageBox.Show("Ports list imported successfully. Imported " & intCountRecordsImported & " records", "Import result", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Else
-                XtraMessageBox.Show("Ports list NOT imported successfully." & vbLf & strError, "Import result", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ' The stored list is put back: the ports saved from the workbook are deleted and
+                ' the ports deleted above are saved again.
+                Dim mImportedList As New clsPortList(VesselsConnectionString)
+                mImportedList.DeleteAll()
+                For Each mPort As clsPort In mVesselList
+                    mPort.UpdateNew(False, "")
+                Next
+                XtraMessageBox.Show("Ports list NOT imported successfully, the previous list is kept." & vbLf & strError, "Import result", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         Catch ex As Exception
             oSheetp = Nothing

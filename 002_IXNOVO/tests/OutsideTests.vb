@@ -3,8 +3,8 @@ Imports System.Net.Mail
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>The jobs that reach outside code: the spare parts import from an Excel workbook, synchronization files by mail,
-''' and a text translated through the translation service to replace the original.</summary>
+''' <summary>The jobs that reach outside code: the spare parts and the ports list imports from an Excel workbook,
+''' synchronization files by mail, and a text translated through the translation service to replace the original.</summary>
 <Collection("System")>
 Public Class OutsideTests
     Private ReadOnly Db As TestDatabases
@@ -69,6 +69,70 @@ Public Class OutsideTests
         Dim impeller As New clsMAComponent("B-7", cs, False, Db.Vessel.VesselsConnectionString, "Polish")
         Assert.Equal({"BP-7", "Bilge pump impeller", "B"}, {impeller.CodeNumber, impeller.ComponentTitleEng, impeller.ComponentNumberOwner})
         Assert.Equal(2, impeller.InStock)
+    End Sub
+
+    ''' <summary>The controls of a window, its own and theirs, all the way down.</summary>
+    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    <Fact>
+    Public Sub PortsImportThatFailsKeepsTheStoredPorts()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        Dim cs As String = Db.System.VesselsConnectionString
+        Dim stored = Function() New clsPortList(cs).Select(Function(p) p.PortNameCommon & " " & p.PrefixCommon).ToArray()
+        Assert.Equal(1, New clsPort(cs) With {.PortNameCommon = "Gdansk", .PortCountryCommon = "Poland", .PrefixCommon = "PLGDN"}.UpdateNew())
+        Assert.Equal(1, New clsPort(cs) With {.PortNameCommon = "Rotterdam", .PortCountryCommon = "Netherlands", .PrefixCommon = "NLRTM"}.UpdateNew())
+        Dim before As String() = stored()
+        Try
+            ' A workbook made through the Excel object without a PORTS sheet, then one whose PORTS sheet has two ports of
+            ' the same code: name (A), country (B), code (C) and EU flag (D), a row a port; the second row is refused.
+            For Each workbook As String() In {({"no ports sheet.xls", "Arkusz1"}), ({"ports.xls", "PORTS"})}
+                Dim workbookFile As String = Path.Combine(Db.Folder, workbook(0))
+                Dim excel As Object = CreateObject("Excel.Application")
+                Dim book As Object = excel.Workbooks.Add()
+                Dim sheet As Object = book.Worksheets(1)
+                sheet.Name = workbook(1)
+                For Each row As String() In {({"1", "Hamburg", "Germany", "DEHAM", "Y"}), ({"2", "Hamburg Waltershof", "Germany", "DEHAM", "Y"})}
+                    For c As Integer = 1 To 4
+                        sheet.Range("ABCD".Substring(c - 1, 1) & row(0)).Value = row(c)
+                    Next
+                Next
+                book.SaveAs(workbookFile)
+                book.Close()
+                excel.Quit()
+
+                ' Common managers > Ports as the main window opens it; Import answered Yes and the workbook picked.
+                Db.System.ManageFrame("Open", "PortsManager", 2, "View")
+                If Db.System.Frames("PortsManager").ItemSelectedKeys.Count = 0 Then Db.System.Frames("PortsManager").ItemSelectedKeys.Add("lstPorts", New clsItemSelectedKey("lstPorts", "", False))
+                Using manager As New frmPortsManager(cs), user As New Timer With {.Interval = 100}
+                    manager.Show()
+                    AddHandler user.Tick, Sub()
+                                              For Each form As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f IsNot manager).ToArray()
+                                                  If form.GetType().Name.EndsWith("MessageBoxForm") Then
+                                                      CType(form.AcceptButton, Button).PerformClick()
+                                                  ElseIf AllControls(form).OfType(Of Button).Any(Function(b) b.Text = "Open") Then
+                                                      ' The file dialog: the file's name typed in its name box, then its Open button.
+                                                      AllControls(form).OfType(Of ComboBox).Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = workbookFile
+                                                      AllControls(form).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                                  End If
+                                              Next
+                                          End Sub
+                    TestDatabases.KeepMessageBoxes = True
+                    user.Start()
+                    Try
+                        CType(manager.Controls.Find("cbtImportPorts", True).Single(), DevExpress.XtraEditors.SimpleButton).PerformClick()
+                    Finally
+                        TestDatabases.KeepMessageBoxes = False
+                    End Try
+                    manager.Close()
+                End Using
+                ' The import failed, and the ports stored before it are all there still.
+                Assert.Equal(before, stored())
+            Next
+        Finally
+            Db.Run("IXNOVO", "DELETE FROM Ports WHERE Prefix IN ('PLGDN', 'NLRTM', 'DEHAM')")
+        End Try
     End Sub
 
     <Fact>
