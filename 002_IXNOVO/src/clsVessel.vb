@@ -1289,8 +1289,9 @@ Public Class clsVessel
                         If (Not myReader.Item("VesselPaths") Is DBNull.Value) Then
                             If myReader.Item("VesselPaths").ToString <> "" Then
                                 LoadPathsCollection(myReader.Item("VesselPaths").ToString)
-                                ' Appends to FTPServer as it stands, as in the second constructor.
-                                _FTPServer = FTPServer & "/" & VesselPaths.VesselPathCollection(0).Path
+                                ' Appends to the server name as RegistryLoad reads it, not to FTPServer, which
+                                ' holds the path of an earlier load already.
+                                _FTPServer = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ServerFTP").GetValue("ServerName", "") & "/" & VesselPaths.VesselPathCollection(0).Path
                             End If
                         End If
 
@@ -1856,8 +1857,9 @@ Public Class clsVessel
                         If (Not myReader.Item("VesselPaths") Is DBNull.Value) Then
                             If myReader.Item("VesselPaths").ToString <> "" Then
                                 LoadPathsCollection(myReader.Item("VesselPaths").ToString)
-                                ' Appends to FTPServer as it stands; entry 0 must exist.
-                                _FTPServer = FTPServer & "/" & VesselPaths.VesselPathCollection(0).Path
+                                ' Appends to the server name as RegistryLoad reads it, not to FTPServer, which
+                                ' holds the path of an earlier load already; entry 0 must exist.
+                                _FTPServer = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ServerFTP").GetValue("ServerName", "") & "/" & VesselPaths.VesselPathCollection(0).Path
                             End If
                         End If
 
@@ -2419,8 +2421,9 @@ Public Class clsVessel
                         If (Not myReader.Item("VesselPaths") Is DBNull.Value) Then
                             If myReader.Item("VesselPaths").ToString <> "" Then
                                 LoadPathsCollection(myReader.Item("VesselPaths").ToString)
-                                ' Appends to FTPServer as it stands; entry 0 must exist.
-                                _FTPServer = FTPServer & "/" & VesselPaths.VesselPathCollection(0).Path
+                                ' Appends to the server name as RegistryLoad reads it, not to FTPServer, which
+                                ' holds the path of an earlier load already; entry 0 must exist.
+                                _FTPServer = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ServerFTP").GetValue("ServerName", "") & "/" & VesselPaths.VesselPathCollection(0).Path
                             End If
                         End If
 

@@ -145,6 +145,17 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub VesselReadAgainKeepsItsFtpServer()
+        ' The Training Vessel, whose paths are stored, read and then read again as the start reads it after an upgrade and
+        ' the events panel reads it on each click.
+        Dim vessel As New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection)
+        Dim server As String = vessel.FTPServer
+        vessel.LoadByItemStamp(vessel.ItemStamp)
+        vessel.LoadByIMONumber(vessel.VesselIMONo)
+        Assert.Equal(server, vessel.FTPServer)
+    End Sub
+
+    <Fact>
     Public Sub ConversionFrom20To25OfADatabaseThatCannotBeOpenedFails()
         ' The options raise a vessel's database version to 2.5 only when its conversion succeeds.
         Dim convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom20To25", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
