@@ -3219,16 +3219,17 @@ Public Class clsVessel
         Select Case EditDate
             Case "Last month"
                 ' Example: with ValidityEditDate on the 17th of a month and "Last month",
-                ' AddMonths(-1) lands on the 17th of the previous month. AddDays(-17 + 1) then
-                ' moves back 16 days to the 1st of that month.
-                Return ValidityEditDate.AddMonths(-1).AddDays(-ValidityEditDate.Day + 1)
+                ' AddDays(-17 + 1) moves back 16 days to the 1st of that month, and AddMonths(-1)
+                ' then lands on the 1st of the previous month. Going to the 1st first keeps a 31st
+                ' from being cut to a shorter month's last day before the days are taken off.
+                Return ValidityEditDate.AddDays(-ValidityEditDate.Day + 1).AddMonths(-1)
             Case "Last 2 months"
                 ' Same rule two months back: from the 17th, the result is the 1st of the month two
                 ' months earlier.
-                Return ValidityEditDate.AddMonths(-2).AddDays(-ValidityEditDate.Day + 1)
+                Return ValidityEditDate.AddDays(-ValidityEditDate.Day + 1).AddMonths(-2)
             Case "Last 3 months"
                 ' Same rule three months back.
-                Return ValidityEditDate.AddMonths(-3).AddDays(-ValidityEditDate.Day + 1)
+                Return ValidityEditDate.AddDays(-ValidityEditDate.Day + 1).AddMonths(-3)
         End Select
     End Function
 

@@ -145,7 +145,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub VesselReadAgainKeepsItsFtpServer()
+    Public Sub VesselReadAgainKeepsItsFtpServerAndItsEditRangeStartsOnTheFirstOfAMonth()
         ' The Training Vessel, whose paths are stored, read and then read again as the start reads it after an upgrade and
         ' the events panel reads it on each click.
         Dim vessel As New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection)
@@ -153,6 +153,16 @@ Public Class DatabaseTests
         vessel.LoadByItemStamp(vessel.ItemStamp)
         vessel.LoadByIMONumber(vessel.VesselIMONo)
         Assert.Equal(server, vessel.FTPServer)
+        ' Daily reports of last month stay open to editing: from the 1st of February when the last one ends on 31 March.
+        Dim edition As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\Edition")
+        Dim range As Object = edition.GetValue("ValidityEdit")
+        edition.SetValue("ValidityEdit", modCom.funCode("Last month"))
+        Try
+            vessel.ValidityEditDate = #3/31/2025#
+            Assert.Equal(#2/1/2025#, vessel.FindMinEditDate())
+        Finally
+            If range Is Nothing Then edition.DeleteValue("ValidityEdit") Else edition.SetValue("ValidityEdit", range)
+        End Try
     End Sub
 
     <Fact>
