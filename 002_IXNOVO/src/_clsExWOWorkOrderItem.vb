@@ -1,10 +1,10 @@
 ''' <summary>
 ''' Mirrors one row of WOItems, keyed by WOI_ItemStamp. Each Update method first checks whether a
 ''' row with this stamp exists. It then records the outcome through ExportLogger: Synchronized "Y"
-''' on success, or "Err" with a SyncError code. It returns either the rows affected or the same
-''' negative code. The codes are -1 when the row already exists on insert, -2 when the row is
-''' missing on edit, -3 when the row is missing on delete, and -4 when there is no connection
-''' string.
+''' on success, or "Err" with a SyncError code, or with the error message when the database
+''' throws. It returns either the rows affected or the same negative code. The codes are -1 when
+''' the row already exists on insert, -2 when the row is missing on edit, -3 when the row is
+''' missing on delete, and -4 when there is no connection string.
 ''' </summary>
 Public Class _clsExWOWorkOrderItem
     Implements IDisposable
@@ -255,7 +255,7 @@ Public Class _clsExWOWorkOrderItem
                     Dim Result As Integer = _SqlCommandCrPrev.ExecuteNonQuery
                     _SqlConnectionCrLast.Close()
                     ' The logger is marked "Y" only after ExecuteNonQuery returned. An exception
-                    ' skips the log entry entirely.
+                    ' marks it "Err" with the message instead.
                     ExportLogger.Synchronized = "Y"
                     ExportLogger.SyncFileName = SyncFileName
                     ExportLogger.UpdateEditEntry(False)
@@ -276,6 +276,10 @@ Public Class _clsExWOWorkOrderItem
                                                            "_clsExWOWorkOrderItem_UpdateNew",
                                                            MessageBoxButtons.OK,
                                                            MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ErrorMessage
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -340,6 +344,10 @@ Public Class _clsExWOWorkOrderItem
                                                            "_clsExWOWorkOrderItem_UpdateEdit",
                                                            MessageBoxButtons.OK,
                                                            MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ErrorMessage
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"
@@ -395,6 +403,10 @@ Public Class _clsExWOWorkOrderItem
                                                            "_clsExWOWorkOrderItem_UpdateDelete",
                                                            MessageBoxButtons.OK,
                                                            MessageBoxIcon.Error)
+                ExportLogger.Synchronized = "Err"
+                ExportLogger.SyncError = ErrorMessage
+                ExportLogger.SyncFileName = SyncFileName
+                ExportLogger.UpdateEditEntry(False)
             End Try
         Else
             ExportLogger.Synchronized = "Err"

@@ -35,21 +35,22 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub SynchronizedRowThatTheDatabaseRefusesIsLoggedAsAnError()
-        ' A vessel database whose voyages have a column more than the program writes. The rows of a ship's file are
-        ' loaded into it as the synchronizer loads them: each entry stored, then its row written through the class of
-        ' its table. The database refuses each; its entry says so.
+        ' A vessel database whose voyages have a column more than the program writes, and no work order items. The
+        ' rows of a ship's file are loaded into it as the synchronizer loads them: each entry stored, then its row
+        ' written through the class of its table. The database refuses each; its entry says so.
         Db.NewVesselDatabase("REFUSED")
-        Db.Run("REFUSED", "ALTER TABLE Voyages ADD COLUMN VoyageCharterer nvarchar(255) DEFAULT ''")
+        Db.Run("REFUSED", "ALTER TABLE Voyages ADD COLUMN VoyageCharterer nvarchar(255) DEFAULT ''; DROP TABLE WOItems")
         Dim cs As String = TestDatabases.VesselConnectionString.Replace("VSL001", "REFUSED")
         Dim entries As New List(Of String)
-        For Each row As String() In {({"_clsExVoyage", "N", "UpdateNew"})}
+        For Each row As String() In {({"_clsExVoyage", "N", "UpdateNew"}), ({"_clsExWOWorkOrderItem", "N", "UpdateNew"}),
+                                     ({"_clsExWOWorkOrderItem", "E", "UpdateEdit"}), ({"_clsExWOWorkOrderItem", "D", "UpdateDelete"})}
             Dim entry As New clsExportLogger(row(0), "", row(1), "Ship", cs, "", "VSL001-00001.vuz")
             entry.UpdateNewEntry(True)
             entries.Add(entry.ItemStamp)
             Dim written As Object = If(row(0) = "_clsExVoyage", CObj(New _clsExVoyage(entry.ItemStamp, cs) With {.VoyageNo = "12/2024"}), New _clsExWOWorkOrderItem(entry.ItemStamp, cs))
             CallByName(written, row(2), CallType.Method, "VSL001-00001.vuz")
         Next
-        Assert.Equal({"Err"}, entries.Select(Function(stamp) New clsExportLogger(stamp, cs).Synchronized))
+        Assert.Equal({"Err", "Err", "Err", "Err"}, entries.Select(Function(stamp) New clsExportLogger(stamp, cs).Synchronized))
     End Sub
 
     <Fact>
