@@ -102,7 +102,7 @@ Partial Class dlgLogChangesView
         Me.panHeader.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 52.0!))
         Me.panHeader.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.panHeader.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 41.0!))
-        Me.panHeader.Controls.Add(Me.panCaptions, 0, 0)
+        Me.panHeader.Controls.Add(Me.panCaptions, 1, 0)
         Me.panHeader.Controls.Add(Me.picHeader, 0, 0)
         Me.panHeader.Controls.Add(Me.cbtHelp, 2, 0)
         Me.panHeader.Dock = System.Windows.Forms.DockStyle.Fill

@@ -65,7 +65,7 @@ Partial Class dlgTaskScenarioNewEdit
         Me.panHeader.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 52.0!))
         Me.panHeader.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.panHeader.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 41.0!))
-        Me.panHeader.Controls.Add(Me.panCaptions, 0, 0)
+        Me.panHeader.Controls.Add(Me.panCaptions, 1, 0)
         Me.panHeader.Controls.Add(Me.picHeader, 0, 0)
         Me.panHeader.Controls.Add(Me.btnHelp, 2, 0)
         Me.panHeader.Dock = System.Windows.Forms.DockStyle.Fill

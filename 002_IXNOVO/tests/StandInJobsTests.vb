@@ -43,6 +43,8 @@ Public Class StandInJobsTests
     Public Sub PortDialogOpensAndAnswersTheUsersTicks()
         Using dialog As New dlgPortNewEdit(Db.System.VesselsConnectionString) With {.flagOpenMode = "New"}
             dialog.Show()
+            ' Its header's captions stand beside the picture, in the header's wide column.
+            Assert.True(Find(Of TableLayoutPanel)(dialog, "panCaptions").Left >= Find(Of PictureBox)(dialog, "picHeader").Right)
             Dim toDate As CheckEdit = Find(Of CheckEdit)(dialog, "chkEUPortToDate")
             Dim dateEdit As DateEdit = Find(Of DateEdit)(dialog, "dtpEUPortToDate")
             ' Ticked, the box brings back the port's date; unticked, it clears it.
