@@ -429,7 +429,7 @@ Public Class frmPrintPreview
             End If
 
             'Task involved table
-            If intRowNo = 13 Then
+            If intRowNo = 13 And intTAInvolvedRowNo <= PrintTableTaskNewEditInvolved.GetUpperBound(1) Then
                 'Header
                 textHeight = LineHeight
                 ' A header is drawn only when more than four lines remain: it uses two (a gap line
@@ -473,7 +473,8 @@ Public Class frmPrintPreview
             End If
 
             'Task enclosures table
-            If intTAInvolvedRowNo > PrintTableTaskNewEditInvolved.GetUpperBound(1) Then
+            If intTAInvolvedRowNo > PrintTableTaskNewEditInvolved.GetUpperBound(1) And
+               intTAEnclosuresRowNo <= PrintTableTaskNewEditEnclosures.GetUpperBound(1) Then
                 'Header
                 textHeight = LineHeight
                 ' Enclosures start only after every involved row is drawn, which may be on the
@@ -565,6 +566,11 @@ Public Class frmPrintPreview
            topMargin + textHeight > e.MarginBounds.Bottom - intTestBoundsOffset Then
                 e.HasMorePages = True
             End If
+        End If
+        'Check if more pages to print - Task documents
+        If intTADocumentsRowNo <= PrintTableTaskNewEditDocuments.GetUpperBound(1) And
+           topMargin + textHeight > e.MarginBounds.Bottom - intTestBoundsOffset Then
+            e.HasMorePages = True
         End If
 
     End Sub

@@ -23,7 +23,8 @@ Imports Xunit
 ''' components manager's drawing box emptied by the user and its tree's font stepped through its three sizes; a
 ''' consumable's out-of-stock transaction opened for editing; a filed transfer saved again from its dialog staying filed
 ''' without taking its parts out of stock again; an address's groups changed in its Edit dialog and cancelled; the
-''' configuration manager's automation codes row locked while no code is stored.</summary>
+''' configuration manager's automation codes row locked while no code is stored; a task sheet of several pages printed
+''' from its preview.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -785,6 +786,38 @@ Public Class ManagerFaultsTests
         Finally
             main.EventsSideList.Clear()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub TaskSheetPrintoutReachesThePrinterWhole()
+        ' A task sheet of several pages: its involved table ends on the first page, where its enclosures begin; they go on
+        ' to the second, where its documents begin and go on to the pages after.
+        Dim involved(4, 19) As String, enclosures(0, 59) As String, documents(0, 119) As String
+        For row As Integer = 0 To 19
+            For column As Integer = 0 To 4
+                involved(column, row) = "Involved-" & row.ToString("00") & "-" & column
+            Next
+        Next
+        For row As Integer = 0 To 59
+            enclosures(0, row) = "Enclosure-" & row.ToString("00")
+        Next
+        For row As Integer = 0 To 119
+            documents(0, row) = "Document-" & row.ToString("000")
+        Next
+        ' Its preview, and Print in it.
+        Dim printed As String = PrintedFromPreview(Sub()
+                                                       Using preview As New frmPrintPreview With {.flgCaller = "TaskNewEdit", .flgVesselItemStamp = Db.Vessel.ItemStamp,
+                                                           .PrintTableTaskNewEditInvolved = involved, .PrintTableTaskNewEditEnclosures = enclosures, .PrintTableTaskNewEditDocuments = documents}
+                                                           For i As Integer = 0 To 12
+                                                               preview.PrintDataTaskNewEdit(i) = "Field-" & i.ToString("00")
+                                                           Next
+                                                           preview.ShowDialog()
+                                                       End Using
+                                                   End Sub)
+        ' Each row of each table, once.
+        For Each cell As String In involved.Cast(Of String).Concat(enclosures.Cast(Of String)).Concat(documents.Cast(Of String))
+            Assert.Equal(1, Text.RegularExpressions.Regex.Matches(printed, cell).Count)
+        Next
     End Sub
 
     <Fact>
