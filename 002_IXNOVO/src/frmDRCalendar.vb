@@ -41,6 +41,11 @@ Public Class frmDRCalendar
     ''' </summary>
     Private flagViewMode As String = "None"
     Private flagUpdatingAppointments As Boolean = False
+    ''' <summary>
+    ''' True once the background data has been merged into the items of the current DRCalendar. A
+    ''' new DRCalendar clears it.
+    ''' </summary>
+    Private flagRemainingDataMerged As Boolean = False
 
     Private tempWaitFormManager As New SplashScreenManager
 
@@ -210,6 +215,7 @@ Public Class frmDRCalendar
     Private Sub procGetDataCalendar(ByVal FilterType As String, ByVal IsFindMode As Boolean)
         If IsFindMode = False Then
             DRCalendar = New clsDRCalendar(Vessel.DatabaseConnectionString, FilterType, Vessel.VesselStatus.IsTimetableVessel)
+            flagRemainingDataMerged = False
         End If
     End Sub
 
@@ -349,6 +355,14 @@ Public Class frmDRCalendar
 
     Private Sub procGetRemainingAppointmentsData()
 
+        ' Items that already hold the background data, as a search finds them, were built whole
+        ' and only need filter and search back.
+        If flagRemainingDataMerged Then
+            cmbFilterCalendar.Enabled = True
+            txtSearchCalendar.Enabled = True
+            Exit Sub
+        End If
+
         ' RunWorkerAsync throws if the worker is still busy. Filter and search stay disabled until
         ' the completion handler runs, which keeps those paths from starting a second run.
         backwCalendarData.RunWorkerAsync()
@@ -371,9 +385,9 @@ Public Class frmDRCalendar
             progAppointmentsUpdate.Visible = True
             progAppointmentsUpdate.Refresh()
 
-            ' Items are updated from index RemainingCount down to 0, which is the first
-            ' RemainingCount + 1 entries of the list.
-            For i = DRCalendar.RemainingCount To 0 Step -1
+            ' Items are updated from index RemainingCount - 1 down to 0, the first RemainingCount
+            ' entries of the list, which the constructor left to GetRemainingData.
+            For i = DRCalendar.RemainingCount - 1 To 0 Step -1
 
                 procUpdateAppointment(DRCalendar.DRCalendarItemList(i))
 
@@ -939,6 +953,7 @@ Public Class frmDRCalendar
     ''' </summary>
     Private Sub backwCalendarData_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles backwCalendarData.RunWorkerCompleted
 
+        flagRemainingDataMerged = True
         Call procUpdateRemainingAppoitments()
 
     End Sub

@@ -44,6 +44,48 @@ Public Class DailyReportDataTests
     End Sub
 
     <Fact>
+    Public Sub CalendarSearchedAfterTheRemainingDataIsReadListsEachDeliveryOnce()
+        ' 201 reports of one sea element each, a fuel delivery in each: more periods than the calendar window completes at
+        ' once, so that it leaves the oldest to its worker.
+        Dim periods As String = "WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 201) "
+        Dim day As String = "strftime('%Y-%m-%d 00:00:00.000', '2008-01-01', (i - 1) || ' days')"
+        Dim nextDay As String = "strftime('%Y-%m-%d 00:00:00.000', '2008-01-01', i || ' days')"
+        Db.Run("VSL001", periods & "INSERT INTO DRHeaders (ItemStamp, Number, Status, DateDRBegin, DateDREnd, HourFrom, HourTo, OwnerVoyageNumber, Distance) " &
+            "SELECT printf('00000/T61-%03d', i), printf('00000/T61-%03d', i), 'On hire', " & day & ", " & nextDay & ", '12:00', '12:00', '61/2008', 240 FROM n")
+        Db.Run("VSL001", periods & "INSERT INTO DRItems (ItemStamp, OwnerNumber, Count, Type, DateBegin, DateEnd, HourBegin, HourEnd, PortName, Distance) " &
+            "SELECT printf('00000/T61-%03d', i), printf('00000/T61-%03d', i), 1, 'Sea', " & day & ", " & nextDay & ", '12:00', '12:00', printf('T61-%03d', i), 240 FROM n")
+        Db.Run("VSL001", periods & "INSERT INTO DRFuelOperation (ItemStamp, DRItemItemStamp, DRNumber, OperationDate, OperationKind, FuelName, Quantity) " &
+            "SELECT printf('T61-%03d', i), printf('00000/T61-%03d', i), printf('00000/T61-%03d', i), strftime('%Y-%m-%d 18:00:00.000', '2008-01-01', (i - 1) || ' days'), 'D', 'MGO', 50 FROM n")
+        Try
+            ' Daily reports > Calendar, its worker's data read, then a search for the reports' voyage.
+            Using calendar As New frmDRCalendar(Db.Vessel.DatabaseConnectionString, Db.Vessel.ItemStamp)
+                calendar.Show()
+                Dim search As DevExpress.XtraEditors.ButtonEdit = calendar.Controls.Find("txtSearchCalendar", True).Single()
+                Dim storage As DevExpress.XtraScheduler.SchedulerDataStorage = CType(calendar.Controls.Find("calCalendar", True).Single(), DevExpress.XtraScheduler.SchedulerControl).DataStorage
+                For Each searched As Boolean In {False, True}
+                    If searched Then
+                        search.Text = "61/2008"
+                        search.PerformClick(search.Properties.Buttons(0))
+                    End If
+                    Assert.True(Threading.SpinWait.SpinUntil(Function()
+                                                                 System.Windows.Forms.Application.DoEvents()
+                                                                 Return search.Enabled
+                                                             End Function, 60000))
+                    ' Each period's delivery, once.
+                    Dim listed = storage.Appointments.Where(Function(a) a.Start.Year = 2008).ToList()
+                    Assert.Equal(201, listed.Count)
+                    Assert.All(listed, Sub(a) Assert.Equal(1, Text.RegularExpressions.Regex.Matches(a.Description, "MGO").Count))
+                Next
+                calendar.Close()
+            End Using
+        Finally
+            Db.Run("VSL001", "DELETE FROM DRFuelOperation WHERE ItemStamp LIKE 'T61-%'")
+            Db.Run("VSL001", "DELETE FROM DRItems WHERE OwnerNumber LIKE '00000/T61-%'")
+            Db.Run("VSL001", "DELETE FROM DRHeaders WHERE Number LIKE '00000/T61-%'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FuelFilterListsTheFirstSurveyOnceWithoutUnit()
         ' The first row of the fuel operations' periods is this report's survey.
         Dim number As String = "00000/T41C"
