@@ -75,8 +75,8 @@ Partial Public Class clsZALVINIA
 
 
     ''' <summary>
-    ''' Adds the ETSPhaseInData table. Returns True when the single CREATE TABLE was reached,
-    ''' whether it ran or threw. An empty vessel connection string leaves i at 0 and returns
+    ''' Adds the ETSPhaseInData table. Returns True when the single CREATE TABLE ran or found the
+    ''' table there already. An empty vessel connection string leaves i at 0 and returns
     ''' False.
     ''' </summary>
     Private Function funConvertDatabaseFrom100To101(ByVal nVesselItemStamp As String, ByVal nVesselConnectionString As String, ByVal nVesselsConnectionString As String) As Boolean
@@ -104,10 +104,9 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                ' A failed statement also subtracts 1, so the total depends on how many
-                ' statements were reached, not on how many succeeded. Running the upgrade
-                ' again on an existing table still gives -1.
-                i = i - 1
+                ' Only a table that is there already (2714) counts the step as done, so running
+                ' the upgrade again still gives -1; any other failure leaves the total short.
+                If funIsSqlError(ex, 2714) Then i = i - 1
             End Try
         End If
 
@@ -148,7 +147,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
 
             ' The MAJobs change has its own try block and reopens the connection, so it still
@@ -163,7 +162,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
         End If
 
@@ -201,7 +200,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2714) Then i = i - 1
             End Try
         End If
 
@@ -238,7 +237,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
 
             ' The list is loaded after the MAAdvancedReports ALTER, so the new column exists
@@ -264,7 +263,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
 
             ' Every log report item gets "File" regardless of its contents. These saves are
@@ -287,7 +286,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2714) Then i = i - 1
             End Try
         End If
 
@@ -325,7 +324,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
 
             ' ROH_DateMonit defaults to GETDATE(), so existing order headers get the upgrade
@@ -340,7 +339,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
 
             sqlCommand = "ALTER TABLE WOHeaders ADD WOH_IsMonit bit NOT NULL DEFAULT 'False', WOH_DateMonit date NOT NULL DEFAULT GETDATE(), WOH_MonitBySingature nvarchar(100) NOT NULL DEFAULT ''"
@@ -353,7 +352,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
         End If
 
@@ -390,7 +389,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
 
             sqlCommand = "ALTER TABLE WOHeaders ADD WOH_IsApproved bit NOT NULL DEFAULT 'True', WOH_ApprovedBySingature nvarchar(100) NOT NULL DEFAULT ''"
@@ -403,7 +402,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
         End If
 
@@ -440,7 +439,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
         End If
 
@@ -596,7 +595,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
 
             ' DBSystem is read from the vessel record loaded for nVesselItemStamp. On anything
@@ -637,7 +636,7 @@ Partial Public Class clsZALVINIA
                 sqlConnection1.Close()
             Catch ex As Exception
                 sqlConnection1.Close()
-                i = i - 1
+                If funIsSqlError(ex, 2705) Then i = i - 1
             End Try
         End If
 

@@ -199,6 +199,9 @@ Public Class DatabaseTests
         Assert.False(CBool(convert.Invoke(Db.System, {"Training Vessel", TestDatabases.VesselConnectionString.Replace("VSL001", "JOBS61")})))
         convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom61To62", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Assert.True(CBool(convert.Invoke(Db.System, {"Training Vessel", TestDatabases.VesselConnectionString.Replace("VSL001", "JOBS61")})))
+        ' The same holds after 6.7: the 8.1 column cannot be added to a status table that is missing.
+        convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom80To81", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.False(CBool(convert.Invoke(Db.System, {Db.Vessel.ItemStamp, TestDatabases.VesselConnectionString.Replace("VSL001", "JOBS61"), Db.System.VesselsConnectionString})))
         ' The 6.5 conversion deletes the events of a vessels database; one of these two stays, as a trigger keeps it.
         Db.Run("EVENTS64", "CREATE TABLE Events (ItemStamp nvarchar(255) DEFAULT '', TimeStamp datetime DEFAULT CURRENT_TIMESTAMP, EventName nvarchar(255) DEFAULT '', " &
             "EventDescription nvarchar(255) DEFAULT '', EventItemStamp nvarchar(255) DEFAULT '', VesselName nvarchar(255) DEFAULT '', VesselIMONo nvarchar(255) DEFAULT '', " &
