@@ -141,6 +141,8 @@ Public Class clsVessel
     End Property
 
     Private _FTPServer As String
+    ' The bare server name as RegistryLoad read it, to which each load appends the first path.
+    Private _FTPServerName As String
     ''' <summary>
     ''' Starts as the registry server name. After a load with stored paths it ends in "/" followed
     ''' by the path of the first entry.
@@ -1193,9 +1195,10 @@ Public Class clsVessel
         VesselsConnectionString = funUnCode(reg.GetValue("CS_VESSELSDB", ""))
 
         reg = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ServerFTP")
-        ' FTPServer holds the bare server name here; the loaders append the first vessel path to
-        ' it.
-        FTPServer = reg.GetValue("ServerName", "")
+        ' FTPServer holds the bare server name here, and _FTPServerName keeps it for the loaders,
+        ' which append the first vessel path to it.
+        _FTPServerName = reg.GetValue("ServerName", "")
+        FTPServer = _FTPServerName
 
         reg = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\System")
         DBSystem = reg.GetValue("SystemVersion", "")
@@ -1289,9 +1292,9 @@ Public Class clsVessel
                         If (Not myReader.Item("VesselPaths") Is DBNull.Value) Then
                             If myReader.Item("VesselPaths").ToString <> "" Then
                                 LoadPathsCollection(myReader.Item("VesselPaths").ToString)
-                                ' Appends to the server name as RegistryLoad reads it, not to FTPServer, which
+                                ' Appends to the server name as RegistryLoad read it, not to FTPServer, which
                                 ' holds the path of an earlier load already.
-                                _FTPServer = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ServerFTP").GetValue("ServerName", "") & "/" & VesselPaths.VesselPathCollection(0).Path
+                                _FTPServer = _FTPServerName & "/" & VesselPaths.VesselPathCollection(0).Path
                             End If
                         End If
 
@@ -1857,9 +1860,9 @@ Public Class clsVessel
                         If (Not myReader.Item("VesselPaths") Is DBNull.Value) Then
                             If myReader.Item("VesselPaths").ToString <> "" Then
                                 LoadPathsCollection(myReader.Item("VesselPaths").ToString)
-                                ' Appends to the server name as RegistryLoad reads it, not to FTPServer, which
+                                ' Appends to the server name as RegistryLoad read it, not to FTPServer, which
                                 ' holds the path of an earlier load already; entry 0 must exist.
-                                _FTPServer = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ServerFTP").GetValue("ServerName", "") & "/" & VesselPaths.VesselPathCollection(0).Path
+                                _FTPServer = _FTPServerName & "/" & VesselPaths.VesselPathCollection(0).Path
                             End If
                         End If
 
@@ -2421,9 +2424,9 @@ Public Class clsVessel
                         If (Not myReader.Item("VesselPaths") Is DBNull.Value) Then
                             If myReader.Item("VesselPaths").ToString <> "" Then
                                 LoadPathsCollection(myReader.Item("VesselPaths").ToString)
-                                ' Appends to the server name as RegistryLoad reads it, not to FTPServer, which
+                                ' Appends to the server name as RegistryLoad read it, not to FTPServer, which
                                 ' holds the path of an earlier load already; entry 0 must exist.
-                                _FTPServer = Registry.CurrentUser.OpenSubKey("Software\ZALVINIA\ServerFTP").GetValue("ServerName", "") & "/" & VesselPaths.VesselPathCollection(0).Path
+                                _FTPServer = _FTPServerName & "/" & VesselPaths.VesselPathCollection(0).Path
                             End If
                         End If
 
