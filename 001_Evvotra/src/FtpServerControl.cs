@@ -199,6 +199,7 @@ namespace Evvotra
 						break;
 					case "PASV":
 						bool goodPort = false;
+						if (m_passiveSocket != null) m_passiveSocket.Stop(); // the listener of an earlier PASV gives its port back
 						while(!goodPort)
 						{
 							try

@@ -158,6 +158,31 @@ namespace Evvotra.Tests
 		}
 
 		[Fact]
+		public void PassiveModeGivesBackThePortOfTheEarlierPasv()
+		{
+			// Two PASV in one session: the port of the first takes no more connections once the second is open.
+			using (TcpClient client = new TcpClient(m_server.Host, m_server.Port))
+			{
+				client.ReceiveTimeout = 5000;
+				StreamReader reader = new StreamReader(client.GetStream());
+				StreamWriter writer = new StreamWriter(client.GetStream());
+				writer.AutoFlush = true;
+				reader.ReadLine();
+				writer.Write("USER " + FtpServerFixture.User + "\r\n");
+				reader.ReadLine();
+				writer.Write("PASS " + FtpServerFixture.Password + "\r\n");
+				Assert.StartsWith("230", reader.ReadLine());
+				writer.Write("PASV\r\n");
+				string reply = reader.ReadLine();
+				string[] fields = reply.Substring(reply.IndexOf('(') + 1).TrimEnd(')').Split(',');
+				int firstPort = int.Parse(fields[4]) * 256 + int.Parse(fields[5]);
+				writer.Write("PASV\r\n");
+				Assert.StartsWith("227", reader.ReadLine());
+				Assert.Throws<SocketException>(() => new TcpClient(m_server.Host, firstPort).Close());
+			}
+		}
+
+		[Fact]
 		public void WrongPasswordIsRefused()
 		{
 			EvvotraFTP ftp = new EvvotraFTP();
