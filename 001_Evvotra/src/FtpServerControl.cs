@@ -199,8 +199,9 @@ namespace Evvotra
 						break;
 					case "PASV":
 						bool goodPort = false;
+						int attempts = 0;
 						if (m_passiveSocket != null) m_passiveSocket.Stop(); // the listener of an earlier PASV gives its port back
-						while(!goodPort)
+						while(!goodPort && attempts++ < 65535 - 3500)
 						{
 							try
 							{
@@ -218,6 +219,12 @@ namespace Evvotra
 								goodPort = false;
 								Interlocked.Increment(ref m_passivePort);
 							}
+						}
+						if (!goodPort)
+						{
+							// no port of the range could be bound
+							WriteControl("425","Can't open passive connection.");
+							break;
 						}
 						WriteControl("227", "Entering Passive Mode (" + GetPasvConnectionString(Dns.GetHostByName(Dns.GetHostName()).AddressList[0].ToString(),m_passivePort) + ")");
 						break;
