@@ -1679,11 +1679,12 @@ Public Class clsVessel
                 _MRVMotorcycleWeight = 0.2
 
                 ' The fuel, oil and cargo collections are emptied in place, so they must already
-                ' exist from an earlier load or the first constructor. VesselStatus is replaced
-                ' instead, using the now empty prefix.
+                ' exist from an earlier load or a constructor. The engine devices and VesselStatus
+                ' are replaced instead, using the now empty connection string and prefix.
                 VesselFuels.FuelsCollection.Clear()
                 VesselOils.OilsCollection.Clear()
                 VesselCargoes.CargoesCollection.Clear()
+                VesselEngineDevices = New clsEngineDevices(_DatabaseConnectionString)
                 VesselStatus = New clsStatusVessel(_VesselPrefix, _DatabaseConnectionString)
                 ' The path list goes back to the eight defaults, matching the first constructor.
                 VesselPaths.VesselPathCollection.Clear()
@@ -1757,6 +1758,7 @@ Public Class clsVessel
             VesselFuels.FuelsCollection.Clear()
             VesselOils.OilsCollection.Clear()
             VesselCargoes.CargoesCollection.Clear()
+            VesselEngineDevices = New clsEngineDevices(_DatabaseConnectionString)
             VesselStatus = New clsStatusVessel(_VesselPrefix, _DatabaseConnectionString)
             VesselPaths.VesselPathCollection.Clear()
 
@@ -2250,6 +2252,7 @@ Public Class clsVessel
                 VesselFuels.FuelsCollection.Clear()
                 VesselOils.OilsCollection.Clear()
                 VesselCargoes.CargoesCollection.Clear()
+                VesselEngineDevices = New clsEngineDevices(_DatabaseConnectionString)
                 VesselStatus = New clsStatusVessel(_VesselPrefix, _DatabaseConnectionString)
                 VesselPaths.VesselPathCollection.Clear()
 
@@ -2322,6 +2325,7 @@ Public Class clsVessel
             VesselFuels.FuelsCollection.Clear()
             VesselOils.OilsCollection.Clear()
             VesselCargoes.CargoesCollection.Clear()
+            VesselEngineDevices = New clsEngineDevices(_DatabaseConnectionString)
             VesselStatus = New clsStatusVessel(_VesselPrefix, _DatabaseConnectionString)
             VesselPaths.VesselPathCollection.Clear()
 
@@ -2814,6 +2818,7 @@ Public Class clsVessel
                 VesselFuels.FuelsCollection.Clear()
                 VesselOils.OilsCollection.Clear()
                 VesselCargoes.CargoesCollection.Clear()
+                VesselEngineDevices = New clsEngineDevices(_DatabaseConnectionString)
                 VesselStatus = New clsStatusVessel(_VesselPrefix, _DatabaseConnectionString)
                 VesselPaths.VesselPathCollection.Clear()
 
@@ -2886,6 +2891,7 @@ Public Class clsVessel
             VesselFuels.FuelsCollection.Clear()
             VesselOils.OilsCollection.Clear()
             VesselCargoes.CargoesCollection.Clear()
+            VesselEngineDevices = New clsEngineDevices(_DatabaseConnectionString)
             VesselStatus = New clsStatusVessel(_VesselPrefix, _DatabaseConnectionString)
             VesselPaths.VesselPathCollection.Clear()
 

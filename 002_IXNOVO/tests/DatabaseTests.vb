@@ -167,6 +167,15 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub VesselEmptiedForANewOneKeepsNoEnginesOfTheLastOne()
+        ' The Training Vessel read, then emptied for a new vessel, as a loader empties it for an empty name: the engines that
+        ' the new vessel's options show and save are its own, kept nowhere until it has a database, not the Training Vessel's.
+        Dim vessel As New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection)
+        vessel.LoadByName("")
+        Assert.Equal(-4, vessel.VesselEngineDevices.UpdateEdit())
+    End Sub
+
+    <Fact>
     Public Sub ConversionFrom20To25OfADatabaseThatCannotBeOpenedFails()
         ' The options raise a vessel's database version to 2.5 only when its conversion succeeds.
         Dim convert = GetType(clsZALVINIA).GetMethod("funConvertDatabaseFrom20To25", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
