@@ -728,6 +728,11 @@ Public Class clsVessel
         RegistryLoad()
         _ItemStamp = ItemStamp
         VesselPaths = VesselPathsCollection
+        ' The collections that the loaders' resets empty exist from here on, empty as the first
+        ' constructor makes them, also when no vessels connection is set or the load fails.
+        VesselFuels = New clsFuels(_DatabaseConnectionString)
+        VesselOils = New clsOils(_DatabaseConnectionString)
+        VesselCargoes = New clsCargoes(_DatabaseConnectionString)
         If VesselsConnectionString <> "" Then
             Dim sqlConnection As String = VesselsConnectionString
             Dim myConnection As SqlConnection = New SqlConnection(sqlConnection)

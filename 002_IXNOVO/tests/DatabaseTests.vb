@@ -173,6 +173,18 @@ Public Class DatabaseTests
         Dim vessel As New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection)
         vessel.LoadByName("")
         Assert.Equal(-4, vessel.VesselEngineDevices.UpdateEdit())
+        ' With no vessels database set, a vessel is not read, and a loader empties it.
+        Dim settings As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\ZALVINIA\ConnectionStrings")
+        Dim vessels As Object = settings.GetValue("CS_VESSELSDB")
+        settings.SetValue("CS_VESSELSDB", "")
+        Try
+            vessel = New clsVessel(Db.Vessel.ItemStamp, New clsVesselPathCollection)
+            vessel.LoadByItemStamp(Db.Vessel.ItemStamp)
+        Finally
+            settings.SetValue("CS_VESSELSDB", vessels)
+        End Try
+        Assert.False(vessel.ValidVessel)
+        Assert.Equal(8, vessel.VesselPaths.VesselPathCollection.Count)
     End Sub
 
     <Fact>
