@@ -3181,8 +3181,9 @@ Public Class clsVessel
     ''' <summary>
     ''' Returns the latest DateDREnd in DRHeaders of this vessel's own database, reached through
     ''' DatabaseConnectionString rather than the vessels database. Returns Today when no connection
-    ''' string is set or no date is stored. It has to run after a loader has set
-    ''' _DatabaseConnectionString, and before FindMinEditDate, which is derived from its result.
+    ''' string is set, no date is stored or the database cannot be read. It has to run after a
+    ''' loader has set _DatabaseConnectionString, and before FindMinEditDate, which is derived from
+    ''' its result.
     ''' </summary>
     Function FindValidityEditDate() As Date
         If DatabaseConnectionString <> "" Then
@@ -3211,6 +3212,7 @@ Public Class clsVessel
                 End If
             Catch ex As Exception
                 XtraMessageBox.Show(ex.Message.ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return Today()
             Finally
                 ' Finally closes the connection on every path, including the Returns inside the
                 ' Try.

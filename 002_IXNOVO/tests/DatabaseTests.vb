@@ -161,6 +161,10 @@ Public Class DatabaseTests
         Try
             vessel.ValidityEditDate = #3/31/2025#
             Assert.Equal(#2/1/2025#, vessel.FindMinEditDate())
+            ' A vessel whose database cannot be opened is open from the 1st of last month, as one without daily reports.
+            vessel.DatabaseConnectionString = TestDatabases.VesselConnectionString.Replace("VSL001", "MISSING")
+            vessel.ValidityEditDate = vessel.FindValidityEditDate()
+            Assert.Equal(Today.AddDays(1 - Today.Day).AddMonths(-1), vessel.FindMinEditDate())
         Finally
             If range Is Nothing Then edition.DeleteValue("ValidityEdit") Else edition.SetValue("ValidityEdit", range)
         End Try
