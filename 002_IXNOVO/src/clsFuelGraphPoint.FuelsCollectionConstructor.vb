@@ -202,10 +202,7 @@ Partial Public Class clsFuelGraphPoint
                     'TIMED ROUNDTRIPS
                     If StandardTime <> 0 Then
                         ' This time check runs only when StandardTime is not 0 and at least one
-                        ' roundtrip passed the distance check. Only this block sets
-                        ' _RoundtripsStandard. When it is skipped, _RoundtripsStandard stays 0 and
-                        ' the per-roundtrip average stays 0, even when roundtrips passed the
-                        ' distance check.
+                        ' roundtrip passed the distance check.
                         If sldSortedRoundtripsTotal.Count <> 0 Then
                             ' Failing numbers are gathered here and removed only after the loop.
                             ' The loop walks sldSortedRoundtripsTotal by index with ElementAt.
@@ -264,10 +261,10 @@ Partial Public Class clsFuelGraphPoint
                                 Next
                             End If
                             'Apply compare with time
-                            'Quantity of roundtrips with distances 
-                            _RoundtripsStandard = sldSortedRoundtripsTotal.Count
                         End If
                     End If
+                    'Quantity of roundtrips with distances
+                    _RoundtripsStandard = sldSortedRoundtripsTotal.Count
 
                     Try
                         cnFuelGraphPoint.Open()
@@ -612,10 +609,10 @@ Partial Public Class clsFuelGraphPoint
                                 Next
                             End If
                             'Apply compare with time
-                            'Quantity of roundtrips with distances 
-                            _RoundtripsStandard = sldSortedRoundtripsTotal.Count
                         End If
                     End If
+                    'Quantity of roundtrips with distances
+                    _RoundtripsStandard = sldSortedRoundtripsTotal.Count
 
                     Try
                         cnFuelGraphPoint.Open()
@@ -638,7 +635,7 @@ Partial Public Class clsFuelGraphPoint
 
                         _Y_ValueConsumptionSurveyed = _Y_ValueConsumption - _Y_ValueSurvey
 
-                        ' The average is computed only when at least one roundtrip passed both
+                        ' The average is computed only when at least one roundtrip passed the
                         ' checks.
                         If _RoundtripsStandard <> 0 Then _Y_ValueConsumptionSurveyedAverege = _Y_ValueConsumptionSurveyed / _RoundtripsStandard
 
@@ -924,10 +921,10 @@ Partial Public Class clsFuelGraphPoint
                                 Next
                             End If
                             'Apply compare with time
-                            'Quantity of roundtrips with distances 
-                            _RoundtripsStandard = sldSortedRoundtripsTotal.Count
                         End If
                     End If
+                    'Quantity of roundtrips with distances
+                    _RoundtripsStandard = sldSortedRoundtripsTotal.Count
 
                     Try
                         cnFuelGraphPoint.Open()
@@ -1247,10 +1244,10 @@ Partial Public Class clsFuelGraphPoint
                                 Next
                             End If
                             'Apply compare with time
-                            'Quantity of roundtrips with distances 
-                            _RoundtripsStandard = sldSortedRoundtripsTotal.Count
                         End If
                     End If
+                    'Quantity of roundtrips with distances
+                    _RoundtripsStandard = sldSortedRoundtripsTotal.Count
 
                     Try
                         cnFuelGraphPoint.Open()
@@ -1551,10 +1548,10 @@ Partial Public Class clsFuelGraphPoint
                                 Next
                             End If
                             'Apply compare with time
-                            'Quantity of roundtrips with distances 
-                            _RoundtripsStandard = sldSortedRoundtripsTotal.Count
                         End If
                     End If
+                    'Quantity of roundtrips with distances
+                    _RoundtripsStandard = sldSortedRoundtripsTotal.Count
 
                     Try
                         cnFuelGraphPoint.Open()
@@ -1859,10 +1856,10 @@ Partial Public Class clsFuelGraphPoint
                                 Next
                             End If
                             'Apply compare with time
-                            'Quantity of roundtrips with distances 
-                            _RoundtripsStandard = sldSortedRoundtripsTotal.Count
                         End If
                     End If
+                    'Quantity of roundtrips with distances
+                    _RoundtripsStandard = sldSortedRoundtripsTotal.Count
 
                     'WITH COMPARISON WITH STANDARD ROUNDTRIP ONLY
                     Try
@@ -2164,7 +2161,7 @@ Partial Public Class clsFuelGraphPoint
 
                     'TIMED ROUNDTRIPS
                     If StandardTime <> 0 Then
-                        ' Skipped when StandardTime is 0, which leaves the average at 0.
+                        ' Skipped when StandardTime is 0, which leaves distance as the only check.
                         If sldSortedRoundtripsTotal.Count <> 0 Then
                             Dim sldRoundtripsIncorrectHours As New SortedList(Of String, String)
                             'Use roundtrips total for add the time
@@ -2209,10 +2206,10 @@ Partial Public Class clsFuelGraphPoint
                                 Next
                             End If
                             'Apply compare with time
-                            'Quantity of roundtrips with distances 
-                            _RoundtripsStandard = sldSortedRoundtripsTotal.Count
                         End If
                     End If
+                    'Quantity of roundtrips with distances
+                    _RoundtripsStandard = sldSortedRoundtripsTotal.Count
 
                     'WITH COMPARISON WITH STANDARD ROUNDTRIP ONLY
                     Try
@@ -2563,10 +2560,10 @@ Partial Public Class clsFuelGraphPoint
                                 Next
                             End If
                             'Apply compare with time
-                            'Quantity of roundtrips with distances 
-                            _RoundtripsStandard = sldSortedRoundtripsTotal.Count
                         End If
                     End If
+                    'Quantity of roundtrips with distances
+                    _RoundtripsStandard = sldSortedRoundtripsTotal.Count
 
                     Try
                         cnFuelGraphPoint.Open()

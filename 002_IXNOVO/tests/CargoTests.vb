@@ -3,8 +3,9 @@ Imports System.Threading
 Imports Xunit
 
 ''' <summary>The cargoes graph of the vessel window's graph report, made as the report dialog makes it: its points' totals
-''' by day and its masters' spans; and the fuels graph's totals by day, its masters' spans, and its voyage subrange
-''' refused when a report's hours cannot be read.</summary>
+''' by day and its masters' spans; and the fuels graph's totals by day, its masters' spans, its summary's average over
+''' the standard roundtrips picked by distance alone, and its voyage subrange refused when a report's hours cannot be
+''' read.</summary>
 <Collection("System")>
 Public Class CargoTests
     Private ReadOnly Db As TestDatabases
@@ -119,6 +120,27 @@ Public Class CargoTests
         Finally
             Thread.CurrentThread.CurrentCulture = culture
             RemoveReports("CT-FM")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FuelSummaryOfStandardRoundtripsByDistanceAloneAveragesOverThem()
+        ' Graph report > Fuels summary of standard roundtrips only, a standard distance of 100 miles within 10 % and no
+        ' standard time: two reports of 100 and 95 miles, 120 and 80 consumed, make the standard roundtrips; one of 300
+        ' miles, 500 consumed, does not.
+        Try
+            For Each report As String() In {({"CT-FS1", "2019-09-02", "100", "120"}), ({"CT-FS2", "2019-09-03", "95", "80"}), ({"CT-FS3", "2019-09-04", "300", "500"})}
+                StoreConsumption(report(0), report(1), report(1), "Test gasoil", report(1) & " 18:00:00.000", report(3))
+                Db.Run("VSL001", "UPDATE DRHeaders SET Number=@Number, Distance=CAST(@Distance AS REAL) WHERE ItemStamp=@Number", "@Number", report(0), "@Distance", report(2))
+                Db.Run("VSL001", "UPDATE DRFuelOperation SET DRNumber=@Number WHERE ItemStamp=@Stamp", "@Number", report(0), "@Stamp", report(0) & "-C")
+            Next
+            Dim fuelsReport As New clsFuelsGraphReport(New List(Of String) From {"Test gasoil"}, New List(Of String), True, False,
+                #9/1/2019#, #9/30/2019#, "", "", "-none-", "-none-", "-none-", False, True, True, 100, 0, 10, 0, Db.Vessel.DatabaseConnectionString)
+            Dim point = fuelsReport.FuelsGraphSeries("Fuels summary").FuelGraphPoints.Cast(Of clsFuelGraphPoint)().Single()
+            Assert.Equal(2, point.RoundtripsStandard)
+            Assert.Equal(100.0, point.Y_ValueConsumptionSurveyedAverege)
+        Finally
+            RemoveReports("CT-FS")
         End Try
     End Sub
 
