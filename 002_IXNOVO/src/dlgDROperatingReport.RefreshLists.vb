@@ -235,9 +235,10 @@ Partial Public Class dlgDROperatingReport
             If DRNumberFrom = "" And DRNumberTo = "" Then
                 strWhereDRNumber = " DRItems.OwnerNumber=DRHeaders.Number"
             Else
-                ' The bound is applied as soon as either combo has a value. An empty other side
-                ' still takes part in BETWEEN as an empty string.
-                strWhereDRNumber = " DRItems.OwnerNumber=DRHeaders.Number AND DRItems.OwnerNumber BETWEEN @DRNumberFrom AND @DRNumberTo"
+                ' The range is applied as soon as either combo has a value. An empty From matches
+                ' from the lowest number, and an empty To leaves the range open above, so a From
+                ' alone matches that number and every later one.
+                strWhereDRNumber = " DRItems.OwnerNumber=DRHeaders.Number AND DRItems.OwnerNumber >= @DRNumberFrom AND (@DRNumberTo = '' OR DRItems.OwnerNumber <= @DRNumberTo)"
             End If
             'End DRNumber
 
@@ -246,7 +247,7 @@ Partial Public Class dlgDROperatingReport
             If OVNumberFrom = "" And OVNumberTo = "" Then
                 strWhereOVNumber = ""
             Else
-                strWhereOVNumber = " AND DRHeaders.OwnerVoyageNumber BETWEEN @OVNumberFrom AND @OVNumberTo"
+                strWhereOVNumber = " AND DRHeaders.OwnerVoyageNumber >= @OVNumberFrom AND (@OVNumberTo = '' OR DRHeaders.OwnerVoyageNumber <= @OVNumberTo)"
             End If
             'End OVNumber
 
@@ -255,7 +256,7 @@ Partial Public Class dlgDROperatingReport
             If CVNumberFrom = "" And CVNumberTo = "" Then
                 strWhereCVNumber = ""
             Else
-                strWhereCVNumber = " AND DRHeaders.ChartererVoyageNumber BETWEEN @CVNumberFrom AND @CVNumberTo"
+                strWhereCVNumber = " AND DRHeaders.ChartererVoyageNumber >= @CVNumberFrom AND (@CVNumberTo = '' OR DRHeaders.ChartererVoyageNumber <= @CVNumberTo)"
             End If
             'End CVNumber
 
@@ -365,7 +366,7 @@ Partial Public Class dlgDROperatingReport
             If DRNumberFrom = "" And DRNumberTo = "" Then
                 strWhereDRNumber = " DRItems.OwnerNumber=DRHeaders.Number"
             Else
-                strWhereDRNumber = " DRItems.OwnerNumber=DRHeaders.Number AND DRItems.OwnerNumber BETWEEN @DRNumberFrom AND @DRNumberTo"
+                strWhereDRNumber = " DRItems.OwnerNumber=DRHeaders.Number AND DRItems.OwnerNumber >= @DRNumberFrom AND (@DRNumberTo = '' OR DRItems.OwnerNumber <= @DRNumberTo)"
             End If
             'End DRNumber
 
@@ -374,7 +375,7 @@ Partial Public Class dlgDROperatingReport
             If OVNumberFrom = "" And OVNumberTo = "" Then
                 strWhereOVNumber = ""
             Else
-                strWhereOVNumber = " AND DRHeaders.OwnerVoyageNumber BETWEEN @OVNumberFrom AND @OVNumberTo"
+                strWhereOVNumber = " AND DRHeaders.OwnerVoyageNumber >= @OVNumberFrom AND (@OVNumberTo = '' OR DRHeaders.OwnerVoyageNumber <= @OVNumberTo)"
             End If
             'End OVNumber
 
@@ -383,7 +384,7 @@ Partial Public Class dlgDROperatingReport
             If CVNumberFrom = "" And CVNumberTo = "" Then
                 strWhereCVNumber = ""
             Else
-                strWhereCVNumber = " AND DRHeaders.ChartererVoyageNumber BETWEEN @CVNumberFrom AND @CVNumberTo"
+                strWhereCVNumber = " AND DRHeaders.ChartererVoyageNumber >= @CVNumberFrom AND (@CVNumberTo = '' OR DRHeaders.ChartererVoyageNumber <= @CVNumberTo)"
             End If
             'End CVNumber
 
@@ -487,7 +488,7 @@ Partial Public Class dlgDROperatingReport
                 ' voyage, IsDeleted and date clauses, which all start with AND.
                 strWhereDRNumber = " Number >= ''"
             Else
-                strWhereDRNumber = " Number BETWEEN @DRNumberFrom AND @DRNumberTo"
+                strWhereDRNumber = " Number >= @DRNumberFrom AND (@DRNumberTo = '' OR Number <= @DRNumberTo)"
             End If
             'End DRNumber
 
@@ -496,7 +497,7 @@ Partial Public Class dlgDROperatingReport
             If OVNumberFrom = "" And OVNumberTo = "" Then
                 strWhereOVNumber = ""
             Else
-                strWhereOVNumber = " AND OwnerVoyageNumber BETWEEN @OVNumberFrom AND @OVNumberTo"
+                strWhereOVNumber = " AND OwnerVoyageNumber >= @OVNumberFrom AND (@OVNumberTo = '' OR OwnerVoyageNumber <= @OVNumberTo)"
             End If
             'End OVNumber
 
@@ -505,7 +506,7 @@ Partial Public Class dlgDROperatingReport
             If CVNumberFrom = "" And CVNumberTo = "" Then
                 strWhereCVNumber = ""
             Else
-                strWhereCVNumber = " AND ChartererVoyageNumber BETWEEN @CVNumberFrom AND @CVNumberTo"
+                strWhereCVNumber = " AND ChartererVoyageNumber >= @CVNumberFrom AND (@CVNumberTo = '' OR ChartererVoyageNumber <= @CVNumberTo)"
             End If
             'End CVNumber
 
@@ -605,7 +606,7 @@ Partial Public Class dlgDROperatingReport
                 ' start with AND.
                 strWhereDRNumber = " Number >= ''"
             Else
-                strWhereDRNumber = " Number BETWEEN @DRNumberFrom AND @DRNumberTo"
+                strWhereDRNumber = " Number >= @DRNumberFrom AND (@DRNumberTo = '' OR Number <= @DRNumberTo)"
             End If
             'End DRNumber
 
@@ -614,7 +615,7 @@ Partial Public Class dlgDROperatingReport
             If OVNumberFrom = "" And OVNumberTo = "" Then
                 strWhereOVNumber = ""
             Else
-                strWhereOVNumber = " AND OwnerVoyageNumber BETWEEN @OVNumberFrom AND @OVNumberTo"
+                strWhereOVNumber = " AND OwnerVoyageNumber >= @OVNumberFrom AND (@OVNumberTo = '' OR OwnerVoyageNumber <= @OVNumberTo)"
             End If
             'End OVNumber
 
@@ -623,7 +624,7 @@ Partial Public Class dlgDROperatingReport
             If CVNumberFrom = "" And CVNumberTo = "" Then
                 strWhereCVNumber = ""
             Else
-                strWhereCVNumber = " AND ChartererVoyageNumber BETWEEN @CVNumberFrom AND @CVNumberTo"
+                strWhereCVNumber = " AND ChartererVoyageNumber >= @CVNumberFrom AND (@CVNumberTo = '' OR ChartererVoyageNumber <= @CVNumberTo)"
             End If
             'End CVNumber
 

@@ -9,7 +9,8 @@ Imports Xunit
 ''' and imported again saying that a row of it was lost, an element's port cleared, a fuel consumption's comment edited
 ''' with its quantity kept, an element's stoppage saved only with its description, a completed report's header made for
 ''' editing, the operating report printed from its preview, its cargoes of a report number range and an owner voyage
-''' range together, the MRV logs exported, the MRV events log's last event of its month, its events saved in the
+''' range together, its ports from a report number on, the MRV logs exported, the MRV events log's last event of its
+''' month, its events saved in the
 ''' workbooks that its table and events list exports pick, its month without reports and its check of the distance
 ''' between positions across the date line and along a parallel, and the ETS report's emission rows, its preview in
 ''' front and exported whole; the fuels and oils operations' selection report previewed and printed; the automation list
@@ -130,6 +131,34 @@ Public Class VesselWindowJobsTests
             Assert.Equal(40.0F, port.CargosCollection("Steel").Quantity)
         Finally
             Db.Run("VSL001", "DELETE FROM DRCargoOperation WHERE ItemStamp LIKE 'OR-%'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OperatingReportFromAReportNumberListsThePortsOfThatReportAndTheLaterOnes()
+        ' Three reports one after another, a port element on each: Gdynia, then Gdansk, then Szczecin.
+        Try
+            For Each report As String() In {({"OR-P1", "VSL001/0910/2011", "2011-05-02", "Gdynia"}), ({"OR-P2", "VSL001/0911/2011", "2011-05-03", "Gdansk"}),
+                                            ({"OR-P3", "VSL001/0912/2011", "2011-05-04", "Szczecin"})}
+                Db.Run("VSL001", "INSERT INTO DRHeaders (ItemStamp, Number, DateDRBegin, DateDREnd, HourFrom, HourTo, IsDeleted) " &
+                    "VALUES (@ItemStamp, @Number, @Date, @Date, '12:00', '12:00', 0)", "@ItemStamp", report(0), "@Number", report(1), "@Date", report(2) & " 00:00:00.000")
+                Db.Run("VSL001", "INSERT INTO DRItems (ItemStamp, OwnerNumber, Type, PortName, DateEnd, IsDeleted) VALUES (@ItemStamp, @Number, 'Port', @PortName, @Date, 0)",
+                    "@ItemStamp", report(0) & "-I", "@Number", report(1), "@PortName", report(3), "@Date", report(2) & " 00:00:00.000")
+            Next
+            ' Statistic > Operating report, Daily reports ticked and the second report's number picked in From, To left empty.
+            Using dialog As New dlgDROperatingReport With {.flgVesselItemStamp = Db.Vessel.ItemStamp}
+                dialog.Show()
+                CType(dialog.Controls.Find("chkACDRNumbers", True).Single(), CheckEdit).Checked = True
+                CType(dialog.Controls.Find("cmbFromDRNumber", True).Single(), ComboBoxEdit).SelectedItem = "VSL001/0911/2011"
+                Dim ports As List(Of String) = CType(dialog.Controls.Find("lstchkExportPorts", True).Single(), CheckedListBoxControl).Items.
+                    Cast(Of Object).Select(Function(p) p.ToString()).ToList()
+                Assert.Contains("Gdansk", ports)
+                Assert.Contains("Szczecin", ports)
+                Assert.DoesNotContain("Gdynia", ports)
+            End Using
+        Finally
+            Db.Run("VSL001", "DELETE FROM DRItems WHERE ItemStamp LIKE 'OR-P%'")
+            Db.Run("VSL001", "DELETE FROM DRHeaders WHERE ItemStamp LIKE 'OR-P%'")
         End Try
     End Sub
 
