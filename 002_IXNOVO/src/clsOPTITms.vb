@@ -118,7 +118,8 @@ Public Class clsOPTITms
 
     ''' <summary>
     ''' Replaces the stored table with this list. It returns 1 only if every item was inserted, -1
-    ''' otherwise, and -4 for an empty connection string.
+    ''' otherwise or when the stored rows could not be deleted, and -4 for an empty connection
+    ''' string.
     ''' </summary>
     Public Function UpdateNew(ByVal VesselConnectionString As String) As Integer
         If VesselConnectionString <> "" Then
@@ -136,6 +137,7 @@ Public Class clsOPTITms
                 connection.Close()
             Catch ex As Exception
                 connection.Close()
+                Return -1
             End Try
 
             Dim counter As Integer = 0

@@ -15,8 +15,9 @@ Imports Xunit
 ''' task created later in its day listed among the active tasks, a task of a stamp not stored given a document, the main
 ''' window's status bar set by its server check; a user's and the new events' printouts printed from their preview; the
 ''' optimizer's passage keeping its fuels in the order of its fuel types, its passages at the largest mean draft
-''' averaged, its averaged fuel of passages at one weather factor, and its results not reported saved with no vessel
-''' ticked; the maintenance summary exported for its mail where dates are written with slashes; the address, automation
+''' averaged, its averaged fuel of passages at one weather factor, its results not reported saved with no vessel ticked,
+''' and its mid draft table not reported saved when the stored one cannot be deleted; the maintenance summary exported
+''' for its mail where dates are written with slashes; the address, automation
 ''' code, consumable, device and work order group dialogs kept open when their save is refused; a document's new version
 ''' taking the number typed, and a new document keeping the active range set before its new version's dialog; the
 ''' documents manager's name search finding documents versioned today, and kept after a document is edited; the
@@ -886,6 +887,21 @@ Public Class ManagerFaultsTests
             Assert.Equal(#1/1/2011#, stored.DateFrom)
         Finally
             Db.Run("VSL001", "DELETE FROM OPTSettings")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OptimizerTableThatCannotBeEmptiedIsNotReportedSaved()
+        ' A mid draft table saved, then another saved while the stored rows cannot be deleted, as a lock on them refuses it.
+        Dim cs As String = Db.Vessel.DatabaseConnectionString
+        Try
+            Assert.Equal(1, New clsOPTITms(New ArrayList From {New clsOPTIPointSingle(7.62, 7.6, 7.6, 7.7, 0, 1.5, 12)}).UpdateNew(cs))
+            Db.Run("VSL001", "CREATE TRIGGER OPTDataLocked BEFORE DELETE ON OPTData BEGIN SELECT RAISE(ABORT, 'OPTData is locked'); END")
+            Assert.NotEqual(1, New clsOPTITms(New ArrayList From {New clsOPTIPointSingle(8.12, 8.1, 8.1, 8.2, 0, 1.5, 12)}).UpdateNew(cs))
+            ' The stored table stays whole, without the other's rows beside it.
+            Assert.Equal({7.6F}, New clsOPTITms(cs).OPTITms.Cast(Of clsOPTITm).Select(Function(t) t.TmRangeFrom))
+        Finally
+            Db.Run("VSL001", "DROP TRIGGER IF EXISTS OPTDataLocked; DELETE FROM OPTData")
         End Try
     End Sub
 
