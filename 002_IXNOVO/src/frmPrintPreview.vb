@@ -197,6 +197,8 @@ Public Class frmPrintPreview
         e.Graphics.DrawString(Date.Today.ToShortDateString, printFnt, Brushes.Black, e.MarginBounds.Right, topMargin / 2, printFormat)
 
         topMargin += 3 * LineHeight
+        ' Where the first field drawn on this page starts.
+        Dim pageTop As Single = topMargin
 
         ' This body runs once per page. Each stage either moves intRowNo past 12, the last index
         ' of PrintDataTaskNewEdit, or leaves by Exit Do, so the loop is the block those Exit Do
@@ -386,8 +388,9 @@ Public Class frmPrintPreview
                 ' drawn without a check, so they must fit on the first page. If the measured
                 ' description does not fit, Exit Do leaves the outer loop with intRowNo still 11.
                 ' The next page then skips rows 0 to 10 and draws the whole description, so the
-                ' text is never split across pages.
-                If topMargin + textHeight > e.MarginBounds.Bottom - intTestBoundsOffset Then Exit Do
+                ' text is not split across pages. A description taller than a whole page is drawn
+                ' at the top of its own page and cut at the page foot.
+                If topMargin + textHeight > e.MarginBounds.Bottom - intTestBoundsOffset And topMargin > pageTop Then Exit Do
 
                 printFnt = New Font("Arial", 10, FontStyle.Regular)
                 printFormat.Alignment = StringAlignment.Far
@@ -396,7 +399,7 @@ Public Class frmPrintPreview
                 printFnt = New Font("Arial", 10, FontStyle.Bold)
                 printFormat.Alignment = StringAlignment.Near
                 e.Graphics.DrawString(PrintDataTaskNewEdit(intRowNo), printFnt, Brushes.Black,
-                                      New Rectangle(leftMargin + 120, topMargin, e.MarginBounds.Right - leftMargin - 120, mesuredsize.Height), printFormat)
+                                      New Rectangle(leftMargin + 120, topMargin, e.MarginBounds.Right - leftMargin - 120, Math.Min(mesuredsize.Height, e.MarginBounds.Bottom - intTestBoundsOffset - topMargin)), printFormat)
 
                 topMargin += textHeight + LineHeight
 
@@ -412,8 +415,9 @@ Public Class frmPrintPreview
                 textHeight = mesuredsize.Height
 
                 ' Same rule as the description: the comments either fit whole or move to the next
-                ' page with intRowNo left at 12.
-                If topMargin + textHeight > e.MarginBounds.Bottom - intTestBoundsOffset Then Exit Do
+                ' page with intRowNo left at 12, and comments taller than a whole page are cut at
+                ' the foot of their own page.
+                If topMargin + textHeight > e.MarginBounds.Bottom - intTestBoundsOffset And topMargin > pageTop Then Exit Do
 
                 printFnt = New Font("Arial", 8, FontStyle.Regular)
                 printFormat.Alignment = StringAlignment.Far
@@ -421,7 +425,7 @@ Public Class frmPrintPreview
 
                 printFormat.Alignment = StringAlignment.Near
                 e.Graphics.DrawString(PrintDataTaskNewEdit(intRowNo), printFnt, Brushes.Black,
-                                          New Rectangle(leftMargin + 120, topMargin, e.MarginBounds.Right - leftMargin - 120, mesuredsize.Height), printFormat)
+                                          New Rectangle(leftMargin + 120, topMargin, e.MarginBounds.Right - leftMargin - 120, Math.Min(mesuredsize.Height, e.MarginBounds.Bottom - intTestBoundsOffset - topMargin)), printFormat)
                 ' No gap line is added here; the involved table header adds its own leading line.
                 topMargin += textHeight
 

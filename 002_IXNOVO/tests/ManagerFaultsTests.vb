@@ -24,8 +24,8 @@ Imports Xunit
 ''' components manager's drawing box emptied by the user and its tree's font stepped through its three sizes; a
 ''' consumable's out-of-stock transaction opened for editing; a filed transfer saved again from its dialog staying filed
 ''' without taking its parts out of stock again; an address's groups changed in its Edit dialog and cancelled; the
-''' configuration manager's automation codes row locked while no code is stored; a task sheet of several pages printed
-''' from its preview.</summary>
+''' configuration manager's automation codes row locked while no code is stored; a task sheet of several pages, its
+''' description taller than a page, printed from its preview.</summary>
 <Collection("System")>
 Public Class ManagerFaultsTests
     Private ReadOnly Db As TestDatabases
@@ -805,6 +805,8 @@ Public Class ManagerFaultsTests
         For row As Integer = 0 To 119
             documents(0, row) = "Document-" & row.ToString("000")
         Next
+        ' Its description of 200 lines, taller than a whole page.
+        Dim description As String = String.Join(vbLf, Enumerable.Range(0, 200).Select(Function(line) "Description-" & line.ToString("000")))
         ' Its preview, and Print in it.
         Dim printed As String = PrintedFromPreview(Sub()
                                                        Using preview As New frmPrintPreview With {.flgCaller = "TaskNewEdit", .flgVesselItemStamp = Db.Vessel.ItemStamp,
@@ -812,13 +814,26 @@ Public Class ManagerFaultsTests
                                                            For i As Integer = 0 To 12
                                                                preview.PrintDataTaskNewEdit(i) = "Field-" & i.ToString("00")
                                                            Next
+                                                           preview.PrintDataTaskNewEdit(11) = description
+                                                           ' Pages that never end are cut short by emptying the description once the preview counts 50,
+                                                           ' so that the test fails in place of hanging.
+                                                           Dim pages As ToolStripItem = CType(preview.Controls.Find("ssPrintStatus", True).Single(), StatusStrip).Items("ssPrintStatusPageNoTotal")
+                                                           Dim shown As Boolean
+                                                           Dim watch As New Threading.Thread(Sub()
+                                                                                                 If Threading.SpinWait.SpinUntil(Function() shown OrElse Val(pages.Text) > 50, 120000) AndAlso Not shown Then preview.PrintDataTaskNewEdit(11) = ""
+                                                                                             End Sub) With {.IsBackground = True}
+                                                           watch.Start()
                                                            preview.ShowDialog()
+                                                           shown = True
                                                        End Using
                                                    End Sub)
         ' Each row of each table, once.
         For Each cell As String In involved.Cast(Of String).Concat(enclosures.Cast(Of String)).Concat(documents.Cast(Of String))
             Assert.Equal(1, Text.RegularExpressions.Regex.Matches(printed, cell).Count)
         Next
+        ' The description from its first line, cut at the foot of its page, and the comments after it.
+        Assert.Contains("Description-000Description-001", printed)
+        Assert.Contains("Field-12", printed)
     End Sub
 
     <Fact>
