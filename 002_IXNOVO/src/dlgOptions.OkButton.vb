@@ -532,8 +532,8 @@ Partial Public Class dlgOptions
 
                 ' The command text is a flat run of "Key#Value#" pairs, for example
                 ' "CheckForUpdates#True#SaveWindowsPositions#False#". Every value is followed by
-                ' its own '#'. A '#' inside a typed value would shift the key/value pairing of
-                ' everything after it.
+                ' its own '#'. Typed values go through ToCommandValue, which writes a '#' in them
+                ' as "%23", so that it does not shift the key/value pairing of everything after it.
                 Dim strRemoteOptionsCommand As String = ""
                 ' This assumes Owner is a dlgRemoteManagement. Any other owner type makes CType
                 ' throw InvalidCastException. A Nothing owner fails when its members are read.
@@ -559,8 +559,8 @@ Partial Public Class dlgOptions
                         strRemoteOptionsCommand = strRemoteOptionsCommand & "DocumentExpiryRangeFrom#" & cmbExpiryRangeFrom.Text.ToString & "#"
                         strRemoteOptionsCommand = strRemoteOptionsCommand & "DocumentExpiryRangeTo#" & cmbExpiryRangeTo.Text.ToString & "#"
                         strRemoteOptionsCommand = strRemoteOptionsCommand & "DailyReportEditRange#" & cmbDailyReportEditRange.Text.ToString & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpDirectoryLocal#" & txtHelpDirectory.Text & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpDirectoryOnLine#" & txtHelpOnLine.Text & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpDirectoryLocal#" & ToCommandValue(txtHelpDirectory.Text) & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpDirectoryOnLine#" & ToCommandValue(txtHelpOnLine.Text) & "#"
                         strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpFileLocation#" & cmbHelpFilesLocation.Text.ToString & "#"
                         strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpFileLanguage#" & cmbHelpLanguage.Text.ToString & "#"
                         strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpFileViewer#" & cmbHelpViewer.Text.ToString & "#"
@@ -583,19 +583,19 @@ Partial Public Class dlgOptions
 
                     Case "Configure system - servers"
 
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPServer#" & txtFTPServerName.Text & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPLogin#" & txtFTPServerLogin.Text & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPPassword#" & txtFTPServerPassword.Text & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "UsersRoot#" & txtFTPUsersRoot.Text & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "UpgradeRoot#" & txtFTPUpgradeRoot.Text & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLServer#" & txtMySQLServerName.Text & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLLogin#" & txtMySQLServerLogin.Text & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLPassword#" & txtMySQLServerPassword.Text & "#"
-                        ' Port and timeout are sent exactly as typed. The numeric check at the top
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPServer#" & ToCommandValue(txtFTPServerName.Text) & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPLogin#" & ToCommandValue(txtFTPServerLogin.Text) & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPPassword#" & ToCommandValue(txtFTPServerPassword.Text) & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "UsersRoot#" & ToCommandValue(txtFTPUsersRoot.Text) & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "UpgradeRoot#" & ToCommandValue(txtFTPUpgradeRoot.Text) & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLServer#" & ToCommandValue(txtMySQLServerName.Text) & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLLogin#" & ToCommandValue(txtMySQLServerLogin.Text) & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLPassword#" & ToCommandValue(txtMySQLServerPassword.Text) & "#"
+                        ' Port and timeout are sent as typed, unchecked. The numeric check at the top
                         ' applies only to the MainWindow branch.
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLPort#" & txtMySQLPort.Text & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLTimeOut#" & txtMySQLTimeout.Text & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLDatabase#" & txtMySQLDatabase.Text & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLPort#" & ToCommandValue(txtMySQLPort.Text) & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLTimeOut#" & ToCommandValue(txtMySQLTimeout.Text) & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLDatabase#" & ToCommandValue(txtMySQLDatabase.Text) & "#"
 
                         CType(Owner, dlgRemoteManagement).RemoteCommand.CommandScriptFile = strRemoteOptionsCommand
                         If strRemoteOptionsCommand <> "" Then
@@ -610,7 +610,7 @@ Partial Public Class dlgOptions
                     Case "Configure system - synchronization"
 
                         strRemoteOptionsCommand = strRemoteOptionsCommand & "Autosynchronization#" & chkAutosynchronization.Checked.ToString & "#"
-                        strRemoteOptionsCommand = strRemoteOptionsCommand & "AutosynchronizationTime#" & txtAutosynchronizationTime.Text & "#"
+                        strRemoteOptionsCommand = strRemoteOptionsCommand & "AutosynchronizationTime#" & ToCommandValue(txtAutosynchronizationTime.Text) & "#"
                         strRemoteOptionsCommand = strRemoteOptionsCommand & "DocumentEnclosureMaxSize#" & cmbEnclosureMaxSize.Text & "#"
                         strRemoteOptionsCommand = strRemoteOptionsCommand & "ComponentDrawingMaxSize#" & cmbDrawingMaxSize.Text & "#"
                         strRemoteOptionsCommand = strRemoteOptionsCommand & "EventsNotsDocuments#" & chkNOTDocuments.Checked.ToString & "#"
@@ -646,8 +646,8 @@ Partial Public Class dlgOptions
                             strRemoteOptionsCommand = strRemoteOptionsCommand & "DocumentExpiryRangeFrom#" & cmbExpiryRangeFrom.Text.ToString & "#"
                             strRemoteOptionsCommand = strRemoteOptionsCommand & "DocumentExpiryRangeTo#" & cmbExpiryRangeTo.Text.ToString & "#"
                             strRemoteOptionsCommand = strRemoteOptionsCommand & "DailyReportEditRange#" & cmbDailyReportEditRange.Text.ToString & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpDirectoryLocal#" & txtHelpDirectory.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpDirectoryOnLine#" & txtHelpOnLine.Text & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpDirectoryLocal#" & ToCommandValue(txtHelpDirectory.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpDirectoryOnLine#" & ToCommandValue(txtHelpOnLine.Text) & "#"
                             strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpFileLocation#" & cmbHelpFilesLocation.Text.ToString & "#"
                             strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpFileLanguage#" & cmbHelpLanguage.Text.ToString & "#"
                             strRemoteOptionsCommand = strRemoteOptionsCommand & "HelpFileViewer#" & cmbHelpViewer.Text.ToString & "#"
@@ -658,17 +658,17 @@ Partial Public Class dlgOptions
                         ' inside the command.
                         If CType(Owner, dlgRemoteManagement).chkServersAllUsers.Checked = True Then
 
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPServer#" & txtFTPServerName.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPLogin#" & txtFTPServerLogin.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPPassword#" & txtFTPServerPassword.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "UsersRoot#" & txtFTPUsersRoot.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "UpgradeRoot#" & txtFTPUpgradeRoot.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLServer#" & txtMySQLServerName.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLLogin#" & txtMySQLServerLogin.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLPassword#" & txtMySQLServerPassword.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLPort#" & txtMySQLPort.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLTimeOut#" & txtMySQLTimeout.Text & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLDatabase#" & txtMySQLDatabase.Text & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPServer#" & ToCommandValue(txtFTPServerName.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPLogin#" & ToCommandValue(txtFTPServerLogin.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "FTPPassword#" & ToCommandValue(txtFTPServerPassword.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "UsersRoot#" & ToCommandValue(txtFTPUsersRoot.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "UpgradeRoot#" & ToCommandValue(txtFTPUpgradeRoot.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLServer#" & ToCommandValue(txtMySQLServerName.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLLogin#" & ToCommandValue(txtMySQLServerLogin.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLPassword#" & ToCommandValue(txtMySQLServerPassword.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLPort#" & ToCommandValue(txtMySQLPort.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLTimeOut#" & ToCommandValue(txtMySQLTimeout.Text) & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "MySQLDatabase#" & ToCommandValue(txtMySQLDatabase.Text) & "#"
 
                         End If
 
@@ -677,7 +677,7 @@ Partial Public Class dlgOptions
                         If CType(Owner, dlgRemoteManagement).chkSynchronizationAllUsers.Checked = True Then
 
                             strRemoteOptionsCommand = strRemoteOptionsCommand & "Autosynchronization#" & chkAutosynchronization.Checked.ToString & "#"
-                            strRemoteOptionsCommand = strRemoteOptionsCommand & "AutosynchronizationTime#" & txtAutosynchronizationTime.Text & "#"
+                            strRemoteOptionsCommand = strRemoteOptionsCommand & "AutosynchronizationTime#" & ToCommandValue(txtAutosynchronizationTime.Text) & "#"
                             strRemoteOptionsCommand = strRemoteOptionsCommand & "DocumentEnclosureMaxSize#" & cmbEnclosureMaxSize.Text & "#"
                             strRemoteOptionsCommand = strRemoteOptionsCommand & "ComponentDrawingMaxSize#" & cmbDrawingMaxSize.Text & "#"
                             strRemoteOptionsCommand = strRemoteOptionsCommand & "EventsNotsDocuments#" & chkNOTDocuments.Checked.ToString & "#"

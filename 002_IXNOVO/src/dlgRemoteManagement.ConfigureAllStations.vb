@@ -24,7 +24,7 @@ Partial Public Class dlgRemoteManagement
 
             ' For example, "SystemLanguage#EN#MySQLPort#3306" yields four entries: two names, each
             ' followed by its value.
-            CommandScriptLines = modCom.ParseStringToArray(CommandScriptFile, "#")
+            CommandScriptLines = modCom.ParseCommandToArray(CommandScriptFile)
 
             If CommandScriptLines.Count <> 0 Then
 

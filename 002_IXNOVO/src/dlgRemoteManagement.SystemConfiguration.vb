@@ -52,7 +52,7 @@ Partial Public Class dlgRemoteManagement
         Dim ViewDeletedDailyReports As Boolean = False
 
         If CommandScriptFile <> "" Then
-            ParametersArray = ParseStringToArray(CommandScriptFile, "#")
+            ParametersArray = ParseCommandToArray(CommandScriptFile)
             If ParametersArray.Count <> 0 Then
 
                 For a = 0 To ParametersArray.Count - 2 Step 2
@@ -178,7 +178,7 @@ Partial Public Class dlgRemoteManagement
         Dim ParametersArray As New ArrayList
 
         If CommandScriptFile <> "" Then
-            ParametersArray = ParseStringToArray(CommandScriptFile, "#")
+            ParametersArray = ParseCommandToArray(CommandScriptFile)
             If ParametersArray.Count <> 0 Then
 
                 For a = 0 To ParametersArray.Count - 2 Step 2
@@ -280,7 +280,7 @@ Partial Public Class dlgRemoteManagement
         Dim ParametersArray As New ArrayList
 
         If CommandScriptFile <> "" Then
-            ParametersArray = ParseStringToArray(CommandScriptFile, "#")
+            ParametersArray = ParseCommandToArray(CommandScriptFile)
             If ParametersArray.Count <> 0 Then
 
                 For a = 0 To ParametersArray.Count - 2 Step 2

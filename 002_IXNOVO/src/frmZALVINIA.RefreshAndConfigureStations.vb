@@ -168,7 +168,7 @@ Partial Public Class frmZALVINIA
         '*************************************************
         '*************************************************
         If CommandScriptFile <> "" Then
-            arrSctiptLines = ParseStringToArray(CommandScriptFile, "#")
+            arrSctiptLines = ParseCommandToArray(CommandScriptFile)
             If arrSctiptLines.Count <> 0 Then
                 For x As Integer = 0 To arrSctiptLines.Count - 2 Step 2
                     '**********************************************************************

@@ -494,6 +494,27 @@ Public Module modCom
     End Function
 
     ''' <summary>
+    ''' A typed value as a "Key#Value#" remote command carries it: each '%' as "%25" and each '#'
+    ''' as "%23", so that a '#' in a password or path does not end the value. Text with neither
+    ''' goes as it is. ParseCommandToArray reads it back.
+    ''' </summary>
+    Public Function ToCommandValue(ByVal Value As String) As String
+        Return Value.Replace("%", "%25").Replace("#", "%23")
+    End Function
+
+    ''' <summary>
+    ''' Splits a "Key#Value#" remote command as ParseStringToArray does at "#", and gives each piece
+    ''' back the '#' and '%' that ToCommandValue wrote as "%23" and "%25".
+    ''' </summary>
+    Public Function ParseCommandToArray(ByVal Text As String) As ArrayList
+        Dim Result As ArrayList = ParseStringToArray(Text, "#")
+        For i As Integer = 0 To Result.Count - 1
+            Result(i) = Result(i).ToString.Replace("%23", "#").Replace("%25", "%")
+        Next
+        Return Result
+    End Function
+
+    ''' <summary>
     ''' Splits the indexes 0 to ItemsCount - 1 into chunks of at most RangeSize items, as an
     ''' ArrayList of structParseRangeDataRow in ascending order (both bounds inclusive).
     ''' </summary>

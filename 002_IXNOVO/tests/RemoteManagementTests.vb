@@ -4,8 +4,8 @@ Imports DevExpress.XtraEditors
 Imports Xunit
 
 ''' <summary>Remote management: a command made and saved in the office's installation, loaded and carried out in the ship's; a
-''' daily report converted on the ship marked executed; a help update whose archive does not open marked failed; the
-''' ship's list of the office's commands for its station.</summary>
+''' daily report converted on the ship marked executed; servers typed in the office's options set on the ship; a help update
+''' whose archive does not open marked failed; the ship's list of the office's commands for its station.</summary>
 <Collection("System")>
 Public Class RemoteManagementTests
     Private ReadOnly Db As TestDatabases
@@ -111,6 +111,53 @@ Public Class RemoteManagementTests
                                                         GetType(dlgRemoteManagement).GetMethod("procSetUpButtons", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(office, Nothing)
                                                     End Sub)
         Assert.Equal("Err", station)
+    End Sub
+
+    <Fact>
+    Public Sub ServersWithAHashInThePasswordAreSetOnTheShip()
+        Db.System.User = New clsUser("U0001", "master", "Ship Master (Master)")
+        ' The settings that the command sets on the ship, kept to be put back.
+        Dim names As String() = {"FTPServer", "FTPLogin", "FTPPassword", "UsersRoot", "UpgradeRoot", "MySQLServer", "MySQLLogin", "MySQLPassword", "MySQLPort", "MySQLTimeOut", "MySQLUsersDatabase"}
+        Dim settings As Object() = names.Select(Function(n) CallByName(Db.System, n, CallType.Get)).ToArray()
+        Dim installation As String = Db.System.StatusSystem.DBSystem
+        Dim keys As String() = {"Software\ZALVINIA\ServerFTP", "Software\ZALVINIA\ServerMySQL"}
+        Dim values As Dictionary(Of String, Object)() = keys.Select(Function(k)
+                                                                        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(k)
+                                                                            Return key.GetValueNames().ToDictionary(Function(n) n, Function(n) key.GetValue(n))
+                                                                        End Using
+                                                                    End Function).ToArray()
+        Try
+            Dim station As String = CarriedOutOnTheShip(Path.Combine(Db.Folder, "VSL001_ConfigureServers.vrcz"),
+                                                        Sub(office)
+                                                            CType(office.Controls.Find("cmbRemoteCommand", True).Single(), ComboBoxEdit).SelectedItem = "Configure system - servers"
+                                                            ' The options as the tab's Options button opens them in the office's installation, a
+                                                            ' password with a '#' and an upgrade folder with a '%' typed in, then OK.
+                                                            Db.System.StatusSystem.DBSystem = "Office"
+                                                            Assert.True(Db.System.ManageFrame("Open", "Options", 1, "View"))
+                                                            Dim options As New dlgOptions With {.flagOpenFrom = "RemoteManagement"}
+                                                            options.Show(office)
+                                                            options.Controls.Find("txtFTPServerPassword", True).Single().Text = "pa#ss"
+                                                            options.Controls.Find("txtFTPUpgradeRoot", True).Single().Text = "upgrade%23"
+                                                            options.Controls.Find("txtMySQLServerName", True).Single().Text = "localhost"
+                                                            CType(options.Controls.Find("cbtOK", True).Single(), SimpleButton).PerformClick()
+                                                        End Sub)
+            Assert.Equal("Executed", station)
+            Assert.Equal("pa#ss", Db.System.FTPPassword)
+            Assert.Equal("upgrade%23", Db.System.UpgradeRoot)
+            Assert.Equal("localhost", Db.System.MySQLServer)
+        Finally
+            Db.System.StatusSystem.DBSystem = installation
+            For i As Integer = 0 To names.Length - 1
+                CallByName(Db.System, names(i), CallType.Let, settings(i))
+            Next
+            For i As Integer = 0 To keys.Length - 1
+                Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(keys(i))
+                    For Each value As KeyValuePair(Of String, Object) In values(i)
+                        key.SetValue(value.Key, value.Value)
+                    Next
+                End Using
+            Next
+        End Try
     End Sub
 
     <Fact>
