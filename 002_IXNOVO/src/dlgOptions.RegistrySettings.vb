@@ -532,12 +532,11 @@ Partial Public Class dlgOptions
         End If
         '--------------
         Try
-            Using ms As New MemoryStream(byteArrayIn)
-                ' Image.FromStream throws when the bytes are not a format it can read. The Catch
-                ' below turns that into a Nothing result.
-                newImage = Image.FromStream(ms)
-                Return newImage
-            End Using
+            ' Image.FromStream throws when the bytes are not a format it can read. The Catch
+            ' below turns that into a Nothing result. The image reads its stream for as long as
+            ' it lives, so the stream is not closed here.
+            newImage = Image.FromStream(New MemoryStream(byteArrayIn))
+            Return newImage
         Catch ex As Exception
             ' Every exception from the Try lands here with the same text. The exception detail is
             ' not shown or passed on.

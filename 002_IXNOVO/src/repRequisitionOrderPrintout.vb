@@ -123,9 +123,8 @@ Public Class repRequisitionOrderPrintout
             Return Nothing
         End If
         Try
-            Using ms As New System.IO.MemoryStream(byteArrayIn)
-                Return DevExpress.Drawing.DXImage.FromStream(ms)
-            End Using
+            ' The image reads its stream for as long as it lives, so the stream is not closed here.
+            Return DevExpress.Drawing.DXImage.FromStream(New System.IO.MemoryStream(byteArrayIn))
         Catch ex As Exception
             Return Nothing
         End Try

@@ -248,9 +248,8 @@ Public Class repWorkOrderPrintout
         End If
 
         Try
-            Using mStream As New IO.MemoryStream(byteArrayIn)
-                ConvertByteArrayToImage = DevExpress.Drawing.DXImage.FromStream(mStream)
-            End Using
+            ' The image reads its stream for as long as it lives, so the stream is not closed here.
+            ConvertByteArrayToImage = DevExpress.Drawing.DXImage.FromStream(New IO.MemoryStream(byteArrayIn))
         Catch ex As Exception
             ConvertByteArrayToImage = Nothing
         End Try
