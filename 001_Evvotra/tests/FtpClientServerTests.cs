@@ -27,6 +27,20 @@ namespace Evvotra.Tests
 			return ftp;
 		}
 
+		// A raw session on the control connection, logged in as the fixture's user.
+		private static void LogIn(TcpClient client, out StreamReader reader, out StreamWriter writer)
+		{
+			client.ReceiveTimeout = 5000;
+			reader = new StreamReader(client.GetStream());
+			writer = new StreamWriter(client.GetStream());
+			writer.AutoFlush = true;
+			reader.ReadLine();
+			writer.Write("USER " + FtpServerFixture.User + "\r\n");
+			reader.ReadLine();
+			writer.Write("PASS " + FtpServerFixture.Password + "\r\n");
+			Assert.StartsWith("230", reader.ReadLine());
+		}
+
 		private static DataRow Find(DataTable listing, string name)
 		{
 			foreach (DataRow row in listing.Rows)
@@ -137,15 +151,9 @@ namespace Evvotra.Tests
 			{
 				using (TcpClient client = new TcpClient(m_server.Host, m_server.Port))
 				{
-					client.ReceiveTimeout = 5000;
-					StreamReader reader = new StreamReader(client.GetStream());
-					StreamWriter writer = new StreamWriter(client.GetStream());
-					writer.AutoFlush = true;
-					reader.ReadLine();
-					writer.Write("USER " + FtpServerFixture.User + "\r\n");
-					reader.ReadLine();
-					writer.Write("PASS " + FtpServerFixture.Password + "\r\n");
-					Assert.StartsWith("230", reader.ReadLine());
+					StreamReader reader;
+					StreamWriter writer;
+					LogIn(client, out reader, out writer);
 					for (int i = 0; i < 1000; i++)
 					{
 						writer.Write("PASV\r\n");
@@ -163,15 +171,9 @@ namespace Evvotra.Tests
 			// Two PASV in one session: the port of the first takes no more connections once the second is open.
 			using (TcpClient client = new TcpClient(m_server.Host, m_server.Port))
 			{
-				client.ReceiveTimeout = 5000;
-				StreamReader reader = new StreamReader(client.GetStream());
-				StreamWriter writer = new StreamWriter(client.GetStream());
-				writer.AutoFlush = true;
-				reader.ReadLine();
-				writer.Write("USER " + FtpServerFixture.User + "\r\n");
-				reader.ReadLine();
-				writer.Write("PASS " + FtpServerFixture.Password + "\r\n");
-				Assert.StartsWith("230", reader.ReadLine());
+				StreamReader reader;
+				StreamWriter writer;
+				LogIn(client, out reader, out writer);
 				writer.Write("PASV\r\n");
 				string reply = reader.ReadLine();
 				string[] fields = reply.Substring(reply.IndexOf('(') + 1).TrimEnd(')').Split(',');
